@@ -1,0 +1,59 @@
+Partial Class frm_customerInvoice
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LBL_DATE As System.Windows.Forms.Label
+    Friend WithEvents DTP_DATE As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LBL_NUMBER As System.Windows.Forms.Label
+    Friend WithEvents TBX_NUMBER As System.Windows.Forms.TextBox
+    Friend WithEvents BTN_NUMBER As System.Windows.Forms.Button
+
+    Friend WithEvents LBL_STARTINGDATE As System.Windows.Forms.Label
+    Friend WithEvents DTP_STARTINGDATE As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LBL_DATEOFPAYMENT As System.Windows.Forms.Label
+    Friend WithEvents DTP_DATEOFPAYMENT As System.Windows.Forms.DateTimePicker
+    Friend WithEvents FPS_INVOICE As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents FPS_INVOICE_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents LBL_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALAMOUNT_ET As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALPAID_ET As System.Windows.Forms.Label
+    Friend WithEvents LBL_DUETOTAL_ET As System.Windows.Forms.Label
+    Friend WithEvents LBL_DUETOTAL_IT As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALAMOUNT_IT As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALAMOUNT_ET_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALPAID_ET_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents LBL_DUETOTAL_ET_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALPAID_IT_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents LBL_TOTALAMOUNT_IT_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents CBX_VAT As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_VAT As System.Windows.Forms.Label
+    Friend WithEvents TBX_USER As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_USER As System.Windows.Forms.Label
+    Friend WithEvents MenuExtender1 As VelveVik.MenuExtender
+    Friend WithEvents LBL_STATUS As System.Windows.Forms.Label
+    Friend WithEvents TBX_STATUS As System.Windows.Forms.TextBox
+    Friend WithEvents CHB_WAITINGVALIDATION As System.Windows.Forms.CheckBox
+    Friend WithEvents CHB_VALIDATED As System.Windows.Forms.CheckBox
+    Friend WithEvents TBX_VALIDATEDBY As System.Windows.Forms.TextBox
+    Friend WithEvents TAB_NOTE As System.Windows.Forms.TabPage
+    Friend WithEvents FPS_COSTS As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents FPS_COSTS_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents TBX_TOTALPAID_ET As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DUETOTAL_ET As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DUETOTAL_IT As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_TOTALAMOUNT_IT As System.Windows.Forms.TextBox
+    Friend WithEvents CTXMNU_INVOICE As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_INVOICE_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_INVOICE_VIEW_PN As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_INVOICE_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents TBX_TOTALAMOUNT_ET As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_TOTALPAID_IT As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_TOTALPAID_IT As System.Windows.Forms.Label
+    Friend WithEvents LBL_DUETOTAL_IT_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents CBX_PAYMENTMODE As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_PAYMENTMODE As System.Windows.Forms.Label
+    Friend WithEvents ErrorProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents CTXMNU_INVOICE_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents TAB_ORDERS As System.Windows.Forms.TabPage
+    Friend WithEvents FPS_ORDERS As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents CTXMNU_ORDER As System.Windows.Forms.ContextMenu
+End Class

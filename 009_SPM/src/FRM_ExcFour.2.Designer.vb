@@ -1,0 +1,4 @@
+Partial Class FRM_ExcFour
+    Inherits CDocMDI
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class FRM_QUOTATION
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CTXMNU_CONTACT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_CONTACT_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CBX_MODE_PAYMENT As System.Windows.Forms.ComboBox
+    Friend WithEvents CBX_DELAY_PAYMENT As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_MODEPAYMENT As System.Windows.Forms.Label
+    Friend WithEvents LBL_DELAYPAYMENT As System.Windows.Forms.Label
+    Friend WithEvents CTXMNU_COMMENT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_COMMENT_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_COMMENT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_KIT_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_VIEW_INFOS As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_VIEW_PN As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_QUOTATION_RFQ As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_RFQ As System.Windows.Forms.MenuItem
+    Friend WithEvents TBX_STATUS As System.Windows.Forms.TextBox
+    Friend WithEvents CHB_WAITINGVALIDATION As System.Windows.Forms.CheckBox
+    Friend WithEvents TBX_VALIDATEDBY As System.Windows.Forms.TextBox
+    Friend WithEvents CHB_VALIDATED As System.Windows.Forms.CheckBox
+    Friend WithEvents CBX_VAT As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_TOTAL_WT As System.Windows.Forms.Label
+    Friend WithEvents TBX_TOTAL_WT As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_TOTAL_IAT As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_TOTAL_IAT As System.Windows.Forms.Label
+    Friend WithEvents LBL_VAT As System.Windows.Forms.Label
+    Friend WithEvents LBL_DELIVERY_STATE As System.Windows.Forms.Label
+    Friend WithEvents TBX_DELIVERY_STATE As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_INVOICING_STATE As System.Windows.Forms.Label
+    Friend WithEvents TBX_INVOICING_STATE As System.Windows.Forms.TextBox
+    Friend WithEvents GPB_STATUS As System.Windows.Forms.GroupBox
+    Friend WithEvents GPB_GENERAL As System.Windows.Forms.GroupBox
+    Friend WithEvents LBL_CURRENCY_WT As System.Windows.Forms.Label
+    Friend WithEvents LBL_CURRENCY_IAT As System.Windows.Forms.Label
+    Friend WithEvents LBL_PRIORITYLEVEL As System.Windows.Forms.Label
+    Friend WithEvents CBX_PRIORITYLEVEL As System.Windows.Forms.ComboBox
+    Friend WithEvents CTXMNU_QUOTATION_INSERTKITDATA As System.Windows.Forms.MenuItem
+    Friend WithEvents TBX_TRAY As System.Windows.Forms.TextBox
+    Friend WithEvents BTN_TRAY As System.Windows.Forms.Button
+    Friend WithEvents LBL_TRAY As System.Windows.Forms.Label
+    Friend WithEvents ShowToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents CTXMNU_QUOTATION_VIEW_ORIGIN As System.Windows.Forms.MenuItem
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents CTXMNU_QUOTATION_TBA As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_QUOTATION_NOQUOTE As System.Windows.Forms.MenuItem
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_QUOTATION_PNCOPY As System.Windows.Forms.MenuItem
+    Friend WithEvents DTP_EXPIRYDATE As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LBL_EXPIRYDATE As System.Windows.Forms.Label
+    Friend WithEvents BTN_CHANGETOREQ As System.Windows.Forms.Button
+    Friend WithEvents CTXMNU_QUOTATION_ADDPN As System.Windows.Forms.MenuItem
+End Class

@@ -1,0 +1,445 @@
+Imports SPM.Receipt
+Imports SPM.SEQUENCER
+Imports FarPoint.Win.Spread
+Imports FarPoint.Win.Spread.CellType
+Imports System.ComponentModel
+
+Partial Public Class FRM_RECEIPT
+    Inherits System.Windows.Forms.Form
+    Implements I_MdiDocument, IDoc
+
+
+    ''' <summary>
+    ''' Dispatches on the editor kind: a check box only ever changes a line's selection, and a
+    ''' button opens a dialog picked by the button's column.
+    ''' </summary>
+    Private Sub FPS_RECEIPT_ButtonClicked(sender As Object, e As EditorNotifyEventArgs) Handles FPS_RECEIPT.ButtonClicked
+        If TypeOf (e.EditingControl) Is FarPoint.Win.FpCheckBox Then 'action from click on CheckBox combos
+            Select Case e.Column
+                Case SAVE_FPS_COL_RECEIPT_SELECTION 'traitement sélection dans le cas de ligne à la suite
+                    ' Toggling a group line's check box copies its value to every split row right
+                    ' below it. The grid row is mapped to its Reception.Lignes entry through the
+                    ' index column, never by row number.
+                    If Me.LigneGroupe(e.Row, FPS_RECEIPT_Sheet1) Then
+                        Dim ir As Integer = e.Row + 1
+                        While LigneSplit(ir, FPS_RECEIPT_Sheet1)
+                            Reception.Lignes(CInt(FPS_RECEIPT_Sheet1.Cells(CInt(ir), SAVE_FPS_COL_RECEIPT_INDEX).Value)).Selection = CBool(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), e.Column).Value)
+                            EtatsLignes(CInt(FPS_RECEIPT_Sheet1.Cells(CInt(ir), SAVE_FPS_COL_RECEIPT_INDEX).Value)) = Module1.Etat.Change
+                            Changement = True
+                            ' Stops at the last grid row so the split test never reads past
+                            ' RowCount.
+                            If ir <> FPS_RECEIPT_Sheet1.RowCount - 1 Then
+                                ir += 1
+                            Else
+                                Exit While
+                            End If
+                        End While
+                    Else
+                        Reception.Lignes(CInt(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), SAVE_FPS_COL_RECEIPT_INDEX).Value)).Selection = CBool(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), e.Column).Value)
+                        EtatsLignes(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), SAVE_FPS_COL_RECEIPT_INDEX).Value) = Module1.Etat.Change
+                        Changement = True
+                    End If
+            End Select
+        ElseIf TypeOf (e.EditingControl) Is FarPoint.Win.FpButton Then
+            Select Case e.Column
+                Case SAVE_FPS_COL_RECEIPT_EXPDATE_BUTTON, SAVE_FPS_COL_RECEIPT_MANUFDATE_BUTTON, SAVE_FPS_COL_RECEIPT_CUREDATE_BUTTON
+                    ' Each date button column sits just right of its date column, so e.Column - 1
+                    ' is the date cell being edited. Moving these columns apart breaks all three
+                    ' date buttons.
+                    Dim cellLibelle As String = FPS_RECEIPT_Sheet1.Columns(e.Column - 1).Label
+                    Dim CalendarForm As New FRM_Calendar
+                    Dim iniDateValue As Date = FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column - 1).Value
+                    Dim btn As FarPoint.Win.FpButton = e.EditingControl
+                    Dim position As Point
+                    Dim width_border As Integer
+                    Dim width_customform As Integer
+                    Dim height_border As Integer
+
+                    position = btn.PointToScreen(New Point(0, 0))
+
+                    width_customform = Constantes.FPS_COLWIDTH_DATE
+                    ' Shifts the calendar left by one date column width so it lines up with the
+                    ' date cell rather than the button.
+                    position.X -= width_customform
+
+                    ' Half the frame width is taken as one side border. For example, Width 816 and
+                    ' ClientSize.Width 800 give 16, then 8, and X moves by 4. Each "/" gives a
+                    ' Double that is rounded when stored back into an Integer, with ties going to
+                    ' the even number.
+                    width_border = Me.Width - Me.ClientSize.Width
+                    width_border = width_border / 2
+                    position.X += width_border / 2
+
+                    ' The caption height is the outer height less the client height less both side
+                    ' borders. For example, 839 - 800 - 16 = 23. Two more pixels are then added
+                    ' below.
+                    height_border = Me.Height - Me.ClientSize.Height - 2 * width_border
+                    position.Y += height_border
+
+                    position.Y += 2
+
+                    CalendarForm.InitDialog(cellLibelle, iniDateValue)
+                    CalendarForm.StartPosition = FormStartPosition.Manual
+
+                    CalendarForm.DesktopLocation = position
+
+                    CalendarForm.ShowDialog()
+
+                    ' An empty cell converts to the default Date, and then whatever the calendar
+                    ' returns is written. A cell that already has a date is only overwritten when
+                    ' the user changed it.
+                    If iniDateValue = Nothing OrElse CalendarForm.IsDateChanged Then
+                        FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column - 1).Value = CalendarForm.GetDate
+                    End If
+                Case SAVE_FPS_COL_RECEIPT_STORE_BUTTON 'sélection de l'adresse de stockage d'une ligne
+                    ' The storage list is limited to this line's part and the site chosen in
+                    ' CBX_SITE. The chosen location comes back through FRM_SELECT_STORE_Closing.
+                    Dim Lst As New FRM_Liste(New FRM_Liste.ListeDepotReception() With {.IDPN = FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_IDPN).Value, .IDSite = CBX_SITE.SelectedValue}, True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+                    Lst.MdiParent = MdiParent
+                    Lst.FenetreParent = Me
+                    AddHandler Lst.Closing, AddressOf FRM_SELECT_STORE_Closing
+                    If Lst.Open Then
+                        ' A child window is tracked in FenetresEnfants only when Open succeeds.
+                        FenetresEnfants.Add(Lst)
+                    End If
+                Case SAVE_FPS_COL_RECEIPT_DISCREPANCY_BUTTON 'discrepancies (inspection list) d'une ligne
+                    ' Unsaved discrepancy changes must be saved before an inspection list opens.
+                    ' Answering No, or a failed save, cancels the opening.
+                    If ChangementDiscrepancy = True Then
+                        If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_Receipt"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.No Then
+                            Exit Sub 'on interrompt le process
+                        Else
+                            'On enregistre les modifs pour recharger la page
+
+                            If Me.EnregistreReceipt(True) = False Then Exit Sub
+                        End If
+                    End If
+                    Dim idxRowArticleAEcarter As Integer
+                    Dim indexLigneBase As Integer
+                    Dim indexLigneGridGroupe As Integer
+
+                    indexLigneBase = FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value
+                    idxRowArticleAEcarter = -1
+
+                    'Récupération de la ligne primaire du groupe de pn
+                    indexLigneGridGroupe = Me.GetIdxGridGroupePNAndAlt(e.Row, idxRowArticleAEcarter)
+                    ' GetIdxGridGroupePNAndAlt gives the group's primary grid row. An interchange
+                    ' line opens on the set-aside article's row instead.
+                    If LigneInterchange(indexLigneBase) Then 'on doit ouvrir le form avec l'article écarté (l'article de départ si c'est une ligne de type interchange)
+                        indexLigneGridGroupe = idxRowArticleAEcarter
+                    End If
+
+                    Dim idxRowSelAlt As Boolean = FPS_RECEIPT_Sheet1.Cells(indexLigneGridGroupe, SAVE_FPS_COL_RECEIPT_SELECTION).Value
+                    Dim etatLigneEstAppliquable As Boolean
+                    Dim saveThisState As Boolean
+
+                    ' A line already marked as changed never asks the inspection form to save its
+                    ' state in the branch below.
+                    etatLigneEstAppliquable = EtatsLignes(indexLigneBase) = Module1.Etat.Change
+
+                    Dim idLigne As Integer = CType(FPS_RECEIPT_Sheet1.Cells(CInt(FPS_RECEIPT.ActiveSheet.ActiveRowIndex), SAVE_FPS_COL_RECEIPT_IDLIGNE).Value, Integer)
+                    Dim numPN As String = Reception.Lignes(indexLigneBase).PN
+                    ' A line whose id is already in flagSelAndSave reopens only an existing
+                    ' inspection list. Without one, nothing opens.
+                    If flagSelAndSave.Contains(idLigne) Then
+                        'S'il y a déjà une liste associée, pas de re-sélection de contrôle R et Q
+                        If Reception.Lignes(indexLigneBase).InspectionList Is Nothing = False Then
+                            saveThisState = True
+                            Dim FormInspectionList As New FRM_INSPECTIONLIST("R"c, CBX_SITE.SelectedValue, saveThisState, numPN)
+                            ' An empty discrepancy cell opens the list in mode 0, a filled one in
+                            ' mode 1.
+                            If FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), SAVE_FPS_COL_RECEIPT_DISCREPANCY).Value = "" Then
+                                FormInspectionList.Mode = 0
+                            Else
+                                FormInspectionList.Mode = 1
+                            End If
+                            FormInspectionList.MdiParent = MdiParent
+                            FormInspectionList.FenetreParent = Me
+                            FormInspectionList.IndexLigne = e.Row
+                            If Reception.Lignes(indexLigneBase).InspectionList Is Nothing Then
+                                'Création node racine
+                                FormInspectionList.getSetInspectionList = New TalvoVia.CInspectionList
+                            Else
+                                'Chargement des inspections
+                                FormInspectionList.getSetInspectionList = Reception.Lignes(indexLigneBase).InspectionList
+                            End If
+                            AddHandler FormInspectionList.Closing, AddressOf FRM_INSPECTIONLIST_Closing
+                            If FormInspectionList.open Then
+                                FenetresEnfants.Add(FormInspectionList)
+                            End If
+                        Else
+                            Exit Sub
+                        End If
+                    Else
+                        If ChangementDiscrepancy Then
+                            If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_Receipt"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.No Then
+                                Exit Sub 'on interrompt le process
+                            Else
+                                'On enregistre les modifs pour recharger la page
+                                If Me.EnregistreReceipt(True) = False Then Exit Sub
+                            End If
+                        End If
+                        ' The inspection form saves its state only when the group row is selected
+                        ' and this line has no pending change.
+                        If idxRowSelAlt And Not etatLigneEstAppliquable Then
+                            saveThisState = True
+                        Else
+                            saveThisState = False
+                        End If
+                        Dim FormInspectionList As New FRM_INSPECTIONLIST("R"c, CBX_SITE.SelectedValue, saveThisState, numPN)
+                        FormInspectionList.Mode = ModeOuverture
+                        FormInspectionList.MdiParent = MdiParent
+                        FormInspectionList.FenetreParent = Me
+                        FormInspectionList.IndexLigne = e.Row
+                        If Reception.Lignes(indexLigneBase).InspectionList Is Nothing Then
+                            'Création node racine
+                            FormInspectionList.getSetInspectionList = New TalvoVia.CInspectionList
+                        Else
+                            'Chargement des inspections
+                            FormInspectionList.getSetInspectionList = Reception.Lignes(indexLigneBase).InspectionList
+                        End If
+                        AddHandler FormInspectionList.Closing, AddressOf FRM_INSPECTIONLIST_Closing
+                        If FormInspectionList.open Then
+                            FenetresEnfants.Add(FormInspectionList)
+                        End If
+                    End If
+                Case SAVE_FPS_COL_RECEIPT_COSTS_BUTTON 'costs 
+                    ' The default currency is looked up from the grid's currency cell. The line's
+                    ' own IDDevise and the loaded exchange rates are passed along with it.
+                    Dim DeviseDefaut As String = ComboSpreadReceiptCurr.SearchValue(FPS_RECEIPT.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RECEIPT_CURRENCY).Value)
+                    Dim Couts As New FRM_Cost(Reception.Lignes(FPS_RECEIPT.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value).IDDevise, DeviseDefaut, TauxChange)
+                    Couts.FenetreParent = Me
+                    Couts.MdiParent = MdiParent
+                    Couts.GetSetIndexLigne = e.Row
+                    Couts.GetSetIndexSheetView = FPS_RECEIPT.ActiveSheetIndex
+                    Dim indexRowGroupe As Integer
+                    ' indexRowGroupe ends as the lowest-index primary row between the active row
+                    ' and row 0. If no row qualifies, it stays 0.
+                    For i As Integer = FPS_RECEIPT_Sheet1.ActiveRowIndex To 0 Step -1
+                        If Me.LignePrincipale(i, FPS_RECEIPT_Sheet1) Then
+                            indexRowGroupe = i
+                        End If
+                    Next
+                    ' A selected group opens costs for entry in Modif mode and read-only in
+                    ' Consult mode. Any other open mode leaves Couts.Mode unset. An unselected
+                    ' group uses the form's open mode as is.
+                    If FPS_RECEIPT_Sheet1.Cells(indexRowGroupe, SAVE_FPS_COL_RECEIPT_SELECTION).Value = True Then
+                        If ModeOuverture = SPM_Core.Module1.ModeOuverture.Modif Then
+                            Couts.Mode = 0 ' saisie
+                        ElseIf ModeOuverture = SPM_Core.Module1.ModeOuverture.Consult Then
+                            Couts.Mode = 2 ' consultation
+                        End If
+                    Else
+                        Couts.Mode = ModeOuverture
+                    End If
+
+                    ' Existing costs are handed over only when the line has some. Otherwise the
+                    ' cost form starts from its own defaults.
+                    If Not Reception.Lignes(FPS_RECEIPT.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value).Frais Is Nothing Then
+                        Couts.GetSetFrais = Reception.Lignes(FPS_RECEIPT.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value).Frais
+                    End If
+                    AddHandler Couts.Closing, AddressOf FRM_Cost_Closing
+                    If Couts.open Then
+                        FenetresEnfants.Add(Couts)
+                    End If
+                Case SAVE_FPS_COL_RECEIPT_CERTIFICATION_BUTTON 'Certification
+                    Dim indexLigneBase As Integer
+                    Dim indexLigneGridGroupe As Integer
+                    For indexLigneGridGroupe = FPS_RECEIPT_Sheet1.ActiveRowIndex To 0 Step -1
+                        If Me.LignePrincipale(indexLigneGridGroupe, FPS_RECEIPT_Sheet1) Then 'récupération de la ligne de données du groupe de pn
+                            indexLigneBase = indexLigneGridGroupe
+                        End If
+                    Next
+                    Dim certifications As TalvoVia.CCert = Reception.Lignes(FPS_RECEIPT.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value).Certif
+
+                    Dim CertForm As New frm_certifs(certifications, ModeOuverture, True)
+                    ' The certificate dialog is modal. Only OK writes the result back, redraws the
+                    ' certificates and marks the line as changed.
+                    If CertForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                        Dim indexSheetView As Integer = FPS_RECEIPT.ActiveSheetIndex
+                        Dim indexRow As Integer = e.Row
+
+                        Reception.Lignes(FPS_RECEIPT.Sheets(indexSheetView).Cells(indexRow, SAVE_FPS_COL_RECEIPT_INDEX).Value).Certif = CertForm.Certif
+
+                        Me.AfficheCertifications(indexSheetView, indexRow)
+                        EtatsLignes(FPS_RECEIPT.Sheets(indexSheetView).Cells(indexRow, SAVE_FPS_COL_RECEIPT_INDEX).Value) = Module1.Etat.Change
+                        Changement = True
+                        FPS_RECEIPT.Refresh()
+                    End If
+            End Select
+        End If
+    End Sub
+
+    Private Sub CTXMNU_RECEIPT_VIEW_PN_Click(sender As Object, e As EventArgs) Handles CTXMNU_RECEIPT_VIEW_PN.Click
+        Dim newWindow As FRM_PN
+        newWindow = New FRM_PN()
+        newWindow.IDPN = Me.FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDPN).Value
+        newWindow.Mode = 0
+        newWindow.MdiParent = MdiParent
+        newWindow.FenetreParent = Me
+        If newWindow.open Then FenetresEnfants.Add(newWindow)
+    End Sub
+
+    Private Sub CTXMNU_RECEIPT_ALTERNATE_Click(sender As Object, e As EventArgs) Handles CTXMNU_RECEIPT_ALTERNATE.Click
+        ' Client exchange receipts also list obsolete parts among the alternates. Every other
+        ' receipt type lists interchangeable parts only.
+        If m_rfType = ReceiptType.ExchangeClient Then
+            Dim Alternate As New FRM_Liste(New FRM_Liste.ListeInterchangePNAndObsoletes() With {.IDPN = Me.FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDPN).Value}, True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+
+            Alternate.MdiParent = MdiParent
+            Alternate.FenetreParent = Me
+            AddHandler Alternate.Closing, AddressOf FRM_SELECT_ALTERNATE_Closing
+            If Alternate.Open() Then
+                FenetresEnfants.Add(Alternate)
+            End If
+        Else
+            Dim Alternate As New FRM_Liste(New FRM_Liste.ListeInterchangePN() With {.IDPN = Me.FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDPN).Value}, True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+
+            Alternate.MdiParent = MdiParent
+            Alternate.FenetreParent = Me
+            AddHandler Alternate.Closing, AddressOf FRM_SELECT_ALTERNATE_Closing
+            If Alternate.Open() Then
+                FenetresEnfants.Add(Alternate)
+            End If
+        End If
+    End Sub
+
+    Private Sub CTXMNU_RECEIPT_DUPLICATE_Click(sender As Object, e As EventArgs) Handles CTXMNU_RECEIPT_DUPLICATE.Click
+        'ajout d'une ligne Receipt et duplication du contenu sélectionné de la grille
+
+        Me.ChargementEnCours = True
+
+        ' Grows the line array by one. The copy always goes in the new last slot ub, and ir is the
+        ' source line's array index read from the active row.
+        ReDim Preserve Reception.Lignes(Reception.Lignes.GetUpperBound(0) + 1)
+        Dim ub As Integer
+        Dim ir As Integer
+
+        ub = Reception.Lignes.GetUpperBound(0)
+        ir = FPS_RECEIPT_Sheet1.Cells(CInt(FPS_RECEIPT_Sheet1.ActiveRowIndex), SAVE_FPS_COL_RECEIPT_INDEX).Value
+
+
+        Reception.Lignes(ub) = New TalvoVia.CLigneReceipt
+        Reception.Lignes(ub).IDPN = Reception.Lignes(ir).IDPN
+        Reception.Lignes(ub).PN = Reception.Lignes(ir).PN
+        Reception.Lignes(ub).Description = Reception.Lignes(ir).Description
+        Reception.Lignes(ub).IDDepot = Reception.Lignes(ir).IDDepot
+        Reception.Lignes(ub).IDLocalisation = Reception.Lignes(ir).IDLocalisation
+        Reception.Lignes(ub).Depot = Reception.Lignes(ir).Depot
+        Reception.Lignes(ub).Localisation = Reception.Lignes(ir).Localisation
+        Reception.Lignes(ub).Serialise = Reception.Lignes(ir).Serialise
+
+        ' Placed one rank after its source under the same parent rank. Ranks are only settled when
+        ' the grid is redrawn.
+        Reception.Lignes(ub).Rang = Reception.Lignes(ir).Rang + 1 'le rang reflect n'a pas encore eu lieu.. redraw all grid line
+        Reception.Lignes(ub).RangParent = Reception.Lignes(ir).RangParent
+
+        Reception.Lignes(ub).IDLigneCmdFour = Reception.Lignes(ir).IDLigneCmdFour
+        Reception.Lignes(ub).UOM = Reception.Lignes(ir).UOM
+
+        'copie des caractéristiques
+        Reception.Lignes(ub).Caracteristiques = CopyObject(Reception.Lignes(ir).Caracteristiques)
+
+        Reception.Lignes(ub).IDConditionCommande = Reception.Lignes(ir).IDConditionCommande
+        Reception.Lignes(ub).IDConditionRecu = Reception.Lignes(ir).IDConditionRecu
+        Reception.Lignes(ub).IDDevise = Reception.Lignes(ir).IDDevise
+        Reception.Lignes(ub).IDUOMReception = Reception.Lignes(ir).IDUOMReception
+        Reception.Lignes(ub).IDUOMCommande = Reception.Lignes(ir).IDUOMCommande
+        Reception.Lignes(ub).Priorite = Reception.Lignes(ir).Priorite
+        Reception.Lignes(ub).TypeInterchange = Reception.Lignes(ir).TypeInterchange
+        Reception.Lignes(ub).PrixUnitaire = Reception.Lignes(ir).PrixUnitaire
+
+        Reception.Lignes(ub).BN = Reception.Lignes(ir).BN
+        Reception.Lignes(ub).DateFab = Reception.Lignes(ir).DateFab
+        Reception.Lignes(ub).DateSortie = Reception.Lignes(ir).DateSortie
+        Reception.Lignes(ub).DatePeremption = Reception.Lignes(ir).DatePeremption
+
+        'copy certificats
+        If Not Reception.Lignes(ir).Certif Is Nothing Then
+            ' Certificates are copied through Copy only when the source has some. Otherwise the
+            ' new line keeps none.
+            Reception.Lignes(ub).Certif = Reception.Lignes(ir).Certif.Copy
+        End If
+
+        Reception.Lignes(ub).Frais = Reception.Lignes(ir).Frais
+
+        Reception.Lignes(ub).SuiviTempsStockagePN = Reception.Lignes(ir).SuiviTempsStockagePN
+        Reception.Lignes(ub).SuiviPeremptionPN = Reception.Lignes(ir).SuiviPeremptionPN
+
+        Reception.Lignes(ub).AMDT = Reception.Lignes(ir).AMDT
+        Reception.Lignes(ub).CSN = Reception.Lignes(ir).CSN
+        Reception.Lignes(ub).TSN = Reception.Lignes(ir).TSN
+        Reception.Lignes(ub).CSO = Reception.Lignes(ir).CSO
+        Reception.Lignes(ub).TSO = Reception.Lignes(ir).TSO
+
+        Dim inspections As TalvoVia.CInspectionList
+
+        If Not Reception.Lignes(ir).InspectionList Is Nothing AndAlso _
+           Not Reception.Lignes(ir).InspectionList.Inspections Is Nothing Then
+            ' A new inspection list and a new array the same length as the source's are built. A
+            ' source array with upper bound -1 gives an empty copy.
+            inspections = New TalvoVia.CInspectionList
+            ReDim inspections.Inspections(Reception.Lignes(ir).InspectionList.Inspections.GetUpperBound(0))
+            Array.Copy(Reception.Lignes(ir).InspectionList.Inspections, inspections.Inspections, inspections.Inspections.GetLength(0))
+            Reception.Lignes(ub).InspectionList = inspections
+        End If
+
+        ' Duplicating a split row keeps the remaining and ordered quantities. Any other row starts
+        ' at zero, as an extra line at the end of its primary group.
+        If Me.LigneSplit(FPS_RECEIPT_Sheet1.ActiveRowIndex, FPS_RECEIPT_Sheet1) Then 'traitement ligne split normal on ajoute une ligne vide 
+            Reception.Lignes(ub).QteRestante = Reception.Lignes(ir).QteRestante
+            Reception.Lignes(ub).QteCommandee = Reception.Lignes(ir).QteCommandee
+        Else 'ajout direct d'une ligne en fin de sous grille primaire
+            Reception.Lignes(ub).QteRestante = 0
+            Reception.Lignes(ub).QteCommandee = 0
+        End If
+        ' The duplicate always starts with nothing received and unselected.
+        Reception.Lignes(ub).QteRecue = 0
+        Reception.Lignes(ub).Selection = 0
+
+        ' Redraws the grid with the new line at index ub.
+        Me.AfficheLignes(True, ub, Nothing)
+        Changement = True
+        Me.ChargementEnCours = False
+    End Sub
+
+    Private Sub CTXMNU_RECEIPT_ADD_Click(sender As Object, e As EventArgs) Handles CTXMNU_RECEIPT_ADD.Click
+        ' Several parts can be picked at once from the current site's list. They come back through
+        ' FRM_SELECT_PN_Closing.
+        Dim Liste As New FRM_Liste(New FRM_Liste.Liste With {.TypeListe = FRM_Liste.TypeListe.ListePN}, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, CBX_SITE.SelectedValue, True, False, False)
+        Liste.MdiParent = Me.MdiParent
+        Liste.FenetreParent = Me
+        AddHandler Liste.Closing, AddressOf FRM_SELECT_PN_Closing
+        If Liste.Open Then
+            FenetresEnfants.Add(Liste)
+        End If
+    End Sub
+
+    Private Sub FPS_PACKAGE_CellClick(sender As Object, e As CellClickEventArgs) Handles FPS_PACKAGES.CellClick
+        If e.ColumnHeader = False And e.RowHeader = False Then
+            If e.Button = Windows.Forms.MouseButtons.Right Then
+                ' A right click on a row that isn't selected makes it the only selected and active
+                ' row before the context menu acts on it.
+                If FPS_PACKAGES_Sheet1.IsSelected(e.Row, -1) = False Or (e.ColumnHeader = True And e.RowHeader = True) Then
+                    FPS_PACKAGES_Sheet1.ClearSelection()
+                    FPS_PACKAGES_Sheet1.ActiveRowIndex = e.Row
+                    FPS_PACKAGES_Sheet1.AddSelection(e.Row, -1, 1, -1)
+                    ' Called directly so the package menu state follows the selection set here.
+                    Me.FPS_PACKAGES_SelectionChanged(sender, New SelectionChangedEventArgs(e.View, FPS_PACKAGES_Sheet1.GetSelection(0)))
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub FPS_PACKAGES_SelectionChanged(sender As Object, e As SelectionChangedEventArgs) Handles FPS_PACKAGES.SelectionChanged
+        If CTXMNU_PACKAGE_NEW.Visible Then
+            ' Creating or deleting packages is disabled while the receipt is in Creation mode.
+            ' Menu items that are hidden are left untouched.
+            CTXMNU_PACKAGE_NEW.Enabled = ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation
+        End If
+        If CTXMNU_PACKAGE_DELETE.Visible Then
+            CTXMNU_PACKAGE_DELETE.Enabled = ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class FRM_REQUISITION
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CTXMNU_REQUISITION As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_REQUISITION_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_REQUISITION_VIEW_PN As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_REQUISITION_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_REQUISITION_VIEW_QUOT As System.Windows.Forms.MenuItem
+    Friend WithEvents LBL_PAYMENT_DELAY As System.Windows.Forms.Label
+    Friend WithEvents CBX_PAYMENT_DELAY As System.Windows.Forms.ComboBox
+    Friend WithEvents TBX_INVOICING_ADDRESS_1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_ADDRESS_2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_ADDRESS_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_SITE As System.Windows.Forms.TextBox
+    Friend WithEvents CBX_INVOICING_COUNTRY As System.Windows.Forms.ComboBox
+    Friend WithEvents TBX_INVOICING_ZC As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_CITY As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_PHONE As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_FAX As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_INVOICING_MAIL As System.Windows.Forms.TextBox
+    Friend WithEvents CBX_DELIVERY_COUNTRY As System.Windows.Forms.ComboBox
+    Friend WithEvents TBX_DELIVERY_ADDRESS_1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_ZC As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_CITY As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_ADDRESS_2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_ADDRESS_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_PHONE As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_FAX As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_MAIL As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_DELIVERY_SITE As System.Windows.Forms.TextBox
+    Friend WithEvents CTXMNU_REQUISITION_VIEW_INFOS As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_REQUISITION_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents BTN_NUMBER As System.Windows.Forms.Button
+    Friend WithEvents FPS_CONTACT As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents FPS_CONTACT_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents CTXMNU_CONTACT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_CONTACT_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_CONTACT_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_CONTACT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents FPS_REQUISITION_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents CTXMNU_COMMENT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_COMMENT_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_COMMENT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_KIT_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_VIEW_INFOS As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_VIEW_PN As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_REQUISITION_RFQ As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_KIT_RFQ As System.Windows.Forms.MenuItem
+    Friend WithEvents TBX_VALIDATEDBY As System.Windows.Forms.TextBox
+    Friend WithEvents CHB_VALIDATED As System.Windows.Forms.CheckBox
+End Class

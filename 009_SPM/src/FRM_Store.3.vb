@@ -1,0 +1,101 @@
+Imports TalvoVia.Third
+
+Partial Public Class FRM_Store
+    Inherits System.Windows.Forms.Form
+    Implements I_MdiDocument
+
+    Private Index As Integer
+    Private Changement As Boolean
+    Private FenParent As Form
+
+    Public WriteOnly Property IDTiers() As Integer
+        Set(ByVal value As Integer)
+            ' Store must already hold an object here, otherwise this assignment raises a
+            ' NullReferenceException.
+            Store.IDTiers = value
+        End Set
+    End Property
+
+    Public Property IndexDepot() As Integer
+        Get
+            Return Index
+        End Get
+        Set(ByVal value As Integer)
+            Index = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The depot is returned as Object, so callers cast it back to CStore.
+    ''' </summary>
+    Public ReadOnly Property GetDepot() As Object
+        Get
+            Return Store
+        End Get
+    End Property
+
+
+    Public WriteOnly Property FenetreParent() As System.Windows.Forms.Form
+        Set(ByVal value As System.Windows.Forms.Form)
+            FenParent = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Cancel, print and refresh are reported as unsupported, which matches their empty handlers
+    ''' below.
+    ''' </summary>
+    Public ReadOnly Property CanBeCancel() As Object
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property CanBePrint() As Object Implements I_MdiDocument.CanBePrint
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property CanBeRefresh() As Object Implements I_MdiDocument.CanBeRefresh
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
+        'Non implémenté
+    End Sub
+
+    Public ReadOnly Property MenuEnable() As Object Implements I_MdiDocument.MenuEnable
+        Get
+            Return True
+        End Get
+    End Property
+
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+        'Non implémenté
+    End Sub
+
+    Public Sub RefreshDocument() Implements I_MdiDocument.RefreshDocument
+        'Non implémenté
+    End Sub
+
+    Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
+        ' Nothing is asked or saved unless Changement is set. Answering No skips the save but
+        ' leaves the flag as it was.
+        If Changement Then
+            If MessageBox.Show(ressource.GetString("Question_Save"), ressource.GetString("Title_Store"), _
+                               MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
+                EnregistreStore(True)
+            End If
+        End If
+    End Sub
+
+    Public Sub CloseDocument() Implements I_MdiDocument.CloseDocument
+        ' Closing does not ask about unsaved changes; only SaveDocument prompts.
+        Me.Close()
+    End Sub
+
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class FRM_VendorInvoice
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CTXMNU_INVOICE_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_INVOICE_VIEW_PN As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_INVOICE_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_INVOICE_DUPLICATE As System.Windows.Forms.MenuItem
+    Friend WithEvents TBX_TOTALAMOUNT_ET As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_TOTALPAID_IT As System.Windows.Forms.TextBox
+    Friend WithEvents LBL_TOTALPAID_IT As System.Windows.Forms.Label
+    Friend WithEvents LBL_DUETOTAL_IT_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents CBX_PAYMENTMODE As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_PAYMENTMODE As System.Windows.Forms.Label
+    Friend WithEvents ErrorProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents CTXMNU_INVOICE_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents TAB_ORDERS As System.Windows.Forms.TabPage
+    Friend WithEvents FPS_ORDERS As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents CTXMNU_ORDER As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_ORDER_VIEW As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_ORDER_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents FPS_ORDERS_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents CTXMNU_ORDER_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CBX_CURRENCY As System.Windows.Forms.ComboBox
+    Friend WithEvents CTXMNU_COSTS As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_COSTS_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_COSTS_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents TAB_PAYMENT As System.Windows.Forms.TabPage
+    Friend WithEvents CTXMNU_PAYMENT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_PAYMENT_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_PAYMENT_REMOVE As System.Windows.Forms.MenuItem
+    Friend WithEvents FPS_PAYMENT As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents FPS_PAYMENT_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents CTXMNU_COSTS_REMOVEALLOCATION As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_COSTS_ALLOCATE As System.Windows.Forms.MenuItem
+    Friend WithEvents CBX_DELAY_PAYMENT As System.Windows.Forms.ComboBox
+    Friend WithEvents LBL_DELAY_PAYEMENT As System.Windows.Forms.Label
+    Friend WithEvents CTXMNU_COMMENT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_COMMENT_ADD As System.Windows.Forms.MenuItem
+    Friend WithEvents RTB_NOTE As System.Windows.Forms.RichTextBox
+    Friend WithEvents GPB_GENERAL As System.Windows.Forms.GroupBox
+    Friend WithEvents TBX_TRAY As System.Windows.Forms.TextBox
+    Friend WithEvents BTN_TRAY As System.Windows.Forms.Button
+    Friend WithEvents LBL_TRAY As System.Windows.Forms.Label
+    Friend WithEvents GPB_STATUS As System.Windows.Forms.GroupBox
+    Friend WithEvents ShowToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents LBL_VENDOR As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents LBL_Linked As System.Windows.Forms.Label
+    Friend WithEvents TBX_Linked As System.Windows.Forms.TextBox
+    Friend WithEvents BTN_CreditNote As System.Windows.Forms.Button
+    Friend WithEvents TBX_VENDOR As CacheTools.Tiers.TextBoxTiers
+End Class

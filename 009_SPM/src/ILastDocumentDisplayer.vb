@@ -1,0 +1,8 @@
+Public Interface ILastDocumentDisplayer
+
+    ''' <summary>
+    ''' Refresh is called to update the shown list.
+    ''' </summary>
+    Sub Refresh()
+
+End Interface

@@ -1,0 +1,6 @@
+Partial Public Class MDI
+    Inherits System.Windows.Forms.Form
+    Implements IDocManager
+
+
+End Class

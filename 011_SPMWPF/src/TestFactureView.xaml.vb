@@ -1,0 +1,25 @@
+Public Class TestFactureView
+    ''' <summary>
+    ''' _manager : permet de gerer l'affectation du binding de l'usercontrol
+    ''' </summary>
+    Dim m_manager As CUserControlManager
+
+    Public Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+        m_manager = New CUserControlManager(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Each time the DataContext changes, the grid is handed to the view model. The DataContext
+    ''' must be a ViewModelBase.
+    ''' </summary>
+    Private Sub TestFactureView_DataContextChanged(sender As Object, e As System.Windows.DependencyPropertyChangedEventArgs) Handles MyBase.DataContextChanged
+
+        Dim ar = DirectCast(DataContext, ViewModelBase)
+        ar.initGrid(grid)
+    End Sub
+End Class

@@ -1,0 +1,187 @@
+''' <summary>
+''' Values start at 1, so a field left at its default of 0 matches no member.
+''' </summary>
+<System.Serializable()> Public Enum eConsigneExp
+    PartialOK = 1
+    NoPartial = 2
+    Manual = 3
+    PartialOKConso = 4
+    NoPartialConso = 5
+    ConsoHebdo = 6
+End Enum
+
+''' <summary>
+''' Enumeration des differentes étapes du process
+''' </summary>
+<System.Serializable()> Public Enum eContent
+    Quotes
+    QuoteItems
+    Requisitions
+    RequisitionItems
+    TransformationRate
+    TransformationRateItem
+End Enum
+
+''' <summary>
+''' Définition des differents modes de decoupage d'un devis
+''' </summary>
+<System.Serializable()> Public Enum eDecoupage
+    QuoteOperator
+    Customer
+End Enum
+
+''' <summary>
+''' Definit le mode de compensation en cas d'augmentation/diminution de commandes
+''' </summary>
+<System.Serializable()> Public Enum eModeCompensation
+    OnSale = 1
+    OnGrossRevenue = 2
+    OnNetRevenue = 3
+
+End Enum
+
+''' <summary>
+''' Aucun = 0 is the value of a field that was never set.
+''' </summary>
+Public Enum Mode
+    Aucun = 0
+    ATAChapter = 1
+    Characteristic = 2
+    Certification = 3
+    CertifType = 4
+    CertifCode = 5
+    Cond = 6
+    Cost = 7
+    Country = 8
+    Currency = 9
+    CustomTariffHeading = 10
+    DelayPayment = 11
+    Description = 12
+    Documentation = 13
+    Effectivity = 14
+    Expedition = 15
+    ExpeditionLigne = 16
+    Family = 17
+    ImportLicence = 18
+    Localisation = 19
+    Maintenance = 20
+    MilSpec = 21
+    ModePayment = 22
+    NATOSpec = 23
+    OtherSpec = 24
+    UOM = 25
+    Reliability = 26
+    TypeAlternate = 27
+    RelationTypeAlternate = 28
+    VAT = 29
+    Customer = 30
+    Vendor = 31
+    PN = 32
+    Site = 33
+    Store = 34
+    Contact = 35
+    ForwardAgent = 36
+    Quotation = 37
+    Reception = 38
+    ReceptionLigne = 39
+    Requisition = 40
+    RequisitionLigne = 41
+    Format = 42
+    DocSubType = 43
+    Category = 44
+    Department = 45
+    Incoterm = 46
+    RFQ = 47
+    CheckList = 48
+    Job = 49
+    Tray = 50
+    TypeReceipt = 51
+    TypeDelivery = 52
+    VendorInvoice = 53
+End Enum
+
+''' <summary>
+''' Values are explicit and not in declaration order: third parties use 100 to 105, PN uses 201, and
+''' documents use 1 to 18.
+''' </summary>
+Public Enum TypeDocument
+    Customer = 100
+    Vendor = 101
+    Outlet = 102
+    Store = 103
+    Contact = 104
+    FowardingAgent = 105
+    PN = 201
+    QTN = 1
+    RFQ = 3
+    REQ = 2
+    PO = 4
+    RF = 9
+    DN = 6
+    VInvoive = 10
+    CInvoice = 11
+    WO = 18
+    CNC = 12
+    CNF = 13
+    RRQ = 8
+    RO = 14
+    EXC = 15
+    EO = 17
+End Enum
+
+''' <summary>
+''' WO is 12 here but 18 in TypeDocument, where 12 means CNC, so a value cannot be cast from one of
+''' these enums to the other.
+''' </summary>
+Public Enum TypeNumDoc
+    Unknown = 0
+    Quotation = 1
+    Requisition = 2
+    RFQ = 3
+    PO = 4
+    Discrepancy = 5
+    Delivery = 6
+    RepairQuotation = 7
+    RepairRequisition = 8
+    Receipt = 9
+    VendorInvoice = 10
+    CustomerInvoice = 11
+    WO = 12
+End Enum
+
+#Region "Ancienne Gestion de la tracabilité"
+''' <summary>
+''' Implicitly numbered like eContent, so the order of members must be kept.
+''' </summary>
+<System.Serializable()> Public Enum ETypeDocument
+    RepairRequisition
+    RepairOrder
+    ExchangeClient
+    ExchangeFour
+    WorkOrder
+End Enum
+<System.Serializable()> Public Enum ETypeFiltreStatut
+    Tout
+    Attente_Cours_Expedition
+    Attente_Cours_Reception
+End Enum
+
+''' <summary>
+''' As a structure, it is copied on each assignment and on each remote call.
+''' </summary>
+<System.Serializable()> Public Structure SCommande
+    Public idCommande As Integer
+    Public NumCommande As String
+    Public RefClient As String
+    Public idRep_CmdClient As Integer
+    Public idExc_CmdClient As Integer
+    Public idSite As Integer
+    Public flgDS As Boolean
+    Public flgIntersite As Boolean
+    Public idClient_Origine As Integer
+    Public idSite_Origine As Integer
+    Public RefOutlet As String
+    Public NomClient_origine As String
+End Structure
+
+#End Region

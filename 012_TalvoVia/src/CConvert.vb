@@ -1,0 +1,27 @@
+<System.Serializable()> Public Class CConvert
+    ''' <summary>
+    ''' Only DBNull is replaced. Nothing and every other value pass through unchanged.
+    ''' </summary>
+    Public Function ConvertDBNull(ByVal Valeur As Object, ByVal Chaine As Object) As Object
+        If TypeOf Valeur Is DBNull Then
+            Return Chaine
+        End If
+        Return Valeur
+    End Function
+
+    ''' <summary>
+    ''' Returns an SQL literal. Strings and dates are quoted with embedded quotes doubled, e.g.
+    ''' "l'avion" gives 'l''avion'. A non-string equal to ToConvertNull gives NULL, e.g. (0, 0)
+    ''' gives NULL and (5, 0) gives 5. A string gives NULL only when it is the same instance as
+    ''' ToConvertNull.
+    ''' </summary>
+    Public Shared Function ValueToDbString(ByVal value As Object, ByVal ToConvertNull As Object) As String
+        If (TypeOf value Is String AndAlso value IsNot ToConvertNull) OrElse Not (value = ToConvertNull) Then
+            If TypeOf value Is String OrElse TypeOf value Is Date Then
+                Return "'" + value.ToString().Replace("'", "''") + "'"
+            End If
+            Return value.ToString()
+        End If
+        Return "NULL"
+    End Function
+End Class

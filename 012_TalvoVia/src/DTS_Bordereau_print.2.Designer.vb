@@ -1,0 +1,487 @@
+Partial Public Class DTS_Bordereau_print
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class TBL_INFOSSITE_PRINTDataTable
+        Inherits Global.System.Data.DataTable
+        Implements Global.System.Collections.IEnumerable
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent TBL_INFOSSITE_PRINTRowChanged(Me, New TBL_INFOSSITE_PRINTRowChangeEvent(CType(e.Row,TBL_INFOSSITE_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent TBL_INFOSSITE_PRINTRowChanging(Me, New TBL_INFOSSITE_PRINTRowChangeEvent(CType(e.Row,TBL_INFOSSITE_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent TBL_INFOSSITE_PRINTRowDeleted(Me, New TBL_INFOSSITE_PRINTRowChangeEvent(CType(e.Row,TBL_INFOSSITE_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent TBL_INFOSSITE_PRINTRowDeleting(Me, New TBL_INFOSSITE_PRINTRowChangeEvent(CType(e.Row,TBL_INFOSSITE_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveTBL_INFOSSITE_PRINTRow(ByVal row As TBL_INFOSSITE_PRINTRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As DTS_Bordereau_print = New DTS_Bordereau_print()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "TBL_INFOSSITE_PRINTDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try 
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current,Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+                            
+                            Do While ((s1.Position <> s1.Length)  _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+                                
+                                
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+                        
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+    
+    '''<summary>
+    '''Represents the strongly named DataTable class.
+    '''</summary>
+    <Global.System.Serializable(),  _
+     Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"),  _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")>  _
+    Partial Public Class TBL_VCOORD_OUTLET_FOR_PRINTDataTable
+        Inherits Global.System.Data.DataTable
+        Implements Global.System.Collections.IEnumerable
+        
+        Private columncode As Global.System.Data.DataColumn
+        
+        Private columnnom As Global.System.Data.DataColumn
+        
+        Private columnVAT As Global.System.Data.DataColumn
+        
+        Private columnREG As Global.System.Data.DataColumn
+        
+        Private columnadresse1 As Global.System.Data.DataColumn
+        
+        Private columnSIRET As Global.System.Data.DataColumn
+        
+        Private columnAPE As Global.System.Data.DataColumn
+        
+        Private columnadresse2 As Global.System.Data.DataColumn
+        
+        Private columnadresse3 As Global.System.Data.DataColumn
+        
+        Private columnzc As Global.System.Data.DataColumn
+        
+        Private columnville As Global.System.Data.DataColumn
+        
+        Private columnetat As Global.System.Data.DataColumn
+        
+        Private columnpays As Global.System.Data.DataColumn
+        
+        Private columntel As Global.System.Data.DataColumn
+        
+        Private columnfax As Global.System.Data.DataColumn
+        
+        Private columnmail As Global.System.Data.DataColumn
+        
+        Private columnsiteweb As Global.System.Data.DataColumn
+        
+        Private columnCAPITAL As Global.System.Data.DataColumn
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub New()
+            MyBase.New
+            Me.TableName = "TBL_VCOORD_OUTLET_FOR_PRINT"
+            Me.BeginInit
+            Me.InitClass
+            Me.EndInit
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property codeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columncode
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property nomColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnnom
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property VATColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVAT
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property REGColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnREG
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property adresse1Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnadresse1
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property SIRETColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnSIRET
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property APEColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnAPE
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property adresse2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnadresse2
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property adresse3Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnadresse3
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property zcColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnzc
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property villeColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnville
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property etatColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnetat
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property paysColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnpays
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property telColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columntel
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property faxColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnfax
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property mailColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnmail
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property sitewebColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnsiteweb
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public ReadOnly Property CAPITALColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCAPITAL
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.ComponentModel.Browsable(false)>  _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As TBL_VCOORD_OUTLET_FOR_PRINTRow
+            Get
+                Return CType(Me.Rows(index),TBL_VCOORD_OUTLET_FOR_PRINTRow)
+            End Get
+        End Property
+        
+        Public Event TBL_VCOORD_OUTLET_FOR_PRINTRowChanging As TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEventHandler
+        
+        Public Event TBL_VCOORD_OUTLET_FOR_PRINTRowChanged As TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEventHandler
+        
+        Public Event TBL_VCOORD_OUTLET_FOR_PRINTRowDeleting As TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEventHandler
+        
+        Public Event TBL_VCOORD_OUTLET_FOR_PRINTRowDeleted As TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEventHandler
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Sub AddTBL_VCOORD_OUTLET_FOR_PRINTRow(ByVal row As TBL_VCOORD_OUTLET_FOR_PRINTRow)
+            Me.Rows.Add(row)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overloads Function AddTBL_VCOORD_OUTLET_FOR_PRINTRow( _
+                    ByVal code As String,  _
+                    ByVal nom As String,  _
+                    ByVal VAT As String,  _
+                    ByVal REG As String,  _
+                    ByVal adresse1 As String,  _
+                    ByVal SIRET As String,  _
+                    ByVal APE As String,  _
+                    ByVal adresse2 As String,  _
+                    ByVal adresse3 As String,  _
+                    ByVal zc As String,  _
+                    ByVal ville As String,  _
+                    ByVal etat As String,  _
+                    ByVal pays As String,  _
+                    ByVal tel As String,  _
+                    ByVal fax As String,  _
+                    ByVal mail As String,  _
+                    ByVal siteweb As String,  _
+                    ByVal CAPITAL As String) As TBL_VCOORD_OUTLET_FOR_PRINTRow
+            Dim rowTBL_VCOORD_OUTLET_FOR_PRINTRow As TBL_VCOORD_OUTLET_FOR_PRINTRow = CType(Me.NewRow,TBL_VCOORD_OUTLET_FOR_PRINTRow)
+            Dim columnValuesArray() As Object = New Object() {code, nom, VAT, REG, adresse1, SIRET, APE, adresse2, adresse3, zc, ville, etat, pays, tel, fax, mail, siteweb, CAPITAL}
+            rowTBL_VCOORD_OUTLET_FOR_PRINTRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowTBL_VCOORD_OUTLET_FOR_PRINTRow)
+            Return rowTBL_VCOORD_OUTLET_FOR_PRINTRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
+            Return Me.Rows.GetEnumerator
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As TBL_VCOORD_OUTLET_FOR_PRINTDataTable = CType(MyBase.Clone,TBL_VCOORD_OUTLET_FOR_PRINTDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New TBL_VCOORD_OUTLET_FOR_PRINTDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Friend Sub InitVars()
+            Me.columncode = MyBase.Columns("code")
+            Me.columnnom = MyBase.Columns("nom")
+            Me.columnVAT = MyBase.Columns("VAT")
+            Me.columnREG = MyBase.Columns("REG")
+            Me.columnadresse1 = MyBase.Columns("adresse1")
+            Me.columnSIRET = MyBase.Columns("SIRET")
+            Me.columnAPE = MyBase.Columns("APE")
+            Me.columnadresse2 = MyBase.Columns("adresse2")
+            Me.columnadresse3 = MyBase.Columns("adresse3")
+            Me.columnzc = MyBase.Columns("zc")
+            Me.columnville = MyBase.Columns("ville")
+            Me.columnetat = MyBase.Columns("etat")
+            Me.columnpays = MyBase.Columns("pays")
+            Me.columntel = MyBase.Columns("tel")
+            Me.columnfax = MyBase.Columns("fax")
+            Me.columnmail = MyBase.Columns("mail")
+            Me.columnsiteweb = MyBase.Columns("siteweb")
+            Me.columnCAPITAL = MyBase.Columns("CAPITAL")
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Private Sub InitClass()
+            Me.columncode = New Global.System.Data.DataColumn("code", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncode)
+            Me.columnnom = New Global.System.Data.DataColumn("nom", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnnom)
+            Me.columnVAT = New Global.System.Data.DataColumn("VAT", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnVAT)
+            Me.columnREG = New Global.System.Data.DataColumn("REG", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnREG)
+            Me.columnadresse1 = New Global.System.Data.DataColumn("adresse1", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnadresse1)
+            Me.columnSIRET = New Global.System.Data.DataColumn("SIRET", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnSIRET)
+            Me.columnAPE = New Global.System.Data.DataColumn("APE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnAPE)
+            Me.columnadresse2 = New Global.System.Data.DataColumn("adresse2", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnadresse2)
+            Me.columnadresse3 = New Global.System.Data.DataColumn("adresse3", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnadresse3)
+            Me.columnzc = New Global.System.Data.DataColumn("zc", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnzc)
+            Me.columnville = New Global.System.Data.DataColumn("ville", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnville)
+            Me.columnetat = New Global.System.Data.DataColumn("etat", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnetat)
+            Me.columnpays = New Global.System.Data.DataColumn("pays", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnpays)
+            Me.columntel = New Global.System.Data.DataColumn("tel", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columntel)
+            Me.columnfax = New Global.System.Data.DataColumn("fax", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnfax)
+            Me.columnmail = New Global.System.Data.DataColumn("mail", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnmail)
+            Me.columnsiteweb = New Global.System.Data.DataColumn("siteweb", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnsiteweb)
+            Me.columnCAPITAL = New Global.System.Data.DataColumn("CAPITAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCAPITAL)
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Function NewTBL_VCOORD_OUTLET_FOR_PRINTRow() As TBL_VCOORD_OUTLET_FOR_PRINTRow
+            Return CType(Me.NewRow,TBL_VCOORD_OUTLET_FOR_PRINTRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New TBL_VCOORD_OUTLET_FOR_PRINTRow(builder)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(TBL_VCOORD_OUTLET_FOR_PRINTRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent TBL_VCOORD_OUTLET_FOR_PRINTRowChanged(Me, New TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEvent(CType(e.Row,TBL_VCOORD_OUTLET_FOR_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent TBL_VCOORD_OUTLET_FOR_PRINTRowChanging(Me, New TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEvent(CType(e.Row,TBL_VCOORD_OUTLET_FOR_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent TBL_VCOORD_OUTLET_FOR_PRINTRowDeleted(Me, New TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEvent(CType(e.Row,TBL_VCOORD_OUTLET_FOR_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent TBL_VCOORD_OUTLET_FOR_PRINTRowDeleting(Me, New TBL_VCOORD_OUTLET_FOR_PRINTRowChangeEvent(CType(e.Row,TBL_VCOORD_OUTLET_FOR_PRINTRow), e.Action))
+        End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
+        Public Sub RemoveTBL_VCOORD_OUTLET_FOR_PRINTRow(ByVal row As TBL_VCOORD_OUTLET_FOR_PRINTRow)
+            Me.Rows.Remove(row)
+        End Sub
+        
+    End Class
+    
+End Class

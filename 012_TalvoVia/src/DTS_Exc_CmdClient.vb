@@ -1,0 +1,7 @@
+Partial Class DTS_Exc_CmdClient
+
+Partial Class TBL_EXC_CMDCLIENTDataTable
+
+End Class
+
+End Class

@@ -1,0 +1,3 @@
+Partial Class DTS_KIT_PNINFOSREQ
+
+End Class

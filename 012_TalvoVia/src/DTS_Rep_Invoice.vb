@@ -1,0 +1,2 @@
+Partial Public Class DTS_Rep_Invoice
+End Class

@@ -1,0 +1,5 @@
+Partial Class DTS_Rep_RFLinker
+    Partial Public Class TBL_VREP_RFLINKERDataTable
+    End Class
+
+End Class

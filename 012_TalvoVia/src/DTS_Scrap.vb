@@ -1,0 +1,2 @@
+Partial Class DTS_Scrap
+End Class

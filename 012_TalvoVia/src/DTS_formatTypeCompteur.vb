@@ -1,0 +1,2 @@
+Partial Class DTS_formatTypeCompteur
+End Class

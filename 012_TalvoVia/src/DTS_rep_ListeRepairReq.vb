@@ -1,0 +1,3 @@
+Partial Class DTS_rep_ListeRepairReq
+
+End Class

@@ -1,0 +1,6 @@
+Partial Public Class dts_discrepancyManager
+    Partial Class TBL_GET_DISCREPANCYDataTable
+
+    End Class
+
+End Class

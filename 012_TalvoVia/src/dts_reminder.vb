@@ -1,0 +1,2 @@
+Partial Class dts_reminder
+End Class

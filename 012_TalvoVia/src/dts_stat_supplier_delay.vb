@@ -1,0 +1,2 @@
+Partial Class dts_stat_supplier_delay
+End Class

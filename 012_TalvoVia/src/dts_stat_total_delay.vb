@@ -1,0 +1,2 @@
+Partial Public Class dts_stat_total_delay
+End Class
