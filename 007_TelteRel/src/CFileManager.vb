@@ -140,7 +140,7 @@ Imports System.IO
         End Sub
 
         Public Sub renameFolder(ByVal folderName As String, ByVal newFolderName As String)
-            m_file.RenameDirectory(Me.getFolder(folderName), Me.getFolder(newFolderName))
+            m_file.RenameDirectory(Me.getFolder(folderName), newFolderName)
         End Sub
         Public Function getFilesInfos(ByVal folderName As String) As IList(Of T)
             Dim list As New List(Of T)

@@ -11,6 +11,16 @@ Public Enum ShapeStyle
     Ellipse
     Image
 End Enum
+Public Enum StemOrientationType
+    TopLeft
+    TopRight
+    RightTop
+    RightBottom
+    BottomRight
+    BottomLeft
+    LeftBottom
+    LeftTop
+End Enum
 Public Enum StemPosition
     CenterControl
     MousePosition
@@ -81,4 +91,17 @@ Public Enum ImageShadowStyle
     Always
     HighlightOnly
     None
+End Enum
+
+Public Enum WinExtStyleBits
+    WS_EX_TOPMOST = &H8
+End Enum
+
+Public Enum WinStyleBits
+    WS_POPUP = &H80000000
+End Enum
+
+<Flags()> Public Enum WinClassBits
+    CS_VREDRAW = &H1
+    CS_HREDRAW = &H2
 End Enum
