@@ -162,7 +162,7 @@ Public Class CAllGridDescriptor
                 ' Delete then insert for each column replaces the stored row for this user and
                 ' IDCOLONNE with the current rang, visible, width and COLOR.
                 tblAdapter.DeletePrefSpread(idUser, pref.IDCOLONNE)
-                tblAdapter.InsertPrefSpread(idUser, pref.IDCOLONNE, pref.rang, pref.visible, pref.width, pref.IDSPREAD, pref.COLOR)
+                tblAdapter.InsertPrefSpread(idUser, pref.IDCOLONNE, pref.rang, pref.visible, pref.width, pref.IDSPREAD, If(pref.IsCOLORNull, Nothing, pref.COLOR))
             Next
         End If
 

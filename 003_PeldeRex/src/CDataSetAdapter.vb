@@ -52,6 +52,31 @@ Public Class CDataSetAdapter
     Public Enum ETypeFiltrage
         _Egal
         _Like
+        ' Other names of the two modes. The lists filtered from a grid's filter row compare the
+        ' typed start of the text (calcObsolete keeps loaded rows when the text only grows); the
+        ' other callers pass no filter row, or ask for strict equality.
+        FULL = _Like
+        Generique = _Like
+        LIGNE_FILTRE_CLASSIQUE = _Like
+        SansFiltre = _Like
+        Utilisateur = _Like
+        eWildCardLeft = _Like
+        CUSTOM_FILTER = _Like
+        CUSTOM_FILTERS = _Like
+        PAR_FILTRE = _Like
+        AUCUN = _Egal
+        none = _Egal
+        noFiltrage = _Egal
+        NORMAL = _Egal
+        TOUS = _Egal
+        CRITERE = _Egal
+        PAR_ID = _Egal
+        Spread = _Egal
+        egf_User = _Egal
+        eFiltreParamSession = _Egal
+        parParent = _Egal
+        eStrictEquality = _Egal
+        tfAuCumulStricte = _Egal
     End Enum
 
     Public Shared Function CreateTriFiltre(ByVal nomChamps As String, ByVal order As SortOrder) As String
@@ -79,10 +104,10 @@ Public Class CDataSetAdapter
 
         Return param
     End Function
-    Public Sub New(ByVal idSpread As Integer, ByRef dba As DRADEREX_DBTools.CDBAccess, ByVal allGridDescriptor As CAllGridDescriptor, Optional ByVal typeFiltrage As ETypeFiltrage = ETypeFiltrage._Egal)
+    Public Sub New(ByVal idSpread As Integer, ByRef dba As DRADEREX_DBTools.CDBAccess, Optional ByVal allGridDescriptor As CAllGridDescriptor = Nothing, Optional ByVal typeFiltrage As ETypeFiltrage = ETypeFiltrage._Egal)
         m_idSpread = idSpread
         m_dbaccess = dba
-        loadGridDescriptor(allGridDescriptor)
+        loadGridDescriptor(If(allGridDescriptor, CAllGridDescriptor.getInstance()))
         m_typeFiltrage = typeFiltrage
         m_filtre = New List(Of DataRow)
     End Sub
@@ -93,7 +118,7 @@ Public Class CDataSetAdapter
 
 #End Region
 
-    Public Function save(ByVal iduser As Integer, ByVal tbl As DataTable, ByVal param As String, Optional ByVal acceptChanges As Boolean = True) As ArrayList
+    Public Function save(ByVal iduser As Integer, ByVal tbl As DataTable, Optional ByVal param As String = "", Optional ByVal acceptChanges As Boolean = True) As ArrayList
         If tbl Is Nothing Then Return Nothing
         m_newIds = New ArrayList
         For Each r As DataRow In tbl.Rows
@@ -126,7 +151,7 @@ Public Class CDataSetAdapter
         m_filtreManuel = filtreManuel
         load(tbl)
     End Sub
-    Public Sub load(ByRef tbl As DataTable, ByVal param As String, Optional ByVal filtreManuel As String = "")
+    Public Sub load(ByRef tbl As DataTable, Optional ByVal param As String = "1", Optional ByVal filtreManuel As String = "")
         Dim requete As String = ""
         m_filtreManuel = filtreManuel
         Select Case m_mode

@@ -9,7 +9,7 @@ Imports System.Windows.Media
 
 Public Class CGridBinderWPF
     Implements INotifyPropertyChanged
-    Private m_grid As DataGrid
+    Private m_grid As Microsoft.Windows.Controls.DataGrid
     Private m_idSpread As Integer
     Private m_idUser As Integer
 
@@ -22,9 +22,9 @@ Public Class CGridBinderWPF
     Private m_imageTranslator As IImageTranslatorWPF
     Private m_loaderSaver As ICAllGridDescriptorLoaderSaver
 
-    Private m_cols As List(Of DataGridColumn)
-    Private m_colInfos As Dictionary(Of DataGridColumn, CColumnInfos) = New Dictionary(Of DataGridColumn, CColumnInfos)
-    Private m_TMCol As List(Of DataGridColumn) = New List(Of DataGridColumn)
+    Private m_cols As List(Of Controls.DataGridColumn)
+    Private m_colInfos As Dictionary(Of Controls.DataGridColumn, CColumnInfos) = New Dictionary(Of Controls.DataGridColumn, CColumnInfos)
+    Private m_TMCol As List(Of Controls.DataGridColumn) = New List(Of Controls.DataGridColumn)
     Private m_frmColumnChooser As win_columnChooser
 
     Private m_specialTemplates As Dictionary(Of String, CSpecialTemplate) = New Dictionary(Of String, CSpecialTemplate)
@@ -40,7 +40,7 @@ Public Class CGridBinderWPF
         End Get
     End Property
 
-    Public ReadOnly Property Grid() As DataGrid
+    Public ReadOnly Property Grid() As Microsoft.Windows.Controls.DataGrid
         Get
             Return m_grid
         End Get
@@ -51,7 +51,7 @@ Public Class CGridBinderWPF
     ''' TRANSLATE formats.
     ''' </summary>
     Public Sub New(ByVal idSpread As Integer, _
-                     ByRef grid As DataGrid, _
+                     ByRef grid As Microsoft.Windows.Controls.DataGrid, _
                      ByVal textTranslator As ITextTranslator, _
                      ByVal imageTranslator As IImageTranslatorWPF, _
                      ByVal idUser As Integer, _
@@ -69,7 +69,7 @@ Public Class CGridBinderWPF
     End Sub
 
     Public Sub New(ByVal idSpread As Integer, _
-                    ByRef grid As DataGrid, _
+                    ByRef grid As Microsoft.Windows.Controls.DataGrid, _
                     ByVal textTranslator As ITextTranslator, _
                     ByVal imageTranslator As IImageTranslatorWPF, _
                     ByVal idTranslator As IIdTranslator, _
@@ -88,7 +88,7 @@ Public Class CGridBinderWPF
     End Sub
 
     Public Sub New(ByVal idSpread As Integer, _
-                    ByRef grid As DataGrid, _
+                    ByRef grid As Microsoft.Windows.Controls.DataGrid, _
                     ByVal textTranslator As ITextTranslator, _
                     ByVal imageTranslator As IImageTranslator, _
                     ByVal idTranslator As IIdTranslator, _
@@ -107,7 +107,7 @@ Public Class CGridBinderWPF
     End Sub
 
     Public Sub doNew(ByVal idSpread As Integer, _
-                    ByRef grid As DataGrid, _
+                    ByRef grid As Microsoft.Windows.Controls.DataGrid, _
                     ByVal textTranslator As ITextTranslator, _
                     ByVal imageTranslator As IImageTranslatorWPF, _
                     ByVal idUser As Integer, _
@@ -136,7 +136,7 @@ Public Class CGridBinderWPF
 
     Private Sub init()
 
-        m_cols = New List(Of DataGridColumn)
+        m_cols = New List(Of Controls.DataGridColumn)
 
         m_gd = CAllGridDescriptor.getInstance.getGridDescriptor(m_idSpread)
         ' Filters are loaded once per spread descriptor.
@@ -168,11 +168,11 @@ Public Class CGridBinderWPF
     ''' for locking and read-only are applied after the columns are added.
     ''' </summary>
     Public Sub addCols()
-        Dim cols As List(Of DataGridColumn) = m_cols
+        Dim cols As List(Of Controls.DataGridColumn) = m_cols
         Dim colVisible As Boolean = True
         cols.Clear()
         createCols()
-        Dim dg As DataGrid = m_grid
+        Dim dg As Microsoft.Windows.Controls.DataGrid = m_grid
         dg.Columns.Clear()
         For i As Integer = 0 To cols.Count - 1
             If cols(i).Visibility = Visibility.Hidden Then colVisible = False
@@ -198,7 +198,7 @@ Public Class CGridBinderWPF
             Return m_textTranslator
         End Get
     End Property
-    Private Sub setCtx(ByVal col As DataGridColumn)
+    Private Sub setCtx(ByVal col As Controls.DataGridColumn)
     End Sub
 
 
@@ -243,8 +243,8 @@ Public Class CGridBinderWPF
 
     Private Sub createCols()
 
-        Dim cols As List(Of DataGridColumn) = m_cols
-        Dim col As DataGridColumn
+        Dim cols As List(Of Controls.DataGridColumn) = m_cols
+        Dim col As Controls.DataGridColumn
 
         Dim dataBind As Binding
 
@@ -383,9 +383,9 @@ Public Class CGridBinderWPF
                         If m_isMultiMode Then bindingStr = "Row." & bindingStr
                         dataBind = New Binding(bindingStr)
                         dataBind.StringFormat = DateFormat
-                        Dim FVisual As FrameworkElementFactory = New FrameworkElementFactory(GetType(DatePicker))
-                        FVisual.SetBinding(DatePicker.SelectedDateProperty, dataBind)
-                        FVisual.SetValue(DatePicker.WidthProperty, Double.Parse(CStr(30)))
+                        Dim FVisual As FrameworkElementFactory = New FrameworkElementFactory(GetType(Microsoft.Windows.Controls.DatePicker))
+                        FVisual.SetBinding(Microsoft.Windows.Controls.DatePicker.SelectedDateProperty, dataBind)
+                        FVisual.SetValue(Microsoft.Windows.Controls.DatePicker.WidthProperty, Double.Parse(CStr(30)))
 
                         Dim dt As New DataTemplate()
                         dt.VisualTree = FVisual
@@ -481,9 +481,9 @@ Public Class CGridBinderWPF
 
     End Sub
 
-    Private Sub setBackColor(ByVal col As DataGridColumn, ByVal color As System.Windows.Media.Color)
+    Private Sub setBackColor(ByVal col As Controls.DataGridColumn, ByVal color As System.Windows.Media.Color)
     End Sub
-    Private Function getBackColor(ByVal col As DataGridColumn) As System.Drawing.Color
+    Private Function getBackColor(ByVal col As Controls.DataGridColumn) As System.Drawing.Color
         Return Nothing
     End Function
 
@@ -492,7 +492,7 @@ Public Class CGridBinderWPF
     ''' a descriptor row.
     ''' </summary>
     Private Sub setContentAlignment()
-        For Each col As DataGridColumn In m_cols
+        For Each col As Controls.DataGridColumn In m_cols
             setContentAlignment(col, m_gd.getRow(m_colInfos(col).Name).HALIGN)
         Next
     End Sub
@@ -500,7 +500,7 @@ Public Class CGridBinderWPF
     ''' The style key depends on alignment, multi mode (ML) and ShowReadOnlyColor (RO). Any other
     ''' alignment leaves CellStyle unchanged.
     ''' </summary>
-    Private Sub setContentAlignment(ByVal col As DataGridColumn, ByVal alignment As String)
+    Private Sub setContentAlignment(ByVal col As Controls.DataGridColumn, ByVal alignment As String)
 
         Select Case alignment
             Case "L"
@@ -554,7 +554,7 @@ Public Class CGridBinderWPF
 
     End Sub
 
-    Private Sub setHeaderAlignment(ByVal col As DataGridColumn, ByVal alignment As String)
+    Private Sub setHeaderAlignment(ByVal col As Controls.DataGridColumn, ByVal alignment As String)
         Select Case alignment
 
             Case "L"
@@ -605,7 +605,7 @@ Public Class CGridBinderWPF
         End If
     End Function
     Private Sub sortByDisplayIndex()
-        Dim p As IComparer(Of DataGridColumn) = New CSpreadColonneComparerByDefaultWPF()
+        Dim p As IComparer(Of Controls.DataGridColumn) = New CSpreadColonneComparerByDefaultWPF()
         m_cols.Sort(p)
 
     End Sub
@@ -614,7 +614,7 @@ Public Class CGridBinderWPF
             updateColDescriptor()
         End If
     End Sub
-    Private Function getInfos(ByVal c As DataGridColumn) As CColumnInfos
+    Private Function getInfos(ByVal c As Controls.DataGridColumn) As CColumnInfos
         Return m_colInfos(c)
     End Function
 
@@ -627,7 +627,7 @@ Public Class CGridBinderWPF
         Dim l As DTS_SpreadColonnes.TBL_SpreadColonneRow
         Dim visibilityObj As Boolean
 
-        For Each col As DataGridColumn In m_grid.Columns
+        For Each col As Controls.DataGridColumn In m_grid.Columns
             l = m_gd.getRow(getInfos(col).Name)
             ' Columns without a descriptor row are skipped. getInfos itself throws if the column
             ' was never registered in m_colInfos.
@@ -659,7 +659,7 @@ Public Class CGridBinderWPF
 
     Private Sub updateColDescriptor()
         Dim vis As Boolean
-        For Each col As DataGridColumn In m_grid.Columns
+        For Each col As Controls.DataGridColumn In m_grid.Columns
             If col.Visibility = Visibility.Visible Then
                 vis = True
             Else
@@ -670,7 +670,7 @@ Public Class CGridBinderWPF
         Next
     End Sub
 
-    Private Sub addColorCtx(ByVal col As DataGridColumn)
+    Private Sub addColorCtx(ByVal col As Controls.DataGridColumn)
         'rien à faire
     End Sub
 
@@ -703,7 +703,7 @@ Public Class CGridBinderWPF
     ''' </summary>
     Public Sub updateGridVisibility(ByVal nomChamps As String)
         Dim row As DTS_SpreadColonnes.TBL_SpreadColonneRow = m_gd.getRow(nomChamps)
-        For Each col As DataGridColumn In m_grid.Columns
+        For Each col As Controls.DataGridColumn In m_grid.Columns
             If Not m_colInfos.ContainsKey(col) Then
                 Continue For
             End If

@@ -4,9 +4,9 @@ Imports Microsoft.Windows.Controls
 ''' Orders grid columns by on-screen DisplayIndex, ascending.
 ''' </summary>
 Public Class CSpreadColonneComparerByDefaultWPF
-    Implements IComparer(Of DataGridColumn)
+    Implements IComparer(Of System.Windows.Controls.DataGridColumn)
 
-    Public Function Compare(x As Microsoft.Windows.Controls.DataGridColumn, y As Microsoft.Windows.Controls.DataGridColumn) As Integer Implements System.Collections.Generic.IComparer(Of Microsoft.Windows.Controls.DataGridColumn).Compare
+    Public Function Compare(x As System.Windows.Controls.DataGridColumn, y As System.Windows.Controls.DataGridColumn) As Integer Implements System.Collections.Generic.IComparer(Of System.Windows.Controls.DataGridColumn).Compare
 
         ' x and y must not be Nothing; equal indexes return 0, so ties keep no fixed order.
         If x.DisplayIndex < y.DisplayIndex Then

@@ -1,7 +1,7 @@
 using System;
 using System.Windows.Forms;
 using System.IO;
-using AMS.DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

@@ -1,4 +1,4 @@
-using AmsDbTools;
+using AMS_DBTools;
 
 
 namespace SPM_DBUpdater

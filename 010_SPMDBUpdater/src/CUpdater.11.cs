@@ -1,5 +1,5 @@
 using System.Linq;
-using AMS.DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

@@ -1,6 +1,6 @@
 using System.Linq;
 
-using AMS.DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

@@ -2,7 +2,6 @@ using System;
 using System.Windows.Forms;
 using System.Data.Sql;
 using System.Data.SqlClient;
-using AMS.TOOLS;
 
 namespace SPM_DBUpdater
 {

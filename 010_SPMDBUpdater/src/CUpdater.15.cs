@@ -1,7 +1,7 @@
 using System.Linq;
 using System.Data.Common;
 using System.Data.SqlClient;
-using AMS.DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater {
     public partial class CUpdater {

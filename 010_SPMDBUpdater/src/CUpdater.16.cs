@@ -1,6 +1,6 @@
 using System;
 using System.Linq;
-using AMSDBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

@@ -3,8 +3,6 @@ using System.Windows.Forms;
 
 using System.Data.SqlClient;
  
-using DRADEREX.LibSQL;
-using DRADEREX.LibEvents;
 
 namespace SPM_DBUpdater
 {

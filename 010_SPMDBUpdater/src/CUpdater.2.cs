@@ -1,4 +1,4 @@
-using DRADEREX_DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

@@ -1,4 +1,4 @@
-using AMS.DBTools;
+using AMS_DBTools;
 using System.Data.Common;
 
 namespace SPM_DBUpdater

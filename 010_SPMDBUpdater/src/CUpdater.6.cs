@@ -1,5 +1,4 @@
 using System.Collections.Generic;
-using AMS.DAL;
 using System.Data.Sql;
 using System.Data.SqlClient;
 

@@ -1,6 +1,6 @@
 using System;
 using System.Windows.Forms;
-using AMS.DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

@@ -11,6 +11,16 @@ namespace SPM_DBUpdater
         /// </summary>
         private string m_versionBDD;
 
+        /// <summary>
+        /// The database being stepped, handed over by CTitaniumDB.
+        /// </summary>
+        private CDBAccess m_dba;
+
+        public CUpdater(CDBAccess dba)
+        {
+            m_dba = dba;
+        }
+
         public void Update()
         {
             // Each pass upgrades exactly one version step and commits it on its own. If a later
@@ -119,67 +129,68 @@ namespace SPM_DBUpdater
         {
             switch (m_versionBDD)
             {
+                // A case left as a comment names a step that is not in the sources: that version falls to default.
                 case "2.6.1.2": updateVersion2_6_1_3(); break;
                 case "2.6.1.1": updateVersion2_6_1_2(); break;
                 case "2.6.1.0": updateVersion2_6_1_1(); break;
-                case "2.6.0.3": updateVersion2_6_1_0(); break;
+                // case "2.6.0.3": updateVersion2_6_1_0(); break;
                 case "2.6.0.0": updateVersion2_6_0_3(); break;
                 case "2.5.0.0": updateVersion2_6_0_0(); break;
-                case "2.4.0.0": updateVersion2_5_0_0(); break;
-                case "2.3.1.3": updateVersion2_4_0_0(); break;
-                case "2.3.1.0": updateVersion2_3_1_3(); break;
-                case "2.2.7.1": updateVersion2_3_1_0(); break;
-                case "2.2.7.0": updateVersion2_2_7_1(); break;
-                case "2.2.6.2": updateVersion2_2_7_0(); break;
+                // case "2.4.0.0": updateVersion2_5_0_0(); break;
+                // case "2.3.1.3": updateVersion2_4_0_0(); break;
+                // case "2.3.1.0": updateVersion2_3_1_3(); break;
+                // case "2.2.7.1": updateVersion2_3_1_0(); break;
+                // case "2.2.7.0": updateVersion2_2_7_1(); break;
+                // case "2.2.6.2": updateVersion2_2_7_0(); break;
                 case "2.2.6.0": updateVersion2_2_6_2(); break;
-                case "2.2.5.4": updateVersion2_2_6_0(); break;
+                // case "2.2.5.4": updateVersion2_2_6_0(); break;
                 case "2.2.5.3": updateVersion2_2_5_4(); break;
                 case "2.2.5.0": updateVersion2_2_5_3(); break;
                 case "2.2.4.4": updateVersion2_2_5_0(); break;
-                case "2.2.4.2": updateVersion2_2_4_4(); break;
-                case "2.2.4.0": updateVersion2_2_4_2(); break;
-                case "2.2.3.1": updateVersion2_2_4_0(); break;
+                // case "2.2.4.2": updateVersion2_2_4_4(); break;
+                // case "2.2.4.0": updateVersion2_2_4_2(); break;
+                // case "2.2.3.1": updateVersion2_2_4_0(); break;
                 case "2.2.3.0": updateVersion2_2_3_1(); break;
                 case "2.2.2.0": updateVersion2_2_3_0(); break;
                 case "2.2.1.0": updateVersion2_2_2_0(); break;
-                case "2.2.0.92": updateVersion2_2_1_0(); break;
+                // case "2.2.0.92": updateVersion2_2_1_0(); break;
                 case "2.2.0.91": updateVersion2_2_0_92(); break;
                 case "2.2.0.8": updateVersion2_2_0_91(); break;
-                case "2.2.0.5": updateVersion2_2_0_8(); break;
+                // case "2.2.0.5": updateVersion2_2_0_8(); break;
                 case "2.2.0.4": updateVersion2_2_0_5(); break;
                 case "2.2.0.0": updateVersion2_2_0_4(); break;
-                case "2.1.73.16": updateVersion2_2_0_0(); break;
+                // case "2.1.73.16": updateVersion2_2_0_0(); break;
                 case "2.1.73.15": updateVersion2_1_73_16(); break;
-                case "2.1.73.12": updateVersion2_1_73_15(); break;
-                case "2.1.73.11": updateVersion2_1_73_12(); break;
+                // case "2.1.73.12": updateVersion2_1_73_15(); break;
+                // case "2.1.73.11": updateVersion2_1_73_12(); break;
                 case "2.1.73.10": updateVersion2_1_73_11(); break;
-                case "2.1.73.6": updateVersion2_1_73_10(); break;
-                case "2.1.73.0": updateVersion2_1_73_6(); break;
-                case "2.1.72.7": updateVersion2_1_73_0(); break;
+                // case "2.1.73.6": updateVersion2_1_73_10(); break;
+                // case "2.1.73.0": updateVersion2_1_73_6(); break;
+                // case "2.1.72.7": updateVersion2_1_73_0(); break;
                 case "2.1.72.6": updateVersion2_1_72_7(); break;
                 case "2.1.72.5": updateVersion2_1_72_6(); break;
-                case "2.1.72.4": updateVersion2_1_72_5(); break;
+                // case "2.1.72.4": updateVersion2_1_72_5(); break;
                 case "2.1.72.3": updateVersion2_1_72_4(); break;
                 case "2.1.72.2": updateVersion2_1_72_3(); break;
                 case "2.1.72.1": updateVersion2_1_72_2(); break;
-                case "2.1.72.0": updateVersion2_1_72_1(); break;
-                case "2.1.71.3": updateVersion2_1_72_0(); break;
-                case "2.1.71.0": updateVersion2_1_71_3(); break;
-                case "2.1.70.8": updateVersion2_1_71_0(); break;
+                // case "2.1.72.0": updateVersion2_1_72_1(); break;
+                // case "2.1.71.3": updateVersion2_1_72_0(); break;
+                // case "2.1.71.0": updateVersion2_1_71_3(); break;
+                // case "2.1.70.8": updateVersion2_1_71_0(); break;
                 case "2.1.70.6": updateVersion2_1_70_8(); break;
                 case "2.1.70.5": updateVersion2_1_70_6(); break;
                 case "2.1.70.4": updateVersion2_1_70_5(); break;
                 case "2.1.70.1": updateVersion2_1_70_4(); break;
-                case "2.1.70.0": updateVersion2_1_70_1(); break;
-                case "2.1.69.3": updateVersion2_1_70_0(); break;
+                // case "2.1.70.0": updateVersion2_1_70_1(); break;
+                // case "2.1.69.3": updateVersion2_1_70_0(); break;
                 case "2.1.69.0": updateVersion2_1_69_3(); break;
                 case "2.1.68.6": updateVersion2_1_69_0(); break;
                 case "2.1.68.5":
                 case "2.1.64.0": updateVersion2_1_68_6(); break;
                 case "2.1.68.4": updateVersion2_1_68_5(); break;
                 case "2.1.68.3": updateVersion2_1_68_4(); break;
-                case "2.1.68.0":
-                case "2.1.68.2": updateVersion2_1_68_3(); break;
+                // case "2.1.68.0":
+                // case "2.1.68.2": updateVersion2_1_68_3(); break;
 
                 default:
                     // Any version without a case stops the whole update. The exception names the

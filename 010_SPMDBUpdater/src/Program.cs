@@ -1,7 +1,7 @@
 using System;
 using System.IO;
 using System.Data.SqlClient;
-using AMS.DBTools;
+using AMS_DBTools;
 
 namespace SPM_DBUpdater
 {

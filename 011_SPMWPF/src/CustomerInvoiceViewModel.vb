@@ -66,7 +66,7 @@ Public Class CustomerInvoiceViewModel
     Private Sub RefreshAsynch()
         ' Only the worker thread's culture is switched, so values parsed or formatted during the
         ' load use en-US rules while the UI thread keeps its own culture.
-        Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
         m_docTmp = rs_CustomerInvoiceNew.loadDocument(DOC.CMD.ID, User.IDUser)
     End Sub
     ''' <summary>
@@ -78,8 +78,8 @@ Public Class CustomerInvoiceViewModel
         LoadPanelVisibility = Windows.Visibility.Hidden
         initBanette()
         initTVA()
-        AddHandler DOC.Dataset.TBL_FAC_CLIENT.SiteChanged, AddressOf SiteChange
-        AddHandler DOC.Dataset.TBL_FAC_CLIENT.CustomerChanged, AddressOf customerChange
+        AddHandler DOC.Dataset.TBL_FAC_CLIENT.SiteChangedEvent, AddressOf SiteChange
+        AddHandler DOC.Dataset.TBL_FAC_CLIENT.CustomerChangedEvent, AddressOf customerChange
         ' Changes are accepted before the undo manager is created, so the loaded state becomes the
         ' baseline and Save does not prompt for an untouched document.
         DOC.acceptChanges()
@@ -107,8 +107,8 @@ Public Class CustomerInvoiceViewModel
         DOC.CMD.IDTYPEFACTURE = 1
         initTVA()
         initDocNumber()
-        AddHandler DOC.Dataset.TBL_FAC_CLIENT.SiteChanged, AddressOf SiteChange
-        AddHandler DOC.Dataset.TBL_FAC_CLIENT.CustomerChanged, AddressOf customerChange
+        AddHandler DOC.Dataset.TBL_FAC_CLIENT.SiteChangedEvent, AddressOf SiteChange
+        AddHandler DOC.Dataset.TBL_FAC_CLIENT.CustomerChangedEvent, AddressOf customerChange
         ' Defaults are accepted as the baseline before undo starts, so a new invoice left unedited
         ' reports no changes.
         DOC.acceptChanges()
@@ -416,7 +416,7 @@ Public Class CustomerInvoiceViewModel
         ' the grid binder is rebuilt.
         If m_undoLGNOther Is Nothing Then m_undoLGNOther = New CUndoManager(DOC.LGNOther)
 
-        m_gbLGNOther = New CGridBinderWPF(Form.LGNOther, m_gridOther, Module1.TextTranslator, CGridImageTranslator.getInstance, Module1.User.IDUser, rs_PersonnalData, Nothing, True)
+        m_gbLGNOther = New CGridBinderWPF(DOC.SpiderGridIds.IDLGNOther, m_gridOther, Module1.TextTranslator, CGridImageTranslator.getInstance, Module1.User.IDUser, rs_PersonnalData, Nothing, True)
         Dim mlConfig = New CMLConfig
         mlConfig.RangColumnName = "RANG"
         m_bindingSourceLGNOther = New CMLRowManager(DOC.LGNOther, m_gridOther, mlConfig, m_undoLGNOther)

@@ -60,7 +60,7 @@ Public Class PackageReceiptViewModel
         ' The UNPACK_BY column uses the named template "unpackByTemplate" instead of the default
         ' cell.
         dSpecial.Add(New dts_unpacking().TBL_REMINDER.UNPACK_BYColumn.ColumnName, New CSpecialTemplate("unpackByTemplate"))
-        m_gb = New CGridBinderWPF(SPM_ID_GRIDS.PACKAGE_RECEIPT, grid, m_tt, CGridImageTranslator.getInstance, m_idUser, m_rsPer, dSpecial, False)
+        m_gb = New CGridBinderWPF(EAllGridDescriptor.SEO_PN_RECEIPT_UNPACKING, grid, m_tt, CGridImageTranslator.getInstance, m_idUser, m_rsPer, dSpecial, False)
         AddHandler m_gb.Grid.ContextMenuOpening, AddressOf ctxOpen
         m_gb.ShowReadOnlyColor = True
 
@@ -271,7 +271,7 @@ Public Class PackageReceiptViewModel
         LoadPanelVisibility = Windows.Visibility.Hidden
     End Sub
 
-    Private Sub idUnpackByChanging(sender As Data.DataRow)
+    Private Sub idUnpackByChanging(sender As System.Data.DataRow)
 
         If TypeOf sender("idunpack_by") Is DBNull Then
             sender("unpack_by") = DBNull.Value

@@ -29,7 +29,7 @@ Public Class usr_rep_lgncmdclientViewModel
     ''' </summary>
     Public Overrides Sub initGrid(ByVal grid As Microsoft.Windows.Controls.DataGrid)
 
-        m_gb = New CGridBinderWPF(2010, grid, m_tt, CGridImageTranslator.getInstance(), CInt(PrismConstants.LANGIDLong), m_rsp)
+        m_gb = New CGridBinderWPF(2010, grid, m_tt, CGridImageTranslator.getInstance(), User.IDUser, m_rsp)
     End Sub
     Public Overrides ReadOnly Property DisplayName As String
         Get

@@ -6,6 +6,7 @@ Public Class CAddMessage
     Public Enum eTypeDestinataire As Integer
         user = 0
         group = 1
+        groupe = group
         all = 2
     End Enum
     Public Enum eTypeMessage

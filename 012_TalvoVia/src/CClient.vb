@@ -2,7 +2,7 @@ Imports System.Text
 
 <Serializable()> _
 Public Class CClient
-    Inherits TalvoVia.CThird
+    Inherits TalvoVia.Third.CThird
 
 #Region "Fonctions publiques"
 

@@ -98,6 +98,52 @@ Public Enum Mode
     TypeReceipt = 51
     TypeDelivery = 52
     VendorInvoice = 53
+    ' Names used by RSErrorInfo, on the values above where they mean the same.
+    NONE = Aucun
+    Chapitre = ATAChapter
+    Caract = Characteristic
+    CertifFourCat = CertifType
+    CertifFourCode = CertifCode
+    Frais = Cost
+    Pays = Country
+    Devise = Currency
+    TitreTarif = CustomTariffHeading
+    DelaiGIP = DelayPayment
+    Effectivite = Effectivity
+    Famille = Family
+    LicenceImport = ImportLicence
+    TypeActionMaint = Maintenance
+    MileSpec = MilSpec
+    ModePaiement = ModePayment
+    OTANSpec = NATOSpec
+    AutreSpec = OtherSpec
+    Credibilite = Reliability
+    TypeInterChange = TypeAlternate
+    RelationTypeInterchange = RelationTypeAlternate
+    TVA = VAT
+    Client = Customer
+    Fournisseur = Vendor
+    Article = PN
+    Adresse = Contact
+    DevisCli = Quotation
+    BonCde = Reception
+    CmdCli = Requisition
+    LGNCMDCLIENT = RequisitionLigne
+    Soustypedocument = DocSubType
+    Categorie = Category
+    Departement = Department
+    DevisFour = RFQ
+    Inspection = CheckList
+    Prestation = Job
+    Banette = Tray
+    Typee = TypeReceipt
+    Types = TypeDelivery
+    ' Names of RSErrorInfo without an equal above.
+    ChapitreATA = 54
+    Tiers = 55
+    Prospect = 56
+    ResponsableGca = 57
+    Facture = 58
 End Enum
 
 ''' <summary>
@@ -127,6 +173,59 @@ Public Enum TypeDocument
     RO = 14
     EXC = 15
     EO = 17
+    ' Names used by the client, on the values above where they mean the same.
+    none = 0
+    Undefined = none
+    Customers = Customer
+    EndOwnerCustomer = 106
+    Vendors = Vendor
+    Sites = Outlet
+    stores = Store
+    contacts = Contact
+    forwardagents = FowardingAgent
+    ePN = PN
+    AnyPn = PN
+    ItemSite = 202
+    Quotation = QTN
+    DevisClientSimple = QTN
+    Requisition = REQ
+    DevisFournisseur = RFQ
+    PurchaseOrder = PO
+    DISPUTE = 5
+    Delivery = DN
+    DeliveryNotes = DN
+    BL = DN
+    BonLivraison = DN
+    DNLEXP = DN
+    repairquotation = 7
+    Receipt = RF
+    RECEPTION = RF
+    tReceipt = RF
+    VendorInvoice = VInvoive
+    INVOICE_GENERIC = VInvoive
+    CustomerInvoice = CInvoice
+    INVOICE = CInvoice
+    CreditNoteClient = CNC
+    CREDIT_NOTE = CNC
+    customerCreditNotes = CNC
+    CreditNoteVendor = CNF
+    VENDORCN = CNF
+    VendorCreditNotes = CNF
+    CREDITINVOICE_GENERIC = CNF
+    RepairRequisition = RRQ
+    RepairReq = RRQ
+    repairRequest = RRQ
+    RepairOrder = RO
+    REPAIR_ORDER = RO
+    ExchangeClient = EXC
+    ExcClient = EXC
+    ExchangeOrder = EO
+    EXCFour = EO
+    WorkOrder = WO
+    ' Lists of the client without a document type of their own.
+    CustomerInvoiceStatus = 19
+    VendorInvoiceStatus = 20
+    PurchaseNoticeReturned = 21
 End Enum
 
 ''' <summary>
@@ -159,6 +258,11 @@ End Enum
     ExchangeClient
     ExchangeFour
     WorkOrder
+    ' Names read by CFraisManager.
+    REPONSECLIENT = RepairRequisition
+    REPONSEFOURNISSEUR = RepairOrder
+    EXCLIENT = ExchangeClient
+    EXFOURNISSEUR = ExchangeFour
 End Enum
 <System.Serializable()> Public Enum ETypeFiltreStatut
     Tout

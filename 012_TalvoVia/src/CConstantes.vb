@@ -5,6 +5,15 @@ Public Enum eSPM_Distribution
     Altetra = 1
     ELRIVIO = 2
     Tarmac = 3
+    ' The same three values under the names of the client (CConstantesManager) and of the
+    ' editions (CUser.AllowNewUsers): 1 the free/personal one, 2 the client one, 3 the server one.
+    FreeOnline = Altetra
+    SPM_Client = ELRIVIO
+    SPM_Server = Tarmac
+    Edition_Perso = Altetra
+    Edition_PME = ELRIVIO
+    Edition_Ent = Tarmac
+    TGA = Tarmac
 End Enum
 
 ''' <summary>
@@ -16,6 +25,11 @@ Public Enum eRecuperationMode
     Last90 = 1
     All = 3
     Week = 4
+    ' Names used by the client (FRM_ExchangeRateImport).
+    ModeEcartBAFEuro = Last
+    Mode90jEuro = Last90
+    ModeAllEuro = All
+    ModeWeek = Week
 End Enum
 
 ''' <summary>
@@ -25,6 +39,7 @@ Public Enum eRecuperationStatus
     [Error] = 0
     OK = 1
     AlreadyUpdating = 2
+    AlreadyRunning = AlreadyUpdating
 End Enum
 
 ''' <summary>
@@ -34,6 +49,10 @@ Public Enum eOptionCalculInvoice
     Sales = 1
     GrossRevenue = 2
     NetRevenue = 3
+    ' Names read by CCustomerInvoice.getMontantTotalHT, in the same order.
+    costPlus = Sales
+    profit = GrossRevenue
+    economic = NetRevenue
 End Enum
 
 Namespace Constantes.InspectionList

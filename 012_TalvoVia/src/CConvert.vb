@@ -2,7 +2,7 @@
     ''' <summary>
     ''' Only DBNull is replaced. Nothing and every other value pass through unchanged.
     ''' </summary>
-    Public Function ConvertDBNull(ByVal Valeur As Object, ByVal Chaine As Object) As Object
+    Public Function ConvertDBNull(ByVal Valeur As Object, Optional ByVal Chaine As Object = Nothing) As Object
         If TypeOf Valeur Is DBNull Then
             Return Chaine
         End If
@@ -15,7 +15,7 @@
     ''' gives NULL and (5, 0) gives 5. A string gives NULL only when it is the same instance as
     ''' ToConvertNull.
     ''' </summary>
-    Public Shared Function ValueToDbString(ByVal value As Object, ByVal ToConvertNull As Object) As String
+    Public Shared Function ValueToDbString(ByVal value As Object, Optional ByVal ToConvertNull As Object = Nothing) As String
         If (TypeOf value Is String AndAlso value IsNot ToConvertNull) OrElse Not (value = ToConvertNull) Then
             If TypeOf value Is String OrElse TypeOf value Is Date Then
                 Return "'" + value.ToString().Replace("'", "''") + "'"

@@ -117,7 +117,7 @@ Imports DRADEREX_DBTools
                 "(select idrep_cmdclient from exp where idexp = " & m_id & ")"
         m_dba.executeRequeteAction(query, -1)
         'on passe le rep_cmdfour en close completed
-        query = "update rep_cmdfour set idstatut = " & CProcess_RepNeuf.eStatut_RepNeuf.closed_completed & " where id = " & _
+        query = "update rep_cmdfour set idstatut = " & CProcess_RO.eStatut_RepNeuf.closed_completed & " where id = " & _
                 "(select idrep_cmdfour from exp where idexp = " & m_id & ")"
         m_dba.executeRequeteAction(query, -1)
 

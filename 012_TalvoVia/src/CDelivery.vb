@@ -204,7 +204,7 @@ Public Class CDelivery
 #Region "getListe"
 
     Friend Function getListe(ByVal modeloading As eModeLoading, Optional ByVal ligneFiltre As IList(Of DataRow) = Nothing, Optional ByVal filtreManuel As String = "") As CListResult
-        Dim dataAdapter = New CDataSetAdapter(LIST_ID.LIST_DELIVERY, dbAccess, CDataSetAdapter.ETypeFiltrage.Generique)
+        Dim dataAdapter = New CDataSetAdapter(LIST_ID.LIST_DELIVERY, dbAccess, CAllGridDescriptor.getInstance(), CDataSetAdapter.ETypeFiltrage.Generique)
         dataAdapter.setBlockingMode(modeloading)
 
         Dim dataset = New dts_listeDelivery

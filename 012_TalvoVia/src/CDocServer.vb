@@ -18,7 +18,7 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
     Implements IRequeteObservateur, ICloneable, IDocServer
 
 	Protected m_idDocument As Integer
-	Public Property IDDocument() As Integer
+	Public Property IDDocument() As Integer Implements IDocServer.IDDocument
 		Get
 			Return m_idDocument
 		End Get
@@ -239,6 +239,12 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
 	Sub setDBAccess1(ByVal dbAccess As CDBAccess) Implements IDocServer.setDBAccess
 		Me.setDBAccess(dbAccess)
 	End Sub
+
+	Friend MustOverride Function closeDocument() As String
+
+	Function closeDocument1() As String Implements IDocServer.closeDocument
+		Return Me.closeDocument()
+	End Function
 
 
 	Public Overridable Sub acceptChanges()

@@ -2,7 +2,7 @@ Imports System.Text
 
 <Serializable()> _
 Public Class CFournisseur
-    Inherits TalvoVia.CCmdFrs
+    Inherits TalvoVia.Third.CThird
 
 #Region "Fonctions publiques"
 

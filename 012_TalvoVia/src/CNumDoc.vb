@@ -113,9 +113,9 @@ Public Class CNumDoc
             ' Reserve stores idNumDoc and Libelle, so both must be set before this call.
             Reserve(idFormat, idUser, dbAccess)
 
-            ' maxValue holds the last numeric counter shown. It stays 0 when the format has none,
-            ' and then VALEUR "1" is written.
-            Dim sql As String = "update formattypecompteur set VALEUR = '" & (maxValue + 1) & "' where idformat = " & idFormat & " and idtypecompteur = 2"
+            ' maxValue holds the last numeric counter shown, which becomes the stored VALEUR so the
+            ' next number is one INCREMENT further. It stays 0 when the format has none.
+            Dim sql As String = "update formattypecompteur set VALEUR = '" & maxValue & "' where idformat = " & idFormat & " and idtypecompteur = 2"
             dbAccess.executeRequeteAction(sql, -1)
             Return True
         Catch ex As Exception

@@ -8,6 +8,23 @@ Imports DRADEREX_DBTools
 Public Class CProcess_EXC
     Inherits CProcess
 
+    ''' <summary>
+    ''' Statuses of an exchange order (exc_cmdfour) that the delete steps write.
+    ''' </summary>
+    Public Enum eStatut_EO
+        Cloture = Statut.EO.ClôturéeSoldée
+        CloturedNotSettled = Statut.EO.ClôturéeNonSoldée
+    End Enum
+
+    ''' <summary>
+    ''' Statuses of the customer exchange (exc_cmdclient) of a vendor exchange that the delete steps
+    ''' write.
+    ''' </summary>
+    Public Enum eStatut_EXCClient
+        Cloture = Statut.EXC_Vendor.ClôturéeSoldée
+        DealLostByWe = Statut.EXC_Vendor.ClôturéeNonAcceptée
+    End Enum
+
 #Region "Constructors"
     Public Sub New(ByVal idBaseDoc As Integer, ByVal dba As CDBAccess)
         MyBase.New(idBaseDoc, dba)

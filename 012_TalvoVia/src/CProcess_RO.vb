@@ -8,6 +8,13 @@ Imports DRADEREX_DBTools
 Public Class CProcess_RO
     Inherits CProcess
 
+    ''' <summary>
+    ''' Statuses of a repair order (rep_cmdfour) that the delete steps write.
+    ''' </summary>
+    Public Enum eStatut_RepNeuf
+        closed_completed = Statut.RO.ClôturéeSoldée
+    End Enum
+
 #Region "Constructors"
     Public Sub New(ByVal idBaseDoc As Integer, ByVal dba As CDBAccess)
         MyBase.New(idBaseDoc, dba)

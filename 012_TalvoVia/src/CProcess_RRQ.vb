@@ -8,6 +8,13 @@ Imports DRADEREX_DBTools
 Public Class CProcess_RRQ
     Inherits CProcess
 
+    ''' <summary>
+    ''' Statuses of a repair requisition (rep_cmdclient) that the delete steps write.
+    ''' </summary>
+    Public Enum eStatut_RRQ
+        closed = Statut.RRQ.ClôturéeSoldée
+    End Enum
+
 #Region "Constructors"
     Public Sub New(ByVal idBaseDoc As Integer, ByVal dba As CDBAccess)
         MyBase.New(idBaseDoc, dba)

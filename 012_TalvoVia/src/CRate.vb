@@ -10,7 +10,7 @@ Public Class CRate
     Public Sub setDbAccess(ByVal dba As AMS_DBTools.CDBAccess)
         m_dbaccess = dba
     End Sub
-    Public Sub UpdateCompensationRates(ByVal mode As eModeCompensation)
+    Public Sub UpdateCompensationRates(ByVal mode As eRecuperationMode)
         Dim ratesRecup As New CRatesRecuperator()
         Dim rates As CRateDayList = ratesRecup.GetRates(mode)
 

@@ -2468,7 +2468,7 @@ Imports TalvoVia.KIT
     ''' Fills the header and lines from the DN. Only with flagDeclenchementAuto is the receipt saved
     ''' right away, with SaveOnlyRF False. Otherwise it stays in memory.
     ''' </summary>
-    Public Sub CreateFromDN(ByRef Expedition As CDelivery, ByVal idUser As Integer, ByVal flagDeclenchementAuto As Boolean, ByRef listDocAuto() As Object, ByVal infosFromDNManual As CRFFromDNManualInfos)
+    Public Sub CreateFromDN(ByRef Expedition As CDelivery, ByVal idUser As Integer, ByVal flagDeclenchementAuto As Boolean, ByRef listDocAuto() As Object, Optional ByVal infosFromDNManual As CRFFromDNManualInfos = Nothing)
         m_AutoGenerate = flagDeclenchementAuto
         CreateGeneralInfosFromDN(Expedition, infosFromDNManual)
 

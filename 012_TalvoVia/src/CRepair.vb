@@ -59,7 +59,7 @@ Imports TalvoVia.delegates
         End Set
     End Property
 
-    Public Property Contacts() As DTS_rep_contactcmdclient
+    Public Property Contacts() As DTS_rep_contactcmdclient Implements IRepairDoc.Contacts
         Get
             Return m_dtsContacts
         End Get
@@ -68,7 +68,7 @@ Imports TalvoVia.delegates
         End Set
     End Property
 
-    Public Property AddressDelivery() As DTS_CoordLivraison
+    Public Property AddressDelivery() As DTS_CoordLivraison Implements IRepairDoc.AddressDelivery
         Get
             Return m_dtsAddressDelivery
         End Get
@@ -77,7 +77,7 @@ Imports TalvoVia.delegates
         End Set
     End Property
 
-    Public Property AddressRepair() As DTS_CoordLivraison
+    Public Property AddressRepair() As DTS_CoordLivraison Implements IRepairDoc.AddressRepair
         Get
             Return m_dtsAddressRepair
         End Get
@@ -86,7 +86,7 @@ Imports TalvoVia.delegates
         End Set
     End Property
 
-    Public Property AddressInvoice() As DTS_CoordFacturation
+    Public Property AddressInvoice() As DTS_CoordFacturation Implements IRepairDoc.AddressInvoice
         Get
             Return m_dtsAddressInvoice
         End Get
@@ -95,7 +95,7 @@ Imports TalvoVia.delegates
         End Set
     End Property
 
-    Public Property Transitaire() As DTS_rep_transitaireCmdClient
+    Public Property Transitaire() As DTS_rep_transitaireCmdClient Implements IRepairDoc.Transitaire
         Get
             Return m_dtsTransitaire
         End Get

@@ -24,8 +24,8 @@ Public Class CRepairRequisition
     ''' type.
     ''' </summary>
     Public Function getListe(ByVal Spread As String, ByVal Filtre() As String, ByVal IDUser As Integer, ByVal DisplayAll As Boolean) As System.Data.DataSet
-        setAccesBD(dbAccess)
-        Return dbAccess.executeRequeteSelect(CreerRequeteFiltre(Spread, IDUser, "CMDCLIENT.IDCMDCLIENT", "FROM CMDCLIENT " & _
+        Tool.setAccesBD(dbAccess)
+        Return dbAccess.executeRequeteSelect(Tool.CreerRequeteFiltre(Spread, IDUser, "CMDCLIENT.IDCMDCLIENT", "FROM CMDCLIENT " & _
                                                                 "LEFT JOIN TIERS ON CMDCLIENT.IDCLIENT = TIERS.IDTIERS " & _
                                                                 "LEFT JOIN STATUT ON CMDCLIENT.IDSTATUT = STATUT.IDSTATUT " & _
                                                                 "INNER JOIN TYPECMD ON CMDCLIENT.IDTYPE = TYPECMD.IDTYPECMD", Filtre, "WHERE TYPECMD.LIBELLE = 'REP'", True, DisplayAll))
@@ -315,8 +315,8 @@ Public Class CRepairRequisition
                         ' by every failed line of this call; it stays 0 when nothing fails,
                         ' which is what callers test.
                         If idError = 0 Then
-                            setAccesBD(dbAccess)
-                            idError = getFirstID("ERREUR", "IDSESSION")
+                            Tool.setAccesBD(dbAccess)
+                            idError = Tool.getFirstID("ERREUR", "IDSESSION")
                         End If
 
                         ' CHAMPS1 holds the failed line's m_ID and CHAMPS2 the message key

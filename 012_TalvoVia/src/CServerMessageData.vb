@@ -10,6 +10,9 @@ Public Class CServerMessageData
         Valid
         Invalid_deactivate
         Invalid_usurped
+        ' Names read by the client (CServerChecker).
+        sesExpired = Invalid_deactivate
+        sesUsurped = Invalid_usurped
     End Enum
 
     '''État de validité de la session

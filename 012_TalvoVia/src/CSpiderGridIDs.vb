@@ -20,7 +20,7 @@
     ''' The arguments are positional and do not follow the field order. Commande and Lignes come
     ''' second and third. Callers pass eleven bare integers, so a swapped pair compiles silently.
     ''' </summary>
-    Sub New(ByVal idListe As Integer, ByVal idCommande As Integer, ByVal idLignes As Integer, ByVal idContact As Integer, ByVal idAddressDelivery As Integer, ByVal idAddressInvoice As Integer, ByVal idTransitaire As Integer, ByVal idRFDNTab As Integer, ByVal idAddressRepair As Integer, ByVal idInvoice As Integer, ByVal idInfosEnvoi As Integer)
+    Sub New(ByVal idListe As Integer, ByVal idCommande As Integer, ByVal idLignes As Integer, Optional ByVal idContact As Integer = -1, Optional ByVal idAddressDelivery As Integer = -1, Optional ByVal idAddressInvoice As Integer = -1, Optional ByVal idTransitaire As Integer = -1, Optional ByVal idRFDNTab As Integer = -1, Optional ByVal idAddressRepair As Integer = -1, Optional ByVal idInvoice As Integer = -1, Optional ByVal idInfosEnvoi As Integer = -1)
         m_idListe = idListe
         m_idAddressDelivery = idAddressDelivery
         m_idAddressInvoice = idAddressInvoice

@@ -177,7 +177,7 @@ Public Class CTools
     ''' <param name="HAVING">Gestion du HAVING personnalisé</param>
     ''' <returns>Chaine de caractères pour une requête SQL classique (SELECT, FROM, WHERE plus Group By et Order By)</returns>
     ''' <remarks></remarks>
-    Public Function CreerRequeteFiltre(ByVal Spread As String, ByVal IDUser As Integer, ByVal SELECT1 As String, ByVal FROM As String, ByVal Filtre() As String, _
+    Public Function CreerRequeteFiltre(ByVal Spread As String, ByVal IDUser As Integer, ByVal SELECT1 As String, ByVal FROM As String, Optional ByVal Filtre() As String = Nothing, _
                                     Optional ByVal WHERE1 As String = "", Optional ByVal FiltreSelect As Boolean = True, Optional ByVal DisplayAll As Boolean = False, _
                                     Optional ByVal WHERESPREAD As String = "", Optional ByVal GROUPBY As String = "",
                                     Optional ByVal ORDERBY As String = "", Optional ByVal HAVING As String = "") As String

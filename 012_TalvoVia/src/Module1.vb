@@ -23,6 +23,13 @@ Public Module Module1
     Function qt(ByVal str As String) As String
         Return CDBAccess.qt(str)
     End Function
+
+    ''' <summary>
+    ''' CConvert.ConvertDBNull for the classes that call it without a converter.
+    ''' </summary>
+    Public Function ConvertDBNull(ByVal Valeur As Object, Optional ByVal Chaine As Object = Nothing) As Object
+        Return (New CConvert).ConvertDBNull(Valeur, Chaine)
+    End Function
 End Module
 ''' <summary>
 ''' Value and header key are set only in the constructor and are read-only afterwards.

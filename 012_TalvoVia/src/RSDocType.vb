@@ -320,7 +320,7 @@ Public Class RSDocType
         Finally
             dbAccess.closeBase()
         End Try
-        Return Format.IDFormat()
+        Return Format.IDFormat
     End Function
 
     '-------------------------------------------------------------------------------

@@ -675,10 +675,11 @@ Public Class RSGeneralData
     End Sub
 
     Public Function saveRelationTypeAlternate(ByVal Relation As String, ByVal RelationReciproque As String, ByVal IDType1 As Integer, ByVal IDType2 As Integer, ByVal IsFullyInterchangeable As Boolean, ByVal IDUser As Integer) As Integer()
+        Dim ids As Integer()
         ' A fully interchangeable relation is stored as a single row that is its own reciprocal.
         ' The returned array then has one element.
         If IsFullyInterchangeable Then
-            Saverelationtypealternate = New Integer() {0}
+            ids = New Integer() {0}
             Table = New CTable("RELATIONTYPEINTERCHANGE", "IDRELATION", "LIBELLE", "IDRECIPROCITE, IDTYPE1, IDTYPE2")
             dbAccess.openBase()
             dbAccess.transaction = dbAccess.connection.BeginTransaction
@@ -692,19 +693,19 @@ Public Class RSGeneralData
                 Valeur.Add(Relation)
                 Valeur.Add(IDType1)
                 Valeur.Add(IDType2)
-                Saverelationtypealternate(0) = Table.save(Champs, Valeur, IDUser)
+                ids(0) = Table.save(Champs, Valeur, IDUser)
                 Champs.Clear()
                 Champs.Add("IDRECIPROCITE")
                 Valeur.Clear()
-                Valeur.Add(Saverelationtypealternate(0))
+                Valeur.Add(ids(0))
                 ' The new id exists only after save, so IDRECIPROCITE is set afterwards to point
                 ' the row at itself. The listing in getListe uses an inner join on IDRECIPROCITE
                 ' and would omit a row without it.
-                Table.modify(Saverelationtypealternate(0), Champs, Valeur, False, IDUser)
+                Table.modify(ids(0), Champs, Valeur, False, IDUser)
                 dbAccess.transaction.Commit()
             Catch ex As DuplicateNameException
                 dbAccess.transaction.Rollback()
-                Saverelationtypealternate(0) = -1
+                ids(0) = -1
             Catch Ex As Exception
                 dbAccess.transaction.Rollback()
                 Throw Ex
@@ -714,7 +715,7 @@ Public Class RSGeneralData
         Else
             ' Otherwise two rows are created with swapped types. The result holds the forward id
             ' in element 0 and the reciprocal id in element 1.
-            Saverelationtypealternate = New Integer() {0, 0}
+            ids = New Integer() {0, 0}
             Table = New CTable("RELATIONTYPEINTERCHANGE", "IDRELATION", "LIBELLE", "IDRECIPROCITE, IDTYPE1, IDTYPE2")
             dbAccess.openBase()
             dbAccess.transaction = dbAccess.connection.BeginTransaction
@@ -728,27 +729,27 @@ Public Class RSGeneralData
                 Valeur.Add(Relation)
                 Valeur.Add(IDType1)
                 Valeur.Add(IDType2)
-                Saverelationtypealternate(0) = Table.save(Champs, Valeur, IDUser)
+                ids(0) = Table.save(Champs, Valeur, IDUser)
                 Valeur.Clear()
                 Valeur.Add(RelationReciproque)
                 Valeur.Add(IDType2)
                 Valeur.Add(IDType1)
-                Saverelationtypealternate(1) = Table.save(Champs, Valeur, IDUser)
+                ids(1) = Table.save(Champs, Valeur, IDUser)
                 Champs.Clear()
                 Champs.Add("IDRECIPROCITE")
                 Valeur.Clear()
-                Valeur.Add(Saverelationtypealternate(1))
+                Valeur.Add(ids(1))
                 ' Each row's IDRECIPROCITE is set to the other row's id. This can be done only
                 ' after both saves have produced their ids.
-                Table.modify(Saverelationtypealternate(0), Champs, Valeur, False, IDUser)
+                Table.modify(ids(0), Champs, Valeur, False, IDUser)
                 Valeur.Clear()
-                Valeur.Add(Saverelationtypealternate(0))
-                Table.modify(Saverelationtypealternate(1), Champs, Valeur, False, IDUser)
+                Valeur.Add(ids(0))
+                Table.modify(ids(1), Champs, Valeur, False, IDUser)
                 dbAccess.transaction.Commit()
             Catch ex As DuplicateNameException
                 dbAccess.transaction.Rollback()
                 ' On a duplicate only element 0 is set to -1, so callers test element 0.
-                Saverelationtypealternate(0) = -1
+                ids(0) = -1
             Catch Ex As Exception
                 dbAccess.transaction.Rollback()
                 Throw Ex
@@ -756,6 +757,7 @@ Public Class RSGeneralData
                 dbAccess.closeBase()
             End Try
         End If
+        Return ids
     End Function
 
     ''' <summary>

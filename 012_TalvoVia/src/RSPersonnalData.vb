@@ -95,7 +95,7 @@ Public Class RSPersonnalData
         dbAccess.closeBase()
     End Function
 
-    Public Function initPref(ByVal idSpread As Integer, ByVal idUser As Integer) As DTS_SpreadColonnes
+    Public Function initPref(ByVal idSpread As Integer, ByVal idUser As Integer) As DTS_SpreadColonnes Implements ICAllGridDescriptorLoaderSaver.initPref
         Dim Adaptater As New DTS_SpreadColonnesTableAdapters.TBA_SpreadColonne()
         Adaptater.Connection.ConnectionString = dbAccess.getConnectionString
         Adaptater.DeletePref(idUser, idSpread)
@@ -104,7 +104,7 @@ Public Class RSPersonnalData
         initPref = dts
     End Function
 
-    Public Sub saveSpreadColonne(ByVal dts As DTS_SpreadColonnes, ByVal idUser As Integer)
+    Public Sub saveSpreadColonne(ByVal dts As DTS_SpreadColonnes, ByVal idUser As Integer) Implements ICAllGridDescriptorLoaderSaver.saveSpreadColonne
         Dim requete As String
         Dim temp As String
         dbAccess.openBase()
@@ -122,10 +122,10 @@ Public Class RSPersonnalData
         dbAccess.closeBase()
     End Sub
 
-    Public Function getSpreadColonneSerialized(ByVal idUser As Integer) As CDatasetBinarySerializer
+    Public Function getSpreadColonneSerialized(ByVal idUser As Integer) As CDatasetBinarySerializer Implements ICAllGridDescriptorLoaderSaver.getSpreadColonneSerialized
         Return New CDatasetBinarySerializer(getSpreadColonne(idUser))
     End Function
-    Public Function getSpreadColonne(ByVal idUser As Integer) As DTS_SpreadColonnes
+    Public Function getSpreadColonne(ByVal idUser As Integer) As DTS_SpreadColonnes Implements ICAllGridDescriptorLoaderSaver.getSpreadColonne
         Return CAllGridDescriptor.getInstance.loadGridDescriptors(idUser)
     End Function
 

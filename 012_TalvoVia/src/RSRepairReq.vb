@@ -54,7 +54,7 @@ Public Class RSRepairReq
                                     ByVal idRef As Integer, _
                                     ByVal idCond As Integer) As DRADEREX_DBTools.CDatasetBinarySerializer
         Dim dbAccess As New DRADEREX_DBTools.CDBAccess
-        Dim gridAdapter As New PeldeRex.CDataSetAdapter(PeldeRex.enumApplications.T_APPLICATION_RF_LINKER, _
+        Dim gridAdapter As New PeldeRex.CDataSetAdapter(enumApplications.T_APPLICATION_RF_LINKER, _
                                                              dbAccess, _
                                                              PeldeRex.CAllGridDescriptor.getInstance _
                                                              )

@@ -804,7 +804,7 @@ Public Class RSRequisition : Inherits RSSPM
     ''' Returns the inter-site errors with the header error appended last. Example: two inter-site
     ''' errors give an array of three, and the header error sits at index 2.
     ''' </summary>
-    Public Function SaveNew(ByVal requisition As CRequisition, ByRef IDNumDoc As Integer, ByRef IDStatut As Integer, ByVal IDUser As Integer) As requisition.CRequisition.SErreur()
+    Public Function SaveNew(ByVal requisition As CRequisition, ByRef IDNumDoc As Integer, ByRef IDStatut As Integer, ByVal IDUser As Integer) As CRequisition.SErreur()
         Dim Erreur As CRequisition.SErreur
         Dim LigneErreur() As CRequisition.SErreur
         Me.dbAccess.openBase()
@@ -874,7 +874,7 @@ Public Class RSRequisition : Inherits RSSPM
     ''' <summary>
     ''' Same error-array layout and transaction rules as SaveNew.
     ''' </summary>
-    Public Function SaveModified(ByVal requisition As CRequisition, ByRef IDNumDoc As Integer, ByRef IDStatut As Integer, ByVal IDUser As Integer) As requisition.CRequisition.SErreur()
+    Public Function SaveModified(ByVal requisition As CRequisition, ByRef IDNumDoc As Integer, ByRef IDStatut As Integer, ByVal IDUser As Integer) As CRequisition.SErreur()
         Dim Erreur As CRequisition.SErreur
         Dim LigneErreur() As CRequisition.SErreur
 
@@ -1001,7 +1001,7 @@ Public Class RSRequisition : Inherits RSSPM
     ''' The whole conversion to purchase orders runs in one transaction and is rolled back on any
     ''' exception.
     ''' </summary>
-    Public Function reqToPO(ByVal IDRequisition As Integer, ByVal DataSet As DataSet, ByVal IDUser As Integer, ByVal CopyComment As Boolean, ByVal FlagInterOutletOrder As Boolean, ByVal idSite As Integer, ByVal idStore1 As Integer, ByVal idStore2 As Integer, dsType As Constantes.Divers.DropshipType) As requisition.CRequisition.SRetourToPO()
+    Public Function reqToPO(ByVal IDRequisition As Integer, ByVal DataSet As DataSet, ByVal IDUser As Integer, ByVal CopyComment As Boolean, ByVal FlagInterOutletOrder As Boolean, ByVal idSite As Integer, ByVal idStore1 As Integer, ByVal idStore2 As Integer, dsType As Constantes.Divers.DropshipType) As CRequisition.SRetourToPO()
         Dim Requisition As New CRequisition
         Dim retour() As CRequisition.SRetourToPO
 

@@ -453,6 +453,7 @@ Public Class RSRFQ
         dbAccess.closeBase()
     End Function
     Public Function save(ByVal RFQ As CGeneralRFQ, ByVal TableauRFQ() As CRFQ, ByRef IDNumDoc As Integer, ByVal IDUser As Integer) As Integer()
+        Dim ids() As Integer
         'open server connexion
         dbAccess.openBase()
         dbAccess.transaction = dbAccess.connection.BeginTransaction()
@@ -463,9 +464,10 @@ Public Class RSRFQ
                 ' Slot 0 receives the global RFQ ID and slot c + 1 the ID of TableauRFQ(c). Slots
                 ' for atomic RFQs that already existed and were only modified stay 0. With three
                 ' atomic RFQs the result has four entries.
-                ReDim save(TableauRFQ.GetUpperBound(0) + 1)
+                ReDim ids(TableauRFQ.GetUpperBound(0) + 1)
+                save = ids
                 'Enregistrement du RFQ global
-                save(0) = RFQ.save(IDUser)
+                ids(0) = RFQ.save(IDUser)
                 IDNumDoc = RFQ.IDNumDoc
                 Dim c As Integer
                 'Enregistrement de chaque RFQ atomique
@@ -475,7 +477,7 @@ Public Class RSRFQ
                     ' under the global RFQ just saved, so the global save must come first to
                     ' supply IDGeneralRFQ.
                     If TableauRFQ(c).IDRFQ = 0 Then
-                        save(c + 1) = TableauRFQ(c).save(RFQ.IDGeneralRFQ, IDUser)
+                        ids(c + 1) = TableauRFQ(c).save(RFQ.IDGeneralRFQ, IDUser)
                     Else
                         TableauRFQ(c).modify(IDUser)
                     End If
@@ -488,7 +490,7 @@ Public Class RSRFQ
             dbAccess.transaction.Commit()
         Catch dupl As DuplicateNameException
             dbAccess.transaction.Rollback()
-            save(0) = -1
+            ids(0) = -1
         Catch ex As Exception
             dbAccess.transaction.Rollback()
             Throw ex

@@ -38,6 +38,16 @@ Public Interface IDocServer
     Function save(ByVal idUser As Integer) As CSaveReturn
 
     ''' <summary>
+    ''' Closes the document (each document type writes its own closing).
+    ''' </summary>
+    Function closeDocument() As String
+
+    ''' <summary>
+    ''' Database ID of the document.
+    ''' </summary>
+    Property IDDocument() As Integer
+
+    ''' <summary>
     ''' Charge les données relatifs à un document pour visualisation (ne rend pas en compte les autorisations d'accès d'un utilisateur)
     ''' </summary>
     ''' <param name="num">Numéro de document</param>
@@ -92,6 +102,12 @@ Public Interface IRepairDoc
     Function verifRefclient(ByVal refClient As String, ByVal idCmd As Integer) As ArrayList
     Sub saveInfosEnvoi(ByVal idUser As Integer)
 
+    Property Contacts() As DTS_rep_contactcmdclient
+    Property AddressDelivery() As DTS_CoordLivraison
+    Property AddressRepair() As DTS_CoordLivraison
+    Property AddressInvoice() As DTS_CoordFacturation
+    Property Transitaire() As DTS_rep_transitaireCmdClient
+
 
 End Interface
 
@@ -103,4 +119,5 @@ Public Enum eFamilly
     Document
     ThirdParty
     PartNumber
+    eComm_Doc = Document
 End Enum

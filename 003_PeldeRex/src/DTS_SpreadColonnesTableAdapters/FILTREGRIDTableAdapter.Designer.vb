@@ -163,7 +163,7 @@ Namespace DTS_SpreadColonnesTableAdapters
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Private Sub InitConnection()
             Me._connection = New Global.System.Data.SqlClient.SqlConnection()
-            Me._connection.ConnectionString = My.MySettings.Default.DBAER_PRODConnectionString
+            Me._connection.ConnectionString = My.MySettings.Default.GALVENO_PRODConnectionString
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _

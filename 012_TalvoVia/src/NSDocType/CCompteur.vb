@@ -42,7 +42,7 @@ Namespace NSDocType
         ''' saving it, so counters and format share one connection.
         ''' </summary>
         Private dbAccess As New DRADEREX_DBTools.CDBAccess ' Connexion à la base de données
-        Private Tool As New NSDocType.CTools
+        Private Tool As New CTools
 
 #End Region
 

@@ -80,7 +80,7 @@ Namespace Third
         ''' <history>
         ''' 26/02/2008 - création
         ''' </history>
-        Dim StringBuilder As System.Text.StringBuilder
+        Protected StringBuilder As System.Text.StringBuilder
 
         ''' <summary>
         ''' Pointeur vers une telle classe.
@@ -88,7 +88,7 @@ Namespace Third
         ''' <history>
         ''' 31/03/2008 - création
         ''' </history>
-        Dim Tool As New CTools
+        Protected Tool As New CTools
 
         ''' <summary>
         ''' Enregistre dans la table TIERS des informations communes, aux tiers comme aux transitaires.

@@ -166,7 +166,7 @@ Namespace CacheTools.Tiers
                     resultatutile.updateRef(idTiers, code, name, codeAndname)
                     Return 1
                 ElseIf res = 2 Then
-                    If m_typeDeCache = RSCache.typeCacheTiers.CACHE_SITE Then
+                    If m_typeDeCache = RSCache.typeCacheTiers.Customer_exclu Then
                         If m_getIDSite Is Nothing Then
                             m_lastSearchResults.Add(resultatutile)
                         Else

@@ -52,15 +52,15 @@ Namespace CacheTools.Tiers
             End Get
         End Property
 
-        Protected Sub showList(ByRef txt As String, ByVal typeDeChamps As RSCache.typeCacheTiers, ByVal p As System.Drawing.Point, Optional ByVal flagUseLastResult As Boolean = False, Optional ByVal toSelect As Boolean = False, Optional ByRef txt2 As String = "")
+        Protected Sub showList(ByRef txt As String, ByVal typeDeChamps As CCacheTiers.ChampsRecherche, ByVal p As System.Drawing.Point, Optional ByVal flagUseLastResult As Boolean = False, Optional ByVal toSelect As Boolean = False, Optional ByRef txt2 As String = "")
 
             Dim frmselect As FRM_Selecteur
             Select Case typeDeChamps
-                Case RSCache.typeCacheTiers.ByCode
+                Case CCacheTiers.ChampsRecherche.byCode
                     frmselect = New FRM_Selecteur(txt, typeDeChamps, m_cache, flagUseLastResult, toSelect, m_size)
-                Case RSCache.typeCacheTiers.ByName
+                Case CCacheTiers.ChampsRecherche.byName
                     frmselect = New FRM_Selecteur(txt2, typeDeChamps, m_cache, flagUseLastResult, toSelect, m_size)
-                Case RSCache.typeCacheTiers.ByCodeOrName
+                Case CCacheTiers.ChampsRecherche.byCodeOrName
                     frmselect = New FRM_Selecteur(txt, typeDeChamps, m_cache, flagUseLastResult, toSelect, m_size)
                 Case Else
                     Throw New Exception("CinterfaceCache.showlist: type de champs non geré")
@@ -70,7 +70,7 @@ Namespace CacheTools.Tiers
             frmselect.ShowDialog()
             If frmselect.DialogResult = Windows.Forms.DialogResult.OK Then
                 m_id = frmselect.getResult.m_idTiers
-                If typeDeChamps = RSCache.typeCacheTiers.ByCodeOrName Then
+                If typeDeChamps = CCacheTiers.ChampsRecherche.byCodeOrName Then
                     txt = frmselect.getResult.CodeName
                 Else
                     txt = frmselect.getResult.m_Code

@@ -45,7 +45,7 @@ Public Class FRM_Selecteur
     End Sub
 
 
-    Public ReadOnly Property getResult() As CSearchResultsObject
+    Public ReadOnly Property getResult() As CCacheTiers.CSearchResultsObject
         Get
             Return m_resultObject
         End Get
@@ -57,13 +57,13 @@ Public Class FRM_Selecteur
         ' If no CATEGORIES row matches, the add button keeps its designer visibility; if several
         ' match, the last one wins.
         Select Case m_typeCache
-            Case RSCache.typeCacheTiers.AS400_CLIENTS
+            Case RSCache.typeCacheTiers.Customer
                 For i As Integer = 0 To Module1.DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1
                     If Module1.DroitsUtilisateur.Tables("CATEGORIES").Rows(i).Item("LIBELLE") = "Category_Customer" Then
                         Me.ButtonAdd.Visible = CBool(Module1.DroitsUtilisateur.Tables("CATEGORIES").Rows(i).Item("CREER"))
                     End If
                 Next
-            Case RSCache.typeCacheTiers.AS400_FOURNISSEURS
+            Case RSCache.typeCacheTiers.Vendor
                 For i As Integer = 0 To Module1.DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1
                     If Module1.DroitsUtilisateur.Tables("CATEGORIES").Rows(i).Item("LIBELLE") = "Category_Vendor" Then
                         Me.ButtonAdd.Visible = CBool(Module1.DroitsUtilisateur.Tables("CATEGORIES").Rows(i).Item("CREER"))
@@ -94,7 +94,7 @@ Public Class FRM_Selecteur
 
 
     Private Sub Search(ByVal txt As String)
-        Dim resultat As CSearchResultsObject
+        Dim resultat As CCacheTiers.CSearchResultsObject
         If Not m_flagUseLastResult Then m_Cache.Search(txt, m_typeDeChamps, CCacheTiers.typeSearch.FiltreMultiple)
 
         m_lastResults = m_Cache.getLastResults()
@@ -171,9 +171,9 @@ Public Class FRM_Selecteur
     Private Sub ButtonAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAdd.Click
 
         Select Case m_typeCache
-            Case RSCache.typeCacheTiers.AS400_CLIENTS
+            Case RSCache.typeCacheTiers.Customer
                 DialogResult = Windows.Forms.DialogResult.Retry
-            Case RSCache.typeCacheTiers.AS400_FOURNISSEURS
+            Case RSCache.typeCacheTiers.Vendor
                 DialogResult = Windows.Forms.DialogResult.Retry
             Case Else
                 Throw New Exception("FRM_Selecteur.ButtonAdd_Click: typeCache inconnu")

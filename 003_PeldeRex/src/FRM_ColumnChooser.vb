@@ -7,12 +7,14 @@ Public Class FRM_ColumnChooser
     Private m_gb As CGridBinder
     Private m_chargementEnCours As Boolean
     Private m_dico As Hashtable
-    Public Sub New(ByVal gb As CGridBinder)
+    Private m_textTranslator As ITextTranslator
+    Public Sub New(ByVal gb As CGridBinder, ByVal textTranslator As ITextTranslator)
         m_dico = New Hashtable
         ' Cet appel est requis par le concepteur.
         InitializeComponent()
 
         m_gb = gb
+        m_textTranslator = textTranslator
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
 
     End Sub
@@ -44,7 +46,7 @@ Public Class FRM_ColumnChooser
         For Each row As DTS_SpreadColonnes.TBL_SpreadColonneRow In cols
             Try
                 ' Falls back to the raw header when localization throws.
-                title = GetLocalStr(row.HEADER)
+                title = m_textTranslator.getLocalStr(row.HEADER)
             Catch ex As Exception
                 title = row.HEADER
             End Try
