@@ -321,12 +321,12 @@ GO
 
 CREATE TABLE [dbo].[COLIS] (
 	[IDCOLIS] int not null primary key,
-	[HAUTEUR] int,
+	[HAUTEUR] decimal(18,4),
 	[IDUNITEDIM] int,
 	[IDUNITEPOIDS] int,
-	[LARGEUR] int,
-	[LONGUEUR] int,
-	[POIDS] int,
+	[LARGEUR] decimal(18,4),
+	[LONGUEUR] decimal(18,4),
+	[POIDS] decimal(18,4),
 	[PRIXTRANSPORT] decimal(18,4),
 	[COMMENTAIRE] varchar(1000),
 	[DATE] datetime,
@@ -1500,8 +1500,35 @@ CREATE TABLE [dbo].[INFOSFOUR] (
 )
 GO
 
+-- Bank and accounts printed on an invoice (grids 2099 and 2100 of CInvoice; IDTIERS_OUTLET holds the IDFACTURE).
 CREATE TABLE [dbo].[INFOSINVOICE_BANK] (
-	[IDTIERS_OUTLET] int
+	[ID] int identity(1,1) not null primary key,
+	[IDTIERS_OUTLET] int,
+	[CODE] varchar(1000),
+	[BANK] varchar(1000),
+	[ADRESS] varchar(1000),
+	[TEL] varchar(1000),
+	[FAX] varchar(1000),
+	[DEFAUT] bit,
+	[CLEARING] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+
+CREATE TABLE [dbo].[INFOSINVOICE_BANK_ACCOUNT] (
+	[ID] int identity(1,1) not null primary key,
+	[IDBANK] int,
+	[CODE] varchar(1000),
+	[NOM] varchar(1000),
+	[SWIFTCODE] varchar(1000),
+	[DEVISE1] varchar(1000),
+	[ACCOUNT1] varchar(1000),
+	[DEFAUT] bit,
+	[IDDEVISE] int,
+	[DEFAUTDEVISE] bit,
+	[USER] int,
+	[DATE] datetime
 )
 GO
 
@@ -1852,6 +1879,7 @@ CREATE TABLE [dbo].[LGNFACTURE] (
 GO
 
 CREATE TABLE [dbo].[LGNFACTURE_CARACT] (
+	[ID] int identity(1,1) not null primary key,
 	[IDLGNFACTURE] int,
 	[CARACT] varchar(1000),
 	[CONTENU] varchar(1000),
@@ -2169,14 +2197,14 @@ CREATE TABLE [dbo].[REF] (
 	[IDTITRETARIF] int,
 	[NUMDOCUMENTATION] varchar(1000),
 	[SUIVIPEREMPTION] bit,
-	[UNITCANBECOMBINED] varchar(1000),
+	[UNITCANBECOMBINED] bit,
 	[KIT] bit,
 	[REPARABLE] bit,
 	[SUIVITPSSTOCK] bit,
 	[IDAUTRESPEC] int,
 	[IDCHAPITREATA] int,
 	[TRIM] varchar(1000),
-	[ROTABLE] varchar(1000),
+	[ROTABLE] bit,
 	[UNITCANBESPLIT] bit,
 	[COMMENTAIRE] varchar(1000),
 	[DATE] datetime,
@@ -2186,20 +2214,20 @@ CREATE TABLE [dbo].[REF] (
 	[CIVIL] bit,
 	[COMMENTPOTAUTO] varchar(1000),
 	[ETOPS] bit,
-	[HAUTEUR] int,
-	[HAUTEURBOITE] int,
+	[HAUTEUR] decimal(18,4),
+	[HAUTEURBOITE] decimal(18,4),
 	[IDUNITEDIM] int,
 	[IDUNITEDIMBOITE] int,
 	[IDUNITEPOIDS] int,
 	[IDUNITEPOIDSBOITE] int,
 	[INGREDIENT] bit,
-	[LARGEUR] int,
-	[LARGEURBOITE] int,
-	[LONGUEUR] int,
-	[LONGUEURBOITE] int,
+	[LARGEUR] decimal(18,4),
+	[LARGEURBOITE] decimal(18,4),
+	[LONGUEUR] decimal(18,4),
+	[LONGUEURBOITE] decimal(18,4),
 	[MILITAIRE] bit,
 	[OUTILLAGE] bit,
-	[POIDS] int,
+	[POIDS] decimal(18,4),
 	[POIDSBOITE] decimal(18,4),
 	[GO] bit
 )
@@ -2533,7 +2561,7 @@ GO
 CREATE TABLE [dbo].[SPREAD] (
 	[IDSPREAD] int not null primary key,
 	[NOM] varchar(1000),
-	[NEW] int,
+	[NEW] bit,
 	[NOMTABLE] varchar(1000),
 	[NOMVUE] varchar(1000),
 	[FIXE] bit,

@@ -143,12 +143,12 @@ BEGIN
 END
 GO
 
--- Quantity (base UOM) shipped for a requisition line: delivered lines whose delivery has a ship date.
+-- Quantity (base UOM) shipped for a requisition line: delivered lines whose delivery has a ship date (VEXP_SHIPDATE).
 CREATE FUNCTION [dbo].[FC_VLGNCMDCLIENT_CALCULQTESHIPPED] (@idlgncmdclient int)
 RETURNS decimal(18,6)
 AS
 BEGIN
-	RETURN (SELECT ISNULL(SUM(LGNS.QTEUOMBASE), 0) FROM LGNEXPCLIENT INNER JOIN LGNS ON LGNS.IDLGNS = LGNEXPCLIENT.IDLGNS INNER JOIN EXP ON EXP.IDEXP = LGNEXPCLIENT.IDEXP WHERE LGNEXPCLIENT.IDLGNCMDCLIENT = @idlgncmdclient AND NOT EXP.SHIPDATE IS NULL)
+	RETURN (SELECT ISNULL(SUM(LGNS.QTEUOMBASE), 0) FROM LGNEXPCLIENT INNER JOIN LGNS ON LGNS.IDLGNS = LGNEXPCLIENT.IDLGNS INNER JOIN VEXP_SHIPDATE e ON e.IDEXP = LGNEXPCLIENT.IDEXP WHERE LGNEXPCLIENT.IDLGNCMDCLIENT = @idlgncmdclient AND NOT e.SHIPDATE IS NULL)
 END
 GO
 
@@ -373,7 +373,6 @@ GO
 -- La fonction pour calculer la disponibilité des marchandises
 CREATE function [dbo].[Calcul_Goods_Availability_Date_A] (@idlgncmdfour int)
 returns datetime
-AS
 begin
 /*
 JDOE_08JAN09 :  Je ne sais pas pourquoi j'avais mis l'éligibilité....mais ici on meusure la RECEPTION PHYSIQUE !
@@ -401,7 +400,6 @@ GO
 -- JDOE_08JAN09 : utilisation de @idlgncmdclient lorsque la marchandise est un lot partagé pendant l'expédition
 CREATE function [dbo].[Calcul_Goods_Availability_Date_B] (@idlgne int,@idlgncmdclient int)
 returns datetime
-AS
 begin
 return (select top 1 dateeligibilite from eligibilite where idlgne=@idlgne and idlgncmdclient=@idlgncmdclient order by dateeligibilite asc)
 /*
@@ -420,7 +418,6 @@ GO
 CREATE function [dbo].[CALCUL_DELAIS] (@delaiscommande int,@typeorigine int)  
 /*Si le typeorigine=1 (STOCK) un délais REQ de 0 accepte 2 jours de retard*/
 returns integer
-AS
 BEGIN 
 if @typeorigine=1  and @delaiscommande=0 set @delaiscommande=2
 return @delaiscommande
@@ -431,7 +428,6 @@ GO
 CREATE function [dbo].[CALCUL_RETARD2] (@nbjourconstate int,@nbjourautorise int,@typeorigine int)  
 /*Si le typeorigine=1 (STOCK) un délais REQ de 0 accepte 2 jours de retard*/
 returns integer
-AS
 BEGIN 
 if @nbjourconstate is null return null
 if @nbjourautorise is null return null

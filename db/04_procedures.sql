@@ -1490,7 +1490,7 @@ GO
 
 -- Taken from the 010_SPMDBUpdater script of version 2.2.5.4 (the last script that creates or alters it).
 CREATE  PROC [dbo].[WEB_GETSTOCK_CUSTOMER]
-@idtiers_customer int
+@idtiers_customer as int
 AS
 /*
 Stock de fabrikam
@@ -1504,9 +1504,9 @@ GO
 
 -- Taken from the 010_SPMDBUpdater script of version 2.2.5.4 (the last script that creates or alters it).
 CREATE  PROC [dbo].[WEB_GETSTOCK_USER]
-@PN varchar(100),
-@Condition varchar(100),
-@Store varchar(100)
+@PN as varchar(100),
+@Condition as varchar(100),
+@Store as varchar(100)
 
 /*
 exec [WEB_GETSTOCK_USER] 'asna',null,null

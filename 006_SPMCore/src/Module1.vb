@@ -18,7 +18,73 @@ Public Module Module1
         Consultation
         Modification
         Creation
+        ' Names used by the forms, on the values above where they mean the same.
+        Lecture = Consultation
+        LectureSeule = Consultation
+        READ = Consultation
+        READ_ONLY = Consultation
+        [ReadOnly] = Consultation
+        _READONLY = Consultation
+        CONSULT = Consultation
+        Visualisation = Consultation
+        Visualiser = Consultation
+        Visu = Consultation
+        VIEW = Consultation
+        ModeConsultation = Consultation
+        MODE_CONSULTATION = Consultation
+        AFFICHAGE = Consultation
+        DETAILS = Consultation
+        Historique = Consultation
+        OUVERTURE_RECHERCHE = Consultation
+        liste = Consultation
+        Modif = Modification
+        MODIFY = Modification
+        Modifier = Modification
+        Edit = Modification
+        EDITION = Modification
+        ecriture = Modification
+        UPDATE = Modification
+        Mise_a_Jour = Modification
+        ModeModification = Modification
+        ModificationEnCours = Modification
+        Edition_Standard = Modification
+        Normal = Modification
+        CONTRIB = Modification
+        CREA = Creation
+        NOUVEAU = Creation
+        [NEW] = Creation
+        Create = Creation
+        Creer = Creation
+        MODE_CREATION = Creation
+        ModeCreation = Creation
+        Creation_Standard = Creation
+        Ajout = Creation
+        creationParent = Creation
+        Importation = Creation
+        ' Modes that some forms test on their own (a branch of their own), never one of the above.
+        Duplication = 3
+        RENEW = 4
+        ControlOnly = 5
+        ViewApproval = 6
+        Avancement = 7
+        Aucun = 8
     End Enum
+
+    ''' <summary>
+    ''' Opening mode of the documents whose Mode property takes an Integer (FRM_QUOTATION...):
+    ''' the same numbers as ModeOuverture.
+    ''' </summary>
+    Public Enum ModeEdition
+        VIEW = ModeOuverture.Consultation
+        MODIFY = ModeOuverture.Modification
+        CREATE = ModeOuverture.Creation
+    End Enum
+    ''' <summary>
+    ''' Grid of the characteristics of the invoice lines (the one the server's CCustomerInvoice
+    ''' loads and saves).
+    ''' </summary>
+    Public Const me_FACTURE_CARACT As Integer = TalvoVia.CGridDescriptor_MISC.GRID_LGNFACTURE_CARACT
+
     ''' <summary>
     ''' Holds the user rights. It is Nothing until loaded, so reading it earlier fails.
     ''' </summary>

@@ -8,6 +8,9 @@ Public Class CAddMessage
         group = 1
         groupe = group
         all = 2
+        ' Names used by the client, on the values above where they mean the same.
+        userSPM = user
+        groupSPM = group
     End Enum
     Public Enum eTypeMessage
         info

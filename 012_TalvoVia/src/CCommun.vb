@@ -8,6 +8,12 @@
     PartialOKConso = 4
     NoPartialConso = 5
     ConsoHebdo = 6
+    ' Names used by the requisition form: x_SUR keeps a ship date (as NoPartial does), X_Jours a day (as ConsoHebdo does),
+    ' CMDCLIENTPARENT and BL a parent order (the consolidated instructions).
+    x_SUR = NoPartial
+    X_Jours = ConsoHebdo
+    CMDCLIENTPARENT = PartialOKConso
+    BL = NoPartialConso
 End Enum
 
 ''' <summary>
@@ -144,6 +150,66 @@ Public Enum Mode
     Prospect = 56
     ResponsableGca = 57
     Facture = 58
+    ' Tables of the client's error lists that have no value above.
+    PurchaseOrder = 59
+    Commentaire = 60
+    ' Names used by the client's error dialogs (FRM_InfoErreur), on the value of the table whose
+    ' rows the error session lists.
+    FactureUsed = Facture
+    DroitInvoice = Facture
+    DELETE = DevisCli
+    DroitQUO = DevisCli
+    DroitRQNC = CmdCli
+    SelectContact = CmdCli
+    DroitPO = PurchaseOrder
+    DELETE_RECEIPT = Reception
+    Recept = Reception
+    supp = RFQ
+    Depots = Tiers
+    Fournisseurs = Vendor
+    Contacts = Contact
+    ClientsPdR = Customer
+    ClientsPdRSiteNom = Tiers
+    ClientsPdRSiteSousTransit = Tiers
+    DroitDescription = Description
+    DroitMilSpec = MilSpec
+    DroitNATOSpec = NATOSpec
+    DroitOtherSpec = OtherSpec
+    DroitDocumentation = Documentation
+    DroitCustomTariffHeading = CustomTariffHeading
+    DroitImportLicence = ImportLicence
+    DroitListeUOMPN = UOM
+    DroitListeATAPN = ATAChapter
+    Paiement = ModePayment
+    TypeMaintenance = Maintenance
+    Fiabilite = Reliability
+    TypeQualification = CertifType
+    CodeQualification = CertifCode
+    Conditionnement = Cond
+    Incoterms = Incoterm
+    Metier = Job
+    Charasteristic = Characteristic
+    Specification = OtherSpec
+    NatureDouanes = CustomTariffHeading
+    ReceiptType = TypeReceipt
+    DeliveryType = TypeDelivery
+    comments = Commentaire
+    CustomerCategory = Category
+    FormatDocument = Format
+    TypeAlternateUtilise = TypeAlternate
+    NotInUse = Country
+    ' Dialogs that show no details (EnableDetails False): no table is looked up.
+    Ajout = NONE
+    Lecture = NONE
+    maj = NONE
+    jamais = NONE
+    Normal = NONE
+    Files = NONE
+    ModeOuverture = NONE
+    ' The receipt form reads these rows as they are stored (serial number and part number).
+    magasins = NONE
+    ' The delivery form's error rows hold delivery lines, which no table value above reads.
+    Intersites = NONE
 End Enum
 
 ''' <summary>
@@ -226,6 +292,8 @@ Public Enum TypeDocument
     CustomerInvoiceStatus = 19
     VendorInvoiceStatus = 20
     PurchaseNoticeReturned = 21
+    ' The requisition whose line FRM_RequisitionInfos shows.
+    requisitionLine = REQ
 End Enum
 
 ''' <summary>

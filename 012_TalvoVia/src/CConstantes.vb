@@ -53,6 +53,8 @@ Public Enum eOptionCalculInvoice
     costPlus = Sales
     profit = GrossRevenue
     economic = NetRevenue
+    ' Vendor invoices: amounts taken all taxes included (FRM_VendorInvoice saves every invoice with it).
+    TTC = 4
 End Enum
 
 Namespace Constantes.InspectionList
@@ -205,6 +207,11 @@ Namespace Statut
         ClôturéeAcceptéePartiellement = 5
         ClôturéeAcceptéeTotalement = 6
         ClôturéeRefusée = 7
+        ' Names used by the client, on the values above where they mean the same.
+        Quotation_Refused = ClôturéeRefusée
+        Quotation_Accepted = ClôturéeAcceptéeTotalement
+        ' No STATUT row: a quotation past its validity date.
+        Quotation_Expired = 8
     End Enum
 
     Public Enum RepairQuotation
@@ -258,6 +265,8 @@ Namespace Statut
         EnAttenteDeDestruction = 99
         ClôturéeSoldée = 100
         ClôturéeNonSoldée = 101
+        ' Names used by the client, on the values above where they mean the same.
+        DevisEditeAuClient = EnAttenteDeChoixClient
     End Enum
 
     Public Enum RRQ
@@ -277,6 +286,10 @@ Namespace Statut
         EnCoursExpedition = 80
         ClôturéeSoldée = 81
         ClôturéeNonSoldée = 82
+        ' Names used by the client, on the values above where they mean the same.
+        ASKINVOICE_REPAIRSTATION = EnAttenteDeQuotationRO
+        QUOTE_SENT = EnAttenteDeQuotation
+        CUSTOMER_CHOICE = EnAttenteDeChoixClient
     End Enum
 
     Public Enum EXC_Vendor
@@ -293,6 +306,12 @@ Namespace Statut
         ClôturéeSoldée = 140
         ClôturéeNonSoldée = 141
         ClôturéeNonAcceptée = 142
+        ' Names used by the client, on the values above where they mean the same.
+        WaitingCreation = EnCreation
+        WaitingForValidation = EnAttenteDeValidation
+        Validated = Validée
+        WaitingForCustQuoting = EnAttenteDeQuotationClient
+        WaitingForCustChoice = EnAttenteDeCustomerAck
     End Enum
 
     Public Enum EXC_Stock
@@ -320,6 +339,19 @@ Namespace Statut
         EnAttenteExpedition = 156
         ClôturéeSoldée = 157
         ClôturéeNonSoldée = 158
+        ' Names used by the client, on the values above where they mean the same.
+        EN_CREATION = EnCreation
+        ATTENTE_VALIDATION = EnAttenteDeValidation
+        eAValider = EnAttenteDeValidation
+        VALIDE = Validée
+        EN_ENVOI = EnAttenteDEnvoiAuVendeur
+        EnAttentePriseEnCharge = EnAttenteDEnvoiAuVendeur
+        EN_COURS = EnAttenteDeReception
+        CLOTURE_SOLDE = ClôturéeSoldée
+        CLOTURE_NON_SOLDE = ClôturéeNonSoldée
+        ' No STATUT row: an order invoiced, and one closed balanced by a credit note.
+        FACTURE = 159
+        CLOTURE_SOLDE_AVOIR = 164
     End Enum
 
     Public Enum WO
@@ -327,6 +359,9 @@ Namespace Statut
         EnCours = 161
         ClôturéeSoldée = 162
         ClôturéeNonSoldée = 163
+        ' Names used by the client, on the values above where they mean the same.
+        INCREATION = EnCreation
+        INPROGRESS = EnCours
     End Enum
 
 End Namespace

@@ -13,6 +13,32 @@
         EXCClient
         WO
         PNInfosReq
+        ' Names used by the client's refresh requests, on the document above that they name (REF: the
+        ' part whose work orders FRM_RequisitionInfos lists).
+        RepairReq = RRQ
+        REP_RREQ = RRQ
+        RepairCustomerOrder = RRQ
+        CmdClient = RRQ
+        RepairSupplierOrder = RO
+        CmdFournisseur = RO
+        RECEIPT = RF
+        ReceiptForm = RF
+        Delivery = DN
+        BonLivraison = DN
+        MissionLogistique = DN
+        ExcFour = EO
+        ExchangeOrder = EO
+        ExchangeSupplierOrder = EO
+        Exc_commandeFournisseur = EO
+        BonReceptCmdFour = EO
+        EXC_CLIENT = EXCClient
+        Exc_CmdClient = EXCClient
+        ExchangeCustomerOrder = EXCClient
+        BonExpedCmdClient = EXCClient
+        WORKORDER = WO
+        KitWorkOrder = WO
+        ConstructionKit = WO
+        REF = PNInfosReq
     End Enum
 
     Private m_id As Integer

@@ -9,6 +9,11 @@ Public Enum eStatutPO
     PO_PARTRECEPTIONNE = Statut.PO.EnCoursReception
     PO_CREPARTIE = Statut.PO.ClôturéeSoldée
     PO_CLOSED = Statut.PO.ClôturéeTropPercu
+    ' Names used by the client (CTabPO), on the PO statuses that mean the same.
+    Sent = Statut.PO.EnAttenteReception
+    Meeting = Statut.PO.EnAttenteReception
+    PartialMeeting = Statut.PO.EnCoursReception
+    Canceled = Statut.PO.ClôturéeNonSoldée
 End Enum
 
 ''' <summary>

@@ -12,11 +12,17 @@ Public MustInherit Class CLigneCmdClient
         Fournisseur = 2
         StockIntersite = 3
         FournisseurIntersite = 4
+        ' Names used by the client, on the values above where they mean the same.
+        ' Broker: bought through another site of the network.
+        Supplier = Fournisseur
+        Broker = FournisseurIntersite
     End Enum
 
     Public Enum TypeCasParticulier
         NORMAL = 0
         ALTERNATE = 4
+        ' A generic line served by another division of the network (no equal above).
+        GeneriqueInterDivision = 5
     End Enum
 
     <Serializable()> _

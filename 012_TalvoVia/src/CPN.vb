@@ -2058,6 +2058,10 @@ Imports PeldeRex
         DontCreate = 0
         CreateNew = 1
         CreateAll = 2
+        ' Names used by the client, on the values above where they mean the same.
+        letPreviousPosition = DontCreate
+        createAndSetNewPosition = CreateNew
+        forceCreateAndSetNewPosition = CreateAll
     End Enum
 
 End Class

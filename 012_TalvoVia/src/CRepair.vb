@@ -104,7 +104,7 @@ Imports TalvoVia.delegates
         End Set
     End Property
 
-    Public Property InfosEnvoi() As DTS_InfosEnvoi
+    Public Property InfosEnvoi() As DTS_InfosEnvoi Implements IRepairDoc.InfosEnvoi
         Get
             Return m_dtsInfosEnvoi
         End Get

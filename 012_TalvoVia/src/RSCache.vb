@@ -23,6 +23,28 @@ Public Class RSCache
         RepairShop
         Manufacturer
         Customer_exclu
+        ' Names used by the client, on the values above where they mean the same (TOUS/Tout/All: the vendor list, which carries
+        ' every supplier with its repair shop and manufacturer flags).
+        FOURNISSEUR = Vendor
+        Supplier = Vendor
+        TiersFournisseurs = Vendor
+        ORGA = Vendor
+        TOUS = Vendor
+        Tout = Vendor
+        All = Vendor
+        Client = Customer
+        Clients = Customer
+        Customers = Customer
+        CLIENTFINAL = Customer
+        CLIENT_BILLING = Customer
+        CLISPM = Customer
+        clientSPM = Customer
+        ClientsGroupe = Customer
+        SHOP = RepairShop
+        [Nothing] = RepairShop
+        no = RepairShop
+        fabricant = Manufacturer
+        membresReseau = Customer_exclu
     End Enum
 
     Public Enum TypeCacheSimple
@@ -34,6 +56,29 @@ Public Class RSCache
         Uom
         Depot
         Certification
+        ' Names used by the client. The eight of the client's CCacheSimple.Refresh stand on the values of the same rank (its
+        ' Fam_Mat_ss_Fam_Mat and depot_ADRESSE_TIERS fall on Famille and Depot); the others on the list they name.
+        filtresFenMatiere = Condition
+        TVATaux_Libelle = Devise
+        Fam_Mat_ss_Fam_Mat = Famille
+        Transporteurs_ADRESSE_TIERS = Maintenance
+        Representants_ADRESSE_TIERS = RelationTypeAlternate
+        magasins_ADRESSE_TIERS = Uom
+        depot_ADRESSE_TIERS = Depot
+        moyensReglements = Certification
+        CONDITIONS = Condition
+        Conditionnements = Condition
+        DEVISES = Devise
+        Currency = Devise
+        Currencies = Devise
+        FamillePN = Famille
+        TypeMaintenancePN = Maintenance
+        RELATIONTYPEINTERCHANGE = RelationTypeAlternate
+        TypeRelationPN = RelationTypeAlternate
+        UOMS = Uom
+        DEPOTS = Depot
+        CacheDepotsDefautOfOutlets = Depot
+        CERTIFICATIONS = Certification
     End Enum
 
     Public Enum TypeStatut
@@ -41,6 +86,15 @@ Public Class RSCache
         Req
         Quot
         RFQ
+        ' Names used by the client, on the values above where they mean the same.
+        Achat = PO
+        Order = PO
+        Commande = Req
+        StatutCommande = Req
+        REQUISITION_PN = Req
+        Devis = Quot
+        StatutDevis = Quot
+        Quotation = Quot
     End Enum
 
     Public Enum TypeListeSimple
@@ -50,6 +104,25 @@ Public Class RSCache
         PriorityLevel
         Incoterm
         UnitePoids
+        ' Names used by the client, on the values above where they mean the same.
+        TauxTVA = TVA
+        VAT = TVA
+        DELAIPAYEMENT = DelaisPaiement
+        DELAIS_DE_PAIEMENT = DelaisPaiement
+        DELAI_PAIEMENT = DelaisPaiement
+        DelaiPaiement = DelaisPaiement
+        DelayPayment = DelaisPaiement
+        ConditionsReglement = DelaisPaiement
+        MODESPAIEMENT = ModePaiement
+        MODE_DE_PAIEMENT = ModePaiement
+        MODE_PAIEMENT = ModePaiement
+        ModeReglement = ModePaiement
+        PRIORITY = PriorityLevel
+        PRIORITE = PriorityLevel
+        PRIORITELEVEL = PriorityLevel
+        NiveauUrgence = PriorityLevel
+        Parametre_CriticiteReappro = PriorityLevel
+        WEIGHTUNIT = UnitePoids
     End Enum
 
     Private dbAccess As New AMS_DBTools.CDBAccess

@@ -1339,6 +1339,9 @@ Public Class RSPN
         ok
         pbE_S
         pbUOM
+        ' Names used by the client, on the values above where they mean the same.
+        each_used = pbE_S
+        otherUOM = pbUOM
     End Enum
     Public Function getInfosUOMPNUsed(ByVal refPN As Integer) As E_getInfosUOMPNUsed
         Dim res As E_getInfosUOMPNUsed = E_getInfosUOMPNUsed.ok
@@ -1420,6 +1423,8 @@ Public Class RSPN
         SN
         BN
         [IN]
+        ' Names used by the client, on the values above where they mean the same.
+        ARM = [IN]
     End Enum
 
 #End Region
@@ -1442,6 +1447,11 @@ Public Class RSPN
             UtiliséParUnePO
             Libre
             Inexistant
+        ' Names used by the client, on the values above where they mean the same.
+        INCONNU = Inexistant
+        SUR_STOCK = NonUtilisé
+        UTILISE_SUR_STOCK = UtiliséParLeStock
+        UTILISE_COMMANDE_FOURNISSEUR = UtiliséParUnePO
         End Enum
         Public Sub New(ByVal Id As Integer, ByVal Etat As EtatLocalisation)
             m_IdLocalisation = Id

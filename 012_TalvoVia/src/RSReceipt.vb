@@ -10,6 +10,11 @@ Public Class RSReceipt
         DiscrepancyNumberAlsoUsed
         CreationDNAuto
         PartsAlreadySent
+        ' Names used by the receipt form (FRM_RECEIPT), by the error rows each one reads.
+        SerialNumExistant = DiscrepancyNumberAlsoUsed
+        NumSerieUsed = NotUniqueSerialNumber
+        CreationDNAutoFromRF = CreationDNAuto
+        ReturnToVendorForbidden = PartsAlreadySent
     End Enum
 
     <Serializable()> _

@@ -107,6 +107,7 @@ Public Interface IRepairDoc
     Property AddressRepair() As DTS_CoordLivraison
     Property AddressInvoice() As DTS_CoordFacturation
     Property Transitaire() As DTS_rep_transitaireCmdClient
+    Property InfosEnvoi() As DTS_InfosEnvoi
 
 
 End Interface

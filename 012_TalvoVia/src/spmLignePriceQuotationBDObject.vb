@@ -13,6 +13,12 @@ Imports System.Text
         NOQUOTE = 2
         UNKNOWN_PN = 3
         ALTERNATE = 4
+        ' Names used by the client, on the values above where they mean the same.
+        Aucun = NORMAL
+        Alternative = ALTERNATE
+        UnknowPN = UNKNOWN_PN
+        UnknownPN = UNKNOWN_PN
+        pn_INEXISTANT_ou_noPrices = UNKNOWN_PN
     End Enum
 
     Public m_CasParticulier As TypeCasParticulier = TypeCasParticulier.NORMAL

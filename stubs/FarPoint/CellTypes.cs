@@ -152,12 +152,25 @@ namespace FarPoint.Win.Spread.CellType
                     }
                 }
             }
-            public override string Format(object value) { return value is DateTime ? ((DateTime)value).ToString(Pattern, CultureInfo.CurrentCulture) : base.Format(value); }
+            /// <summary>Designators written for "tt" in place of the culture's (null: the culture's).</summary>
+            public string AMString { get; set; }
+            public string PMString { get; set; }
+            DateTimeFormatInfo Designators
+            {
+                get
+                {
+                    var f = (DateTimeFormatInfo)CultureInfo.CurrentCulture.DateTimeFormat.Clone();
+                    if (AMString != null) f.AMDesignator = AMString;
+                    if (PMString != null) f.PMDesignator = PMString;
+                    return f;
+                }
+            }
+            public override string Format(object value) { return value is DateTime ? ((DateTime)value).ToString(Pattern, Designators) : base.Format(value); }
             public override object Parse(string text)
             {
                 DateTime d;
                 if (string.IsNullOrWhiteSpace(text)) return null;
-                if (DateTime.TryParseExact(text, Pattern, CultureInfo.CurrentCulture, DateTimeStyles.None, out d) || DateTime.TryParse(text, out d)) return d;
+                if (DateTime.TryParseExact(text, Pattern, Designators, DateTimeStyles.None, out d) || DateTime.TryParse(text, out d)) return d;
                 return null;
             }
         }

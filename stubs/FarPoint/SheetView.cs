@@ -425,7 +425,8 @@ namespace FarPoint.Win.Spread
                 dataSource = value; list = null; props = null;
                 if (value != null)
                 {
-                    object src = value is DataSet ? (((DataSet)value).Tables.Count > 0 ? ((DataSet)value).Tables[0] : null) : value;
+                    var ds = value as DataSet;
+                    object src = ds == null ? value : !string.IsNullOrEmpty(dataMember) && ds.Tables.Contains(dataMember) ? ds.Tables[dataMember] : (ds.Tables.Count > 0 ? ds.Tables[0] : null);
                     list = src == null ? null : ListBindingHelper.GetList(src) as IList;
                     if (list != null)
                     {
@@ -447,6 +448,13 @@ namespace FarPoint.Win.Spread
                 }
                 SyncRows();
             }
+        }
+        string dataMember;
+        /// <summary>The table of a DataSet source that the rows come from (empty: the first).</summary>
+        public string DataMember
+        {
+            get { return dataMember ?? ""; }
+            set { dataMember = value; if (dataSource != null) DataSource = dataSource; }
         }
         void UnhookList() { var bl = list as IBindingList; if (bl != null) bl.ListChanged -= ListChanged; }
         void ListChanged(object s, ListChangedEventArgs e) { if (e.ListChangedType != ListChangedType.ItemChanged) SyncRows(); else Repaint(); }

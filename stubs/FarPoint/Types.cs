@@ -112,6 +112,8 @@ namespace FarPoint.Win.Spread
     {
         readonly FpSpread owner;
         internal SheetViewCollection(FpSpread o) { owner = o; }
+        /// <summary>Adds the sheet and returns its index.</summary>
+        public new int Add(SheetView sheet) { base.Add(sheet); return Count - 1; }
         public void AddRange(SheetView[] sheets) { foreach (var s in sheets) Add(s); }
         protected override void InsertItem(int index, SheetView item) { item.Owner = owner; base.InsertItem(index, item); owner.SheetsChanged(); }
         protected override void SetItem(int index, SheetView item) { item.Owner = owner; base.SetItem(index, item); owner.SheetsChanged(); }

@@ -984,7 +984,14 @@ namespace SqlServerStandIn
             while (k < q.Count && (q[k].IsOp(".") || q[k - 1].IsOp("."))) k++;
             List<string> cols = null;
             if (k < q.Count && q[k].IsParen) cols = TSql.SplitCommas(q[k].Kids).Select(c => c.Count > 0 ? c[c.Count - 1].Name : "").ToList();
-            else cols = TableColumns(table).Select(c => c.Key).ToList();
+            else
+            {
+                // no column list: SQL Server leaves the IDENTITY column (INTEGER, see Ddl.ColumnSql) out
+                var all = TableColumns(table);
+                cols = all.Where(c => c.Value != "INTEGER").Select(c => c.Key).ToList();
+                if (cols.Count < all.Count && k < q.Count && !q[k].IsWord("DEFAULT"))
+                    q.Insert(k, Node.Paren(TSql.JoinCommas(cols.Select(c => new List<Node> { new Node(new Tok(TokKind.Ident, c)) }))));
+            }
             int vi = TSql.IndexOfWord(q, "VALUES");
             if (vi > 0 && cols != null)
                 for (int g = vi + 1; g < q.Count; g++)
@@ -993,7 +1000,14 @@ namespace SqlServerStandIn
                     var vals = TSql.SplitCommas(q[g].Kids);
                     bool changed = false;
                     for (int c = 0; c < vals.Count && c < cols.Count; c++)
-                        if (vals[c].Count == 1 && vals[c][0].T != null && vals[c][0].T.Kind == TokKind.Str)
+                        if (vals[c].Count == 1 && vals[c][0].T != null && vals[c][0].T.Kind == TokKind.Num && IsBitColumn(table, cols[c]))
+                        {
+                            // a bit column keeps 1 for any number but 0
+                            decimal d;
+                            if (decimal.TryParse(vals[c][0].T.Text, NumberStyles.Float, CultureInfo.InvariantCulture, out d) && d != 0 && vals[c][0].T.Text != "1")
+                            { vals[c] = new List<Node> { Node.N("1") }; changed = true; }
+                        }
+                        else if (vals[c].Count == 1 && vals[c][0].T != null && vals[c][0].T.Kind == TokKind.Str)
                         {
                             var s = StoredLiteral(table, cols[c], vals[c][0].T.Text);
                             if (s != vals[c][0].T.Text) { vals[c] = new List<Node> { Node.S(s) }; changed = true; }
@@ -1143,6 +1157,7 @@ namespace SqlServerStandIn
 
         internal RowSet RunSqlite(List<Node> n, Frame f, bool wantRows = true)
         {
+            n = LowerVars(n); // T-SQL variables are case-insensitive, SQLite parameters are not
             string sql = TSql.Emit(n);
             var used = new HashSet<string>(StringComparer.Ordinal);
             CollectVars(n, used);
@@ -1182,6 +1197,12 @@ namespace SqlServerStandIn
                 catch (SqliteException e) { throw Translate(e, sql); }
                 return rs;
             }
+        }
+
+        private static List<Node> LowerVars(List<Node> n)
+        {
+            return n.Select(x => x.IsGroup ? new Node(LowerVars(x.Kids), x.IsCase)
+                : x.T.Kind == TokKind.Var ? Node.V(x.T.Text.ToLowerInvariant()) : x).ToList();
         }
 
         private static void CollectVars(List<Node> n, HashSet<string> used)
@@ -1270,6 +1291,11 @@ namespace SqlServerStandIn
             HashSet<string> set;
             if (!colTypes.TryGetValue(column, out set) || set.Count == 0) return literal;
             return Stored(set, literal);
+        }
+
+        private bool IsBitColumn(string table, string column)
+        {
+            return TableColumns(table).Any(x => string.Equals(x.Key, column, StringComparison.OrdinalIgnoreCase) && Types.BaseType(x.Value) == "T_BIT");
         }
 
         internal bool IsDateColumn(string column)

@@ -248,6 +248,10 @@ Namespace NSDocType
             NumericCounter = 2
             ''' <summary>Type de compteur : entier défini par l'utilisateur</summary>
             NumericField = 3
+            ' Names used by the client, on the values above where they mean the same.
+            TexteLibre = FreeText
+            CompteurNumerique = NumericCounter
+            ChampNumerique = NumericField
         End Enum
 #End Region
 
