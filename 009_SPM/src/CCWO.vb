@@ -386,7 +386,7 @@ Public Class CCWO
         idPn = m_gridtools.getPNActif.PnId
 
         Dim frm = New FRM_KitBuilderInfos
-        frm.Mode = eMode.Creation
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
 
 
         If (m_sheet.Cells(m_sheet.ActiveRowIndex, Constantes.FPS_COL_KIT_PN).Value = Nothing) Then

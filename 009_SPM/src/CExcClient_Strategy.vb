@@ -645,3 +645,12 @@ Public Class CExcClient_Strategy_InfosCommunes_Flat
     End Function
 
 End Class
+
+''' <summary>
+''' Repair types (CONST_REPAIRTYPE.ID) that the exchange strategies set on the line; Undefined
+''' matches no row and leaves the combo empty.
+''' </summary>
+Public Enum eRepairType
+    Undefined = 0
+    Vendor = 1
+End Enum

@@ -2,6 +2,12 @@ Public Class CGridBinderSPM
 
     Inherits PeldeRex.CGridBinder
 
+    ''' <summary>
+    ''' Grids bound to business objects (SPREAD rows with ISOBJET).
+    ''' </summary>
+    Public Enum eGRIDID
+        KITMAKING = 2221
+    End Enum
 
     ''' <summary>
     ''' Uses the base binder's default status handling. Icon is set after the base constructor runs.

@@ -102,7 +102,7 @@ Public Class CListInfos_Delivery
 
         ' Rows without an IDEXP are treated as if nothing were selected, so every action below
         ' ignores them.
-        If m_liste.SelectedRow.IsIDEXPNull() Then
+        If getSelectedRow.IsIDEXPNull() Then
             Return False
         End If
 
@@ -460,7 +460,7 @@ Public Class CListInfos_EO
         End If
 
         ' Rows without an IDCMDFOUR count as no selection.
-        If m_liste.SelectedRow.IsIDCMDFOURNull() Then
+        If getSelectedRow.IsIDCMDFOURNull() Then
             Return False
         End If
 
@@ -488,6 +488,15 @@ End Class
 Public Class CListInfos_EXC
 
     Inherits CListInfos(Of DTS_Exc_ListeCmdClient, DTS_Exc_ListeCmdClient.TBL_VEXC_LISTECMDCLIENTRow)
+
+    ''' <summary>
+    ''' Statuses of a customer exchange order shown from a receipt: validated, or in progress
+    ''' (waiting for the part to be received). Joined to TalvoVia.Statut.EXC_Stock.
+    ''' </summary>
+    Private Enum enStatut
+        VALIDE = TalvoVia.Statut.EXC_Stock.Validée
+        ENCOURS = TalvoVia.Statut.EXC_Stock.EnAttenteDeReception
+    End Enum
 
     Public Enum eTypeListeEXC
 
@@ -628,7 +637,7 @@ Public Class CListInfos_EXC
         End If
 
         ' Rows without an IDCMDCLIENT count as no selection.
-        If m_liste.SelectedRow.IsIDCMDCLIENTNull() Then
+        If getSelectedRow.IsIDCMDCLIENTNull() Then
             Return False
         End If
 

@@ -94,7 +94,7 @@ Public Class CListInfos_Quotation
 
     Private Sub ctx_New(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim quot As New FRM_QUOTATION
-        quot.Mode = TalvoVia.Mode.NEW
+        quot.Mode = ModeOuverture.NEW
         quot.IDQuotation = 0
         quot.MdiParent = m_MDI
         quot.Show()
@@ -108,7 +108,7 @@ Public Class CListInfos_Quotation
 
 
         Dim quot As New FRM_QUOTATION
-        quot.Mode = TalvoVia.Mode.EDIT
+        quot.Mode = ModeOuverture.EDIT
         quot.IDQuotation = row.iddevisclient
         quot.MdiParent = m_MDI
         quot.open()

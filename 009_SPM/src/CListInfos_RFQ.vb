@@ -180,7 +180,7 @@ Public Class CListInfos_RFQ
         If Me.isSelectedRowOK() = False Then Exit Sub
         Dim IDRFQ As Integer = DirectCast(Me.m_liste.SelectedRow, dts_listeDevisFour.TBL_VLIST_DEVISFOURRow).IDDEVISFOUR
         Dim F As New FRM_RFQ
-        F.Mode = DRADEREX.TOOLS.CLocalString.eModeFrm.modif
+        F.Mode = SPM_Core.Module1.ModeOuverture.Modification
         F.IDRFQ = IDRFQ
         F.MdiParent = Module1.m_MDI
         If F.open() = True Then

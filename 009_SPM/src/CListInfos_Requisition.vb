@@ -426,4 +426,34 @@ Public Class CListInfos_Requisition
     Public Overrides Function getNewStatutManager() As PeldeRex.IStatutManager
         Return New CStatutManager_REQ()
     End Function
+
+    ''' <summary>
+    ''' Opening modes of the windows this list opens: a new requisition, an existing one, and the
+    ''' requisitions and POs that come out of a transfer to PO (opened for edition).
+    ''' </summary>
+    Private Enum EModal
+        Creation = SPM_Core.Module1.ModeOuverture.Creation
+        Modif = SPM_Core.Module1.ModeOuverture.Modification
+        TransfertRequisition = SPM_Core.Module1.ModeOuverture.Modification
+        TransfertCmd = SPM_Core.Module1.ModeOuverture.Modification
+    End Enum
+
+    ''' <summary>
+    ''' Stages of a customer requisition used by the list filters, joined to the requisition
+    ''' statuses (TalvoVia.Statut.Requisition, codes 10-17): an order is a validated requisition,
+    ''' delivered is closed and settled; the requisitions still to deliver are validated, waiting
+    ''' for shipping or partly shipped.
+    ''' </summary>
+    Private Enum CEnumStatutCmd
+        ValideClient = TalvoVia.Statut.Requisition.Validée
+        ValideClientPartiellement = TalvoVia.Statut.Requisition.EnCoursExpedition
+        EnCours = TalvoVia.Statut.Requisition.EnAttenteExpedition
+        Commande = TalvoVia.Statut.Requisition.Validée
+        Livre = TalvoVia.Statut.Requisition.ClôturéeSoldée
+    End Enum
+
+    Private Enum eStatutCmdClient
+        Commande = CEnumStatutCmd.Commande
+        Livre = CEnumStatutCmd.Livre
+    End Enum
 End Class

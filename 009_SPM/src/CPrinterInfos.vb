@@ -10,6 +10,16 @@ Public MustInherit Class CPrinterInfos
 
     Private m_doc As IRepairDoc
 
+    ''' <summary>
+    ''' How a printed document was sent, kept (as the number) in the METHODE of its send records.
+    ''' </summary>
+    Public Enum METHODE_ENVOI
+        BY_MAIL = 1
+        BY_FAX = 2
+        BY_SITA = 3
+        AUTRE = 4
+    End Enum
+
     Public MustOverride Function getDataset() As DataSet
     Public MustOverride Function getFolderName() As String
     Public MustOverride Function getExportName() As String

@@ -57,6 +57,34 @@ Public Class CSpreadCombo
         End Try
     End Sub
 
+    ''' <summary>
+    ''' For a list held as Object, such as a ComboBox DataSource: the list is handed to the
+    ''' constructor that matches its run-time type (ComboItem(), DataSet or ArrayList).
+    ''' </summary>
+    Friend Sub New(ByVal source As Object, ByVal nlDisplayID As Long)
+        Me.New(ComboItemsDe(source), nlDisplayID)
+    End Sub
+
+    Private Shared Function ComboItemsDe(ByVal source As Object) As ComboItem()
+        If TypeOf source Is ComboItem() Then Return DirectCast(source, ComboItem())
+        Dim res As New List(Of ComboItem)
+        If TypeOf source Is DataSet Then
+            For Each r As DataRow In DirectCast(source, DataSet).Tables(0).Rows
+                res.Add(New ComboItem(CInt(r.Item(0)), CStr(ConvertDBNull(r.Item(1), ""))))
+            Next
+        ElseIf TypeOf source Is IEnumerable Then
+            For Each o As Object In DirectCast(source, IEnumerable)
+                If TypeOf o Is ListItem Then
+                    Dim li As ListItem = DirectCast(o, ListItem)
+                    res.Add(New ComboItem(CInt(li.Value), li.Text))
+                ElseIf TypeOf o Is ComboItem Then
+                    res.Add(DirectCast(o, ComboItem))
+                End If
+            Next
+        End If
+        Return res.ToArray
+    End Function
+
     Friend Sub New(ByVal cb() As ComboItem, ByVal nlDisplayID As Long)
         MyBase.New()
         Dim index As Long

@@ -436,4 +436,25 @@ Partial Public Class CTabGlobalPO
 
 #End Region
 
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+
+    ''' <summary>
+    ''' The context menus as the user's rights on this kind of document allow.
+    ''' </summary>
+    Private Sub InitMenus()
+        AppliqueDroitsMenus(Me, eCategories.Category_PO)
+    End Sub
+
+
+    Private Sub AfficheIcones()
+        AjouteIconesFenetre(Me, MenuExtender1)
+    End Sub
+
 End Class

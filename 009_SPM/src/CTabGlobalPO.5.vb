@@ -127,8 +127,8 @@ Partial Public Class CTabGlobalPO
                 ReDim combosArray(CType(TabCaracteristiques.Item(j), CCharacteristic).Valeurs.GetUpperBound(0))
                 For index As Integer = 0 To CType(TabCaracteristiques.Item(j), CCharacteristic).Valeurs.GetUpperBound(0)
                     combosArray(index) = New ComboItem
-                    combosArray(index).m_ID = CType(TabCaracteristiques.Item(j), CCharacteristic).Valeurs.Item(index).IDValeur
-                    combosArray(index).m_Libelle = CType(TabCaracteristiques.Item(j), CCharacteristic).Valeurs.Item(index).Libelle
+                    combosArray(index).m_ID = CType(TabCaracteristiques(j), CCharacteristic).Valeurs(index).IDValeur
+                    combosArray(index).m_Libelle = CType(TabCaracteristiques(j), CCharacteristic).Valeurs(index).Libelle
                 Next
 
                 combo = New CSpreadCombo(combosArray, -1)
@@ -406,4 +406,171 @@ Partial Public Class CTabGlobalPO
         SheetView.ColumnHeader.Cells(1, SAVE_FPS_COL_PO_PN_CERTIFICATION).ColumnSpan = 2
     End Sub
 
+
+    ''' <summary>
+    ''' Gives a PO sheet its combo columns: the lead-time unit (days, weeks, months, years, as
+    ''' lengths in days) and the incoterm. The combo objects are built once and shared by all
+    ''' sheets.
+    ''' </summary>
+    Private Sub InitComboSpread(ByVal SheetView As FarPoint.Win.Spread.SheetView)
+        If ComboSpreadPOLeadTimeUnit Is Nothing Then
+            Dim aList As New ArrayList
+            aList.AddRange({New ListItem(ressource.GetString("Various_Days"), 1), _
+                            New ListItem(ressource.GetString("Various_Weeks"), 7), _
+                            New ListItem(ressource.GetString("Various_Months"), 30), _
+                            New ListItem(ressource.GetString("Various_Years"), 365)})
+            ComboSpreadPOLeadTimeUnit = New CSpreadCombo(aList, 1)
+        End If
+        If ComboSpreadPOIncoterm Is Nothing Then
+            Try
+                ComboSpreadPOIncoterm = New CSpreadCombo(webGeneralData.getListe(RSGeneralData.TypeParametre.INCOTERM), -1)
+            Catch ex As System.Web.Services.Protocols.SoapException
+                Dim ErrorForm As New FRM_Erreur(ressource.GetString("Error_GettingIncotermsList"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_IncotermsList"), FRM_Erreur.MessageErreurIcone.Error)
+                ErrorForm.ShowDialog()
+                ErrorForm.Dispose()
+            End Try
+        End If
+        SheetView.Columns(SAVE_FPS_COL_PO_PN_LEADTIMEUNIT).CellType = ComboSpreadPOLeadTimeUnit
+        If ComboSpreadPOIncoterm IsNot Nothing Then SheetView.Columns(SAVE_FPS_COL_PO_PN_INCOTERM).CellType = ComboSpreadPOIncoterm
+    End Sub
+
+    ''' <summary>
+    ''' Adds a sheet for a kit named after its PN, formatted like the first sheet, and returns its
+    ''' index.
+    ''' </summary>
+    Private Function AjouteSheetView(ByVal Name As String) As Integer
+        Dim SheetView As New FarPoint.Win.Spread.SheetView(Name)
+        FPS_PO.Sheets.Add(SheetView)
+        Dim Index As Integer = FPS_PO.Sheets.IndexOf(SheetView)
+        MiseEnFormeSpread(FPS_PO.Sheets(Index))
+        InitComboSpread(FPS_PO.Sheets(Index))
+        FPS_PO.Sheets(Index).OperationMode = FPS_PO_Sheet1.OperationMode
+        FPS_PO.Sheets(Index).SelectionPolicy = FPS_PO_Sheet1.SelectionPolicy
+        FPS_PO.Sheets(Index).SelectionUnit = FPS_PO_Sheet1.SelectionUnit
+        Return Index
+    End Function
+
+    ''' <summary>
+    ''' Default values of new PO lines: every line gets priority 1.
+    ''' </summary>
+    Private Sub InitDefautLignePO(ByVal Lignes() As TalvoVia.CLignePO)
+        If Lignes Is Nothing Then Exit Sub
+        For i As Integer = 0 To Lignes.GetUpperBound(0)
+            If Lignes(i) IsNot Nothing Then Lignes(i).Priorite = 1
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Numbers the rows of a sheet as in CTabPO: main lines 1, 2... (same part and condition share
+    ''' a number), alternates ALT 1, ALT 2... within their item, and writes the totals of each run
+    ''' of split lines on the row above it.
+    ''' </summary>
+    Private Sub AfficheNumeroItem(ByRef SheetView As FarPoint.Win.Spread.SheetView)
+
+        Dim PlusieursSousLigne As Boolean
+        Dim NombreItemPrincipale As Integer = 0
+        Dim NombreItemInterChange As Integer = 0
+        Dim DerniereLignePrincipale As Integer = -1
+        Dim DerniereLigneInterchange As Integer = -1
+        Dim derniereLigneSplit As Integer = -1
+        Dim Qty As Decimal
+        Dim TAB_PRIORITE As New ArrayList
+        Dim DerniereLigne As Integer = -1
+
+        For i As Integer = 0 To SheetView.RowCount - 1
+
+            If LignePrincipale(i, SheetView) Then
+
+                ' The alternate counter restarts at each main line, so ALT numbers count within
+                ' their item only.
+                NombreItemInterChange = 0
+                If DerniereLignePrincipale <> -1 Then
+                    ' A new item number is given only when the part or condition differs from the
+                    ' previous main line, so consecutive main lines with the same IDPN and IDCOND
+                    ' share one number. For example, parts A, A, B are numbered 1, 1, 2.
+                    If SheetView.Cells(DerniereLignePrincipale, SAVE_FPS_COL_PO_PN_IDPN).Value <> SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDPN).Value Or SheetView.Cells(DerniereLignePrincipale, SAVE_FPS_COL_PO_PN_IDCOND).Value <> SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDCOND).Value Then
+                        NombreItemPrincipale += 1
+                    End If
+                Else
+                    NombreItemPrincipale += 1
+                End If
+
+                If TypeOf SheetView.RowHeader.Cells(i, 0).CellType Is FarPoint.Win.Spread.CellType.ButtonCellType Then
+                    CType(SheetView.RowHeader.Cells(i, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Text = CStr(NombreItemPrincipale)
+                Else
+                    SheetView.RowHeader.Cells(i, 0).CellType = getRowHeader(CStr(NombreItemPrincipale), Nothing)
+                End If
+                SheetView.RowHeader.Cells(i, 0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+                DerniereLignePrincipale = i
+                DerniereLigneInterchange = -1
+
+            ElseIf LigneInterchange(i, SheetView) Then
+
+                If DerniereLigneInterchange <> -1 Then
+                    If SheetView.Cells(DerniereLigneInterchange, SAVE_FPS_COL_PO_PN_IDPN).Value <> SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDPN).Value Or SheetView.Cells(DerniereLigneInterchange, SAVE_FPS_COL_PO_PN_IDCOND).Value <> SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDCOND).Value Then
+                        NombreItemInterChange += 1
+                    End If
+                Else
+                    NombreItemInterChange += 1
+                End If
+
+                If TypeOf SheetView.RowHeader.Cells(i, 0).CellType Is FarPoint.Win.Spread.CellType.ButtonCellType Then
+                    CType(SheetView.RowHeader.Cells(i, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Text = "ALT " & CStr(NombreItemInterChange)
+                Else
+                    SheetView.RowHeader.Cells(i, 0).CellType = getRowHeader("ALT " & CStr(NombreItemInterChange), Nothing)
+                End If
+                SheetView.RowHeader.Cells(i, 0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+                DerniereLigneInterchange = i
+
+            End If
+
+            ' A global PO has nothing received yet: only the ordered total of each run of split
+            ' lines is written, on the row just above the first split line.
+            If LigneSplit(i, SheetView) Then
+                If Not PlusieursSousLigne Then
+                    derniereLigneSplit = i - 1
+                    PlusieursSousLigne = True
+                End If
+                Qty += SheetView.Cells(i, SAVE_FPS_COL_PO_PN_QTY).Value
+            End If
+            If PlusieursSousLigne AndAlso (Not LigneSplit(i, SheetView) OrElse i = SheetView.RowCount - 1) Then
+                ChargementEnCours = True
+                SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTY).Value = Qty
+                ChargementEnCours = False
+                PlusieursSousLigne = False
+                derniereLigneSplit = -1
+                Qty = 0
+            End If
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' The site list of the global PO (sites the user may order for; the PO is not saved yet,
+    ''' hence id 0).
+    ''' </summary>
+    Private Sub InitCombos()
+        Try
+            Dim ds As DataSet = webPO.getListeSites(User.IDUser, 0)
+            CBX_SITE.DisplayMember = "NOM"
+            CBX_SITE.ValueMember = "IDTIERS"
+            CBX_SITE.DataSource = ds.Tables(0)
+        Catch ex As System.Web.Services.Protocols.SoapException
+            Dim ErrorForm As New FRM_Erreur(ressource.GetString("Error_GettingSitesList"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_SitesList"), FRM_Erreur.MessageErreurIcone.Error)
+            ErrorForm.ShowDialog()
+            ErrorForm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The site is the only mandatory field of the global PO.
+    ''' </summary>
+    Private Function VerifChampsObligatoires() As Boolean
+        If CBX_SITE.SelectedIndex < 0 OrElse CBX_SITE.SelectedValue Is Nothing Then
+            MessageBox.Show(ressource.GetString("Various_FieldCompulsory"), ressource.GetString("Title_PO"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            CBX_SITE.Focus()
+            Return False
+        End If
+        Return True
+    End Function
 End Class

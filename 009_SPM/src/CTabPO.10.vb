@@ -13,7 +13,6 @@ Partial Public Class CTabPO
     ''' Etat des commentaires
     ''' </summary>
     ''' <remarks></remarks>
-    Dim EtatsCommentaires()() As Etat
 
 
 

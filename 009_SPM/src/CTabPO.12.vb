@@ -5,7 +5,6 @@ Imports FarPoint.Win.Spread.CellType
 Partial Public Class CTabPO
     Inherits System.Windows.Forms.UserControl
 
-    Private EtatsCommentaires()() As Etat
 
     ''' <summary>
     ''' Adds one column per characteristic of the line not yet in TabCaracteristiques. It does

@@ -537,4 +537,23 @@ Partial Public Class CTabPO
 
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' The number and the vendor are mandatory (see InitChampsObligatoires); each missing one is
+    ''' flagged by the error provider.
+    ''' </summary>
+    Private Function VerifChampsObligatoires() As Boolean
+        Dim ChampsValides As Boolean = True
+        ErrorProvider.SetError(TBX_NUMBER, "")
+        ErrorProvider.SetError(TBX_VENDOR, "")
+        If TBX_NUMBER.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_NUMBER, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        If TBX_VENDOR.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_VENDOR, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        Return ChampsValides
+    End Function
 End Class

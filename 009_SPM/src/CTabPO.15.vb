@@ -14,7 +14,6 @@ Partial Public Class CTabPO
     ''' <summary>
     ''' Etats des différents commentaires
     ''' </summary>
-    Dim EtatsCommentaires()() As Etat
 
     'indexs for useful columns of the spread (not referenced in the component)
 
@@ -525,4 +524,34 @@ Partial Public Class CTabPO
         End If
     End Function
 
+
+    ''' <summary>
+    ''' Called when a contact window opened from here closes (also directly by FRM_Contact). A
+    ''' confirmed window adds its contact (index -1) or updates the contact it was opened with.
+    ''' </summary>
+    Public Sub FRM_CONTACT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frmContact As FRM_Contact = CType(sender, FRM_Contact)
+        If frmContact.DialogResult <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        If frmContact.GetindexContact = -1 Then
+            AjouterContact(frmContact.GetContact)
+        Else
+            ModifierContact(frmContact.GetindexContact, frmContact.GetContact)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The cost window of a line closed. When confirmed (Yes), its costs go into the line shown
+    ''' on the row and sheet it was opened from, the row shows their total and the line counts
+    ''' as changed.
+    ''' </summary>
+    Private Sub FRM_Cost_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frm As FRM_Cost = CType(sender, FRM_Cost)
+        If frm.DialogResult <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        Dim sheet As FarPoint.Win.Spread.SheetView = FPS_PO.Sheets(frm.GetSetIndexSheetView)
+        Dim indexLigne As Integer = CInt(sheet.Cells(frm.GetSetIndexLigne, SAVE_FPS_COL_PO_PN_INDEX).Value)
+        PO.Lignes(indexLigne).Frais = frm.GetSetFrais
+        sheet.Cells(frm.GetSetIndexLigne, SAVE_FPS_COL_PO_PN_COSTS).Value = frm.GetTotalFrais
+        If EtatsLignes IsNot Nothing AndAlso indexLigne <= EtatsLignes.GetUpperBound(0) Then EtatsLignes(indexLigne) = Etat.Change
+        SetChangement(True)
+    End Sub
 End Class

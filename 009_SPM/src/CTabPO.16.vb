@@ -21,7 +21,6 @@ Partial Public Class CTabPO
 
     'Contient l'état de chaque Contact Suppleant (PO, Contact et Compescation)
     'Contient l'état de chaque commentaire, classé par Ligne
-    Private EtatsCommentaires()(), EtatsCommentairesSave()() As Etat
     'Contient les index des lignes du spread
 
 #Region "Declaration Delegates et evenements"
@@ -422,7 +421,7 @@ Partial Public Class CTabPO
     '-----------------------------------------------------------------------------------
     Private Sub BTN_RF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim frm As New FRM_RECEIPT
-        frm.Mode = eModeOuverture.Creation
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDReception = 0
         ' Parent must be a Form here and an FRM_PO below, otherwise the casts throw.
         frm.MdiParent = CType(Parent, System.Windows.Forms.Form).MdiParent
@@ -597,5 +596,94 @@ Partial Public Class CTabPO
             FPS_PO_Sheet1.Cells(FPS_PO_Sheet1.ActiveRowIndex, SAVE_FPS_COL_PO_PN_CURRENCY).Value = DonneesStandard.getLibelleFromId(CDonneeStandard.eTypeDonneeStandard.Devise, popination.getID())
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Builds the controls and the empty record the window works on.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        PO = New TalvoVia.CPO
+    End Sub
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+
+    ''' <summary>
+    ''' The context menus as the user's rights on this kind of document allow.
+    ''' </summary>
+    Private Sub InitMenus()
+        AppliqueDroitsMenus(Me, eCategories.Category_PO)
+    End Sub
+
+
+    ''' <summary>
+    ''' Prepares the tab when it is shown (also called directly by CTabGlobalPO for the tab it has
+    ''' just filled): the opening mode from the user's rights on POs, the mandatory fields, the
+    ''' menus, the grid layout and combo columns, then the edit access.
+    ''' </summary>
+    Public Sub CTabPO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DebutAttente()
+        ChargementEnCours = True
+
+        InitStyle(Me)
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation AndAlso DroitsUtilisateur IsNot Nothing Then
+            For Each row As DataRow In DroitsUtilisateur.Tables("CATEGORIES").Rows
+                If CStr(row.Item("LIBELLE")) = "Category_PO" Then
+                    If CBool(row.Item("MODIFIER")) Then
+                        ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
+                    Else
+                        ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation
+                    End If
+                End If
+            Next
+        End If
+
+        InitChampsObligatoires()
+        InitMenuExtender(MenuExtender1)
+        MiseEnFormeSpread()
+        InitComboSpread(FPS_PO_Sheet1)
+        InitMenus()
+        InitModeOuverture()
+
+        ChargementEnCours = False
+        FinAttente(False)
+    End Sub
+
+    ''' <summary>
+    ''' Shows the translated label of the PO's current status.
+    ''' </summary>
+    Private Sub UpdateTBXStatut()
+        If PO.InfosStatut.IDStatut = 0 OrElse ComboSpreadStatus Is Nothing Then
+            TBX_STATUS.Text = ""
+        Else
+            TBX_STATUS.Text = ressource.GetString(ComboSpreadStatus.SearchValue(PO.InfosStatut.IDStatut))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The two validation boxes follow the PO status (TalvoVia.Statut.PO): waiting for
+    ''' validation from that status on, validated from Validée on. Only the next step can be
+    ''' ticked or unticked; loading flags keep the change handlers quiet.
+    ''' </summary>
+    Private Sub MiseAJourStatus()
+        Dim s As Integer = PO.InfosStatut.IDStatut
+        Dim Chargement As Boolean = ChargementEnCours
+        ChargementEnCours = True
+        Try
+            CHB_WAITINGVALIDATION.Checked = (s >= TalvoVia.Statut.PO.EnAttenteDeValidation)
+            CHB_VALIDATED.Checked = (s >= TalvoVia.Statut.PO.Validée)
+            CHB_WAITINGVALIDATION.Enabled = (s <= TalvoVia.Statut.PO.EnAttenteDeValidation) AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation
+            CHB_VALIDATED.Enabled = (s = TalvoVia.Statut.PO.EnAttenteDeValidation OrElse s = TalvoVia.Statut.PO.Validée) AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation
+        Finally
+            ChargementEnCours = Chargement
+        End Try
     End Sub
 End Class

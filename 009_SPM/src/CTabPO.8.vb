@@ -357,4 +357,31 @@ Partial Public Class CTabPO
 
     End Sub
 
+
+    ''' <summary>
+    ''' Gives a PO sheet its combo columns: the lead-time unit (days, weeks, months, years, as
+    ''' lengths in days) and the incoterm. The combo objects are built once and shared by all
+    ''' sheets.
+    ''' </summary>
+    Private Sub InitComboSpread(ByVal SheetView As FarPoint.Win.Spread.SheetView)
+        If ComboSpreadPOLeadTimeUnit Is Nothing Then
+            Dim aList As New ArrayList
+            aList.AddRange({New ListItem(ressource.GetString("Various_Days"), 1), _
+                            New ListItem(ressource.GetString("Various_Weeks"), 7), _
+                            New ListItem(ressource.GetString("Various_Months"), 30), _
+                            New ListItem(ressource.GetString("Various_Years"), 365)})
+            ComboSpreadPOLeadTimeUnit = New CSpreadCombo(aList, 1)
+        End If
+        If ComboSpreadPOIncoterm Is Nothing Then
+            Try
+                ComboSpreadPOIncoterm = New CSpreadCombo(webGeneralData.getListe(RSGeneralData.TypeParametre.INCOTERM), -1)
+            Catch ex As System.Web.Services.Protocols.SoapException
+                Dim ErrorForm As New FRM_Erreur(ressource.GetString("Error_GettingIncotermsList"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_IncotermsList"), FRM_Erreur.MessageErreurIcone.Error)
+                ErrorForm.ShowDialog()
+                ErrorForm.Dispose()
+            End Try
+        End If
+        SheetView.Columns(SAVE_FPS_COL_PO_PN_LEADTIMEUNIT).CellType = ComboSpreadPOLeadTimeUnit
+        If ComboSpreadPOIncoterm IsNot Nothing Then SheetView.Columns(SAVE_FPS_COL_PO_PN_INCOTERM).CellType = ComboSpreadPOIncoterm
+    End Sub
 End Class

@@ -445,4 +445,547 @@ Partial Public Class CTabRFQ
 
 #End Region
 
+
+#Region "Evènements de l'onglet"
+    ''' <summary>
+    ''' Sets up the page: menus from the rights, combos, the date format and the two sheets. The
+    ''' request itself is shown by AfficheGeneralInfos when the main window selects the page.
+    ''' </summary>
+    Private Sub CTabRFQ_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ChargementEnCours = True
+        InitMenuExtender(MenuExtender1)
+        AfficheIcones()
+        InitCombos()
+        InitFormatDateHeure_DTP_Date()
+        MiseEnFormeSpread()
+        InitMenus()
+        InitChampsObligatoires()
+        ChargementEnCours = False
+    End Sub
+
+    ''' <summary>
+    ''' Lines changed in the main window meanwhile are shown again when the page is entered.
+    ''' </summary>
+    Private Sub CTabRFQ_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+        If RefreshNeeded AndAlso LignesRFQ IsNot Nothing Then
+            AfficheGeneralInfos(False)
+        End If
+    End Sub
+
+    Private Sub Changement_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBX_NUMBER.TextChanged, TBX_TRAY.TextChanged, TBX_VENDOR.TextChanged, TBX_VENDOR_REF.TextChanged, RTB_COMMENT.TextChanged, DTP_DATE.ValueChanged, DTP_DEADLINE.ValueChanged, CBX_PRIORITYLEVEL.SelectedIndexChanged
+        If ChargementEnCours Then Exit Sub
+        MiseAJourClasseRFQ()
+        If sender Is RTB_COMMENT Then MiseAJourInfosBulle()
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' Waiting for validation can be changed only until validated is ticked, and validated only
+    ''' while waiting is ticked.
+    ''' </summary>
+    Private Sub CHB_VALIDATED_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_VALIDATED.CheckedChanged, CHB_WAITINGVALIDATION.CheckedChanged
+        CHB_WAITINGVALIDATION.Enabled = Not CHB_VALIDATED.Checked
+        CHB_VALIDATED.Enabled = CHB_WAITINGVALIDATION.Checked
+        If Not ChargementEnCours Then Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' Contacts and address are read the first time their tab is shown.
+    ''' </summary>
+    Private Sub TAB_RFQ_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_RFQ.SelectedIndexChanged
+        If TAB_RFQ.SelectedTab Is TAB_CONTACT AndAlso Not TABCONTACTDejaActive Then
+            AfficheInfosContact()
+            TABCONTACTDejaActive = True
+        ElseIf TAB_RFQ.SelectedTab Is TAB_ADDRESS AndAlso Not TABADDRESSDejaActive Then
+            AfficheInfosCoord()
+            TABADDRESSDejaActive = True
+        End If
+    End Sub
+
+    Private Sub BTN_TRAY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_TRAY.Click
+        Dim ListeInfos As FRM_Liste.ListeBanette
+        ListeInfos.IDSite = CInt(FormPrincipale.CBX_SITE.SelectedValue)
+        ListeInfos.SubDocType = "BD_RFQ"
+        Dim Liste As New FRM_Liste(ListeInfos, True, OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+        Liste.MdiParent = m_MDI
+        Liste.FenetreParent = Me.ParentForm
+        AddHandler Liste.Closing, AddressOf FRM_LISTE_TRAY_Closing
+        Liste.Open()
+    End Sub
+
+    Private Sub FRM_LISTE_TRAY_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim IDSelection As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If IDSelection Is Nothing Then Exit Sub
+        TBX_TRAY.Text = IDSelection(0)(1)
+        ShowToolTip.SetToolTip(TBX_TRAY, IDSelection(0)(2))
+        RFQ.IDBanette = IDSelection(0)(0)
+        RFQ.DescriptionBanette = IDSelection(0)(2)
+        RFQ.Banette = IDSelection(0)(1)
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' The address the request goes to is picked among the vendor's site addresses.
+    ''' </summary>
+    Private Sub BTN_ADDRESS_SITE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_ADDRESS_SITE.Click
+        Dim DemandeListe As New FRM_Liste.ListeCoordTiers
+        DemandeListe.IDTiers = RFQ.IDFournisseur
+        Dim Liste As New FRM_Liste(DemandeListe, True, OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+        Liste.MdiParent = m_MDI
+        Liste.FenetreParent = Me.ParentForm
+        AddHandler Liste.Closing, AddressOf FRM_LISTE_ADDRESS_Closing
+        Liste.Open()
+    End Sub
+
+    Private Sub FRM_LISTE_ADDRESS_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim selected As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If selected Is Nothing Then Exit Sub
+        AfficheInfosCoord(webCoord.getInfo(selected.Item(0)))
+    End Sub
+#End Region
+
+#Region "Evènements de la fenêtre principale"
+    ''' <summary>
+    ''' The page number is the main number followed by the vendor part (" - code"); a site change
+    ''' clears it.
+    ''' </summary>
+    Private Sub FormPrincipale_NumberChanged(ByVal Numero As String) Handles FormPrincipale.NumberChanged
+        Dim ancien As String = TBX_NUMBER.Text
+        Dim pos As Integer = If(ancien Is Nothing, -1, ancien.IndexOf(" - "))
+        Dim suffixe As String = If(pos >= 0, ancien.Substring(pos), "")
+        ChargementEnCours = True
+        TBX_NUMBER.Text = If(Numero = "", "", Numero & suffixe)
+        RFQ.Numero = TBX_NUMBER.Text
+        ChargementEnCours = False
+    End Sub
+
+    Private Sub FormPrincipale_SiteChanged(ByVal Site As String) Handles FormPrincipale.SiteChanged
+        TBX_SITE.Text = Site
+    End Sub
+
+    ''' <summary>
+    ''' A cell changed in the main window on a line of this vendor is copied to the same line here,
+    ''' without being sent back.
+    ''' </summary>
+    Private Sub FormPrincipale_CellChanged(ByVal IDFournisseur As Integer, ByVal IndexSheetView As Integer, ByVal IndexLigneRFQ As Integer, ByVal Colonne As Integer, ByVal NouvelleValeur As Object) Handles FormPrincipale.CellChanged
+        If IDFournisseur <> RFQ.IDFournisseur OrElse IndexSheetView >= FPS_RFQ.Sheets.Count Then Exit Sub
+        Dim sv As SheetView = FPS_RFQ.Sheets(IndexSheetView)
+        For J As Integer = 0 To sv.RowCount - 1
+            If Not LigneGroupe(J, sv) AndAlso sv.Cells(J, SAVE_FPS_COL_RFQ_INDEX).Value = IndexLigneRFQ Then
+                ChargementEnCours = True
+                sv.Cells(J, Colonne).Value = NouvelleValeur
+                ChargementEnCours = False
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A characteristic column added in the main window is added here too, after the ones already
+    ''' there, with the main column's title and cell type; the columns after it move right.
+    ''' </summary>
+    Private Sub FormPrincipale_CaracteristiqueAdded(ByVal IndexCaracteristique As Integer) Handles FormPrincipale.CaracteristiqueAdded
+        Dim nouvelle As Integer = SAVE_FPS_COL_RFQ_CHARACTERISTIC + FPS_COL_RFQ_NBCHARACTERISTIC
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_COND Then SAVE_FPS_COL_RFQ_COND += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_QTY Then SAVE_FPS_COL_RFQ_QTY += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_VENDOR Then SAVE_FPS_COL_RFQ_VENDOR += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_UOM Then SAVE_FPS_COL_RFQ_UOM += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_UNITPRICE Then SAVE_FPS_COL_RFQ_UNITPRICE += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_CURRENCY Then SAVE_FPS_COL_RFQ_CURRENCY += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_MOQ Then SAVE_FPS_COL_RFQ_MOQ += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_MIN Then SAVE_FPS_COL_RFQ_MIN += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_MAX Then SAVE_FPS_COL_RFQ_MAX += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_LEADTIME Then SAVE_FPS_COL_RFQ_LEADTIME += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_LEADTIMEUNIT Then SAVE_FPS_COL_RFQ_LEADTIMEUNIT += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_COSTS Then SAVE_FPS_COL_RFQ_COSTS += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_COSTS_CURRENCY Then SAVE_FPS_COL_RFQ_COSTS_CURRENCY += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_COSTS_BUTTON Then SAVE_FPS_COL_RFQ_COSTS_BUTTON += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_CERTIFICATION Then SAVE_FPS_COL_RFQ_CERTIFICATION += 1
+        If SAVE_FPS_COL_RFQ_CHARACTERISTIC <= SAVE_FPS_COL_RFQ_CERTIFICATION_BUTTON Then SAVE_FPS_COL_RFQ_CERTIFICATION_BUTTON += 1
+
+        FPS_RFQ_Sheet1.Columns.Add(nouvelle, 1)
+        FPS_COL_RFQ_NBCHARACTERISTIC += 1
+        Dim source As Column = FormPrincipale.FPS_RFQ_Sheet1.Columns(Constantes.FPS_COL_RFQ_CHARACTERISTIC + IndexCaracteristique)
+        FPS_RFQ_Sheet1.Columns(nouvelle).Label = source.Label
+        FPS_RFQ_Sheet1.Columns(nouvelle).Width = source.Width
+        FPS_RFQ_Sheet1.Columns(nouvelle).CellType = source.CellType
+        FPS_RFQ_Sheet1.Columns(nouvelle).Visible = source.Visible
+        FPS_RFQ_Sheet1.Columns(nouvelle).HorizontalAlignment = CellHorizontalAlignment.Right
+        FPS_RFQ_Sheet1.Columns(nouvelle).Locked = True
+    End Sub
+#End Region
+
+#Region "Lignes"
+    Private Sub FPS_RFQ_AutoSortingColumn(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AutoSortingColumnEventArgs) Handles FPS_RFQ.AutoSortingColumn
+        ' Row order carries the groups and split lines, so sorting is refused.
+        e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' Sheet 0 holds the lines with the line menu, sheet 1 the comments with theirs (rebuilt if
+    ''' the lines changed meanwhile).
+    ''' </summary>
+    Private Sub FPS_RFQ_SheetTabClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetTabClickEventArgs) Handles FPS_RFQ.SheetTabClick
+        Select Case e.SheetTabIndex
+            Case 0
+                FPS_RFQ.ContextMenu = CTXMNU_RFQ
+            Case 1
+                FPS_RFQ.ContextMenu = CTXMNU_COMMENT
+                If RefreshComment Then AfficheCommentaires()
+        End Select
+    End Sub
+
+    Private Sub FPS_RFQ_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_RFQ.EditModeOn
+        ' While a comment is edited the Del key goes to the editor, not to the remove command.
+        If FPS_RFQ.ActiveSheetIndex = 1 Then CTXMNU_COMMENT_REMOVE.Shortcut = Shortcut.None
+    End Sub
+
+    Private Sub FPS_RFQ_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_RFQ.EditModeOff
+        If FPS_RFQ.ActiveSheetIndex = 1 Then CTXMNU_COMMENT_REMOVE.Shortcut = Shortcut.Del
+    End Sub
+
+    Private Sub FPS_RFQ_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_RFQ.CellClick
+        If e.Button = MouseButtons.Right AndAlso Not e.ColumnHeader AndAlso Not e.RowHeader AndAlso Not FPS_RFQ.ActiveSheet.IsSelected(e.Row, -1) Then
+            FPS_RFQ.ActiveSheet.ClearSelection()
+            FPS_RFQ.ActiveSheet.ActiveRowIndex = e.Row
+            FPS_RFQ.ActiveSheet.AddSelection(e.Row, -1, 1, -1)
+            FPS_RFQ_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_RFQ.ActiveSheet.GetSelection(0)))
+        End If
+    End Sub
+
+    Private Sub FPS_RFQ_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_RFQ.SelectionChanged
+        Dim nb As Integer = 0
+        For i As Integer = 0 To FPS_RFQ.ActiveSheet.GetSelections.GetUpperBound(0)
+            nb += FPS_RFQ.ActiveSheet.GetSelections(i).RowCount
+        Next
+        Dim edition As Boolean = (ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation)
+        If FPS_RFQ.ActiveSheetIndex = 0 Then
+            If CTXMNU_RFQ_VIEW_PN.Visible Then CTXMNU_RFQ_VIEW_PN.Enabled = (nb = 1)
+            If CTXMNU_KIT_VIEW_PN.Visible Then CTXMNU_KIT_VIEW_PN.Enabled = (nb = 1)
+            If CTXMNU_RFQ_PNCOPY.Visible Then CTXMNU_RFQ_PNCOPY.Enabled = (nb > 0)
+        Else
+            If CTXMNU_COMMENT_ADD.Visible Then CTXMNU_COMMENT_ADD.Enabled = edition AndAlso nb = 1
+            If CTXMNU_COMMENT_REMOVE.Visible Then CTXMNU_COMMENT_REMOVE.Enabled = edition AndAlso nb = 1 AndAlso FPS_RFQ_Sheet2.Cells(FPS_RFQ_Sheet2.ActiveRowIndex, Constantes.FPS_COL_RFQ_COMMENT_INDEXCOM).Text <> ""
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The certification button opens the line's certificates; on OK they are kept on the line
+    ''' and the main window is told (CellChanged on the certification column), which shows and
+    ''' records them.
+    ''' </summary>
+    Private Sub FPS_RFQ_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_RFQ.ButtonClicked
+        If Not TypeOf e.EditingControl Is FarPoint.Win.FpButton OrElse e.Column <> SAVE_FPS_COL_RFQ_CERTIFICATION_BUTTON Then Exit Sub
+        Dim index As Integer = CInt(FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_INDEX).Value)
+        Dim frm_cert As New frm_certifs(LignesRFQ(index).certif, ModeOuverture, False)
+        If frm_cert.ShowDialog = Windows.Forms.DialogResult.OK Then
+            LignesRFQ(index).certif = frm_cert.Certif
+            AfficheCertifications(FPS_RFQ.ActiveSheetIndex, e.Row)
+            RaiseEvent CellChanged(FPS_RFQ.ActiveSheetIndex, index, SAVE_FPS_COL_RFQ_CERTIFICATION, FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_CERTIFICATION).Value)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A line cell edited here is sent to the main window, which keeps the lines (CellChanged).
+    ''' </summary>
+    Private Sub FPS_RFQ_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_RFQ_Sheet1.CellChanged
+        If ChargementEnCours Then Exit Sub
+        Dim ligne As Integer = If(LigneGroupe(e.Row, FPS_RFQ_Sheet1), e.Row + 1, e.Row)
+        RaiseEvent CellChanged(0, CInt(FPS_RFQ_Sheet1.Cells(ligne, SAVE_FPS_COL_RFQ_INDEX).Value), e.Column, FPS_RFQ_Sheet1.Cells(e.Row, e.Column).Value)
+    End Sub
+
+    ''' <summary>
+    ''' A comment typed here is sent to the main window (CommentChanged).
+    ''' </summary>
+    Private Sub FPS_RFQ_Sheet2_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_RFQ_Sheet2.CellChanged
+        If ChargementEnCours OrElse e.Column <> Constantes.FPS_COL_RFQ_COMMENT_PN Then Exit Sub
+        If FPS_RFQ_Sheet2.Cells(e.Row, Constantes.FPS_COL_RFQ_COMMENT_INDEXCOM).Text = "" Then Exit Sub
+        RaiseEvent CommentChanged(IndexLigneCommentaire(e.Row), CInt(FPS_RFQ_Sheet2.Cells(e.Row, Constantes.FPS_COL_RFQ_COMMENT_INDEXCOM).Value), CStr(FPS_RFQ_Sheet2.Cells(e.Row, e.Column).Value))
+    End Sub
+
+    ''' <summary>
+    ''' Comment rows carry no line index; the owning line is the nearest row above with one.
+    ''' </summary>
+    Private Function IndexLigneCommentaire(ByVal ligne As Integer) As Integer
+        Dim i As Integer = ligne
+        While i > 0 AndAlso FPS_RFQ_Sheet2.Cells(i, Constantes.FPS_COL_RFQ_COMMENT_INDEXLIGNE).Text = ""
+            i -= 1
+        End While
+        Return CInt(FPS_RFQ_Sheet2.Cells(i, Constantes.FPS_COL_RFQ_COMMENT_INDEXLIGNE).Value)
+    End Function
+
+    ''' <summary>
+    ''' Adds an empty comment under the active row; the main window records it (CommentAdded) and
+    ''' writes its comment index in the new row.
+    ''' </summary>
+    Private Sub CTXMNU_COMMENT_ADD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_COMMENT_ADD.Click
+        Dim ligne As Integer = FPS_RFQ_Sheet2.ActiveRowIndex
+        If ligne < 0 Then Exit Sub
+        Dim rang As Integer = CInt(If(FPS_RFQ_Sheet2.Cells(ligne, Constantes.FPS_COL_RFQ_COMMENT_RANG).Value, 0)) + 1
+        Dim indexLigne As Integer = IndexLigneCommentaire(ligne)
+        ChargementEnCours = True
+        FPS_RFQ_Sheet2.AddRows(ligne + 1, 1)
+        FPS_RFQ_Sheet2.Rows(ligne + 1).Height = 36
+        FPS_RFQ_Sheet2.Cells(ligne + 1, Constantes.FPS_COL_RFQ_COMMENT_PN).ColumnSpan = FPS_RFQ_Sheet2.ColumnCount - 1
+        FPS_RFQ_Sheet2.Cells(ligne + 1, Constantes.FPS_COL_RFQ_COMMENT_PN).Locked = False
+        FPS_RFQ_Sheet2.Cells(ligne + 1, Constantes.FPS_COL_RFQ_COMMENT_PN).CellType = New TextCellType
+        FPS_RFQ_Sheet2.Cells(ligne + 1, Constantes.FPS_COL_RFQ_COMMENT_RANG).Value = rang
+        ' The ranks after the new comment move down by one, as in the main window.
+        Dim j As Integer = ligne + 2
+        While j <= FPS_RFQ_Sheet2.RowCount - 1 AndAlso FPS_RFQ_Sheet2.Cells(j, Constantes.FPS_COL_RFQ_COMMENT_INDEXLIGNE).Text = "" AndAlso FPS_RFQ_Sheet2.Cells(j, Constantes.FPS_COL_RFQ_COMMENT_RANG).Value IsNot Nothing
+            FPS_RFQ_Sheet2.Cells(j, Constantes.FPS_COL_RFQ_COMMENT_RANG).Value += 1
+            j += 1
+        End While
+        ChargementEnCours = False
+        RaiseEvent CommentAdded(indexLigne, rang, ligne + 1)
+    End Sub
+
+    Private Sub CTXMNU_COMMENT_REMOVE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_COMMENT_REMOVE.Click
+        Dim ligne As Integer = FPS_RFQ_Sheet2.ActiveRowIndex
+        If ligne < 0 OrElse FPS_RFQ_Sheet2.Cells(ligne, Constantes.FPS_COL_RFQ_COMMENT_INDEXCOM).Text = "" Then Exit Sub
+        Dim indexLigne As Integer = IndexLigneCommentaire(ligne)
+        Dim indexCom As Integer = CInt(FPS_RFQ_Sheet2.Cells(ligne, Constantes.FPS_COL_RFQ_COMMENT_INDEXCOM).Value)
+        ChargementEnCours = True
+        Dim j As Integer = ligne + 1
+        While j <= FPS_RFQ_Sheet2.RowCount - 1 AndAlso FPS_RFQ_Sheet2.Cells(j, Constantes.FPS_COL_RFQ_COMMENT_INDEXLIGNE).Text = "" AndAlso FPS_RFQ_Sheet2.Cells(j, Constantes.FPS_COL_RFQ_COMMENT_RANG).Value IsNot Nothing
+            FPS_RFQ_Sheet2.Cells(j, Constantes.FPS_COL_RFQ_COMMENT_RANG).Value -= 1
+            j += 1
+        End While
+        FPS_RFQ_Sheet2.Rows.Remove(ligne, 1)
+        ChargementEnCours = False
+        RaiseEvent CommentRemoved(indexLigne, indexCom)
+    End Sub
+
+    Private Sub CTXMNU_RFQ_VIEW_PN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_RFQ_VIEW_PN.Click, CTXMNU_KIT_VIEW_PN.Click
+        Dim newFRM_PN As New FRM_PN()
+        newFRM_PN.IDPN = FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_IDPN).Value
+        newFRM_PN.Mode = 0
+        newFRM_PN.MdiParent = m_MDI
+        newFRM_PN.open()
+    End Sub
+
+    Private Sub CTXMNU_RFQ_PNCOPY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_RFQ_PNCOPY.Click
+        Dim plPnCopy As String = ""
+        For i As Integer = 0 To FPS_RFQ.ActiveSheet.GetSelections.Length - 1
+            For ll As Integer = FPS_RFQ.ActiveSheet.GetSelection(i).Row To FPS_RFQ.ActiveSheet.GetSelection(i).Row + FPS_RFQ.ActiveSheet.GetSelection(i).RowCount - 1
+                Dim isLigneGroupe As Boolean = LigneGroupe(ll, FPS_RFQ.ActiveSheet)
+                If isLigneGroupe OrElse (Not isLigneGroupe And Not LigneSplit(ll, FPS_RFQ.ActiveSheet)) Then
+                    Dim ligne As String = CStr(FPS_RFQ.ActiveSheet.Cells(ll, SAVE_FPS_COL_RFQ_PN).Value)
+                    If plPnCopy <> "" Then plPnCopy = plPnCopy & vbCrLf
+                    plPnCopy = plPnCopy & ligne.TrimStart(" "c)
+                End If
+            Next
+        Next
+        If plPnCopy <> "" Then Clipboard.SetDataObject(plPnCopy, True)
+    End Sub
+#End Region
+
+#Region "Contacts"
+    Private Sub FPS_CONTACT_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_CONTACT.CellClick
+        If e.Button = MouseButtons.Right AndAlso Not e.ColumnHeader AndAlso Not FPS_CONTACT_Sheet1.IsSelected(e.Row, -1) Then
+            FPS_CONTACT_Sheet1.ClearSelection()
+            FPS_CONTACT_Sheet1.ActiveRowIndex = e.Row
+            FPS_CONTACT_Sheet1.AddSelection(e.Row, -1, 1, -1)
+            FPS_CONTACT_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_CONTACT_Sheet1.GetSelection(0)))
+        End If
+    End Sub
+
+    Private Sub FPS_CONTACT_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_CONTACT.CellDoubleClick
+        If Not e.ColumnHeader AndAlso FPS_CONTACT_Sheet1.RowCount <> 0 AndAlso CTXMNU_CONTACT_VIEW.Visible Then CTXMNU_CONTACT_VIEW_Click(sender, e)
+    End Sub
+
+    Private Sub FPS_CONTACT_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_CONTACT.SelectionChanged
+        Dim nb As Integer = 0
+        For i As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
+            nb += FPS_CONTACT_Sheet1.GetSelections(i).RowCount
+        Next
+        If CTXMNU_CONTACT_VIEW.Visible Then CTXMNU_CONTACT_VIEW.Enabled = (nb = 1)
+        If CTXMNU_CONTACT_REMOVE.Visible Then CTXMNU_CONTACT_REMOVE.Enabled = (nb > 0) AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation
+    End Sub
+
+    ''' <summary>
+    ''' Only one contact can be the default: ticking one clears the other.
+    ''' </summary>
+    Private Sub FPS_CONTACT_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_CONTACT.ButtonClicked
+        If Not TypeOf e.EditingControl Is FarPoint.Win.FpCheckBox OrElse FPS_CONTACT_Sheet1.Cells(e.Row, e.Column).Value <> True Then Exit Sub
+        For Compteur As Integer = 0 To FPS_CONTACT_Sheet1.RowCount - 1
+            If Compteur <> e.Row AndAlso FPS_CONTACT_Sheet1.Cells(Compteur, e.Column).Value = True Then
+                FPS_CONTACT_Sheet1.Cells(Compteur, e.Column).Value = False
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The default box of a row goes into its contact.
+    ''' </summary>
+    Private Sub FPS_CONTACT_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_CONTACT_Sheet1.CellChanged
+        If ChargementEnCours OrElse e.Column <> FPS_COL_RFQ_CONTACT_DEFAULT OrElse RFQ.Contact Is Nothing Then Exit Sub
+        Dim index As Integer = CInt(FPS_CONTACT_Sheet1.Cells(e.Row, FPS_COL_RFQ_CONTACT_INDEX).Value)
+        RFQ.Contact(index).Defaut = CBool(FPS_CONTACT_Sheet1.Cells(e.Row, e.Column).Value)
+        EtatsContacts(index) = Etat.Change
+        ChangementContact = True
+        Changement = True
+    End Sub
+
+    Private Sub CTXMNU_CONTACT_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_VIEW.Click
+        If FPS_CONTACT_Sheet1.ActiveRowIndex < 0 OrElse RFQ.Contact Is Nothing Then Exit Sub
+        Dim index As Integer = CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, FPS_COL_RFQ_CONTACT_INDEX).Value)
+        Dim Contact As New FRM_Contact(SPM_Core.Module1.ModeOuverture.Consultation, RFQ.Contact(index), -1, RFQ.Fournisseur, False)
+        Contact.MdiParent = m_MDI
+        Contact.FenetreParent = Me.ParentForm
+        Contact.open()
+    End Sub
+
+    ''' <summary>
+    ''' Lists the contacts of the RFQ's vendor; those chosen are added on closing.
+    ''' </summary>
+    Private Sub CTXMNU_CONTACT_ADD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_ADD.Click
+        If RFQ.IDFournisseur = 0 Then Exit Sub
+        Dim ContactTiers As FRM_Liste.ListeContactTiers
+        ContactTiers.IDTiers = RFQ.IDFournisseur
+        Dim ListeContact As New FRM_Liste(ContactTiers, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1, True, False, False)
+        ListeContact.MdiParent = m_MDI
+        ListeContact.FenetreParent = Me.ParentForm
+        AddHandler ListeContact.Closing, AddressOf FRM_LISTE_CONTACT_Closing
+        ListeContact.Open()
+    End Sub
+
+    ''' <summary>
+    ''' Each contact chosen in the list is read and added to the RFQ as a new contact (IDContact 0,
+    ''' inserted on save), and shown again.
+    ''' </summary>
+    Private Sub FRM_LISTE_CONTACT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim TableauIDCont As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If TableauIDCont Is Nothing OrElse TableauIDCont.Count = 0 Then Exit Sub
+        DebutAttente()
+        For i As Integer = 0 To TableauIDCont.Count - 1
+            Try
+                Dim InfosCont As TalvoVia.Third.CContact = webContact.getInfos(CInt(TableauIDCont.Item(i)(0)))
+                InfosCont.IDContact = 0
+                If InfosCont.IDSite <> 0 AndAlso InfosCont.NomSite = "" Then InfosCont.NomSite = ressource.GetString("Various_MainSite")
+                If RFQ.Contact Is Nothing Then
+                    ReDim RFQ.Contact(0)
+                Else
+                    ReDim Preserve RFQ.Contact(RFQ.Contact.GetUpperBound(0) + 1)
+                End If
+                RFQ.Contact(RFQ.Contact.GetUpperBound(0)) = InfosCont
+                ReDim Preserve EtatsContacts(RFQ.Contact.GetUpperBound(0))
+                EtatsContacts(RFQ.Contact.GetUpperBound(0)) = Etat.Change
+            Catch ex As Exception
+                Dim FRM_Err As New FRM_Erreur(ressource.GetString("Error_GettingContactInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_RFQ"), FRM_Erreur.MessageErreurIcone.Error)
+                FRM_Err.ShowDialog()
+                FRM_Err.Dispose()
+            End Try
+        Next
+        FinAttente(False)
+        AfficheContactsSansRelire()
+        ChangementContact = True
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' An unsaved contact leaves the list; a saved one loses its name, which deletes it on save.
+    ''' </summary>
+    Private Sub CTXMNU_CONTACT_REMOVE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_REMOVE.Click
+        If RFQ.Contact Is Nothing OrElse FPS_CONTACT_Sheet1.RowCount = 0 Then Exit Sub
+        Dim Indexes As New ArrayList
+        For Index As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
+            For Ligne As Integer = FPS_CONTACT_Sheet1.GetSelection(Index).Row To FPS_CONTACT_Sheet1.GetSelection(Index).Row + FPS_CONTACT_Sheet1.GetSelection(Index).RowCount - 1
+                Indexes.Add(CInt(FPS_CONTACT_Sheet1.Cells(Ligne, FPS_COL_RFQ_CONTACT_INDEX).Value))
+            Next
+        Next
+        If Indexes.Count = 0 Then Exit Sub
+
+        Dim MessageQuestion As String
+        If Indexes.Count > 1 Then
+            MessageQuestion = ressource.GetString("Question_RemoveSelectedItems")
+        Else
+            MessageQuestion = ressource.GetString("Question_RemoveContact") & " " & RFQ.Contact(CInt(Indexes(0))).Nom & " - " & RFQ.Contact(CInt(Indexes(0))).Prenom & " ?"
+        End If
+        If MessageBox.Show(MessageQuestion, ressource.GetString("Title_Contact"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
+
+        ' From the highest index down, so that taking an unsaved contact out does not move the
+        ' ones still to remove.
+        Indexes.Sort()
+        For i As Integer = Indexes.Count - 1 To 0 Step -1
+            Dim index As Integer = CInt(Indexes(i))
+            If RFQ.Contact(index).IDContact = 0 Then
+                For C As Integer = index + 1 To RFQ.Contact.GetUpperBound(0)
+                    RFQ.Contact(C - 1) = RFQ.Contact(C)
+                    EtatsContacts(C - 1) = EtatsContacts(C)
+                Next
+                If RFQ.Contact.GetUpperBound(0) > 0 Then
+                    ReDim Preserve RFQ.Contact(RFQ.Contact.GetUpperBound(0) - 1)
+                    ReDim Preserve EtatsContacts(RFQ.Contact.GetUpperBound(0))
+                Else
+                    RFQ.Contact = Nothing
+                    EtatsContacts = Nothing
+                End If
+            Else
+                RFQ.Contact(index).Nom = Nothing
+                EtatsContacts(index) = Etat.Change
+            End If
+        Next
+        AfficheContactsSansRelire()
+        ChangementContact = True
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' Shows RFQ.Contact as it is held, without reading it from the server: contacts deleted
+    ''' (no name) are not shown, and each row keeps its index into RFQ.Contact.
+    ''' </summary>
+    Private Sub AfficheContactsSansRelire()
+        FPS_CONTACT_Sheet1.RowCount = 0
+        If RFQ.Contact Is Nothing Then Exit Sub
+        For i As Integer = 0 To RFQ.Contact.GetUpperBound(0)
+            If RFQ.Contact(i).Nom = Nothing Then Continue For
+            Dim L As Integer = FPS_CONTACT_Sheet1.RowCount
+            FPS_CONTACT_Sheet1.RowCount += 1
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_INDEX).Value = i
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_LASTNAME).Value = RFQ.Contact(i).Nom
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_FIRSTNAME).Value = RFQ.Contact(i).Prenom
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_PHONE).Value = RFQ.Contact(i).Tel
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_MOBILE).Value = RFQ.Contact(i).Portable
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_FAX).Value = RFQ.Contact(i).Fax
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_MAIL).Value = RFQ.Contact(i).Mail
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_FUNCTION).Value = RFQ.Contact(i).Fonction
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_DEPARTMENT).Value = RFQ.Contact(i).Departement
+            FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_DEFAULT).Value = RFQ.Contact(i).Defaut
+            If RFQ.Contact(i).IDSite <> 0 Then FPS_CONTACT_Sheet1.Cells(L, FPS_COL_RFQ_CONTACT_SITE).Value = If(RFQ.Contact(i).NomSite = "", ressource.GetString("Various_MainSite"), RFQ.Contact(i).NomSite)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Sending goes through the RFQ window's print: pending changes are saved, then one report
+    ''' covering every vendor tab is shown, from which it is exported or sent.
+    ''' </summary>
+    Private Sub BTN_Send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Send.Click
+        If FormPrincipale IsNot Nothing Then FormPrincipale.PrintDocument()
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Called when a contact window opened from here closes (also directly by FRM_Contact). A
+    ''' confirmed window adds its contact (index -1) or marks the contact it edited as changed.
+    ''' </summary>
+    Public Sub FRM_CONTACT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frmContact As FRM_Contact = CType(sender, FRM_Contact)
+        If frmContact.DialogResult <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        Dim index As Integer = frmContact.GetindexContact
+        If index = -1 Then
+            If RFQ.Contact Is Nothing Then
+                ReDim RFQ.Contact(0)
+            Else
+                ReDim Preserve RFQ.Contact(RFQ.Contact.GetUpperBound(0) + 1)
+            End If
+            index = RFQ.Contact.GetUpperBound(0)
+            ReDim Preserve EtatsContacts(index)
+        End If
+        RFQ.Contact(index) = frmContact.GetContact
+        EtatsContacts(index) = Etat.Change
+        AfficheContactsSansRelire()
+        ChangementContact = True
+        Changement = True
+    End Sub
 End Class

@@ -490,4 +490,156 @@ Partial Public Class CTabRFQ
             End If
         End If
     End Sub
+
+    Private Function LigneSplit(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        'Fonction qui retourne True si une ligne est Splittée
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_RFQ_PN).Value = Nothing
+    End Function
+
+    Private Function LigneGroupe(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        'Fonction qui retourne True si l'index d'une ligne Spread=-1 (groupe)
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_RFQ_INDEX).Value = -1
+    End Function
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Public Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+    Public Property Mode() As Integer
+        Get
+            Return ModeOuverture
+        End Get
+        Set(ByVal value As Integer)
+            ModeOuverture = value
+        End Set
+    End Property
+
+
+#Region "Propriétés du devis fournisseur"
+
+    ''' <summary>
+    ''' The vendor's request for quotation shown in this tab. OngletAffiche tells whether the tab
+    ''' has been shown: reading then first copies the form fields into the RFQ; writing marks the
+    ''' tab to be read again the next time it is shown.
+    ''' </summary>
+    Default Public Property DevisFournisseur(ByVal OngletAffiche As Boolean) As TalvoVia.CRFQ
+        Get
+            If OngletAffiche Then MiseAJourClasseRFQ()
+            Return RFQ
+        End Get
+        Set(ByVal value As TalvoVia.CRFQ)
+            RFQ = value
+            If OngletAffiche Then RefreshNeeded = True
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' True while the tab holds changes not saved yet.
+    ''' </summary>
+    Public Property GetSetChangementRFQ() As Boolean
+        Get
+            Return Changement
+        End Get
+        Set(ByVal value As Boolean)
+            Changement = value
+        End Set
+    End Property
+
+    Public Property GetSetRefreshNeeded() As Boolean
+        Get
+            Return RefreshNeeded
+        End Get
+        Set(ByVal value As Boolean)
+            RefreshNeeded = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The exchange rates of the day of the request.
+    ''' </summary>
+    Public ReadOnly Property GetTauxChange() As DataTable
+        Get
+            Return TauxChange
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The date and status of the vendor's quotation.
+    ''' </summary>
+    Public WriteOnly Property SetInfosDevis() As RSRFQ.SInfosDevis
+        Set(ByVal value As RSRFQ.SInfosDevis)
+            RFQ.DateDevis = value.DateDevis
+            RFQ.InfosStatut.IDStatut = value.IDStatut
+        End Set
+    End Property
+
+#End Region
+
+
+#Region "Nature des lignes"
+
+    ''' <summary>
+    ''' RangParent 0 means a main line; LigneInterchange is its exact opposite.
+    ''' </summary>
+    Private Function LignePrincipale(ByVal indexLigne As Integer) As Boolean
+        Return LignesRFQ(indexLigne).RangParent = 0
+    End Function
+
+    Private Function LigneInterchange(ByVal indexLigne As Integer) As Boolean
+        Return Not LignesRFQ(indexLigne).RangParent = 0
+    End Function
+
+    ''' <summary>
+    ''' An empty IDLIGNEPARENT cell means a main line; the cell is filled only for interchanges.
+    ''' </summary>
+    Private Function LignePrincipale(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_RFQ_IDLIGNEPARENT).Value = Nothing
+    End Function
+
+    Private Function LigneInterchange(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_RFQ_IDLIGNEPARENT).Value <> Nothing
+    End Function
+
+    Private Function LigneComposant(ByVal indexLigne As Integer) As Boolean
+        Return Not LignesRFQ(indexLigne).RangKitParent = 0
+    End Function
+
+    ''' <summary>
+    ''' An interchange whose parent line (the first one whose Rang is this RangParent) is a kit
+    ''' component.
+    ''' </summary>
+    Private Function LigneInterchangeComposant(ByVal indexLigne As Integer) As Boolean
+        Dim IndexLignePrec As Integer
+        For IndexLignePrec = 0 To LignesRFQ.GetUpperBound(0)
+            If LignesRFQ(IndexLignePrec).Rang = LignesRFQ(indexLigne).RangParent Then Exit For
+        Next
+        Return Not LignesRFQ(indexLigne).RangParent = 0 AndAlso IndexLignePrec <= LignesRFQ.GetUpperBound(0) _
+               AndAlso Not LignesRFQ(IndexLignePrec).RangKitParent = 0
+    End Function
+
+#End Region
+
+    ''' <summary>
+    ''' Images of the tabs of the request (indexes in their image list): none, or the comment one.
+    ''' </summary>
+    Private Enum Images
+        NOIMAGE = -1
+        COMMENTAIRE = 0
+    End Enum
+
+
+    ''' <summary>
+    ''' Index of the sheet named Nom (a kit sheet, named after its PN), or -1 when there is none.
+    ''' The first sheet is never returned.
+    ''' </summary>
+    Private Function OngletExiste(ByVal Nom As String) As Integer
+        For IndexSheet As Integer = 1 To FPS_RFQ.Sheets.Count - 1
+            If FPS_RFQ.Sheets(IndexSheet).SheetName = Nom Then Return IndexSheet
+        Next
+        Return -1
+    End Function
 End Class

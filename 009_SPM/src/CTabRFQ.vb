@@ -8,7 +8,7 @@ Partial Public Class CTabRFQ
     ''' Both CRFQ objects are created at construction, so neither is Nothing until something assigns
     ''' over it.
     ''' </summary>
-    Private RFQ As New TalvoVia.CRFQ
+    Friend RFQ As New TalvoVia.CRFQ
     ''' <summary>
     ''' This array, the other arrays and the CSpreadCombo, ArrayList and DataTable fields below all
     ''' start as Nothing. Read Length or any member only after they have been assigned.
@@ -54,6 +54,10 @@ Partial Public Class CTabRFQ
     Public Event CommentAdded As CommentAddedEventHandler
     Public Event CommentRemoved As CommentRemovedEventHandler
     Public Event CommentChanged As CommentChangedEventHandler
+    Public Delegate Sub CellChangedEventHandler(ByVal IndexSheetView As Integer, ByVal IndexLigneRFQ As Integer, ByVal Colonne As Integer, ByVal NouvelleValeur As Object)
+    Public Delegate Sub CommentAddedEventHandler(ByVal IndexLigne As Integer, ByVal Rang As Integer, ByVal LigneSpread As Integer)
+    Public Delegate Sub CommentRemovedEventHandler(ByVal IndexLigne As Integer, ByVal IndexCom As Integer)
+    Public Delegate Sub CommentChangedEventHandler(ByVal IndexLigne As Integer, ByVal IndexCom As Integer, ByVal Valeur As String)
     ''' <summary>
     ''' Each SAVE_ field copies its Constantes column index when this instance is built. A later
     ''' change to the Constantes value does not reach the copy.

@@ -20,6 +20,10 @@ Public Class CTextBoxDecimalValidator
                 Return m_tbx.Name
             End Get
         End Property
+        ''' <summary>
+        ''' False when the box may not hold a negative amount.
+        ''' </summary>
+        Public NegatifAutorise As Boolean = True
         Public Property NbDecimal() As Integer
             Get
                 Return m_nbDecimal
@@ -59,6 +63,23 @@ Public Class CTextBoxDecimalValidator
         End If
     End Sub
 
+    ''' <summary>
+    ''' Registers an amount box (two decimals) that may not be negative.
+    ''' </summary>
+    Public Sub add(ByVal tbx As TextBox, ByVal regle As DefaultValidators)
+        add(tbx, 2)
+        getTextBoxData(tbx).NegatifAutorise = False
+    End Sub
+
+    ''' <summary>
+    ''' Registers an amount box (two decimals): positive ones may not be negative, nul ones take
+    ''' any amount.
+    ''' </summary>
+    Public Sub add(ByVal tbx As TextBox, ByVal regle As EValueTypeAllowed)
+        add(tbx, 2)
+        getTextBoxData(tbx).NegatifAutorise = (regle = EValueTypeAllowed.nul)
+    End Sub
+
     Private Sub textChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim tbx As TextBox = CType(sender, TextBox)
         ' Only text set while the box has no focus is reformatted, so typing is not rewritten
@@ -90,6 +111,11 @@ Public Class CTextBoxDecimalValidator
             ' Empty text is accepted and clears the error.
             If data.Tbx.Text = "" Then err.SetError(data.Tbx, "") : Exit Sub
             Dim v As Decimal = Decimal.Parse(data.Tbx.Text)
+            If v < 0 AndAlso Not data.NegatifAutorise Then
+                err.SetError(data.Tbx, Module1.GetLocalStr("Header_NotADecimal"))
+                e.Cancel = True
+                Exit Sub
+            End If
             err.SetError(data.Tbx, "")
             If v.ToString(dtDecimal) <> data.Tbx.Text Then data.Tbx.Text = v.ToString(dtDecimal)
         Catch ex As Exception
@@ -99,3 +125,18 @@ Public Class CTextBoxDecimalValidator
         End Try
     End Sub
 End Class
+
+''' <summary>
+''' The amounts a registered box accepts: positive ones may not be negative, nul ones take any.
+''' </summary>
+Public Enum EValueTypeAllowed
+    nul
+    positive
+End Enum
+
+''' <summary>
+''' Rules of the amount boxes: GREATER_OR_EQUAL refuses negative amounts.
+''' </summary>
+Public Enum DefaultValidators
+    GREATER_OR_EQUAL
+End Enum

@@ -16,6 +16,33 @@ Public Class CGridBinder2SPM
 
 End Class
 
+''' <summary>
+''' The pictures shown in grid cells: for a column and a value, the image named
+''' "column_value" in images, or none (a blank cell).
+''' </summary>
+Public Class CImageTranslator
+    Implements PeldeRex.IImageTranslator
+
+    Private Shared m_instance As CImageTranslator
+
+    Private Sub New()
+    End Sub
+
+    Public Shared Function getInstance() As CImageTranslator
+        If m_instance Is Nothing Then m_instance = New CImageTranslator
+        Return m_instance
+    End Function
+
+    Public Function getImage(ByVal idSpread As Integer, ByVal ColumnName As String, ByVal value As Object, ByVal cell As DataGridViewCell) As Image Implements PeldeRex.IImageTranslator.getImage
+        If images Is Nothing OrElse value Is Nothing OrElse TypeOf value Is DBNull Then Return Nothing
+        Try
+            Return TryCast(images.GetObject(ColumnName & "_" & CStr(value)), Image)
+        Catch ex As System.Resources.MissingManifestResourceException
+            Return Nothing
+        End Try
+    End Function
+End Class
+
 Public Class CIDTranslator
     Implements PeldeRex.IIdTranslator
 
@@ -48,10 +75,11 @@ Public Class CIDTranslator
                     ' and leaves the row unchanged.
                     id = dtrow(colName)
 
-                    ctiers = CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad)
+                    ctiers = CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Vendor)
                     sname = ""
+                    Dim scode As String = ""
 
-                    Call ctiers.SearchById(id, , , sname)
+                    Call ctiers.SearchById(id, scode, sname)
 
                     ' An empty name keeps the existing target value rather than blanking it.
                     If (sname <> "") Then

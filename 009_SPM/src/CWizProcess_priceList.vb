@@ -27,14 +27,14 @@ Public Class CWizProcess_priceList
         addStep(New usr_pl_price_horizontal_MOQ, False)
         addStep(New usr_pl_price_horizontal_price, False)
 
-        addStep(New usr_pl_tarif_confirmation, True)
+        addStep(New usr_tarif_confirmation, True)
 
         addStep(New usr_pl_uom, True)
         addStep(New usr_pl_uom_confirmation, True)
         addStep(New usr_pl_leadtime, True)
-        addStep(New usr_pl_otherInfos, True)
+        addStep(New usr_otherInfos, True)
         addStep(New usr_pl_updateMode, True)
-        addStep(New usr_pl_preview, True)
+        addStep(New usr_preview, True)
         addStep(New usr_pl_fin, True)
     End Sub
 

@@ -13,7 +13,7 @@ Public Class CWizardProcess_PriceList
     ''' </summary>
     Public Sub New(ByVal dataobject As Object)
         MyBase.New(dataobject, "Price list import", My.Resources.salesman_48)
-        Me.addStep(New usr_Stockwelcome, True)
+        Me.addStep(New usr_pl_welcome, True)
         Me.addStep(New usr_import, True)
         Me.addStep(New usr_pn(), True)
         Me.addStep(New usr_pn_confirmation(), True)
@@ -23,7 +23,7 @@ Public Class CWizardProcess_PriceList
         Me.addStep(New usr_PLIUOMConfirmation(), True)
         Me.addStep(New usr_leadtime(), True)
         Me.addStep(New usr_otherInfos(), True)
-        Me.addStep(New usr_updateMode(), True)
+        Me.addStep(New usr_pl_updateMode(), True)
         Me.addStep(New usr_preview(), True)
         Me.addStep(New usr_fin(), True)
     End Sub

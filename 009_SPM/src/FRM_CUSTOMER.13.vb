@@ -142,7 +142,7 @@ Partial Public Class FRM_CUSTOMER
                 SBToolTipCertif.Append(Me.Customer.Transitaires(IndexTransitaire).Comptes(i2).Libelle)
                 SBToolTipCertif.Append(vbCrLf)
             Next
-            SBToolTipCertif.Append(Me.Customer.Transitaires(IndexTransitaire).Comptes(i2).Libelle())
+            SBToolTipCertif.Append(Me.Customer.Transitaires(IndexTransitaire).Comptes(i2).Libelle)
             Me.FPS_FORWARDAGENT_Sheet1.Cells(IndexLigne, FPS_COL_CUSTOMER_FORWARDAGENT_ACCOUNT).Note = SBToolTipCertif.ToString
         Else
             ' Resetting both the cell type and the note removes the image and text left from a
@@ -300,7 +300,7 @@ Partial Public Class FRM_CUSTOMER
                 EnregistreClient = False
             End Try
             If (Customer.IDTiers = -1) Then        'existing customer
-                Dim FRM_Err As New FRM_InfoErreur(ressource.GetString("Title_Customer"), ressource.GetString("Error_ExistingCustomer"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Client, False)
+                Dim FRM_Err As New FRM_InfoErreur(ressource.GetString("Title_Customer"), ressource.GetString("Error_ExistingCustomer"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Customer, False)
                 FRM_Err.ShowDialog()
                 FRM_Err.Dispose()
                 ' Customer.IDTiers now holds -1. Resetting the copy to 0 keeps the customer
@@ -323,7 +323,7 @@ Partial Public Class FRM_CUSTOMER
                 EnregistreClient = False
             End Try
             If IDCUSTOMER = -1 Then       'customer existant
-                Dim FRM_Err As New FRM_InfoErreur(ressource.GetString("Title_Customer"), ressource.GetString("Error_ExistingCustomer"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Client, False)
+                Dim FRM_Err As New FRM_InfoErreur(ressource.GetString("Title_Customer"), ressource.GetString("Error_ExistingCustomer"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Customer, False)
                 FRM_Err.ShowDialog()
                 FRM_Err.Dispose()
                 Me.DialogResult = Windows.Forms.DialogResult.No

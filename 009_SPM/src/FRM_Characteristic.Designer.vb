@@ -129,7 +129,7 @@ Partial Class FRM_Characteristic
         'MenuExtender1
         '
         Me.MenuExtender1.FocusColor2 = System.Drawing.Color.LightSteelBlue
-        Me.MenuExtender1.FocusType = VelveVik.MenuExtender.MenuDrawStyle.MSOffice2003
+        Me.MenuExtender1.FocusType = CType(1, VelveVik.MenuExtender.MenuDrawStyle)
         Me.MenuExtender1.MenuBarTextColor = System.Drawing.Color.Black
         Me.MenuExtender1.SideBarColor2 = System.Drawing.Color.Gainsboro
         '

@@ -32,4 +32,14 @@ Public Class FRM_Cond
         TBX_Condition.Text = m_condition
         TBX_ILSPARTSBASE.Text = m_Partsbase
     End Sub
+
+    ''' <summary>
+    ''' Builds the controls.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+
+    End Sub
+
 End Class

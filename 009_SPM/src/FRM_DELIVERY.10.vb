@@ -718,4 +718,15 @@ Partial Public Class FRM_DELIVERY
 
 #End Region
 
+
+    ''' <summary>
+    ''' Opening modes given to Mode by other windows. CreateReqFromWorkOrder opens an empty
+    ''' document in creation, which the caller then fills from a work order.
+    ''' </summary>
+    Public Enum eMode
+        Consultation = SPM_Core.Module1.ModeOuverture.Consultation
+        Modification = SPM_Core.Module1.ModeOuverture.Modification
+        Creation = SPM_Core.Module1.ModeOuverture.Creation
+        CreateReqFromWorkOrder = SPM_Core.Module1.ModeOuverture.Creation
+    End Enum
 End Class

@@ -543,4 +543,313 @@ Partial Public Class FRM_DELIVERY
     End Sub
 #End Region
 
+
+#Region "Lignes"
+    Private Sub CTXMNU_DELIVERY_VIEW_PN_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CTXMNU_DELIVERY_VIEW_PN.Click
+        Dim newWindow As New FRM_PN()
+        newWindow.IDPN = Me.FPS_DELIVERY_Sheet1.Cells(FPS_DELIVERY_Sheet1.ActiveRowIndex, SAVE_FPS_COL_DELIVERY_IDPN).Value
+        newWindow.Mode = 0
+        newWindow.MdiParent = MdiParent
+        newWindow.FenetreParent = Me
+        If newWindow.open Then FenetresEnfants.Add(newWindow)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the stock of the active line's part on this site; the stock line picked there comes
+    ''' back through AjouteInfosPN for the line kept in GetSetIndexLigneSpread.
+    ''' </summary>
+    Private Sub CTXMNU_DELIVERY_PNINFOS_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CTXMNU_DELIVERY_PNINFOS.Click
+        If FPS_DELIVERY_Sheet1.ActiveRowIndex < 0 Then Exit Sub
+        Dim frmInfos As New FRM_DeliveryInfos
+        frmInfos.SetIDPN = CInt(FPS_DELIVERY_Sheet1.Cells(FPS_DELIVERY_Sheet1.ActiveRowIndex, SAVE_FPS_COL_DELIVERY_IDPN).Value)
+        frmInfos.SetIDSite = CInt(CBX_SITE.SelectedValue)
+        frmInfos.GetSetIndexLigneSpread = FPS_DELIVERY_Sheet1.ActiveRowIndex
+        frmInfos.Mode = ModeOuverture
+        frmInfos.MdiParent = MdiParent
+        frmInfos.FenetreParent = Me
+        If frmInfos.open() Then FenetresEnfants.Add(frmInfos)
+    End Sub
+
+    ''' <summary>
+    ''' Parts picked in the site's part list come back as new lines to be served from stock
+    ''' (through CTXMNU_DELIVERY_PNINFOS). Each entry is reference id, description id, part
+    ''' number and description.
+    ''' </summary>
+    Private Sub CTXMNU_DELIVERY_ADD_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CTXMNU_DELIVERY_ADD.Click
+        Dim Liste As New FRM_Liste(New FRM_Liste.Liste With {.TypeListe = FRM_Liste.TypeListe.ListePN}, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, CBX_SITE.SelectedValue, True, False, False)
+        Liste.MdiParent = Me.MdiParent
+        Liste.FenetreParent = Me
+        AddHandler Liste.Closing, AddressOf FRM_SELECT_PN_Closing
+        If Liste.Open Then
+            FenetresEnfants.Add(Liste)
+        End If
+    End Sub
+
+    Private Sub FRM_SELECT_PN_Closing(ByVal sender As Object, ByVal e As CancelEventArgs)
+        Dim selected As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If selected Is Nothing OrElse selected.Count = 0 Then Exit Sub
+
+        ChargementEnCours = True
+        Dim premier As Integer = 0
+        If Expedition.Lignes IsNot Nothing Then premier = Expedition.Lignes.GetUpperBound(0) + 1
+        ReDim Preserve Expedition.Lignes(premier + selected.Count - 1)
+        For i As Integer = 0 To selected.Count - 1
+            Dim ligne As New TalvoVia.CLigneDelivery
+            ligne.IDPN = CInt(selected(i)(0))
+            ligne.PN = CStr(selected(i)(2))
+            ligne.Description = CStr(selected(i)(3))
+            ligne.Rang = RangNouvelleLigne
+            RangNouvelleLigne += 1
+            Expedition.Lignes(premier + i) = ligne
+        Next
+        AfficheLignes(True, premier, -1, Nothing)
+        ChargementEnCours = False
+        SetFlagChangement(True)
+    End Sub
+
+    ''' <summary>
+    ''' Adds a copy of the active line right after it: same part, order link, units and price, but
+    ''' no stock line, so nothing is shipped until a stock line is picked for it. A split line
+    ''' keeps what remains to ship.
+    ''' </summary>
+    Private Sub CTXMNU_DELIVERY_DUPLICATE_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CTXMNU_DELIVERY_DUPLICATE.Click
+        ChargementEnCours = True
+
+        ReDim Preserve Expedition.Lignes(Expedition.Lignes.GetUpperBound(0) + 1)
+        Dim ub As Integer = Expedition.Lignes.GetUpperBound(0)
+        Dim ir As Integer = FPS_DELIVERY_Sheet1.Cells(FPS_DELIVERY_Sheet1.ActiveRowIndex, SAVE_FPS_COL_DELIVERY_INDEX).Value
+        Dim source As TalvoVia.CLigneDelivery = Expedition.Lignes(ir)
+
+        Expedition.Lignes(ub) = New TalvoVia.CLigneDelivery
+        With Expedition.Lignes(ub)
+            .IDPN = source.IDPN
+            .PN = source.PN
+            .Description = source.Description
+            .Serialise = source.Serialise
+            .IDUOMExpedition = source.IDUOMExpedition
+            .IDUOMCommande = source.IDUOMCommande
+            .IDUOMBase = source.IDUOMBase
+            .UOM = source.UOM
+            .UnitCanBeCombined = source.UnitCanBeCombined
+            .ConditionCommandee = source.ConditionCommandee
+            .IDLigneCmdClient = source.IDLigneCmdClient
+            .m_idRep_LgnCmdFour = source.m_idRep_LgnCmdFour
+            .m_idRep_LgnCmdClient = source.m_idRep_LgnCmdClient
+            .m_idExc_LgnCmdClient = source.m_idExc_LgnCmdClient
+            .m_idExc_LgnCmdFour = source.m_idExc_LgnCmdFour
+            .PrixUnitaire = source.PrixUnitaire
+            .Devise = source.Devise
+            .Rang = source.Rang + 1
+            .RangParent = source.RangParent
+            If LigneSplit(FPS_DELIVERY_Sheet1.ActiveRowIndex, FPS_DELIVERY_Sheet1) Then
+                .QteRestante = source.QteRestante
+                .QteCommandee = source.QteCommandee
+                .QteMax = source.QteMax
+            End If
+            .QteExpediee = 0
+            .Selection = False
+        End With
+
+        AfficheLignes(True, ub, -1, Nothing)
+        ChargementEnCours = False
+        SetFlagChangement(True)
+    End Sub
+
+    ''' <summary>
+    ''' Ticking a group line ticks the split lines under it; the discrepancy button opens the
+    ''' inspection list of the line (FRM_INSPECTIONLIST_Closing stores it) and the certification
+    ''' button its certificates.
+    ''' </summary>
+    Private Sub FPS_DELIVERY_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_DELIVERY.ButtonClicked
+        Dim indexLigne As Integer = CInt(FPS_DELIVERY_Sheet1.Cells(e.Row, SAVE_FPS_COL_DELIVERY_INDEX).Value)
+
+        If TypeOf (e.EditingControl) Is FarPoint.Win.FpCheckBox Then
+            If e.Column = SAVE_FPS_COL_DELIVERY_SELECTION Then
+                Dim valeur As Boolean = CBool(FPS_DELIVERY_Sheet1.Cells(e.Row, e.Column).Value)
+                If LigneGroupe(e.Row, FPS_DELIVERY_Sheet1) Then
+                    Dim ir As Integer = e.Row + 1
+                    While ir <= FPS_DELIVERY_Sheet1.RowCount - 1 AndAlso LigneSplit(ir, FPS_DELIVERY_Sheet1)
+                        Expedition.Lignes(CInt(FPS_DELIVERY_Sheet1.Cells(ir, SAVE_FPS_COL_DELIVERY_INDEX).Value)).Selection = valeur
+                        EtatsLignes(CInt(FPS_DELIVERY_Sheet1.Cells(ir, SAVE_FPS_COL_DELIVERY_INDEX).Value)) = Etat.Change
+                        ir += 1
+                    End While
+                Else
+                    Expedition.Lignes(indexLigne).Selection = valeur
+                    EtatsLignes(indexLigne) = Etat.Change
+                End If
+                SetFlagChangement(True)
+            End If
+
+        ElseIf TypeOf (e.EditingControl) Is FarPoint.Win.FpButton Then
+            Select Case e.Column
+                Case SAVE_FPS_COL_DELIVERY_DISCREPANCY_BUTTON
+                    Dim FormInspectionList As New FRM_INSPECTIONLIST("E"c, CBX_SITE.SelectedValue, False, Expedition.Lignes(indexLigne).PN)
+                    FormInspectionList.Mode = ModeOuverture
+                    FormInspectionList.MdiParent = MdiParent
+                    FormInspectionList.FenetreParent = Me
+                    FormInspectionList.IndexLigne = e.Row
+                    If Expedition.Lignes(indexLigne).InspectionList Is Nothing Then
+                        FormInspectionList.getSetInspectionList = New TalvoVia.CInspectionList
+                    Else
+                        FormInspectionList.getSetInspectionList = Expedition.Lignes(indexLigne).InspectionList
+                    End If
+                    AddHandler FormInspectionList.Closing, AddressOf FRM_INSPECTIONLIST_Closing
+                    If FormInspectionList.open Then
+                        FenetresEnfants.Add(FormInspectionList)
+                    End If
+
+                Case SAVE_FPS_COL_DELIVERY_CERTIFICATION_BUTTON
+                    Dim CertForm As New frm_certifs(Expedition.Lignes(indexLigne).Certif, ModeOuverture, True)
+                    If CertForm.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
+                        Expedition.Lignes(indexLigne).Certif = CertForm.Certif
+                        EtatsLignes(indexLigne) = Etat.Change
+                        SetFlagChangement(True)
+                    End If
+            End Select
+        End If
+    End Sub
+#End Region
+
+#Region "Colis"
+    Private Sub FPS_PACKAGES_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles FPS_PACKAGES.CellClick
+        If e.ColumnHeader = False And e.RowHeader = False And e.Button = Windows.Forms.MouseButtons.Right Then
+            If FPS_PACKAGES_Sheet1.IsSelected(e.Row, -1) = False Then
+                FPS_PACKAGES_Sheet1.ClearSelection()
+                FPS_PACKAGES_Sheet1.ActiveRowIndex = e.Row
+                FPS_PACKAGES_Sheet1.AddSelection(e.Row, -1, 1, -1)
+                Me.FPS_PACKAGES_SelectionChanged(sender, New SelectionChangedEventArgs(e.View, FPS_PACKAGES_Sheet1.GetSelection(0)))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Packages are kept on a saved delivery, so New and Delete stay off while it is created.
+    ''' </summary>
+    Private Sub FPS_PACKAGES_SelectionChanged(ByVal sender As Object, ByVal e As SelectionChangedEventArgs) Handles FPS_PACKAGES.SelectionChanged
+        If CTXMNU_PACKAGE_NEW.Visible Then
+            CTXMNU_PACKAGE_NEW.Enabled = ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation
+        End If
+        If CTXMNU_PACKAGE_DELETE.Visible Then
+            CTXMNU_PACKAGE_DELETE.Enabled = ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Copies the edited cell into its package (found through the index column) and recomputes
+    ''' volume and density; the flag keeps the cells written by the computation from coming back
+    ''' here.
+    ''' </summary>
+    Private Sub FPS_PACKAGES_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_PACKAGES_Sheet1.CellChanged
+        If ChargementEnCours Then Exit Sub
+        Dim IDColis As Integer = FPS_PACKAGES_Sheet1.Cells(e.Row, FPS_COL_DELIVERY_PACKAGE_INDEX).Value
+        Dim valeur As Object = FPS_PACKAGES_Sheet1.Cells(e.Row, e.Column).Value
+        Dim colis As TalvoVia.CPackage = Expedition.Colis(IDColis)
+        Dim change As Boolean = True
+
+        Select Case e.Column
+            Case FPS_COL_DELIVERY_PACKAGE_LENGTH
+                colis.Longueur = CDec(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_WIDTH
+                colis.Largeur = CDec(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_HEIGHT
+                colis.Hauteur = CDec(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_WEIGHT
+                colis.Poids = CDec(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_DIM_UNIT
+                colis.IDUniteDimension = CInt(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_WEIGHT_UNIT
+                colis.IDUnitePoids = CInt(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_PRICE
+                colis.PrixTransporteur = CDec(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_CURRENCY
+                colis.IDDevise = CInt(valeur)
+            Case FPS_COL_DELIVERY_PACKAGE_NOTE
+                colis.Commentaire = CStr(valeur)
+            Case Else
+                change = False
+        End Select
+        If change Then
+            EtatsColis(IDColis) = Etat.Change
+            SetFlagChangement(True)
+        End If
+
+        If Not ModificationEnCours Then
+            ModificationEnCours = True
+            Select Case e.Column
+                Case FPS_COL_DELIVERY_PACKAGE_LENGTH, FPS_COL_DELIVERY_PACKAGE_WIDTH, FPS_COL_DELIVERY_PACKAGE_HEIGHT
+                    CalculVolume(e.Row)
+                    CalculMasseVolumique(e.Row)
+                Case FPS_COL_DELIVERY_PACKAGE_DIM_UNIT
+                    CalculMasseVolumique(e.Row)
+                    FPS_PACKAGES_Sheet1.Cells(e.Row, FPS_COL_DELIVERY_PACKAGE_VOLUME_UNIT).Text = ComboUniteDimension.SearchValue(CInt(valeur)) & "3"
+                Case FPS_COL_DELIVERY_PACKAGE_WEIGHT_UNIT
+                    CalculMasseVolumique(e.Row)
+                    FPS_PACKAGES_Sheet1.Cells(e.Row, FPS_COL_DELIVERY_PACKAGE_VOLUMEWEIGHT_UNIT).Text = ComboUnitePoids.SearchValue(CInt(valeur))
+            End Select
+            ModificationEnCours = False
+        End If
+    End Sub
+
+    Private Sub CTXMNU_PACKAGE_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_PACKAGE_NEW.Click
+        ChargementEnCours = True
+
+        FPS_PACKAGES_Sheet1.RowCount += 1
+        Dim iMaxKey As Integer = FPS_PACKAGES_Sheet1.RowCount
+        If Expedition.Colis Is Nothing Then
+            ReDim Expedition.Colis(0)
+        Else
+            ReDim Preserve Expedition.Colis(Expedition.Colis.GetUpperBound(0) + 1)
+        End If
+        ReDim Preserve EtatsColis(Expedition.Colis.GetUpperBound(0))
+
+        Expedition.Colis(iMaxKey - 1) = New TalvoVia.CPackage
+        Expedition.Colis(iMaxKey - 1).Numero = iMaxKey
+        EtatsColis(iMaxKey - 1) = Etat.Change
+
+        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_DELIVERY_PACKAGE_NUMBER).Value = iMaxKey
+        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_DELIVERY_PACKAGE_INDEX).Value = iMaxKey - 1
+
+        ' Cleared before the default units are written, so CellChanged stores them in the package
+        ' and fills the unit cells.
+        ChargementEnCours = False
+        SetFlagChangement(True)
+
+        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_DELIVERY_PACKAGE_DIM_UNIT).Value = 1 'Cm
+        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_DELIVERY_PACKAGE_WEIGHT_UNIT).Value = 2 'Kg
+    End Sub
+
+    Private Sub CTXMNU_PACKAGE_DELETE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_PACKAGE_DELETE.Click
+        Dim sMessage As String
+        Dim iNbRowsSelected As Integer = 0
+
+        For i As Integer = 0 To FPS_PACKAGES_Sheet1.GetSelections.GetUpperBound(0)
+            iNbRowsSelected += FPS_PACKAGES_Sheet1.GetSelection(i).RowCount
+        Next i
+        If iNbRowsSelected > 1 Then
+            sMessage = ressource.GetString("Question_DeleteSelectedItems")
+        Else
+            sMessage = ressource.GetString("Question_DeletePackage") & " " & FPS_PACKAGES_Sheet1.Cells(FPS_PACKAGES_Sheet1.ActiveRowIndex, FPS_COL_DELIVERY_PACKAGE_NUMBER).Value & " ?"
+        End If
+
+        If MessageBox.Show(sMessage, ressource.GetString("Title_Delivery"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+            Dim liste As New ArrayList
+            For i As Integer = 0 To FPS_PACKAGES_Sheet1.GetSelections.Length - 1
+                For row As Integer = FPS_PACKAGES_Sheet1.GetSelection(i).Row To (FPS_PACKAGES_Sheet1.GetSelection(i).Row + FPS_PACKAGES_Sheet1.GetSelection(i).RowCount - 1)
+                    SupprimerColis(FPS_PACKAGES_Sheet1.Cells(row, FPS_COL_DELIVERY_PACKAGE_INDEX).Value)
+                    liste.Add(row)
+                Next row
+            Next i
+            ' Rows go from the highest index down so the indexes left in the list stay valid.
+            liste.Sort()
+            For i As Integer = liste.Count - 1 To 0 Step -1
+                FPS_PACKAGES_Sheet1.Rows(CType(liste.Item(i), Integer)).Remove()
+            Next i
+            FPS_PACKAGES_Sheet1.ClearSelection()
+
+            If CTXMNU_PACKAGE_DELETE.Visible Then CTXMNU_PACKAGE_DELETE.Enabled = False
+            If FPS_PACKAGES_Sheet1.RowCount = 0 AndAlso CTXMNU_PACKAGE_NEW.Visible Then CTXMNU_PACKAGE_NEW.Enabled = True
+            If liste.Count > 0 Then SetFlagChangement(True)
+        End If
+    End Sub
+#End Region
 End Class

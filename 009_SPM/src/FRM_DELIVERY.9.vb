@@ -383,19 +383,19 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
                 ' A delivery linked to an inter-site requisition asks the user first. Yes passes
                 ' False as the last argument of save, No passes True, and Cancel returns without
                 ' saving.
-                Flag = SPM_Core.Module1.webDelivery.IsDNFromRequisitionIntersiteWithDS(Expedition.IDCmdClient)
+                Flag = Module1.webDelivery.IsDNFromRequisitionIntersiteWithDS(Expedition.IDCmdClient)
 
                 If Flag Then
                     Dim result As DialogResult = MessageBox.Show(ressource.GetString("Question_GenerateDocAuto"), "Information", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 
                     If result = Windows.Forms.DialogResult.Yes Then
                         DebutAttente()
-                        nIdDelivery = SPM_Core.Module1.webDelivery.save(Expedition, Expedition.IDNumDoc, SPM_Core.Module1.User.IDUser, ListDocAuto, False)
+                        nIdDelivery = Module1.webDelivery.save(Expedition, Expedition.IDNumDoc, Module1.User.IDUser, ListDocAuto, False)
                         Me.DialogResult = Windows.Forms.DialogResult.Yes
                         FinAttente(False)
                     ElseIf result = Windows.Forms.DialogResult.No Then
                         DebutAttente()
-                        nIdDelivery = SPM_Core.Module1.webDelivery.save(Expedition, Expedition.IDNumDoc, SPM_Core.Module1.User.IDUser, ListDocAuto, True)
+                        nIdDelivery = Module1.webDelivery.save(Expedition, Expedition.IDNumDoc, Module1.User.IDUser, ListDocAuto, True)
                         Me.DialogResult = Windows.Forms.DialogResult.Yes
                         FinAttente(False)
                     Else
@@ -404,15 +404,15 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
                     End If
                 Else
                     DebutAttente()
-                    nIdDelivery = SPM_Core.Module1.webDelivery.save(Expedition, Expedition.IDNumDoc, SPM_Core.Module1.User.IDUser, ListDocAuto, True)
+                    nIdDelivery = Module1.webDelivery.save(Expedition, Expedition.IDNumDoc, Module1.User.IDUser, ListDocAuto, True)
                     ' Linked documents are refreshed only in this branch, so open client orders,
                     ' supplier orders, their delivery and receipt notes, and construction kits
                     ' show the new delivery note.
-                    SPM_Core.Module1.m_MDI.ExectuteRequest(Me, New SPM_Core.CRequestObject(Expedition.m_idRep_CmdClient, TalvoVia.CDeleteDoc_Infos.eTypeDocument.CmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
-                    SPM_Core.Module1.m_MDI.ExectuteRequest(Me, New SPM_Core.CRequestObject(Expedition.m_idRep_CmdFour, TalvoVia.CDeleteDoc_Infos.eTypeDocument.CmdFournisseur, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
-                    SPM_Core.Module1.m_MDI.ExectuteRequest(Me, New SPM_Core.CRequestObject(Expedition.m_idExc_CmdClient, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonExpedCmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
-                    SPM_Core.Module1.m_MDI.ExectuteRequest(Me, New SPM_Core.CRequestObject(Expedition.m_idExc_CmdFour, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonReceptCmdFour, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
-                    SPM_Core.Module1.m_MDI.ExectuteRequest(Me, New SPM_Core.CRequestObject(Expedition.m_idKit_WorkOrder, TalvoVia.CDeleteDoc_Infos.eTypeDocument.ConstructionKit, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
+                    Module1.m_MDI.ExectuteRequest(Me, New CRequestObject(Expedition.m_idRep_CmdClient, TalvoVia.CDeleteDoc_Infos.eTypeDocument.CmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
+                    Module1.m_MDI.ExectuteRequest(Me, New CRequestObject(Expedition.m_idRep_CmdFour, TalvoVia.CDeleteDoc_Infos.eTypeDocument.CmdFournisseur, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
+                    Module1.m_MDI.ExectuteRequest(Me, New CRequestObject(Expedition.m_idExc_CmdClient, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonExpedCmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
+                    Module1.m_MDI.ExectuteRequest(Me, New CRequestObject(Expedition.m_idExc_CmdFour, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonReceptCmdFour, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
+                    Module1.m_MDI.ExectuteRequest(Me, New CRequestObject(Expedition.m_idKit_WorkOrder, TalvoVia.CDeleteDoc_Infos.eTypeDocument.ConstructionKit, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.BonLivraison, TBX_DELIVERY_NOTE.Text))
 
                     FinAttente(False)
                 End If
@@ -431,7 +431,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
             If nIdDelivery = 0 Then
                 Dim Erreur As New FRM_InfoErreur(ressource.GetString("Title_Delivery"), _
                 ressource.GetString("Error_ExistingDelivery"), 0, _
-                FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Aucun, False)
+                FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Aucun, False)
                 Erreur.ShowDialog()
                 Erreur.Dispose()
                 ' The id stays 0 so that a later attempt goes through the creation path again.
@@ -441,7 +441,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
             ElseIf nIdDelivery < 0 Then
                 Dim Erreur As New FRM_InfoErreur(ressource.GetString("Title_Delivery"), _
                 ressource.GetString("Error_NumDocUsed"), nIdDelivery, _
-                FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Intersites, True)
+                FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Intersites, True)
                 Erreur.ShowDialog()
                 Erreur.Dispose()
                 Me.DialogResult = Windows.Forms.DialogResult.No
@@ -457,7 +457,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
             Try
                 ' For a modification only a zero or negative result is acted on; a positive return
                 ' value is not stored.
-                nIDDelivery = SPM_Core.Module1.webDelivery.modify(Expedition, Expedition.IDNumDoc, SPM_Core.Module1.User.IDUser, ListDocAuto)
+                nIDDelivery = Module1.webDelivery.modify(Expedition, Expedition.IDNumDoc, Module1.User.IDUser, ListDocAuto)
                 Me.DialogResult = Windows.Forms.DialogResult.Yes
             Catch SOAPex As System.Web.Services.Protocols.SoapException
                 Dim Erreur As New FRM_Erreur(ressource.GetString("Error_ModifyingDelivery"), _
@@ -473,7 +473,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
 
                 Dim Erreur As New FRM_InfoErreur(ressource.GetString("Title_Delivery"), _
                 ressource.GetString("Error_ExistingDelivery"), 0, _
-                FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Aucun, False)
+                FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Aucun, False)
 
                 Erreur.ShowDialog()
 
@@ -485,7 +485,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
 
                 Dim Erreur As New FRM_InfoErreur(ressource.GetString("Title_Delivery"), _
                 ressource.GetString("Error_NumDocUsed"), nIDDelivery, _
-                FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Intersites, True)
+                FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Intersites, True)
                 Erreur.ShowDialog()
                 Erreur.Dispose()
                 Me.DialogResult = Windows.Forms.DialogResult.No

@@ -11,6 +11,29 @@ Public Class FRM_DocListe
         EO
         WO
         PKG
+        ' Names used by the address, contact and forwarding agent controls, on the values above
+        ' where they mean the same document.
+        RepairRequest = RepairRequisition
+        REPAIR_REQ = RepairRequisition
+        reqClient = RepairRequisition
+        RFA = RepairRequisition
+        RepairOrderE = RepairOrder
+        REPAIR_CMD_FOUR = RepairOrder
+        cmdFour = RepairOrder
+        RFG = RepairOrder
+        ExchangeE = ExchangeClientFlat
+        EXCHANGE_CLIENT = ExchangeClientFlat
+        excClient = ExchangeClientFlat
+        ExchangeClient = ExchangeClientFlat
+        RFI = ExchangeClientFlat
+        EXCHANGE_CMD_FOUR = EO
+        ExchangeFour = EO
+        RFE_PACKAGE = EO
+        ' Documents that have no list here.
+        Requisition = 7
+        CommandeClient = Requisition
+        cmdClient = Requisition
+        DELIVERY = 8
     End Enum
     Enum TypeFiltreRepair
         RRQ_All

@@ -16,7 +16,7 @@ Partial Public Class FRM_ExcClient
         End If
         Select Case ModeOuverture
             Case SPM_Core.ModeOuverture.liste
-                initStatus()
+                m_strat.setUsrStatut()
                 ' The button states are read before every field is greyed; each is re-enabled only
                 ' if it was enabled before and the user has the create right.
                 Dim activateBtnDN As Boolean = Usr_Exc_Status1.SelectedUsrStatus.btn_DN.Enabled

@@ -106,10 +106,10 @@ Partial Public Class FRM_ExcClient
                 ' Exchange types below FlatCostStock belong to the flat family and keep it;
                 ' FlatCostStock and above stay in the flat-cost family. Only the stock or vendor
                 ' side changes.
-                If m_exc.CMD.IDEXCTYPE < SPM_Core.CConstantesManager.getInstance.ExcClient_FlatCostStock Then
-                    m_exc.CMD.IDEXCTYPE = SPM_Core.CConstantesManager.getInstance.ExcClient_FlatStock
+                If m_exc.CMD.IDEXCTYPE < CConstantesManager.getInstance.ExcClient_FlatCostStock Then
+                    m_exc.CMD.IDEXCTYPE = CConstantesManager.getInstance.ExcClient_FlatStock
                 Else
-                    m_exc.CMD.IDEXCTYPE = SPM_Core.CConstantesManager.getInstance.ExcClient_FlatCostStock
+                    m_exc.CMD.IDEXCTYPE = CConstantesManager.getInstance.ExcClient_FlatCostStock
                 End If
                 ' The strategy depends on IDEXCTYPE, so it is rebuilt only after the type is set.
                 ' Bindings are refreshed afterwards so the line controls show the new values.
@@ -129,10 +129,10 @@ Partial Public Class FRM_ExcClient
                 ' changes.
                 Me.updateRepairAddress()
 
-                If m_exc.CMD.IDEXCTYPE < SPM_Core.CConstantesManager.getInstance.ExcClient_FlatCostStock Then
-                    m_exc.CMD.IDEXCTYPE = SPM_Core.CConstantesManager.getInstance.ExcClient_FlatVendor
+                If m_exc.CMD.IDEXCTYPE < CConstantesManager.getInstance.ExcClient_FlatCostStock Then
+                    m_exc.CMD.IDEXCTYPE = CConstantesManager.getInstance.ExcClient_FlatVendor
                 Else
-                    m_exc.CMD.IDEXCTYPE = SPM_Core.CConstantesManager.getInstance.ExcClient_FlatCostVendor
+                    m_exc.CMD.IDEXCTYPE = CConstantesManager.getInstance.ExcClient_FlatCostVendor
                 End If
 
                 Me.m_strat = CExcClient_Strategy.getStrategyByIDExcType(Me)
@@ -370,5 +370,136 @@ Partial Public Class FRM_ExcClient
     Private Sub setCertifs()
         tbx_certif.Certif = m_exc.Certif
     End Sub
+
+
+#Region "Prix"
+    ''' <summary>
+    ''' The header currency is the total currency of the price calculation and of the labels.
+    ''' </summary>
+    Private Sub CBX_CURRENCY_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_CURRENCY.SelectedValueChanged
+        m_calcul.IdDeviseTotal = CBX_CURRENCY.SelectedValue
+        updateLabelsDevises()
+    End Sub
+
+    Private Sub cbx_tva_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbx_tva.SelectedValueChanged
+        m_calcul.IdTVA = CInt(cbx_tva.SelectedValue)
+    End Sub
+
+    Private Sub dtp_exchangeratedate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtp_exchangeratedate.ValueChanged
+        m_calcul.ExchangeRateDate = dtp_exchangeratedate.Value
+    End Sub
+
+    ''' <summary>
+    ''' The purchase currency goes to the calculation even while loading; the line takes it only
+    ''' for a user change.
+    ''' </summary>
+    Private Sub IDDEVISEAComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IDDEVISEAComboBox.SelectedValueChanged
+        m_calcul.IdDeviseA = CInt(IDDEVISEAComboBox.SelectedValue)
+        If Doc.ChargementEnCours OrElse m_exc.Ligne Is Nothing Then Return
+        m_exc.Line.IDDEVISEA = CInt(IDDEVISEAComboBox.SelectedValue)
+    End Sub
+
+    Private Sub IDDEVISEVComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IDDEVISEVComboBox.SelectedValueChanged
+        m_calcul.IdDeviseV = CInt(IDDEVISEVComboBox.SelectedValue)
+    End Sub
+
+    Private Sub PRIXUNITATextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRIXUNITATextBox.TextChanged
+        Dim prix As Decimal = 0
+        ' Only a number reaches the calculation, and only when it differs from the price it holds.
+        If Decimal.TryParse(PRIXUNITATextBox.Text, prix) AndAlso m_calcul.PrixA <> prix Then
+            m_calcul.PrixA = prix
+        End If
+    End Sub
+
+    Private Sub PRIXUNITVTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRIXUNITVTextBox.TextChanged
+        Dim prix As Decimal = 0
+        If Decimal.TryParse(PRIXUNITVTextBox.Text, prix) Then
+            m_calcul.PrixV = prix
+        End If
+    End Sub
+
+    Private Sub tbx_frais_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbx_frais.TextChanged
+        m_calcul.calculTotaux()
+    End Sub
+
+    ''' <summary>
+    ''' The computed sale price goes into the line. The text box handler is taken off meanwhile so
+    ''' that the bound text box does not send the same value back to the calculation.
+    ''' </summary>
+    Private Sub m_calcul_PrixVenteChanged(ByVal value As Decimal) Handles m_calcul.PrixVenteChanged
+        If m_exc.Ligne Is Nothing Then Return
+        RemoveHandler PRIXUNITVTextBox.TextChanged, AddressOf PRIXUNITVTextBox_TextChanged
+        m_exc.Line.PRIXUNITV = value
+        Me.Bind_Line.EndEdit()
+        AddHandler PRIXUNITVTextBox.TextChanged, AddressOf PRIXUNITVTextBox_TextChanged
+    End Sub
+
+    Private Sub btn_miscCosts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_miscCosts.Click
+        Dim fm As New FRM_Cost(CInt(CBX_CURRENCY.SelectedValue), lbl_Devise1.Text, getExchangeRates(CDate(dtp_exchangeratedate.Value.ToShortDateString)))
+        fm.FenetreParent = Me
+        fm.MdiParent = m_MDI
+        fm.Mode = FRM_Cost.type_fenetre.AFFICHAGE
+        If Not m_exc.FraisManager.Frais Is Nothing Then
+            fm.GetSetFrais = m_exc.FraisManager.Frais
+        End If
+        AddHandler fm.FormClosing, AddressOf frm_cost_closing
+        fm.open()
+    End Sub
+#End Region
+
+    ''' <summary>
+    ''' Opens the part of the line for viewing.
+    ''' </summary>
+    Private Sub btn_choosepn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_choosepn.Click
+        If m_exc.Ligne Is Nothing OrElse m_exc.Line.IsIDREFNull Then Exit Sub
+        DebutAttente()
+        Dim frm As New FRM_PN
+        frm.IDPN = m_exc.Line.IDREF
+        frm.MdiParent = m_MDI
+        If frm.open Then
+            frm.Show()
+        End If
+        FinAttente()
+    End Sub
+
+#Region "Onglets des documents liés"
+
+    ''' <summary>
+    ''' The receipts and deliveries of the document, read again when force is set.
+    ''' </summary>
+    Private Sub loadRFDNTab(Optional ByVal force As Boolean = False)
+        If m_gbRfDn Is Nothing Then
+            DebutAttente()
+            m_gbRfDn = New CGridBinderSPM(m_exc.SpiderGridIds.IdRFDNTab, grid_rfdn)
+            m_sel = New CDatagridviewSelectionManager(grid_rfdn)
+            FinAttente(False)
+            force = True
+        End If
+        If force Then m_gbRfDn.setDataSource(rs_ExchangeClient.getRFDNListe(m_exc.CMD.ID))
+    End Sub
+
+    ''' <summary>
+    ''' The invoices of the document, their status translated; read again when force is set.
+    ''' </summary>
+    Private Sub loadInvoiceTab(Optional ByVal force As Boolean = False)
+        If m_gbInvoice Is Nothing OrElse force Then
+            DebutAttente()
+            m_gbInvoice = New CGridBinderSPM(m_exc.SpiderGridIds.idInvoice, grid_Invoices)
+            m_selInvoice = New CDatagridviewSelectionManager(grid_Invoices)
+            Dim ds As DTS_Rep_Invoice = rs_ExchangeClient.getInvoices(m_exc.CMD.ID)
+            CDatasetTranslator.getInstance.translate(ds.TBL_VREP_FACTURECMDCLIENT, "STATUT")
+            m_gbInvoice.setDataSource(ds)
+            FinAttente(False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' While the document is created, the repair address is the one of the vendor of the line.
+    ''' </summary>
+    Private Sub updateRepairAddress()
+        If m_exc.Ligne IsNot Nothing AndAlso Not m_exc.Line.IsIDTIERS_FOURNull Then UsR_RepairAddress1.setByTiers(m_exc.Line.IDTIERS_FOUR)
+    End Sub
+
+#End Region
 
 End Class

@@ -73,7 +73,7 @@ Partial Public Class FRM_ExcClient
     ''' Both selection managers are declared on one line and share the same type. One is used for
     ''' the history grid and the other for the invoice grid, so each tracks its own selection.
     ''' </summary>
-    Private m_sel, m_selInvoice As PeldeRex.CDatagridviewSelectionManager
+    Private m_sel, m_selInvoice As CDatagridviewSelectionManager
     Private m_gbInvoice As PeldeRex.CGridBinder
 #End Region
 

@@ -187,8 +187,8 @@ Partial Public Class FRM_ExcFour
         TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
 
         ' The current user is stamped as the document's user on creation.
-        DirectCast(m_eo, CExcFour).CMD.IDUSER_DOC = SPM_Core.Module1.User.IDUser
-        DirectCast(m_eo, CExcFour).CMD.user_doc = SPM_Core.Module1.User.Prenom & " " & SPM_Core.Module1.User.Nom
+        DirectCast(m_eo, CExcFour).CMD.IDUSER_DOC = Module1.User.IDUser
+        DirectCast(m_eo, CExcFour).CMD.user_doc = Module1.User.Prenom & " " & Module1.User.Nom
 
         TBX_USER.Text = DirectCast(m_eo, CExcFour).CMD.user_doc
 

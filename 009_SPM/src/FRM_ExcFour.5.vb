@@ -62,7 +62,7 @@ Partial Public Class FRM_ExcFour
 
         If Tab_GeneralInfos.SelectedTab Is tab_InvoiceAddress Then
             If m_eo Is Nothing Then Exit Sub
-            If Doc.ModeOuverture = Module1.ModeOuverture.CREATION Then
+            If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
                 UsR_InvoiceAddress1.setByTiers(CType(m_eo, CExcFour).CMD.IDSITE)
             Else
                 UsR_InvoiceAddress1.setByCommande(CType(m_eo, CExcFour).IDDocument, CType(m_eo, CExcFour).CMD.IDSITE)
@@ -70,14 +70,14 @@ Partial Public Class FRM_ExcFour
 
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_DeliveryAddress Then
             If m_eo Is Nothing Then Exit Sub
-            If Doc.ModeOuverture = Module1.ModeOuverture.CREATION Then
+            If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
                 updateDeliveryAddress()
             Else
                 updateDeliveryAddress()
             End If
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_RepairAddress Then
             If m_eo Is Nothing Then Exit Sub
-            If Doc.ModeOuverture = Module1.ModeOuverture.CREATION Then
+            If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
                 ' In creation mode the vendor may not be chosen yet, so the repair address is
                 ' filled only once IDTIERS_FOUR has a value.
                 If Not CType(m_eo, CExcFour).CMD.IsIDTIERS_FOURNull Then UsR_RepairAddress1.setByTiers(CType(m_eo, CExcFour).CMD.IDTIERS_FOUR)
@@ -87,7 +87,7 @@ Partial Public Class FRM_ExcFour
 
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_Contact Then
             If m_eo Is Nothing Then Exit Sub
-            If ModeOuverture = Module1.ModeOuverture.CREATION Then
+            If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
                 If Not CType(m_eo, CExcFour).CMD.IsIDTIERS_FOURNull Then UsR_Contact1.setByTiers(CType(m_eo, CExcFour).CMD.IDTIERS_FOUR)
             Else
                 UsR_Contact1.setByDocument(m_eo)
@@ -95,7 +95,7 @@ Partial Public Class FRM_ExcFour
 
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_Transitaire Then
             If m_eo Is Nothing Then Exit Sub
-            If Doc.ModeOuverture = Module1.ModeOuverture.CREATION Then
+            If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
                 UsR_Transitaire1.SetByTiers(CType(m_eo, CExcFour).CMD.IDSITE)
             Else
                 UsR_Transitaire1.SetByCommande(CType(m_eo, CExcFour).IDDocument, CType(m_eo, CExcFour).CMD.IDSITE)

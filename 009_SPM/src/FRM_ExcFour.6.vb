@@ -65,7 +65,7 @@ Partial Public Class FRM_ExcFour
         If results Then Exit Sub
 
         Dim newDN As New FRM_DELIVERY
-        newDN.Mode = eModeOuverture.Creation
+        newDN.Mode = SPM_Core.Module1.ModeOuverture.Creation
         newDN.IDExpedition = 0
         newDN.MdiParent = m_MDI
         newDN.FenetreParent = m_MDI
@@ -92,7 +92,7 @@ Partial Public Class FRM_ExcFour
         If results Then Exit Sub
 
         Dim newDN As New FRM_RECEIPT
-        newDN.Mode = eModeOuverture.Creation
+        newDN.Mode = SPM_Core.Module1.ModeOuverture.Creation
         newDN.IDReception = 0
         newDN.MdiParent = m_MDI
         newDN.FenetreParent = m_MDI
@@ -229,7 +229,7 @@ Partial Public Class FRM_ExcFour
         Dim frm As New FRM_Cost(CBX_CURRENCY.SelectedValue, lbl_Devise1.Text, getExchangeRates(dtp_exchangeRateDate.Value.ToShortDateString))
         frm.FenetreParent = Me
         frm.MdiParent = m_MDI
-        frm.Mode = eModeOuverture.LectureEdition
+        frm.Mode = FRM_Cost.type_fenetre.MODIFICATION
 
         ' Existing costs are passed only when there are some, so the form starts empty for a new
         ' order.

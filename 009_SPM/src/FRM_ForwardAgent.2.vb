@@ -114,7 +114,7 @@ Partial Public Class FRM_ForwardAgent
 					For i As Integer = 0 To FPS_SITE_ADDRESS_Sheet1.RowCount - 1
 						If i <> e.Row AndAlso FPS_SITE_ADDRESS_Sheet1.Cells(i, e.Column).Value = True Then
 							FPS_SITE_ADDRESS_Sheet1.Cells(i, e.Column).Value = False
-							ForwardAgent.Coordonnees.Item(FPS_SITE_ADDRESS_Sheet1.Cells(i, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value).Defaut = False
+							ForwardAgent.Coordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(i, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value).Defaut = False
 							EtatsCoordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(i, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value) = Etat.Change
 							' Only one other row can be checked, because this handler keeps a
 							' single default, so the search stops at the first match.
@@ -125,7 +125,7 @@ Partial Public Class FRM_ForwardAgent
 
 				' The model flag is toggled, not copied from the cell. It stays correct only while
 				' the cell and the model agreed before the click.
-				ForwardAgent.Coordonnees.Item(FPS_SITE_ADDRESS_Sheet1.Cells(e.Row, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value).Defaut = Not ForwardAgent.Coordonnees.Item(FPS_SITE_ADDRESS_Sheet1.Cells(e.Row, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value).Defaut
+				ForwardAgent.Coordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(e.Row, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value).Defaut = Not ForwardAgent.Coordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(e.Row, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value).Defaut
 
 				EtatsCoordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(e.Row, Constantes.FPS_COL_FORWARDAGENT_SITE_INDEX).Value) = Etat.Change
 				Changement = True
@@ -440,4 +440,153 @@ Partial Public Class FRM_ForwardAgent
 
 
 	End Sub
+
+#Region "Implémente I_MdiDocument"
+
+    Public ReadOnly Property CanBePrint() As Object Implements I_MdiDocument.CanBePrint
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property CanBeRefresh() As Object Implements I_MdiDocument.CanBeRefresh
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property MenuEnable() As Object Implements I_MdiDocument.MenuEnable
+        Get
+            Return True
+        End Get
+    End Property
+
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+    End Sub
+
+    Public Sub RefreshDocument() Implements I_MdiDocument.RefreshDocument
+    End Sub
+
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
+    End Sub
+
+    Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
+        If Changement Then
+            If MessageBox.Show(ressource.GetString("Question_Save"), ressource.GetString("Title_ForwardAgent"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
+                EnregistreForwardAgent(True)
+            End If
+        End If
+    End Sub
+
+    Public Sub CloseDocument() Implements I_MdiDocument.CloseDocument
+        Me.Close()
+    End Sub
+
+#End Region
+
+#Region "Propriétés"
+
+    Private FenParent As Form
+    Private m_IndexTransitaire As Integer = K_CONTACT_NEW
+
+    Public Property Mode() As Integer
+        Get
+            Return ModeOuverture
+        End Get
+        Set(ByVal value As Integer)
+            ModeOuverture = value
+        End Set
+    End Property
+
+    Public ReadOnly Property GetModeOuverture() As Integer
+        Get
+            Return ModeOuverture
+        End Get
+    End Property
+
+    Public Property IDTiers() As Integer
+        Get
+            Return ForwardAgent.IDTiers
+        End Get
+        Set(ByVal value As Integer)
+            ForwardAgent.IDTiers = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The position of this forwarding agent in the list of the window that opened it.
+    ''' </summary>
+    Public Property IndexTransitaire() As Integer
+        Get
+            Return m_IndexTransitaire
+        End Get
+        Set(ByVal value As Integer)
+            m_IndexTransitaire = value
+        End Set
+    End Property
+
+    Public WriteOnly Property FenetreParent() As Form
+        Set(ByVal value As Form)
+            FenParent = value
+        End Set
+    End Property
+
+#End Region
+
+    ''' <summary>
+    ''' Builds the controls and the empty record the window works on.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        ForwardAgent = New CForwardAgent
+    End Sub
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+
+#Region "Champs obligatoires"
+
+    Private Sub InitErrorProvider()
+        ErrorProvider.SetError(TBX_CODE, "")
+        ErrorProvider.SetError(TBX_NAME, "")
+    End Sub
+
+    ''' <summary>
+    ''' The code and the name are compulsory; every missing one is flagged.
+    ''' </summary>
+    Private Function VerifChampsObligatoires() As Boolean
+        Dim ChampsValides As Boolean = True
+        If TBX_CODE.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_CODE, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        If TBX_NAME.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_NAME, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        Return ChampsValides
+    End Function
+
+#End Region
+
+
+    ''' <summary>
+    ''' The context menus as the user's rights on this kind of document allow.
+    ''' </summary>
+    Private Sub InitMenus()
+        AppliqueDroitsMenus(Me, eCategories.Category_ForwardAgent)
+    End Sub
+
+
+    Private Sub AfficheIcones()
+        AjouteIconesFenetre(Me, MenuExtender1)
+    End Sub
+
 End Class

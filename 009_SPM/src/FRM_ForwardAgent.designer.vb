@@ -516,7 +516,7 @@ Partial Class FRM_ForwardAgent
         'MenuExtender1
         '
         Me.MenuExtender1.FocusColor2 = System.Drawing.Color.LightSteelBlue
-        Me.MenuExtender1.FocusType = VelveVik.MenuExtender.MenuDrawStyle.MENU_FOCUS_STYLE
+        Me.MenuExtender1.FocusType = CType(1, VelveVik.MenuExtender.MenuDrawStyle)
         Me.MenuExtender1.MenuBarTextColor = System.Drawing.Color.Black
         Me.MenuExtender1.SideBarColor2 = System.Drawing.Color.Gainsboro
         '
@@ -560,4 +560,51 @@ Partial Class FRM_ForwardAgent
 
     End Sub
 
+    Friend WithEvents CBX_CURRENCY As System.Windows.Forms.ComboBox
+    Friend WithEvents CBX_DELAY_PAYMENT As System.Windows.Forms.ComboBox
+    Friend WithEvents CBX_MAIN_ADDRESS_COUNTRY As System.Windows.Forms.ComboBox
+    Friend WithEvents CBX_RELIABILITY As System.Windows.Forms.ComboBox
+    Friend WithEvents CBX_VAT As System.Windows.Forms.ComboBox
+    Friend WithEvents CTXMNU_CONTACT As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_CONTACT_DISPLAYALL As System.Windows.Forms.MenuItem
+    Friend WithEvents CTXMNU_SITE As System.Windows.Forms.ContextMenu
+    Friend WithEvents CTXMNU_SITE_DISPLAYALL As System.Windows.Forms.MenuItem
+    Friend WithEvents ErrorProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents LBL_CODE As System.Windows.Forms.Label
+    Friend WithEvents LBL_CURRENCY As System.Windows.Forms.Label
+    Friend WithEvents LBL_DELAYPAYMENT As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_ADDRESS As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_CITY As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_COUNTRY As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_FAX As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_MAIL As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_PHONE As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_STATE As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_WEBSITE As System.Windows.Forms.Label
+    Friend WithEvents LBL_MAIN_ZC As System.Windows.Forms.Label
+    Friend WithEvents LBL_NAME As System.Windows.Forms.Label
+    Friend WithEvents LBL_RELIABILITY As System.Windows.Forms.Label
+    Friend WithEvents LBL_VAT As System.Windows.Forms.Label
+    Friend WithEvents MenuExtender1 As VelveVik.MenuExtender
+    Friend WithEvents PCT_MAIL As System.Windows.Forms.PictureBox
+    Friend WithEvents PCT_WEB As System.Windows.Forms.PictureBox
+    Friend WithEvents TAB_ADDRESS As System.Windows.Forms.TabControl
+    Friend WithEvents TAB_CONTACT As System.Windows.Forms.TabPage
+    Friend WithEvents TAB_MAIN_ADDRESS As System.Windows.Forms.TabPage
+    Friend WithEvents TAB_NOTE As System.Windows.Forms.TabPage
+    Friend WithEvents TAB_SITE_ADDRESS As System.Windows.Forms.TabPage
+    Friend WithEvents TBX_MAIN_ADDRESS_1 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_ADDRESS_2 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_ADDRESS_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_CITY As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_FAX As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_MAIL As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_PHONE As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_STATE As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_WEBSITE As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_MAIN_ZC As System.Windows.Forms.TextBox
+    Friend WithEvents TBX_NOTE As System.Windows.Forms.TextBox
+    Friend WithEvents Timer_Contact As System.Windows.Forms.Timer
+    Friend WithEvents Timer_Site As System.Windows.Forms.Timer
+    Private components As System.ComponentModel.IContainer
 End Class

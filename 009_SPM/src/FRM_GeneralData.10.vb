@@ -90,6 +90,9 @@ Partial Public Class FRM_GeneralData
                                     .Cells(.RowCount - 1, 2).Value = PartsBase
                                     frmCond.Dispose()
                                 End With
+                                ' Given back to the caller of a modal creation (IDNvCond).
+                                IDCond = ID
+                                LibelleCond = Cond
                             End If
                         Catch exp As Web.Services.Protocols.SoapException
                             Dim FErr As New FRM_Erreur(ressource.GetString("Title_Cond"), exp.Message & vbCr & exp.StackTrace, ressource.GetString("Title_Cond"), FRM_Erreur.MessageErreurIcone.Error)
@@ -483,6 +486,271 @@ Partial Public Class FRM_GeneralData
         ' could run. On the other paths it is a second call.
         FinAttente(False)
     End Sub
+
+#End Region
+
+#Region "Création, modification et suppression d'éléments simples"
+
+    ''' <summary>
+    ''' Asks for a new element (FRM_Input) and saves it; an element that exists already is refused
+    ''' (ErreurExiste). The new element is added to the sheet (default: the general data sheet)
+    ''' with its id in ColID and its label in ColLibelle, and given back in IDCree and LibelleCree.
+    ''' </summary>
+    Public Sub CreateGeneralData(ByVal Titre As String, ByVal Libelle As String, ByVal ValeurDefaut As String, ByVal LongueurMax As Integer, _
+                                 ByVal TypeRetour As FRM_Input.TypeDeRetour, ByVal TypeParametre As RSGeneralData.TypeParametre, _
+                                 ByVal ErreurExiste As String, ByVal ErreurEnregistrement As String, ByVal ColID As Integer, ByVal ColLibelle As Integer, _
+                                 Optional ByRef IDCree As Integer = 0, Optional ByRef LibelleCree As String = Nothing, Optional ByVal Sheet As FarPoint.Win.Spread.SheetView = Nothing, _
+                                 Optional ByVal Casse As System.Windows.Forms.CharacterCasing = CharacterCasing.Normal)
+        If Sheet Is Nothing Then Sheet = FPS_GENERAL_DATA_Sheet1
+        Dim Saisie As New FRM_Input(Titre, Libelle, ValeurDefaut, LongueurMax, TypeRetour, Casse)
+        Saisie.ShowDialog()
+        Dim Valeur As String = Trim(Saisie.Valeur)
+        Saisie.Dispose()
+        If Valeur = "" Then Exit Sub
+        Try
+            DebutAttente()
+            Dim ID As Integer = webGeneralData.save(TypeParametre, Valeur, User.IDUser)
+            FinAttente(False)
+            If ID < 0 Then
+                Dim frmError As New FRM_InfoErreur(Titre, ErreurExiste, ID, FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Ajout, False)
+                frmError.ShowDialog()
+                frmError.Dispose()
+            Else
+                With Sheet
+                    .RowCount += 1
+                    .Cells(.RowCount - 1, ColID).Value = ID
+                    .Cells(.RowCount - 1, ColLibelle).Value = Valeur
+                End With
+                IDCree = ID
+                LibelleCree = Valeur
+            End If
+        Catch ex As Exception
+            FinAttente(False)
+            Dim FErr As New FRM_Erreur(ErreurEnregistrement, ex.Message & vbCr & ex.StackTrace, Titre, FRM_Erreur.MessageErreurIcone.Error)
+            FErr.ShowDialog()
+            FErr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Asks for the new label of the element IDElement of the active row (FRM_Input, starting from
+    ''' its label) and saves it; a label that exists already is refused (ErreurExiste).
+    ''' </summary>
+    Public Sub ModifyGeneralData(ByVal Titre As String, ByVal Libelle As String, ByVal ValeurActuelle As String, ByVal LongueurMax As Integer, _
+                                 ByVal TypeRetour As FRM_Input.TypeDeRetour, ByVal TypeParametre As RSGeneralData.TypeParametre, _
+                                 ByVal ErreurExiste As String, ByVal ErreurModification As String, ByVal IDElement As Integer, ByVal ColLibelle As Integer)
+        Dim Saisie As New FRM_Input(Titre, Libelle, ValeurActuelle, LongueurMax, TypeRetour)
+        Saisie.ShowDialog()
+        Dim Valeur As String = Trim(Saisie.Valeur)
+        Saisie.Dispose()
+        If Valeur = "" OrElse Valeur = ValeurActuelle Then Exit Sub
+        Try
+            DebutAttente()
+            Dim Retour As Integer = webGeneralData.modify(TypeParametre, IDElement, Valeur, User.IDUser)
+            FinAttente(False)
+            If Retour <> 0 Then
+                Dim frmError As New FRM_InfoErreur(Titre, ErreurExiste, Retour, FRM_InfoErreur.MessageErreurIcone.Warning)
+                frmError.ShowDialog()
+                frmError.Dispose()
+            Else
+                FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, ColLibelle).Value = Valeur
+            End If
+        Catch ex As Exception
+            FinAttente(False)
+            Dim FErr As New FRM_Erreur(ErreurModification, ex.Message & vbCr & ex.StackTrace, Titre, FRM_Erreur.MessageErreurIcone.Error)
+            FErr.ShowDialog()
+            FErr.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Deletes, after confirmation (Question), the elements of the selected rows of the sheet
+    ''' (default: the general data sheet), read from ColID. The elements still used elsewhere are
+    ''' kept and listed (ErreurUtilise, errors of the mode ModeErreur); the rows of the others go.
+    ''' </summary>
+    Public Sub DeleteGeneralData(ByVal Titre As String, ByVal Question As String, ByVal TypeParametre As RSGeneralData.TypeParametre, _
+                                 ByVal ErreurUtilise As String, ByVal ErreurSuppression As String, ByVal ModeErreur As Mode, _
+                                 ByVal ColID As Integer, ByVal ColLibelle As Integer, ByVal Sheet As FarPoint.Win.Spread.SheetView)
+        If Sheet Is Nothing Then Sheet = FPS_GENERAL_DATA_Sheet1
+        Dim Lignes As New List(Of Integer)
+        For i As Integer = 0 To Sheet.RowCount - 1
+            If Sheet.IsSelected(i, ColLibelle) Then Lignes.Add(i)
+        Next
+        If Lignes.Count = 0 AndAlso Sheet.ActiveRowIndex >= 0 AndAlso Sheet.RowCount > 0 Then Lignes.Add(Sheet.ActiveRowIndex)
+        If Lignes.Count = 0 Then Exit Sub
+        If MessageBox.Show(Question, Titre, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Exit Sub
+
+        Dim IDs(Lignes.Count - 1) As Integer
+        For k As Integer = 0 To Lignes.Count - 1
+            IDs(k) = CInt(Sheet.Cells(Lignes(k), ColID).Value)
+        Next
+        Try
+            DebutAttente()
+            Dim Retour As Integer = webGeneralData.delete(TypeParametre, IDs)
+            ' Elements kept because they are used: their ids are the CHAMPS1 of the error session.
+            Dim Gardes As New List(Of Integer)
+            If Retour < 0 Then
+                Dim Erreurs As DataSet = webErrorInfo.GetInfoError(ModeErreur, -Retour)
+                For Each r As DataRow In Erreurs.Tables(0).Rows
+                    If IsNumeric(ConvertDBNull(r("CHAMPS1"), "")) Then Gardes.Add(CInt(r("CHAMPS1")))
+                Next
+            End If
+            For k As Integer = Lignes.Count - 1 To 0 Step -1
+                If Not Gardes.Contains(IDs(k)) Then Sheet.RemoveRows(Lignes(k), 1)
+            Next
+            FinAttente(False)
+            If Retour < 0 Then
+                Dim frmError As New FRM_InfoErreur(Titre, ErreurUtilise, -Retour, FRM_InfoErreur.MessageErreurIcone.Warning, ModeErreur, True)
+                frmError.ShowDialog()
+                frmError.Dispose()
+            End If
+        Catch ex As Exception
+            FinAttente(False)
+            Dim FErr As New FRM_Erreur(ErreurSuppression, ex.Message & vbCr & ex.StackTrace, Titre, FRM_Erreur.MessageErreurIcone.Error)
+            FErr.ShowDialog()
+            FErr.Dispose()
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Remplissage de la liste"
+
+    ''' <summary>
+    ''' Fills the list of the selected kind of data: each column laid out by MiseEnFormeSpread takes
+    ''' the field it names (its DataField) from the rows the server gives.
+    ''' </summary>
+    Private Sub RempliSpread()
+        Dim Donnees As DataSet = Nothing
+        Try
+            DebutAttente()
+            Select Case CStr(TREE_GENERAL_DATA.SelectedNode.Tag)
+                Case "Node_Format" : Donnees = webDocType.getFormatListe()
+                Case "Node_SubDocType" : Donnees = webDocType.getSubDocTypeListe()
+                Case "Node_MiscParam" : Donnees = webGeneralData.getMiscParams()
+                Case Else
+                    Dim Type As RSGeneralData.TypeParametre
+                    If TypeDuNoeud(CStr(TREE_GENERAL_DATA.SelectedNode.Tag), Type) Then Donnees = webGeneralData.getListe(Type)
+            End Select
+            FinAttente(False)
+        Catch ex As Exception
+            FinAttente(False)
+            Dim FErr As New FRM_Erreur(ressource.GetString("Error_GettingList"), ex.Message & vbCr & ex.StackTrace, Me.Text, FRM_Erreur.MessageErreurIcone.Error)
+            FErr.ShowDialog()
+            FErr.Dispose()
+        End Try
+
+        Dim Sheet As FarPoint.Win.Spread.SheetView = FPS_GENERAL_DATA_Sheet1
+        Sheet.RowCount = 0
+        If Donnees Is Nothing OrElse Donnees.Tables.Count = 0 Then Exit Sub
+        Dim Table As DataTable = Donnees.Tables(0)
+        Sheet.RowCount = Table.Rows.Count
+        For c As Integer = 0 To Sheet.ColumnCount - 1
+            Dim Champ As String = Sheet.Columns(c).DataField
+            If String.IsNullOrEmpty(Champ) OrElse Not Table.Columns.Contains(Champ) Then Continue For
+            For r As Integer = 0 To Table.Rows.Count - 1
+                Sheet.Cells(r, c).Value = ConvertDBNull(Table.Rows(r)(Champ))
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The kind of data (RSGeneralData.TypeParametre) of a node of the tree.
+    ''' </summary>
+    Private Function TypeDuNoeud(ByVal Noeud As String, ByRef Type As RSGeneralData.TypeParametre) As Boolean
+        Select Case Noeud
+            Case "Node_Currency" : Type = RSGeneralData.TypeParametre.Currency
+            Case "Node_DelayPayment" : Type = RSGeneralData.TypeParametre.DelayPayment
+            Case "Node_ModePayment" : Type = RSGeneralData.TypeParametre.ModePayment
+            Case "Node_VAT" : Type = RSGeneralData.TypeParametre.VAT
+            Case "Node_Description" : Type = RSGeneralData.TypeParametre.Description
+            Case "Node_Family" : Type = RSGeneralData.TypeParametre.Family
+            Case "Node_MaintenanceAction" : Type = RSGeneralData.TypeParametre.Maintenance
+            Case "Node_Reliability" : Type = RSGeneralData.TypeParametre.Reliability
+            Case "Node_CertifType" : Type = RSGeneralData.TypeParametre.CertifType
+            Case "Node_CertifCode" : Type = RSGeneralData.TypeParametre.CertifCode
+            Case "Node_TypeAlternate" : Type = RSGeneralData.TypeParametre.TypeAlternate
+            Case "Node_RelationTypeAlternate" : Type = RSGeneralData.TypeParametre.RelationTypeAlternate
+            Case "Node_Cond" : Type = RSGeneralData.TypeParametre.Cond
+            Case "Node_UOM" : Type = RSGeneralData.TypeParametre.UOM
+            Case "Node_Location" : Type = RSGeneralData.TypeParametre.Localisation
+            Case "Node_Country" : Type = RSGeneralData.TypeParametre.Country
+            Case "Node_CustomerCategory" : Type = RSGeneralData.TypeParametre.CustomerCategory
+            Case "Node_VendorCategory" : Type = RSGeneralData.TypeParametre.VendorCategory
+            Case "Node_Department" : Type = RSGeneralData.TypeParametre.Department
+            Case "Node_Incoterms" : Type = RSGeneralData.TypeParametre.Incoterm
+            Case "Node_Receiving" : Type = RSGeneralData.TypeParametre.ReceivingCheckListItem
+            Case "Node_Final" : Type = RSGeneralData.TypeParametre.FinalCheckListItem
+            Case "Node_Job" : Type = RSGeneralData.TypeParametre.Job
+            Case "Node_Effectivity" : Type = RSGeneralData.TypeParametre.Effectivity
+            Case "Node_Characteristic" : Type = RSGeneralData.TypeParametre.Characteristic
+            Case "Node_MilSpec" : Type = RSGeneralData.TypeParametre.MilitarySpec
+            Case "Node_NATOSpec" : Type = RSGeneralData.TypeParametre.NATOSpec
+            Case "Node_OtherSpec" : Type = RSGeneralData.TypeParametre.OtherSpec
+            Case "Node_CustomTariffHeading" : Type = RSGeneralData.TypeParametre.CustomTariffHeading
+            Case "Node_Documentation" : Type = RSGeneralData.TypeParametre.Documentation
+            Case "Node_Trace" : Type = RSGeneralData.TypeParametre.Trace
+            Case "Node_ImportLicence" : Type = RSGeneralData.TypeParametre.ImportLicence
+            Case "Node_ATAChapter" : Type = RSGeneralData.TypeParametre.ATAChapter
+            Case "Node_Cost" : Type = RSGeneralData.TypeParametre.Cost
+            Case "Node_Certification" : Type = RSGeneralData.TypeParametre.Certification
+            Case "Node_ReceiptType" : Type = RSGeneralData.TypeParametre.TypeReceipt
+            Case "Node_DeliveryType" : Type = RSGeneralData.TypeParametre.TypeDelivery
+            Case "Node_Comments" : Type = RSGeneralData.TypeParametre.Commentaire
+            Case "Node_Trays" : Type = RSGeneralData.TypeParametre.Tray
+            Case Else : Return False
+        End Select
+        Return True
+    End Function
+
+#End Region
+
+
+    Private Sub AfficheIcones()
+        AjouteIconesFenetre(Me, MenuExtender1)
+    End Sub
+
+#Region "Éléments créés en mode modal"
+
+    ''' <summary>
+    ''' The element created when the window was opened to create a condition, a description or a
+    ''' unit of measure (open with IsFormModal).
+    ''' </summary>
+    Public ReadOnly Property IDNvCond() As Integer
+        Get
+            Return IDCond
+        End Get
+    End Property
+
+    Public ReadOnly Property LibelleNvCond() As String
+        Get
+            Return LibelleCond
+        End Get
+    End Property
+
+    Public ReadOnly Property IDNvDesc() As Integer
+        Get
+            Return IDDesc
+        End Get
+    End Property
+
+    Public ReadOnly Property LibelleNvDesc() As String
+        Get
+            Return LibelleDesc
+        End Get
+    End Property
+
+    Public ReadOnly Property IDNvUOM() As Integer
+        Get
+            Return IDUOM
+        End Get
+    End Property
+
+    Public ReadOnly Property LibelleNvUOM() As String
+        Get
+            Return LibelleUOM
+        End Get
+    End Property
 
 #End Region
 

@@ -117,7 +117,7 @@ Partial Public Class FRM_GeneralData
         'MenuExtender1
         '
         Me.MenuExtender1.FocusColor2 = System.Drawing.Color.LightSteelBlue
-        Me.MenuExtender1.FocusType = VelveVik.MenuExtender.MenuDrawStyle.Gradient
+        Me.MenuExtender1.FocusType = CType(1, VelveVik.MenuExtender.MenuDrawStyle)
         Me.MenuExtender1.MenuBarTextColor = System.Drawing.Color.Black
         Me.MenuExtender1.SideBarColor2 = System.Drawing.Color.Gainsboro
         '

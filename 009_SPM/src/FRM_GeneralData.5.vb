@@ -265,10 +265,10 @@ Partial Public Class FRM_GeneralData
                         If DateTimeCell.AMString IsNot Nothing Or DateTimeCell.PMString IsNot Nothing Then
                             ' The Right check keeps the suffix from being added twice. Example:
                             ' "HH:mm" with an AM string set becomes "HH:mm tt".
-                            If Right(DateTimeCell.UserDefinedFormat, 3) <> " tt" Then
+                            If Strings.Right(DateTimeCell.UserDefinedFormat, 3) <> " tt" Then
                                 DateTimeCell.UserDefinedFormat = DateTimeCell.UserDefinedFormat & " tt"
                             End If
-                        ElseIf DateTimeCell.AMString Is Nothing And DateTimeCell.PMString Is Nothing And Right(DateTimeCell.UserDefinedFormat, 3) = " tt" Then
+                        ElseIf DateTimeCell.AMString Is Nothing And DateTimeCell.PMString Is Nothing And Strings.Right(DateTimeCell.UserDefinedFormat, 3) = " tt" Then
                             ' Drops the three characters " tt", so "HH:mm tt" becomes "HH:mm"
                             ' again.
                             DateTimeCell.UserDefinedFormat = Mid(DateTimeCell.UserDefinedFormat, 1, Len(DateTimeCell.UserDefinedFormat) - 3)
@@ -397,7 +397,7 @@ Partial Public Class FRM_GeneralData
                             ' A negative result means the country is still in use; the box is set
                             ' back to 1 so the grid matches the refused change.
                             If NewState < 0 Then
-                                Dim info = New FRM_InfoErreur(ressource.GetString("Title_Country"), ressource.GetString("Error_CountryUsedBy"), NewState, FRM_InfoErreur.MessageErreurIcone.Warning, ProfilUtilisateur.Administrator, True)
+                                Dim info = New FRM_InfoErreur(ressource.GetString("Title_Country"), ressource.GetString("Error_CountryUsedBy"), NewState, FRM_InfoErreur.MessageErreurIcone.Warning, Mode.NotInUse, True)
                                 info.ShowDialog()
                                 info.Dispose()
                                 FPS_GENERAL_DATA_Sheet1.Cells(e.Row, e.Column).Value = 1

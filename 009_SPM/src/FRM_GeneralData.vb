@@ -287,6 +287,34 @@ Partial Public Class FRM_GeneralData
     ''' A single instance per form is shared across all entries of this type, because "As New" runs
     ''' only once, at construction.
     ''' </summary>
+    ''' <summary>
+    ''' What the edit dialogs of the currencies, certification codes, incoterms and alternate
+    ''' relations give back; an empty label or code means the dialog was cancelled.
+    ''' </summary>
+    Private Structure Currency
+        Public Libelle As String
+        Public TauxSecurite As Decimal
+    End Structure
+    Private Structure CertifCode
+        Public Code As String
+        Public Categorie As String
+        Public IDCategorie As Integer
+    End Structure
+    Private Structure Incoterm
+        Public Sigle As String
+        Public Libelle As String
+    End Structure
+    Private Structure TypeAlternate
+        Public Libelle As String
+    End Structure
+    Private Structure RelationTypeAlternate
+        Public Libelle As String
+        Public LibelleReciprocite As String
+        Public IDTypeA As Integer
+        Public IDTypeB As Integer
+        Public IsFullAlternate As Boolean
+    End Structure
+
     Private NewCertif As New CertifCode
     Private NewIncoterm As New Incoterm
     Private NewCurrency As New Currency

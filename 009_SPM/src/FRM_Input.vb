@@ -7,6 +7,8 @@ Public Class FRM_Input
     Public Enum TypeDeRetour
         Text
         Numeric
+        Percentage = Numeric
+        Libelle = Text
     End Enum
 
 

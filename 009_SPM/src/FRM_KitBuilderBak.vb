@@ -523,44 +523,44 @@ Public Class FRM_KitBuilderBak
         End Get
     End Property
 
-    Public ReadOnly Property CanBePrint() As Object Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.CanBePrint
+    Public ReadOnly Property CanBePrint() As Object Implements I_MdiDocument.CanBePrint
         Get
             Return False
         End Get
     End Property
 
-    Public ReadOnly Property CanBeRefresh() As Object Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.CanBeRefresh
+    Public ReadOnly Property CanBeRefresh() As Object Implements I_MdiDocument.CanBeRefresh
         Get
             Return False
         End Get
     End Property
 
-    Public Sub CancelDocument() Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.CancelDocument
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
 
     End Sub
 
-    Public Sub CloseDocument() Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.CloseDocument
+    Public Sub CloseDocument() Implements I_MdiDocument.CloseDocument
         Me.Close()
     End Sub
 
-    Public ReadOnly Property MenuEnable() As Object Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.MenuEnable
+    Public ReadOnly Property MenuEnable() As Object Implements I_MdiDocument.MenuEnable
         Get
             Return True
         End Get
     End Property
 
-    Public Sub PrintDocument() Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.PrintDocument
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
 
     End Sub
 
-    Public Sub RefreshDocument() Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.RefreshDocument
+    Public Sub RefreshDocument() Implements I_MdiDocument.RefreshDocument
 
     End Sub
 
     ''' <summary>
     ''' Unlike SaveBeforeQuit, answering No here keeps the reserved document number.
     ''' </summary>
-    Public Sub SaveDocument() Implements VelveVik.Forms.MDIContainer_CustomElements.I_MdiDocument.SaveDocument
+    Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
         If MessageBox.Show(ressource.GetString("Question_Save"), ressource.GetString("Title_Requisition"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
             Me.m_WO.save(User.IDUser)
         End If

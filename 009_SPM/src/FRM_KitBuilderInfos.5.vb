@@ -302,4 +302,25 @@ Partial Public Class FRM_KitBuilderInfos
         End Get
     End Property
 #End Region
+
+    ''' <summary>
+    ''' Shows this window, or, when another FRM_KitBuilderInfos window already shows the same record, brings that one
+    ''' forward, disposes this one and returns False. MdiParent must be set first.
+    ''' </summary>
+    Public Function open() As Boolean
+        For Each MDIchild As Form In Me.MdiParent.MdiChildren
+            If TypeOf MDIchild Is FRM_KitBuilderInfos AndAlso MDIchild IsNot Me Then
+                Dim fen As FRM_KitBuilderInfos = CType(MDIchild, FRM_KitBuilderInfos)
+                If IDPN > 0 AndAlso fen.IDPN = Me.IDPN Then
+                    Me.Dispose()
+                    fen.Activate()
+                    If fen.WindowState = FormWindowState.Minimized Then fen.WindowState = FormWindowState.Normal
+                    Return False
+                End If
+            End If
+        Next
+        Me.Show()
+        Return True
+    End Function
+
 End Class

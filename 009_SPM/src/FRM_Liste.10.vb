@@ -187,7 +187,7 @@ Partial Public Class FRM_Liste
                                     nouvelleRéquisition.open()
                                 End If
                                 If Not infosTransfo(j).IDPO = 0 Then
-                                    Dim fm_po As New FRM_PO(Mode.Modification, infosTransfo(j).IDPO)
+                                    Dim fm_po As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, infosTransfo(j).IDPO)
                                     fm_po.MdiParent = Me.MdiParent
                                     AddHandler fm_po.Closing, AddressOf FRM_Closing
                                     fm_po.open()

@@ -111,6 +111,16 @@ Partial Public Class FRM_Liste
         Public IDPN As Integer
     End Structure
 
+    ''' <summary>
+    ''' The mode in which the list opens a document form (its Mode property), on the values of
+    ''' SPM_Core.Module1.ModeOuverture.
+    ''' </summary>
+    Public Enum TypeModeFenetre As Integer
+        Consultation = SPM_Core.Module1.ModeOuverture.Consultation
+        Modification = SPM_Core.Module1.ModeOuverture.Modification
+        Creation = SPM_Core.Module1.ModeOuverture.Creation
+    End Enum
+
     Public Enum TypeListe As Integer
         ListeClient = 0
         ListeFournisseur = 1

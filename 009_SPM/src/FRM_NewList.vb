@@ -128,7 +128,7 @@ Public Class FRM_NewList
         End Get
     End Property
 
-    Public Sub RefreshData(Optional ByVal modeloading As eModeLoading = eModeLoading.eFirstLoad) Implements IGridLocalLoad.RefreshData
+    Public Sub RefreshData(Optional ByVal modeloading As eModeLoading = eModeLoading.eFirstLoad)
         Module1.DebutAttente()
         ' Validate commits pending edits in the filter cells before the filter dataset is read.
         Me.Validate()
@@ -163,7 +163,7 @@ Public Class FRM_NewList
         Me.ToolStripStatusLabel1.Text = Module1.GetLocalStr("NBLines") & DirectCast(Me.m_gb.Bind.DataSource, DataSet).Tables(0).Rows.Count - 2
     End Sub
 
-    Public Sub setObsolete(ByVal obsolete As Boolean)
+    Public Sub setObsolete(ByVal obsolete As Boolean) Implements IGridLocalLoad.setObsolete
         m_obsolete = obsolete
         btn_obso.Visible = m_obsolete
         If (obsolete) Then
@@ -175,11 +175,11 @@ Public Class FRM_NewList
         m_gb.calcObsolete(apply)
     End Sub
 
-    Public Sub EnterKeyPressed() Implements IGridLocalLoad.EnterKeyPressed, IDataGridViewFiltreListener.EnterKeyPressed
+    Public Sub EnterKeyPressed() Implements IDataGridViewFiltreListener.EnterKeyPressed
         RefreshData()
     End Sub
 
-    Public Function isObsolete() As Boolean Implements IGridLocalLoad.isObsolete, IDataGridViewFiltreListener.isObsolete
+    Public Function isObsolete() As Boolean Implements IDataGridViewFiltreListener.isObsolete
         ' The visibility of btn_obso is the state reported here, not m_obsolete.
         Return btn_obso.Visible
     End Function

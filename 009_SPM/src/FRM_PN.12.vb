@@ -641,4 +641,64 @@ Partial Class FRM_PN
     Private Sub RTB_COMMENT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         If e.KeyChar = """" Then e.Handled = True
     End Sub
+
+    ''' <summary>
+    ''' Shows this window, or, when another FRM_PN window already shows the same record, brings that one
+    ''' forward, disposes this one and returns False. MdiParent must be set first.
+    ''' </summary>
+    Public Function open() As Boolean
+        For Each MDIchild As Form In Me.MdiParent.MdiChildren
+            If TypeOf MDIchild Is FRM_PN AndAlso MDIchild IsNot Me Then
+                Dim fen As FRM_PN = CType(MDIchild, FRM_PN)
+                If PN.IDRef > 0 AndAlso fen.PN.IDRef = Me.PN.IDRef Then
+                    Me.Dispose()
+                    fen.Activate()
+                    If fen.WindowState = FormWindowState.Minimized Then fen.WindowState = FormWindowState.Normal
+                    Return False
+                End If
+            End If
+        Next
+        Me.Show()
+        Return True
+    End Function
+
+
+    ''' <summary>
+    ''' Builds the controls and the empty record the window works on.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        PN = New CPN
+    End Sub
+
+
+    ''' <summary>
+    ''' The context menus as the user's rights on this kind of document allow.
+    ''' </summary>
+    Private Sub InitMenus()
+        AppliqueDroitsMenus(Me, eCategories.Category_PN)
+    End Sub
+
+
+    ''' <summary>
+    ''' The modes in which another window opens a part number (its Mode).
+    ''' </summary>
+    Public Enum PNModes
+        Consultation = SPM_Core.Module1.ModeOuverture.Consultation
+        Modification = SPM_Core.Module1.ModeOuverture.Modification
+        Creation = SPM_Core.Module1.ModeOuverture.Creation
+    End Enum
+
+    ''' <summary>
+    ''' The kinds of potential of a part (CPotentiel.Type): new, overhauled, inspection,
+    ''' maintenance.
+    ''' </summary>
+    Private NotInheritable Class TypePotentiel
+        Public Const N As Char = "N"c
+        Public Const O As Char = "O"c
+        Public Const I As Char = "I"c
+        Public Const M As Char = "M"c
+    End Class
+
 End Class

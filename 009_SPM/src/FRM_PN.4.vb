@@ -172,6 +172,30 @@ Partial Public Class FRM_PN
         End If
     End Sub
     '-------------------------------------------------------------------------------------------
+    ' Historique du PN : tout le stock (noeud racine), un site ou un dépôt (Tag du noeud : son id).
+    Private Sub AfficheInfosHistoriqueStock()
+        AfficheHistorique(rs_PN.getPNHistory_Stock(PN.IDRef))
+    End Sub
+
+    Private Sub AfficheInfosHistoriqueSite()
+        AfficheHistorique(rs_PN.getPNHistory_Site(PN.IDRef, CInt(TRV_SITESTORE.SelectedNode.Tag)))
+    End Sub
+
+    Private Sub AfficheInfosHistoriqueDepot()
+        AfficheHistorique(rs_PN.getPNHistory_Depot(PN.IDRef, CInt(TRV_SITESTORE.SelectedNode.Tag)))
+    End Sub
+
+    ''' <summary>
+    ''' The history grid (VPN_HISTORY, grid 2105) gets its binder on first use.
+    ''' </summary>
+    Private Sub AfficheHistorique(ByVal dts As dts_vpn_history)
+        DebutAttente()
+        If m_gb_history Is Nothing Then m_gb_history = New CGridBinderSPM(2105, gv_history)
+        m_gb_history.setDataSource(dts)
+        FinAttente(False)
+    End Sub
+
+    '-------------------------------------------------------------------------------------------
     Private Sub FPS_HISTORY_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
     End Sub
 

@@ -8,17 +8,6 @@ Partial Public Class FRM_PN
 
 #Region " Declarations "
 
-  Private Property ComboSpreadQuotationStatusFiltre() As CSpreadCombo
-  Private Property ComboSpreadRequisitionStatusFiltre() As CSpreadCombo
-  Private Property ComboSpreadRFQStatusFiltre() As CSpreadCombo
-  Private Property ComboSpreadPOStatusFiltre() As CSpreadCombo
-  Private Property ComboSpreadPriceListCond() As CSpreadCombo
-  Private Property ComboSpreadPriceListCondFiltre() As CSpreadCombo
-  Private Property ComboSpreadPriceListUOM() As CSpreadCombo
-  Private Property ComboSpreadPriceListUOMFiltre() As CSpreadCombo
-  Private Property ComboSpreadPriceListCurrency() As CSpreadCombo
-  Private Property ComboSpreadPriceListCurrencyFiltre() As CSpreadCombo
-  Private Property ComboSpreadInterchangeRelation() As CSpreadCombo
 
 #End Region
 #Region " Initialisation des combos "

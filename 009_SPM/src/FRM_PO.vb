@@ -343,11 +343,11 @@ Public Class FRM_PO
     Public Sub RefreshDocument() Implements I_MdiDocument.RefreshDocument
         ' CTU_PO exists only outside CONSULT mode. CanBeRefresh, CanBePrint and MenuEnable return
         ' False in that mode.
-        CTU_PO.RefreshDocument()
+        CTU_PO.RefreshDoc()
     End Sub
     Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
         ' Does nothing in CONSULT mode; that view saves through TAB_PO when the window closes.
-        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.CONSULT Then CTU_PO.SaveDocument()
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.CONSULT Then CTU_PO.Save()
     End Sub
     Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
         CTU_PO.Print()

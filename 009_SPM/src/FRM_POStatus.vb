@@ -119,6 +119,19 @@ Public Class FRM_POStatus
         AddHandler Me.Load, AddressOf FRM_POStatus_Load
     End Sub
 
+    ''' <summary>
+    ''' Rights, header controls, the customer search and the characters stripped from part number
+    ''' filters; the grid stays empty until a request runs.
+    ''' </summary>
+    Private Sub FRM_POStatus_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        InitStyle(Me)
+        initModeOuverture()
+        InitCartouche()
+        loadListeClient()
+        getInterferChars()
+        InitErrorProvider()
+    End Sub
+
     Private Sub loadListeClient()
         m_interfaceCache = New CInterfaceCache_2Fields(TalvoVia.RSCache.typeCacheTiers.clientSPM, AddressOf onTiersChange, Me.MdiParent)
     End Sub

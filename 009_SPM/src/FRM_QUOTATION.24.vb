@@ -545,4 +545,18 @@ Partial Public Class FRM_QUOTATION
 
 #End Region
 
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+    End Sub
+
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
+    End Sub
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
 End Class

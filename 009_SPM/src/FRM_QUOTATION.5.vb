@@ -171,7 +171,7 @@ Partial Public Class FRM_QUOTATION : Inherits System.Windows.Forms.Form : Implem
             totalCount = 0
             ' Counts rows over every selection range. For example, ranges of 2 and 3 rows give 5.
             For i As Integer = 0 To FPS_PN.Sheets.Item(idxActiveSheet).GetSelections.GetUpperBound(0)
-                totalCount += FPS_PN.Sheets.Item(idxActiveSheet).GetSelections.Item(i).RowCount
+                totalCount += FPS_PN.Sheets(idxActiveSheet).GetSelections(i).RowCount
             Next
         End If
 
@@ -188,7 +188,7 @@ Partial Public Class FRM_QUOTATION : Inherits System.Windows.Forms.Form : Implem
             Dim IdxPN As Integer = FPS_PN.Sheets.Item(idxActiveSheet).Cells(FPS_PN.Sheets.Item(idxActiveSheet).ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value
             ' A line flagged pn_INEXISTANT_ou_noPrices gets the unknown-PN menu instead, but only
             ' when exactly one row is selected on sheet 0.
-            If IdxPN <> -1 AndAlso CType(Me.Quotation.Lignes.Item(IdxPN), CLigneDevisClient).m_CasParticulier = CLigneDevisClient.TypeCasParticulier.pn_INEXISTANT_ou_noPrices Then
+            If IdxPN <> -1 AndAlso CType(Me.Quotation.Lignes(IdxPN), CLigneDevisClient).m_CasParticulier = CLigneDevisClient.TypeCasParticulier.pn_INEXISTANT_ou_noPrices Then
                 DirectCast(FPS_PN, Control).ContextMenu = Me.CTXMNU_QUOTATION_UNKNOWNPN
             End If
         End If

@@ -9,7 +9,6 @@ Partial Public Class FRM_QUOTATION
 
 
 #Region "Attributs"
-    Private EtatsCommentaires()() As Module1.Etat
 
 #End Region
 

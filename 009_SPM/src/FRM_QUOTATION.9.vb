@@ -51,7 +51,7 @@ Partial Public Class FRM_QUOTATION
 
             ' The index column maps the grid row to its position in Quotation.Contact. In consult
             ' mode -1 is passed in its place.
-            Contact = New FRM_Contact(ModeOuverture.CONSULT, Quotation.Contact.Item(CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)), -1, Quotation.Client, False)
+            Contact = New FRM_Contact(ModeOuverture.CONSULT, Quotation.Contact(CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)), -1, Quotation.Client, False)
             Contact.MdiParent = MdiParent
             Contact.FenetreParent = Me
             AddHandler Contact.Closing, AddressOf FRM_CONTACT_Closing
@@ -93,7 +93,7 @@ Partial Public Class FRM_QUOTATION
 
             'true -> pas d'erreur
             If VerifChampsObligatoires() Then
-                Contact = New FRM_Contact(ModeOuverture.MODIFY, Quotation.Contact.Item(CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)), CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value), Quotation.Client, False)
+                Contact = New FRM_Contact(ModeOuverture.MODIFY, Quotation.Contact(CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)), CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value), Quotation.Client, False)
                 Contact.MdiParent = MdiParent
                 Contact.FenetreParent = Me
                 AddHandler Contact.Closing, AddressOf FRM_CONTACT_Closing
@@ -191,7 +191,7 @@ Partial Public Class FRM_QUOTATION
                         If Compteur <> e.Row AndAlso FPS_CONTACT_Sheet1.Cells(Compteur, e.Column).Value = True Then
                             FPS_CONTACT_Sheet1.Cells(Compteur, e.Column).Value = False
                             'Maj
-                            Quotation.Contact.Item(CInt(FPS_CONTACT_Sheet1.Cells(Compteur, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)).Defaut = False
+                            Quotation.Contact(CInt(FPS_CONTACT_Sheet1.Cells(Compteur, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)).Defaut = False
                             ' EtatsContacts is indexed by the contact index, the same as
                             ' Quotation.Contact, not by the grid row.
                             EtatsContacts(CInt(FPS_CONTACT_Sheet1.Cells(Compteur, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)) = Etat.Change
@@ -202,7 +202,7 @@ Partial Public Class FRM_QUOTATION
 
                 ' This flips the stored flag rather than copying the cell value. The flag follows
                 ' the checkbox only if the two matched before the click.
-                Quotation.Contact.Item(CInt(FPS_CONTACT_Sheet1.Cells(e.Row, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)).Defaut = Not Quotation.Contact.Item(CInt(FPS_CONTACT_Sheet1.Cells(e.Row, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)).Defaut
+                Quotation.Contact(CInt(FPS_CONTACT_Sheet1.Cells(e.Row, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)).Defaut = Not Quotation.Contact(CInt(FPS_CONTACT_Sheet1.Cells(e.Row, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)).Defaut
                 EtatsContacts(CInt(FPS_CONTACT_Sheet1.Cells(e.Row, Constantes.FPS_COL_QUOTATION_CONTACT_INDEX).Value)) = Etat.Change
 
                 SetChangement()
@@ -257,4 +257,59 @@ Partial Public Class FRM_QUOTATION
 
 #End Region
 
+
+    ''' <summary>
+    ''' View acts on one contact; removing needs a selection and a window that is not read-only.
+    ''' </summary>
+    Private Sub FPS_CONTACT_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_CONTACT.SelectionChanged
+        Dim nb As Integer = 0
+        For y1 As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
+            nb += FPS_CONTACT_Sheet1.GetSelections(y1).RowCount
+        Next
+        If CTXMNU_CONTACT_VIEW.Visible Then CTXMNU_CONTACT_VIEW.Enabled = (nb = 1)
+        If CTXMNU_CONTACT_REMOVE.Visible Then CTXMNU_CONTACT_REMOVE.Enabled = (nb > 0) AndAlso ModeOuverture <> ModeOuverture.CONSULT
+    End Sub
+
+    ''' <summary>
+    ''' Waiting for validation can be changed only until validated is ticked, and validated only
+    ''' while waiting is ticked. A user tick marks the quotation as changed; once validated, the
+    ''' customer is locked (UpdateClient).
+    ''' </summary>
+    Private Sub CHB_VALIDATED_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_VALIDATED.CheckedChanged, CHB_WAITINGVALIDATION.CheckedChanged
+        If ModeOuverture <> ModeOuverture.CONSULT Then
+            CHB_WAITINGVALIDATION.Enabled = Not CHB_VALIDATED.Checked
+            CHB_VALIDATED.Enabled = CHB_WAITINGVALIDATION.Checked
+            UpdateClient()
+        End If
+        If Not ChargementEnCours Then SetChangement()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the information window (stock, vendors, RFQs, quotations, POs) of the part on the
+    ''' active line. A split line shows the part of the line heading its block, as AjouteInfosPN
+    ''' reads it back; a kit line also gets the work order tab.
+    ''' </summary>
+    Private Sub CTXMNU_QUOTATION_VIEW_INFOS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_QUOTATION_VIEW_INFOS.Click, CTXMNU_KIT_VIEW_INFOS.Click
+        Dim sv As FarPoint.Win.Spread.SheetView = FPS_PN.ActiveSheet
+        Dim ligne As Integer = sv.ActiveRowIndex
+        If ligne < 0 Then Exit Sub
+        Dim rang As Integer = ligne
+        While rang > 0 AndAlso IsLigneSplit(rang, sv)
+            rang -= 1
+        End While
+        If rang <> ligne Then rang += 1
+
+        Dim frmInfos As New FRM_RequisitionInfos(typeDocument.RFQ, sender Is CTXMNU_KIT_VIEW_INFOS)
+        frmInfos.SetIDPN = CInt(sv.Cells(ligne, SAVE_FPS_COL_QUOTATION_PN_IDPN).Value)
+        frmInfos.SetLibellePN = LTrim(CStr(sv.Cells(rang, SAVE_FPS_COL_QUOTATION_PN_PN).Value))
+        frmInfos.SetNumberReq = TBX_NUMBER.Text
+        frmInfos.IndexLigneSpread = ligne
+        frmInfos.IndexSheetView = FPS_PN.ActiveSheetIndex
+        frmInfos.Mode = ModeOuverture
+        frmInfos.MdiParent = Me.MdiParent
+        frmInfos.FenetreParent = Me
+        If frmInfos.open() Then
+            FenetresEnfants.Add(frmInfos)
+        End If
+    End Sub
 End Class

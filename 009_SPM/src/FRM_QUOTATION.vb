@@ -247,7 +247,7 @@ Partial Public Class FRM_QUOTATION
     Private K_COLSPAN As Integer
     Private m_OutilsGestionMenuContextOrigin As OutilsGraphique.ClassContextMenuOrigin
     Private m_InfosTauxConversion As CConversionDevise
-    Private m_intefaceCache As CacheTools.Tiers.CInterfaceCache_1Field
+    Private m_intefaceCache As SPM_Core.CacheTools.Tiers.CInterfaceCache_1Field
     ''' <summary>
     ''' A Point is a structure, so this field is never Nothing. An unset value reads as (0, 0), the
     ''' same as a real position at the origin.

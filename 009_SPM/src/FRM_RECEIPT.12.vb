@@ -116,11 +116,11 @@ Partial Public Class FRM_RECEIPT
                     FinAttente(False)
                     ' Only this branch asks the MDI to refresh the five linked orders, each keyed
                     ' by the number in TBX_NUMBER.
-                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDRep_CmdClient, eTypeDocument.RepairCustomerOrder, eRequestType.refresh, eTypeDocument.Receipt, TBX_NUMBER.Text))
-                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDREP_CmdFour, eTypeDocument.RepairSupplierOrder, eRequestType.refresh, eTypeDocument.Receipt, TBX_NUMBER.Text))
-                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDExc_CmdClient, eTypeDocument.ExchangeCustomerOrder, eRequestType.refresh, eTypeDocument.Receipt, TBX_NUMBER.Text))
-                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDExc_CmdFour, eTypeDocument.ExchangeSupplierOrder, eRequestType.refresh, eTypeDocument.Receipt, TBX_NUMBER.Text))
-                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDKit_WorkOrder, eTypeDocument.KitWorkOrder, eRequestType.refresh, eTypeDocument.Receipt, TBX_NUMBER.Text))
+                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDRep_CmdClient, CDeleteDoc_Infos.eTypeDocument.RepairCustomerOrder, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.Receipt, TBX_NUMBER.Text))
+                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDREP_CmdFour, CDeleteDoc_Infos.eTypeDocument.RepairSupplierOrder, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.Receipt, TBX_NUMBER.Text))
+                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDExc_CmdClient, CDeleteDoc_Infos.eTypeDocument.ExchangeCustomerOrder, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.Receipt, TBX_NUMBER.Text))
+                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDExc_CmdFour, CDeleteDoc_Infos.eTypeDocument.ExchangeSupplierOrder, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.Receipt, TBX_NUMBER.Text))
+                    m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDKit_WorkOrder, CDeleteDoc_Infos.eTypeDocument.KitWorkOrder, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.Receipt, TBX_NUMBER.Text))
                 End If
             Catch ex As SoapException
                 ' A SOAP failure on a new receipt goes up to the caller. On a modified receipt it
@@ -196,7 +196,7 @@ Partial Public Class FRM_RECEIPT
             Try
                 ' The error info holds one row, with the serial number in column 0 and the PN in
                 ' column 1. %1 takes the PN and %2 takes the serial number.
-                Dim ds As DataSet = webErrorInfo.GetInfoError(CModule.Mode.magasins, Retour.m_id)
+                Dim ds As DataSet = webErrorInfo.GetInfoError(TalvoVia.Mode.magasins, Retour.m_id)
                 t = ds.Tables(0)
                 Debug.Assert(t.Rows.Count = 1)
                 sn = t.Rows(0).Item(0)
@@ -234,7 +234,7 @@ Partial Public Class FRM_RECEIPT
             Dim msg As String
             ' Unlike the other error cases, this call has no SOAP handler and leaves DialogResult
             ' unchanged.
-            Dim ds As DataSet = webErrorInfo.GetInfoError(CModule.Mode.magasins, Retour.m_id)
+            Dim ds As DataSet = webErrorInfo.GetInfoError(TalvoVia.Mode.magasins, Retour.m_id)
             t = ds.Tables(0)
             Debug.Assert(t.Rows.Count = 1)
             sn = t.Rows(0).Item(0)

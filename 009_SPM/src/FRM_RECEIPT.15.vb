@@ -25,12 +25,6 @@ Partial Public Class FRM_RECEIPT
         End Set
     End Property
 
-    Public WriteOnly Property IDReception() As Integer
-        Set(ByVal value As Integer)
-            Reception.IDReception = value
-        End Set
-    End Property
-
     Public WriteOnly Property FenetreParent() As Form
         Set(ByVal value As Form)
             FenParent = value
@@ -576,4 +570,15 @@ Partial Public Class FRM_RECEIPT
 
 #End Region
 
+
+    ''' <summary>
+    ''' Opening modes given to Mode by other windows. CreateReqFromWorkOrder opens an empty
+    ''' document in creation, which the caller then fills from a work order.
+    ''' </summary>
+    Public Enum eMode
+        Consultation = SPM_Core.Module1.ModeOuverture.Consultation
+        Modification = SPM_Core.Module1.ModeOuverture.Modification
+        Creation = SPM_Core.Module1.ModeOuverture.Creation
+        CreateReqFromWorkOrder = SPM_Core.Module1.ModeOuverture.Creation
+    End Enum
 End Class

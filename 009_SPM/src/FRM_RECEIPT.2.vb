@@ -6,7 +6,6 @@ Partial Public Class FRM_RECEIPT
 
 #Region "Déclaration des varariables"
 
-    Private WithEvents ComboSpreadReceiptCond As CSpreadCombo
 
 #End Region
 

@@ -339,7 +339,7 @@ Partial Public Class FRM_RECEIPT
     Private Sub FRM_SELECT_ALTERNATE_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Dim Resultat As ArrayList
         Dim indexLigneCourante As Integer
-        Dim pn() As TalvoVia.CPN_Complet
+        Dim pn() As TalvoVia.CLigneReceipt
         Dim index As Integer
         Dim indexNvlLigne As Integer
         Dim idx As Integer

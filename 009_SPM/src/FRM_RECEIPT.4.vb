@@ -442,4 +442,238 @@ Partial Public Class FRM_RECEIPT
         End If
     End Sub
 
+
+#Region "Numéro et type"
+    Private Sub BTN_NUMBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NUMBER.Click
+        Dim NomFenetre As New FRM_SelectFormat(FRM_SelectFormat.TypeDeDoc.Order, FRM_SelectFormat.SousTypeDeDoc.Reception, CBX_SITE.SelectedValue)
+
+        NomFenetre.MdiParent = MdiParent
+        NomFenetre.FenetreParent = Me
+        AddHandler NomFenetre.Closing, AddressOf FRM_SELECTFORMAT_Closing
+        If NomFenetre.Open Then
+            FenetresEnfants.Add(NomFenetre)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' As for the delivery note: the next number is taken through the numbering tool, or an
+    ''' unused number picked in the list replaces the one reserved.
+    ''' </summary>
+    Private Sub FRM_SELECTFORMAT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim ResultatSelectionFormat As FRM_SelectFormat = CType(sender, FRM_SelectFormat)
+        If ResultatSelectionFormat.DialogResult = DialogResult.Yes Then
+            If ResultatSelectionFormat.RDB_NEXT.Checked Then
+                getNumdoc(True)
+                Reception.IDNumDoc = ResultatSelectionFormat.getNumber(0)
+            ElseIf ResultatSelectionFormat.RDB_UNUSED.Checked Then
+                m_numTools.tryToAnnuleResa(CBX_SITE.SelectedValue, TBX_NUMBER.Text)
+                Reception.IDNumDoc = ResultatSelectionFormat.getNumber(0)
+                Reception.Numero = ResultatSelectionFormat.getNumber(1)
+                Reception.IDFormat = ResultatSelectionFormat.getNumber(2)
+                TBX_NUMBER.Text = Reception.Numero
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A new receipt type shows its own tab and add rules. Moving to or from a purchase receipt
+    ''' drops the lines taken from the order, after the user has agreed to lose them.
+    ''' </summary>
+    Private Sub CBX_RECEIPTTYPE_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_RECEIPTTYPE.SelectedIndexChanged
+        If ChargementEnCours Then Exit Sub
+        If CBX_RECEIPTTYPE.SelectedValue = Reception.IDTypeEntree Then Exit Sub
+
+        Dim achat As Boolean = (CBX_RECEIPTTYPE.SelectedValue = ReceiptType.Purchase)
+        If (Reception.IDTypeEntree = ReceiptType.Purchase) <> achat AndAlso Reception.Lignes IsNot Nothing AndAlso Reception.Lignes.Length > 0 Then
+            If Module1.MsgBox("Message_DeleteLgnExp", "Title_Warning", MessageBoxButtons.OKCancel, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Cancel Then
+                CBX_RECEIPTTYPE.SelectedValue = Reception.IDTypeEntree
+                Exit Sub
+            End If
+            Reception.Lignes = Nothing
+            EtatsLignes = Nothing
+            FPS_RECEIPT_Sheet1.RowCount = 0
+            TBX_ORDER.Text = Nothing
+        End If
+
+        Reception.IDTypeEntree = CType(CBX_RECEIPTTYPE.SelectedValue, Integer)
+        initReceiptType()
+        updateTabs(False)
+        UpdateMenuContextAdd()
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' A new site takes a new number: the one reserved on the old site is released first. Lines
+    ''' that do not come from a purchase order are dropped, as their stores belong to the old site.
+    ''' </summary>
+    Private Sub CBX_SITE_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedIndexChanged
+        If ChargementEnCours Then Exit Sub
+        If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
+            webDocType.tryToAnnuleResa(Reception.IDFormat, TBX_NUMBER.Text, 0)
+            InitDocNumber()
+        End If
+        RangNouvelleLigne = 1
+        If Not CBX_RECEIPTTYPE.SelectedValue = ReceiptType.Purchase Then
+            Reception.Lignes = Nothing
+            EtatsLignes = Nothing
+            FPS_RECEIPT_Sheet1.RowCount = 0
+        End If
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' The packages are read once, the first time their tab is shown, for a saved receipt.
+    ''' </summary>
+    Private Sub TAB_RECEIPT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TAB_RECEIPT.SelectedIndexChanged
+        If TAB_RECEIPT.SelectedTab Is TAB_PACKAGES Then
+            If Not TABPACKAGEDejaActive AndAlso Reception.IDReception <> 0 Then
+                AfficheInfosColis()
+                TABPACKAGEDejaActive = True
+            End If
+        End If
+    End Sub
+#End Region
+
+#Region "Lignes"
+    ''' <summary>
+    ''' Header clicks never reorder rows: groups and split rows must stay together.
+    ''' </summary>
+    Private Sub FPS_RECEIPT_AutoSortingColumn(ByVal sender As Object, ByVal e As AutoSortingColumnEventArgs) Handles FPS_RECEIPT.AutoSortingColumn
+        e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' A right-click selects the row under the cursor; a tagged column header folds or unfolds
+    ''' its columns and a row header button folds or unfolds its group.
+    ''' </summary>
+    Private Sub FPS_RECEIPT_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles FPS_RECEIPT.CellClick
+        If Not e.ColumnHeader And Not e.RowHeader Then
+            If e.Button = Windows.Forms.MouseButtons.Right AndAlso Not FPS_RECEIPT_Sheet1.IsSelected(e.Row, -1) Then
+                FPS_RECEIPT_Sheet1.ClearSelection()
+                FPS_RECEIPT_Sheet1.ActiveRowIndex = e.Row
+                FPS_RECEIPT_Sheet1.AddSelection(e.Row, -1, 1, -1)
+                FPS_RECEIPT_SelectionChanged(sender, New SelectionChangedEventArgs(e.View, FPS_RECEIPT_Sheet1.GetSelection(0)))
+            End If
+
+        ElseIf e.ColumnHeader AndAlso FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).Tag <> Nothing Then
+            If FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ferme Then
+                FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ouvert
+                CType(FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).CellType, ButtonCellType).Picture = images.GetObject("Expand")
+            Else
+                FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ferme
+                CType(FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).CellType, ButtonCellType).Picture = images.GetObject("Collapse")
+            End If
+            Dim ouvert As Boolean = (FPS_RECEIPT_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ouvert)
+            Select Case e.Column
+                Case SAVE_FPS_COL_RECEIPT_PN
+                    FPS_RECEIPT_Sheet1.Columns(SAVE_FPS_COL_RECEIPT_DESCRIPTION).Visible = ouvert AndAlso FPS_COL_RECEIPT_DESCRIPTION_VISIBLE
+                Case SAVE_FPS_COL_RECEIPT_SN
+                    FPS_RECEIPT_Sheet1.Columns(SAVE_FPS_COL_RECEIPT_BN).Visible = ouvert AndAlso FPS_COL_RECEIPT_BN_VISIBLE
+                    FPS_RECEIPT_Sheet1.Columns(SAVE_FPS_COL_RECEIPT_IN).Visible = ouvert AndAlso FPS_COL_RECEIPT_IN_VISIBLE
+                    FPS_RECEIPT_Sheet1.Columns(SAVE_FPS_COL_RECEIPT_MANUFDATE).Visible = ouvert AndAlso FPS_COL_RECEIPT_MANUFDATE_VISIBLE
+                    FPS_RECEIPT_Sheet1.Columns(SAVE_FPS_COL_RECEIPT_CUREDATE).Visible = ouvert AndAlso FPS_COL_RECEIPT_CUREDATE_VISIBLE
+                    FPS_RECEIPT_Sheet1.Columns(SAVE_FPS_COL_RECEIPT_EXPDATE).Visible = ouvert AndAlso FPS_COL_RECEIPT_EXPDATE_VISIBLE
+                    If FPS_COL_RECEIPT_NBCHARACTERISTIC <> 0 AndAlso FPS_COL_RECEIPT_CHARACTERISTIC_VISIBLE Then
+                        For Col As Integer = SAVE_FPS_COL_RECEIPT_CHARACTERISTIC To SAVE_FPS_COL_RECEIPT_CHARACTERISTIC + FPS_COL_RECEIPT_NBCHARACTERISTIC - 1
+                            FPS_RECEIPT_Sheet1.Columns(Col).Visible = ouvert
+                        Next
+                    End If
+            End Select
+
+        ElseIf e.RowHeader AndAlso FPS_RECEIPT_Sheet1.RowCount <> 0 AndAlso TypeOf FPS_RECEIPT_Sheet1.RowHeader.Cells(e.Row, 0).CellType Is ButtonCellType _
+            AndAlso CType(FPS_RECEIPT_Sheet1.RowHeader.Cells(e.Row, 0).CellType, ButtonCellType).Picture IsNot Nothing AndAlso e.Row < FPS_RECEIPT_Sheet1.RowCount - 1 Then
+            Dim row As Integer = e.Row + 1
+            If FPS_RECEIPT_Sheet1.Rows(row).Visible Then
+                ' Child rows have an empty part number cell.
+                Do While FPS_RECEIPT_Sheet1.Cells(row, SAVE_FPS_COL_RECEIPT_PN).Value = Nothing
+                    FPS_RECEIPT_Sheet1.Rows(row).Visible = False
+                    If row = FPS_RECEIPT_Sheet1.RowCount - 1 Then Exit Do
+                    row += 1
+                Loop
+                CType(FPS_RECEIPT_Sheet1.RowHeader.Cells(e.Row, 0).CellType, ButtonCellType).Picture = images.GetObject("Collapse")
+            Else
+                Do While Not FPS_RECEIPT_Sheet1.Rows(row).Visible
+                    FPS_RECEIPT_Sheet1.Rows(row).Visible = True
+                    If row = FPS_RECEIPT_Sheet1.RowCount - 1 Then Exit Do
+                    row += 1
+                Loop
+                CType(FPS_RECEIPT_Sheet1.RowHeader.Cells(e.Row, 0).CellType, ButtonCellType).Picture = images.GetObject("Expand")
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Viewing acts on one row, duplicating on one row that is not a group, and the add rules of
+    ''' the receipt type (UpdateMenuContextAdd) are applied last.
+    ''' </summary>
+    Private Sub FPS_RECEIPT_SelectionChanged(ByVal sender As Object, ByVal e As SelectionChangedEventArgs) Handles FPS_RECEIPT.SelectionChanged
+        Dim nb As Integer = 0
+        For i As Integer = 0 To FPS_RECEIPT_Sheet1.GetSelections.GetUpperBound(0)
+            nb += FPS_RECEIPT_Sheet1.GetSelections(i).RowCount
+        Next
+        Dim uneLigne As Boolean = (nb = 1)
+        Dim edition As Boolean = (ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation)
+
+        If CTXMNU_RECEIPT_VIEW.Visible Then CTXMNU_RECEIPT_VIEW.Enabled = uneLigne
+        If CTXMNU_RECEIPT_VIEW_PN.Visible Then CTXMNU_RECEIPT_VIEW_PN.Enabled = uneLigne
+        If CTXMNU_RECEIPT_PNCOPY.Visible Then CTXMNU_RECEIPT_PNCOPY.Enabled = (nb > 0)
+        If CTXMNU_RECEIPT_DUPLICATE.Visible Then CTXMNU_RECEIPT_DUPLICATE.Enabled = uneLigne AndAlso edition AndAlso Not LigneGroupe(FPS_RECEIPT_Sheet1.ActiveRowIndex, FPS_RECEIPT_Sheet1)
+        If CTXMNU_RECEIPT_ALTERNATE.Visible Then CTXMNU_RECEIPT_ALTERNATE.Enabled = uneLigne AndAlso edition
+        If CTXMNU_RECEIPT_SetManufacturer.Visible Then CTXMNU_RECEIPT_SetManufacturer.Enabled = uneLigne AndAlso edition
+        UpdateMenuContextAdd()
+    End Sub
+
+    ''' <summary>
+    ''' Copies an edited cell into its receipt line (found through the index column) and marks the
+    ''' line and the receipt as changed. Writes made while loading are ignored.
+    ''' </summary>
+    Private Sub FPS_RECEIPT_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_RECEIPT_Sheet1.CellChanged
+        If ChargementEnCours Then Exit Sub
+        If FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value Is Nothing Then Exit Sub
+        Dim indice As Integer = CInt(FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value)
+        Dim valeur As Object = FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column).Value
+        Dim ligne As TalvoVia.CLigneReceipt = Reception.Lignes(indice)
+
+        Select Case e.Column
+            Case SAVE_FPS_COL_RECEIPT_RECEIVEDQTY
+                ligne.QteRecue = CDec(If(valeur, 0D))
+            Case SAVE_FPS_COL_RECEIPT_RECEIVEDUOM
+                ligne.IDUOMReception = CInt(If(valeur, 0))
+            Case SAVE_FPS_COL_RECEIPT_RECEIVEDCOND
+                ligne.IDConditionRecu = CInt(If(valeur, 0))
+            Case SAVE_FPS_COL_RECEIPT_PRIORITY
+                ligne.Priorite = CInt(If(valeur, 0))
+            Case SAVE_FPS_COL_RECEIPT_SN
+                ligne.SN = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_BN
+                ligne.BN = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_IN
+                ligne.InternalNumber = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_MANUFDATE
+                ligne.DateFab = If(valeur Is Nothing, Nothing, CDate(valeur))
+            Case SAVE_FPS_COL_RECEIPT_CUREDATE
+                ligne.DateSortie = If(valeur Is Nothing, Nothing, CDate(valeur))
+            Case SAVE_FPS_COL_RECEIPT_EXPDATE
+                ligne.DatePeremption = If(valeur Is Nothing, Nothing, CDate(valeur))
+            Case SAVE_FPS_COL_RECEIPT_UNITPRICE
+                ligne.PrixUnitaire = CDec(If(valeur, 0D))
+            Case SAVE_FPS_COL_RECEIPT_CURRENCY
+                ligne.IDDevise = CInt(If(valeur, 0))
+            Case SAVE_FPS_COL_RECEIPT_AMDT
+                ligne.AMDT = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_CSN
+                ligne.CSN = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_TSN
+                ligne.TSN = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_CSO
+                ligne.CSO = CStr(valeur)
+            Case SAVE_FPS_COL_RECEIPT_TSO
+                ligne.TSO = CStr(valeur)
+            Case Else
+                Exit Sub
+        End Select
+        EtatsLignes(indice) = Etat.Change
+        Changement = True
+    End Sub
+#End Region
 End Class

@@ -276,7 +276,7 @@ Partial Public Class FRM_RECEIPT
 
         ' A new receipt opens in its own form in creation mode with ID 0, under the same MDI
         ' parent and with this form as its parent window.
-        FRM_NEW.Mode = Module1.Mode.Creation
+        FRM_NEW.Mode = SPM_Core.Module1.ModeOuverture.Creation
         FRM_NEW.IDReception = 0
 
         FRM_NEW.MdiParent = MdiParent
@@ -327,7 +327,7 @@ Partial Public Class FRM_RECEIPT
             '                               *** PURCHASE ***
             ' Réception de matériel acheté
             ' --------------------------------------------------
-            Case rt_purchase_order
+            Case ReceiptType.Purchase
 
                 ' Inserted at position 1, right after the first tab.
                 TabControl1.TabPages.Insert(1, TAB_PO)
@@ -345,7 +345,7 @@ Partial Public Class FRM_RECEIPT
             '                               *** EXCHANGE ***
             ' Réception de pièces  de remplacement 
             ' --------------------------------------------------
-            Case rt_exchange
+            Case ReceiptType.Standard
 
                 ' Exchange shows no extra tab. It is the only type that enables adding receipts
                 ' and the site combo.
@@ -362,7 +362,7 @@ Partial Public Class FRM_RECEIPT
             '                               *** REPAIR REQUEST ***
             ' Réception de matériel retourné pour une demande de réparation
             ' --------------------------------------------------
-            Case rt_rr
+            Case ReceiptType.RepairReq
                 TabControl1.TabPages.Insert(1, TAB_RRQ)
 
                 CTXMNU_RECEIPT_ADD.Enabled = False
@@ -376,7 +376,7 @@ Partial Public Class FRM_RECEIPT
             '                               *** REPAIR ORDER ***
             ' Réception de matériel retourné pour une ordre de réparation
             ' --------------------------------------------------
-            Case rt_ro
+            Case ReceiptType.RepairOrder
                 TabControl1.TabPages.Insert(1, TAB_RO)
 
                 CTXMNU_RECEIPT_ADD.Enabled = False
@@ -386,7 +386,7 @@ Partial Public Class FRM_RECEIPT
                 End If
 
 
-            Case rt_EXCClient
+            Case ReceiptType.ExchangeClient
                 TabControl1.TabPages.Insert(1, TAB_EXCCLIENT)
 
                 CTXMNU_RECEIPT_ADD.Enabled = False
@@ -394,7 +394,7 @@ Partial Public Class FRM_RECEIPT
                 If flagChangeComboType Then
                     CBX_RECEIPTTYPE.SelectedValue = CConstantesManager.getInstance().Receipt_Type_idExcClient
                 End If
-            Case rt_EXCFournisseur
+            Case ReceiptType.ExchangeOrder
                 TabControl1.TabPages.Insert(1, TAB_EXCORDER)
 
                 CTXMNU_RECEIPT_ADD.Enabled = False
@@ -402,7 +402,7 @@ Partial Public Class FRM_RECEIPT
                 If flagChangeComboType Then
                     CBX_RECEIPTTYPE.SelectedValue = CConstantesManager.getInstance().Receipt_Type_idExcFour
                 End If
-            Case rt_WorkOrder
+            Case ReceiptType.WorkOrder
                 TabControl1.TabPages.Insert(1, TAB_WORKORDER)
 
                 CTXMNU_RECEIPT_ADD.Enabled = False

@@ -230,10 +230,10 @@ Partial Public Class FRM_REQUISITION
         ' Each item's value is the unit's length in days, with a month counted as 30 and a year as
         ' 365; for example 3 weeks = 3 × 7 = 21 days.
         aList.AddRange({ _
-            New SPM.CacheTools.Article.ListItem(ressource.GetString("Various_Days"), 1), _
-            New SPM.CacheTools.Article.ListItem(ressource.GetString("Various_Weeks"), 7), _
-            New SPM.CacheTools.Article.ListItem(ressource.GetString("Various_Months"), 30), _
-            New SPM.CacheTools.Article.ListItem(ressource.GetString("Various_Years"), 365)})
+            New ListItem(ressource.GetString("Various_Days"), 1), _
+            New ListItem(ressource.GetString("Various_Weeks"), 7), _
+            New ListItem(ressource.GetString("Various_Months"), 30), _
+            New ListItem(ressource.GetString("Various_Years"), 365)})
         ComboSpreadRequisitionLeadTimeUnit = New CSpreadCombo(aList, 1)
         FPS_REQUISITION_Sheet1.Columns(SAVE_FPS_COL_REQUISITION_PN_SALELEADTIMEUNIT).CellType = ComboSpreadRequisitionLeadTimeUnit
 

@@ -12,7 +12,6 @@ Partial Public Class FRM_REQUISITION
     Implements I_MdiDocument
     Implements I_Document_InfosAble
 
-    Private EtatsCommentaires()() As Etat
 
 #Region " Affiche totaux HT/ TTC "
     '************************************************************

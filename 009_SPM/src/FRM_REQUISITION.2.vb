@@ -208,7 +208,7 @@ Partial Public Class FRM_REQUISITION
         initConsigne()
         ' LIBELLE is translated before the table becomes the combo's data source, so the
         ' translated text is what gets displayed.
-        AMS.TOOLS.CDatasetTranslator.getInstance.translate(dsConsigneExp.Tables(0), "LIBELLE")
+        CDatasetTranslator.getInstance.translate(dsConsigneExp.Tables(0), "LIBELLE")
 
         Me.cbx_consigneexp.DisplayMember = "LIBELLE"
         Me.cbx_consigneexp.ValueMember = "ID"

@@ -141,7 +141,7 @@ Partial Public Class FRM_REQUISITION
     FPS_CONTACT_Sheet1.Cells(LigneActive, Constantes.FPS_COL_REQUISITION_CONTACT_FUNCTION).Value = Requisition.Contact(IndexContact).Fonction
     FPS_CONTACT_Sheet1.Cells(LigneActive, Constantes.FPS_COL_REQUISITION_CONTACT_DEPARTMENT).Value = Requisition.Contact(IndexContact).Departement
 
-    EnregistreCommande()
+    EnregistreRequisition(True)
 
   End Sub
 
@@ -577,9 +577,9 @@ Partial Public Class FRM_REQUISITION
       ' A part taken from stock opens the store, otherwise the supplier.
       If Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).PNDuStock Then
 
-        OuvreFenetreStore(Module1.ModeOuverture.Consultation, idTIERS, Me)
+        OuvreFenetreStore(SPM_Core.Module1.ModeOuverture.Consultation, idTIERS, Me)
       Else
-        OuvreFenetreVendor(Module1.ModeOuverture.Consultation, idTIERS, Me)
+        OuvreFenetreVendor(SPM_Core.Module1.ModeOuverture.Consultation, idTIERS, Me)
       End If
     End If
   End Sub
@@ -616,4 +616,25 @@ Partial Public Class FRM_REQUISITION
 
 #End Region
 
+
+    ''' <summary>
+    ''' Builds the controls and the empty record the window works on.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        Requisition = New CRequisition
+    End Sub
+
+
+    ''' <summary>
+    ''' Opening modes given to Mode by other windows. CreateReqFromWorkOrder opens an empty
+    ''' document in creation, which the caller then fills from a work order.
+    ''' </summary>
+    Public Enum eMode
+        Consultation = SPM_Core.Module1.ModeOuverture.Consultation
+        Modification = SPM_Core.Module1.ModeOuverture.Modification
+        Creation = SPM_Core.Module1.ModeOuverture.Creation
+        CreateReqFromWorkOrder = SPM_Core.Module1.ModeOuverture.Creation
+    End Enum
 End Class

@@ -721,4 +721,16 @@ Partial Public Class FRM_REQUISITION
 
 #End Region 'Renumerotation des Lignes
 
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+        PCT_PRINT_Click(Nothing, Nothing)
+    End Sub
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
 End Class

@@ -395,4 +395,277 @@ Partial Public Class FRM_REQUISITION
     End Sub
 
 
+
+#Region "Statut"
+    ''' <summary>
+    ''' Waiting for validation can be changed only until validated is ticked, and validated only
+    ''' while waiting is ticked. A user tick marks the requisition as changed.
+    ''' </summary>
+    Private Sub CHB_VALIDATED_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_VALIDATED.CheckedChanged, CHB_WAITINGVALIDATION.CheckedChanged
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
+            CHB_WAITINGVALIDATION.Enabled = Not CHB_VALIDATED.Checked
+            CHB_VALIDATED.Enabled = CHB_WAITINGVALIDATION.Checked
+        End If
+        If Not ChargementEnCours Then SetChangement(True)
+    End Sub
+#End Region
+
+#Region "Requisition"
+    ''' <summary>
+    ''' While a comment (sheet 1) is edited, the Del shortcut is taken off so the Delete key goes
+    ''' to the editor instead of removing the comment; it comes back when editing ends.
+    ''' </summary>
+    Private Sub FPS_REQUISITION_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_REQUISITION.EditModeOn
+        If FPS_REQUISITION.ActiveSheetIndex = 1 Then
+            CTXMNU_COMMENT_REMOVE.Shortcut = Shortcut.None
+        End If
+    End Sub
+
+    Private Sub FPS_REQUISITION_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_REQUISITION.EditModeOff
+        If FPS_REQUISITION.ActiveSheetIndex = 1 Then
+            CTXMNU_COMMENT_REMOVE.Shortcut = Shortcut.Del
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the information window (stock, vendors, RFQs, quotations, POs) of the part on the
+    ''' active line. A split line shows the part of the line heading its block, as AjouteInfosPN
+    ''' reads it back; a kit line also gets the work order tab.
+    ''' </summary>
+    Private Sub CTXMNU_REQUISITION_VIEW_INFOS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_REQUISITION_VIEW_INFOS.Click, CTXMNU_KIT_VIEW_INFOS.Click
+        Dim sv As SheetView = FPS_REQUISITION.ActiveSheet
+        Dim ligne As Integer = sv.ActiveRowIndex
+        If ligne < 0 Then Exit Sub
+        Dim rang As Integer = ligne
+        While rang > 0 AndAlso LigneSplit(rang, sv)
+            rang -= 1
+        End While
+        If rang <> ligne Then rang += 1
+
+        Dim frmInfos As New FRM_RequisitionInfos(typeDocument.requisitionLine, sender Is CTXMNU_KIT_VIEW_INFOS)
+        frmInfos.SetIDPN = CInt(sv.Cells(ligne, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value)
+        frmInfos.SetLibellePN = LTrim(CStr(sv.Cells(rang, SAVE_FPS_COL_REQUISITION_PN_PN).Value))
+        frmInfos.SetNumberReq = TBX_NUMBER.Text
+        frmInfos.SetInterSite = m_InterSite
+        frmInfos.IndexLigneSpread = ligne
+        frmInfos.IndexSheetView = FPS_REQUISITION.ActiveSheetIndex
+        frmInfos.Mode = ModeOuverture
+        frmInfos.MdiParent = Me.MdiParent
+        frmInfos.FenetreParent = Me
+        If frmInfos.open() Then
+            FenetresEnfants.Add(frmInfos)
+        End If
+    End Sub
+#End Region
+
+#Region "Contacts"
+    Private Sub CTXMNU_CONTACT_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_VIEW.Click
+        Dim index As Integer = CInt(FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_CONTACT_INDEX).Value)
+        Dim Contact As FRM_Contact
+        ' Read-only windows open the contact for viewing; otherwise it can be modified and the
+        ' change comes back through FRM_CONTACT_Closing.
+        If ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation Then
+            Contact = New FRM_Contact(SPM_Core.Module1.ModeOuverture.Consultation, Requisition.Contact(index), -1, Requisition.Client, False)
+        Else
+            Contact = New FRM_Contact(SPM_Core.Module1.ModeOuverture.Modification, Requisition.Contact(index), index, Requisition.Client, False)
+            AddHandler Contact.Closing, AddressOf FRM_CONTACT_Closing
+        End If
+        Contact.MdiParent = MdiParent
+        Contact.FenetreParent = Me
+        If Contact.open Then
+            FenetresEnfants.Add(Contact)
+        End If
+    End Sub
+
+    Private Sub CTXMNU_CONTACT_ADD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_ADD.Click
+        ' The contact list is filtered by the customer, so one must be chosen first.
+        If Requisition.IDClient <> 0 Then
+            Dim ListeContact As FRM_Liste
+            Dim ContactTiers As FRM_Liste.ListeContactTiers
+
+            ContactTiers.IDTiers = Requisition.IDClient
+            ListeContact = New FRM_Liste(ContactTiers, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1, True, False, False)
+            ListeContact.MdiParent = MdiParent
+            ListeContact.FenetreParent = Me
+            AddHandler ListeContact.Closing, AddressOf FRM_LISTE_CONTACT_Closing
+            If ListeContact.Open Then
+                FenetresEnfants.Add(ListeContact)
+            End If
+        Else
+            System.Windows.Forms.MessageBox.Show(ressource.GetString("Error_SelectCustomer"), ressource.GetString("Title_Requisition"), MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+    End Sub
+
+    Private Sub CTXMNU_CONTACT_REMOVE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_REMOVE.Click
+        Dim MessageQuestion As String
+        Dim Compteur As Integer = 0
+
+        For Index As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
+            Compteur += FPS_CONTACT_Sheet1.GetSelection(Index).RowCount
+        Next
+        If Compteur > 1 Then
+            MessageQuestion = ressource.GetString("Question_RemoveSelectedItems")
+        Else
+            MessageQuestion = ressource.GetString("Question_RemoveContact") & " " & FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_CONTACT_LASTNAME).Value & " - " & FPS_CONTACT_Sheet1.Cells(FPS_CONTACT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_CONTACT_FIRSTNAME).Value & " ?"
+        End If
+
+        If System.Windows.Forms.MessageBox.Show(MessageQuestion, ressource.GetString("Title_Contact"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
+            Dim ListSuppression As New ArrayList
+            For Index As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.Length - 1
+                For Index2 As Integer = FPS_CONTACT_Sheet1.GetSelection(Index).Row To FPS_CONTACT_Sheet1.GetSelection(Index).Row + FPS_CONTACT_Sheet1.GetSelection(Index).RowCount - 1
+                    SupprimerContact(CInt(FPS_CONTACT_Sheet1.Cells(Index2, Constantes.FPS_COL_REQUISITION_CONTACT_INDEX).Value))
+                    ListSuppression.Add(Index2)
+                Next
+            Next
+            ' Rows go from the highest index down so the indexes left in the list stay valid.
+            ListSuppression.Sort()
+            For Index As Integer = ListSuppression.Count - 1 To 0 Step -1
+                FPS_CONTACT_Sheet1.Rows.Remove(CInt(ListSuppression(Index)), 1)
+            Next
+            FPS_CONTACT_Sheet1.ClearSelection()
+            If CTXMNU_CONTACT_VIEW.Visible Then CTXMNU_CONTACT_VIEW.Enabled = False
+            If CTXMNU_CONTACT_REMOVE.Visible Then CTXMNU_CONTACT_REMOVE.Enabled = False
+            SetChangement(True)
+        End If
+    End Sub
+
+    Private Sub FPS_CONTACT_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_CONTACT.CellDoubleClick
+        If FPS_CONTACT_Sheet1.RowCount <> 0 AndAlso Not e.ColumnHeader AndAlso CTXMNU_CONTACT_VIEW.Visible Then
+            CTXMNU_CONTACT_VIEW_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub FPS_CONTACT_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_CONTACT.CellClick
+        If e.Button = MouseButtons.Right AndAlso Not e.ColumnHeader Then
+            If Not FPS_CONTACT_Sheet1.IsSelected(e.Row, -1) Then
+                FPS_CONTACT_Sheet1.ClearSelection()
+                FPS_CONTACT_Sheet1.ActiveRowIndex = e.Row
+                FPS_CONTACT_Sheet1.AddSelection(e.Row, -1, 1, -1)
+                FPS_CONTACT_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_CONTACT_Sheet1.GetSelection(0)))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Only one contact can be the default: ticking one clears the other and both are marked
+    ''' changed.
+    ''' </summary>
+    Private Sub FPS_CONTACT_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_CONTACT.ButtonClicked
+        If TypeOf e.EditingControl Is FarPoint.Win.FpCheckBox AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
+            Dim index As Integer = CInt(FPS_CONTACT_Sheet1.Cells(e.Row, Constantes.FPS_COL_REQUISITION_CONTACT_INDEX).Value)
+            If FPS_CONTACT_Sheet1.Cells(e.Row, e.Column).Value = True Then
+                For Compteur As Integer = 0 To FPS_CONTACT_Sheet1.RowCount - 1
+                    If Compteur <> e.Row AndAlso FPS_CONTACT_Sheet1.Cells(Compteur, e.Column).Value = True Then
+                        FPS_CONTACT_Sheet1.Cells(Compteur, e.Column).Value = False
+                        Requisition.Contact(CInt(FPS_CONTACT_Sheet1.Cells(Compteur, Constantes.FPS_COL_REQUISITION_CONTACT_INDEX).Value)).Defaut = False
+                        EtatsContacts(CInt(FPS_CONTACT_Sheet1.Cells(Compteur, Constantes.FPS_COL_REQUISITION_CONTACT_INDEX).Value)) = Etat.Change
+                        Exit For
+                    End If
+                Next
+            End If
+            Requisition.Contact(index).Defaut = CBool(FPS_CONTACT_Sheet1.Cells(e.Row, e.Column).Value)
+            EtatsContacts(index) = Etat.Change
+            SetChangement(True)
+        End If
+    End Sub
+
+    Private Sub FPS_CONTACT_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_CONTACT.SelectionChanged
+        Dim nb As Integer = 0
+        For y1 As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
+            nb += FPS_CONTACT_Sheet1.GetSelections(y1).RowCount
+        Next
+        If CTXMNU_CONTACT_VIEW.Visible Then CTXMNU_CONTACT_VIEW.Enabled = (nb = 1)
+        If CTXMNU_CONTACT_REMOVE.Visible Then CTXMNU_CONTACT_REMOVE.Enabled = (nb > 0) AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation
+    End Sub
+#End Region
+
+#Region "Documents liés"
+    ''' <summary>
+    ''' The delivery, PO and invoice grids list the documents made from this requisition: a
+    ''' right-click selects the row, a double-click or Enter opens it, and View follows the
+    ''' selection of one row.
+    ''' </summary>
+    Private Sub SelectLigneDoc(ByVal Sheet As SheetView, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+        If e.Button = MouseButtons.Right AndAlso Not e.ColumnHeader AndAlso Not Sheet.IsSelected(e.Row, -1) Then
+            Sheet.ClearSelection()
+            Sheet.ActiveRowIndex = e.Row
+            Sheet.AddSelection(e.Row, -1, 1, -1)
+        End If
+    End Sub
+
+    Private Function NbLignesSelectionnees(ByVal Sheet As SheetView) As Integer
+        For i As Integer = 0 To Sheet.GetSelections.GetUpperBound(0)
+            NbLignesSelectionnees += Sheet.GetSelections(i).RowCount
+        Next
+    End Function
+
+    Private Sub CTXMNU_DELIVERY_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_DELIVERY_VIEW.Click
+        If FPS_DELIVERY_Sheet1.ActiveRowIndex < 0 Then Exit Sub
+        FRM_DELIVERY.open(CInt(FPS_DELIVERY_Sheet1.Cells(FPS_DELIVERY_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_DELIVERY_IDDELIVERY).Value))
+    End Sub
+
+    Private Sub FPS_DELIVERY_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_DELIVERY.CellClick
+        SelectLigneDoc(FPS_DELIVERY_Sheet1, e)
+    End Sub
+
+    Private Sub FPS_DELIVERY_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_DELIVERY.CellDoubleClick
+        If Not e.ColumnHeader AndAlso CTXMNU_DELIVERY_VIEW.Visible Then CTXMNU_DELIVERY_VIEW_Click(sender, New EventArgs)
+    End Sub
+
+    Private Sub FPS_DELIVERY_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FPS_DELIVERY.KeyPress
+        If e.KeyChar = ControlChars.Cr AndAlso CTXMNU_DELIVERY_VIEW.Visible AndAlso CTXMNU_DELIVERY_VIEW.Enabled Then CTXMNU_DELIVERY_VIEW_Click(sender, New EventArgs)
+    End Sub
+
+    Private Sub FPS_DELIVERY_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_DELIVERY.SelectionChanged
+        If CTXMNU_DELIVERY_VIEW.Visible Then CTXMNU_DELIVERY_VIEW.Enabled = (NbLignesSelectionnees(FPS_DELIVERY_Sheet1) = 1)
+    End Sub
+
+    Private Sub CTXMNU_PO_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_PO_VIEW.Click
+        If FPS_PO_GEN_Sheet1.ActiveRowIndex < 0 Then Exit Sub
+        Dim _Frm As New FRM_PO(0, CInt(FPS_PO_GEN_Sheet1.Cells(FPS_PO_GEN_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_GENPO_IDPO).Value))
+        _Frm.MdiParent = Me.MdiParent
+        If _Frm.open() Then FenetresEnfants.Add(_Frm)
+    End Sub
+
+    Private Sub FPS_PO_GEN_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PO_GEN.CellClick
+        SelectLigneDoc(FPS_PO_GEN_Sheet1, e)
+    End Sub
+
+    Private Sub FPS_PO_GEN_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PO_GEN.CellDoubleClick
+        If Not e.ColumnHeader AndAlso CTXMNU_PO_VIEW.Visible Then CTXMNU_PO_VIEW_Click(sender, New EventArgs)
+    End Sub
+
+    Private Sub FPS_PO_GEN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FPS_PO_GEN.KeyPress
+        If e.KeyChar = ControlChars.Cr AndAlso CTXMNU_PO_VIEW.Visible AndAlso CTXMNU_PO_VIEW.Enabled Then CTXMNU_PO_VIEW_Click(sender, New EventArgs)
+    End Sub
+
+    Private Sub FPS_PO_GEN_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_PO_GEN.SelectionChanged
+        If CTXMNU_PO_VIEW.Visible Then CTXMNU_PO_VIEW.Enabled = (NbLignesSelectionnees(FPS_PO_GEN_Sheet1) = 1)
+    End Sub
+
+    Private Sub CTXMNU_INVOICE_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_INVOICE_VIEW.Click
+        If FPS_Invoice_Sheet1.ActiveRowIndex < 0 Then Exit Sub
+        Dim fm As New frm_customerInvoice
+        fm.Mode = SPM_Core.Module1.ModeOuverture.Modification
+        fm.IDFacture = CInt(FPS_Invoice_Sheet1.Cells(FPS_Invoice_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_INVOICE_IDFACTURE).Value)
+        fm.MdiParent = Me.MdiParent
+        If fm.open() Then FenetresEnfants.Add(fm)
+    End Sub
+
+    Private Sub FPS_Invoice_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_Invoice.CellClick
+        SelectLigneDoc(FPS_Invoice_Sheet1, e)
+    End Sub
+
+    Private Sub FPS_Invoice_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_Invoice.CellDoubleClick
+        If Not e.ColumnHeader AndAlso CTXMNU_INVOICE_VIEW.Visible Then CTXMNU_INVOICE_VIEW_Click(sender, New EventArgs)
+    End Sub
+
+    Private Sub FPS_Invoice_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FPS_Invoice.KeyPress
+        If e.KeyChar = ControlChars.Cr AndAlso CTXMNU_INVOICE_VIEW.Visible AndAlso CTXMNU_INVOICE_VIEW.Enabled Then CTXMNU_INVOICE_VIEW_Click(sender, New EventArgs)
+    End Sub
+
+    Private Sub FPS_Invoice_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_Invoice.SelectionChanged
+        If CTXMNU_INVOICE_VIEW.Visible Then CTXMNU_INVOICE_VIEW.Enabled = (NbLignesSelectionnees(FPS_Invoice_Sheet1) = 1)
+    End Sub
+#End Region
 End Class

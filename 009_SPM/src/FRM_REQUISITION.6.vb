@@ -31,89 +31,89 @@ Partial Public Class FRM_REQUISITION
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_QTY
                     ' A line whose Origine equals Nothing (the default for its type) never accepts
                     ' a quantity edit. The cell is reset to QteDelivered.
-                    If Not Requisition.Lignes.Item(indexInTabLignes).Origine = Nothing Then
+                    If Not Requisition.Lignes(indexInTabLignes).Origine = Nothing Then
                         ' A new quantity is taken only if it differs from Qte and is not below
                         ' QteDelivered. With QteDelivered = 5, entering 3 is rejected and the cell
                         ' shows 5, not the previous Qte.
-                        If Not Requisition.Lignes.Item(indexInTabLignes).Qte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value And Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value >= Requisition.Lignes.Item(indexInTabLignes).QteDelivered Then
-                            Requisition.Lignes.Item(indexInTabLignes).Qte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                        If Not Requisition.Lignes(indexInTabLignes).Qte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value And Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value >= Requisition.Lignes(indexInTabLignes).QteDelivered Then
+                            Requisition.Lignes(indexInTabLignes).Qte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                             ' Only quantity, sale unit price and sale unit edits restamp
                             ' m_ExchangeRateDate. Currency edits leave it unchanged.
-                            Requisition.Lignes.Item(indexInTabLignes).m_ExchangeRateDate = Date.Now
+                            Requisition.Lignes(indexInTabLignes).m_ExchangeRateDate = Date.Now
                             EtatsLignes(indexInTabLignes) = Etat.Change
                             SetChangement(True)
                         Else
-                            If Not Requisition.Lignes.Item(indexInTabLignes).Qte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                            If Not Requisition.Lignes(indexInTabLignes).Qte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
                                 MsgBox("Message_IncorrectOrderedQty", "Title_Requisition", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value = Requisition.Lignes.Item(indexInTabLignes).QteDelivered
+                                Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value = Requisition.Lignes(indexInTabLignes).QteDelivered
                             End If
                         End If
                     Else
                         MsgBox("Message_IncorrectOrderedQty", "Title_Requisition", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value = Requisition.Lignes.Item(indexInTabLignes).QteDelivered
+                        Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value = Requisition.Lignes(indexInTabLignes).QteDelivered
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_SALEMOQ
-                    If Not Requisition.Lignes.Item(indexInTabLignes).MOQVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).MOQVente = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).MOQVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).MOQVente = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_SALEUNITPRICE
-                    If Not Requisition.Lignes.Item(indexInTabLignes).PrixUnitaireVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).PrixUnitaireVente = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
-                        Requisition.Lignes.Item(indexInTabLignes).m_ExchangeRateDate = Date.Now
+                    If Not Requisition.Lignes(indexInTabLignes).PrixUnitaireVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).PrixUnitaireVente = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                        Requisition.Lignes(indexInTabLignes).m_ExchangeRateDate = Date.Now
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_PURCHASEUNITPRICE
-                    If Not Requisition.Lignes.Item(indexInTabLignes).PrixUnitaireAchat = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).PrixUnitaireAchat = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).PrixUnitaireAchat = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).PrixUnitaireAchat = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
 
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_PURCHASEUNITPRICE_CURRENCY
-                    If Not Requisition.Lignes.Item(indexInTabLignes).IDDeviseAchat = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).IDDeviseAchat = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).IDDeviseAchat = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).IDDeviseAchat = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_SALEMINQTY
-                    If Not Requisition.Lignes.Item(indexInTabLignes).MinQte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).MinQte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).MinQte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).MinQte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_SALEMAXQTY
-                    If Not Requisition.Lignes.Item(indexInTabLignes).MaxQte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).MaxQte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).MaxQte = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).MaxQte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_IDPURCHASEUOM
-                    If Not Requisition.Lignes.Item(indexInTabLignes).IDUOMAchat = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).IDUOMAchat = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).IDUOMAchat = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).IDUOMAchat = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_SALEUNITPRICE_CURRENCY
-                    If Not Requisition.Lignes.Item(indexInTabLignes).IDDeviseVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).IDDeviseVente = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).IDDeviseVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).IDDeviseVente = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_DROPSHIPMENT
-                    If Not Requisition.Lignes.Item(indexInTabLignes).DropShipment = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).DropShipment = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value
+                    If Not Requisition.Lignes(indexInTabLignes).DropShipment = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).DropShipment = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
@@ -122,15 +122,15 @@ Partial Public Class FRM_REQUISITION
                     ' The stored lead time is the lead-time cell times the unit cell, so editing
                     ' either column recomputes it. For example, 3 with a unit value of 7 stores
                     ' 21.
-                    If Not Requisition.Lignes.Item(indexInTabLignes).DelaisVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALELEADTIME).Value * Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALELEADTIMEUNIT).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).DelaisVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_SALELEADTIME).Value * Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALELEADTIMEUNIT).Value
+                    If Not Requisition.Lignes(indexInTabLignes).DelaisVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALELEADTIME).Value * Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALELEADTIMEUNIT).Value Then
+                        Requisition.Lignes(indexInTabLignes).DelaisVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_SALELEADTIME).Value * Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALELEADTIMEUNIT).Value
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_INCOTERM
-                    If Not Requisition.Lignes.Item(indexInTabLignes).IDIncoterm = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).IDIncoterm = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).IDIncoterm = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Requisition.Lignes(indexInTabLignes).IDIncoterm = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
@@ -138,23 +138,23 @@ Partial Public Class FRM_REQUISITION
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_DISCOUNT
                     ' The discount cell is used as a fraction. A sale price of 100 with 0.15
                     ' stores a discounted unit price of 85.
-                    If Not Requisition.Lignes.Item(indexInTabLignes).PrixUnitaireRemise = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_SALEUNITPRICE).Value * (1 - Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_DISCOUNT).Value) Then
-                        Requisition.Lignes.Item(indexInTabLignes).PrixUnitaireRemise = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_SALEUNITPRICE).Value * (1 - Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_DISCOUNT).Value))
+                    If Not Requisition.Lignes(indexInTabLignes).PrixUnitaireRemise = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_SALEUNITPRICE).Value * (1 - Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_DISCOUNT).Value) Then
+                        Requisition.Lignes(indexInTabLignes).PrixUnitaireRemise = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_SALEUNITPRICE).Value * (1 - Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_REQUISITION_PN_DISCOUNT).Value))
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_AGENTMARGIN
-                    If Not Requisition.Lignes.Item(indexInTabLignes).CommAgent = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_AGENTMARGIN).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).CommAgent = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_AGENTMARGIN).Value)
+                    If Not Requisition.Lignes(indexInTabLignes).CommAgent = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_AGENTMARGIN).Value Then
+                        Requisition.Lignes(indexInTabLignes).CommAgent = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_AGENTMARGIN).Value)
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
 
                 Case Me.SAVE_FPS_COL_REQUISITION_PN_SALEUOM
-                    If Not Requisition.Lignes.Item(indexInTabLignes).IDUOMVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).Value Then
-                        Requisition.Lignes.Item(indexInTabLignes).IDUOMVente = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).Value)
-                        Requisition.Lignes.Item(indexInTabLignes).m_ExchangeRateDate = Date.Now
+                    If Not Requisition.Lignes(indexInTabLignes).IDUOMVente = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).Value Then
+                        Requisition.Lignes(indexInTabLignes).IDUOMVente = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).Value)
+                        Requisition.Lignes(indexInTabLignes).m_ExchangeRateDate = Date.Now
                         EtatsLignes(indexInTabLignes) = Etat.Change
                         SetChangement(True)
                     End If
@@ -166,24 +166,24 @@ Partial Public Class FRM_REQUISITION
                 ' columns. The offset from the first one indexes TabCaracteristiques.
                 If e.Column >= Me.SAVE_FPS_COL_REQUISITION_PN_CHARACTERISTIC And e.Column < Me.SAVE_FPS_COL_REQUISITION_PN_CHARACTERISTIC + Me.FPS_COL_REQUISITION_PN_NBCHARACTERISTIC Then
                     'Caractéristique
-                    If Not Requisition.Lignes.Item(indexInTabLignes).Caracteristiques Is Nothing Then
+                    If Not Requisition.Lignes(indexInTabLignes).Caracteristiques Is Nothing Then
                         Dim intIndex As Integer = -1
                         ' The line's characteristic is matched by IDCaracteristique. If none
                         ' matches, intIndex stays -1 and the edit is ignored.
-                        For intIndexChar As Integer = 0 To Requisition.Lignes.Item(indexInTabLignes).Caracteristiques.GetUpperBound(0)
-                            If Requisition.Lignes.Item(indexInTabLignes).Caracteristiques(intIndexChar).Caracteristique.IDCaracteristique = TabCaracteristiques(e.Column - Me.SAVE_FPS_COL_REQUISITION_PN_CHARACTERISTIC).IDCaracteristique Then
+                        For intIndexChar As Integer = 0 To Requisition.Lignes(indexInTabLignes).Caracteristiques.GetUpperBound(0)
+                            If Requisition.Lignes(indexInTabLignes).Caracteristiques(intIndexChar).Caracteristique.IDCaracteristique = TabCaracteristiques(e.Column - Me.SAVE_FPS_COL_REQUISITION_PN_CHARACTERISTIC).IDCaracteristique Then
                                 intIndex = intIndexChar
                                 Exit For
                             End If
                         Next
                         If Not intIndex = -1 Then
                             ' A checked (True) cell does not overwrite an empty stored value.
-                            If Requisition.Lignes.Item(indexInTabLignes).Caracteristiques(intIndex).Valeur = "" AndAlso Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value = True Then
+                            If Requisition.Lignes(indexInTabLignes).Caracteristiques(intIndex).Valeur = "" AndAlso Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value = True Then
                                 'rien à faire
                             Else
-                                If Not Requisition.Lignes.Item(indexInTabLignes).Caracteristiques(intIndex).Valeur = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                                If Not Requisition.Lignes(indexInTabLignes).Caracteristiques(intIndex).Valeur = Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value Then
                                     ' CStr turns a checkbox value into "True" or "False".
-                                    Requisition.Lignes.Item(indexInTabLignes).Caracteristiques(intIndex).Valeur = CStr(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
+                                    Requisition.Lignes(indexInTabLignes).Caracteristiques(intIndex).Valeur = CStr(Me.FPS_REQUISITION.ActiveSheet.Cells(e.Row, e.Column).Value)
                                     EtatsLignes(indexInTabLignes) = Etat.Change
                                     SetChangement(True)
                                 End If
@@ -309,7 +309,7 @@ Partial Public Class FRM_REQUISITION
             Dim indexInTabLignes As Integer = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, Me.SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)
             Dim Cell_Qty As New FarPoint.Win.Spread.CellType.NumberCellType
             ' A divisible unit allows 2 decimals. Any other unit allows 0.
-            If Requisition.Lignes.Item(indexInTabLignes).UOM(CType(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).CellType, CSpreadCombo).getIndexFromValue(CType(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).Value, Integer))).Divisible = True Then
+            If Requisition.Lignes(indexInTabLignes).UOM(CType(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).CellType, CSpreadCombo).getIndexFromValue(CType(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_SALEUOM).Value, Integer))).Divisible = True Then
                 Cell_Qty.DecimalPlaces = 2
             Else
                 Cell_Qty.DecimalPlaces = 0

@@ -16,7 +16,6 @@ Partial Public Class FRM_REQUISITION
     ''' <summary>
     ''' Indexed first by line index, then by comment index (INDEXCOM).
     ''' </summary>
-    Private EtatsCommentaires()() As Etat 'Variable qui contient l'etat de chaque ligne de commentaire
 
     'Sauvegarde des colonnes de la spread sheet
 

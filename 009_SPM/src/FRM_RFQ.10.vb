@@ -11,8 +11,6 @@ Partial Public Class FRM_RFQ
 
 #Region "membres"
 
-    Private EtatsCommentaires()() As Etat
-    Private EtatsCommentairesSave()() As Etat
 
 #End Region
 
@@ -246,7 +244,7 @@ Partial Public Class FRM_RFQ
                         Else
                             ReDim Preserve TabRFQSauve(0 To TabRFQSauve.GetUpperBound(0) + 1)
                         End If
-                        TabRFQSauve(TabRFQSauve.GetUpperBound(0)) = CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).RFQ(TABRFQDejaActive(i))
+                        TabRFQSauve(TabRFQSauve.GetUpperBound(0)) = CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).DevisFournisseur(TABRFQDejaActive(i))
 
                     End If
 
@@ -631,5 +629,66 @@ Partial Public Class FRM_RFQ
     End Property
 
 #End Region
+
+#Region "Implémente I_MdiDocument"
+
+    Public ReadOnly Property CanBePrint() As Object Implements I_MdiDocument.CanBePrint
+        Get
+            Return True
+        End Get
+    End Property
+
+    Public ReadOnly Property CanBeRefresh() As Object Implements I_MdiDocument.CanBeRefresh
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property MenuEnable() As Object Implements I_MdiDocument.MenuEnable
+        Get
+            Return True
+        End Get
+    End Property
+
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+        PCT_PRINT_Click(Nothing, Nothing)
+    End Sub
+
+    Public Sub RefreshDocument() Implements I_MdiDocument.RefreshDocument
+    End Sub
+
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
+    End Sub
+
+    Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
+        If Changement Then
+            If MessageBox.Show(ressource.GetString("Question_Save"), ressource.GetString("Title_RFQ"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
+                EnregistreRFQ(True)
+            End If
+        End If
+    End Sub
+
+    Public Sub CloseDocument() Implements I_MdiDocument.CloseDocument
+        Me.Close()
+    End Sub
+
+#End Region
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode; with Onglets, the
+    ''' vendor tabs take the same mode.
+    ''' </summary>
+    Private Sub InitModeOuverture(ByVal Onglets As Boolean)
+        AppliqueModeOuverture(Me, ModeOuverture)
+        If Onglets Then
+            For i As Integer = 1 To TAB_RFQ.TabPages.Count - 1
+                Dim Onglet As CTabRFQ = CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ)
+                Onglet.Mode = ModeOuverture
+                Onglet.InitMenus()
+                Onglet.InitModeOuverture()
+            Next
+        End If
+    End Sub
 
 End Class

@@ -546,7 +546,7 @@ Partial Public Class FRM_RFQ
             For i = 1 To TAB_RFQ.TabPages.Count - 1
                 ' Every vendor tab needs at least one selected line before printing.
                 If Not CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).LigneSelect() Then
-                    MsgBox = New FRM_InfoErreur(ressource.GetString("Title_RFQ"), ressource.GetString("Error_SelectItem"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, Mode.Maintenance, False)
+                    MsgBox = New FRM_InfoErreur(ressource.GetString("Title_RFQ"), ressource.GetString("Error_SelectItem"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Maintenance, False)
                     MsgBox.ShowDialog()
                     MsgBox.Dispose()
                     Exit Sub

@@ -303,6 +303,25 @@ Partial Public Class FRM_RFQ
 #End Region
 
 #Region "Events liés aux Menus"
+    Private Sub CTXMNU_RFQ_PNCOPY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_RFQ_PNCOPY.Click
+        Dim plPnCopy As String = ""
+        For i As Integer = 0 To FPS_RFQ.ActiveSheet.GetSelections.Length - 1
+            Dim startIdx As Integer = FPS_RFQ.ActiveSheet.GetSelection(i).Row
+            Dim endIdx As Integer = FPS_RFQ.ActiveSheet.GetSelection(i).Row + FPS_RFQ.ActiveSheet.GetSelection(i).RowCount - 1
+            For ll As Integer = startIdx To endIdx
+                Dim isLigneGroupe As Boolean = LigneGroupe(ll, FPS_RFQ.ActiveSheet)
+                If isLigneGroupe OrElse (Not isLigneGroupe And Not LigneSplit(ll, FPS_RFQ.ActiveSheet)) Then
+                    Dim ligne As String = CStr(FPS_RFQ.ActiveSheet.Cells(ll, SAVE_FPS_COL_RFQ_PN).Value)
+                    ligne = ligne.TrimStart(" "c)
+                    If plPnCopy <> "" Then
+                        plPnCopy = plPnCopy & vbCrLf
+                    End If
+                    plPnCopy = plPnCopy & ligne
+                End If
+            Next
+        Next
+        If plPnCopy <> "" Then Clipboard.SetDataObject(plPnCopy, True)
+    End Sub
     Private Sub CTXMNU_RFQ_VIEW_PN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_RFQ_VIEW_PN.Click
         'faire apparaitre la fenetre d'un composant
         Dim newFRM_PN As FRM_PN

@@ -21,7 +21,6 @@ Partial Public Class FRM_RFQ
     ''' <summary>
     ''' One array per line, parallel to that line's Commentaires.
     ''' </summary>
-    Private EtatsCommentaires()() As Etat
 #End Region
 
 #Region "Evènements"

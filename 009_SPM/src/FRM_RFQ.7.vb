@@ -12,7 +12,6 @@ Partial Public Class FRM_RFQ
     ''' <summary>
     ''' One state per comment of each line.
     ''' </summary>
-    Private EtatsCommentaires()() As Etat
 
     'Index des colonnes du spread 
 

@@ -14,7 +14,6 @@ Partial Public Class FRM_RFQ
 
 #Region " Déclarations des variables "
 
-    Private EtatsCommentaires()() As Etat
 
 #End Region
 

@@ -82,6 +82,10 @@ Partial Public Class FRM_RFQ
     Public Event NumberChanged As NumberChangedEventHandler
     Public Event SiteChanged As SiteChangedEventHandler
     Public Event CaracteristiqueAdded As CaracteristiqueAddedEventHandler
+    Public Delegate Sub CellChangedEventHandler(ByVal IDFournisseur As Integer, ByVal IndexSheetView As Integer, ByVal IndexLigneRFQ As Integer, ByVal Colonne As Integer, ByVal NouvelleValeur As Object)
+    Public Delegate Sub NumberChangedEventHandler(ByVal Numero As String)
+    Public Delegate Sub SiteChangedEventHandler(ByVal Site As String)
+    Public Delegate Sub CaracteristiqueAddedEventHandler(ByVal IndexCaracteristique As Integer)
 
     '
     Private TabCaracteristiques As New ArrayList()

@@ -189,4 +189,354 @@ Partial Public Class FRM_RepairOrder
         ctx_generateInvoice.Enabled = True
     End Sub
 
+
+#Region "Statut"
+    ''' <summary>
+    ''' Each box of the status frame sets or clears its own step of the order: waiting for
+    ''' validation, validated, quotation edited for the customer, and the customer's choice
+    ''' (repair, return or scrap, in the order of cbx_CustomerChoice).
+    ''' </summary>
+    Private Sub updateStatut(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_WAITINGVALIDATION.CheckedChanged, CHB_VALIDATED.CheckedChanged, chb_quotationSended.CheckedChanged, chb_CustomerChoice.CheckedChanged, cbx_CustomerChoice.SelectedValueChanged
+        If Doc.ChargementEnCours Then Exit Sub
+        If sender Is CHB_WAITINGVALIDATION Then
+            setStatut(Statut.RO.EnAttenteDeValidation, CHB_WAITINGVALIDATION.Checked)
+        ElseIf sender Is CHB_VALIDATED Then
+            setStatut(Statut.RO.Validée, CHB_VALIDATED.Checked)
+        ElseIf sender Is chb_quotationSended Then
+            setStatut(Statut.RO.EnAttenteDeChoixClient, chb_quotationSended.Checked)
+        Else
+            Select Case cbx_CustomerChoice.SelectedIndex
+                Case 0
+                    setStatut(Statut.RO.EnAttenteDeReparation, chb_CustomerChoice.Checked)
+                Case 1
+                    setStatut(Statut.RO.EnAttenteDeRetour, chb_CustomerChoice.Checked)
+                Case 2
+                    setStatut(Statut.RO.EnAttenteDeDestruction, chb_CustomerChoice.Checked)
+            End Select
+        End If
+    End Sub
+#End Region
+
+#Region "Cartouche"
+    Private Sub BTN_NUMBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NUMBER.Click
+        Dim frm As New FRM_SelectFormat(FRM_SelectFormat.TypeDeDoc.Order, FRM_SelectFormat.SousTypeDeDoc.RO, CBX_SITE.SelectedValue)
+        frm.MdiParent = Me.MdiParent
+        frm.FenetreParent = Me
+        AddHandler frm.Closing, AddressOf FRM_SELECTFORMAT_Closing
+        frm.Open()
+    End Sub
+
+    ''' <summary>
+    ''' getNumber gives the number id (0), the number (1) and the format id (2), kept on Yes only.
+    ''' </summary>
+    Private Sub FRM_SELECTFORMAT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frm As FRM_SelectFormat = DirectCast(sender, FRM_SelectFormat)
+        If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
+            m_ro.CMD.IDNUMDOC = frm.getNumber(0)
+            m_ro.CMD.NUMDOC = frm.getNumber(1)
+            m_ro.CMD.IDFORMAT = frm.getNumber(2)
+            TBX_NUMBER.Text = m_ro.CMD.NUMDOC
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' A new site in creation releases the number reserved on the old one and takes a new number.
+    ''' </summary>
+    Private Sub CBX_SITE_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedValueChanged
+        Bind_Site.EndEdit()
+        If Doc.ChargementEnCours OrElse ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then Exit Sub
+        If Not m_ro.CMD.IsIDFORMATNull Then
+            webDocType.tryToAnnuleResa(m_ro.CMD.IDFORMAT, TBX_NUMBER.Text, 0)
+        End If
+        initDocNumber()
+    End Sub
+
+    Private Sub RTB_Comment_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles RTB_Comment.Validated
+        If Doc.ChargementEnCours Then Exit Sub
+        m_ro.CMD.COMMENTAIRE = RTB_Comment.Text
+    End Sub
+
+    ''' <summary>
+    ''' Each address, contact and forwarding agent tab is filled when shown: from the repair shop
+    ''' while the order is created, from the order once it is saved.
+    ''' </summary>
+    Private Sub Tab_GeneralInfos_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Tab_GeneralInfos.SelectedIndexChanged
+        If Doc.ChargementEnCours OrElse m_ro Is Nothing Then Exit Sub
+        Dim creation As Boolean = (ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation)
+        Dim idTiers As Integer = If(IsDBNull(m_ro.CMD("IDTIERS_REPAIRSHOP")), 0, CInt(m_ro.CMD("IDTIERS_REPAIRSHOP")))
+
+        If Tab_GeneralInfos.SelectedTab Is tab_InvoiceAddress Then
+            If Not creation Then
+                UsR_InvoiceAddress1.setByCommande(m_ro.IDDocument, idTiers)
+            ElseIf idTiers <> 0 Then
+                UsR_InvoiceAddress1.setByTiers(idTiers)
+            End If
+        ElseIf Tab_GeneralInfos.SelectedTab Is Tab_DeliveryAddress Then
+            If Not creation Then
+                UsR_DeliveryAddress1.setByCommande(m_ro.IDDocument, idTiers)
+            ElseIf idTiers <> 0 Then
+                UsR_DeliveryAddress1.setByTiers(idTiers)
+            End If
+        ElseIf Tab_GeneralInfos.SelectedTab Is Tab_RepairAddress Then
+            If Not creation Then
+                UsR_RepairAddress1.setByCommande(m_ro.IDDocument, 0)
+            ElseIf m_ro.Ligne IsNot Nothing Then
+                updateRepairAddress()
+            End If
+        ElseIf Tab_GeneralInfos.SelectedTab Is Tab_Contact Then
+            If Not creation Then
+                UsR_Contact1.setByDocument(m_ro)
+            ElseIf idTiers <> 0 Then
+                UsR_Contact1.setByTiers(idTiers)
+            End If
+        ElseIf Tab_GeneralInfos.SelectedTab Is Tab_Transitaire Then
+            If Not creation Then
+                UsR_Transitaire1.SetByCommande(m_ro.IDDocument, idTiers)
+            ElseIf idTiers <> 0 Then
+                UsR_Transitaire1.SetByTiers(idTiers)
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The history and invoice grids are loaded each time their tab is selected.
+    ''' </summary>
+    Private Sub tab_cartoucheBas_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles tab_cartoucheBas.SelectedIndexChanged
+        If tab_cartoucheBas.SelectedTab Is tab_history Then
+            tab_cartoucheBas.Invalidate()
+            loadRFDNTab()
+        ElseIf tab_cartoucheBas.SelectedTab Is tab_invoice Then
+            tab_cartoucheBas.Invalidate()
+            loadInvoiceTab()
+        End If
+    End Sub
+#End Region
+
+#Region "Prix"
+    Private Sub CBX_CURRENCY_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_CURRENCY.SelectedValueChanged
+        m_calcul.IdDeviseTotal = CBX_CURRENCY.SelectedValue
+        updateLabelsDevises()
+    End Sub
+
+    Private Sub cbx_tva_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbx_tva.SelectedValueChanged
+        m_calcul.IdTVA = CInt(cbx_tva.SelectedValue)
+    End Sub
+
+    Private Sub dtp_exchangeRateDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtp_exchangeRateDate.ValueChanged
+        m_calcul.ExchangeRateDate = dtp_exchangeRateDate.Value
+    End Sub
+
+    Private Sub IDDEVISEAComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IDDEVISEAComboBox.SelectedValueChanged
+        m_calcul.IdDeviseA = CInt(IDDEVISEAComboBox.SelectedValue)
+    End Sub
+
+    Private Sub PRIXUNITATextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRIXUNITATextBox.TextChanged
+        Dim prix As Decimal = 0
+        If Decimal.TryParse(PRIXUNITATextBox.Text, prix) AndAlso m_calcul.PrixA <> prix Then
+            m_calcul.PrixA = prix
+        End If
+    End Sub
+
+    Private Sub QTYTOREPAIRTextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles QTYTOREPAIRTextBox.TextChanged
+        Dim qte As Decimal = 0
+        If Decimal.TryParse(QTYTOREPAIRTextBox.Text, qte) Then
+            m_calcul.Qty = qte
+        End If
+    End Sub
+
+    Private Sub tbx_frais_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbx_frais.TextChanged
+        m_calcul.calculTotaux()
+    End Sub
+
+    Private Sub btn_miscCosts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_miscCosts.Click
+        Dim frm As New FRM_Cost(CBX_CURRENCY.SelectedValue, lbl_Devise1.Text, getExchangeRates(CDate(dtp_exchangeRateDate.Value.ToShortDateString)))
+        frm.FenetreParent = Me
+        frm.MdiParent = m_MDI
+        frm.Mode = FRM_Cost.type_fenetre.AFFICHAGE
+        If m_ro.FraisManager.Frais IsNot Nothing Then frm.GetSetFrais = m_ro.FraisManager.Frais
+        AddHandler frm.FormClosing, AddressOf frm_cost_closing
+        frm.open()
+    End Sub
+
+    ''' <summary>
+    ''' The costs are replaced on Yes only; the cost box gets the order's cost manager the first
+    ''' time.
+    ''' </summary>
+    Private Sub frm_cost_closing(ByVal sender As Object, ByVal e As Windows.Forms.FormClosingEventArgs)
+        Dim frm As FRM_Cost = DirectCast(sender, FRM_Cost)
+        If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
+            If tbx_frais.FraisManager Is Nothing Then tbx_frais.FraisManager = m_ro.FraisManager
+            m_ro.FraisManager.Frais = frm.GetSetFrais
+            tbx_frais.Frais = m_ro.FraisManager.Frais
+        End If
+    End Sub
+#End Region
+
+#Region "Boutons"
+    Private Sub btn_certif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_certif.Click
+        Dim frm As New frm_certifs(m_ro.Certif, Me.ModeOuverture, False)
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            m_ro.Certif = frm.Certif
+            tbx_certif.Certif = m_ro.Certif
+        End If
+    End Sub
+
+    Private Sub btn_choosepn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_choosepn.Click
+        If m_ro.Ligne Is Nothing OrElse m_ro.Line.IsIDREFNull Then Exit Sub
+        DebutAttente()
+        Dim frm As New FRM_PN
+        frm.IDPN = m_ro.Line.IDREF
+        frm.MdiParent = m_MDI
+        If frm.open Then
+            frm.Show()
+        End If
+        FinAttente()
+    End Sub
+
+    Private Sub btn_createDN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_createDN.Click
+        If Not showSaveMessage() Then Exit Sub
+        Dim newDN As New FRM_DELIVERY
+        newDN.Mode = 2
+        newDN.IDExpedition = 0
+        newDN.MdiParent = m_MDI
+        newDN.FenetreParent = m_MDI
+        If newDN.open Then newDN.CreateDNFromRepairOrder(m_ro.CMD.NUMDOC, m_ro.IDDocument)
+    End Sub
+
+    Private Sub btn_createRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_createRF.Click
+        If Not showSaveMessage() Then Exit Sub
+        Dim newRF As New FRM_RECEIPT
+        newRF.Mode = 2
+        newRF.IDReception = 0
+        newRF.MdiParent = m_MDI
+        newRF.FenetreParent = m_MDI
+        If newRF.open Then newRF.CreateRF_FromRepOrd(m_ro.CMD.NUMDOC, m_ro.IDDocument)
+    End Sub
+
+    ''' <summary>
+    ''' The scrap details of the line (date, value...) are entered in their own dialog and kept on
+    ''' OK.
+    ''' </summary>
+    Private Sub btn_scrap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_scrap.Click
+        Dim frm As FRM_Scrap
+        If m_ro.Scrap Is Nothing Then
+            frm = New FRM_Scrap()
+        Else
+            frm = New FRM_Scrap(m_ro.Scrap)
+        End If
+        If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            m_ro.Scrap = frm.Scrap
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the stored tear-down report; a changed link replaces it.
+    ''' </summary>
+    Private Sub btn_teardown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_teardown.Click
+        Dim fm As New FRM_Attachment(GetLocalStr("RO_TearDownReport"), m_ro.CMD.TEARDOWNREPORT)
+        If fm.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso fm.Modified Then
+            m_ro.CMD.TEARDOWNREPORT = fm.Link
+        End If
+    End Sub
+
+    Private Sub btn_viewRRQ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_viewRRQ.Click
+        If m_ro.CMD.IsIDREP_CMDCLIENTNull Then Exit Sub
+        DebutAttente()
+        open(Of FRM_RepairReq)(m_ro.CMD.IDREP_CMDCLIENT)
+        FinAttente(False)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the receipt or delivery note of the history row ("rf" marks a receipt).
+    ''' </summary>
+    Private Sub ctx_rfdn_open_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctx_rfdn_open.Click
+        If grid_rfdn.SelectedCells.Count = 0 Then Exit Sub
+        Dim row As DataGridViewRow = grid_rfdn.Rows(grid_rfdn.SelectedCells(0).RowIndex)
+        If CBool(row.Cells("rf").Value) Then
+            FRM_RECEIPT.open(CInt(row.Cells("idrece").Value))
+        Else
+            FRM_DELIVERY.open(CInt(row.Cells("idexp").Value))
+        End If
+    End Sub
+
+    Private Sub grid_rfdn_CellMouseDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles grid_rfdn.CellMouseDoubleClick
+        ctx_rfdn_open_Click(Nothing, Nothing)
+    End Sub
+#End Region
+
+#Region "Statut (affichage)"
+
+    ''' <summary>
+    ''' Takes (Atteint) or undoes a step of the order: undoing a step goes back to the step before it.
+    ''' </summary>
+    Private Sub setStatut(ByVal s As Statut.RO, ByVal Atteint As Boolean)
+        Dim Nouveau As Statut.RO = s
+        If Not Atteint Then
+            Select Case s
+                Case Statut.RO.EnAttenteDeValidation : Nouveau = Statut.RO.EnCreation
+                Case Statut.RO.Validée : Nouveau = Statut.RO.EnAttenteDeValidation
+                Case Statut.RO.EnAttenteDeChoixClient : Nouveau = Statut.RO.EnAttenteQuotation
+                Case Statut.RO.EnAttenteDeReparation, Statut.RO.EnAttenteDeRetour, Statut.RO.EnAttenteDeDestruction
+                    Nouveau = Statut.RO.EnAttenteDeChoixClient
+                Case Else : Exit Sub
+            End Select
+        End If
+        m_ro.CMD.IDSTATUT = Nouveau
+        Dim Chargement As Boolean = Doc.ChargementEnCours
+        Doc.ChargementEnCours = True
+        Try
+            CHB_WAITINGVALIDATION.Checked = (Nouveau >= Statut.RO.EnAttenteDeValidation)
+            CHB_VALIDATED.Checked = (Nouveau >= Statut.RO.Validée)
+            chb_quotationSended.Checked = (Nouveau >= Statut.RO.EnAttenteDeChoixClient)
+            chb_CustomerChoice.Checked = (Nouveau >= Statut.RO.EnAttenteDeReparation)
+        Finally
+            Doc.ChargementEnCours = Chargement
+        End Try
+    End Sub
+
+#End Region
+
+
+#Region "Onglets des documents liés"
+
+    ''' <summary>
+    ''' The receipts and deliveries of the document, read again when force is set.
+    ''' </summary>
+    Private Sub loadRFDNTab(Optional ByVal force As Boolean = False)
+        If m_gbRfDn Is Nothing Then
+            DebutAttente()
+            m_gbRfDn = New CGridBinderSPM(m_ro.SpiderGridIds.IdRFDNTab, grid_rfdn)
+
+            FinAttente(False)
+            force = True
+        End If
+        If force Then m_gbRfDn.setDataSource(rs_RepairCmdFour.getRFDNListe(m_ro.CMD.ID))
+    End Sub
+
+    ''' <summary>
+    ''' The invoices of the document, their status translated; read again when force is set.
+    ''' </summary>
+    Private Sub loadInvoiceTab(Optional ByVal force As Boolean = False)
+        If m_gbInvoice Is Nothing OrElse force Then
+            DebutAttente()
+            m_gbInvoice = New CGridBinderSPM(m_ro.SpiderGridIds.idInvoice, grid_Invoices)
+            m_selInvoice = New CDatagridviewSelectionManager(grid_Invoices)
+            Dim ds As DTS_Rep_Invoice = rs_RepairCmdFour.getInvoices(m_ro.CMD.ID)
+            CDatasetTranslator.getInstance.translate(ds.TBL_VREP_FACTURECMDCLIENT, "STATUT")
+            m_gbInvoice.setDataSource(ds)
+            FinAttente(False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' While the document is created, the repair address is the one of the repair shop of the order.
+    ''' </summary>
+    Private Sub updateRepairAddress()
+        If Not IsDBNull(m_ro.CMD("IDTIERS_REPAIRSHOP")) Then UsR_RepairAddress1.setByTiers(CInt(m_ro.CMD("IDTIERS_REPAIRSHOP")))
+    End Sub
+
+#End Region
+
+    Private m_gbRfDn As PeldeRex.CGridBinder
+
 End Class

@@ -153,6 +153,10 @@ Partial Public Class FRM_RepairReq
 
     End Function
 
+    Private Sub SetErrorProvider(ByVal ctrl As Control)
+        errorProvider.SetError(ctrl, GetLocalStr("Various_FieldCompulsory"))
+    End Sub
+
     Private Sub resetErrorProvider()
         errorProvider.Clear()
         AlertProvider.Clear()
@@ -236,9 +240,8 @@ Partial Public Class FRM_RepairReq
     End Sub
     Private Sub btn_viewRO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_viewRO.Click
 
-        Dim fm As CDocMDI
         Module1.DebutAttente()
-        fm = open(Of FRM_RepairOrder)(m_idRO)
+        CDocMDI.open(Of FRM_RepairOrder)(m_idRO)
         Module1.FinAttente(False)
     End Sub
     Private Sub initBtnViewRO()

@@ -89,7 +89,7 @@ Partial Public Class FRM_RepairReq
     ''' Declared WithEvents so that handlers using Handles m_calcul follow the instance when the
     ''' calculator is replaced. While the field is Nothing, none of those handlers can run.
     ''' </summary>
-    Private WithEvents m_calcul As CCalculPrix
+    Friend WithEvents m_calcul As CCalculPrix
     Private m_modifiedBeforeUpdate As Boolean
     Private m_flagStatut As Boolean
 #End Region
@@ -100,4 +100,30 @@ Partial Public Class FRM_RepairReq
     Private m_idRO As Integer
     Private m_DSToRepairShopChanged As Boolean
 
+
+    ''' <summary>
+    ''' The repair requisition shown by this window (read by its general-information panel).
+    ''' </summary>
+    Public ReadOnly Property RepairRequisition() As CRepairReq
+        Get
+            Return m_req
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Called by the general-information panel when another (unlocked) customer is chosen: the
+    ''' request and the price calculation take it, and while the request is created its
+    ''' addresses, contacts and forwarding agent are taken from the customer.
+    ''' </summary>
+    Public Sub TiersChange(ByVal idTiers As Integer)
+        m_req.CMD("IDCLIENT") = idTiers
+        m_calcul.IdClient = idTiers
+        If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
+            UsR_InvoiceAddress1.setByTiers(idTiers)
+            UsR_DeliveryAddress1.setByTiers(idTiers)
+            UsR_Contact1.setByTiers(idTiers)
+            UsR_Transitaire1.SetByTiers(idTiers)
+        End If
+        setTitle()
+    End Sub
 End Class

@@ -383,8 +383,8 @@ Partial Public Class FRM_RequisitionInfos
             FPS_STOCK.SetViewportLeftColumn(0, col)
 
             For Each sheet In lstChildSheet
-                If Not GetRootWorkbook(FPS_STOCK).GetSpreadView(sheet, 0, 0) Is Nothing Then
-                    GetRootWorkbook(FPS_STOCK).GetSpreadView(sheet, 0, 0).SetViewportLeftColumn(0, col)
+                If Not FPS_STOCK.GetRootWorkbook().GetSpreadView(sheet, 0, 0) Is Nothing Then
+                    FPS_STOCK.GetRootWorkbook().GetSpreadView(sheet, 0, 0).SetViewportLeftColumn(0, col)
                 End If
             Next
 

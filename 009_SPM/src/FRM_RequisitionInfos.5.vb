@@ -21,7 +21,7 @@ Partial Public Class FRM_RequisitionInfos
         Select Case ModeOuverture
             Case SPM_Core.Module1.ModeOuverture.Consultation
                 InhibeRecursifChamps(Me, False)
-                InitBackgroundColor(Me, SPM_Core.Constantes.Constantes.K_COLOR_FORM_VIEWMODE)
+                InitBackgroundColor(Me, Constantes.K_COLOR_FORM_VIEWMODE)
                 ' Only an item that InitMenus has already made visible gets disabled, so InitMenus
                 ' should run first. A hidden item stays enabled and would be active if shown
                 ' later.
@@ -31,9 +31,9 @@ Partial Public Class FRM_RequisitionInfos
             Case Else
                 InhibeRecursifChamps(Me, True)
                 If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
-                    InitBackgroundColor(Me, SPM_Core.Constantes.Constantes.K_COLOR_FORM_CREATIONMODE)
+                    InitBackgroundColor(Me, Constantes.K_COLOR_FORM_CREATIONMODE)
                 Else
-                    InitBackgroundColor(Me, SPM_Core.Constantes.Constantes.K_COLOR_FORM_MODIFICATIONMODE)
+                    InitBackgroundColor(Me, Constantes.K_COLOR_FORM_MODIFICATIONMODE)
                     ' Inter-site editing blocks adding stock and vendors. Creation mode leaves
                     ' both add items as they are.
                     If (InterSite = True) Then
@@ -109,6 +109,125 @@ Partial Public Class FRM_RequisitionInfos
             End If
         Next
     End Sub
+
+#End Region
+
+
+#Region "IDoc"
+
+    Public ReadOnly Property DocType() As TalvoVia.CDeleteDoc_Infos.eTypeDocument Implements IDoc.DocType
+        Get
+            Return TalvoVia.CDeleteDoc_Infos.eTypeDocument.PNInfosReq
+        End Get
+    End Property
+
+    Public Property Id() As Integer Implements IDoc.Id
+        Get
+            Return IDPN
+        End Get
+        Set(ByVal value As Integer)
+            IDPN = value
+        End Set
+    End Property
+
+    Public Sub forceClose(ByVal request As CRequestObject) Implements IDoc.forceClose
+        Me.Close()
+    End Sub
+
+    Public Overloads Sub refresh(ByVal request As CRequestObject) Implements IDoc.refresh
+    End Sub
+
+#End Region
+
+
+    Private Sub AfficheIcones()
+        AjouteIconesFenetre(Me, MenuExtender1)
+    End Sub
+
+
+#Region "Propriétés"
+
+    ''' <summary>
+    ''' The mode in which the windows opened from here show their documents.
+    ''' </summary>
+    Private Enum ModeDocument
+        Visualisation = SPM_Core.Module1.ModeOuverture.Consultation
+    End Enum
+
+    ''' <summary>
+    ''' Set while the child sheets follow a scroll of the stock sheet, so their own scroll does not
+    ''' start another one.
+    ''' </summary>
+    Private v As Boolean
+
+    Public WriteOnly Property SetIDPN() As Integer
+        Set(ByVal value As Integer)
+            IDPN = value
+        End Set
+    End Property
+
+    Public WriteOnly Property SetLibellePN() As String
+        Set(ByVal value As String)
+            LibellePN = value
+        End Set
+    End Property
+
+    Public WriteOnly Property SetNumberReq() As String
+        Set(ByVal value As String)
+            NumberReq = value
+        End Set
+    End Property
+
+    Public WriteOnly Property SetInterSite() As Boolean
+        Set(ByVal value As Boolean)
+            InterSite = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The row of the document's spread whose part number this window shows.
+    ''' </summary>
+    Public Property IndexLigneSpread() As Integer
+        Get
+            Return IndexPN
+        End Get
+        Set(ByVal value As Integer)
+            IndexPN = value
+        End Set
+    End Property
+
+    Public Property IndexSheetView() As Integer
+        Get
+            Return IndexSV
+        End Get
+        Set(ByVal value As Integer)
+            IndexSV = value
+        End Set
+    End Property
+
+    Public Property Mode() As Integer
+        Get
+            Return ModeOuverture
+        End Get
+        Set(ByVal value As Integer)
+            ModeOuverture = value
+        End Set
+    End Property
+
+    Public WriteOnly Property FenetreParent() As I_Document_InfosAble
+        Set(ByVal value As I_Document_InfosAble)
+            FenParent = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The part number chosen here: element 0 its id, element 1 its label.
+    ''' </summary>
+    Public ReadOnly Property GetInfosPN() As ArrayList
+        Get
+            Return InfosPN
+        End Get
+    End Property
 
 #End Region
 

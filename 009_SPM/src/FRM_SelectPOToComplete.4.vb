@@ -21,7 +21,7 @@ Partial Public Class FRM_SelectPOToComplete
     Private Sub FPS_POLIST_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_POLIST.CellClick
 
         'Descriptions: Gestion du menu contextuel lié au lignes de commande collaboratives
-        If e.Button = Windows.Forms.MouseButtons.Right And e.ColumnHeader = False Then
+        If e.Button = System.Windows.Forms.MouseButtons.Right And e.ColumnHeader = False Then
 
             ' A view with no parent is the top-level sheet; every visible menu item is disabled
             ' there.

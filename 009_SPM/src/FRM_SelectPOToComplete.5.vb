@@ -495,4 +495,86 @@ Partial Public Class FRM_SelectPOToComplete
 
     End Sub
 
+    ''' <summary>
+    ''' Prepares a child view when it is created: the quantity cells get the unit's cell type and
+    ''' the quantity and priority cells keep their current value in Tag, which FPS_POLIST_Change
+    ''' reads as the value before an edit. CellClick also calls this directly with a Nothing sender,
+    ''' so only e is read. A view already prepared is left as it is.
+    ''' </summary>
+    Private Sub FPS_POLIST_ChildViewCreated(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ChildViewCreatedEventArgs) Handles FPS_POLIST.ChildViewCreated
+        Dim sv As SheetView = e.SheetView
+        Dim colQte, colPriorite As Integer
+
+        If sv Is Nothing OrElse FPS_POLIST_Sheet1.DataSource Is Nothing Then Exit Sub
+        MiseEnFormeVueEnfant(sv)
+        Select Case sv.ParentRelationName
+            Case "POLgnPO"
+                colQte = 5
+                colPriorite = 13
+            Case "ReapproRese"
+                colQte = 4
+                colPriorite = 6
+            Case Else
+                Exit Sub
+        End Select
+
+        Dim UOMPNView As New DataView(CType(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+        For j As Integer = 0 To sv.RowCount - 1
+            If sv.Cells(j, colQte).Tag Is Nothing Then
+                sv.Cells(j, colQte).CellType = GetQteCellType(sv, UOMPNView, j)
+                sv.Cells(j, colQte).Tag = sv.Cells(j, colQte).Value
+                sv.Cells(j, colPriorite).Tag = sv.Cells(j, colPriorite).Value
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens the purchase order of the active row; PO rows and their lines both carry IDCMDFOUR.
+    ''' </summary>
+    Private Sub CTXMNU_CONSOLIDATE_VIEWPO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_CONSOLIDATE_VIEWPO.Click
+        Dim sv As SheetView = FPS_POLIST.GetRootWorkbook.GetActiveWorkbook.GetSheetView()
+        If sv Is Nothing OrElse sv.Parent Is Nothing OrElse sv.ActiveRowIndex < 0 Then Exit Sub
+        Dim _Frm As New FRM_PO(0, CInt(sv.GetDataView(False)(sv.ActiveRowIndex).Row("IDCMDFOUR")))
+        _Frm.MdiParent = m_MDI
+        _Frm.open()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the active PO line out of the consolidation: its quantity goes back to the open
+    ''' requisition line it came from (matched as in CellClick, column 4 of the requisition line
+    ''' against column 2 or 3 of the PO line), the row is deleted and the PO total is recomputed.
+    ''' </summary>
+    Private Sub CTXMNU_CONSOLIDATE_REMOVE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_CONSOLIDATE_REMOVE.Click
+        Dim sv As SheetView = FPS_POLIST.GetRootWorkbook.GetActiveWorkbook.GetSheetView()
+        If sv Is Nothing OrElse sv.ParentRelationName <> "POLgnPO" OrElse sv.ActiveRowIndex < 0 Then Exit Sub
+        Dim ligne As Integer = sv.ActiveRowIndex
+
+        For intLigne As Integer = 0 To FPS_LGNREQ_Sheet1.RowCount - 1
+            If FPS_LGNREQ_Sheet1.Cells(intLigne, 4).Value = sv.Cells(ligne, 2).Value _
+                OrElse FPS_LGNREQ_Sheet1.Cells(intLigne, 4).Value = sv.Cells(ligne, 3).Value Then
+                ' Same conversion as FPS_POLIST_Change: PO units to requisition units.
+                Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+                Dim vRea As Decimal
+                Dim uomPN As Decimal
+                Dim cRea = GetValue.FindRows(FPS_LGNREQ_Sheet1.Cells(intLigne, 2).Value)
+                If cRea.Length Then vRea = cRea(0).Row("VALEUR")
+                Dim daPN = GetValue.FindRows(sv.Parent.Cells(sv.ParentRowIndex, 4).Value)
+                If daPN.Length Then uomPN = daPN(0).Row("VALEUR")
+                If uomPN <> 0 Then MiseAJourQteRest(intLigne, -(sv.Cells(ligne, 5).Value / uomPN * vRea))
+                Exit For
+            End If
+        Next
+
+        sv.GetDataView(False)(ligne).Row.Delete()
+        MiseAJourQteTotale(sv)
+        If CTXMNU_CONSOLIDATE_REMOVE.Visible Then CTXMNU_CONSOLIDATE_REMOVE.Enabled = False
+    End Sub
+
+    ''' <summary>
+    ''' The context menus as the user's rights on this kind of document allow.
+    ''' </summary>
+    Private Sub InitMenus()
+        AppliqueDroitsMenus(Me, eCategories.Category_PO)
+    End Sub
+
 End Class

@@ -1,6 +1,7 @@
 Public Class FRM_SerialNumberFinder
 
     Dim sel As CDatagridviewSelectionManager
+    Private m_gb As CGridBinderSPM
 
     ''' <summary>
     ''' The binder is created in Load, so this assumes Load has run before the form closes.

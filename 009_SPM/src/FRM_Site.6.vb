@@ -600,4 +600,243 @@ Partial Public Class FRM_Site
 
 #End Region
 
+
+#Region "Fenêtre"
+    ''' <summary>
+    ''' As for the customer: an existing site opens in modification or consultation after the
+    ''' Category_Site right, then the required fields, menus and grids are set up.
+    ''' ChargementEnCours stays True until the end.
+    ''' </summary>
+    Private Sub FRM_Site_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ChargementEnCours = True
+        DebutAttente()
+
+        InitStyle(Me)
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            For CATEGORIE_ROW As Integer = 0 To DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1
+                If DroitsUtilisateur.Tables("CATEGORIES").Rows(CATEGORIE_ROW)("LIBELLE") = "Category_Site" Then
+                    If DroitsUtilisateur.Tables("CATEGORIES").Rows(CATEGORIE_ROW)("MODIFIER") Then
+                        ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
+                    Else
+                        ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation
+                    End If
+                End If
+            Next
+        End If
+
+        InitChampsObligatoires()
+        InitMenuExtender(MenuExtender1)
+        AfficheIcones()
+        MiseEnFormeSpread()
+        InitMenus()
+
+        FinAttente(False)
+        ChargementEnCours = False
+    End Sub
+
+    Private Sub FRM_Site_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
+    End Sub
+
+    ''' <summary>
+    ''' Child windows close first and any of them can veto with Abort; then unsaved changes are
+    ''' offered for saving.
+    ''' </summary>
+    Private Sub FRM_Site_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        For Each frm As Form In FenetresEnfants
+            frm.Activate()
+            frm.Close()
+            If frm.DialogResult = Windows.Forms.DialogResult.Abort Then
+                e.Cancel = True
+                DialogResult = Windows.Forms.DialogResult.Abort
+                Return
+            End If
+        Next
+        Me.Activate()
+
+        If Changement Then
+            Me.DialogResult = Windows.Forms.DialogResult.No
+            Dim iretour As DialogResult = MessageBox.Show(ressource.GetString("Question_SaveBeforeClosing"), ressource.GetString("Title_Site"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
+            If iretour = Windows.Forms.DialogResult.Yes Then
+                If EnregistreSite(False) = False Then
+                    e.Cancel = True
+                    Me.DialogResult = Windows.Forms.DialogResult.Abort
+                Else
+                    Me.DialogResult = Windows.Forms.DialogResult.Yes
+                End If
+            ElseIf iretour = Windows.Forms.DialogResult.Cancel Then
+                e.Cancel = True
+                Me.DialogResult = Windows.Forms.DialogResult.Abort
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Each tab is filled once per window, and only for a saved site.
+    ''' </summary>
+    Private Sub TAB_SITE_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_SITE.SelectedIndexChanged
+        If TAB_SITE.SelectedTab Is Nothing Then Exit Sub
+        Dim saved As Boolean = (CSite.IDTiers <> 0)
+        Select Case TAB_SITE.SelectedTab.Name
+            Case "TAB_INVOICING_ADDRESS"
+                If Not TABINVOICINGDejaActive And saved Then
+                    AfficheInfosCoord("F"c, False)
+                    TABINVOICINGDejaActive = True
+                End If
+            Case "TAB_DELIVERY_ADDRESS"
+                If Not TABDELIVERYDejaActive And saved Then
+                    AfficheInfosCoord("L"c, False)
+                    TABDELIVERYDejaActive = True
+                End If
+            Case "TAB_CONTACT"
+                If Not TABCONTACTDejaActive And saved Then
+                    AfficheInfosContact(False)
+                    TABCONTACTDejaActive = True
+                End If
+            Case "TAB_STORES"
+                If Not TABDEPOTDejaActive And saved Then
+                    AfficheInfosDepot(False)
+                    TABDEPOTDejaActive = True
+                End If
+            Case "TAB_IMPORTLICENCE"
+                If Not TABLICENCEDejaActive And saved Then
+                    AfficheInfosLicence(False)
+                    TABLICENCEDejaActive = True
+                End If
+        End Select
+        CurrentTabPage = TAB_SITE.SelectedIndex
+    End Sub
+#End Region
+
+#Region "Changement"
+    Private Sub TexteChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBX_NAME.TextChanged, TBX_CODE.TextChanged, TBX_MAIN_WEBSITE.TextChanged, CBX_CURRENCY.SelectedIndexChanged, CBX_DELAY_PAYMENT.SelectedIndexChanged, CBX_VAT.SelectedIndexChanged
+        If Not ChargementEnCours Then Changement = True
+    End Sub
+
+    Private Sub TBX_CODE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TBX_CODE.KeyPress, TBX_NAME.KeyPress, TBX_MAIN_ADDRESS_1.KeyPress, TBX_MAIN_ADDRESS_2.KeyPress, TBX_MAIN_ADDRESS_3.KeyPress, TBX_MAIN_ZC.KeyPress, TBX_MAIN_CITY.KeyPress, TBX_MAIN_PHONE.KeyPress, TBX_MAIN_FAX.KeyPress, TBX_MAIN_MAIL.KeyPress, TBX_MAIN_WEBSITE.KeyPress
+        ' Only the double quote is refused; every other key passes through unchanged.
+        If e.KeyChar = """"c Then e.Handled = True
+    End Sub
+
+    Private Sub PCT_WEB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_WEB.Click
+        Try
+            ' Only web addresses are opened.
+            Dim url As String = TBX_MAIN_WEBSITE.Text.Trim()
+            If Not url.Contains("://") Then url = "http://" & url
+            Dim webAddress As New Uri(url)
+            If webAddress.Scheme <> Uri.UriSchemeHttp AndAlso webAddress.Scheme <> Uri.UriSchemeHttps Then Throw New UriFormatException()
+            Process.Start(webAddress.AbsoluteUri)
+        Catch ex As Exception
+            Dim FrmErr As New FRM_InfoErreur(ressource.GetString("Title_Site"), ressource.GetString("Error_BadURL"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.jamais, False)
+            FrmErr.ShowDialog()
+            FrmErr.Dispose()
+        End Try
+    End Sub
+
+    Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
+        Process.Start("mailto:" & TBX_MAIN_MAIL.Text)
+    End Sub
+#End Region
+
+#Region "Filtres"
+    ''' <summary>
+    ''' A filter change restarts the timer of its grid, so the grid reloads once the user stops
+    ''' typing or choosing.
+    ''' </summary>
+    Private Sub RelanceTimer(ByVal timer As System.Windows.Forms.Timer)
+        timer.Stop()
+        timer.Interval = Constantes.K_TIMER_FILTER
+        timer.Start()
+    End Sub
+
+    Private Sub ComboSpreadContactFiltre_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboSpreadContactDefaultFiltre.SelectedIndexChanged, ComboSpreadContactDepartmentFiltre.SelectedIndexChanged
+        RelanceTimer(Timer_Contact)
+    End Sub
+
+    Private Sub ComboSpreadDeliveryFiltre_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboSpreadDeliveryDefaultFiltre.SelectedIndexChanged, ComboSpreadDeliveryCurrencyFiltre.SelectedIndexChanged, ComboSpreadDeliveryVATFiltre.SelectedIndexChanged
+        RelanceTimer(Timer_Delivery)
+    End Sub
+
+    Private Sub ComboSpreadInvoicingFiltre_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboSpreadInvoicingDefaultFiltre.SelectedIndexChanged, ComboSpreadInvoicingCurrencyFiltre.SelectedIndexChanged, ComboSpreadInvoicingVATFiltre.SelectedIndexChanged
+        RelanceTimer(Timer_Invoicing)
+    End Sub
+
+    Private Sub ComboSpreadDepotDefaultFiltre_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboSpreadDepotDefaultFiltre.SelectedIndexChanged
+        RelanceTimer(Timer_Store)
+    End Sub
+
+    ''' <summary>
+    ''' Reloads the contacts with the filter, after saving pending contact changes if the user
+    ''' wants to.
+    ''' </summary>
+    Private Sub Timer_Contact_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Contact.Tick
+        Timer_Contact.Stop()
+        If ChangementContact Then
+            If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_Site"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
+            If Not EnregistreSite(True) Then Exit Sub
+        End If
+        AfficheInfosContact(False)
+    End Sub
+
+    Private Sub Timer_Store_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Store.Tick
+        Timer_Store.Stop()
+        If ChangementDepot Then
+            If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_Site"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then Exit Sub
+            If Not EnregistreSite(True) Then Exit Sub
+        End If
+        AfficheInfosDepot(False)
+    End Sub
+#End Region
+
+#Region "Adresses de facturation"
+    ''' <summary>
+    ''' Currency and VAT chosen in the invoicing grid go into the address of the active row (-1,
+    ''' no choice, is kept as 0).
+    ''' </summary>
+    Private Sub ComboSpreadInvoicingCurrency_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboSpreadInvoicingCurrency.SelectedIndexChanged
+        With FPS_INVOICING_ADDRESS_Sheet1
+            Dim Ligne As Integer = .ActiveRowIndex
+            Dim Value As Integer = .Cells(Ligne, FPS_COL_SITE_INVOICING_CURRENCY).Value
+            If Value = -1 Then Value = 0
+            CSite.CoordFact(.Cells(Ligne, FPS_COL_SITE_INVOICING_INDEX).Value).IDDevise = Value
+            EtatsCoordFact(.Cells(Ligne, FPS_COL_SITE_INVOICING_INDEX).Value) = Module1.Etat.Change
+            ChangementCoordFact = True
+            Changement = True
+        End With
+    End Sub
+
+    Private Sub ComboSpreadInvoicingVAT_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboSpreadInvoicingVAT.SelectedIndexChanged
+        With FPS_INVOICING_ADDRESS_Sheet1
+            Dim Ligne As Integer = .ActiveRowIndex
+            Dim Value As Integer = .Cells(Ligne, FPS_COL_SITE_INVOICING_VAT).Value
+            If Value = -1 Then Value = 0
+            CSite.CoordFact(.Cells(Ligne, FPS_COL_SITE_INVOICING_INDEX).Value).IDTVA = Value
+            EtatsCoordFact(.Cells(Ligne, FPS_COL_SITE_INVOICING_INDEX).Value) = Module1.Etat.Change
+            ChangementCoordFact = True
+            Changement = True
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Opens the invoicing address of the active row; outside consultation it can be changed
+    ''' and comes back through FRM_ADDRESS_INVOICING_Closing.
+    ''' </summary>
+    Private Sub CTXMNU_INVOICING_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_INVOICING_VIEW.Click
+        If FPS_INVOICING_ADDRESS_Sheet1.ActiveRowIndex < 0 Then Exit Sub
+        Dim index As Integer = CInt(FPS_INVOICING_ADDRESS_Sheet1.Cells(FPS_INVOICING_ADDRESS_Sheet1.ActiveRowIndex, FPS_COL_SITE_INVOICING_INDEX).Value)
+        Dim frm As New FRM_Address(ModeOuverture, CSite.CoordFact(index), index, TBX_CODE.Text & " - " & TBX_NAME.Text, False)
+        frm.MdiParent = MdiParent
+        frm.FenetreParent = Me
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
+            AddHandler frm.Closing, AddressOf FRM_ADDRESS_INVOICING_Closing
+        End If
+        If frm.open() Then FenetresEnfants.Add(frm)
+    End Sub
+
+    Private Sub FRM_ADDRESS_INVOICING_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frm As FRM_Address = CType(sender, FRM_Address)
+        If frm.DialogResult = Windows.Forms.DialogResult.Yes Then
+            ModifierCoordFact(frm.indexCoordonnee, CType(frm.Coordonnees, CCoordonnees))
+        End If
+    End Sub
+#End Region
 End Class

@@ -394,4 +394,18 @@ Partial Public Class FRM_Site
     End Sub
 #End Region
 
+
+    ''' <summary>
+    ''' Called when a contact window opened from here closes (also directly by FRM_Contact). A
+    ''' confirmed window adds its contact (index -1) or updates the contact it was opened with.
+    ''' </summary>
+    Public Sub FRM_CONTACT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frmContact As FRM_Contact = CType(sender, FRM_Contact)
+        If frmContact.DialogResult <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        If frmContact.GetindexContact = -1 Then
+            AjouterContact(frmContact.GetContact)
+        Else
+            ModifierContact(frmContact.GetindexContact, frmContact.GetContact)
+        End If
+    End Sub
 End Class

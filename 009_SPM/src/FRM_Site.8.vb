@@ -555,4 +555,59 @@ Partial Public Class FRM_Site
 
     End Sub
 
+
+    ''' <summary>
+    ''' Shows this window, or, when another FRM_Site window already shows the same record, brings that one
+    ''' forward, disposes this one and returns False. MdiParent must be set first.
+    ''' </summary>
+    Public Function open() As Boolean
+        For Each MDIchild As Form In Me.MdiParent.MdiChildren
+            If TypeOf MDIchild Is FRM_Site AndAlso MDIchild IsNot Me Then
+                Dim fen As FRM_Site = CType(MDIchild, FRM_Site)
+                If CSite.IDTiers > 0 AndAlso fen.CSite.IDTiers = Me.CSite.IDTiers Then
+                    Me.Dispose()
+                    fen.Activate()
+                    If fen.WindowState = FormWindowState.Minimized Then fen.WindowState = FormWindowState.Normal
+                    Return False
+                End If
+            End If
+        Next
+        Me.Show()
+        Return True
+    End Function
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+
+#Region "Champs obligatoires"
+
+    Private Sub InitErrorProvider()
+        ErrorProvider.SetError(TBX_CODE, "")
+        ErrorProvider.SetError(TBX_NAME, "")
+    End Sub
+
+    ''' <summary>
+    ''' The code and the name are compulsory; every missing one is flagged.
+    ''' </summary>
+    Private Function VerifChampsObligatoires() As Boolean
+        Dim ChampsValides As Boolean = True
+        If TBX_CODE.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_CODE, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        If TBX_NAME.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_NAME, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        Return ChampsValides
+    End Function
+
+#End Region
+
 End Class

@@ -432,46 +432,46 @@ Partial Public Class FRM_StartPage
     ''' Every click opens a new window under the same MDI parent, so repeated clicks give several
     ''' copies.
     ''' </summary>
-    Private Sub PCT_BINMANAGER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PCT_BINMANAGER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_BINMANAGER.Click
         Dim frm As FRM_BinNumberManagement
         frm = New FRM_BinNumberManagement
         frm.MdiParent = Me.MdiParent
         frm.Show()
     End Sub
 
-    Private Sub PCT_StockInventory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PCT_StockInventory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_StockInventory.Click
         frm_inventory_new.ShowWin()
     End Sub
 
-    Private Sub PCT_Sotck_ILS_PartsBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PCT_Sotck_ILS_PartsBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_Sotck_ILS_PartsBase.Click
         Dim frm As FRM_Publication
         frm = New FRM_Publication
         frm.MdiParent = Me.MdiParent
         frm.Show()
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         CDocMDI.create(Of FRM_RepairReq)()
     End Sub
-    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
         CType(MdiParent, MDI).OpenFRM_OpenDoc(TypeDocument.RepairReq, ModeOuverture.Modification, Nothing)
     End Sub
 
-    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' The repair request list goes through the MDI's generic list opener, while the picture
         ' shortcut opens FRM_DocListe directly. The two entry points can therefore differ.
         m_MDI.OpenFRM_List(TypeDocument.RepairReq, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
     End Sub
 
-    Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel5_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel5.LinkClicked
         CDocMDI.create(Of FRM_RepairOrder)()
     End Sub
 
-    Private Sub LinkLabel6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel6_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel6.LinkClicked
         CType(MdiParent, MDI).OpenFRM_OpenDoc(TypeDocument.RepairOrder, ModeOuverture.Modification, Nothing)
     End Sub
 
-    Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LinkLabel4_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel4.LinkClicked
         m_MDI.OpenFRM_List(TypeDocument.RepairOrder, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
     End Sub
 
@@ -479,45 +479,45 @@ Partial Public Class FRM_StartPage
     ''' <summary>
     ''' Each "new" link hands creation of the third party to the target form's own CreateNew.
     ''' </summary>
-    Private Sub LNK_NEW_CUSTOMER_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_CUSTOMER_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_CUSTOMER.LinkClicked
         FRM_CUSTOMER.CreateNew()
     End Sub
-    Private Sub LNK_NEW_VENDOR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_VENDOR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_VENDOR.LinkClicked
         FRM_VENDOR.CreateNew()
     End Sub
-    Private Sub LNK_NEW_FORWARDING_AGENT_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_FORWARDING_AGENT_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_FORWARDING_AGENT.LinkClicked
         FRM_ForwardAgent.CreateNew()
     End Sub
-    Private Sub LNK_NEW_CONTACT_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_CONTACT_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_CONTACT.LinkClicked
         FRM_Contact.CreateNew()
     End Sub
 #End Region
 
 #Region "DELIVERY"
-    Private Sub LNK_NEW_DELIVERY_RETURNFROMREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_DELIVERY_RETURNFROMREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_DELIVERY_RETURNFROMREPAIR.LinkClicked
         ' DirectCast requires the document created for Delivery to be an FRM_DELIVERY. The
         ' delivery type is applied only after the window has been created. Despite the link name,
         ' this handler selects RepairRequisition.
         Dim frm As FRM_DELIVERY = DirectCast(m_MDI.CreateNewDocument(TypeDocument.Delivery), FRM_DELIVERY)
         frm.ChangeDeliveryType(DeliveryType.RepairRequisition)
     End Sub
-    Private Sub PictureBox10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
         ' The link handler does not read sender or e, so Nothing is passed to it.
         LNK_NEW_DELIVERY_RETURNFROMREPAIR_LinkClicked(Nothing, Nothing)
     End Sub
-    Private Sub LNK_NEW_DELIVERY_FORREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_DELIVERY_FORREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_DELIVERY_FORREPAIR.LinkClicked
 
         Dim frm As FRM_DELIVERY = DirectCast(m_MDI.CreateNewDocument(TypeDocument.Delivery), FRM_DELIVERY)
         ' Despite the link name, this handler selects the RepairOrder delivery type.
         frm.ChangeDeliveryType(DeliveryType.RepairOrder)
     End Sub
-    Private Sub PictureBox14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox14.Click
         LNK_NEW_DELIVERY_FORREPAIR_LinkClicked(Nothing, Nothing)
     End Sub
 #End Region
 
 #Region "RECEIPT"
-    Private Sub LNK_NEW_RECEIPT_FORREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_RECEIPT_FORREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_RECEIPT_FORREPAIR.LinkClicked
         Dim frm As FRM_RECEIPT = DirectCast(m_MDI.CreateNewDocument(TypeDocument.Receipt), FRM_RECEIPT)
         ' The for-repair receipt link selects ReceiptType.RepairReq.
         frm.ChangeReceiptType(ReceiptType.RepairReq)
@@ -528,26 +528,26 @@ Partial Public Class FRM_StartPage
         Dim frm As FRM_RECEIPT = DirectCast(m_MDI.CreateNewDocument(TypeDocument.Receipt), FRM_RECEIPT)
         frm.ChangeReceiptType(ReceiptType.RepairReq)
     End Sub
-    Private Sub LNK_NEW_RECEIPT_RETURNFOROMREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_NEW_RECEIPT_RETURNFOROMREPAIR_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_NEW_RECEIPT_RETURNFOROMREPAIR.LinkClicked
         Dim frm As FRM_RECEIPT = DirectCast(m_MDI.CreateNewDocument(TypeDocument.Receipt), FRM_RECEIPT)
         frm.ChangeReceiptType(ReceiptType.RepairOrder)
     End Sub
-    Private Sub PictureBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox16.Click
         ' This repeats the return-from-repair receipt link body, with the type RepairOrder.
         Dim frm As FRM_RECEIPT = DirectCast(m_MDI.CreateNewDocument(TypeDocument.Receipt), FRM_RECEIPT)
         frm.ChangeReceiptType(ReceiptType.RepairOrder)
     End Sub
 #End Region
 
-    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         CDocMDI.create(Of FRM_RepairReq)()
     End Sub
 
-    Private Sub PictureBox2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         CType(MdiParent, MDI).OpenFRM_OpenDoc(TypeDocument.RepairReq, ModeOuverture.Modification, Nothing)
     End Sub
 
-    Private Sub PictureBox3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         ' The list window is shown only when open returns True. Otherwise the new form is never
         ' displayed.
         Dim frm As FRM_DocListe = New FRM_DocListe(FRM_DocListe.ETypeNewList.RepairRequisition, FRM_DocListe.EModeListe.Standard)
@@ -555,42 +555,46 @@ Partial Public Class FRM_StartPage
         If frm.open Then frm.Show()
     End Sub
 
-    Private Sub PictureBox8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
         CDocMDI.create(Of FRM_RepairOrder)()
     End Sub
 
-    Private Sub PictureBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
         CType(MdiParent, MDI).OpenFRM_OpenDoc(TypeDocument.RepairOrder, ModeOuverture.Modification, Nothing)
     End Sub
 
-    Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
         ' Same pattern as the repair request list: the form appears only if open succeeds.
         Dim frm As FRM_DocListe = New FRM_DocListe(FRM_DocListe.ETypeNewList.RepairOrder, FRM_DocListe.EModeListe.Standard)
         frm.MdiParent = m_MDI
         If frm.open Then frm.Show()
     End Sub
 
-    Private Sub PCT_StockAnalysis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PCT_StockAnalysis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_StockAnalysis.Click
         Dim frm As New frm_stockAnalysis
         frm.MdiParent = m_MDI
         frm.Show()
     End Sub
 
-    Private Sub PCT_CUSTOMERCN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PCT_CUSTOMERCN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_CUSTOMERCN.Click
         ' The picture reuses the customer credit note link handler, so both open the same list.
         LNK_CUSTOMERCN_LinkClicked(Nothing, Nothing)
     End Sub
 
-    Private Sub LNK_VENDORCN_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_VENDORCN_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_VENDORCN.LinkClicked
         ' Vendor credit notes open through the same list opener and arguments as the repair lists.
         CType(MdiParent, MDI).OpenFRM_List(TypeDocument.VENDORCN, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
     End Sub
 
-    Private Sub PCT_VENDORCN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LNK_CUSTOMERCN_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_CUSTOMERCN.LinkClicked
+        CType(MdiParent, MDI).OpenFRM_List(TypeDocument.customerCreditNotes, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
+    End Sub
+
+    Private Sub PCT_VENDORCN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_VENDORCN.Click
         LNK_VENDORCN_LinkClicked(Nothing, Nothing)
     End Sub
 
-    Private Sub PictureBox1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PictureBox1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
 
     End Sub
 
@@ -601,7 +605,7 @@ Partial Public Class FRM_StartPage
         AjouteIcones(PCT_PN)
     End Sub
     'Ajout de lancement des recherches de tiers et paramêtre sur le lancement du formulaire
-    Private Sub LNK_OPEN_CUSTOMER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_OPEN_CUSTOMER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LNK_OPEN_CUSTOMER.LinkClicked
         ' The search window is modal and owned by m_MDI, so the home page waits until it closes.
         Dim OpenCustomer As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
         'Canevas de la fenetre (voir frm_openTiers.designer.vb)
@@ -609,13 +613,13 @@ Partial Public Class FRM_StartPage
         'Lance la fenetre avec son parent MDi
     End Sub
 
-    Private Sub LNK_OPEN_VENDOR_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub LNK_OPEN_VENDOR_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LNK_OPEN_VENDOR.LinkClicked
         ' This uses the same search window as the customer link, but in vendor mode.
         Dim OpenCustomer As New frm_openTiers(frm_openTiers.eSearchMode.vendor, True)
         OpenCustomer.ShowDialog(m_MDI)
     End Sub
 
-    Private Sub PCT_ORDER_PREPARATION_Click(sender As Object, e As EventArgs)
+    Private Sub PCT_ORDER_PREPARATION_Click(sender As Object, e As EventArgs) Handles PCT_ORDER_PREPARATION.Click
         ' The order preparation window opens as a new MDI child on every click, with no rights
         ' check on this page.
         Dim frm As New frm_orderPreparation
@@ -624,5 +628,15 @@ Partial Public Class FRM_StartPage
     End Sub
 
 #End Region
+
+
+    ''' <summary>
+    ''' Builds the controls.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+
+    End Sub
 
 End Class

@@ -431,6 +431,16 @@ Partial Public Class FRM_Store
         TABCONTACTDejaActive = False
     End Sub
 
+    ''' <summary>
+    ''' The contacts tab is filled once per window, and only for a saved store.
+    ''' </summary>
+    Private Sub TAB_SITE_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_SITE.SelectedIndexChanged
+        If TAB_SITE.SelectedTab Is TAB_CONTACT AndAlso Not TABCONTACTDejaActive AndAlso CType(Store, TalvoVia.Third.CThird).IDTiers <> 0 Then
+            AfficheInfosContact(False)
+            TABCONTACTDejaActive = True
+        End If
+    End Sub
+
 #End Region
 
 #Region "ETATS"
@@ -648,4 +658,18 @@ Partial Public Class FRM_Store
 
 #End Region
 
+
+    ''' <summary>
+    ''' Called when a contact window opened from here closes (also directly by FRM_Contact). A
+    ''' confirmed window adds its contact (index -1) or updates the contact it was opened with.
+    ''' </summary>
+    Public Sub FRM_CONTACT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim frmContact As FRM_Contact = CType(sender, FRM_Contact)
+        If frmContact.DialogResult <> Windows.Forms.DialogResult.Yes Then Exit Sub
+        If frmContact.GetindexContact = -1 Then
+            AjouterContact(frmContact.GetContact)
+        Else
+            ModifierContact(frmContact.GetindexContact, frmContact.GetContact)
+        End If
+    End Sub
 End Class

@@ -98,4 +98,49 @@ Partial Public Class FRM_Store
     End Sub
 
 
+
+    ''' <summary>
+    ''' Shows this window, or, when another FRM_Store window already shows the same record, brings that one
+    ''' forward, disposes this one and returns False. MdiParent must be set first.
+    ''' </summary>
+    Public Function open() As Boolean
+        For Each MDIchild As Form In Me.MdiParent.MdiChildren
+            If TypeOf MDIchild Is FRM_Store AndAlso MDIchild IsNot Me Then
+                Dim fen As FRM_Store = CType(MDIchild, FRM_Store)
+                If Store.IDTiers > 0 AndAlso fen.Store.IDTiers = Me.Store.IDTiers Then
+                    Me.Dispose()
+                    fen.Activate()
+                    If fen.WindowState = FormWindowState.Minimized Then fen.WindowState = FormWindowState.Normal
+                    Return False
+                End If
+            End If
+        Next
+        Me.Show()
+        Return True
+    End Function
+
+
+    ''' <summary>
+    ''' Builds the controls and the empty record the window works on.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        Store = New TalvoVia.Third.CStore
+    End Sub
+
+    ''' <summary>
+    ''' Builds the store window and opens it in the window of WndParent. Returns Nothing when open()
+    ''' shows another window already holding this store.
+    ''' </summary>
+    Friend Shared Function CreateForm(ByVal modeouverture As SPM_Core.Module1.ModeOuverture, ByVal id As Integer, ByVal WndParent As Form) As FRM_Store
+        Dim res As New FRM_Store
+        res.Mode = CInt(modeouverture)
+        res.IDTiers = id
+        res.MdiParent = If(WndParent Is Nothing, m_MDI, If(WndParent.MdiParent, m_MDI))
+        res.FenetreParent = WndParent
+        If res.open() Then Return res
+        Return Nothing
+    End Function
+
 End Class

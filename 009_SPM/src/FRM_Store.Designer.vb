@@ -79,7 +79,7 @@ Partial Public Class FRM_Store
         'MenuExtender1
         '
         Me.MenuExtender1.FocusColor2 = System.Drawing.Color.LightSteelBlue
-        Me.MenuExtender1.FocusType = VelveVik.MenuExtender.MenuDrawStyle.Gradient
+        Me.MenuExtender1.FocusType = CType(1, VelveVik.MenuExtender.MenuDrawStyle)
         Me.MenuExtender1.MenuBarTextColor = System.Drawing.Color.Black
         Me.MenuExtender1.SideBarColor2 = System.Drawing.Color.Gainsboro
         '
@@ -802,4 +802,5 @@ Partial Public Class FRM_Store
     Friend WithEvents tbx_owner As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Private components As System.ComponentModel.IContainer
 End Class

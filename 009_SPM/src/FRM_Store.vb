@@ -9,6 +9,17 @@ Partial Public Class FRM_Store
 
     'Déclaration des objets
     Private Store As TalvoVia.Third.CStore 'Dataset contenant les informations sélectionnées
+    Private StoreSave As TalvoVia.Third.CStore
+    Private ModeOuverture As SPM_Core.Module1.ModeOuverture
+    Private ChargementEnCours As Boolean
+    Private ChangementContact As Boolean
+    Private ChangementCoordPrinc As Boolean
+    Private TABCONTACTDejaActive As Boolean
+    ''' <summary>
+    ''' The position in Store.Contact of each row of the contact sheet, kept while the sheet is sorted.
+    ''' </summary>
+    Private IndexContact() As Integer
+    Private EtatsContactsSave() As Etat
 
 
 

@@ -413,4 +413,79 @@ Partial Public Class FRM_VENDOR
 
 #End Region
 
+
+    ''' <summary>
+    ''' Shows this window, or, when another FRM_VENDOR window already shows the same record, brings that one
+    ''' forward, disposes this one and returns False. MdiParent must be set first.
+    ''' </summary>
+    Public Function open() As Boolean
+        For Each MDIchild As Form In Me.MdiParent.MdiChildren
+            If TypeOf MDIchild Is FRM_VENDOR AndAlso MDIchild IsNot Me Then
+                Dim fen As FRM_VENDOR = CType(MDIchild, FRM_VENDOR)
+                If Vendor.IDTiers > 0 AndAlso fen.Vendor.IDTiers = Me.Vendor.IDTiers Then
+                    Me.Dispose()
+                    fen.Activate()
+                    If fen.WindowState = FormWindowState.Minimized Then fen.WindowState = FormWindowState.Normal
+                    Return False
+                End If
+            End If
+        Next
+        Me.Show()
+        Return True
+    End Function
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+
+#Region "Champs obligatoires"
+
+    Private Sub InitErrorProvider()
+        ErrorProvider.SetError(TBX_CODE, "")
+        ErrorProvider.SetError(TBX_NAME, "")
+    End Sub
+
+    ''' <summary>
+    ''' The code and the name are compulsory; every missing one is flagged.
+    ''' </summary>
+    Private Function VerifChampsObligatoires() As Boolean
+        Dim ChampsValides As Boolean = True
+        If TBX_CODE.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_CODE, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        If TBX_NAME.Text.Trim = "" Then
+            ErrorProvider.SetError(TBX_NAME, ressource.GetString("Various_FieldCompulsory"))
+            ChampsValides = False
+        End If
+        Return ChampsValides
+    End Function
+
+#End Region
+
+
+    ''' <summary>
+    ''' The context menus as the user's rights on this kind of document allow.
+    ''' </summary>
+    Private Sub InitMenus()
+        AppliqueDroitsMenus(Me, eCategories.Category_Vendor)
+    End Sub
+
+    ''' <summary>
+    ''' A new vendor, shown at once in the main window.
+    ''' </summary>
+    Public Shared Function CreateNew() As FRM_VENDOR
+        Dim frmVendor As New FRM_VENDOR()
+        frmVendor.Mode = SPM_Core.Module1.ModeOuverture.Creation
+        frmVendor.IDTiers = 0
+        frmVendor.MdiParent = m_MDI
+        frmVendor.Show()
+        Return frmVendor
+    End Function
+
 End Class

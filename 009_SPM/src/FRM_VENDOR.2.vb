@@ -6,7 +6,7 @@ Imports TalvoVia.Third
 Imports TalvoVia.FunctionGeneric
 Partial Public Class FRM_VENDOR
     Inherits System.Windows.Forms.Form
-    Implements SPM_Core.I_MdiDocument
+    Implements I_MdiDocument
 #Region "Déclarations"
 #Region "Classe"
 

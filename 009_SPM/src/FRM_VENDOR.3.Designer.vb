@@ -1573,7 +1573,7 @@ Partial Class FRM_VENDOR
         'MenuExtender1
         '
         Me.MenuExtender1.FocusColor2 = System.Drawing.Color.LightSteelBlue
-        Me.MenuExtender1.FocusType = VelveVik.MenuExtender.MenuDrawStyle.Rectangle_Fill
+        Me.MenuExtender1.FocusType = CType(1, VelveVik.MenuExtender.MenuDrawStyle)
         Me.MenuExtender1.MenuBarTextColor = System.Drawing.Color.Black
         Me.MenuExtender1.SideBarColor2 = System.Drawing.Color.Gainsboro
         '

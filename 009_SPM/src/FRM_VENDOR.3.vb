@@ -34,7 +34,7 @@ Partial Public Class FRM_VENDOR
     ''' data. Each call creates new binder and manager objects for Grid_EO.
     ''' </summary>
     Private Sub afficheInfosEO()
-        m_gbEO = New CGridBinderSPM(Grid_EO)
+        m_gbEO = New CGridBinderSPM(SPM_Grids.Exc_listeCommandeFour, Grid_EO)
         m_cdEO = New CDatagridviewSelectionManager(Grid_EO)
         Dim menu As New ContextMenuStrip
         menu.Items.Add(GetLocalStr("ctx_Open"), My.Resources.open, New EventHandler(AddressOf openeO))
@@ -59,7 +59,7 @@ Partial Public Class FRM_VENDOR
         ' Datasets without a statut column are left unchanged rather than failing on the column
         ' lookup.
         If Not dts.Tables(0).Columns.Contains("statut") Then Exit Sub
-        Dim t As CTranslator = SPM_Core.CTranslator.getInstance()
+        Dim t As CTranslator = CTranslator.getInstance()
         Dim str As String = ""
         For i As Integer = 0 To dts.Tables(0).Rows.Count - 1
             ' CStr on DBNull throws InvalidCastException, so null statuses are skipped and stay

@@ -382,4 +382,70 @@ Partial Public Class FRM_VENDOR
     End Sub
 
 #End Region
+#Region "Catalogue"
+    Private Sub afficheCertifications(ByVal row As Integer)
+        ' The INDEX column holds the row's position in Vendor.Catalogue, not its position in the
+        ' sheet.
+        AfficheCertif(FPS_PRICELIST_Sheet1.Cells(row, FPS_COL_VENDOR_PRICELIST_CERTIF), Vendor.Catalogue(CInt(FPS_PRICELIST_Sheet1.Cells(row, FPS_COL_VENDOR_PRICELIST_INDEX).Value)).Certif)
+    End Sub
+
+    ''' <summary>
+    ''' Returns True if this row is invalid or if any row still carries a warning note, and shows
+    ''' the warning column of the row header only while one does (as the PN window does).
+    ''' </summary>
+    Private Function VerifPriceList(ByVal RowIndex As Integer) As Boolean
+        Dim retour As Boolean = Not IsLigneCatValide(RowIndex)
+        For i As Integer = 0 To FPS_PRICELIST_Sheet1.RowCount - 1
+            If FPS_PRICELIST_Sheet1.RowHeader.Cells(i, 1).Note <> "" Then retour = True
+        Next
+        If retour <> FPS_PRICELIST_Sheet1.RowHeader.Columns(1).Visible Then
+            FPS_PRICELIST_Sheet1.RowHeader.Columns(1).Visible = retour
+            FPS_PRICELIST_FILTRE_Sheet1.RowHeader.Columns(0).Width += If(retour, 20, -20)
+        End If
+        Return retour
+    End Function
+
+    ''' <summary>
+    ''' Marks the row with a warning icon and a note listing the missing fields and a duplicate
+    ''' (another row of the same PN with equal condition, unit, quantities and price date).
+    ''' </summary>
+    Private Function IsLigneCatValide(ByVal RowIndex As Integer) As Boolean
+        Dim FieldIsMissing As New List(Of String)
+        Dim msgError As String = ""
+        With FPS_PRICELIST_Sheet1
+            If IsValueNotSelected(.Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_COND).Value) Then FieldIsMissing.Add(ressource.GetString("Header_Cond"))
+            If IsValueNotSelected(.Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_UOM).Value) Then FieldIsMissing.Add(ressource.GetString("Header_UOM"))
+            If IsValueNotSelected(.Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_CURRENCY).Value) Then FieldIsMissing.Add(ressource.GetString("Header_Currency"))
+            If .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_MAXQTY).Value > 0 AndAlso .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_MAXQTY).Value < .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_MINQTY).Value Then
+                FieldIsMissing.Add(ressource.GetString("Header_MinQty") & " <= " & ressource.GetString("Header_MaxQty"))
+            End If
+            Dim Index As Integer = CInt(.Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_INDEX).Value)
+            For i As Integer = 0 To .RowCount - 1
+                If i = RowIndex OrElse Index >= Vendor.Catalogue.Length OrElse CInt(.Cells(i, FPS_COL_VENDOR_PRICELIST_INDEX).Value) >= Vendor.Catalogue.Length Then Continue For
+                If Vendor.Catalogue(CInt(.Cells(i, FPS_COL_VENDOR_PRICELIST_INDEX).Value)).IDRef = Vendor.Catalogue(Index).IDRef _
+                   AndAlso .Cells(i, FPS_COL_VENDOR_PRICELIST_COND).Value = .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_COND).Value _
+                   AndAlso .Cells(i, FPS_COL_VENDOR_PRICELIST_UOM).Value = .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_UOM).Value _
+                   AndAlso .Cells(i, FPS_COL_VENDOR_PRICELIST_MINQTY).Value = .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_MINQTY).Value _
+                   AndAlso .Cells(i, FPS_COL_VENDOR_PRICELIST_MAXQTY).Value = .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_MAXQTY).Value _
+                   AndAlso .Cells(i, FPS_COL_VENDOR_PRICELIST_PRICE_DATE).Value = .Cells(RowIndex, FPS_COL_VENDOR_PRICELIST_PRICE_DATE).Value Then
+                    msgError = ressource.GetString("Error_ExistingPrice")
+                    Exit For
+                End If
+            Next
+
+            Dim msgTmp As String = ""
+            If FieldIsMissing.Count > 0 Then msgTmp = ressource.GetString("Various_FieldCompulsory") & " : " & String.Join(", ", FieldIsMissing.ToArray())
+            If msgError <> "" Then msgTmp &= If(msgTmp <> "", vbCrLf & vbCrLf, "") & msgError
+
+            Dim cell_action As New FarPoint.Win.Spread.CellType.GeneralCellType
+            If msgTmp <> "" Then
+                cell_action.BackgroundImage = New FarPoint.Win.Picture(DirectCast(SPM.images.GetObject("Warning"), Image))
+                cell_action.BackgroundImage.AlignHorz = FarPoint.Win.HorizontalAlignment.Right
+            End If
+            .RowHeader.Cells(RowIndex, 1).CellType = cell_action
+            .RowHeader.Cells(RowIndex, 1).Note = msgTmp
+            Return msgTmp = ""
+        End With
+    End Function
+#End Region
 End Class

@@ -439,4 +439,15 @@ Partial Public Class FRM_VendorInvoice
 
 #End Region
 
+
+    Private Function LigneSplit(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        'Fonction qui retourne True si une ligne est Splittée
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_INVOICE_PN).Value = Nothing
+    End Function
+
+    Private Function LigneGroupe(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        'Fonction qui retourne True si l'index d'une ligne Spread=-1 (groupe)
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_INVOICE_INDEX).Value = -1
+    End Function
+
 End Class

@@ -441,4 +441,81 @@ Partial Public Class FRM_VendorInvoice
             Facture.idTypeDoc = cbx_typefacture.SelectedValue
         End If
     End Sub
+
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
+    End Sub
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, ModeOuverture)
+    End Sub
+
+
+#Region "Calculs des montants"
+
+    ''' <summary>
+    ''' The discounted unit price of the line of a row: its unit price less its discount (the
+    ''' discount cell holds a fraction; its sign is ignored).
+    ''' </summary>
+    Private Sub CalculPrixRemise(ByVal Ligne As Integer, ByVal IndexSheetView As Integer)
+        Dim Sheet As FarPoint.Win.Spread.SheetView = FPS_INVOICE.Sheets(IndexSheetView)
+        Dim id As Integer = CInt(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_INDEX).Value, -1))
+        If id < 0 Then Exit Sub
+        Dim PrixUnitaire As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_UNITPRICE).Value, 0D))
+        Dim Remise As Decimal = System.Math.Abs(CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_DISCOUNT).Value, 0D)))
+        Facture.Lignes(id).PrixUnitaire = PrixUnitaire
+        Facture.Lignes(id).PrixUnitaireRemise = PrixUnitaire * (1 - Remise)
+    End Sub
+
+    ''' <summary>
+    ''' The total of a row: quantity times the discounted unit price, plus the costs of the line.
+    ''' </summary>
+    Private Sub CalculPrixTotal(ByVal Ligne As Integer, ByVal IndexSheetView As Integer)
+        Dim Sheet As FarPoint.Win.Spread.SheetView = FPS_INVOICE.Sheets(IndexSheetView)
+        Dim Qte As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_QTY).Value, 0D))
+        Dim PrixUnitaire As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_UNITPRICE).Value, 0D))
+        Dim Remise As Decimal = System.Math.Abs(CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_DISCOUNT).Value, 0D)))
+        Dim Frais As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_COSTS).Value, 0D))
+        Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_TOTALPRICE).Value = Qte * PrixUnitaire * (1 - Remise) + Frais
+    End Sub
+
+    ''' <summary>
+    ''' The amount of the invoice excluding tax, in its currency: the totals of its lines, each
+    ''' converted at the exchange-rate date of its line, and the global costs, converted at the
+    ''' invoice date. The amounts including tax and still due follow.
+    ''' </summary>
+    Private Sub CalculMontantTotalHT()
+        Dim Montant As Decimal = 0D
+        For Ligne As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
+            If LigneGroupe(Ligne, FPS_INVOICE_Sheet1) Then Continue For
+            Dim id As Integer = CInt(ConvertDBNull(FPS_INVOICE_Sheet1.Cells(Ligne, SAVE_FPS_COL_INVOICE_INDEX).Value, -1))
+            If id < 0 Then Continue For
+            Dim Total As Decimal = CDec(ConvertDBNull(FPS_INVOICE_Sheet1.Cells(Ligne, SAVE_FPS_COL_INVOICE_TOTALPRICE).Value, 0D))
+            Montant += m_InfosTauxConversion.ConversionDevise(Total, Facture.Lignes(id).IDDevise, CBX_CURRENCY.SelectedValue, Facture.Lignes(id).m_ExchangeRateDate, True)
+        Next
+        For Ligne As Integer = 0 To FPS_COSTS_Sheet1.RowCount - 1
+            Montant += m_InfosTauxConversion.ConversionDevise(CDec(ConvertDBNull(FPS_COSTS_Sheet1.Cells(Ligne, Constantes.FPS_COL_VENDORINVOICE_GLOBALCOSTS_VALUE).Value, 0D)), _
+                                                              CInt(ConvertDBNull(FPS_COSTS_Sheet1.Cells(Ligne, Constantes.FPS_COL_VENDORINVOICE_GLOBALCOSTS_CURRENCY).Value, 0)), _
+                                                              CBX_CURRENCY.SelectedValue, Me.DTP_DATE.Value, True)
+        Next
+        TBX_TOTALAMOUNT_ET.Text = Format(Montant, "# ##0.0000")
+        CalculMontantTotalTTC()
+        CalculMontantDuHT()
+    End Sub
+
+    ''' <summary>
+    ''' What is still due excluding tax: the amount less what is paid; then the same including tax.
+    ''' </summary>
+    Private Sub CalculMontantDuHT()
+        Dim Total As Decimal = 0D, Paye As Decimal = 0D
+        If TBX_TOTALAMOUNT_ET.Text <> "" Then Total = CDec(TBX_TOTALAMOUNT_ET.Text.Replace(" ", ""))
+        If TBX_TOTALPAID_ET.Text <> "" Then Paye = CDec(TBX_TOTALPAID_ET.Text.Replace(" ", ""))
+        TBX_DUETOTAL_ET.Text = Format(Total - Paye, "# ##0.0000")
+        CalculMontantDuTTC()
+    End Sub
+
+#End Region
+
 End Class

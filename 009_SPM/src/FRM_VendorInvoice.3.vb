@@ -475,4 +475,69 @@ Partial Public Class FRM_VendorInvoice
 
 #Region "fenetres"
 #End Region
+
+    ''' <summary>
+    ''' Builds the window: rights decide between modification and consultation (creation stays),
+    ''' the invoice is read before the combos that depend on it, and the grids are laid out before
+    ''' the lines, costs and payments are shown.
+    ''' </summary>
+    Private Sub FRM_VendorInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DebutAttente()
+        ChargementEnCours = True
+
+        InitStyle(Me)
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            For j As Integer = 0 To DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1
+                If DroitsUtilisateur.Tables("CATEGORIES").Rows(j)("LIBELLE") = "Category_VendorInvoice" Then
+                    If DroitsUtilisateur.Tables("CATEGORIES").Rows(j)("MODIFIER") Then
+                        ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
+                    Else
+                        ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation
+                    End If
+                End If
+            Next j
+        End If
+        InitChampsObligatoires()
+        InitErrorProvider()
+        InitMenuExtender(MenuExtender1)
+        AfficheIcones()
+        InitFormatDateHeure_DTP_Date()
+
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            GetGeneralInfos()
+        End If
+        InitCombos()
+        initTypeFacture()
+        MiseEnFormeSpread()
+        MiseEnFormeSpreadInvoice()
+
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            AfficheGeneralInfos()
+            AfficheFrais()
+            AffichePaiements()
+            updateLink()
+        Else
+            DTP_DATE.Value = Now
+        End If
+        If m_flagCN Then updateIhmForCN()
+
+        InitMenus()
+        InitSplitBar()
+        MiseAJourInfosBulle()
+
+        ChargementEnCours = False
+        FinAttente(False)
+    End Sub
+
+    ''' <summary>
+    ''' Waiting for validation can be changed only until validated is ticked, and validated only
+    ''' while waiting is ticked. A user tick marks the invoice as changed.
+    ''' </summary>
+    Private Sub CHB_VALIDATED_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_VALIDATED.CheckedChanged, CHB_WAITINGVALIDATION.CheckedChanged
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
+            CHB_WAITINGVALIDATION.Enabled = Not CHB_VALIDATED.Checked
+            CHB_VALIDATED.Enabled = CHB_WAITINGVALIDATION.Checked
+        End If
+        If Not ChargementEnCours Then Changement = True
+    End Sub
 End Class

@@ -62,7 +62,7 @@ Partial Public Class FRM_VendorInvoice
                     Dim CertifAppliquee As TalvoVia.CCert = CType(Facture, TalvoVia.CInvoice).Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Certif
                     ' A line without a certificate makes this button do nothing.
                     If CertifAppliquee Is Nothing Then Exit Sub
-                    Dim frm_cert As New frm_certifs(CertifAppliquee, Module1.ModeOuverture.ModeConsultation, True)
+                    Dim frm_cert As New frm_certifs(CertifAppliquee, SPM_Core.Module1.ModeOuverture.ModeConsultation, True)
                     frm_cert.ShowDialog()
             End Select
         End If
@@ -94,7 +94,7 @@ Partial Public Class FRM_VendorInvoice
     Private Sub CTXMNU_INVOICE_VIEW_PN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_INVOICE_VIEW_PN.Click
         Dim FRM_PN As New FRM_PN
         FRM_PN.IDPN = FPS_INVOICE.ActiveSheet.Cells(FPS_INVOICE.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_INVOICE_IDPN).Value
-        FRM_PN.Mode = Module1.ModeOuverture.ModeConsultation
+        FRM_PN.Mode = SPM_Core.Module1.ModeOuverture.ModeConsultation
         FRM_PN.MdiParent = Me.MdiParent
         FRM_PN.FenetreParent = Me
         If FRM_PN.open Then
@@ -258,7 +258,7 @@ Partial Public Class FRM_VendorInvoice
         For i = 0 To FPS_COSTS_Sheet1.GetSelections.GetUpperBound(0)
             NItemsSelected += FPS_COSTS_Sheet1.GetSelections()(i).RowCount
         Next
-        If ModeOuverture = Module1.ModeOuverture.ModeConsultation Then
+        If ModeOuverture = SPM_Core.Module1.ModeOuverture.ModeConsultation Then
             If CTXMNU_COSTS_ALLOCATE.Visible Then CTXMNU_COSTS_ALLOCATE.Enabled = False
             If CTXMNU_COSTS_REMOVE.Visible Then CTXMNU_COSTS_REMOVE.Enabled = False
         Else

@@ -13,7 +13,7 @@ Partial Public Class FRM_PN
 #Region "Modifications dans les différents spreads"
 
     Private Sub SupprimerEffectivite(ByVal index As Integer)
-        Dim temp As CPN.SEffectivity
+        Dim temp As CPN.SEffectivite
         DebutAttente()
         Try
             ' Only a SoapException from this check or the removal is caught and shown. The wait
@@ -400,6 +400,14 @@ Partial Public Class FRM_PN
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' Condition of a new price line: the first of the conditions list (0 when it is empty).
+    ''' </summary>
+    Private Function GetIDConditionDefaut() As Integer
+        If DonneesStandard.Conditions.Rows.Count = 0 Then Return 0
+        Return DonneesStandard.Conditions(0).id
+    End Function
 #End Region ' Modifications dans les différents spreads
 
 End Class

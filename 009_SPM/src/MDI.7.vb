@@ -481,4 +481,41 @@ Partial Public Class MDI
 
 #End Region
 
+
+#Region "Menu Stock et Outils"
+    Private Sub MNU_PN_NEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PN_NEW.Click
+        Dim frm As New FRM_PN
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
+        frm.IDPN = 0
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub MNU_PN_OPEN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PN_OPEN.Click
+        OpenFRM_OpenDoc(TypeDocument.PN, ModeOuverture.modif, Nothing)
+    End Sub
+
+    Private Sub MNU_PN_LIST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_PN_LIST.Click
+        OpenFRM_List(TypeDocument.PN, False, OperationMode.ExtendedSelect, True, Nothing, True, -1)
+    End Sub
+
+    Private Sub MNU_INVENTORY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_INVENTORY.Click
+        frm_inventory_new.ShowWin()
+    End Sub
+
+    Private Sub MNU_STATISTICS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_STATISTICS.Click
+        Dim frm As New FRM_Statistics
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The exchange rates of the day, as shown at start.
+    ''' </summary>
+    Private Sub MNU_EXCHANGERATE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_EXCHANGERATE.Click
+        Dim frm As New FRM_ExchangeRate(Date.Today)
+        frm.MdiParent = Me
+        frm.open()
+    End Sub
+#End Region
 End Class

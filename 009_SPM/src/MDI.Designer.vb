@@ -6,8 +6,8 @@ Partial Public Class MDI
     Inherits System.Windows.Forms.Form
 
     <DebuggerStepThrough()> Private Sub InitializeComponent()
-        components = New ComponentModel.Container
-        Dim resources As ComponentModel.ComponentResourceManager = New ComponentModel.ComponentResourceManager(GetType(MDI))
+        components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MDI))
         Me.MainMenu1 = New System.Windows.Forms.MainMenu(Me.components)
         Me.MNU_File2 = New System.Windows.Forms.MenuItem
         Me.MNU_New = New System.Windows.Forms.MenuItem

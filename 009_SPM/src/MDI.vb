@@ -365,7 +365,7 @@ Partial Public Class MDI
     ''' <summary>
     ''' Same single-instance rule as frm_calculDevise: check IsDisposed before reuse.
     ''' </summary>
-    Private m_frmBlocnote As FRM_BlockNote
+    Private m_frmBlocnote As New FRM_BlockNote
     ''' <summary>
     ''' Nothing until assigned, so callers must check for Nothing before use.
     ''' </summary>

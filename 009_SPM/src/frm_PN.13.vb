@@ -16,7 +16,67 @@ Partial Public Class FRM_PN
         aucun
         obligatoire ' type de controle : l'utilisateur ne peut pas quitter le tab uoms
         conseillee
+        ' Names read by the save (FRM_PN.12): the conversion the user is advised or made to do.
+        ConversionQuestion = conseillee
+        ConversionAuto = obligatoire
     End Enum
+
+    ''' <summary>
+    ''' Records the UOM change that the save checks (FRM_PN.12) before leaving the UOM tab.
+    ''' </summary>
+    Private Sub setChangementUOM(ByVal type As typeChangementUOM)
+        m_typeChangementUOM = type
+    End Sub
+
+#Region "Onglets"
+    ''' <summary>
+    ''' Each tab of the part is filled once per loaded part (ReinitEtatsOnglets clears the flags),
+    ''' and only for a saved part; then the lower area shows what the tab goes with.
+    ''' </summary>
+    Private Sub TAB_PN_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_PN.SelectedIndexChanged
+        If PN.IDRef <> 0 Then
+            If TAB_PN.SelectedTab Is TAB_ALTERNATE AndAlso Not TABALTERNATEDejaActive Then
+                AfficheInfosInterchange()
+                TABALTERNATEDejaActive = True
+            ElseIf TAB_PN.SelectedTab Is TAB_KIT AndAlso Not TABKITDejaActive Then
+                AfficheInfosKit()
+                TABKITDejaActive = True
+            ElseIf TAB_PN.SelectedTab Is TAB_POTENTIALS AndAlso Not TABPOTENTIALDejaActive Then
+                AfficheInfosPotential()
+                TABPOTENTIALDejaActive = True
+            End If
+        End If
+        UpdateVisu_TAB_ORDERS_OR_ALT_OR_DETAILS()
+    End Sub
+
+    ''' <summary>
+    ''' The history tab of the lower area is filled once per loaded part, for the stock level
+    ''' selected in its tree.
+    ''' </summary>
+    Private Sub TAB_REF_ORDERS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_ORDERS.SelectedIndexChanged
+        If PN.IDRef <> 0 AndAlso TAB_ORDERS.SelectedTab Is TAB_HISTORY AndAlso Not TABHISTORYDejaActive Then
+            UpdateInfosHistoriqueFromSelection()
+            TABHISTORYDejaActive = True
+        End If
+    End Sub
+
+    Private Sub AfficheOngletActifHaut()
+        TAB_PN_SelectedIndexChanged(Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub AfficheOngletActifBas()
+        TAB_REF_ORDERS_SelectedIndexChanged(Me, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' A store row selected in the stores tab shows the stock details in place of the order tabs
+    ''' (a right click in the details selects its row and comes here too).
+    ''' </summary>
+    Private Sub FPS_STORES_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_STORES.SelectionChanged
+        UpdateVisu_TAB_ORDERS_OR_ALT_OR_DETAILS(e.Range.RowCount > 0)
+    End Sub
+#End Region
+
 
     ' Code du master Form.
     Private Enum SpreadActif

@@ -95,7 +95,7 @@ Partial Class frm_certifs
         'Bind_certifLibelle
         '
         Me.Bind_certifLibelle.DataMember = "Certifications"
-        Me.Bind_certifLibelle.DataSource = GetType(Global.TalvoVia.CDonneeStandard)
+        Me.Bind_certifLibelle.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'IDDataGridViewTextBoxColumn
         '

@@ -514,4 +514,15 @@ Partial Public Class frm_customerInvoice
     End Sub
 
 
+
+    Private Function LigneSplit(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        'Fonction qui retourne True si une ligne est Splittée
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_INVOICE_PN).Value = Nothing
+    End Function
+
+    Private Function LigneGroupe(ByVal indexLigneSpread As Integer, ByRef SheetView As FarPoint.Win.Spread.SheetView) As Boolean
+        'Fonction qui retourne True si l'index d'une ligne Spread=-1 (groupe)
+        Return SheetView.Cells(indexLigneSpread, SAVE_FPS_COL_INVOICE_INDEX).Value = -1
+    End Function
+
 End Class

@@ -558,4 +558,240 @@ Partial Public Class frm_customerInvoice
 
 #End Region
 
+#Region "Implémente I_MdiDocument"
+
+    Public ReadOnly Property CanBePrint() As Object Implements I_MdiDocument.CanBePrint
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property CanBeRefresh() As Object Implements I_MdiDocument.CanBeRefresh
+        Get
+            Return False
+        End Get
+    End Property
+
+    Public ReadOnly Property MenuEnable() As Object Implements I_MdiDocument.MenuEnable
+        Get
+            Return True
+        End Get
+    End Property
+
+    Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+    End Sub
+
+    Public Sub RefreshDocument() Implements I_MdiDocument.RefreshDocument
+    End Sub
+
+    Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument
+    End Sub
+
+    Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
+        If Changement Then
+            If MessageBox.Show(ressource.GetString("Question_Save"), ressource.GetString("Title_CustomerInvoice"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
+                EnregistreInvoice(True)
+            End If
+        End If
+    End Sub
+
+    Public Sub CloseDocument() Implements I_MdiDocument.CloseDocument
+        Me.Close()
+    End Sub
+
+#End Region
+
+    Public Property Mode() As Integer
+        Get
+            Return m_ModeOuverture
+        End Get
+        Set(ByVal value As Integer)
+            m_ModeOuverture = value
+        End Set
+    End Property
+
+    Public WriteOnly Property IDFacture() As Integer
+        Set(ByVal value As Integer)
+            Facture.IDFacture = value
+        End Set
+    End Property
+
+
+    ''' <summary>
+    ''' Fields, colour and context menus of the window in its opening mode.
+    ''' </summary>
+    Private Sub InitModeOuverture()
+        AppliqueModeOuverture(Me, m_ModeOuverture)
+    End Sub
+
+
+#Region "Calculs des montants"
+
+    ''' <summary>
+    ''' The discounted unit price of the line of a row: its unit price less its discount (the
+    ''' discount cell holds a fraction; its sign is ignored).
+    ''' </summary>
+    Private Sub CalculPrixRemise(ByVal Ligne As Integer, ByVal IndexSheetView As Integer)
+        Dim Sheet As FarPoint.Win.Spread.SheetView = FPS_INVOICE.Sheets(IndexSheetView)
+        Dim id As Integer = CInt(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_INDEX).Value, -1))
+        If id < 0 Then Exit Sub
+        Dim PrixUnitaire As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_UNITPRICE).Value, 0D))
+        Dim Remise As Decimal = System.Math.Abs(CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_DISCOUNT).Value, 0D)))
+        Facture.Lignes(id).PrixUnitaire = PrixUnitaire
+        Facture.Lignes(id).PrixUnitaireRemise = PrixUnitaire * (1 - Remise)
+    End Sub
+
+    ''' <summary>
+    ''' The total of a row: quantity times the discounted unit price, plus the costs of the line.
+    ''' </summary>
+    Private Sub CalculPrixTotal(ByVal Ligne As Integer, ByVal IndexSheetView As Integer)
+        Dim Sheet As FarPoint.Win.Spread.SheetView = FPS_INVOICE.Sheets(IndexSheetView)
+        Dim Qte As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_QTY).Value, 0D))
+        Dim PrixUnitaire As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_UNITPRICE).Value, 0D))
+        Dim Remise As Decimal = System.Math.Abs(CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_DISCOUNT).Value, 0D)))
+        Dim Frais As Decimal = CDec(ConvertDBNull(Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_COSTS).Value, 0D))
+        Sheet.Cells(Ligne, SAVE_FPS_COL_INVOICE_TOTALPRICE).Value = Qte * PrixUnitaire * (1 - Remise) + Frais
+    End Sub
+
+    ''' <summary>
+    ''' The amount of the invoice excluding tax, in its currency: the totals of its lines, each
+    ''' converted at the exchange-rate date of its line, and the global costs, converted at the
+    ''' invoice date. The amounts including tax and still due follow.
+    ''' </summary>
+    Private Sub CalculMontantTotalHT()
+        Dim Montant As Decimal = 0D
+        For Ligne As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
+            If LigneGroupe(Ligne, FPS_INVOICE_Sheet1) Then Continue For
+            Dim id As Integer = CInt(ConvertDBNull(FPS_INVOICE_Sheet1.Cells(Ligne, SAVE_FPS_COL_INVOICE_INDEX).Value, -1))
+            If id < 0 Then Continue For
+            Dim Total As Decimal = CDec(ConvertDBNull(FPS_INVOICE_Sheet1.Cells(Ligne, SAVE_FPS_COL_INVOICE_TOTALPRICE).Value, 0D))
+            Montant += m_InfosTauxConversion.ConversionDevise(Total, Facture.Lignes(id).IDDevise, CBX_CURRENCY.SelectedValue, Facture.Lignes(id).m_ExchangeRateDate, True)
+        Next
+        For Ligne As Integer = 0 To FPS_COSTS_Sheet1.RowCount - 1
+            Montant += m_InfosTauxConversion.ConversionDevise(CDec(ConvertDBNull(FPS_COSTS_Sheet1.Cells(Ligne, Constantes.FPS_COL_CUSTOMERINVOICE_GLOBALCOSTS_VALUE).Value, 0D)), _
+                                                              CInt(ConvertDBNull(FPS_COSTS_Sheet1.Cells(Ligne, Constantes.FPS_COL_CUSTOMERINVOICE_GLOBALCOSTS_CURRENCY).Value, 0)), _
+                                                              CBX_CURRENCY.SelectedValue, Me.DTP_DATE.Value, True)
+        Next
+        TBX_TOTALAMOUNT_ET.Text = Format(Montant, "# ##0.0000")
+        CalculMontantTotalTTC()
+        CalculMontantDuHT()
+    End Sub
+
+    ''' <summary>
+    ''' What is still due excluding tax: the amount less what is paid; then the same including tax.
+    ''' </summary>
+    Private Sub CalculMontantDuHT()
+        Dim Total As Decimal = 0D, Paye As Decimal = 0D
+        If TBX_TOTALAMOUNT_ET.Text <> "" Then Total = CDec(TBX_TOTALAMOUNT_ET.Text.Replace(" ", ""))
+        If TBX_TOTALPAID_ET.Text <> "" Then Paye = CDec(TBX_TOTALPAID_ET.Text.Replace(" ", ""))
+        TBX_DUETOTAL_ET.Text = Format(Total - Paye, "# ##0.0000")
+        CalculMontantDuTTC()
+    End Sub
+
+#End Region
+
+
+#Region "Montants (facture et avoir)"
+
+    'convert values when changing currency
+    Private Sub CalculMontantTotalHT_CN()
+        Dim montantETCdf As Decimal = 0D
+        Dim montantET As Decimal
+
+        ' table des résa
+        For currentrow As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
+
+            If LigneGroupe(currentrow, FPS_INVOICE_Sheet1) = False Then
+                ' Group rows sit between line rows, so the grid row number is not the line index.
+                ' The hidden index column gives the position in Facture.Lignes.
+                Dim id As Integer = FPS_INVOICE_Sheet1.Cells(currentrow, Me.SAVE_FPS_COL_INVOICE_INDEX).Value
+
+                ' In credit-note mode only lines ticked for the credit note count. In invoice mode
+                ' every non-group line counts.
+                If Not Facture.Lignes(id).m_SelectionCreditNote And m_flagCN Then
+                    Continue For
+                End If
+
+                montantET = 0D
+                If Facture.Lignes(id).Qte < 0 Then
+                    Dim prixU As Decimal = Facture.Lignes(id).PrixUnitaire
+                    Dim remise As Decimal = Facture.Lignes(id).PrixUnitaireRemise / Facture.Lignes(id).PrixUnitaire
+
+                    Dim qtetotale As Decimal = Facture.Lignes(id).QteTotale
+                    Dim qteFacturee As Decimal = Facture.Lignes(id).Qte
+
+                    ' For a negative quantity, remise is the ratio of discounted to full unit
+                    ' price, and the amount is the discounted value of the remaining quantity
+                    ' minus the full value of the total. Example: QteTotale 10, Qte -2, unit price
+                    ' 5, discounted price 4 gives remise 0.8 and ((10 - 2) * 0.8 - 10) * 5 = -18.
+                    montantET = ((qtetotale + qteFacturee) * remise - qtetotale) * prixU
+                Else
+                    montantET = Facture.Lignes(id).QteTotale * Facture.Lignes(id).PrixUnitaire
+                End If
+                ' Each line is converted from its own currency at its own exchange-rate date.
+                ' Costs are converted at the invoice date instead.
+                montantETCdf += m_InfosTauxConversion.ConversionDevise(montantET, Facture.Lignes(id).IDDevise, CBX_CURRENCY.SelectedValue, Facture.Lignes(id).m_ExchangeRateDate, True)
+
+            End If
+        Next currentrow
+
+        ' table des couts
+        For currentrow As Integer = 0 To Me.FPS_COSTS_Sheet1.RowCount - 1
+            montantETCdf += m_InfosTauxConversion.ConversionDevise(FPS_COSTS_Sheet1.Cells(currentrow, Constantes.FPS_COL_CUSTOMERINVOICE_GLOBALCOSTS_VALUE).Value, FPS_COSTS_Sheet1.Cells(currentrow, Constantes.FPS_COL_CUSTOMERINVOICE_GLOBALCOSTS_CURRENCY).Value, CBX_CURRENCY.SelectedValue, Me.DTP_DATE.Value, True)
+        Next currentrow
+        ' The format uses a space as thousands separator. Every reader of these boxes strips
+        ' spaces before CDbl, so changing the format means changing those readers too.
+        TBX_TOTALAMOUNT_ET.Text = Format(montantETCdf, "# ##0.0000")
+        ' The ET box must be written first, because the IT and due totals are parsed back from it.
+        CalculMontantTotalTTC()
+        CalculMontantDuHT()
+    End Sub
+
+    Private Sub CalculMontantTotalTTC()
+
+        If TBX_TOTALAMOUNT_ET.Text <> "" AndAlso Me.CBX_VAT.SelectedIndex <> 0 Then
+            ' The VAT text is a percentage. Example: 1 000 ET at 20 gives 1 000 * 1.20 = 1 200 IT.
+            ' With the first VAT entry or an empty ET box, IT shows 0, not the ET amount.
+            TBX_TOTALAMOUNT_IT.Text = Format(CDbl(TBX_TOTALAMOUNT_ET.Text.Replace(" ", "")) * (1 + CDbl(Me.CBX_VAT.Text) / 100), "# ##0.0000")
+
+        Else
+            TBX_TOTALAMOUNT_IT.Text = Format(0, "# ##0.0000")
+        End If
+
+    End Sub
+
+    Private Sub CalculMontantDuTTC()
+        If TBX_DUETOTAL_ET.Text <> "" AndAlso Me.CBX_VAT.SelectedIndex <> 0 Then
+            TBX_DUETOTAL_IT.Text = Format(CDbl(TBX_DUETOTAL_ET.Text.Replace(" ", "")) * (1 + CDbl(Me.CBX_VAT.Text) / 100), "# ##0.0000")
+        Else
+            TBX_DUETOTAL_IT.Text = Format(0, "# ##0.0000")
+        End If
+    End Sub
+
+    Private Sub CalculMontantPayeHT()
+        If TBX_TOTALPAID_IT.Text <> "" AndAlso Me.CBX_VAT.SelectedIndex <> 0 Then
+            ' Paid ET is derived backwards from the paid IT. Example: 1 200 IT at 20 gives 1 200 /
+            ' 1.20 = 1 000 ET.
+            TBX_TOTALPAID_ET.Text = Format(CDbl(TBX_TOTALPAID_IT.Text.Replace(" ", "")) / (1 + CDbl(Me.CBX_VAT.Text) / 100), "# ##0.0000")
+        Else
+            TBX_TOTALPAID_ET.Text = Format(0, "# ##0.0000")
+        End If
+        CalculMontantDuHT()
+    End Sub
+
+    Private Sub CalculMontantPayeTTC()
+        Dim montantIT As Decimal
+        For currentrow As Integer = 0 To Me.FPS_PAYMENT_Sheet1.RowCount - 1
+            ' Payment rows hold IT amounts and are summed as entered.
+            montantIT += FPS_PAYMENT_Sheet1.Cells(currentrow, FPS_COL_CUSTOMERINVOICE_PAYMENT_VALUE).Value
+        Next currentrow
+        TBX_TOTALPAID_IT.Text = Format(montantIT, "# ##0.0000")
+        ' The IT total is written before CalculMontantPayeHT, which parses it. That call also
+        ' refreshes the amount due.
+        CalculMontantPayeHT()
+        CalculMontantDuHT()
+    End Sub
+
+#End Region
+
 End Class

@@ -540,4 +540,316 @@ Partial Public Class frm_customerInvoice
         End If
 
     End Sub
+
+    ''' <summary>
+    ''' Builds the window: rights decide between modification and consultation (creation stays),
+    ''' the invoice is read before the combos that depend on it, and the grids are laid out before
+    ''' the lines, costs, payments and orders are shown.
+    ''' </summary>
+    Private Sub FRM_CustomerInvoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DebutAttente()
+        ChargementEnCours = True
+
+        InitStyle(Me)
+        If m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            For j As Integer = 0 To DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1
+                If DroitsUtilisateur.Tables("CATEGORIES").Rows(j)("LIBELLE") = "Category_CustomerInvoice" Then
+                    If DroitsUtilisateur.Tables("CATEGORIES").Rows(j)("MODIFIER") Then
+                        m_ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
+                    Else
+                        m_ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation
+                    End If
+                End If
+            Next j
+        End If
+        InitChampsObligatoires()
+        InitErrorProvider()
+        InitMenuExtender(MenuExtender1)
+        AfficheIcones()
+        InitFormatDateHeure_DTP_Date()
+        initModeCompensationCombo()
+
+        If m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            GetGeneralInfos()
+        End If
+        InitCombos()
+        initTypeFacture()
+        MiseEnFormeSpread()
+        MiseEnFormeSpreadInvoice()
+
+        If m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
+            AfficheGeneralInfos()
+            AfficheFrais()
+            AffichePaiements()
+            AfficheCommandes()
+            afficheInfosBank()
+            InitSafetyCaf()
+        Else
+            DTP_DATE.Value = Now
+            bindBank()
+        End If
+        setCompensationVisiblility(True)
+
+        InitMenus()
+        InitSplitBar()
+        MiseAJourInfosBulle()
+        ' afficheCompensation ends the loading state itself, so it comes last.
+        afficheCompensation()
+
+        ChargementEnCours = False
+        FinAttente(False)
+    End Sub
+
+    ''' <summary>
+    ''' Waiting for validation can be changed only until validated is ticked, and validated only
+    ''' while waiting is ticked. A user tick marks the invoice as changed.
+    ''' </summary>
+    Private Sub CHB_VALIDATED_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_VALIDATED.CheckedChanged, CHB_WAITINGVALIDATION.CheckedChanged
+        If m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
+            CHB_WAITINGVALIDATION.Enabled = Not CHB_VALIDATED.Checked
+            CHB_VALIDATED.Enabled = CHB_WAITINGVALIDATION.Checked
+        End If
+        If Not ChargementEnCours Then Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' In creation, a new site gives a new number root: the number reserved for the old site is
+    ''' released and the number box takes the new root, editable when the counter allows it.
+    ''' </summary>
+    Private Sub CBX_SITE_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedValueChanged
+        If ChargementEnCours OrElse m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then Exit Sub
+        Try
+            webDocType.tryToAnnuleResa(Facture.IDFormat, TBX_NUMBER.Text, 0)
+        Catch ex As Exception
+        End Try
+        m_numdoc = webCustomerInvoice.getRacineNumdoc(CBX_SITE.SelectedValue, m_flagCN, m_idFactureParent)
+        TBX_NUMBER.Text = m_numdoc.racine & m_numdoc.NumericField
+        TBX_NUMBER.ReadOnly = Not m_numdoc.isEditable
+    End Sub
+
+    ''' <summary>
+    ''' Same number rule as VerifChampsObligatoires, shown as soon as the number is left: in
+    ''' creation, an invoice number on a numeric counter keeps the site's root and its digits.
+    ''' </summary>
+    Private Sub TBX_NUMBER_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBX_NUMBER.Validated
+        ErrorProvider.SetError(BTN_NUMBER, "")
+        If m_flagCN OrElse m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation OrElse m_numdoc Is Nothing Then Exit Sub
+        If m_numdoc.typeCompteur <> "BD_NumericField" Then Exit Sub
+        If Not TBX_NUMBER.Text.StartsWith(m_numdoc.racine) Then
+            ErrorProvider.SetError(BTN_NUMBER, GetLocalStr("CreditNote_RacineNumdocInvalide"))
+        ElseIf TBX_NUMBER.Text.Length <> m_numdoc.racine.Length + m_numdoc.nbDigit Then
+            ErrorProvider.SetError(BTN_NUMBER, GetLocalStr("CreditNote_NumdocNotValid").Replace("[NBRDIGITS]", m_numdoc.nbDigit))
+        End If
+    End Sub
+
+    Private Sub RTB_NOTE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RTB_NOTE.KeyPress
+        ' Double quotes are never accepted as typed characters in the note.
+        If e.KeyChar = """" Then e.Handled = True
+    End Sub
+
+    Private Sub cbx_typefacture_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbx_typefacture.SelectedValueChanged
+        If Not ChargementEnCours Then
+            Facture.idTypeDoc = cbx_typefacture.SelectedValue
+            Changement = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' With the invoice-date option (index 1) every line takes the invoice date as its exchange
+    ''' rate date, as a change of that date does.
+    ''' </summary>
+    Private Sub CBX_OPTIONEXCHANGERATEDATE_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_OPTIONEXCHANGERATEDATE.SelectedIndexChanged
+        If ChargementEnCours Then Exit Sub
+        If CBX_OPTIONEXCHANGERATEDATE.SelectedIndex = 1 Then
+            For Ligne As Integer = 0 To FPS_INVOICE_Sheet1.Rows.Count - 1
+                If Not LigneGroupe(Ligne, FPS_INVOICE_Sheet1) Then
+                    UpdateColonneFromDateTauxChange(Ligne, CInt(FPS_INVOICE_Sheet1.Cells(Ligne, SAVE_FPS_COL_INVOICE_INDEX).Value), DTP_DATE.Value)
+                End If
+            Next
+        End If
+        Changement = True
+    End Sub
+
+    ''' <summary>
+    ''' Asks the exchange rate date of the selected line, for it alone or for every line, as the
+    ''' requisition and quotation do.
+    ''' </summary>
+    Private Sub CTXMNU_INVOICE_EXCHRATEDATE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_INVOICE_EXCHRATEDATE.Click
+        Dim idxspread As Integer = FPS_INVOICE_Sheet1.GetSelection(0).Row
+        Dim idxLigne As Integer = CType(FPS_INVOICE_Sheet1.Cells(idxspread, SAVE_FPS_COL_INVOICE_INDEX).Value, Integer)
+        Dim frmExchRateDate As New FRM_EXCHRATEDATE(Facture.Lignes(idxLigne).m_ExchangeRateDate, m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation)
+
+        If (Not frmExchRateDate.ShowDialog() = DialogResult.OK OrElse Not frmExchRateDate.IsChangement) Then Exit Sub
+        If frmExchRateDate.IsApplyToAllLines Then
+            For i As Integer = 0 To FPS_INVOICE_Sheet1.Rows.Count - 1
+                If Not LigneGroupe(i, FPS_INVOICE_Sheet1) Then
+                    UpdateColonneFromDateTauxChange(i, CType(FPS_INVOICE_Sheet1.Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value, Integer), frmExchRateDate.ExchRateDate)
+                End If
+            Next
+        Else
+            UpdateColonneFromDateTauxChange(idxspread, idxLigne, frmExchRateDate.ExchRateDate)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens the credit note of this invoice, or the invoice of this credit note. An invoice with
+    ''' no credit note yet offers to create one, after the save question when it has changed.
+    ''' </summary>
+    Private Sub BTN_CREDITNOTE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_CREDITNOTE.Click
+        If Changement Then
+            DialogResult = Windows.Forms.DialogResult.No
+            Dim reponse As DialogResult = MessageBox.Show(ressource.GetString("Question_SaveBeforeClosing"), ressource.GetString("Title_CustomerInvoice"), Windows.Forms.MessageBoxButtons.YesNoCancel, Windows.Forms.MessageBoxIcon.Question, Windows.Forms.MessageBoxDefaultButton.Button1)
+            If reponse = Windows.Forms.DialogResult.Yes Then
+                If Not EnregistreInvoice(False) Then
+                    DialogResult = Windows.Forms.DialogResult.Abort
+                    Exit Sub
+                End If
+                DialogResult = Windows.Forms.DialogResult.Yes
+            ElseIf reponse = Windows.Forms.DialogResult.Cancel Then
+                DialogResult = Windows.Forms.DialogResult.Abort
+                Exit Sub
+            End If
+        End If
+
+        If m_flagCN = False And Facture.m_idCNParent = 0 Then
+            If MessageBox.Show(GetLocalStr("CreditNote_Create?"), GetLocalStr("Title_Invoice"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = DialogResult.Yes Then
+                Dim formCN As New frm_customerInvoice(True)
+                formCN.MdiParent = Me.MdiParent
+                formCN.Mode = SPM_Core.Module1.ModeOuverture.Creation
+                formCN.open()
+                formCN.setIdFactureParent(Facture.IDFacture)
+            End If
+        ElseIf m_flagCN = False And Facture.m_idCNParent > 0 Then
+            Dim form As New frm_customerInvoice(True)
+            form.Mode = SPM_Core.Module1.ModeOuverture.Modification
+            form.IDFacture = Facture.m_idCNParent
+            form.MdiParent = Me.MdiParent
+            form.open()
+        ElseIf m_flagCN = True And Facture.m_idFactureParent > 0 Then
+            Dim form As New frm_customerInvoice()
+            form.Mode = SPM_Core.Module1.ModeOuverture.Modification
+            form.IDFacture = Facture.m_idFactureParent
+            form.MdiParent = Me.MdiParent
+            form.open()
+        End If
+    End Sub
+
+#Region "Order"
+    Private Sub FPS_ORDERS_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_ORDERS.CellClick
+        If e.Button = System.Windows.Forms.MouseButtons.Right And Not e.ColumnHeader Then
+            If FPS_ORDERS_Sheet1.IsSelected(e.Row, -1) = False Then
+                FPS_ORDERS_Sheet1.ClearSelection()
+                FPS_ORDERS_Sheet1.ActiveRowIndex = e.Row
+                FPS_ORDERS_Sheet1.AddSelection(e.Row, -1, 1, -1)
+                FPS_ORDERS_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_ORDERS_Sheet1.GetSelection(0)))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' View acts on one order; removing orders is allowed only when the invoice can be edited.
+    ''' </summary>
+    Private Sub FPS_ORDERS_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_ORDERS.SelectionChanged
+        Dim nSelectedRows As Integer = 0
+        For i As Integer = 0 To FPS_ORDERS_Sheet1.GetSelections.GetUpperBound(0)
+            nSelectedRows += FPS_ORDERS_Sheet1.GetSelections()(i).RowCount
+        Next
+        If CTXMNU_ORDER_VIEW.Visible Then CTXMNU_ORDER_VIEW.Enabled = (nSelectedRows = 1)
+        If CTXMNU_ORDER_REMOVE.Visible Then CTXMNU_ORDER_REMOVE.Enabled = (nSelectedRows > 0) AndAlso m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation
+    End Sub
+#End Region
+
+#Region "Facture"
+    Private Sub FPS_INVOICE_AutoSortingColumn(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AutoSortingColumnEventArgs) Handles FPS_INVOICE.AutoSortingColumn
+        ' Sorting is cancelled because the code relies on row order: the last row supplies the
+        ' highest Rang, and split rows and same-PN lines must stay next to each other.
+        e.Cancel = True
+    End Sub
+
+    ''' <summary>
+    ''' A click on a tagged column header folds or unfolds its columns, a click on a row header
+    ''' button folds or unfolds its group, and a right-click selects the row under the cursor.
+    ''' </summary>
+    Private Sub FPS_INVOICE_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_INVOICE.CellClick
+        If e.ColumnHeader Or e.RowHeader Then
+            If e.ColumnHeader And (FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).Tag <> Nothing) Then
+                If FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ferme Then
+                    FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ouvert
+                    CType(FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture = images.GetObject("Expand")
+                Else
+                    FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ferme
+                    CType(FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture = images.GetObject("Collapse")
+                End If
+                Dim ouvert As Boolean = (FPS_INVOICE_Sheet1.ColumnHeader.Cells(0, e.Column).Tag = EtatColonne.Ouvert)
+                Select Case e.Column
+                    Case SAVE_FPS_COL_INVOICE_PN
+                        FPS_INVOICE_Sheet1.Columns(SAVE_FPS_COL_INVOICE_DESCRIPTION).Visible = ouvert AndAlso FPS_COL_DELIVERY_DESCRIPTION_VISIBLE
+                    Case SAVE_FPS_COL_INVOICE_SN
+                        FPS_INVOICE_Sheet1.Columns(SAVE_FPS_COL_INVOICE_BN).Visible = ouvert AndAlso FPS_COL_DELIVERY_BN_VISIBLE
+                        FPS_INVOICE_Sheet1.Columns(SAVE_FPS_COL_INVOICE_MANUFDATE).Visible = ouvert AndAlso FPS_COL_DELIVERY_MANUFDATE_VISIBLE
+                        FPS_INVOICE_Sheet1.Columns(SAVE_FPS_COL_INVOICE_CUREDATE).Visible = ouvert AndAlso FPS_COL_DELIVERY_CUREDATE_VISIBLE
+                        FPS_INVOICE_Sheet1.Columns(SAVE_FPS_COL_INVOICE_EXPDATE).Visible = ouvert AndAlso FPS_COL_DELIVERY_EXPDATE_VISIBLE
+                        If (FPS_COL_INVOICE_NBCHARACTERISTIC <> 0) AndAlso (FPS_COL_DELIVERY_CHARACTERISTIC_VISIBLE) Then
+                            For i As Integer = SAVE_FPS_COL_INVOICE_CHARACTERISTIC To (SAVE_FPS_COL_INVOICE_CHARACTERISTIC + FPS_COL_INVOICE_NBCHARACTERISTIC - 1)
+                                FPS_INVOICE_Sheet1.Columns(i).Visible = ouvert
+                            Next
+                        End If
+                End Select
+
+            ElseIf e.RowHeader AndAlso FPS_INVOICE_Sheet1.RowCount <> 0 AndAlso TypeOf FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType Is FarPoint.Win.Spread.CellType.ButtonCellType AndAlso CType(FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture IsNot Nothing Then
+                Dim i As Integer = e.Row + 1
+                If i > FPS_INVOICE_Sheet1.RowCount - 1 Then Exit Sub
+                If FPS_INVOICE_Sheet1.Rows(i).Visible = True Then
+                    While FPS_INVOICE_Sheet1.Cells(i, SAVE_FPS_COL_INVOICE_PN).Value = Nothing
+                        FPS_INVOICE_Sheet1.Rows(i).Visible = False
+                        If i <> FPS_INVOICE_Sheet1.RowCount - 1 Then
+                            i += 1
+                        Else
+                            Exit While
+                        End If
+                    End While
+                    CType(FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture = images.GetObject("Collapse")
+                Else
+                    While FPS_INVOICE_Sheet1.Rows(i).Visible = False
+                        FPS_INVOICE_Sheet1.Rows(i).Visible = True
+                        If i <> FPS_INVOICE_Sheet1.RowCount - 1 Then
+                            i += 1
+                        Else
+                            Exit While
+                        End If
+                    End While
+                    CType(FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture = images.GetObject("Expand")
+                End If
+            End If
+
+        ElseIf e.Button = System.Windows.Forms.MouseButtons.Right Then
+            If Not FPS_INVOICE_Sheet1.IsSelected(e.Row, -1) Then
+                FPS_INVOICE_Sheet1.ClearSelection()
+                FPS_INVOICE_Sheet1.ActiveRowIndex = e.Row
+                FPS_INVOICE_Sheet1.AddSelection(e.Row, -1, 1, -1)
+                FPS_INVOICE_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_INVOICE_Sheet1.GetSelection(0)))
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Viewing and the exchange rate date act on one row that is not a group; duplicating (the
+    ''' MenuItem2 entry) likewise. Adding and removing follow the open mode.
+    ''' </summary>
+    Private Sub FPS_INVOICE_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_INVOICE.SelectionChanged
+        Dim NbSelection As Integer = 0
+        For i As Integer = 0 To FPS_INVOICE_Sheet1.GetSelections.GetUpperBound(0)
+            NbSelection += FPS_INVOICE_Sheet1.GetSelections(i).RowCount
+        Next
+        Dim uneLigne As Boolean = (NbSelection = 1) AndAlso Not LigneGroupe(FPS_INVOICE_Sheet1.ActiveRowIndex, FPS_INVOICE_Sheet1)
+        Dim edition As Boolean = (m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation)
+
+        If CTXMNU_INVOICE_VIEW.Visible Then CTXMNU_INVOICE_VIEW.Enabled = (NbSelection = 1)
+        If CTXMNU_INVOICE_VIEW_PN.Visible Then CTXMNU_INVOICE_VIEW_PN.Enabled = (NbSelection = 1)
+        If CTXMNU_INVOICE_EXCHRATEDATE.Visible Then CTXMNU_INVOICE_EXCHRATEDATE.Enabled = uneLigne
+        If MenuItem2.Visible Then MenuItem2.Enabled = uneLigne AndAlso edition
+        If CTXMNU_INVOICE_ADD.Visible Then CTXMNU_INVOICE_ADD.Enabled = edition
+        If CTXMNU_INVOICE_REMOVE.Visible Then CTXMNU_INVOICE_REMOVE.Enabled = edition AndAlso NbSelection > 0
+    End Sub
+#End Region
 End Class

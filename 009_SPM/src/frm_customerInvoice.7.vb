@@ -139,7 +139,7 @@ Partial Public Class frm_customerInvoice
         ChargementEnCours = False
     End Sub
 
-    Private Sub CTXMNU_INVOICE_DUPLICATE_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_INVOICE_DUPLICATE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
         ChargementEnCours = True
         'Création de la ligne (Dupliquée)
         ReDim Preserve Facture.Lignes(Facture.Lignes.GetUpperBound(0) + 1)

@@ -35,6 +35,8 @@ Public Class frm_inventory_new
         ' gestion d'évènement
         AddHandler vm.ExcelEvent, AddressOf excel
         AddHandler vm.ViewPNEvent, AddressOf viewPN
+        AddHandler vm.RefreshBySiteEvent, AddressOf refreshDataBySite
+        AddHandler vm.RefreshByStoreEvent, AddressOf refreshDataByStore
 
     End Sub
 

@@ -73,7 +73,7 @@ Public Class usr_PNImport_effectivite
             For i As Integer = 0 To dsFiltre.Tables(0).Rows.Count - 1
                 If Me.m_obj.Result(i).PNIsValidAndNew = False Then Continue For
                 eff = dsFiltre.Tables(0).Rows(i)(Me.m_obj.colEffectivite).ToString
-                ideffectivite = isEffectiviteExiste(eff)
+                ideffectivite = rs_PN.isEffectiviteExiste(eff)
                 ' An id of zero or less means the value is unknown. The loop goes on so that every
                 ' unknown value is listed, not just the first.
                 If ideffectivite = 0 Or ideffectivite < 0 Then

@@ -29,7 +29,7 @@ Partial Class usr_SIImport
         Me.btn_import = New System.Windows.Forms.Button
         Me.tbx_filename = New System.Windows.Forms.TextBox
         Me.EP = New System.Windows.Forms.ErrorProvider(Me.components)
-        Me.Bind = New PeldeRex.CBindingSourceNotSortable
+        Me.Bind = New CBindingSourceNotSortable
         CType(Me.EP, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.Bind, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -97,6 +97,6 @@ Partial Class usr_SIImport
     Friend WithEvents btn_import As System.Windows.Forms.Button
     Friend WithEvents tbx_filename As System.Windows.Forms.TextBox
     Friend WithEvents EP As System.Windows.Forms.ErrorProvider
-    Friend WithEvents Bind As PeldeRex.CBindingSourceNotSortable
+    Friend WithEvents Bind As CBindingSourceNotSortable
 
 End Class

@@ -1,4 +1,9 @@
 Imports TalvoVia
+''' <summary>
+''' Vendor, condition, currency, date and certifications of an imported price list. Serves both
+''' price list wizards: the older one keeps them in the break manager of CWiz_importObject, the
+''' newer one in CWiz_PriceListObject; both carry Certif.
+''' </summary>
 Public Class usr_otherInfos
     Private m_man As CBreakManager
     Private m_idvendor As Integer
@@ -19,7 +24,7 @@ Public Class usr_otherInfos
 
         ' The vendor id only arrives through this callback and stays 0 until a vendor is picked.
         Me.tbt_vendor.initControl(AddressOf idVendorChanged, True, Nothing)
-        Me.m_man = CType(m_process.DataObject, CWiz_importObject).BreakManager
+        If TypeOf m_process.DataObject Is CWiz_importObject Then Me.m_man = CType(m_process.DataObject, CWiz_importObject).BreakManager
         Me.dtp.Format = DateTimePickerFormat.Custom
         Me.dtp.CustomFormat = DateCell.UserDefinedFormat
     End Sub
@@ -39,6 +44,15 @@ Public Class usr_otherInfos
         Me.bind_uom.EndEdit()
 
         ' A combo with no selection gives 0 through CInt.
+        If Me.m_man Is Nothing Then
+            Dim obj As CWiz_PriceListObject = CType(m_process.DataObject, CWiz_PriceListObject)
+            obj.IDDevise = CInt(Me.cbx_devise.SelectedValue)
+            obj.IDCond = CInt(Me.cbx_cond.SelectedValue)
+            obj.IDVendor = Me.m_idvendor
+            obj.DateImport = Me.dtp.Value
+            FinAttente(False)
+            Exit Sub
+        End If
         Me.m_man.setDevise(CInt(Me.cbx_devise.SelectedValue), Me.cbx_devise.Text)
         Me.m_man.setCond(CInt(Me.cbx_cond.SelectedValue), Me.cbx_cond.Text)
         Me.m_man.setVendor(Me.m_idvendor, Me.tbt_vendor.Text)
@@ -71,16 +85,16 @@ Public Class usr_otherInfos
     End Function
 
     Private Sub btn_certif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_certif.Click
-        Dim cert As CCert = CType(m_process.DataObject, CWiz_importObject).Certif
+        Dim cert As CCert = m_process.DataObject.Certif
         Dim frmcr As New frm_certifs(cert, SPM_Core.Module1.ModeOuverture.Importation, False)
         ' The certificates are replaced only on OK, and a cancel leaves them unchanged.
         If frmcr.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-            CType(m_process.DataObject, CWiz_importObject).Certif = frmcr.Certif.Copy
+            m_process.DataObject.Certif = frmcr.Certif.Copy
             Me.setCertifs()
         End If
     End Sub
     Public Sub setCertifs()
-        Me.tbx_certif.Certif = CType(m_process.DataObject, CWiz_importObject).Certif
+        Me.tbx_certif.Certif = m_process.DataObject.Certif
     End Sub
 End Class

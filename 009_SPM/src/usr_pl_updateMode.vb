@@ -2,7 +2,11 @@ Imports DRADEREX_Wizard
 Public Class usr_pl_updateMode
     Inherits DRADEREX_Wizard.USR_Wizard
 
-    Private m_obj As CWiz_PriceListObject
+    ''' <summary>
+    ''' The data object of either price list wizard (CWiz_PriceListObject or CWiz_importObject); both
+    ''' carry Replace.
+    ''' </summary>
+    Private m_obj As Object
 
     Public Overrides ReadOnly Property LeftName() As String
         Get

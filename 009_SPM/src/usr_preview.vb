@@ -1,3 +1,8 @@
+''' <summary>
+''' The prices about to be imported, then the import. Serves both price list wizards: the older
+''' one builds the preview in the break manager of CWiz_importObject when the page loads, the
+''' newer one (CWiz_PriceListObject.getPreviewDTS) each time the page is entered.
+''' </summary>
 Public Class usr_preview
     Inherits AMS_Wizard.USR_Wizard
 
@@ -8,6 +13,7 @@ Public Class usr_preview
     End Property
 
     Private Sub usr_preview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If TypeOf m_process.DataObject Is CWiz_PriceListObject Then Exit Sub
 
         DirectCast(m_process.DataObject, CWiz_importObject).BreakManager.removeInvalidPrices()
         Dim Dts As TalvoVia.dts_priceList = DirectCast(m_process.DataObject, CWiz_importObject).BreakManager.DtsPreview
@@ -16,7 +22,12 @@ Public Class usr_preview
 
     End Sub
     Public Overrides Sub EnterFromNext()
-        Dim DataObj As CWiz_ImportObject = m_process.DataObject
+        Dim DataObj As Object = m_process.DataObject
+        If TypeOf DataObj Is CWiz_PriceListObject Then
+            Dim Dts As TalvoVia.dts_priceList = CType(DataObj, CWiz_PriceListObject).getPreviewDTS()
+            Bind.DataSource = Dts
+            Bind.Sort = Dts.TBL_Price.PNColumn.ColumnName & " asc"
+        End If
         If DataObj.Replace Then
             Label1.Text = "Click next to replace the price list"
         Else
@@ -32,12 +43,19 @@ Public Class usr_preview
 
         DebutAttente()
 
-        Dim Dataobj As CWiz_ImportObject = m_process.DataObject
+        Dim Dataobj As Object = m_process.DataObject
 
         Dim dtsPreview As New TalvoVia.dts_priceList
         ' Merge copies the rows into a separate dataset, so removing rows here leaves the preview
         ' grid's data intact.
-        dtsPreview.Merge(DirectCast(m_process.DataObject, CWiz_importObject).BreakManager.DtsPreview)
+        Dim IDVendor As Integer
+        If TypeOf Dataobj Is CWiz_PriceListObject Then
+            dtsPreview.Merge(CType(Bind.DataSource, TalvoVia.dts_priceList))
+            IDVendor = CType(Dataobj, CWiz_PriceListObject).IDVendor
+        Else
+            dtsPreview.Merge(DirectCast(m_process.DataObject, CWiz_importObject).BreakManager.DtsPreview)
+            IDVendor = CType(Dataobj, CWiz_importObject).BreakManager.IDVendor
+        End If
 
         'suppression des prix non trouvés
         '----------------------------------
@@ -52,7 +70,7 @@ Public Class usr_preview
 
         Dim sw As New Stopwatch
         sw.Start()
-        Dataobj.Result = SPM_Core.Module1.rs_Vendor.updatePriceList(Dataobj.BreakManager.IDVendor, Binary, Dataobj.Replace, User.IDUser, Dataobj.Certif)
+        Dataobj.Result = SPM_Core.Module1.rs_Vendor.updatePriceList(IDVendor, Binary, Dataobj.Replace, User.IDUser, Dataobj.Certif)
         sw.Stop()
         Diagnostics.Debug.WriteLine("temps total de la fonction RS_Vendor.UpdatePriceList() :")
         Diagnostics.Debug.WriteLine("-- " & sw.Elapsed.TotalMilliseconds.ToString)

@@ -333,6 +333,10 @@ Public Class CCacheTiers
         byCode = 0
         byName = 1
         byCodeOrName = 2
+        ' Names used by FRM_Selecteur, on the fields they search.
+        Code = byCode
+        QuickSearch = byName
+        NameAndCode = byCodeOrName
     End Enum
 
 

@@ -7,10 +7,10 @@ Namespace CacheTools.Tiers
 ''' last accepted code and name pair, and m_tiersChange is raised only when that pair changes.
 ''' </summary>
 Public Class CInterfaceCache_2Fields
-    Inherits CInterfaceCache
+    Inherits SPM_Core.CacheTools.Tiers.CInterfaceCache_Base
 
     Public Sub New(ByVal typeDeCache As typeCacheTiers, ByVal tiersChange As onTiersChange, ByVal mdiParent As Form)
-        MyBase.New(typeDeCache, tiersChange, mdiParent)
+        MyBase.New(typeDeCache, AddressOf tiersChange.Invoke, mdiParent)
     End Sub
 
     ''' <summary>

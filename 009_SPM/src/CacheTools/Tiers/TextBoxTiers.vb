@@ -10,7 +10,7 @@ Namespace CacheTools.Tiers
 
 
         '------ Contrôle de champs
-        Private m_interfaceCache As CInterfaceCache_1Field
+        Private m_interfaceCache As SPM_Core.CacheTools.Tiers.CInterfaceCache_1Field
         Private m_onTiersChange As onTiersChange
         Private m_compulsory As Boolean
         ''' <summary>
@@ -64,9 +64,9 @@ Namespace CacheTools.Tiers
             m_compulsory = isCompulsory
             m_onTiersChange = onTiersChange
 
-            m_interfaceCache = New CInterfaceCache_1Field(m_typeDeTiers, New onTiersChange(AddressOf TiersChange), Me.Parent.FindForm())
+            m_interfaceCache = New SPM_Core.CacheTools.Tiers.CInterfaceCache_1Field(m_typeDeTiers, AddressOf TiersChange, Me.Parent.FindForm())
             m_interfaceCache.Size = Me.Size.Width
-            m_interfaceCache.SetIdSite(getSite)
+            m_interfaceCache.SetIdSite(If(getSite Is Nothing, Nothing, New SPM_Core.CacheTools.Tiers.getIdSite(AddressOf getSite.Invoke)))
 
         End Sub
         ''' <summary>
