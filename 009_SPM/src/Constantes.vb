@@ -1408,13 +1408,13 @@ Public Module Constantes
     Public Const FPS_COL_PN_CUSTOMERINVOICE_NUMDOC As Integer = 1
     Public Const FPS_COL_PN_CUSTOMERS_ORDERS_NUMBER As Integer = 1
     Public Const FPS_COL_PN_EFFECTIVITY_IDEFFECTIVITY As Integer = 1
-    Public Const FPS_COL_PN_KIT_INDEX As Integer = 0
+    Public Const FPS_COL_PN_KIT_INDEX As Integer = 1
     Public Const FPS_COL_PN_PRICELIST_VENDORCODE As Integer = 1
     Public Const FPS_COL_PN_QUOTATION_NUMBER As Integer = 1
     Public Const FPS_COL_PN_RFQ_NUMBER As Integer = 1
     Public Const FPS_COL_PN_STORES_DETAILS_STOCK_QTY As Integer = 1
     Public Const FPS_COL_PN_STORES_IDSTORE As Integer = 1
-    Public Const FPS_COL_PN_UOM_IDUOM As Integer = 1
+    Public Const FPS_COL_PN_UOM_IDUOM As Integer = 2
     Public Const FPS_COL_PN_VENDORINVOICE_NUMDOC As Integer = 1
     Public Const FPS_COL_PN_VENDORS_ORDERS_NUMBER As Integer = 1
     Public Const FPS_COL_PN_ALTERNATE2_STOCK_QTY As Integer = 2
@@ -1423,13 +1423,13 @@ Public Module Constantes
     Public Const FPS_COL_PN_CUSTOMERINVOICE_DATE As Integer = 2
     Public Const FPS_COL_PN_CUSTOMERS_ORDERS_DATE As Integer = 2
     Public Const FPS_COL_PN_EFFECTIVITY_LIBELLE As Integer = 2
-    Public Const FPS_COL_PN_KIT_IDREF As Integer = 1
+    Public Const FPS_COL_PN_KIT_IDREF As Integer = 2
     Public Const FPS_COL_PN_PRICELIST_VENDORNAME As Integer = 2
     Public Const FPS_COL_PN_QUOTATION_DATE As Integer = 2
     Public Const FPS_COL_PN_RFQ_DATE As Integer = 2
     Public Const FPS_COL_PN_STORES_DETAILS_BOOKED_QTY As Integer = 2
     Public Const FPS_COL_PN_STORES_IDLOCATION As Integer = 2
-    Public FPS_COL_PN_UOM_LIBELLE As Integer = 2
+    Public FPS_COL_PN_UOM_LIBELLE As Integer = 5
     Public Const FPS_COL_PN_VENDORINVOICE_DATE As Integer = 2
     Public Const FPS_COL_PN_VENDORS_ORDERS_DATE As Integer = 2
     Public Const FPS_COL_PN_ALTERNATE2_BOOKED_QTY As Integer = 3
@@ -1437,7 +1437,7 @@ Public Module Constantes
     Public Const FPS_COL_PN_CARACT_VALUE As Integer = 3
     Public Const FPS_COL_PN_CUSTOMERINVOICE_STATUS As Integer = 3
     Public Const FPS_COL_PN_CUSTOMERS_ORDERS_QTY As Integer = 3
-    Public Const FPS_COL_PN_KIT_PN As Integer = 2
+    Public Const FPS_COL_PN_KIT_PN As Integer = 3
     Public Const FPS_COL_PN_PRICELIST_COND As Integer = 3
     Public Const FPS_COL_PN_QUOTATION_QTY As Integer = 3
     Public Const FPS_COL_PN_RFQ_QTY As Integer = 3
@@ -1450,7 +1450,7 @@ Public Module Constantes
     Public Const FPS_COL_PN_ALTERNATE_PROOF As Integer = 4
     Public Const FPS_COL_PN_CUSTOMERINVOICE_MONTANT As Integer = 4
     Public Const FPS_COL_PN_CUSTOMERS_ORDERS_UOM As Integer = 4
-    Public Const FPS_COL_PN_KIT_QTY As Integer = 3
+    Public Const FPS_COL_PN_KIT_QTY As Integer = 4
     Public Const FPS_COL_PN_PRICELIST_MINQTY As Integer = 4
     Public Const FPS_COL_PN_QUOTATION_UOM As Integer = 4
     Public Const FPS_COL_PN_RFQ_UOM As Integer = 4
@@ -1463,13 +1463,13 @@ Public Module Constantes
     Public Const FPS_COL_PN_ALTERNATE_COMMENT As Integer = 5
     Public Const FPS_COL_PN_CUSTOMERINVOICE_CODENAME As Integer = 5
     Public Const FPS_COL_PN_CUSTOMERS_ORDERS_COND As Integer = 5
-    Public Const FPS_COL_PN_KIT_UOM As Integer = 4
+    Public Const FPS_COL_PN_KIT_UOM As Integer = 5
     Public Const FPS_COL_PN_PRICELIST_MAXQTY As Integer = 5
     Public Const FPS_COL_PN_QUOTATION_COND As Integer = 5
     Public Const FPS_COL_PN_RFQ_COND As Integer = 5
     Public Const FPS_COL_PN_STORES_DETAILS_BN As Integer = 5
     Public Const FPS_COL_PN_STORES_DIS_QTY As Integer = 5
-    Public FPS_COL_PN_UOM_DIVISIBLE As Integer = 5
+    Public FPS_COL_PN_UOM_DIVISIBLE As Integer = 6
     Public Const FPS_COL_PN_VENDORINVOICE_CODENAME As Integer = 5
     Public Const FPS_COL_PN_VENDORS_ORDERS_COND As Integer = 5
     Public Const FPS_COL_PN_ALTERNATE2_BN As Integer = 6
@@ -1480,7 +1480,7 @@ Public Module Constantes
     Public Const FPS_COL_PN_RFQ_UNIT_PRICE As Integer = 6
     Public Const FPS_COL_PN_STORES_BOOKED_QTY As Integer = 6
     Public Const FPS_COL_PN_STORES_DETAILS_IN As Integer = 6
-    Public FPS_COL_PN_UOM_CONV1 As Integer = 6
+    Public FPS_COL_PN_UOM_CONV1 As Integer = 7
     Public Const FPS_COL_PN_VENDORINVOICE_REFTIERS As Integer = 6
     Public Const FPS_COL_PN_VENDORS_ORDERS_UNIT_PRICE As Integer = 6
     Public Const FPS_COL_PN_ALTERNATE2_MANUF_DATE As Integer = 7
@@ -1490,7 +1490,7 @@ Public Module Constantes
     Public Const FPS_COL_PN_RFQ_CURRENCY As Integer = 7
     Public Const FPS_COL_PN_STORES_DETAILS_MANUF_DATE As Integer = 7
     Public Const FPS_COL_PN_STORES_ORD_QTY As Integer = 7
-    Public FPS_COL_PN_UOM_CONV2 As Integer = 7
+    Public FPS_COL_PN_UOM_CONV2 As Integer = 8
     Public Const FPS_COL_PN_VENDORS_ORDERS_CURRENCY As Integer = 7
     Public Const FPS_COL_PN_ALTERNATE2_CURE_DATE As Integer = 8
     Public Const FPS_COL_PN_CUSTOMERS_ORDERS_STATUS As Integer = 8
@@ -1535,8 +1535,9 @@ Public Module Constantes
     Public Const FPS_COL_PN_STORES_DETAILS_CERTIFICATION As Integer = 15
     Public Const FPS_COL_PN_ALTERNATE2_CERTIFICATION_BUTTON As Integer = 16
     Public Const FPS_COL_PN_STORES_DETAILS_CERTIFICATION_BUTTON As Integer = 16
-    Public Const FPS_COL_PN_KIT_CHARACTERISTIC As Integer = 5
-    Public Const FPS_COL_PN_UOM_BASEVALUE As Integer = 18
+    Public Const FPS_COL_PN_KIT_CHARACTERISTIC As Integer = 6
+    ' La valeur de base est en colonne 1 (MiseEnFormeSpread de FRM_PN), l'IDUOM caché en 2.
+    Public Const FPS_COL_PN_UOM_BASEVALUE As Integer = 1
     ' PO
     Public Const FPS_COL_PO_COMMENT_INDEXLIGNE As Integer = 0
     Public Const FPS_COL_PO_CONTACT_INDEX As Integer = 0

@@ -551,7 +551,7 @@ Partial Class FRM_PN
 #End Region
 
 
-    Private Sub CHB_SERIALISED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CHB_SERIALISED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHB_SERIALISED.CheckedChanged
         ' ChargementEnCours blocks re-entry. Setting Checked below raises this handler again,
         ' and the handlers for the other two boxes as well.
         If ChargementEnCours = False Then
@@ -587,7 +587,7 @@ Partial Class FRM_PN
     ''' Rule kept by this handler and the split one: split implies combine. Clearing combine
     ''' also clears split.
     ''' </summary>
-    Private Sub CHB_UNITCANBECOMBINED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CHB_UNITCANBECOMBINED_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHB_UNITCANBECOMBINED.CheckedChanged
         If ChargementEnCours = False Then
             ChargementEnCours = True
             If CHB_SERIALISED.Checked = True AndAlso CHB_UNITCANBECOMBINED.Checked = True Then
@@ -606,7 +606,7 @@ Partial Class FRM_PN
         End If
     End Sub
 
-    Private Sub CHB_UNITCANBESPLIT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CHB_UNITCANBESPLIT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHB_UNITCANBESPLIT.CheckedChanged
         If ChargementEnCours = False Then
             ChargementEnCours = True
             If CHB_SERIALISED.Checked = True AndAlso CHB_UNITCANBESPLIT.Checked = True Then
@@ -623,7 +623,7 @@ Partial Class FRM_PN
             ChargementEnCours = False
         End If
     End Sub
-    Private Sub RTB_COMMENT_TextChanged(sender As System.Object, e As System.EventArgs)
+    Private Sub RTB_COMMENT_TextChanged(sender As System.Object, e As System.EventArgs) Handles RTB_COMMENT.TextChanged
         ' Text set while loading does not mark the form as modified. The tooltip is refreshed
         ' in both cases.
         If ChargementEnCours = False Then
@@ -632,13 +632,13 @@ Partial Class FRM_PN
         MiseAJourInfosBulle()
     End Sub
 
-    Private Sub BTN_SAVEREFRESHVENDORS_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub BTN_SAVEREFRESHVENDORS_Click(sender As System.Object, e As System.EventArgs) Handles BTN_SAVEREFRESHVENDORS.Click
         ' True asks for the provisional save, which reloads PN and reinitialises the form
         ' after saving.
         EnregistrePN(True)
     End Sub
 
-    Private Sub RTB_COMMENT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub RTB_COMMENT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles RTB_COMMENT.KeyPress
         If e.KeyChar = """" Then e.Handled = True
     End Sub
 

@@ -22,7 +22,7 @@ Partial Public Class FRM_PN
 
 #Region "SPREAD DU CATALOGUE"
     '-------------------------------------------------------------------------------------------
-    Private Sub FPS_PRICELIST_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs)
+    Private Sub FPS_PRICELIST_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_PRICELIST_Sheet1.CellChanged
         Dim index As Integer
         Dim val As Integer
         Dim i As Integer
@@ -146,7 +146,7 @@ Partial Public Class FRM_PN
     '-------------------------------------------------------------------------------------------
 
     '-------------------------------------------------------------------------------------------
-    Private Sub TRV_SITESTORE_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
+    Private Sub TRV_SITESTORE_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TRV_SITESTORE.AfterSelect
         UpdateInfosHistoriqueFromSelection()
     End Sub
 
@@ -244,7 +244,7 @@ Partial Public Class FRM_PN
         If CTXMNU_HISTORY_ORDER_VIEW.Visible Then CTXMNU_HISTORY_ORDER_VIEW.Enabled = Not Row.IsIDCMDNull
     End Sub
     '-------------------------------------------------------------------------------------------
-    Private Sub CTXMNU_HISTORY_DELIVERY_VIEW_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CTXMNU_HISTORY_DELIVERY_VIEW_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CTXMNU_HISTORY_DELIVERY_VIEW.Click
         ' View and modify share one handler, so both open the delivery with Mode = 1.
         CTXMNU_HISTORY_DELIVERY_MODIFY_Click(sender, e)
     End Sub
@@ -264,12 +264,12 @@ Partial Public Class FRM_PN
 
     End Sub
     '-------------------------------------------------------------------------------------------
-    Private Sub CTXMNU_HISTORY_RECEIPT_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_HISTORY_RECEIPT_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_HISTORY_RECEIPT_VIEW.Click
         ' As with deliveries, view opens the receipt through the modify path with Mode = 1.
         CTXMNU_HISTORY_RECEIPT_MODIFY_Click(sender, e)
     End Sub
     '-------------------------------------------------------------------------------------------
-    Private Sub ctx_history_item_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ctx_history_item_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ctx_history_item.Click
 
         If (m_gb_history.Bind.Current Is Nothing) Then Return
         Dim Row = CType(CType(m_gb_history.Bind.Current, DataRowView).Row, dts_vpn_history.TBL_VPN_HISTORYRow)
@@ -294,7 +294,7 @@ Partial Public Class FRM_PN
 
     End Sub
     '-------------------------------------------------------------------------------------------
-    Private Sub CTXMNU_HISTORY_ORDER_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_HISTORY_ORDER_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_HISTORY_ORDER_VIEW.Click
         CTXMNU_HISTORY_ORDER_MODIFY_Click(sender, e)
     End Sub
     '-------------------------------------------------------------------------------------------

@@ -510,7 +510,7 @@ Partial Public Class FRM_PN
     ''' A rotable part is always repairable and serialised. Unchecking rotable leaves both boxes
     ''' as they are.
     ''' </summary>
-    Private Sub chb_rotable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chb_rotable_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chb_rotable.CheckedChanged
         If chb_rotable.Checked Then
             CHB_REPAIRABLE.Checked = True
             CHB_SERIALISED.Checked = True
@@ -525,7 +525,7 @@ Partial Public Class FRM_PN
         End If
     End Sub
 
-    Private Sub chb_repairable_checkChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chb_repairable_checkChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CHB_REPAIRABLE.CheckedChanged
         ' Setting CHB_REPAIRABLE.Checked below raises CheckedChanged again. This flag makes
         ' that nested call return at once, so the user is not asked twice.
         If m_chbRep Then Exit Sub
@@ -573,7 +573,7 @@ Partial Public Class FRM_PN
     ''' <summary>
     ''' This is a shared handler that marks the form as changed, but only outside loading.
     ''' </summary>
-    Private Sub TexteChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TexteChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBX_PN.TextChanged, TBX_DESCRIPTION.TextChanged, TBX_NHA.TextChanged, TBX_LENGTH.TextChanged, TBX_WIDTH.TextChanged, TBX_HEIGHT.TextChanged, TBX_WEIGHT.TextChanged, TBX_BOX_LENGTH.TextChanged, TBX_BOX_WIDTH.TextChanged, TBX_BOX_HEIGHT.TextChanged, TBX_BOX_WEIGHT.TextChanged, TBX_MILSPEC.TextChanged, TBX_NATOSPEC.TextChanged, TBX_OTHERSPEC.TextChanged, TBX_DOCUMENTATION.TextChanged, TBX_DOCNUMBER.TextChanged, TBX_CUSTOMTARIFFHEADING.TextChanged, TBX_IMPORTLICENCE.TextChanged, TBX_ATA.TextChanged, TBX_BASEUOM.TextChanged, CBX_FAMILY.SelectedIndexChanged, CBX_DIM_UNIT.SelectedIndexChanged, CBX_WEIGHT_UNIT.SelectedIndexChanged, CBX_BOX_DIM_UNIT.SelectedIndexChanged, CBX_BOX_WEIGHT_UNIT.SelectedIndexChanged, RDB_BOX.CheckedChanged, RDB_GO.CheckedChanged, RDB_NOGO.CheckedChanged, RDB_GOIF.CheckedChanged, CHB_CALIBRATION.CheckedChanged, CHB_EXPIRY_TIME.CheckedChanged, CHB_INGREDIENT.CheckedChanged, CHB_KIT.CheckedChanged, CHB_SHELF_LIFE.CheckedChanged, CHB_TOOL.CheckedChanged, CHB_DANGER_GOODS.CheckedChanged, CHB_ETOPS.CheckedChanged, CHB_CIVILPART.CheckedChanged, CHB_MILITARYPART.CheckedChanged
         If Not ChargementEnCours Then
             Changement = True
         End If

@@ -39,6 +39,8 @@ Partial Public Class FRM_PersonnalData
             FPS_PERSONNAL_DATA_Sheet1.RowCount = 0
             Try
                 Dim DS As DataSet = webPersonnalData.getListeHeaders(e.Node.Tag, User.IDUser)
+                ' Colonnes groupées : chaque colonne parent montre ses filles (vues filles de la grille).
+                If DS.Tables.Contains("FILS") Then DS.Relations.Add("FILS", DS.Tables("PARENT").Columns("IDCOLONNE"), DS.Tables("FILS").Columns("IDCOLPARENT"), False)
 
                 'Multilangue
                 For t As Integer = 0 To DS.Tables.Count - 1

@@ -121,6 +121,32 @@ Partial Public Class FRM_PersonnalData
 
         'on change l'ordre des données, le nombre d'éléments
     End Sub
+
+    ''' <summary>
+    ''' Garde en phase les cases VISIBLE des colonnes groupées (tables PARENT et FILS de
+    ''' getListeHeaders, liées par IDCOLPARENT) : une colonne parent que l'utilisateur vient de
+    ''' cocher ou décocher entraîne ses filles ; sinon le parent est visible dès qu'une de ses
+    ''' filles l'est, comme les en-têtes de groupe des grilles. Tout le DataSet est envoyé à
+    ''' l'enregistrement, les changements sont donc acceptés ici.
+    ''' </summary>
+    Private Sub ModifieConstantes()
+        Dim DS As DataSet = TryCast(FPS_PERSONNAL_DATA_Sheet1.DataSource, DataSet)
+        If DS Is Nothing OrElse Not DS.Tables.Contains("FILS") Then Exit Sub
+        For Each Parent As DataRow In DS.Tables("PARENT").Rows
+            Dim Filles() As DataRow = DS.Tables("FILS").Select("IDCOLPARENT = " & Parent("IDCOLONNE"))
+            If Filles.Length = 0 Then Continue For
+            If Parent.RowState = DataRowState.Modified Then
+                For Each Fille As DataRow In Filles
+                    Fille("VISIBLE") = Parent("VISIBLE")
+                Next
+            Else
+                Parent("VISIBLE") = Filles.Any(Function(Fille) CBool(Fille("VISIBLE")))
+            End If
+        Next
+        DS.AcceptChanges()
+        FPS_PERSONNAL_DATA.Invalidate()
+    End Sub
+
     Private Sub EnregistreChangementDivers()
         Dim myDataSet As New DataSet
         ' GetChanges returns Nothing when no row was edited. In that case nothing is sent.

@@ -275,7 +275,7 @@ Partial Public Class FRM_QUOTATION
         End If
     End Sub
 
-    Private Sub FPS_PN_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub FPS_PN_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles FPS_PN.MouseDown
         Dim Range As FarPoint.Win.Spread.Model.CellRange
         Range = FPS_PN.GetCellFromPixel(0, 0, e.X, e.Y)
         ' A click that hits no cell refreshes the context menu.

@@ -46,7 +46,7 @@ Partial Public Class FRM_QUOTATION
     Private Sub CTXMNU_QUOTATION_ITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_QUOTATION_ITEM.Click
         ModifiNumeroItem()
     End Sub
-    Private Sub CTXMNU_QUOTATION_UNKNOWNPN_ITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_QUOTATION_UNKNOWNPN_ITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_QUOTATION_UNKNOWNPN_ITEM.Click
         ModifiNumeroItem()
     End Sub
 
@@ -182,7 +182,7 @@ Partial Public Class FRM_QUOTATION
     'Nom : mnu_setAlternate_Click         
     'Date de création : 20/04/2010
     '-----------------------------------------------------------------
-    Private Sub mnu_setAlternate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnu_setAlternate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setAlternate.Click
         SetCasPartculier(CLigneDevisClient.TypeCasParticulier.alternate)
     End Sub
 #End Region

@@ -27,7 +27,7 @@ Partial Public Class FRM_QUOTATION
 
 #End Region
 
-    Private Sub FRM_QUOTATION_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRM_QUOTATION_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
     End Sub
 
@@ -62,7 +62,7 @@ Partial Public Class FRM_QUOTATION
     ''' Abort marks a close that was cancelled by the Closing handler, so the reserved number is
     ''' left untouched.
     ''' </summary>
-    Private Sub FRM_QUOTATION_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FRM_QUOTATION_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         If Me.DialogResult = Windows.Forms.DialogResult.Abort Then
             Exit Sub
@@ -97,7 +97,7 @@ Partial Public Class FRM_QUOTATION
     ''' Child windows are closed first; if any of them ends with Abort, this form stays open and
     ''' passes Abort on to FormClosing.
     ''' </summary>
-    Private Sub FRM_QUOTATION_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub FRM_QUOTATION_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         Dim win As Form
         For Each win In FenetresEnfants
@@ -129,7 +129,7 @@ Partial Public Class FRM_QUOTATION
 
     End Sub
 
-    Private Sub TAB_GENERALINFOS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TAB_GENERALINFOS_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TAB_GENERALINFOS.SelectedIndexChanged
 
         Select Case TAB_GENERALINFOS.SelectedTab.Name
             Case "TAB_CONTACT"
@@ -169,7 +169,7 @@ Partial Public Class FRM_QUOTATION
     Private Sub TBX_NUMBER_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DTP_DATE.ValueChanged, CBX_MODE_PAYMENT.SelectedIndexChanged, CBX_DELAY_PAYMENT.SelectedIndexChanged, CBX_PRIORITYLEVEL.SelectedIndexChanged, TBX_TRAY.TextChanged, DTP_EXPIRYDATE.ValueChanged
         If Not ChargementEnCours Then SetChangement()
     End Sub
-    Private Sub RTB_COMMENT_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub RTB_COMMENT_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RTB_COMMENT.TextChanged
         If Not ChargementEnCours Then SetChangement()
         MiseAJourInfosBulle()
     End Sub
@@ -197,7 +197,7 @@ Partial Public Class FRM_QUOTATION
     ''' The current reservation is released before the loading check, so it also runs while the form
     ''' is being filled.
     ''' </summary>
-    Private Sub CBX_SITE_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CBX_SITE_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedIndexChanged
         webDocType.tryToAnnuleResa(Me.Quotation.IDFormat, TBX_NUMBER.Text, 0)
         If Not ChargementEnCours Then
             getNumdoc()

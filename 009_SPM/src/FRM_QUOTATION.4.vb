@@ -318,7 +318,7 @@ Partial Public Class FRM_QUOTATION
 #End Region
 
 #Region "Gestion Cost"
-    Private Sub BTN_SEND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTN_SEND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Send.Click
         Call PrintDocument()
     End Sub
 
@@ -381,13 +381,13 @@ Partial Public Class FRM_QUOTATION
 #End Region
 
 #Region "Spread"
-    Private Sub FPS_PN_AutoSortingColumn(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.AutoSortingColumnEventArgs)
+    Private Sub FPS_PN_AutoSortingColumn(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.AutoSortingColumnEventArgs) Handles FPS_PN.AutoSortingColumn
         ' Sorting is always cancelled. Row order carries the grouping of a main line followed by
         ' its alternates, and the upward walk to the group line relies on it.
         e.Cancel = True
     End Sub
 
-    Private Sub FPS_PN_CellDoubleClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub FPS_PN_CellDoubleClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PN.CellDoubleClick
         ' Only data cells open the line details, never headers, and never on sheet index 1.
         If e.ColumnHeader = False And e.RowHeader = False Then
             If FPS_PN.ActiveSheetIndex <> 1 Then

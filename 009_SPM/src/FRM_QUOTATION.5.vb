@@ -19,7 +19,7 @@ Partial Public Class FRM_QUOTATION : Inherits System.Windows.Forms.Form : Implem
 #End Region
 
 #Region "Selection d'une cellule:Réduction ou agrandissement"
-    Private Sub FPS_PN_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub FPS_PN_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PN.CellClick
         'On réduit ou on agrandit en cliquant sur une colonne
         If Not e.ColumnHeader Or (e.ColumnHeader And e.RowHeader) Then
             If e.Button = Windows.Forms.MouseButtons.Right Then
@@ -228,7 +228,7 @@ Partial Public Class FRM_QUOTATION : Inherits System.Windows.Forms.Form : Implem
 
     End Sub
 
-    Private Sub FPS_PN_SelectionChanged(sender As Object, e As SelectionChangedEventArgs)
+    Private Sub FPS_PN_SelectionChanged(sender As Object, e As SelectionChangedEventArgs) Handles FPS_PN.SelectionChanged
         ' A range with RowCount -1 covers whole columns. It is cleared so the menu never acts on a
         ' column selection.
         If e.Range IsNot Nothing AndAlso e.Range.RowCount = -1 Then

@@ -13,7 +13,7 @@ Partial Public Class FRM_QUOTATION
 #End Region
 
 #Region "Evenements"
-    Private Sub FPS_PN_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub FPS_PN_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_PN.ButtonClicked
 
         ' The grid row is mapped to its quotation line through the index column; the tick is
         ' copied to the line and the line is marked changed.
@@ -121,7 +121,7 @@ Partial Public Class FRM_QUOTATION
         RemovePNQuotation(FPS_PN.ActiveSheet, True)
 
     End Sub
-    Private Sub FPS_PN_SheetTabClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetTabClickEventArgs)
+    Private Sub FPS_PN_SheetTabClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetTabClickEventArgs) Handles FPS_PN.SheetTabClick
 
         ' Tab 0 builds its menu from the selection, tab 1 holds comments, every other tab is a
         ' kit.

@@ -24,7 +24,7 @@ Partial Public Class FRM_QUOTATION
     Implements I_MdiDocument
     Implements I_Document_InfosAble
 
-    Private Sub FPS_PN_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FPS_PN_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_PN.EditModeOn
         ' While a cell on sheet 1 is being edited, the Del shortcut is removed so the Delete key
         ' goes to the editor instead of removing a comment.
         If FPS_PN.ActiveSheetIndex = 1 Then
@@ -32,7 +32,7 @@ Partial Public Class FRM_QUOTATION
         End If
     End Sub
 
-    Private Sub FPS_PN_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FPS_PN_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_PN.EditModeOff
         If FPS_PN.ActiveSheetIndex = 1 Then
             ' The Del shortcut is restored once editing ends.
             CTXMNU_COMMENT_REMOVE.Shortcut = Shortcut.Del

@@ -48,6 +48,7 @@ Partial Public Class FRM_REQUISITION
         InitErrorProvider()
         InitFormatDateHeure_DTP_Date()
         m_InfosTauxConversion = New CConversionDevise
+        ReinitConstantes()
 
         If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
             GetGeneralInfos()

@@ -105,7 +105,7 @@ Partial Public Class FRM_REQUISITION
     ''' ArrayList is untyped: items come back as Object. With Option Strict Off, an item of the
     ''' wrong type fails only when it is used as that type, not when it is added.
     ''' </summary>
-    Private FenetresEnfants As ArrayList
+    Private FenetresEnfants As New ArrayList()
 
 #End Region
 

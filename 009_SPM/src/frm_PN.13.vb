@@ -44,6 +44,8 @@ Partial Public Class FRM_PN
             ElseIf TAB_PN.SelectedTab Is TAB_POTENTIALS AndAlso Not TABPOTENTIALDejaActive Then
                 AfficheInfosPotential()
                 TABPOTENTIALDejaActive = True
+            Else
+                AfficheOngletHaut()
             End If
         End If
         UpdateVisu_TAB_ORDERS_OR_ALT_OR_DETAILS()
@@ -57,6 +59,8 @@ Partial Public Class FRM_PN
         If PN.IDRef <> 0 AndAlso TAB_ORDERS.SelectedTab Is TAB_HISTORY AndAlso Not TABHISTORYDejaActive Then
             UpdateInfosHistoriqueFromSelection()
             TABHISTORYDejaActive = True
+        ElseIf PN.IDRef <> 0 Then
+            AfficheOngletBas()
         End If
     End Sub
 
@@ -167,7 +171,7 @@ Partial Public Class FRM_PN
 
     End Sub
 
-    Private Sub BTN_PRECITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTN_PRECITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_PRECITEM.Click
         ' RefreshForm reloads again from PN.IDRef, so the ID set here is what decides which record
         ' is shown.
         PN.IDRef = rs_PN.GetPreviousID(PN.IDRef)
@@ -175,7 +179,7 @@ Partial Public Class FRM_PN
         RefreshForm()
     End Sub
 
-    Private Sub BTN_NEXTITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTN_NEXTITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NEXTITEM.Click
         PN.IDRef = rs_PN.GetNextID(PN.IDRef)
         PN = rs_PN.getInfosFormPN(PN.IDRef, User.IDUser, Nothing, True)
         RefreshForm()
@@ -254,7 +258,7 @@ Partial Public Class FRM_PN
         Return col
     End Function
 
-    Private Sub CTXMNU_STORE_DETAILS_MODIFYPRICE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_STORE_DETAILS_MODIFYPRICE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_STORE_DETAILS_MODIFYPRICE.Click
         Dim indexLigne As Integer = FPS_STORES_DETAILS_Sheet1.ActiveRowIndex
         Dim idLgne As Integer = GetIdLgne(indexLigne, FPS_STORES_DETAILS_Sheet1)
         Dim frmModifierPrixPN As New FRM_ModifierPrixPN(idLgne)
@@ -272,7 +276,7 @@ Partial Public Class FRM_PN
     ''' row so the context menu acts on it. A right-click inside an existing selection keeps that
     ''' selection.
     ''' </summary>
-    Private Sub FPS_STORES_DETAILS_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub FPS_STORES_DETAILS_CellClick(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_STORES_DETAILS.CellClick
         If (e.Button = Windows.Forms.MouseButtons.Right) And (e.ColumnHeader = False) Then
             If Not FPS_STORES_DETAILS_Sheet1.IsSelected(e.Row, -1) Then
                 If Not e.ColumnHeader Then
@@ -287,14 +291,14 @@ Partial Public Class FRM_PN
         End If
     End Sub
 
-    Private Sub TBX_MANUFACTURER_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TBX_MANUFACTURER_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBX_Manufacturer.TextChanged
         If Not ChargementEnCours Then Changement = True
     End Sub
 
     Private Sub CTXMNU_PO_VIEWWEBSITE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub CTXMNU_PRICELISTE_WEBBROWSER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_PRICELISTE_WEBBROWSER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_PRICELISTE_WEBBROWSER.Click
 
         ' With no active row there is no catalogue entry to look up.
         If FPS_PRICELIST_Sheet1.ActiveRowIndex < 0 Then Exit Sub
@@ -318,7 +322,7 @@ Partial Public Class FRM_PN
 
     End Sub
 
-    Private Sub CTXMNU_PRICELISTE_WEBSPM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_PRICELISTE_WEBSPM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_PRICELISTE_WEBSPM.Click
 
         If FPS_PRICELIST_Sheet1.ActiveRowIndex < 0 Then Exit Sub
 
@@ -341,7 +345,7 @@ Partial Public Class FRM_PN
     ''' The conversion runs only after a successful save. The UOM change type is cleared first and
     ''' restored if the save fails, so a failed save leaves the UOM state as it was.
     ''' </summary>
-    Private Sub BTN_CONVERTUOMBASE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTN_CONVERTUOMBASE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_CONVERTUOMBASE.Click
 
         ConvertUOMBaseNeeded = False
         Dim oldtype As typeChangementUOM = m_typeChangementUOM
@@ -383,7 +387,7 @@ Partial Public Class FRM_PN
 
     End Sub
 
-    Private Sub FPS_PRICELIST_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub FPS_PRICELIST_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_PRICELIST.ButtonClicked
         If TypeOf e.EditingControl Is FarPoint.Win.FpButton Then
             Select Case e.Column
                 Case FPS_COL_PN_PRICELIST_PRICE_DATE + 1 ' bug sur le champ DateTimePicker, qui provoque le dernier clic sur la colonne suivante
@@ -408,14 +412,14 @@ Partial Public Class FRM_PN
     End Sub
 
 
-    Private Sub CTXMNU_STORE_DETAILS_BookingParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_STORE_DETAILS_BookingParts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_STORE_DETAILS_BookingParts.Click
         Dim IDlgneRé As Integer
         IDlgneRé = FPS_STORES_DETAILS_Sheet1.Cells(FPS_STORES_DETAILS_Sheet1.ActiveRowIndex, 17).Value
         Dim frm As New FRM_BookingParts(IDlgneRé)
         frm.Show()
     End Sub
 
-    Private Sub FPS_CHARACTERISTIC_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs)
+    Private Sub FPS_CHARACTERISTIC_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_CHARACTERISTIC_Sheet1.CellChanged
         ' Edits are ignored while the form is loading. The grid row index is used directly as the
         ' index into PN.Caracteristiques.
         If ChargementEnCours Then Exit Sub
@@ -510,7 +514,7 @@ Partial Public Class FRM_PN
     ''' and rank 2 above become 2 and 3. The swap is exact only when the two ranks are consecutive.
     ''' The active row must not be the first row, since the row above would be -1.
     ''' </summary>
-    Private Sub CTXMNU_KIT_RANG_UP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_KIT_RANG_UP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_KIT_RANG_UP.Click
 
         Dim indexLigneDown As Integer = FPS_KIT_Sheet1.ActiveRowIndex
         Dim indexLigneUp As Integer = FPS_KIT_Sheet1.ActiveRowIndex - 1
@@ -548,7 +552,7 @@ Partial Public Class FRM_PN
     ''' <summary>
     ''' This is the mirror of the move up. The active row must not be the last row.
     ''' </summary>
-    Private Sub CTXMNU_KIT_RANG_DOWN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_KIT_RANG_DOWN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_KIT_RANG_DOWN.Click
 
         Dim indexLigneUp As Integer = FPS_KIT_Sheet1.ActiveRowIndex
         Dim indexLigneDown As Integer = FPS_KIT_Sheet1.ActiveRowIndex + 1
@@ -592,7 +596,7 @@ Partial Public Class FRM_PN
     Private Sub ctx_store_detail_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
     End Sub
 
-    Private Sub ctx_store_details_available_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctx_store_details_available_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctx_store_details_available.Click
         Dim index As Integer = FPS_STORES_DETAILS_Sheet1.ActiveRowIndex
         Dim idLgne As Integer = CInt(FPS_STORES_DETAILS_Sheet1.Cells(index, 15).Value)
         ' Select(...)(0) throws if no row in the bound table has this idlgne.
@@ -616,7 +620,7 @@ Partial Public Class FRM_PN
 
     End Sub
 
-    Private Sub ctx_store_details_notavailable_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctx_store_details_notavailable_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctx_store_details_notavailable.Click
         Dim index As Integer = FPS_STORES_DETAILS_Sheet1.ActiveRowIndex
         Dim idLgne As Integer = CInt(FPS_STORES_DETAILS_Sheet1.Cells(index, 17).Value)
         Dim row As DataRow = DirectCast(FPS_STORES_DETAILS_Sheet1.DataSource, DataSet).Tables(0).Select("idlgne = " + idLgne.ToString)(0)
@@ -641,7 +645,7 @@ Partial Public Class FRM_PN
     ''' Exactly one of the two items is checked, matching the row's current flag. Both items are
     ''' enabled only when m_allowAvailable is set.
     ''' </summary>
-    Private Sub CTXMNU_STORE_DETAILS_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_STORE_DETAILS_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_STORE_DETAILS.Popup
 
 
         Dim index As Integer = FPS_STORES_DETAILS_Sheet1.ActiveRowIndex
@@ -661,7 +665,7 @@ Partial Public Class FRM_PN
 
     End Sub
 
-    Private Sub ctx_pictures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctx_pictures_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_pictures.Click
         Try
             Dim index As Integer = FPS_STORES_DETAILS_Sheet1.ActiveRowIndex
             Dim idLgne As Integer = CInt(FPS_STORES_DETAILS_Sheet1.Cells(index, 15).Value)
@@ -677,33 +681,33 @@ Partial Public Class FRM_PN
     ''' All history grid events pass Nothing as the event arguments, so FPS_HISTORY_SelectionChanged
     ''' must not read e.
     ''' </summary>
-    Private Sub gv_history_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub gv_history_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles gv_history.CellMouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             FPS_HISTORY_SelectionChanged(sender, Nothing)
         End If
     End Sub
 
-    Private Sub gv_history_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gv_history_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gv_history.Click
         FPS_HISTORY_SelectionChanged(sender, Nothing)
     End Sub
 
-    Private Sub gv_history_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub gv_history_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gv_history.RowEnter
         FPS_HISTORY_SelectionChanged(sender, Nothing)
     End Sub
 
-    Private Sub gv_history_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub gv_history_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gv_history.SelectionChanged
         FPS_HISTORY_SelectionChanged(sender, Nothing)
     End Sub
 
-    Private Sub ctx_history_delivery_view_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctx_history_delivery_view_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_history_delivery_view.Click
         CTXMNU_HISTORY_DELIVERY_VIEW_Click(sender, e)
     End Sub
 
-    Private Sub ctx_history_order_view_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctx_history_order_view_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_history_order_view.Click
         CTXMNU_HISTORY_ORDER_VIEW_Click(sender, e)
     End Sub
 
-    Private Sub ctx_history_receipt_view_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctx_history_receipt_view_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_history_receipt_view.Click
         CTXMNU_HISTORY_RECEIPT_VIEW_Click(sender, e)
     End Sub
 
@@ -711,7 +715,7 @@ Partial Public Class FRM_PN
     ''' The line ID is read through the bound DataSet, not from a grid column, unlike the booking
     ''' and availability handlers.
     ''' </summary>
-    Private Sub ctx_detail_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctx_detail_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_detail_item.Click
         Dim indexLigne As Integer = FPS_STORES_DETAILS_Sheet1.ActiveRowIndex
         Dim idLgne As Integer = GetIdLgne(indexLigne, FPS_STORES_DETAILS_Sheet1)
         Dim frm As New frm_Item(idLgne)
