@@ -454,7 +454,14 @@ CREATE TABLE [dbo].[CONST_REPAIRTYPE] (
 GO
 
 CREATE TABLE [dbo].[CONST_TYPEFACTURERRQ] (
-	[ID] int not null primary key
+	[ID] int not null primary key,
+	[NOM] varchar(1000)
+)
+GO
+
+CREATE TABLE [dbo].[CONST_TYPEFACTURERO] (
+	[ID] int not null primary key,
+	[NOM] varchar(1000)
 )
 GO
 
@@ -1639,8 +1646,13 @@ CREATE TABLE [dbo].[KIT_WORKORDER] (
 GO
 
 CREATE TABLE [dbo].[LASTDOCUMENTS] (
+	[ID] int identity(1,1) not null primary key,
 	[IDUSER] int,
-	[DATEUPDATE] datetime
+	[IDSOUSTYPEDOC] int,
+	[NUMDOC] varchar(1000),
+	[DATEUPDATE] datetime,
+	[USER] int,
+	[DATE] datetime
 )
 GO
 
@@ -2791,6 +2803,12 @@ CREATE TABLE [dbo].[UOM] (
 	[DEFAUT] bit,
 	[DATE] datetime,
 	[USER] int
+)
+GO
+
+CREATE TABLE [dbo].[UNITEPOIDS] (
+	[ID] int not null primary key,
+	[LIBELLE] varchar(1000)
 )
 GO
 

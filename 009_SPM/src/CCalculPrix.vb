@@ -136,7 +136,7 @@ Public Class CCalculPrix
             Return m_totalTTC
         End Get
         Set(ByVal value As Decimal)
-            If Decimal.Round(m_totalTTC) = Decimal.Round(value) Then : Exit Property : End If
+            If Decimal.Round(m_totalTTC, DECIMAL_PRIX) = Decimal.Round(value, DECIMAL_PRIX) Then : Exit Property : End If
             m_totalTTC = value
             onPropertyChanged("TotalTTC")
         End Set
@@ -146,7 +146,7 @@ Public Class CCalculPrix
             Return m_totalHT
         End Get
         Set(ByVal value As Decimal)
-            If Decimal.Round(m_totalHT) = Decimal.Round(value) Then : Exit Property : End If
+            If Decimal.Round(m_totalHT, DECIMAL_PRIX) = Decimal.Round(value, DECIMAL_PRIX) Then : Exit Property : End If
             m_totalHT = value
             onPropertyChanged("TotalHT")
         End Set

@@ -367,8 +367,9 @@ Partial Public Class MDI
     ''' </summary>
     Private m_frmBlocnote As New FRM_BlockNote
     ''' <summary>
-    ''' Nothing until assigned, so callers must check for Nothing before use.
+    ''' The session check, started by the load; created with the window, after the standard data
+    ''' (its interval is a constant of DonneesStandard).
     ''' </summary>
-    Private m_serverChecker As CServerChecker
+    Private m_serverChecker As New CServerChecker
 
 End Class

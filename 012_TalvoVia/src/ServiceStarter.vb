@@ -221,6 +221,9 @@ Public Class ServiceStarter
                          "RSCustomerInvoiceNew", _
                            WellKnownObjectMode.SingleCall)
 
+        RemotingConfiguration.RegisterWellKnownServiceType(GetType(RSWO), "RSWO", WellKnownObjectMode.SingleCall)
+        RemotingConfiguration.RegisterWellKnownServiceType(GetType(RS_TestFacture), "RS_TestFacture", WellKnownObjectMode.SingleCall)
+
         RemotingConfiguration.RegisterWellKnownServiceType( _
                           GetType(CSGrid), _
                           "CSGrid", _

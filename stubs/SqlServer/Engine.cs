@@ -98,6 +98,7 @@ namespace SqlServerStandIn
 
         [ThreadStatic] internal static Engine Current;
         [ThreadStatic] internal static Frame CurrentFrame;
+        [ThreadStatic] internal static Exception UdfError;
 
         public Engine(string dbFile, string schemaDir)
         {
@@ -188,7 +189,7 @@ namespace SqlServerStandIn
 
         internal void ExecuteBatch(SessionState state, IResultSink sink, string sql, Dictionary<string, object> vars)
         {
-            lock (gate) RunBatch(state, sink, sql, vars);
+            lock (gate) { UdfError = null; RunBatch(state, sink, sql, vars); }
         }
 
         private void RunBatch(SessionState state, IResultSink sink, string sql, Dictionary<string, object> vars)
@@ -1194,7 +1195,9 @@ namespace SqlServerStandIn
                         rs.Affected = Math.Max(0, r.RecordsAffected);
                     }
                 }
-                catch (SqliteException e) { throw Translate(e, sql); }
+                catch (SqliteException e) { UdfError = null; throw Translate(e, sql); }
+                var udf = UdfError; UdfError = null;
+                if (udf != null) throw Translate(udf, sql);
                 return rs;
             }
         }
@@ -1303,6 +1306,15 @@ namespace SqlServerStandIn
             LoadColumns();
             HashSet<string> set;
             return colTypes.TryGetValue(column, out set) && set.Count > 0 && set.All(Types.IsDateType);
+        }
+
+        internal bool IsDecimalColumn(string column)
+        {
+            LoadColumns();
+            HashSet<string> set;
+            if (!colTypes.TryGetValue(column, out set)) return false;
+            var typed = set.Where(t => t != "").ToList();
+            return typed.Count > 0 && typed.All(t => t == "T_DECIMAL" || t == "T_NUMERIC" || t == "T_MONEY" || t == "T_SMALLMONEY");
         }
 
         private string StoredLiteral(string table, string column, string literal)

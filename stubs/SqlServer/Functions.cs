@@ -310,16 +310,28 @@ namespace SqlServerStandIn
         private static int Int(object v) { return (int)System.Convert.ToDouble(v is string ? double.Parse((string)v, Inv) : v); }
 
         // ---------- SQLite functions ----------
+        /// <summary>Base of the functions: an exception must not cross SQLite's native frames (the shared connection would
+        /// stay locked), so it is kept and RunSqlite throws it once the statement ends.</summary>
+        public abstract class Fn : SqliteFunction
+        {
+            public sealed override object Invoke(object[] a)
+            {
+                try { return Run(a); }
+                catch (Exception x) { Engine.UdfError = Engine.UdfError ?? x; return DBNull.Value; }
+            }
+            protected abstract object Run(object[] a);
+        }
+
         [SqliteFunction(Name = "GETDATE", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FGetDate : SqliteFunction { public override object Invoke(object[] a) { return FormatDate(DateTime.Now); } }
+        public class FGetDate : Fn { protected override object Run(object[] a) { return FormatDate(DateTime.Now); } }
 
         [SqliteFunction(Name = "__GETUTCDATE", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FGetUtcDate : SqliteFunction { public override object Invoke(object[] a) { return FormatDate(DateTime.UtcNow); } }
+        public class FGetUtcDate : Fn { protected override object Run(object[] a) { return FormatDate(DateTime.UtcNow); } }
 
         [SqliteFunction(Name = "__ADD", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FAdd : SqliteFunction
+        public class FAdd : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 object x = a[0], y = a[1];
                 if (IsNull(x) || IsNull(y)) return DBNull.Value;
@@ -342,9 +354,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__SUB", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FSub : SqliteFunction
+        public class FSub : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 object x = a[0], y = a[1];
                 if (IsNull(x) || IsNull(y)) return DBNull.Value;
@@ -359,9 +371,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__CONVERT", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FConvert : SqliteFunction
+        public class FConvert : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 int style = a.Length > 2 && !IsNull(a[2]) ? Int(a[2]) : -1;
                 return Functions.Convert(Text(a[0]), a[1], style);
@@ -369,9 +381,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__LEFT", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FLeft : SqliteFunction
+        public class FLeft : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1])) return DBNull.Value;
                 var s = Text(a[0]); int n = Math.Max(0, Int(a[1]));
@@ -380,9 +392,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__RIGHT", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FRight : SqliteFunction
+        public class FRight : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1])) return DBNull.Value;
                 var s = Text(a[0]); int n = Math.Max(0, Int(a[1]));
@@ -391,9 +403,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__REPLACE", Arguments = 3, FuncType = FunctionType.Scalar)]
-        public class FReplace : SqliteFunction
+        public class FReplace : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1]) || IsNull(a[2])) return DBNull.Value;
                 string s = Text(a[0]), f = Text(a[1]), r = Text(a[2]);
@@ -403,15 +415,15 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "LEN", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FLen : SqliteFunction
+        public class FLen : Fn
         {
-            public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)Text(a[0]).TrimEnd(' ').Length; }
+            protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)Text(a[0]).TrimEnd(' ').Length; }
         }
 
         [SqliteFunction(Name = "DATALENGTH", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FDataLength : SqliteFunction
+        public class FDataLength : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0])) return DBNull.Value;
                 if (a[0] is byte[]) return (long)((byte[])a[0]).Length;
@@ -421,9 +433,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "CHARINDEX", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FCharIndex : SqliteFunction
+        public class FCharIndex : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1])) return DBNull.Value;
                 string f = Text(a[0]), s = Text(a[1]);
@@ -434,9 +446,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "PATINDEX", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FPatIndex : SqliteFunction
+        public class FPatIndex : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1])) return DBNull.Value;
                 string p = Text(a[0]);
@@ -458,9 +470,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "DATEADD", Arguments = 3, FuncType = FunctionType.Scalar)]
-        public class FDateAdd : SqliteFunction
+        public class FDateAdd : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[1]) || IsNull(a[2])) return DBNull.Value;
                 double n; TryNumber(a[1], out n);
@@ -469,9 +481,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "DATEDIFF", Arguments = 3, FuncType = FunctionType.Scalar)]
-        public class FDateDiff : SqliteFunction
+        public class FDateDiff : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[1]) || IsNull(a[2])) return DBNull.Value;
                 return Diff(Part(a[0]), ToDate(a[1]), ToDate(a[2]));
@@ -479,15 +491,15 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "DATEPART", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FDatePart : SqliteFunction
+        public class FDatePart : Fn
         {
-            public override object Invoke(object[] a) { if (IsNull(a[1])) return DBNull.Value; return DatePart(Part(a[0]), ToDate(a[1])); }
+            protected override object Run(object[] a) { if (IsNull(a[1])) return DBNull.Value; return DatePart(Part(a[0]), ToDate(a[1])); }
         }
 
         [SqliteFunction(Name = "DATENAME", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FDateName : SqliteFunction
+        public class FDateName : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[1])) return DBNull.Value;
                 string p = Part(a[0]); var d = ToDate(a[1]);
@@ -498,18 +510,18 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "YEAR", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FYear : SqliteFunction { public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)ToDate(a[0]).Year; } }
+        public class FYear : Fn { protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)ToDate(a[0]).Year; } }
 
         [SqliteFunction(Name = "MONTH", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FMonth : SqliteFunction { public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)ToDate(a[0]).Month; } }
+        public class FMonth : Fn { protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)ToDate(a[0]).Month; } }
 
         [SqliteFunction(Name = "DAY", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FDay : SqliteFunction { public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)ToDate(a[0]).Day; } }
+        public class FDay : Fn { protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return (long)ToDate(a[0]).Day; } }
 
         [SqliteFunction(Name = "EOMONTH", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FEoMonth : SqliteFunction
+        public class FEoMonth : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0])) return DBNull.Value;
                 var d = ToDate(a[0]);
@@ -518,9 +530,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "DATEFROMPARTS", Arguments = 3, FuncType = FunctionType.Scalar)]
-        public class FDateFromParts : SqliteFunction
+        public class FDateFromParts : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1]) || IsNull(a[2])) return DBNull.Value;
                 return FormatDate(new DateTime(Int(a[0]), Int(a[1]), Int(a[2])));
@@ -528,9 +540,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "ISNUMERIC", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FIsNumeric : SqliteFunction
+        public class FIsNumeric : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0])) return 0L;
                 if (a[0] is long || a[0] is double) return 1L;
@@ -540,18 +552,18 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "ISDATE", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FIsDate : SqliteFunction
+        public class FIsDate : Fn
         {
-            public override object Invoke(object[] a) { DateTime d; return !IsNull(a[0]) && TryParseDate(Text(a[0]), out d) ? 1L : 0L; }
+            protected override object Run(object[] a) { DateTime d; return !IsNull(a[0]) && TryParseDate(Text(a[0]), out d) ? 1L : 0L; }
         }
 
         [SqliteFunction(Name = "SPACE", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FSpace : SqliteFunction { public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return new string(' ', Math.Max(0, Int(a[0]))); } }
+        public class FSpace : Fn { protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return new string(' ', Math.Max(0, Int(a[0]))); } }
 
         [SqliteFunction(Name = "REPLICATE", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FReplicate : SqliteFunction
+        public class FReplicate : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1])) return DBNull.Value;
                 var sb = new StringBuilder(); var s = Text(a[0]);
@@ -561,15 +573,15 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "REVERSE", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FReverse : SqliteFunction
+        public class FReverse : Fn
         {
-            public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; var c = Text(a[0]).ToCharArray(); Array.Reverse(c); return new string(c); }
+            protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; var c = Text(a[0]).ToCharArray(); Array.Reverse(c); return new string(c); }
         }
 
         [SqliteFunction(Name = "STUFF", Arguments = 4, FuncType = FunctionType.Scalar)]
-        public class FStuff : SqliteFunction
+        public class FStuff : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0]) || IsNull(a[1]) || IsNull(a[2])) return DBNull.Value;
                 var s = Text(a[0]); int st = Int(a[1]) - 1, len = Int(a[2]);
@@ -579,9 +591,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "STR", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FStr : SqliteFunction
+        public class FStr : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0])) return DBNull.Value;
                 double d; TryNumber(a[0], out d);
@@ -592,24 +604,24 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "CONCAT", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FConcat : SqliteFunction
+        public class FConcat : Fn
         {
-            public override object Invoke(object[] a) { return string.Concat(a.Select(x => IsNull(x) ? "" : Text(x))); }
+            protected override object Run(object[] a) { return string.Concat(a.Select(x => IsNull(x) ? "" : Text(x))); }
         }
 
         [SqliteFunction(Name = "UPPER", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FUpper : SqliteFunction { public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return Text(a[0]).ToUpperInvariant(); } }
+        public class FUpper : Fn { protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return Text(a[0]).ToUpperInvariant(); } }
 
         [SqliteFunction(Name = "LOWER", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FLower : SqliteFunction { public override object Invoke(object[] a) { if (IsNull(a[0])) return DBNull.Value; return Text(a[0]).ToLowerInvariant(); } }
+        public class FLower : Fn { protected override object Run(object[] a) { if (IsNull(a[0])) return DBNull.Value; return Text(a[0]).ToLowerInvariant(); } }
 
         [SqliteFunction(Name = "NEWID", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FNewId : SqliteFunction { public override object Invoke(object[] a) { return Guid.NewGuid().ToString("D").ToUpperInvariant(); } }
+        public class FNewId : Fn { protected override object Run(object[] a) { return Guid.NewGuid().ToString("D").ToUpperInvariant(); } }
 
         [SqliteFunction(Name = "ROUND", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FRound : SqliteFunction
+        public class FRound : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0])) return DBNull.Value;
                 int n = a.Length > 1 && !IsNull(a[1]) ? Int(a[1]) : 0;
@@ -624,15 +636,15 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "CEILING", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FCeiling : SqliteFunction { public override object Invoke(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return (long)Math.Ceiling(d); } }
+        public class FCeiling : Fn { protected override object Run(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return (long)Math.Ceiling(d); } }
 
         [SqliteFunction(Name = "FLOOR", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FFloor : SqliteFunction { public override object Invoke(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return (long)Math.Floor(d); } }
+        public class FFloor : Fn { protected override object Run(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return (long)Math.Floor(d); } }
 
         [SqliteFunction(Name = "POWER", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FPower : SqliteFunction
+        public class FPower : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 double x, y; if (IsNull(a[0]) || IsNull(a[1]) || !TryNumber(a[0], out x) || !TryNumber(a[1], out y)) return DBNull.Value;
                 double r = Math.Pow(x, y);
@@ -642,51 +654,51 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "SQRT", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FSqrt : SqliteFunction { public override object Invoke(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return Math.Sqrt(d); } }
+        public class FSqrt : Fn { protected override object Run(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return Math.Sqrt(d); } }
 
         [SqliteFunction(Name = "SQUARE", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FSquare : SqliteFunction { public override object Invoke(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return d * d; } }
+        public class FSquare : Fn { protected override object Run(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return d * d; } }
 
         [SqliteFunction(Name = "SIGN", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FSign : SqliteFunction { public override object Invoke(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return (long)Math.Sign(d); } }
+        public class FSign : Fn { protected override object Run(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return (long)Math.Sign(d); } }
 
         [SqliteFunction(Name = "__LOG", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FLog : SqliteFunction { public override object Invoke(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return Math.Log(d); } }
+        public class FLog : Fn { protected override object Run(object[] a) { double d; if (IsNull(a[0]) || !TryNumber(a[0], out d)) return DBNull.Value; return Math.Log(d); } }
 
         [SqliteFunction(Name = "PI", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FPi : SqliteFunction { public override object Invoke(object[] a) { return Math.PI; } }
+        public class FPi : Fn { protected override object Run(object[] a) { return Math.PI; } }
 
         [SqliteFunction(Name = "DB_NAME", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FDbName : SqliteFunction
+        public class FDbName : Fn
         {
-            public override object Invoke(object[] a) { var f = Engine.CurrentFrame; return f != null ? f.State.Database : "master"; }
+            protected override object Run(object[] a) { var f = Engine.CurrentFrame; return f != null ? f.State.Database : "master"; }
         }
 
         [SqliteFunction(Name = "SUSER_SNAME", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FSuserSname : SqliteFunction { public override object Invoke(object[] a) { return "sa"; } }
+        public class FSuserSname : Fn { protected override object Run(object[] a) { return "sa"; } }
 
         [SqliteFunction(Name = "USER_NAME", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FUserName : SqliteFunction { public override object Invoke(object[] a) { return "dbo"; } }
+        public class FUserName : Fn { protected override object Run(object[] a) { return "dbo"; } }
 
         [SqliteFunction(Name = "HOST_NAME", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FHostName : SqliteFunction { public override object Invoke(object[] a) { return Environment.MachineName; } }
+        public class FHostName : Fn { protected override object Run(object[] a) { return Environment.MachineName; } }
 
         [SqliteFunction(Name = "ERROR_MESSAGE", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FErrorMessage : SqliteFunction
+        public class FErrorMessage : Fn
         {
-            public override object Invoke(object[] a) { var f = Engine.CurrentFrame; return f != null && f.State.LastError != null ? (object)f.State.LastError : DBNull.Value; }
+            protected override object Run(object[] a) { var f = Engine.CurrentFrame; return f != null && f.State.LastError != null ? (object)f.State.LastError : DBNull.Value; }
         }
 
         [SqliteFunction(Name = "ERROR_NUMBER", Arguments = 0, FuncType = FunctionType.Scalar)]
-        public class FErrorNumber : SqliteFunction
+        public class FErrorNumber : Fn
         {
-            public override object Invoke(object[] a) { var f = Engine.CurrentFrame; return f != null ? (object)(long)f.State.LastErrorNumber : DBNull.Value; }
+            protected override object Run(object[] a) { var f = Engine.CurrentFrame; return f != null ? (object)(long)f.State.LastErrorNumber : DBNull.Value; }
         }
 
         [SqliteFunction(Name = "__OBJECT_ID", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FObjectId : SqliteFunction
+        public class FObjectId : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 if (IsNull(a[0])) return DBNull.Value;
                 var name = Text(a[0]).Split('.').Last().Trim('[', ']', '"');
@@ -699,9 +711,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__COL_LENGTH", Arguments = 2, FuncType = FunctionType.Scalar)]
-        public class FColLength : SqliteFunction
+        public class FColLength : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 var e = Engine.Current;
                 if (e == null || IsNull(a[0]) || IsNull(a[1])) return DBNull.Value;
@@ -713,9 +725,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__IDENT_CURRENT", Arguments = 1, FuncType = FunctionType.Scalar)]
-        public class FIdentCurrent : SqliteFunction
+        public class FIdentCurrent : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 var e = Engine.Current;
                 if (e == null || IsNull(a[0])) return DBNull.Value;
@@ -725,9 +737,9 @@ namespace SqlServerStandIn
         }
 
         [SqliteFunction(Name = "__UDF", Arguments = -1, FuncType = FunctionType.Scalar)]
-        public class FUdf : SqliteFunction
+        public class FUdf : Fn
         {
-            public override object Invoke(object[] a)
+            protected override object Run(object[] a)
             {
                 var e = Engine.Current;
                 var r = e.CallFunction(Text(a[0]), a.Skip(1).ToArray());

@@ -271,6 +271,7 @@ namespace SqlServerStandIn
             var a = Tokens(nodes);
             a = Top(a);
             a = Additions(a);
+            a = Divisions(a);
             a = DateLiterals(a);
             return a;
         }
@@ -483,6 +484,25 @@ namespace SqlServerStandIn
                 r.AddRange(acc);
             }
             return r;
+        }
+
+        // x / y with a decimal column on either side divides as decimals (SQLite stores whole decimals as integers)
+        private List<Node> Divisions(List<Node> nodes)
+        {
+            var r = nodes.Select(x => x.IsGroup ? new Node(Divisions(x.Kids), x.IsCase) : x).ToList();
+            for (int i = r.Count - 2; i > 0; i--)
+            {
+                if (!r[i].IsOp("/")) continue;
+                int j = i + 1;
+                while (j + 2 < r.Count && r[j + 1].IsOp(".")) j += 2;
+                if (DecimalName(r[i - 1]) || DecimalName(r[j])) { r.Insert(i, Node.N("1.0")); r.Insert(i, Node.O("*")); }
+            }
+            return r;
+        }
+
+        private bool DecimalName(Node x)
+        {
+            return x.T != null && (x.T.Kind == TokKind.Ident || x.IsName) && engine.IsDecimalColumn(x.T.Text);
         }
 
         /// <summary>An operand that may hold a date (datetime arithmetic needs __SUB).</summary>

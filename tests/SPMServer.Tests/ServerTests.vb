@@ -38,7 +38,8 @@ Public Class ServerTests
             Assert.NotNull(server.StandardOutput.ReadLine())
 
             Dim rs As RSUser = CType(Activator.GetObject(GetType(RSUser), "tcp://127.0.0.1:" & port & "/RSUser"), RSUser)
-            Dim user As CUser = rs.getInfosByLogin("admin", "admin", "2.6.1.4")
+            ' The client sends the digest of the password (SPM EncryptData("admin")), as the seed stores it.
+            Dim user As CUser = rs.getInfosByLogin("admin", "8C6976E5B5410415BDE908BD4DEE15DFB167A9C873FC4BB8A81F6F2AB448A918", "2.6.1.4")
             Assert.Equal(1, user.IDUser)
             Assert.Equal("Admin", user.Nom)
             Assert.Equal(0, rs.getInfosByLogin("admin", "wrong", "2.6.1.4").IDUser)
