@@ -47,7 +47,7 @@ Public Class CStatutManager_QTN
     Inherits CStatutManager
     Protected Overrides ReadOnly Property TypeDoc() As String
         Get
-            Return "Quotation"
+            Return "QUO"
         End Get
     End Property
 End Class
@@ -56,7 +56,7 @@ Public Class CStatutManager_REQ
     Inherits CStatutManager
     Protected Overrides ReadOnly Property TypeDoc() As String
         Get
-            Return "Requisition"
+            Return "REQ"
         End Get
     End Property
 End Class
@@ -101,7 +101,7 @@ Public Class CStatutManager_EXC
     Inherits CStatutManager
     Protected Overrides ReadOnly Property TypeDoc() As String
         Get
-            Return "EXC_Stock"
+            Return "EXCSTOCK"
         End Get
     End Property
 End Class
