@@ -38,6 +38,7 @@ Public Class StartTests
 
     ''' <summary>main's steps up to the sign-in: the settings read back from the registry, then the server objects.</summary>
     Private Shared Sub Demarre(ByVal UrlServer As String, Optional ByVal Port As String = "")
+        SPM.Module1.InitRessources()
         SPM.Module1.LitParametres()
         SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", UrlServer)
         SPM.Module1.m_SPMRegistryKey.SetValue("TCPChannel", Port)
