@@ -329,12 +329,16 @@ Partial Public Class FRM_KitBuilderInfos
 #End Region
 
 #Region "RFQ"
-    Private Sub FPS_RFQ_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_RFQ.CellClick
+    ''' <summary>
+    ''' A right click on a line of these lists selects that line alone, unless it is already selected.
+    ''' </summary>
+    Private Sub FPS_Listes_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_RFQ.CellClick, FPS_QUOTATION.CellClick, FPS_PO.CellClick, FPS_REQUISITION.CellClick
+        Dim Sheet As FarPoint.Win.Spread.SheetView = CType(sender, FarPoint.Win.Spread.FpSpread).ActiveSheet
         If e.Button = Windows.Forms.MouseButtons.Right And Not e.ColumnHeader Then
-            If Not FPS_RFQ_Sheet1.IsSelected(e.Row, -1) Then
-                FPS_RFQ_Sheet1.ClearSelection()
-                FPS_RFQ_Sheet1.ActiveRowIndex = e.Row
-                FPS_RFQ_Sheet1.AddSelection(e.Row, -1, 1, -1)
+            If Not Sheet.IsSelected(e.Row, -1) Then
+                Sheet.ClearSelection()
+                Sheet.ActiveRowIndex = e.Row
+                Sheet.AddSelection(e.Row, -1, 1, -1)
             End If
         End If
     End Sub
@@ -371,16 +375,6 @@ Partial Public Class FRM_KitBuilderInfos
 #End Region
 
 #Region "Quotation"
-    Private Sub FPS_QUOTATION_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_QUOTATION.CellClick
-        If e.Button = Windows.Forms.MouseButtons.Right And Not e.ColumnHeader Then
-            If Not FPS_QUOTATION_Sheet1.IsSelected(e.Row, -1) Then
-                FPS_QUOTATION_Sheet1.ClearSelection()
-                FPS_QUOTATION_Sheet1.ActiveRowIndex = e.Row
-                FPS_QUOTATION_Sheet1.AddSelection(e.Row, -1, 1, -1)
-            End If
-        End If
-    End Sub
-
     Private Sub FPS_QUOTATION_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_QUOTATION.CellDoubleClick
         If Not e.ColumnHeader And CTXMNU_QUOT_VIEW.Enabled Then
             Me.CTXMNU_QUOT_VIEW_Click(sender, New EventArgs)
@@ -413,16 +407,6 @@ Partial Public Class FRM_KitBuilderInfos
 #End Region
 
 #Region "PO"
-    Private Sub FPS_PO_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PO.CellClick
-        If e.Button = Windows.Forms.MouseButtons.Right And Not e.ColumnHeader Then
-            If Not FPS_PO_Sheet1.IsSelected(e.Row, -1) Then
-                FPS_PO_Sheet1.ClearSelection()
-                FPS_PO_Sheet1.ActiveRowIndex = e.Row
-                FPS_PO_Sheet1.AddSelection(e.Row, -1, 1, -1)
-            End If
-        End If
-    End Sub
-
     Private Sub FPS_PO_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PO.CellDoubleClick
         If Not e.ColumnHeader And CTXMNU_PO_VIEW.Enabled Then
             Me.CTXMNU_PO_VIEW_Click(sender, New EventArgs)
@@ -449,16 +433,6 @@ Partial Public Class FRM_KitBuilderInfos
 #End Region
 
 #Region "Requisition"
-    Private Sub FPS_REQUISITION_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_REQUISITION.CellClick
-        If e.Button = Windows.Forms.MouseButtons.Right And Not e.ColumnHeader Then
-            If Not FPS_REQUISITION_Sheet1.IsSelected(e.Row, -1) Then
-                FPS_REQUISITION_Sheet1.ClearSelection()
-                FPS_REQUISITION_Sheet1.ActiveRowIndex = e.Row
-                FPS_REQUISITION_Sheet1.AddSelection(e.Row, -1, 1, -1)
-            End If
-        End If
-    End Sub
-
     Private Sub FPS_REQUISITION_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_REQUISITION.CellDoubleClick
         If Not e.ColumnHeader And CTXMNU_REQ_VIEW.Enabled Then
             Me.CTXMNU_REQ_VIEW_Click(sender, New EventArgs)
