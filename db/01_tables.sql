@@ -1539,6 +1539,38 @@ CREATE TABLE [dbo].[INFOSINVOICE_BANK_ACCOUNT] (
 )
 GO
 
+-- Bank and accounts of an outlet (grids 2095 and 2096 of CSite.getBankAndAccount; IDTIERS_OUTLET holds the site's IDTIERS).
+CREATE TABLE [dbo].[INFOSSITE_BANK] (
+	[ID] int identity(1,1) not null primary key,
+	[IDTIERS_OUTLET] int,
+	[CODE] varchar(1000),
+	[BANK] varchar(1000),
+	[ADRESS] varchar(1000),
+	[TEL] varchar(1000),
+	[FAX] varchar(1000),
+	[DEFAUT] bit,
+	[CLEARING] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+
+CREATE TABLE [dbo].[INFOSSITE_BANK_ACCOUNT] (
+	[ID] int identity(1,1) not null primary key,
+	[IDBANK] int,
+	[CODE] varchar(1000),
+	[NOM] varchar(1000),
+	[SWIFTCODE] varchar(1000),
+	[DEVISE1] varchar(1000),
+	[ACCOUNT1] varchar(1000),
+	[DEFAUT] bit,
+	[IDDEVISE] int,
+	[DEFAUTDEVISE] bit,
+	[USER] int,
+	[DATE] datetime
+)
+GO
+
 CREATE TABLE [dbo].[INFOSSITE] (
 	[IDINFOSSITE] int not null primary key,
 	[IDTIERS] int,
@@ -2039,8 +2071,21 @@ CREATE TABLE [dbo].[PAYS] (
 GO
 
 CREATE TABLE [dbo].[PKG_INFOSDELIVERY] (
-	[ID] int not null primary key,
-	[IDDOCPARENT] int
+	[ID] int identity(1,1) not null primary key,
+	[IDDOCPARENT] int,
+	[NOMSITE] varchar(1000),
+	[ADRESSE1] varchar(1000),
+	[ADRESSE2] varchar(1000),
+	[ADRESSE3] varchar(1000),
+	[ZC] varchar(1000),
+	[VILLE] varchar(1000),
+	[ETAT] varchar(1000),
+	[IDPAYS] int,
+	[TEL] varchar(1000),
+	[FAX] varchar(1000),
+	[MAIL] varchar(1000),
+	[USER] int,
+	[DATE] datetime
 )
 GO
 

@@ -1086,7 +1086,9 @@ group by month(datedevis),case when @Operateur=0 then operateur else isnull(u.li
 end
 GO
 
--- Taken from the 010_SPMDBUpdater script of version 2.1.69.0 (the last script that creates or alters it).
+-- Taken from the 010_SPMDBUpdater script of version 2.1.69.0 (the last script that creates or alters it),
+-- with @IDVENDORPO that RSFreeRequest.getStat_Reappro passes after @IDVENDOR: @IDVENDOR is the vendor
+-- with the part in his price list, @IDVENDORPO the vendor of the part's purchase orders of the period.
 --PAUL_05MAY09: Vendor and Manufaturer Filter
 
 CREATE proc [dbo].[STAT_REAPPRO]
@@ -1096,6 +1098,7 @@ CREATE proc [dbo].[STAT_REAPPRO]
 , @IDCUSTOMER INT
 , @IDFAMILLE int
 , @IDVENDOR int
+, @IDVENDORPO int
 , @IDMANUFACTURER int
 as
 begin
@@ -1195,6 +1198,7 @@ where (@idfamille=0 or ref.idfamille = @IDFAMILLE)
 and exp.dateexp>=@datedebutperiode and lgne.iddepot=@IDDEPOT and not(lgnexpclient.idlgncmdclient is null) 
 and (@IDCUSTOMER=0 or cmdclient.idclient=@IDCUSTOMER)
 and (@IDVENDOR=0 or(select count(idcat) from catalogue where idtiers=@IDVENDOR and idref=lgnssel.idref)>0)
+and (@IDVENDORPO=0 or(select count(lgncmdfour.idlgncmdfour) from lgncmdfour inner join cmdfour on cmdfour.idcmdfour=lgncmdfour.idcmdfour where cmdfour.idfour=@IDVENDORPO and lgncmdfour.idref=lgnssel.idref and cmdfour.datecmd>=@datedebutperiode)>0)
 and (@IDMANUFACTURER=0 or ref.idfabricant=@IDMANUFACTURER)
 group by lgnssel.idref,ref.idref,ref.idfabricant
 --order by SUM(isnull(LGNSSEL.QTEUOMBASE,0)) desc

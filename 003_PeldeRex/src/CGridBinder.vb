@@ -962,14 +962,6 @@ Public Class CGridBinder
             ' ajout d'une colonne bidon puis suppr pour permettre de ne pas avoir
             ' d'exception lorsque l'on ajoute une nouvelle ligne lors de doStartedit
             DirectCast(m_bind.DataSource, DataSet).Tables(0).Columns.Add("filtre", System.Type.GetType("System.Int32"))
-            ' Rebinding makes the grid generate the "filtre" column on runtimes (Mono) that do not on
-            ' a column added to the bound table; there the bound columns also get no ValueType, which
-            ' calcObsolete and getDataSetFiltre read: it is taken from the bound field.
-            m_grid.DataSource = Nothing : m_grid.DataSource = m_bind
-            Dim champs As DataColumnCollection = DirectCast(m_bind.DataSource, DataSet).Tables(0).Columns
-            For Each col As DataGridViewColumn In m_grid.Columns
-                If col.ValueType Is Nothing AndAlso champs.Contains(col.DataPropertyName) Then col.ValueType = champs(col.DataPropertyName).DataType
-            Next
             ' The filter row is marked 20 and the info row below it 19. "filtre desc" keeps both
             ' above the data rows, so row 0 is the filter row and row 1 the info row for froze and
             ' createSpecialFilter.
@@ -979,6 +971,15 @@ Public Class CGridBinder
         Catch ex As Exception
             erreur = True
         End Try
+        ' Rebinding makes the grid generate the "filtre" column on runtimes (Mono) that do not on
+        ' a column added to the bound table, and on every call, as there making the grid's handle
+        ' drops the generated columns; there the bound columns also get no ValueType, which
+        ' calcObsolete and getDataSetFiltre read: it is taken from the bound field.
+        m_grid.DataSource = Nothing : m_grid.DataSource = m_bind
+        Dim champs As DataColumnCollection = DirectCast(m_bind.DataSource, DataSet).Tables(0).Columns
+        For Each col As DataGridViewColumn In m_grid.Columns
+            If col.ValueType Is Nothing AndAlso champs.Contains(col.DataPropertyName) Then col.ValueType = champs(col.DataPropertyName).DataType
+        Next
         rowFiltreIndexInGrid = -1
         If Not rowFiltre Is Nothing Then
             rowFiltreIndexInGrid = fillRowFiltre(rowFiltre)

@@ -263,7 +263,6 @@ Partial Public Class CTabPO
                     TBX_INVOICING_PHONE.Text = ""
                     TBX_INVOICING_FAX.Text = ""
                     TBX_INVOICING_MAIL.Text = ""
-                    ' Index 0 requires the country list to hold at least one item.
                     CBX_INVOICING_COUNTRY.SelectedIndex = 0
                 End If
             Case "L"c

@@ -375,7 +375,6 @@ Partial Public Class CTabRFQ
             TBX_FAX.Text = ""
             TBX_MAIL.Text = ""
 
-            ' This throws if the country list is empty, for instance when it failed to load.
             CBX_ADDRESS_COUNTRY.SelectedIndex = 0
         End If
 

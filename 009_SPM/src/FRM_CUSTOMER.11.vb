@@ -167,8 +167,6 @@ Partial Public Class FRM_CUSTOMER
             CBX_MAIN_COUNTRY.DisplayMember = "Libelle"
             CBX_MAIN_COUNTRY.ValueMember = "ID"
             CBX_MAIN_COUNTRY.DataSource = FillStructureCombo("IDPAYS", "LIBELLE", dsListeStandard.Tables(0))
-            ' Setting SelectedIndex to 0 needs at least one item. On an empty list the combo
-            ' throws ArgumentOutOfRangeException, which this catch does not handle.
             CBX_MAIN_COUNTRY.SelectedIndex = 0
         Catch ex As SoapException
             Dim frmMessageErreur As New FRM_Erreur(ressource.GetString("Error_GettingCountriesList"), ex.Message + ControlChars.Cr + ex.StackTrace, ressource.GetString("Title_CountriesList"), FRM_Erreur.MessageErreurIcone.Error)

@@ -36,7 +36,6 @@ Public Class FRM_FOLDER
             cbx_folder.DataSource = FillStructureCombo("IDBANETTE", "LIBELLE", ds.Tables(0).Copy)
             cbx_folder.DisplayMember = "Libelle"
             cbx_folder.ValueMember = "ID"
-            ' An empty tray list makes this throw, outside the SoapException handler.
             cbx_folder.SelectedIndex = 0
         Catch ex As Web.Services.Protocols.SoapException
             Dim frmErreur As New FRM_Erreur(ressource.GetString("Error_GettingTrayList"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_TraysList"), FRM_Erreur.MessageErreurIcone.Error)

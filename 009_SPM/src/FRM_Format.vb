@@ -325,7 +325,6 @@ Public Class FRM_Format
             CBX_SUBDOCTYPE.ValueMember = "ID"
             CBX_SUBDOCTYPE.DataSource = FillStructureCombo("IDSOUSTYPEDOC", "SOUSTYPEDOC", DS.Tables(0))
 
-            ' This throws on an empty list, and the Catch below then shows the error.
             CBX_SUBDOCTYPE.SelectedIndex = 0 'On sélectionne tous
 
         Catch Ex

@@ -32,7 +32,7 @@ Partial Public Class FRM_ForwardAgent
 	''' </summary>
 	Private EtatsCoordonnees() As Etat
 	Private EtatsContacts() As Etat
-    Private FenetresEnfants As ArrayList
+    Private FenetresEnfants As New ArrayList
 
     Friend WithEvents TBX_CODE As System.Windows.Forms.TextBox
     Friend WithEvents TBX_NAME As System.Windows.Forms.TextBox
@@ -54,7 +54,7 @@ Partial Public Class FRM_ForwardAgent
 
 #Region "FPS_SITE_ADDRESS"
 
-	Private Sub FPS_SITE_ADDRESS_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+	Private Sub FPS_SITE_ADDRESS_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_SITE_ADDRESS.CellClick
 
 		If e.Button = Windows.Forms.MouseButtons.Right And e.ColumnHeader = False Then
 			' A right-click inside an existing selection keeps it, so Delete can act on several
@@ -71,7 +71,7 @@ Partial Public Class FRM_ForwardAgent
 
 	End Sub
 
-	Private Sub FPS_SITE_ADDRESS_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs)
+	Private Sub FPS_SITE_ADDRESS_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_SITE_ADDRESS.SelectionChanged
 
 		Dim NbSelected As Integer = 0
 
@@ -104,7 +104,7 @@ Partial Public Class FRM_ForwardAgent
 		End Select
 	End Sub
 
-	Private Sub FPS_SITE_ADDRESS_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+	Private Sub FPS_SITE_ADDRESS_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_SITE_ADDRESS.ButtonClicked
 
 		If TypeOf e.EditingControl Is FarPoint.Win.FpCheckBox Then
 			If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
@@ -160,7 +160,7 @@ Partial Public Class FRM_ForwardAgent
 
 
 	End Sub
-	Private Sub FPS_SITE_ADDRESS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub FPS_SITE_ADDRESS_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FPS_SITE_ADDRESS.KeyPress
 		' Enter (Chr(13)) opens the active row as a double-click would.
 		If e.KeyChar = Chr(13) Then CTXMNU_SITE_VIEW_Click(sender, e)
 	End Sub
@@ -169,13 +169,13 @@ Partial Public Class FRM_ForwardAgent
 	''' The filter sheet and the data sheet scroll together horizontally, each following the other's
 	''' first visible column.
 	''' </summary>
-	Private Sub FPS_SITE_ADDRESS_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs)
+	Private Sub FPS_SITE_ADDRESS_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs) Handles FPS_SITE_ADDRESS.LeftChange
 		FPS_SITE_ADDRESS_FILTRE.ShowColumn(0, e.NewLeft, FarPoint.Win.Spread.HorizontalPosition.Left)
 	End Sub
-	Private Sub FPS_SITE_ADDRESS_FILTRE_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs)
+	Private Sub FPS_SITE_ADDRESS_FILTRE_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs) Handles FPS_SITE_ADDRESS_FILTRE.LeftChange
 		FPS_SITE_ADDRESS.ShowColumn(0, e.NewLeft, FarPoint.Win.Spread.HorizontalPosition.Left)
 	End Sub
-	Private Sub CTXMNU_SITE_CREATEFROM_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub CTXMNU_SITE_CREATEFROM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_SITE_CREATEFROM.Click
 
 		'référence
 		If ChangementCoordSite Or ChangementCoordPrinc Or Me.ForwardAgent.IDTiers = 0 Then
@@ -201,7 +201,7 @@ Partial Public Class FRM_ForwardAgent
 #Region "FPS_CONTACT"
 
 
-    Private Sub CTXMNU_CONTACT_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_CONTACT_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_VIEW.Click
 		' View and Modify defer to each other by mode. Each one hands off only in the mode where
 		' the other does not, so they cannot call each other in a loop.
 		If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
@@ -214,7 +214,7 @@ Partial Public Class FRM_ForwardAgent
 		End If
 	End Sub
 
-    Private Sub CTXMNU_CONTACT_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_CONTACT_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_NEW.Click
 
         InitErrorProvider()
 
@@ -253,7 +253,7 @@ Partial Public Class FRM_ForwardAgent
 			End If
 		End If
 	End Sub
-	Private Sub CTXMNU_CONTACT_DEL_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub CTXMNU_CONTACT_DEL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_DEL.Click
 		Dim Count As Integer = 0
 		For i As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
 			Count += FPS_CONTACT_Sheet1.GetSelection(i).RowCount
@@ -308,7 +308,7 @@ Partial Public Class FRM_ForwardAgent
 
 	End Sub
 
-	Private Sub CTXMNU_CONTACT_DISPLAYALL_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub CTXMNU_CONTACT_DISPLAYALL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_DISPLAYALL.Click
 
 
 		' Showing all contacts reloads the list, so pending changes are offered for saving first.
@@ -322,10 +322,10 @@ Partial Public Class FRM_ForwardAgent
 		AfficheInfosContact(True)
 	End Sub
 
-	Private Sub FPS_CONTACT_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+	Private Sub FPS_CONTACT_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_CONTACT.CellDoubleClick
         CTXMNU_CONTACT_VIEW_Click(sender, e)
 	End Sub
-	Private Sub FPS_CONTACT_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+	Private Sub FPS_CONTACT_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_CONTACT.CellClick
 
 		If e.Button = Windows.Forms.MouseButtons.Right And e.ColumnHeader = False Then
 			If FPS_CONTACT_Sheet1.IsSelected(e.Row, -1) = False Then
@@ -338,7 +338,7 @@ Partial Public Class FRM_ForwardAgent
 
 
 	End Sub
-	Private Sub FPS_CONTACT_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs)
+	Private Sub FPS_CONTACT_SelectionChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SelectionChangedEventArgs) Handles FPS_CONTACT.SelectionChanged
 
 		Dim NbSelected As Integer = 0
 
@@ -365,7 +365,7 @@ Partial Public Class FRM_ForwardAgent
 				If CTXMNU_CONTACT_DEL.Visible Then CTXMNU_CONTACT_DEL.Enabled = True
 		End Select
 	End Sub
-	Private Sub FPS_CONTACT_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+	Private Sub FPS_CONTACT_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_CONTACT.ButtonClicked
 		If TypeOf e.EditingControl Is FarPoint.Win.FpCheckBox Then
 			If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation Then
 				If FPS_CONTACT_Sheet1.Cells(e.Row, e.Column).Value = True Then
@@ -387,16 +387,16 @@ Partial Public Class FRM_ForwardAgent
 			End If
 		End If
 	End Sub
-	Private Sub FPS_CONTACT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub FPS_CONTACT_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FPS_CONTACT.KeyPress
 		If e.KeyChar = Chr(13) Then CTXMNU_CONTACT_VIEW_Click(sender, e)
 
 	End Sub
 
-	Private Sub FPS_CONTACT_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs)
+	Private Sub FPS_CONTACT_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs) Handles FPS_CONTACT.LeftChange
 		FPS_CONTACT_FILTRE.ShowColumn(0, e.NewLeft, FarPoint.Win.Spread.HorizontalPosition.Left)
 	End Sub
 
-	Private Sub FPS_CONTACT_FILTRE_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs)
+	Private Sub FPS_CONTACT_FILTRE_LeftChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.LeftChangeEventArgs) Handles FPS_CONTACT_FILTRE.LeftChange
 		FPS_CONTACT.ShowColumn(0, e.NewLeft, FarPoint.Win.Spread.HorizontalPosition.Left)
 	End Sub
 

@@ -349,6 +349,11 @@ Partial Public Class FRM_ForwardAgent
 
 #Region "Enregistrement"
 
+    Private Sub TexteChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TBX_NAME.TextChanged, TBX_CODE.TextChanged, TBX_MAIN_WEBSITE.TextChanged, TBX_NOTE.TextChanged, CBX_CURRENCY.SelectedIndexChanged, CBX_DELAY_PAYMENT.SelectedIndexChanged, CBX_VAT.SelectedIndexChanged, CBX_RELIABILITY.SelectedIndexChanged, _
+        CBX_MAIN_ADDRESS_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_STATE.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
+        If Not ChargementEnCours Then Changement = True
+    End Sub
+
     Private Sub MiseAJourClasseForwardAgent()
         ForwardAgent.Code = TBX_CODE.Text
         ForwardAgent.Nom = TBX_NAME.Text

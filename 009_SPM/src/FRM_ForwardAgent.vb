@@ -70,7 +70,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FRM_ForwardAgent_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRM_ForwardAgent_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
     End Sub
 
     '***** Commentaire *****
@@ -153,7 +153,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FRM_ForwardAgent_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRM_ForwardAgent_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '1. Démarrage du chargement :
         '****************************
@@ -226,7 +226,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FRM_ForwardAgent_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub FRM_ForwardAgent_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
         '1. Fermeture des fenêtres enfants :
         '***********************************
@@ -422,7 +422,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub PCT_WEB_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PCT_WEB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_WEB.Click
         Try
             ' The text is handed to the system's default handler. Empty text or an address nothing
             ' can open raises an exception, shown as the bad-URL message.
@@ -443,7 +443,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
         ' Opens the default mail program through a mailto link built from the address as typed.
         System.Diagnostics.Process.Start("mailto:" & TBX_MAIN_MAIL.Text)
     End Sub
@@ -459,7 +459,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub TAB_ADDRESS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TAB_ADDRESS_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_ADDRESS.SelectedIndexChanged
 
         Select Case TAB_ADDRESS.SelectedTab.Name
 
@@ -502,7 +502,7 @@ Partial Public Class FRM_ForwardAgent
 
     End Sub
 
-    Private Sub TBX_CODE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TBX_CODE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TBX_CODE.KeyPress
         ' KeyPress does not see pasted text, so a double quote can still reach the box that way.
         If e.KeyChar = """" Then
             e.Handled = True
@@ -516,21 +516,21 @@ Partial Public Class FRM_ForwardAgent
         End If
     End Sub
 
-    Private Sub FPS_CONTACT_FILTRE_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FPS_CONTACT_FILTRE_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_CONTACT_FILTRE.EditModeOn
         ' Attached on each entry into edit mode and removed in EditModeOff. Without the removal,
         ' each new edit would add one more call of the handler.
         AddHandler FPS_CONTACT_FILTRE.EditingControl.KeyPress, AddressOf FPS_FILTRE_KeyPress
     End Sub
 
-    Private Sub FPS_SITE_ADDRESS_FILTRE_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FPS_SITE_ADDRESS_FILTRE_EditModeOn(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_SITE_ADDRESS_FILTRE.EditModeOn
         AddHandler FPS_SITE_ADDRESS_FILTRE.EditingControl.KeyPress, AddressOf FPS_FILTRE_KeyPress
     End Sub
 
-    Private Sub FPS_CONTACT_FILTRE_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FPS_CONTACT_FILTRE_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_CONTACT_FILTRE.EditModeOff
         RemoveHandler FPS_CONTACT_FILTRE.EditingControl.KeyPress, AddressOf FPS_FILTRE_KeyPress
     End Sub
 
-    Private Sub FPS_SITE_ADDRESS_FILTRE_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FPS_SITE_ADDRESS_FILTRE_EditModeOff(ByVal sender As Object, ByVal e As System.EventArgs) Handles FPS_SITE_ADDRESS_FILTRE.EditModeOff
         RemoveHandler FPS_SITE_ADDRESS_FILTRE.EditingControl.KeyPress, AddressOf FPS_FILTRE_KeyPress
     End Sub
 
@@ -549,7 +549,7 @@ Partial Public Class FRM_ForwardAgent
         Timer_Contact.Start()
     End Sub
 
-    Private Sub FPS_CONTACT_FILTRE_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub FPS_CONTACT_FILTRE_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_CONTACT_FILTRE.ButtonClicked
         ' Only check box clicks change a filter here. Combo filters restart the timer through
         ' their own SelectedIndexChanged.
         If TypeOf e.EditingControl Is FarPoint.Win.FpCheckBox Then
@@ -559,7 +559,7 @@ Partial Public Class FRM_ForwardAgent
         End If
     End Sub
 
-    Private Sub FPS_CONTACT_FILTRE_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub FPS_CONTACT_FILTRE_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_CONTACT_FILTRE.EditChange
         Timer_Contact.Stop()
         Timer_Contact.Interval = K_TIMER_FILTER
         Timer_Contact.Start()
@@ -583,7 +583,7 @@ Partial Public Class FRM_ForwardAgent
         Timer_Site.Start()
     End Sub
 
-    Private Sub FPS_SITE_ADDRESS_FILTRE_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub FPS_SITE_ADDRESS_FILTRE_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_SITE_ADDRESS_FILTRE.ButtonClicked
         If TypeOf e.EditingControl Is FarPoint.Win.FpCheckBox Then
             Timer_Site.Stop()
             Timer_Site.Interval = K_TIMER_FILTER
@@ -591,7 +591,7 @@ Partial Public Class FRM_ForwardAgent
         End If
     End Sub
 
-    Private Sub FPS_SITE_FILTRE_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs)
+    Private Sub FPS_SITE_FILTRE_EditChange(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_SITE_ADDRESS_FILTRE.EditChange
         Timer_Site.Stop()
         Timer_Site.Interval = K_TIMER_FILTER
         Timer_Site.Start()
@@ -608,7 +608,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub Timer_Site_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Site_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Site.Tick
         ' Stopped first so the tick runs once for each burst of changes.
         Timer_Site.Stop()
 
@@ -632,7 +632,7 @@ Partial Public Class FRM_ForwardAgent
         AfficheInfosCoord()
     End Sub
 
-    Private Sub Timer_Contact_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_Contact_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer_Contact.Tick
         Timer_Contact.Stop()
 
         ' Same rule for contacts, keyed on ChangementContact.
@@ -665,7 +665,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FPS_SITE_ADDRESS_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs)
+    Private Sub FPS_SITE_ADDRESS_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs) Handles FPS_SITE_ADDRESS.ColumnWidthChanged
 
         ' Keeps the filter row the same width as the grid below it. Only FirstColumn of each
         ' extent is copied, and both sheets must use the same column indexes.
@@ -686,7 +686,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FPS_SITE_ADDRESS_FILTRE_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs)
+    Private Sub FPS_SITE_ADDRESS_FILTRE_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs) Handles FPS_SITE_ADDRESS_FILTRE.ColumnWidthChanged
 
         ' Same sync in the other direction, from the filter row to the grid.
         For Each oExtents As ColumnWidthChangeExtents In e.ColumnList
@@ -706,7 +706,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FPS_CONTACT_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs)
+    Private Sub FPS_CONTACT_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs) Handles FPS_CONTACT.ColumnWidthChanged
 
         For Each oExtents As ColumnWidthChangeExtents In e.ColumnList
             FPS_CONTACT_FILTRE_Sheet1.Columns(oExtents.FirstColumn).Width = FPS_CONTACT_Sheet1.Columns(oExtents.FirstColumn).Width
@@ -725,7 +725,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FPS_CONTACT_FILTRE_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs)
+    Private Sub FPS_CONTACT_FILTRE_ColumnWidthChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ColumnWidthChangedEventArgs) Handles FPS_CONTACT_FILTRE.ColumnWidthChanged
         For Each oExtents As ColumnWidthChangeExtents In e.ColumnList
             FPS_CONTACT_Sheet1.Columns(oExtents.FirstColumn).Width = FPS_CONTACT_FILTRE_Sheet1.Columns(oExtents.FirstColumn).Width
         Next
@@ -746,7 +746,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                             
     '***********************
-    Private Sub CTXMNU_SITE_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_SITE_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_SITE_VIEW.Click
         ' The index column picks the address in ForwardAgent.Coordonnees and is also passed on as
         ' its index. No Closing handler is attached, so nothing from this window is written back.
         ' The window is tracked only when open returns True.
@@ -769,7 +769,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub CTXMNU_SITE_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_SITE_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_SITE_NEW.Click
 
         ' The forwarder's mandatory fields must be valid before an address can be added.
         InitErrorProvider()
@@ -835,7 +835,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub CTXMNU_SITE_DEL_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_SITE_DEL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_SITE_DEL.Click
         Dim strquestion As String
         Dim nbitems As Integer = 0
         Dim array As ArrayList
@@ -921,7 +921,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub CTXMNU_SITE_DISPLAYALL_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CTXMNU_SITE_DISPLAYALL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_SITE_DISPLAYALL.Click
 
         ' Pending site changes must be saved before the grid is reloaded. Answering No or a failed
         ' save keeps the current filter and grid.
@@ -957,7 +957,7 @@ Partial Public Class FRM_ForwardAgent
     '*                              --/--/----                                               
     '*                              --/--/----                                               
     '***********************
-    Private Sub FPS_SITE_ADDRESS_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub FPS_SITE_ADDRESS_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_SITE_ADDRESS.CellDoubleClick
         ' A double-click behaves like the View menu item.
         CTXMNU_SITE_VIEW_Click(sender, e)
     End Sub

@@ -126,8 +126,6 @@ Partial Public Class FRM_PN
       Me.CBX_MAINTENANCE.DisplayMember = "Libelle"
       Me.CBX_MAINTENANCE.ValueMember = "ID"
       Me.CBX_MAINTENANCE.DataSource = FillStructureCombo("ID", "LIBELLE", Ds.Tables(0))
-      ' SelectedIndex = 0 throws if the maintenance list came back empty, and that error is not a
-      ' SoapException, so it leaves this method.
       Me.CBX_MAINTENANCE.SelectedIndex = 0
       Me.CBX_INSPECTION.DisplayMember = "Libelle"
       Me.CBX_INSPECTION.ValueMember = "ID"

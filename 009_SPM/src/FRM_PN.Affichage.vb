@@ -5,7 +5,7 @@ Imports SPM.Module1
 
 ''' <summary>
 ''' Chargement de la fiche PN et affichage des onglets que le serveur remplit (magasins, UOM,
-''' caractéristiques, catalogue fournisseurs, devis, réquisitions, RFQ, PO, photos), sur le modèle
+''' caractéristiques, catalogue fournisseurs, devis, réquisitions, RFQ, PO, factures, photos), sur le modèle
 ''' de RefreshForm, des fonctions Ajouter* de la fiche et des mêmes onglets de FRM_RequisitionInfos.
 ''' </summary>
 Partial Public Class FRM_PN
@@ -98,6 +98,12 @@ Partial Public Class FRM_PN
         ElseIf TAB_ORDERS.SelectedTab Is TAB_VENDORS AndAlso Not TABVENDORSDejaActive Then
             AfficheInfosCatalogue()
             TABVENDORSDejaActive = True
+        ElseIf TAB_ORDERS.SelectedTab Is TAB_CUSTOMERINVOICE AndAlso Not tabCustomerInvoiceDejaActive Then
+            AfficheInfosFacturesClient()
+            tabCustomerInvoiceDejaActive = True
+        ElseIf TAB_ORDERS.SelectedTab Is TAB_VENDORINVOICE AndAlso Not tabVendorInvoiceDejaActive Then
+            AfficheInfosFacturesFournisseur()
+            tabVendorInvoiceDejaActive = True
         End If
     End Sub
 
@@ -179,6 +185,44 @@ Partial Public Class FRM_PN
         End If
         UpdateDisplayConversion()
         ChargementEnCours = Chargement
+    End Sub
+
+    ''' <summary>
+    ''' Saisie dans la grille des UOM (valeur de base, valeur, divisible) : l'UOM de PN (colonne
+    ''' INDEX) la reprend, sa valeur en UOM pour une UOM de base (VALEUR = valeur / valeur de base,
+    ''' que lit la sauvegarde) suit, puis les conversions sont réaffichées. Un nouveau coefficient
+    ''' demande la conversion des quantités : obligatoire si des documents utilisent cette UOM,
+    ''' conseillée sinon.
+    ''' </summary>
+    Private Sub FPS_UOM_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_UOM_Sheet1.CellChanged
+        If ChargementEnCours Then Exit Sub
+        If e.Column <> FPS_COL_PN_UOM_BASEVALUE AndAlso e.Column <> FPS_COL_PN_UOM_VALUE AndAlso e.Column <> FPS_COL_PN_UOM_DIVISIBLE Then Exit Sub
+        Dim Index As Integer = CInt(FPS_UOM_Sheet1.Cells(e.Row, FPS_COL_PN_UOM_INDEX).Value)
+        Dim Saisie As Object = FPS_UOM_Sheet1.Cells(e.Row, e.Column).Value
+        Dim UOM As CUOM = PN.UOM(Index)
+        Select Case e.Column
+            Case FPS_COL_PN_UOM_BASEVALUE
+                UOM.COEFBASE = CDec(ConvertDBNull(Saisie, 0D))
+            Case FPS_COL_PN_UOM_VALUE
+                UOM.COEFUOM = CDec(ConvertDBNull(Saisie, 0D))
+            Case Else
+                UOM.Divisible = CBool(ConvertDBNull(Saisie, False))
+        End Select
+        EtatsUOM(Index) = Etat.Change
+        ChangementUOM = True
+        Changement = True
+        If e.Column = FPS_COL_PN_UOM_DIVISIBLE Then Exit Sub
+
+        Dim Valeur As Decimal = If(UOM.COEFBASE = 0, 0D, UOM.COEFUOM / UOM.COEFBASE)
+        If Valeur <> UOM.Valeur Then
+            UOM.Valeur = Valeur
+            If rs_PN.isDocUsingThisUom(PN.IDRef, UOM.IDUOM) Then
+                setChangementUOM(typeChangementUOM.obligatoire)
+            ElseIf m_typeChangementUOM = typeChangementUOM.aucun Then
+                setChangementUOM(typeChangementUOM.conseillee)
+            End If
+        End If
+        UpdateDisplayConversion()
     End Sub
 
     ''' <summary>
@@ -287,9 +331,16 @@ Partial Public Class FRM_PN
     ''' traduit les statuts (clés de ressources) et la lie à la grille.
     ''' </summary>
     Private Sub AfficheDocumentsPN(ByVal Lecture As Func(Of String(), DataSet), ByVal Grille As SheetView, ByVal Filtre As SheetView, ByVal MessageErreur As String)
+        AfficheDocumentsPN(Function() Lecture(getTableauFiltre(Filtre, False)), Grille, MessageErreur)
+    End Sub
+
+    ''' <summary>
+    ''' La même chose pour une liste sans grille de filtre (les factures).
+    ''' </summary>
+    Private Sub AfficheDocumentsPN(ByVal Lecture As Func(Of DataSet), ByVal Grille As SheetView, ByVal MessageErreur As String)
         Dim DataSet As DataSet
         Try
-            DataSet = Lecture(getTableauFiltre(Filtre, False))
+            DataSet = Lecture()
         Catch ex As Exception
             Dim frm_Error As New FRM_Erreur(ressource.GetString(MessageErreur), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PN"), FRM_Erreur.MessageErreurIcone.Error)
             frm_Error.ShowDialog()
@@ -318,6 +369,14 @@ Partial Public Class FRM_PN
 
     Private Sub AfficheInfosPO()
         AfficheDocumentsPN(Function(Filtre) rs_PN.getInfosPO(PN.IDRef, "PN_VENDORORDERS", Filtre, User.IDUser, False), FPS_PO_Sheet1, FPS_PO_FILTRE_Sheet1, "Error_GettingPOInfo")
+    End Sub
+
+    Private Sub AfficheInfosFacturesClient()
+        AfficheDocumentsPN(Function() rs_PN.getInfosCustomerInvoice(PN.IDRef), FPS_CUSTOMERINVOICE_Sheet1, "Error_GettingInvoiceInfo")
+    End Sub
+
+    Private Sub AfficheInfosFacturesFournisseur()
+        AfficheDocumentsPN(Function() rs_PN.getInfosVendorInvoice(PN.IDRef), FPS_VENDORINVOICE_Sheet1, "Error_GettingInvoiceInfo")
     End Sub
 
     ' Fin de la saisie d'un filtre (UpdateQuotationList et les suivantes) : la liste est relue.

@@ -43,9 +43,6 @@ Partial Public Class FRM_QUOTATION
             Me.CBX_VAT.DisplayMember = "Libelle"
             Me.CBX_VAT.ValueMember = "ID"
             Me.CBX_VAT.DataSource = FillStructureCombo("ID", "LIBELLE", changedDS.Tables(0))
-            ' Setting index 0 on an empty list throws, and that is not a SoapException, so the VAT
-            ' list must hold at least one row. The same holds for the country, payment delay and
-            ' payment mode lists below.
             Me.CBX_VAT.SelectedIndex = 0
         Catch SoapEx As System.Web.Services.Protocols.SoapException
             Dim ErreurChargementListe As New FRM_Erreur(ressource.GetString("Error_GettingVATList"), SoapEx.Message & Chr(13) & SoapEx.StackTrace, ressource.GetString("Title_VATList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -291,8 +288,6 @@ Partial Public Class FRM_QUOTATION
             End If
         Next
 
-        ' m_OutilsGestionMenuContextOrigin must be assigned before InitMenus, or this call fails
-        ' on Nothing.
         Me.m_OutilsGestionMenuContextOrigin.InitialiseDroitsAcces()
         'Menu Requisition
         For I = 0 To DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1

@@ -15,6 +15,7 @@ Partial Public Class FRM_QUOTATION
         InitializeComponent()
         Quotation = New CQuotation
         FenetresEnfants = New ArrayList
+        m_OutilsGestionMenuContextOrigin = New OutilsGraphique.ClassContextMenuOrigin
     End Sub
 
 #Region "Chargement"

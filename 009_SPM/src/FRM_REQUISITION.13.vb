@@ -216,7 +216,6 @@ Partial Public Class FRM_REQUISITION
             ' With no agent at all, the address fields are blanked, the country falls back to the
             ' first entry, and the account list is left empty.
             AfficheInfosCoordTransitaire()
-            ' Index zero requires the country combo to already hold at least one item.
             CBX_FORWARDING_AGENT_COUNTRY.SelectedIndex = 0
             CBX_FORWARDING_AGENT_ACCOUNT.Items.Clear()
         End If
@@ -331,8 +330,7 @@ Partial Public Class FRM_REQUISITION
                     TBX_INVOICING_PHONE.Text = ""
                     TBX_INVOICING_FAX.Text = ""
                     TBX_INVOICING_MAIL.Text = ""
-                    ' With no invoicing address, the country falls back to the first entry. This
-                    ' requires the combo to hold at least one item.
+                    ' With no invoicing address, the country falls back to the first entry.
                     CBX_INVOICING_COUNTRY.SelectedIndex = 0
                 End If
             Case "L"c
@@ -395,8 +393,7 @@ Partial Public Class FRM_REQUISITION
                     TBX_DELIVERY_PHONE.Text = ""
                     TBX_DELIVERY_FAX.Text = ""
                     TBX_DELIVERY_MAIL.Text = ""
-                    ' With no delivery address, the country falls back to the first entry. This
-                    ' requires the combo to hold at least one item.
+                    ' With no delivery address, the country falls back to the first entry.
                     CBX_DELIVERY_COUNTRY.SelectedIndex = 0
                 End If
         End Select

@@ -624,6 +624,7 @@ Partial Public Class FRM_REQUISITION
         MyBase.New()
         InitializeComponent()
         Requisition = New CRequisition
+        m_OutilsGestionMenuContextOrigin = New OutilsGraphique.ClassContextMenuOrigin
     End Sub
 
 

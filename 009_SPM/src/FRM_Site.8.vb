@@ -245,8 +245,7 @@ Partial Public Class FRM_Site
 
     Private Sub CBX_MAIN_COUNTRY_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles CBX_MAIN_COUNTRY.KeyDown
         If e.KeyCode = Keys.Delete Then
-            ' Delete puts the combo back on its first entry. This requires the list to hold at
-            ' least one item, since setting index 0 on an empty list throws.
+            ' Delete puts the combo back on its first entry, the blank one.
             CBX_MAIN_COUNTRY.SelectedIndex = 0
         End If
     End Sub

@@ -55,8 +55,8 @@ Partial Public Class FRM_VENDOR
 #End Region
     ''' <summary>
     ''' Fills the form combos and the grid combo cell types. Every list sits in its own Try, so one
-    ''' failing service does not stop the others. Only SoapException is caught; any other exception,
-    ''' such as SelectedIndex = 0 on an empty list, leaves InitCombos.
+    ''' failing service does not stop the others. Only SoapException is caught; any other exception
+    ''' leaves InitCombos.
     ''' </summary>
     Private Sub InitCombos()
         Dim ds As New DataSet

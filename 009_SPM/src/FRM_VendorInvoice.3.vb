@@ -502,6 +502,7 @@ Partial Public Class FRM_VendorInvoice
         InitMenuExtender(MenuExtender1)
         AfficheIcones()
         InitFormatDateHeure_DTP_Date()
+        TBX_VENDOR.initControl(AddressOf FRM_LISTE_VENDOR_Closing, True, Nothing)
 
         If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
             GetGeneralInfos()

@@ -421,7 +421,8 @@ Public Class Frm_WorkOrder
 
     Private Sub Frm_WorkOrder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-
+        ' A new order (CDocMDI.create) comes here without the loading flag that open sets.
+        Doc.ChargementEnCours = True
         m_gsDetail = New CDatagridviewSelectionManager(Grid_Synthesis)
         m_gsDN = New CDatagridviewSelectionManager(grid_PartsInWorkshop)
         m_gsRF = New CDatagridviewSelectionManager(Grid_KitReceivedFromWorkShop)

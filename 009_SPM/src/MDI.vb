@@ -344,10 +344,10 @@ Partial Public Class MDI
 #End Region
 
     ''' <summary>
-    ''' Holds at most one instance for this window. A non-modal form that is closed is also
-    ''' disposed, so check a kept reference with IsDisposed before showing it again.
+    ''' Holds at most one instance for this window, created with it: closing the converter only
+    ''' hides it, so open() shows the same one again.
     ''' </summary>
-    Private frm_calculDevise As FRM_CalculDevise
+    Private frm_calculDevise As New FRM_CalculDevise
     ''' <summary>
     ''' Public and writable from any code that holds this form. It starts at 0 until something
     ''' assigns it, so 0 can be read before any new document was created.

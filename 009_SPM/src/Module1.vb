@@ -483,13 +483,15 @@ Public Module Module1
     End Function
 
     ''' <summary>
-    ''' The rows of a table as ComboItem, the id from ChampID and the label from ChampLibelle.
+    ''' A blank item (ID -1: no choice, which callers select with index 0) then the rows of a table
+    ''' as ComboItem, the id from ChampID and the label from ChampLibelle.
     ''' </summary>
     Public Function FillStructureCombo(ByVal ChampID As String, ByVal ChampLibelle As String, ByVal Table As DataTable) As ComboItem()
-        Dim Items(Table.Rows.Count - 1) As ComboItem
+        Dim Items(Table.Rows.Count) As ComboItem
+        Items(0) = New ComboItem(-1, "")
         For i As Integer = 0 To Table.Rows.Count - 1
-            Items(i).m_ID = CInt(ConvertDBNull(Table.Rows(i).Item(ChampID), -1))
-            Items(i).m_Libelle = CStr(ConvertDBNull(Table.Rows(i).Item(ChampLibelle), ""))
+            Items(i + 1).m_ID = CInt(ConvertDBNull(Table.Rows(i).Item(ChampID), -1))
+            Items(i + 1).m_Libelle = CStr(ConvertDBNull(Table.Rows(i).Item(ChampLibelle), ""))
         Next
         Return Items
     End Function

@@ -39,7 +39,7 @@ Public Class USR_Transitaire
             .ValueMember = "ID"
 
             .DataSource = FillStructureCombo("IDTIERS", "NOM", infos.Tables(0).Copy)
-            ' This needs at least one item. The site button treats index 0 as no forwarder chosen.
+            ' The site button treats index 0, the blank item, as no forwarder chosen.
             .SelectedIndex = 0
         End With
     End Sub

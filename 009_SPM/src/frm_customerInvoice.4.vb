@@ -568,6 +568,7 @@ Partial Public Class frm_customerInvoice
         AfficheIcones()
         InitFormatDateHeure_DTP_Date()
         initModeCompensationCombo()
+        TBX_CUSTOMER.initControl(AddressOf FRM_LISTE_CUSTOMER_Closing, True, AddressOf getIDSite)
 
         If m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
             GetGeneralInfos()

@@ -148,8 +148,14 @@ Public Class DTS_LastDocuments
             Me("IDUSER") = Global.System.Convert.DBNull
         End Sub
 
+        ''' <summary>
+        ''' "" for a document listed before it has a number (a new RFQ), which IsNUMDOCNull still tells.
+        ''' </summary>
         Public Property NUMDOC() As String
             Get
+                If Me.IsNUMDOCNull Then
+                    Return String.Empty
+                End If
                 Return CType(Me("NUMDOC"), String)
             End Get
             Set(ByVal value As String)

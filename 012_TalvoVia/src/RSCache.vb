@@ -24,7 +24,8 @@ Public Class RSCache
         Manufacturer
         Customer_exclu
         ' Names used by the client, on the values above where they mean the same (TOUS/Tout/All: the vendor list, which carries
-        ' every supplier with its repair shop and manufacturer flags).
+        ' every supplier with its repair shop and manufacturer flags; the repair shop and manufacturer boxes look their
+        ' tiers up in it too, as DLG_TiersSelector does).
         FOURNISSEUR = Vendor
         Supplier = Vendor
         TiersFournisseurs = Vendor
@@ -40,10 +41,10 @@ Public Class RSCache
         CLISPM = Customer
         clientSPM = Customer
         ClientsGroupe = Customer
-        SHOP = RepairShop
-        [Nothing] = RepairShop
-        no = RepairShop
-        fabricant = Manufacturer
+        SHOP = Vendor
+        [Nothing] = Vendor
+        no = Vendor
+        fabricant = Vendor
         membresReseau = Customer_exclu
     End Enum
 
@@ -427,7 +428,7 @@ Public Class RSCache
 
         sqlDate = "select DATEOFLASTMODIFY from CACHEDATE where name = '$CHAMPSDATE$'"
         If type = typeCacheTiers.Vendor Then
-            sql = "select idtiers, nom, code, REPAIRSHOP, MANUFACTURER from VCACHE_VENDOR order by tiers.code, tiers.nom"
+            sql = "select idtiers, nom, code, REPAIRSHOP, MANUFACTURER from VCACHE_VENDOR order by code, nom"
         Else
             ' $TABLE$ occurs twice here and is replaced in both places below.
             sql = "select tiers.idtiers, tiers.nom, tiers.code from tiers right join $TABLE$ on $TABLE$.idtiers = tiers.idtiers join TIERSTYPETIERS t on t.IDTIERS = tiers.IDTIERS and t.IDTYPETIERS = 2 order by tiers.code, tiers.nom"
@@ -437,7 +438,7 @@ Public Class RSCache
                 tab = "infosFour"
                 champsDate = "TIERS_VENDOR"
 
-            Case typeCacheTiers.Customer_exclu
+            Case typeCacheTiers.Customer, typeCacheTiers.Customer_exclu
                 tab = "infosClient"
                 champsDate = "TIERS_CUSTOMER_EXCLUSIVITY"
                 ' Runs on the connection opened above. It is added to the result as a second
@@ -499,7 +500,7 @@ Public Class RSCache
                 tab = "infosFour"
                 champsDate = "TIERS_VENDOR"
 
-            Case typeCacheTiers.Customer_exclu
+            Case typeCacheTiers.Customer, typeCacheTiers.Customer_exclu
                 tab = "infosClient"
                 champsDate = "TIERS_CUSTOMER_EXCLUSIVITY"
 

@@ -476,7 +476,7 @@ Public Class dts_listeDevisClient
                     ByVal refclient As String,  _
                     ByVal operateur As String,  _
                     ByVal idstatut As Integer,  _
-                    ByVal statut As Integer,  _
+                    ByVal statut As String,  _
                     ByVal idcriticite As Integer,  _
                     ByVal criticite As String,  _
                     ByVal idbanette As Integer,  _
@@ -550,7 +550,7 @@ Public Class dts_listeDevisClient
             MyBase.Columns.Add(Me.columnoperateur)
             Me.columnidstatut = New Global.System.Data.DataColumn("idstatut", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnidstatut)
-            Me.columnstatut = New Global.System.Data.DataColumn("statut", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnstatut = New Global.System.Data.DataColumn("statut", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnstatut)
             Me.columnidcriticite = New Global.System.Data.DataColumn("idcriticite", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnidcriticite)
@@ -842,10 +842,10 @@ Public Class dts_listeDevisClient
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property statut() As Integer
+        Public Property statut() As String
             Get
                 Try 
-                    Return CType(Me(Me.tableTBL_VLIST_DEVISCLIENT.statutColumn),Integer)
+                    Return CType(Me(Me.tableTBL_VLIST_DEVISCLIENT.statutColumn),String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne 'statut' dans la table 'TBL_VLIST_DEVISCLIENT' est DBNu"& _ 
                             "ll.", e)

@@ -402,7 +402,7 @@ Public Class dts_listeFactureClient
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Overloads Function AddTBL_VLISTE_FACTURECLIENTRow(ByVal IDFACTURE As Integer, ByVal IDTYPEFACTURE As Integer, ByVal NUMDOC As String, ByVal TIERS As String, ByVal REFFOUR As String, ByVal IDSTATUT As Integer, ByVal STATUT As Integer, ByVal BANETTE As String, ByVal DATEDEBUTECH As Date, ByVal DATEECH As Date) As TBL_VLISTE_FACTURECLIENTRow
+        Public Overloads Function AddTBL_VLISTE_FACTURECLIENTRow(ByVal IDFACTURE As Integer, ByVal IDTYPEFACTURE As Integer, ByVal NUMDOC As String, ByVal TIERS As String, ByVal REFFOUR As String, ByVal IDSTATUT As Integer, ByVal STATUT As String, ByVal BANETTE As String, ByVal DATEDEBUTECH As Date, ByVal DATEECH As Date) As TBL_VLISTE_FACTURECLIENTRow
             Dim rowTBL_VLISTE_FACTURECLIENTRow As TBL_VLISTE_FACTURECLIENTRow = CType(Me.NewRow,TBL_VLISTE_FACTURECLIENTRow)
             Dim columnValuesArray() As Object = New Object() {IDFACTURE, IDTYPEFACTURE, NUMDOC, TIERS, REFFOUR, IDSTATUT, STATUT, BANETTE, DATEDEBUTECH, DATEECH}
             rowTBL_VLISTE_FACTURECLIENTRow.ItemArray = columnValuesArray
@@ -455,7 +455,7 @@ Public Class dts_listeFactureClient
             MyBase.Columns.Add(Me.columnREFFOUR)
             Me.columnIDSTATUT = New Global.System.Data.DataColumn("IDSTATUT", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIDSTATUT)
-            Me.columnSTATUT = New Global.System.Data.DataColumn("STATUT", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSTATUT = New Global.System.Data.DataColumn("STATUT", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSTATUT)
             Me.columnBANETTE = New Global.System.Data.DataColumn("BANETTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnBANETTE)
@@ -680,10 +680,10 @@ Public Class dts_listeFactureClient
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property STATUT() As Integer
+        Public Property STATUT() As String
             Get
                 Try 
-                    Return CType(Me(Me.tableTBL_VLISTE_FACTURECLIENT.STATUTColumn),Integer)
+                    Return CType(Me(Me.tableTBL_VLISTE_FACTURECLIENT.STATUTColumn),String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne 'STATUT' dans la table 'TBL_VLISTE_FACTURECLIENT' est DBNull.", e)
                 End Try

@@ -399,7 +399,7 @@ Public Class dts_listeFactureFour
                     ByVal TIERS As String,  _
                     ByVal REFFOUR As String,  _
                     ByVal IDSTATUT As Integer,  _
-                    ByVal STATUT As Integer,  _
+                    ByVal STATUT As String,  _
                     ByVal BANETTE As String,  _
                     ByVal DATEDEBUTECH As Date,  _
                     ByVal DATEECH As Date) As TBL_VLISTE_FACTUREFOURRow
@@ -452,7 +452,7 @@ Public Class dts_listeFactureFour
             MyBase.Columns.Add(Me.columnREFFOUR)
             Me.columnIDSTATUT = New Global.System.Data.DataColumn("IDSTATUT", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIDSTATUT)
-            Me.columnSTATUT = New Global.System.Data.DataColumn("STATUT", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnSTATUT = New Global.System.Data.DataColumn("STATUT", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSTATUT)
             Me.columnBANETTE = New Global.System.Data.DataColumn("BANETTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnBANETTE)
@@ -662,10 +662,10 @@ Public Class dts_listeFactureFour
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-        Public Property STATUT() As Integer
+        Public Property STATUT() As String
             Get
                 Try 
-                    Return CType(Me(Me.tableTBL_VLISTE_FACTUREFOUR.STATUTColumn),Integer)
+                    Return CType(Me(Me.tableTBL_VLISTE_FACTUREFOUR.STATUTColumn),String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("La valeur pour la colonne 'STATUT' dans la table 'TBL_VLISTE_FACTUREFOUR' est DBNull.", e)
                 End Try

@@ -116,7 +116,7 @@ namespace SqlServerStandIn
                 Current = this;
                 using (var cmd = new SqliteCommand("SELECT def FROM __routines", conn))
                 using (var r = cmd.ExecuteReader())
-                    while (r.Read()) DefineRoutine(TSql.Parse(r.GetString(0)), false);
+                    while (r.Read()) DefineRoutine(TSql.Parse(r.GetString(0), true), false);
                 if (isNew && schemaDir != null && Directory.Exists(schemaDir)) LoadSchema(schemaDir);
                 FillParameters();
             }

@@ -56,7 +56,8 @@ namespace SqlServerStandIn
         };
 
         // ---------- lexer ----------
-        public static List<Tok> Lex(string s)
+        // quotedIdentifiers: "x" is a name (the stand-in's own stored text), else a string (QUOTED_IDENTIFIER OFF)
+        public static List<Tok> Lex(string s, bool quotedIdentifiers = false)
         {
             var r = new List<Tok>();
             int i = 0, n = s.Length;
@@ -77,7 +78,7 @@ namespace SqlServerStandIn
                     continue;
                 }
                 if ((c == 'N' || c == 'n') && i + 1 < n && s[i + 1] == '\'') { i++; c = '\''; }
-                if (c == '\'' || c == '"')
+                if (c == '\'' || (c == '"' && !quotedIdentifiers))
                 {
                     var sb = new StringBuilder(); i++;
                     while (i < n)
@@ -88,12 +89,13 @@ namespace SqlServerStandIn
                     r.Add(new Tok(TokKind.Str, sb.ToString()));
                     continue;
                 }
-                if (c == '[')
+                if (c == '[' || c == '"')
                 {
+                    char close = c == '[' ? ']' : '"';
                     var sb = new StringBuilder(); i++;
                     while (i < n)
                     {
-                        if (s[i] == ']') { if (i + 1 < n && s[i + 1] == ']') { sb.Append(']'); i += 2; continue; } i++; break; }
+                        if (s[i] == close) { if (i + 1 < n && s[i + 1] == close) { sb.Append(close); i += 2; continue; } i++; break; }
                         sb.Append(s[i++]);
                     }
                     r.Add(new Tok(TokKind.Ident, sb.ToString()));
@@ -146,9 +148,9 @@ namespace SqlServerStandIn
         }
 
         // ---------- grouping ----------
-        public static List<Node> Parse(string sql)
+        public static List<Node> Parse(string sql, bool quotedIdentifiers = false)
         {
-            var toks = Lex(sql);
+            var toks = Lex(sql, quotedIdentifiers);
             var stack = new Stack<List<Node>>();
             var caseStack = new Stack<bool>();
             var cur = new List<Node>();

@@ -146,4 +146,23 @@ Public Class CGridBinderTests
         Assert.True(other.TBL_SpreadColonne.Cast(Of DTS_SpreadColonnes.TBL_SpreadColonneRow)().Where(Function(r) r.IDSPREAD = 9103).All(Function(r) r.IswidthNull()))
     End Sub
 
+    <Fact>
+    Public Sub FilterModeSetAgainWhenTheListIsShownKeepsTheFilterRow()
+        ' FRM_DocListe sets the filter mode in its constructor, before the form is shown, and again
+        ' on its first activation.
+        Dim f As New Form
+        Dim g As New DataGridView
+        f.Controls.Add(g)
+        Dim gb As New CGridBinder(9101, g, New CTextTranslator, Nothing, ID_USER, Nothing)
+        Dim dts As DataSet = loadStatuts(9101)
+        gb.setDataSource(dts)
+        gb.setModeFiltre(New CLocalLoad)
+        f.Show()
+        gb.setModeFiltre(New CLocalLoad)
+
+        Assert.False(g.Columns("filtre").Visible)
+        Assert.Equal(20, CInt(g.Rows(0).Cells("filtre").Value))
+        Assert.Single(dts.Tables(0).Select("filtre = 20"))
+    End Sub
+
 End Class

@@ -221,12 +221,35 @@ Public Class ClassesTests
 
 #End Region
 
+#Region "Recent documents"
+
+    <Fact>
+    Public Sub ADocumentListedBeforeItHasANumberIsOfferedWithAnEmptyNumber()
+        Dim Utilisateur As TalvoVia.CUser = SPM.Module1.User
+        Dim Recents As SPM.CLastDocumentsManager = SPM.CLastDocumentsManager.getInstance()
+        Dim Avant As TalvoVia.DTS_LastDocuments = Recents.LastDocuments
+        SPM.Module1.User = New TalvoVia.CUser With {.IDUser = 1}
+        Recents.LastDocuments = New TalvoVia.DTS_LastDocuments
+        Try
+            ' A new RFQ is listed as it loads, before it has a number (FRM_RFQ.GetGeneralInfos).
+            Recents.addDocuments(Nothing, TalvoVia.TypeDocument.RFQ)
+            Dim Ligne = DirectCast(Recents.GetListFromTypeDoc(TalvoVia.TypeDocument.RFQ)(0), TalvoVia.DTS_LastDocuments.TBL_LASTDOCUMENTSRow)
+            ' FRM_OpenDoc matches the number against the typed prefix; the recent documents panel skips it.
+            Assert.False(Ligne.NUMDOC.StartsWith("RFQ-"))
+            Assert.True(Ligne.IsNUMDOCNull)
+        Finally
+            Recents.LastDocuments = Avant
+            SPM.Module1.User = Utilisateur
+        End Try
+    End Sub
+
+#End Region
+
 #Region "List infos"
 
     <Fact>
     Public Sub TheQuotationListOfACustomerShowsItsQuotationsFromStatus4()
-        ' Customer 60's quotations of status 3 and 8, and one of another customer (61). Status 8 has
-        ' no STATUT row: the view's status label does not fit the list's Integer "statut" column.
+        ' Customer 60's quotations of status 3 and 8, and one of another customer (61).
         Execute("DELETE FROM DEVISCLIENT WHERE IDDEVISCLIENT BETWEEN 600 AND 602")
         For Each q In {New Object() {600, 60, 3}, New Object() {601, 60, 8}, New Object() {602, 61, 8}}
             Execute("INSERT INTO DEVISCLIENT (IDDEVISCLIENT, NUMDOC, IDSITE, IDCLIENT, IDSTATUT) VALUES (@p0, @p1, 1, @p2, @p3)", q(0), "Q" & q(0), q(1), q(2))

@@ -53,7 +53,7 @@ Public Class SchemaTests
         "STAT_QTNTOREQ_RATE_PARCUSTOMER null, null", "STAT_QTNTOREQ_RATE_PAROPERATEUR null, null, null, null", _
         "STAT_QTN_ITEMSPARCUSTOMER null, null", "STAT_QTN_ITEMSPAROPERATEUR null, null, null, null", _
         "STAT_QTN_PARCUSTOMER null, null", "STAT_QTN_PAROPERATEUR null, null, null", _
-        "STAT_REAPPRO null, null, null, null, null, null, null", "STAT_REQ_ITEMSPARCUSTOMER null, null", _
+        "STAT_REAPPRO null, null, null, null, null, null, null, null", "STAT_REQ_ITEMSPARCUSTOMER null, null", _
         "STAT_REQ_ITEMSPAROPERATEUR null, null, null, null", "STAT_REQ_LEADTIME_EVALUATION_PER_CUSTOMER null, null, null, null, null", _
         "STAT_REQ_PARCUSTOMER null, null", "STAT_REQ_PAROPERATEUR null, null, null, null", _
         "STAT_SALES_ANALYSIS null, null, null, null", "STAT_SALES_DELAY_PER_CUSTOMER null, null, null, null", _

@@ -1,0 +1,34 @@
+Imports Xunit
+
+''' <summary>
+''' Part numbers changed through RSPN, as FRM_PN does.
+''' </summary>
+<Collection("Database")>
+Public Class PNTests
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+    End Sub
+
+    <Fact>
+    Public Sub ANewBaseUnitConvertsTheStockShippedAndInvoicedQuantities()
+        ' Part 7720 after its base unit changed: 12 of unit 3 make one base unit; unit 4 has no UOMPN row.
+        Execute(m_db, "INSERT INTO UOMPN (IDREF, IDUOM, VALEUR) VALUES (7720, 3, '12')")
+        Execute(m_db, "INSERT INTO LGNE (IDLGNE, IDREF, IDUOM, QTE, QTEUOMBASE) VALUES (77201, 7720, 3, 24, 24)")
+        Execute(m_db, "INSERT INTO LGNE (IDLGNE, IDREF, IDUOM, QTE, QTEUOMBASE) VALUES (77202, 7720, 4, 5, 0)")
+        Execute(m_db, "INSERT INTO LGNS (IDLGNS, IDREF, IDUOM, QTE, QTEUOMBASE) VALUES (77201, 7720, 3, 6, 6)")
+        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDREF, IDUOM, QTE, QTEUOMBASE) VALUES (77201, 7720, 3, 36, 36)")
+        Dim pn As New CPN
+        pn.IDRef = 7720
+
+        Assert.True(New RSPN().ConvertUOMBase(pn, 1, 1))
+
+        Assert.Equal(2D, CDec(Scalar(m_db, "SELECT QTEUOMBASE FROM LGNE WHERE IDLGNE = 77201")))
+        Assert.Equal(5D, CDec(Scalar(m_db, "SELECT QTEUOMBASE FROM LGNE WHERE IDLGNE = 77202")))
+        Assert.Equal(0.5D, CDec(Scalar(m_db, "SELECT QTEUOMBASE FROM LGNS WHERE IDLGNS = 77201")))
+        Assert.Equal(3D, CDec(Scalar(m_db, "SELECT QTEUOMBASE FROM LGNFACTURE WHERE IDLGNFACTURE = 77201")))
+    End Sub
+
+End Class
