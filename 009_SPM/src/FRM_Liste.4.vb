@@ -78,8 +78,9 @@ Partial Public Class FRM_Liste
 
     ''' <summary>
     ''' Builds the window for the list kind given to New: styles, menus from the user's rights,
-    ''' the selection mode, the filter values handed to New (one per visible filter column, in
-    ''' the order getTableauFiltre reads them) and the first load of the list.
+    ''' the selection mode, the first load of the list, the filter row laid out on its columns and
+    ''' the filter values handed to New (one per visible filter column, in the order
+    ''' getTableauFiltre reads them), which load the list again.
     ''' </summary>
     Private Sub FRM_Liste_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ChargementEnCours = True
@@ -91,6 +92,10 @@ Partial Public Class FRM_Liste
         BTN_SELECT.Visible = ModeSelection
         FPS_LISTE_Sheet1.OperationMode = ModeSelectionSpread
 
+        ' The first load gives the list its columns; the filter row is laid out on them.
+        AfficheInfos(False)
+        MiseEnPageFiltre()
+
         If FiltreChargement IsNot Nothing Then
             Dim j As Integer = 0
             For i As Integer = 0 To FPS_FILTRE_Sheet1.ColumnCount - 1
@@ -100,12 +105,28 @@ Partial Public Class FRM_Liste
                     j += 1
                 End If
             Next
+            AfficheInfos(False)
         End If
-
-        AfficheInfos(False)
         If Me.MdiParent IsNot Nothing Then CentreForm()
 
         ChargementEnCours = False
+    End Sub
+
+    ''' <summary>
+    ''' The filter row above the list: one row with the list's columns at the same widths. The key
+    ''' columns (IDTIERS, IDREF...) are hidden in both sheets, so the visible filter cells are, in
+    ''' order, the grid columns on which CreerRequeteFiltre applies the filter array.
+    ''' </summary>
+    Private Sub MiseEnPageFiltre()
+        FPS_FILTRE_Sheet1.RowCount = 1
+        FPS_FILTRE_Sheet1.ColumnCount = FPS_LISTE_Sheet1.ColumnCount
+        For i As Integer = 0 To FPS_LISTE_Sheet1.ColumnCount - 1
+            If UCase(FPS_LISTE_Sheet1.Columns(i).DataField) Like "ID*" Then FPS_LISTE_Sheet1.Columns(i).Visible = False
+            FPS_FILTRE_Sheet1.Columns(i).Visible = FPS_LISTE_Sheet1.Columns(i).Visible
+            FPS_FILTRE_Sheet1.Columns(i).Width = FPS_LISTE_Sheet1.Columns(i).Width
+        Next
+        ' The counter that AfficheInfos writes in the header of column 0 spans the row.
+        FPS_FILTRE_Sheet1.ColumnHeader.Cells(0, 0).ColumnSpan = FPS_FILTRE_Sheet1.ColumnCount
     End Sub
 
     ''' <summary>
