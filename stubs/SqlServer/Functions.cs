@@ -746,5 +746,13 @@ namespace SqlServerStandIn
                 return Types.ToSqlite(r);
             }
         }
+
+        /// <summary>SQLite's default collation made case-insensitive like SQL Server's default collation, for text that
+        /// comes from no NOCASE column (view expressions, function results).</summary>
+        [SqliteFunction(Name = "BINARY", FuncType = FunctionType.Collation)]
+        public class CBinary : SqliteFunction
+        {
+            public override int Compare(string x, string y) { return string.Compare(x, y, StringComparison.OrdinalIgnoreCase); }
+        }
     }
 }

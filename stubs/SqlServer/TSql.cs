@@ -199,9 +199,17 @@ namespace SqlServerStandIn
                 var t = x.T;
                 switch (t.Kind)
                 {
-                    case TokKind.Str: sb.Append('\'').Append(t.Text.Replace("'", "''")).Append('\''); break;
+                    case TokKind.Str:
+                        sb.Append('\'').Append(t.Text.Replace("'", "''")).Append('\'');
+                        // a literal compared with an expression (not a NOCASE column) compares without case, as in SQL Server
+                        if ((i > 0 && Rewriter.IsCmp(nodes[i - 1])) || (i + 1 < nodes.Count && Rewriter.IsCmp(nodes[i + 1]))) sb.Append(" COLLATE NOCASE");
+                        break;
                     case TokKind.Ident: sb.Append('"').Append(t.Text.Replace("\"", "\"\"")).Append('"'); break;
                     case TokKind.Word:
+                        // [NOT] IN ('a', ...): SQLite takes the collation of the left operand only
+                        int k = x.IsWord("NOT") ? i + 1 : i;
+                        if (k + 1 < nodes.Count && nodes[k].IsWord("IN") && !(k == i && i > 0 && nodes[i - 1].IsWord("NOT")) && nodes[k + 1].IsParen
+                            && nodes[k + 1].Kids.Count > 0 && nodes[k + 1].Kids[0].T != null && nodes[k + 1].Kids[0].T.Kind == TokKind.Str) sb.Append("COLLATE NOCASE ");
                         if (t.Text.IndexOf('#') >= 0 || t.Text.IndexOf('$') >= 0) sb.Append('"').Append(t.Text).Append('"');
                         else sb.Append(t.Text);
                         break;
@@ -565,7 +573,7 @@ namespace SqlServerStandIn
             return r;
         }
 
-        private static bool IsCmp(Node x)
+        internal static bool IsCmp(Node x)
         {
             return x.T != null && x.T.Kind == TokKind.Op && (x.T.Text == "=" || x.T.Text == "<" || x.T.Text == ">" || x.T.Text == "<=" || x.T.Text == ">=" || x.T.Text == "<>" || x.T.Text == "!=");
         }
