@@ -244,13 +244,6 @@ Partial Public Class FRM_KitBuilderInfos
             End If
         Next
     End Sub
-
-    Private Sub FPS_STOCK_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_STOCK.ButtonClicked
-        If TypeOf (e.EditingControl) Is FarPoint.Win.FpButton Then
-            Select Case e.Column
-            End Select
-        End If
-    End Sub
 #End Region
 
 #Region "Vendor"
@@ -365,13 +358,6 @@ Partial Public Class FRM_KitBuilderInfos
             Me.CTXMNU_RFQ_VIEW_Click(sender, New EventArgs)
         End If
     End Sub
-
-    Private Sub FPS_RFQ_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_RFQ.ButtonClicked
-        If TypeOf (e.EditingControl) Is FarPoint.Win.FpButton Then
-            Select Case e.Column
-            End Select
-        End If
-    End Sub
 #End Region
 
 #Region "Quotation"
@@ -397,13 +383,6 @@ Partial Public Class FRM_KitBuilderInfos
             Me.CTXMNU_QUOT_VIEW_Click(sender, New EventArgs)
         End If
     End Sub
-
-    Private Sub FPS_QUOTATION_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_QUOTATION.ButtonClicked
-        If TypeOf (e.EditingControl) Is FarPoint.Win.FpButton Then
-            Select Case e.Column
-            End Select
-        End If
-    End Sub
 #End Region
 
 #Region "PO"
@@ -422,13 +401,6 @@ Partial Public Class FRM_KitBuilderInfos
 
     Private Sub FPS_PO_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FPS_PO.KeyPress
         If e.KeyChar = ControlChars.Cr And CTXMNU_PO_VIEW.Enabled Then Call CTXMNU_PO_VIEW_Click(sender, New EventArgs)
-    End Sub
-
-    Private Sub FPS_PO_ButtonClicked(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles FPS_PO.ButtonClicked
-        If TypeOf (e.EditingControl) Is FarPoint.Win.FpButton Then
-            Select Case e.Column
-            End Select
-        End If
     End Sub
 #End Region
 
