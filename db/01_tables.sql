@@ -5,7 +5,9 @@
 
 CREATE TABLE [dbo].[AUTRESPEC] (
 	[IDAUTRESPEC] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -146,7 +148,10 @@ GO
 CREATE TABLE [dbo].[CATEGORIE] (
 	[IDCATEGORIE] int not null primary key,
 	[IDTYPETIERS] int,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[REPAIR] bit,
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -160,7 +165,9 @@ GO
 
 CREATE TABLE [dbo].[CERTIFFOURCAT] (
 	[IDCERTIFFOURCAT] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -168,13 +175,17 @@ CREATE TABLE [dbo].[CERTIFFOURCODE] (
 	[IDCERTIFFOURCODE] int not null primary key,
 	[IDCERTIFFOURCAT] int,
 	[LIBELLE] varchar(1000),
-	[PREVENTION] varchar(1000)
+	[PREVENTION] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[CERTIFICATION] (
 	[IDCERTIFICATION] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -235,7 +246,9 @@ GO
 
 CREATE TABLE [dbo].[CHAPITREATA] (
 	[IDCHAPITREATA] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -393,7 +406,10 @@ GO
 
 CREATE TABLE [dbo].[COMMENTAIRE] (
 	[IDCOMMENTAIRE] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[TITRE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -429,7 +445,10 @@ GO
 
 CREATE TABLE [dbo].[COND] (
 	[IDCOND] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[ILS_PARTSBASE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -654,7 +673,9 @@ GO
 CREATE TABLE [dbo].[CREDIBILITE] (
 	[IDCREDIBILITE] int not null primary key,
 	[LIBELLE] varchar(1000),
-	[PREVENTION] varchar(1000)
+	[PREVENTION] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -686,13 +707,17 @@ GO
 
 CREATE TABLE [dbo].[DELAISPAIEMENT] (
 	[IDDELAISPAIEMENT] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[DEPARTEMENT] (
 	[IDDEPARTEMENT] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -749,7 +774,9 @@ GO
 CREATE TABLE [dbo].[DEVISE] (
 	[IDDEVISE] int not null primary key,
 	[LIBELLE] varchar(1000),
-	[TAUXSECU] decimal(18,4)
+	[TAUXSECU] decimal(18,4),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -815,7 +842,9 @@ GO
 
 CREATE TABLE [dbo].[DOCUMENTATION] (
 	[IDDOCUMENTATION] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -847,7 +876,9 @@ GO
 
 CREATE TABLE [dbo].[EFFECTIVITE] (
 	[IDEFFECTIVITE] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -1102,7 +1133,9 @@ GO
 
 CREATE TABLE [dbo].[FAMILLE] (
 	[IDFAMILLE] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -1163,7 +1196,9 @@ GO
 
 CREATE TABLE [dbo].[FRAIS] (
 	[IDFRAIS] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -1264,14 +1299,18 @@ GO
 
 CREATE TABLE [dbo].[GROUPE] (
 	[IDGROUPE] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[INCOTERM] (
 	[IDINCOTERM] int not null primary key,
 	[SIGLE] varchar(1000),
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -1953,7 +1992,9 @@ GO
 
 CREATE TABLE [dbo].[LICENCEIMPORT] (
 	[IDLICENCEIMPORT] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -1978,13 +2019,17 @@ GO
 
 CREATE TABLE [dbo].[MILSPEC] (
 	[IDMILSPEC] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[MODEPAIEMENT] (
 	[IDMODEPAIEMENT] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2012,7 +2057,9 @@ GO
 
 CREATE TABLE [dbo].[OTANSPEC] (
 	[IDOTANSPEC] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2152,7 +2199,9 @@ GO
 
 CREATE TABLE [dbo].[PRESTATION] (
 	[IDPRESTATION] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2204,7 +2253,9 @@ CREATE TABLE [dbo].[PTEDONNEEDIVERS] (
 	[IDPTEDONNEEDIVERS] int not null primary key,
 	[VALEUR] varchar(1000),
 	[NOM] varchar(1000),
-	[IDDONNEEDIVERS] int
+	[IDDONNEEDIVERS] int,
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2322,7 +2373,9 @@ CREATE TABLE [dbo].[RELATIONTYPEINTERCHANGE] (
 	[LIBELLE] varchar(1000),
 	[IDRECIPROCITE] int,
 	[IDTYPE1] int,
-	[IDTYPE2] int
+	[IDTYPE2] int,
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2748,13 +2801,17 @@ GO
 
 CREATE TABLE [dbo].[TITRETARIF] (
 	[IDTITRETARIF] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[TRACE] (
 	[IDTRACE] int not null primary key,
-	[TRACE] varchar(1000)
+	[TRACE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2766,13 +2823,17 @@ GO
 
 CREATE TABLE [dbo].[TVA] (
 	[IDTVA] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[TYPEACTIONMAINT] (
 	[IDTYPEACTIONMAINT] int not null primary key,
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2804,7 +2865,9 @@ GO
 CREATE TABLE [dbo].[TYPEE] (
 	[IDTYPEE] int not null primary key,
 	[LIBELLE] varchar(1000),
-	[LOCK] int
+	[LOCK] int,
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
@@ -2818,14 +2881,19 @@ GO
 CREATE TABLE [dbo].[TYPEINTERCHANGE] (
 	[IDTYPEINTERCHANGE] int not null primary key,
 	[BLOQUANT] varchar(1000),
-	[LIBELLE] varchar(1000)
+	[LIBELLE] varchar(1000),
+	[INCONNU] bit,
+	[DATE] datetime,
+	[USER] int
 )
 GO
 
 CREATE TABLE [dbo].[TYPES] (
 	[IDTYPES] int not null primary key,
 	[LIBELLE] varchar(1000),
-	[LOCK] int
+	[LOCK] int,
+	[DATE] datetime,
+	[USER] int
 )
 GO
 

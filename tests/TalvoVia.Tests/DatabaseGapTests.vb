@@ -1,0 +1,46 @@
+Imports Xunit
+
+''' <summary>
+''' What the database of db/ must hold for the saves, rights, numbers, procedures and SQL that the
+''' windows send through TalvoVia's services (issue 19).
+''' </summary>
+<Collection("Database")>
+Public Class DatabaseGapTests
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+    End Sub
+
+    ' CTable.save and modify write [USER] and DATE beside the columns of each list.
+    <Fact>
+    Public Sub GeneralDataAndGroupsSaveAndShowAgain()
+        Dim rs As New RSGeneralData
+        Dim types As RSGeneralData.TypeParametre() = { _
+            RSGeneralData.TypeParametre.ATAChapter, RSGeneralData.TypeParametre.Certification, RSGeneralData.TypeParametre.CertifType, _
+            RSGeneralData.TypeParametre.Cond, RSGeneralData.TypeParametre.Cost, RSGeneralData.TypeParametre.CustomTariffHeading, _
+            RSGeneralData.TypeParametre.DelayPayment, RSGeneralData.TypeParametre.Description, RSGeneralData.TypeParametre.Documentation, _
+            RSGeneralData.TypeParametre.Trace, RSGeneralData.TypeParametre.Effectivity, RSGeneralData.TypeParametre.Family, _
+            RSGeneralData.TypeParametre.ImportLicence, RSGeneralData.TypeParametre.Localisation, RSGeneralData.TypeParametre.Maintenance, _
+            RSGeneralData.TypeParametre.MilitarySpec, RSGeneralData.TypeParametre.ModePayment, RSGeneralData.TypeParametre.NATOSpec, _
+            RSGeneralData.TypeParametre.OtherSpec, RSGeneralData.TypeParametre.Reliability, RSGeneralData.TypeParametre.Job, _
+            RSGeneralData.TypeParametre.VAT, RSGeneralData.TypeParametre.Department, RSGeneralData.TypeParametre.TypeAlternate}
+        For Each t In types
+            Dim id As Integer = rs.save(t, "New " & t.ToString(), 1)
+            Assert.Equal(0, rs.modify(t, id, "Kept " & t.ToString(), 1))
+            Dim liste As DataTable = rs.getListe(t).Tables(0)
+            Assert.True(liste.Select(liste.Columns(0).ColumnName & " = " & id & " AND " & liste.Columns(1).ColumnName & " = 'Kept " & t.ToString() & "'").Length = 1, t.ToString())
+        Next
+        For Each t In {RSGeneralData.TypeParametre.Incoterm, RSGeneralData.TypeParametre.Cond, RSGeneralData.TypeParametre.Commentaire, RSGeneralData.TypeParametre.VendorCategory}
+            Assert.True(rs.saveDoubleElement(t, "D" & CInt(t), "Second " & t.ToString(), 1) > 0, t.ToString())
+        Next
+
+        Dim groups As New RSGroup
+        Dim idGroup As Integer = groups.save("Buyers", 1)
+        groups.modify(idGroup, "Senior buyers", 1)
+
+        Assert.Equal(1, groups.getListe().Tables(0).Select("IDGROUPE = " & idGroup & " AND LIBELLE = 'Senior buyers'").Length)
+    End Sub
+
+End Class
