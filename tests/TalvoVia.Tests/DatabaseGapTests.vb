@@ -43,4 +43,17 @@ Public Class DatabaseGapTests
         Assert.Equal(1, groups.getListe().Tables(0).Select("IDGROUPE = " & idGroup & " AND LIBELLE = 'Senior buyers'").Length)
     End Sub
 
+    ' The quotation window takes its number as CNumdocTool.getNumdoc does: the site's format, then the next number.
+    <Fact>
+    Public Sub ASecondQuotationGetsTheNumberAfterTheFirst()
+        Dim rs As New RSDocType
+        Dim idFormat As Integer = CInt(rs.getFormatSubTypeDoc("ORD", "BD_Quotation", 1).Tables(0).Rows(0)(0))
+
+        Dim first As String = rs.getNextDocNumber(idFormat, False)
+        Dim second As String = rs.getNextDocNumber(idFormat, False)
+
+        Assert.Matches("^QTN-\d{6}$", first)
+        Assert.Equal("QTN-" & (CInt(first.Substring(4)) + 1).ToString("000000"), second)
+    End Sub
+
 End Class
