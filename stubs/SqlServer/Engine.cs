@@ -506,7 +506,7 @@ namespace SqlServerStandIn
         private void RunSimple(List<Node> n, Frame f)
         {
             if (n.Count == 0) return;
-            string w = n[0].T != null ? n[0].T.Up : "";
+            string w = n[0].T != null ? n[0].T.Up : Rewriter.IsSelectGroup(n[0]) ? "SELECT" : "";
             switch (w)
             {
                 case "SELECT": case "WITH": RunSelect(n, f); return;
@@ -984,7 +984,7 @@ namespace SqlServerStandIn
             int k = 3;
             while (k < q.Count && (q[k].IsOp(".") || q[k - 1].IsOp("."))) k++;
             List<string> cols = null;
-            if (k < q.Count && q[k].IsParen) cols = TSql.SplitCommas(q[k].Kids).Select(c => c.Count > 0 ? c[c.Count - 1].Name : "").ToList();
+            if (k < q.Count && q[k].IsParen && !Rewriter.IsSelectGroup(q[k])) cols = TSql.SplitCommas(q[k].Kids).Select(c => c.Count > 0 ? c[c.Count - 1].Name : "").ToList();
             else
             {
                 // no column list: SQL Server leaves the IDENTITY column (INTEGER, see Ddl.ColumnSql) out

@@ -286,6 +286,21 @@ namespace SqlServerStandIn
             return a;
         }
 
+        public static bool IsSelectGroup(Node x) { return x.IsParen && x.Kids.Count > 0 && x.Kids[0].IsWord("SELECT"); }
+
+        private static bool SetOperand(List<Node> before, Node next)
+        {
+            var prev = before.Count > 0 ? before[before.Count - 1] : null;
+            return (prev == null || prev.IsWord("UNION") || prev.IsWord("ALL") || prev.IsWord("EXCEPT") || prev.IsWord("INTERSECT"))
+                && (next == null || next.IsWord("UNION") || next.IsWord("EXCEPT") || next.IsWord("INTERSECT") || next.IsWord("ORDER") || next.IsOp(";"));
+        }
+
+        private static bool InsertSource(List<Node> before)
+        {
+            int c = before.Count, k = c > 0 && before[c - 1].IsParen ? c - 2 : c - 1;
+            return k >= 1 && (before[k].IsName || (before[k].T != null && before[k].T.Kind == TokKind.Ident)) && before[k - 1].IsWord("INTO");
+        }
+
         // names, functions, variables, hints (recursive)
         private List<Node> Tokens(List<Node> nodes)
         {
@@ -300,6 +315,12 @@ namespace SqlServerStandIn
                         && x.Kids[0].T != null && Hints.Contains(x.Kids[0].T.Text))
                     {
                         if (r.Count > 0 && r[r.Count - 1].IsWord("WITH")) r.RemoveAt(r.Count - 1);
+                        continue;
+                    }
+                    // (SELECT ...) as an operand of UNION/EXCEPT/INTERSECT or as the source of INSERT INTO t [(...)]: SQLite takes it bare
+                    if (IsSelectGroup(x) && (SetOperand(r, i + 1 < nodes.Count ? nodes[i + 1] : null) || InsertSource(r)))
+                    {
+                        r.AddRange(Tokens(x.Kids));
                         continue;
                     }
                     r.Add(new Node(Tokens(x.Kids), x.IsCase));

@@ -56,4 +56,44 @@ Public Class DatabaseGapTests
         Assert.Equal("QTN-" & (CInt(first.Substring(4)) + 1).ToString("000000"), second)
     End Sub
 
+    ' (SELECT ...) UNION (SELECT ...): the base unit of the part and its other units.
+    <Fact>
+    Public Sub APartListsItsUnitsOfMeasure()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN, IDUOMBASE, UNITCANBESPLIT) VALUES (9191, 'UOM-PN', 1, 0)")
+        Execute(m_db, "INSERT INTO UOM (IDUOM, LIBELLE, COEF) VALUES (9192, 'BOX', 12)")
+        Execute(m_db, "INSERT INTO UOMPN (IDREF, IDUOM, VALEUR, DIVISIBLE) VALUES (9191, 9192, '12', 1)")
+        Dim dba As New AMS_DBTools.CDBAccess
+        dba.openBase()
+        Try
+            Dim pn As New CPN
+            pn.setAccesBD(dba)
+            pn.IDRef = 9191
+
+            Dim uoms As DataTable = pn.GetListeUOM().Tables(0)
+
+            Assert.Equal(2, uoms.Rows.Count)
+            Assert.Equal("12", CStr(uoms.Select("IDUOM = 9192")(0)("VALEUR")))
+        Finally
+            dba.closeBase()
+        End Try
+    End Sub
+
+    ' INSERT INTO PREFSPREAD(...) (SELECT ...): a new user gets the default columns of every grid.
+    <Fact>
+    Public Sub ANewUserSavesWithTheDefaultGridColumns()
+        Dim user As New CUser
+        user.Nom = "Moreau"
+        user.Prenom = "Luc"
+        user.Login = "lmoreau"
+        user.Password = "x"
+        user.IDGroupe = 1
+        user.Sites = New Integer() {1}
+
+        Dim id As Integer = New RSUser().save(user, 1)
+
+        Assert.Equal("lmoreau", CStr(Scalar(m_db, "SELECT LOGIN FROM UTILISATEUR WHERE IDUTILISATEUR = @p0", id)))
+        Assert.Equal(CInt(Scalar(m_db, "SELECT COUNT(*) FROM SPREADCOLONNE LEFT JOIN SPREAD ON SPREAD.IDSPREAD = SPREADCOLONNE.IDSPREAD WHERE SPREAD.NEW IS NULL")), _
+                     CInt(Scalar(m_db, "SELECT COUNT(*) FROM PREFSPREAD WHERE IDUTILISATEUR = @p0", id)))
+    End Sub
+
 End Class
