@@ -96,4 +96,19 @@ Public Class DatabaseGapTests
                      CInt(Scalar(m_db, "SELECT COUNT(*) FROM PREFSPREAD WHERE IDUTILISATEUR = @p0", id)))
     End Sub
 
+    ' Module_UserRights looks a right up by name (and category): a right without a row grants nothing.
+    <Fact>
+    Public Sub TheAdminGroupHoldsTheRightsTheWindowsCheck()
+        Dim rights As DataSet = New RSGroup().getRights(1)
+        Dim checked As String(,) = { _
+            {"Category_Parameters", "Right_CustomerExclusivityManager"}, {"Category_Parameters", "Right_CompensationRateManager"}, _
+            {"Category_Parameters", "Right_DocType"}, {"Category_PN", "Right_Pictures"}, {"Category_PO", "Right_Reminder"}, _
+            {"Category_Customer", "Right_Lock"}, {"Category_StockInformation", "Right_BinNumber"}, {"Category_StockInformation", "Right_ILS"}}
+        For i As Integer = 0 To checked.GetLength(0) - 1
+            Dim category As DataRow = rights.Tables("CATEGORIES").Select("LIBELLE = '" & checked(i, 0) & "'").Single()
+            Dim right As DataRow = category.GetChildRows("Categories").Single(Function(r) CStr(r("LIBELLE")) = checked(i, 1))
+            Assert.True(CBool(right("MODIFIER")) AndAlso CBool(right("CREER")) AndAlso CBool(category("CONSULTER")), checked(i, 1))
+        Next
+    End Sub
+
 End Class
