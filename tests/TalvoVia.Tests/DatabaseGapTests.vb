@@ -111,4 +111,51 @@ Public Class DatabaseGapTests
         Next
     End Sub
 
+    ' The procedure GET_SEARCH_VENDOR_FROM_PN: the vendors whose catalogue holds a part number like the one typed.
+    <Fact>
+    Public Sub SearchVendorFromPNFindsTheVendorsOfAPart()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN) VALUES (9193, 'SVP-100-A')")
+        Execute(m_db, "INSERT INTO CATALOGUE (IDCAT, IDTIERS, IDREF) VALUES (9193, 4, 9193)")
+        Dim dts As New DTS_SearchVendorFromPN
+
+        Call New RSPN().getVendorFromPN("SVP-100").ReadDataIntoDataSet(dts)
+
+        Dim found As DTS_SearchVendorFromPN.GET_SEARCH_VENDOR_FROM_PNRow = dts.GET_SEARCH_VENDOR_FROM_PN.Rows.Cast(Of DTS_SearchVendorFromPN.GET_SEARCH_VENDOR_FROM_PNRow)().Single()
+        Assert.Equal("SVP-100-A", found.pn)
+        Assert.Equal(4, found.idtiers)
+    End Sub
+
+    ' The view VDETAILBINNUMBER: a bin holding stock is used and shows its PN and store; an empty bin lists only with the unused ones.
+    <Fact>
+    Public Sub BinNumbersListWithTheirUse()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN) VALUES (9194, 'BIN-PN')")
+        Execute(m_db, "INSERT INTO LOCALISATION (IDLOCALISATION, LIBELLE) VALUES (9194, 'ZB-01')")
+        Execute(m_db, "INSERT INTO LOCALISATION (IDLOCALISATION, LIBELLE) VALUES (9195, 'ZB-02')")
+        Execute(m_db, "INSERT INTO STOCK (IDDEPOT, IDREF, IDLOCALISATION, QTESTOCK, QTECMD) VALUES (2, 9194, 9194, 3, 0)")
+        Dim used As New DTS_VDETAILBINNUMBER
+        Dim all As New DTS_VDETAILBINNUMBER
+
+        Call New RSStore().getBinNumber("ZB-", False).ReadDataIntoDataSet(used)
+        Call New RSStore().getBinNumber("ZB-", True).ReadDataIntoDataSet(all)
+
+        Dim bin As DTS_VDETAILBINNUMBER.VDETAILBINNUMBERRow = used.VDETAILBINNUMBER.Rows.Cast(Of DTS_VDETAILBINNUMBER.VDETAILBINNUMBERRow)().Single()
+        Assert.Equal("BIN-PN", bin.PN)
+        Assert.Equal(CStr(Scalar(m_db, "SELECT NOM FROM TIERS WHERE IDTIERS = 2")), bin.LIBELLE_DEPOT)
+        Assert.Equal(2, all.VDETAILBINNUMBER.Rows.Count)
+    End Sub
+
+    ' The statistics procedures of the vendor analysis: one count per vendor and month of the year.
+    <Fact>
+    Public Sub VendorAnalysisCountsThePurchaseOrdersOfEachMonth()
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD) VALUES (9196, 4, 1, @p0)", New Date(2019, 3, 4))
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD) VALUES (9197, 4, 1, @p0)", New Date(2019, 3, 20))
+        Dim dts As New DTS_POPerVendor
+
+        Call New RSFreeRequest().getPOPerVendor(2019, 1).ReadDataIntoDataSet(dts)
+
+        Dim vendor As DataRow = dts.STAT_POPERFOUR.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(2, CInt(vendor("03")))
+        Assert.Equal(2, CInt(vendor("TOTAL")))
+    End Sub
+
 End Class
