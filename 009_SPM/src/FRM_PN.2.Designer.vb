@@ -198,10 +198,7 @@ Partial Class FRM_PN
         resources.ApplyResources(Me.TAB_STORES, "TAB_STORES")
         Me.TAB_STORES.BackgroundImage = Nothing
         Me.TAB_STORES.Controls.Add(Me.FPS_STORES)
-        Me.ErrorProvider.SetError(Me.TAB_STORES, resources.GetString("TAB_STORES.Error"))
         Me.TAB_STORES.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_STORES, CType(resources.GetObject("TAB_STORES.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_STORES, CType(resources.GetObject("TAB_STORES.IconPadding"), Integer))
         Me.TAB_STORES.Name = "TAB_STORES"
         Me.TAB_STORES.UseVisualStyleBackColor = True
         '
@@ -289,10 +286,7 @@ Partial Class FRM_PN
         Me.TAB_ALTERNATE.BackgroundImage = Nothing
         Me.TAB_ALTERNATE.Controls.Add(Me.FPS_ALTERNATE)
         Me.TAB_ALTERNATE.Controls.Add(Me.FPS_ALTERNATE_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_ALTERNATE, resources.GetString("TAB_ALTERNATE.Error"))
         Me.TAB_ALTERNATE.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_ALTERNATE, CType(resources.GetObject("TAB_ALTERNATE.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_ALTERNATE, CType(resources.GetObject("TAB_ALTERNATE.IconPadding"), Integer))
         Me.TAB_ALTERNATE.Name = "TAB_ALTERNATE"
         Me.TAB_ALTERNATE.UseVisualStyleBackColor = True
         '
@@ -405,10 +399,7 @@ Partial Class FRM_PN
         resources.ApplyResources(Me.TAB_CHARACTERISTIC, "TAB_CHARACTERISTIC")
         Me.TAB_CHARACTERISTIC.BackgroundImage = Nothing
         Me.TAB_CHARACTERISTIC.Controls.Add(Me.FPS_CHARACTERISTIC)
-        Me.ErrorProvider.SetError(Me.TAB_CHARACTERISTIC, resources.GetString("TAB_CHARACTERISTIC.Error"))
         Me.TAB_CHARACTERISTIC.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_CHARACTERISTIC, CType(resources.GetObject("TAB_CHARACTERISTIC.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_CHARACTERISTIC, CType(resources.GetObject("TAB_CHARACTERISTIC.IconPadding"), Integer))
         Me.TAB_CHARACTERISTIC.Name = "TAB_CHARACTERISTIC"
         Me.TAB_CHARACTERISTIC.UseVisualStyleBackColor = True
         '
@@ -469,10 +460,7 @@ Partial Class FRM_PN
         Me.TAB_DIMENSION.BackgroundImage = Nothing
         Me.TAB_DIMENSION.Controls.Add(Me.GPB_BOX)
         Me.TAB_DIMENSION.Controls.Add(Me.GPB_ITEM)
-        Me.ErrorProvider.SetError(Me.TAB_DIMENSION, resources.GetString("TAB_DIMENSION.Error"))
         Me.TAB_DIMENSION.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_DIMENSION, CType(resources.GetObject("TAB_DIMENSION.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_DIMENSION, CType(resources.GetObject("TAB_DIMENSION.IconPadding"), Integer))
         Me.TAB_DIMENSION.Name = "TAB_DIMENSION"
         Me.TAB_DIMENSION.UseVisualStyleBackColor = True
         '

@@ -186,10 +186,7 @@ Partial Public Class FRM_PN
         resources.ApplyResources(Me.TAB_COMMENT, "TAB_COMMENT")
         Me.TAB_COMMENT.BackgroundImage = Nothing
         Me.TAB_COMMENT.Controls.Add(Me.RTB_COMMENT)
-        Me.ErrorProvider.SetError(Me.TAB_COMMENT, resources.GetString("TAB_COMMENT.Error"))
         Me.TAB_COMMENT.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_COMMENT, CType(resources.GetObject("TAB_COMMENT.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_COMMENT, CType(resources.GetObject("TAB_COMMENT.IconPadding"), Integer))
         Me.TAB_COMMENT.Name = "TAB_COMMENT"
         Me.TAB_COMMENT.UseVisualStyleBackColor = True
         Me.RTB_COMMENT.AccessibleDescription = Nothing
@@ -206,10 +203,7 @@ Partial Public Class FRM_PN
         resources.ApplyResources(Me.TAB_PICTURES, "TAB_PICTURES")
         Me.TAB_PICTURES.BackgroundImage = Nothing
         Me.TAB_PICTURES.Controls.Add(Me.UsR_PictureList1)
-        Me.ErrorProvider.SetError(Me.TAB_PICTURES, resources.GetString("TAB_PICTURES.Error"))
         Me.TAB_PICTURES.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_PICTURES, CType(resources.GetObject("TAB_PICTURES.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_PICTURES, CType(resources.GetObject("TAB_PICTURES.IconPadding"), Integer))
         Me.TAB_PICTURES.Name = "TAB_PICTURES"
         Me.TAB_PICTURES.UseVisualStyleBackColor = True
         Me.UsR_PictureList1.AccessibleDescription = Nothing
@@ -343,10 +337,7 @@ Partial Public Class FRM_PN
         Me.TAB_QUOTATION.BackgroundImage = Nothing
         Me.TAB_QUOTATION.Controls.Add(Me.FPS_QUOTATION)
         Me.TAB_QUOTATION.Controls.Add(Me.FPS_QUOTATION_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_QUOTATION, resources.GetString("TAB_QUOTATION.Error"))
         Me.TAB_QUOTATION.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_QUOTATION, CType(resources.GetObject("TAB_QUOTATION.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_QUOTATION, CType(resources.GetObject("TAB_QUOTATION.IconPadding"), Integer))
         Me.TAB_QUOTATION.Name = "TAB_QUOTATION"
         Me.TAB_QUOTATION.UseVisualStyleBackColor = True
         Me.FPS_QUOTATION.AccessibleDescription = Nothing
@@ -423,10 +414,7 @@ Partial Public Class FRM_PN
         Me.TAB_REQUISITION.BackgroundImage = Nothing
         Me.TAB_REQUISITION.Controls.Add(Me.FPS_REQUISITION)
         Me.TAB_REQUISITION.Controls.Add(Me.FPS_REQUISITION_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_REQUISITION, resources.GetString("TAB_REQUISITION.Error"))
         Me.TAB_REQUISITION.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_REQUISITION, CType(resources.GetObject("TAB_REQUISITION.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_REQUISITION, CType(resources.GetObject("TAB_REQUISITION.IconPadding"), Integer))
         Me.TAB_REQUISITION.Name = "TAB_REQUISITION"
         Me.TAB_REQUISITION.UseVisualStyleBackColor = True
         Me.FPS_REQUISITION.AccessibleDescription = Nothing
@@ -488,10 +476,7 @@ Partial Public Class FRM_PN
         Me.TAB_RFQ.BackgroundImage = Nothing
         Me.TAB_RFQ.Controls.Add(Me.FPS_RFQ)
         Me.TAB_RFQ.Controls.Add(Me.FPS_RFQ_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_RFQ, resources.GetString("TAB_RFQ.Error"))
         Me.TAB_RFQ.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_RFQ, CType(resources.GetObject("TAB_RFQ.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_RFQ, CType(resources.GetObject("TAB_RFQ.IconPadding"), Integer))
         Me.TAB_RFQ.Name = "TAB_RFQ"
         Me.TAB_RFQ.UseVisualStyleBackColor = True
         Me.FPS_RFQ.AccessibleDescription = Nothing
@@ -568,10 +553,7 @@ Partial Public Class FRM_PN
         Me.TAB_PO.BackgroundImage = Nothing
         Me.TAB_PO.Controls.Add(Me.FPS_PO)
         Me.TAB_PO.Controls.Add(Me.FPS_PO_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_PO, resources.GetString("TAB_PO.Error"))
         Me.TAB_PO.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_PO, CType(resources.GetObject("TAB_PO.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_PO, CType(resources.GetObject("TAB_PO.IconPadding"), Integer))
         Me.TAB_PO.Name = "TAB_PO"
         Me.TAB_PO.UseVisualStyleBackColor = True
         Me.FPS_PO.AccessibleDescription = Nothing

@@ -199,10 +199,7 @@ Partial Class FRM_PN
         Me.TAB_UOM.Controls.Add(Me.LBL_BASEUNIT)
         Me.TAB_UOM.Controls.Add(Me.CHB_UNITCANBECOMBINED)
         Me.TAB_UOM.Controls.Add(Me.CHB_SPLITGENERATESUBPN)
-        Me.ErrorProvider.SetError(Me.TAB_UOM, resources.GetString("TAB_UOM.Error"))
         Me.TAB_UOM.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_UOM, CType(resources.GetObject("TAB_UOM.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_UOM, CType(resources.GetObject("TAB_UOM.IconPadding"), Integer))
         Me.TAB_UOM.Name = "TAB_UOM"
         Me.TAB_UOM.UseVisualStyleBackColor = True
         '
@@ -367,10 +364,7 @@ Partial Class FRM_PN
         Me.TAB_KIT.BackgroundImage = Nothing
         Me.TAB_KIT.Controls.Add(Me.FPS_KIT)
         Me.TAB_KIT.Controls.Add(Me.FPS_KIT_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_KIT, resources.GetString("TAB_KIT.Error"))
         Me.TAB_KIT.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_KIT, CType(resources.GetObject("TAB_KIT.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_KIT, CType(resources.GetObject("TAB_KIT.IconPadding"), Integer))
         Me.TAB_KIT.Name = "TAB_KIT"
         Me.TAB_KIT.UseVisualStyleBackColor = True
         '
@@ -524,10 +518,7 @@ Partial Class FRM_PN
         Me.TAB_POTENTIALS.Controls.Add(Me.CBX_OVERHAULED)
         Me.TAB_POTENTIALS.Controls.Add(Me.CBX_INSPECTION)
         Me.TAB_POTENTIALS.Controls.Add(Me.CBX_MAINTENANCE)
-        Me.ErrorProvider.SetError(Me.TAB_POTENTIALS, resources.GetString("TAB_POTENTIALS.Error"))
         Me.TAB_POTENTIALS.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_POTENTIALS, CType(resources.GetObject("TAB_POTENTIALS.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_POTENTIALS, CType(resources.GetObject("TAB_POTENTIALS.IconPadding"), Integer))
         Me.TAB_POTENTIALS.Name = "TAB_POTENTIALS"
         Me.TAB_POTENTIALS.UseVisualStyleBackColor = True
         '
@@ -665,10 +656,7 @@ Partial Class FRM_PN
         Me.TAB_OTHERDATA.Controls.Add(Me.LBL_CUSTOMTARIFFHEADING)
         Me.TAB_OTHERDATA.Controls.Add(Me.LBL_NATOSPEC)
         Me.TAB_OTHERDATA.Controls.Add(Me.LBL_MILSPEC)
-        Me.ErrorProvider.SetError(Me.TAB_OTHERDATA, resources.GetString("TAB_OTHERDATA.Error"))
         Me.TAB_OTHERDATA.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_OTHERDATA, CType(resources.GetObject("TAB_OTHERDATA.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_OTHERDATA, CType(resources.GetObject("TAB_OTHERDATA.IconPadding"), Integer))
         Me.TAB_OTHERDATA.Name = "TAB_OTHERDATA"
         Me.TAB_OTHERDATA.UseVisualStyleBackColor = True
         '

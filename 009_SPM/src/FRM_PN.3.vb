@@ -102,10 +102,7 @@ Partial Public Class FRM_PN
         Me.TAB_VENDORS.BackgroundImage = Nothing
         Me.TAB_VENDORS.Controls.Add(Me.FPS_PRICELIST)
         Me.TAB_VENDORS.Controls.Add(Me.FPS_PRICELIST_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_VENDORS, resources.GetString("TAB_VENDORS.Error"))
         Me.TAB_VENDORS.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_VENDORS, CType(resources.GetObject("TAB_VENDORS.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_VENDORS, CType(resources.GetObject("TAB_VENDORS.IconPadding"), Integer))
         Me.TAB_VENDORS.Name = "TAB_VENDORS"
         Me.TAB_VENDORS.UseVisualStyleBackColor = True
         '
@@ -262,10 +259,7 @@ Partial Public Class FRM_PN
         Me.TAB_HISTORY.BackgroundImage = Nothing
         Me.TAB_HISTORY.Controls.Add(Me.Splitter3)
         Me.TAB_HISTORY.Controls.Add(Me.SplitContainer1)
-        Me.ErrorProvider.SetError(Me.TAB_HISTORY, resources.GetString("TAB_HISTORY.Error"))
         Me.TAB_HISTORY.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_HISTORY, CType(resources.GetObject("TAB_HISTORY.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_HISTORY, CType(resources.GetObject("TAB_HISTORY.IconPadding"), Integer))
         Me.TAB_HISTORY.Name = "TAB_HISTORY"
         Me.TAB_HISTORY.UseVisualStyleBackColor = True
         '
@@ -289,10 +283,7 @@ Partial Public Class FRM_PN
         resources.ApplyResources(Me.TAB_CUSTOMERINVOICE, "TAB_CUSTOMERINVOICE")
         Me.TAB_CUSTOMERINVOICE.BackgroundImage = Nothing
         Me.TAB_CUSTOMERINVOICE.Controls.Add(Me.FPS_CUSTOMERINVOICE)
-        Me.ErrorProvider.SetError(Me.TAB_CUSTOMERINVOICE, resources.GetString("TAB_CUSTOMERINVOICE.Error"))
         Me.TAB_CUSTOMERINVOICE.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_CUSTOMERINVOICE, CType(resources.GetObject("TAB_CUSTOMERINVOICE.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_CUSTOMERINVOICE, CType(resources.GetObject("TAB_CUSTOMERINVOICE.IconPadding"), Integer))
         Me.TAB_CUSTOMERINVOICE.Name = "TAB_CUSTOMERINVOICE"
         Me.TAB_CUSTOMERINVOICE.UseVisualStyleBackColor = True
         ' 
@@ -347,10 +338,7 @@ Partial Public Class FRM_PN
         resources.ApplyResources(Me.TAB_VENDORINVOICE, "TAB_VENDORINVOICE")
         Me.TAB_VENDORINVOICE.BackgroundImage = Nothing
         Me.TAB_VENDORINVOICE.Controls.Add(Me.FPS_VENDORINVOICE)
-        Me.ErrorProvider.SetError(Me.TAB_VENDORINVOICE, resources.GetString("TAB_VENDORINVOICE.Error"))
         Me.TAB_VENDORINVOICE.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_VENDORINVOICE, CType(resources.GetObject("TAB_VENDORINVOICE.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_VENDORINVOICE, CType(resources.GetObject("TAB_VENDORINVOICE.IconPadding"), Integer))
         Me.TAB_VENDORINVOICE.Name = "TAB_VENDORINVOICE"
         Me.TAB_VENDORINVOICE.UseVisualStyleBackColor = True
         ' 

@@ -647,10 +647,7 @@ Partial Class FRM_PN
         Me.TAB_GENERALDATA.Controls.Add(Me.CHB_INGREDIENT)
         Me.TAB_GENERALDATA.Controls.Add(Me.CHB_EXPIRY_TIME)
         Me.TAB_GENERALDATA.Controls.Add(Me.CHB_KIT)
-        Me.ErrorProvider.SetError(Me.TAB_GENERALDATA, resources.GetString("TAB_GENERALDATA.Error"))
         Me.TAB_GENERALDATA.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_GENERALDATA, CType(resources.GetObject("TAB_GENERALDATA.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_GENERALDATA, CType(resources.GetObject("TAB_GENERALDATA.IconPadding"), Integer))
         Me.TAB_GENERALDATA.Name = "TAB_GENERALDATA"
         Me.TAB_GENERALDATA.UseVisualStyleBackColor = True
         '

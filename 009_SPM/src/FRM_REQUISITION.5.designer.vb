@@ -1094,7 +1094,6 @@ Partial Class FRM_REQUISITION
         'TAB_COMMENT
         '
         Me.TAB_COMMENT.Controls.Add(Me.RTB_COMMENT)
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_COMMENT, CType(resources.GetObject("TAB_COMMENT.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
         resources.ApplyResources(Me.TAB_COMMENT, "TAB_COMMENT")
         Me.TAB_COMMENT.Name = "TAB_COMMENT"
         Me.TAB_COMMENT.UseVisualStyleBackColor = True

@@ -1553,13 +1553,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.tab_history, "tab_history")
         Me.tab_history.BackgroundImage = Nothing
         Me.tab_history.Controls.Add(Me.grid_rfdn)
-        Me.AlertProvider.SetError(Me.tab_history, resources.GetString("tab_history.Error"))
-        Me.errorProvider.SetError(Me.tab_history, resources.GetString("tab_history.Error1"))
         Me.tab_history.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.tab_history, CType(resources.GetObject("tab_history.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.tab_history, CType(resources.GetObject("tab_history.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.tab_history, CType(resources.GetObject("tab_history.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.tab_history, CType(resources.GetObject("tab_history.IconPadding1"), Integer))
         Me.tab_history.Name = "tab_history"
         Me.tlt_btnViewRO.SetToolTip(Me.tab_history, resources.GetString("tab_history.ToolTip"))
         Me.tab_history.UseVisualStyleBackColor = True
@@ -1625,13 +1619,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.tab_invoice, "tab_invoice")
         Me.tab_invoice.BackgroundImage = Nothing
         Me.tab_invoice.Controls.Add(Me.grid_Invoices)
-        Me.AlertProvider.SetError(Me.tab_invoice, resources.GetString("tab_invoice.Error"))
-        Me.errorProvider.SetError(Me.tab_invoice, resources.GetString("tab_invoice.Error1"))
         Me.tab_invoice.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.tab_invoice, CType(resources.GetObject("tab_invoice.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.tab_invoice, CType(resources.GetObject("tab_invoice.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.tab_invoice, CType(resources.GetObject("tab_invoice.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.tab_invoice, CType(resources.GetObject("tab_invoice.IconPadding1"), Integer))
         Me.tab_invoice.Name = "tab_invoice"
         Me.tlt_btnViewRO.SetToolTip(Me.tab_invoice, resources.GetString("tab_invoice.ToolTip"))
         Me.tab_invoice.UseVisualStyleBackColor = True
@@ -1717,13 +1705,7 @@ Partial Class FRM_RepairReq
         Me.Tab_Main.Controls.Add(Me.UsR_General1)
         Me.Tab_Main.Controls.Add(Me.btn_createRF)
         Me.Tab_Main.Controls.Add(Me.GPB_)
-        Me.AlertProvider.SetError(Me.Tab_Main, resources.GetString("Tab_Main.Error"))
-        Me.errorProvider.SetError(Me.Tab_Main, resources.GetString("Tab_Main.Error1"))
         Me.Tab_Main.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.Tab_Main, CType(resources.GetObject("Tab_Main.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.Tab_Main, CType(resources.GetObject("Tab_Main.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.Tab_Main, CType(resources.GetObject("Tab_Main.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.Tab_Main, CType(resources.GetObject("Tab_Main.IconPadding1"), Integer))
         Me.Tab_Main.Name = "Tab_Main"
         Me.tlt_btnViewRO.SetToolTip(Me.Tab_Main, resources.GetString("Tab_Main.ToolTip"))
         Me.Tab_Main.UseVisualStyleBackColor = True
@@ -2010,13 +1992,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.tab_InvoiceAddress, "tab_InvoiceAddress")
         Me.tab_InvoiceAddress.BackgroundImage = Nothing
         Me.tab_InvoiceAddress.Controls.Add(Me.UsR_InvoiceAddress1)
-        Me.AlertProvider.SetError(Me.tab_InvoiceAddress, resources.GetString("tab_InvoiceAddress.Error"))
-        Me.errorProvider.SetError(Me.tab_InvoiceAddress, resources.GetString("tab_InvoiceAddress.Error1"))
         Me.tab_InvoiceAddress.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.tab_InvoiceAddress, CType(resources.GetObject("tab_InvoiceAddress.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.tab_InvoiceAddress, CType(resources.GetObject("tab_InvoiceAddress.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.tab_InvoiceAddress, CType(resources.GetObject("tab_InvoiceAddress.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.tab_InvoiceAddress, CType(resources.GetObject("tab_InvoiceAddress.IconPadding1"), Integer))
         Me.tab_InvoiceAddress.Name = "tab_InvoiceAddress"
         Me.tlt_btnViewRO.SetToolTip(Me.tab_InvoiceAddress, resources.GetString("tab_InvoiceAddress.ToolTip"))
         Me.tab_InvoiceAddress.UseVisualStyleBackColor = True
@@ -2045,13 +2021,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.Tab_DeliveryAddress, "Tab_DeliveryAddress")
         Me.Tab_DeliveryAddress.BackgroundImage = Nothing
         Me.Tab_DeliveryAddress.Controls.Add(Me.UsR_DeliveryAddress1)
-        Me.AlertProvider.SetError(Me.Tab_DeliveryAddress, resources.GetString("Tab_DeliveryAddress.Error"))
-        Me.errorProvider.SetError(Me.Tab_DeliveryAddress, resources.GetString("Tab_DeliveryAddress.Error1"))
         Me.Tab_DeliveryAddress.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.Tab_DeliveryAddress, CType(resources.GetObject("Tab_DeliveryAddress.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.Tab_DeliveryAddress, CType(resources.GetObject("Tab_DeliveryAddress.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.Tab_DeliveryAddress, CType(resources.GetObject("Tab_DeliveryAddress.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.Tab_DeliveryAddress, CType(resources.GetObject("Tab_DeliveryAddress.IconPadding1"), Integer))
         Me.Tab_DeliveryAddress.Name = "Tab_DeliveryAddress"
         Me.tlt_btnViewRO.SetToolTip(Me.Tab_DeliveryAddress, resources.GetString("Tab_DeliveryAddress.ToolTip"))
         Me.Tab_DeliveryAddress.UseVisualStyleBackColor = True
@@ -2080,13 +2050,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.Tab_RepairAddress, "Tab_RepairAddress")
         Me.Tab_RepairAddress.BackgroundImage = Nothing
         Me.Tab_RepairAddress.Controls.Add(Me.UsR_RepairAddress1)
-        Me.AlertProvider.SetError(Me.Tab_RepairAddress, resources.GetString("Tab_RepairAddress.Error"))
-        Me.errorProvider.SetError(Me.Tab_RepairAddress, resources.GetString("Tab_RepairAddress.Error1"))
         Me.Tab_RepairAddress.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.Tab_RepairAddress, CType(resources.GetObject("Tab_RepairAddress.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.Tab_RepairAddress, CType(resources.GetObject("Tab_RepairAddress.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.Tab_RepairAddress, CType(resources.GetObject("Tab_RepairAddress.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.Tab_RepairAddress, CType(resources.GetObject("Tab_RepairAddress.IconPadding1"), Integer))
         Me.Tab_RepairAddress.Name = "Tab_RepairAddress"
         Me.tlt_btnViewRO.SetToolTip(Me.Tab_RepairAddress, resources.GetString("Tab_RepairAddress.ToolTip"))
         Me.Tab_RepairAddress.UseVisualStyleBackColor = True
@@ -2115,13 +2079,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.Tab_Contact, "Tab_Contact")
         Me.Tab_Contact.BackgroundImage = Nothing
         Me.Tab_Contact.Controls.Add(Me.UsR_Contact1)
-        Me.AlertProvider.SetError(Me.Tab_Contact, resources.GetString("Tab_Contact.Error"))
-        Me.errorProvider.SetError(Me.Tab_Contact, resources.GetString("Tab_Contact.Error1"))
         Me.Tab_Contact.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.Tab_Contact, CType(resources.GetObject("Tab_Contact.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.Tab_Contact, CType(resources.GetObject("Tab_Contact.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.Tab_Contact, CType(resources.GetObject("Tab_Contact.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.Tab_Contact, CType(resources.GetObject("Tab_Contact.IconPadding1"), Integer))
         Me.Tab_Contact.Name = "Tab_Contact"
         Me.tlt_btnViewRO.SetToolTip(Me.Tab_Contact, resources.GetString("Tab_Contact.ToolTip"))
         Me.Tab_Contact.UseVisualStyleBackColor = True
@@ -2150,13 +2108,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.Tab_Transitaire, "Tab_Transitaire")
         Me.Tab_Transitaire.BackgroundImage = Nothing
         Me.Tab_Transitaire.Controls.Add(Me.UsR_Transitaire1)
-        Me.AlertProvider.SetError(Me.Tab_Transitaire, resources.GetString("Tab_Transitaire.Error"))
-        Me.errorProvider.SetError(Me.Tab_Transitaire, resources.GetString("Tab_Transitaire.Error1"))
         Me.Tab_Transitaire.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.Tab_Transitaire, CType(resources.GetObject("Tab_Transitaire.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.Tab_Transitaire, CType(resources.GetObject("Tab_Transitaire.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.Tab_Transitaire, CType(resources.GetObject("Tab_Transitaire.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.Tab_Transitaire, CType(resources.GetObject("Tab_Transitaire.IconPadding1"), Integer))
         Me.Tab_Transitaire.Name = "Tab_Transitaire"
         Me.tlt_btnViewRO.SetToolTip(Me.Tab_Transitaire, resources.GetString("Tab_Transitaire.ToolTip"))
         Me.Tab_Transitaire.UseVisualStyleBackColor = True
@@ -2185,13 +2137,7 @@ Partial Class FRM_RepairReq
         resources.ApplyResources(Me.Tab_Comment, "Tab_Comment")
         Me.Tab_Comment.BackgroundImage = Nothing
         Me.Tab_Comment.Controls.Add(Me.RTB_Comment)
-        Me.AlertProvider.SetError(Me.Tab_Comment, resources.GetString("Tab_Comment.Error"))
-        Me.errorProvider.SetError(Me.Tab_Comment, resources.GetString("Tab_Comment.Error1"))
         Me.Tab_Comment.Font = Nothing
-        Me.errorProvider.SetIconAlignment(Me.Tab_Comment, CType(resources.GetObject("Tab_Comment.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.AlertProvider.SetIconAlignment(Me.Tab_Comment, CType(resources.GetObject("Tab_Comment.IconAlignment1"), System.Windows.Forms.ErrorIconAlignment))
-        Me.errorProvider.SetIconPadding(Me.Tab_Comment, CType(resources.GetObject("Tab_Comment.IconPadding"), Integer))
-        Me.AlertProvider.SetIconPadding(Me.Tab_Comment, CType(resources.GetObject("Tab_Comment.IconPadding1"), Integer))
         Me.Tab_Comment.Name = "Tab_Comment"
         Me.tlt_btnViewRO.SetToolTip(Me.Tab_Comment, resources.GetString("Tab_Comment.ToolTip"))
         Me.Tab_Comment.UseVisualStyleBackColor = True

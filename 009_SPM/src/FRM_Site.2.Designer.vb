@@ -267,10 +267,7 @@ Partial Class FRM_Site
         Me.TAB_MAIN_ADDRESS.Controls.Add(Me.LBL_MAIN_WEBSITE)
         Me.TAB_MAIN_ADDRESS.Controls.Add(Me.TBX_MAIN_WEBSITE)
         Me.TAB_MAIN_ADDRESS.Controls.Add(Me.PCT_WEB)
-        Me.ErrorProvider.SetError(Me.TAB_MAIN_ADDRESS, resources.GetString("TAB_MAIN_ADDRESS.Error"))
         Me.TAB_MAIN_ADDRESS.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_MAIN_ADDRESS, CType(resources.GetObject("TAB_MAIN_ADDRESS.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_MAIN_ADDRESS, CType(resources.GetObject("TAB_MAIN_ADDRESS.IconPadding"), Integer))
         Me.TAB_MAIN_ADDRESS.Name = "TAB_MAIN_ADDRESS"
         '
         'LBL_MAIN_STATE
@@ -526,10 +523,7 @@ Partial Class FRM_Site
         Me.TAB_INVOICING_ADDRESS.BackgroundImage = Nothing
         Me.TAB_INVOICING_ADDRESS.Controls.Add(Me.FPS_INVOICING_ADDRESS)
         Me.TAB_INVOICING_ADDRESS.Controls.Add(Me.FPS_INVOICING_ADDRESS_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_INVOICING_ADDRESS, resources.GetString("TAB_INVOICING_ADDRESS.Error"))
         Me.TAB_INVOICING_ADDRESS.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_INVOICING_ADDRESS, CType(resources.GetObject("TAB_INVOICING_ADDRESS.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_INVOICING_ADDRESS, CType(resources.GetObject("TAB_INVOICING_ADDRESS.IconPadding"), Integer))
         Me.TAB_INVOICING_ADDRESS.Name = "TAB_INVOICING_ADDRESS"
         '
         'FPS_INVOICING_ADDRESS
@@ -643,10 +637,7 @@ Partial Class FRM_Site
         Me.TAB_DELIVERY_ADDRESS.BackgroundImage = Nothing
         Me.TAB_DELIVERY_ADDRESS.Controls.Add(Me.FPS_DELIVERY_ADDRESS)
         Me.TAB_DELIVERY_ADDRESS.Controls.Add(Me.FPS_DELIVERY_ADDRESS_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_DELIVERY_ADDRESS, resources.GetString("TAB_DELIVERY_ADDRESS.Error"))
         Me.TAB_DELIVERY_ADDRESS.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_DELIVERY_ADDRESS, CType(resources.GetObject("TAB_DELIVERY_ADDRESS.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_DELIVERY_ADDRESS, CType(resources.GetObject("TAB_DELIVERY_ADDRESS.IconPadding"), Integer))
         Me.TAB_DELIVERY_ADDRESS.Name = "TAB_DELIVERY_ADDRESS"
         '
         'FPS_DELIVERY_ADDRESS
@@ -760,10 +751,7 @@ Partial Class FRM_Site
         Me.TAB_CONTACT.BackgroundImage = Nothing
         Me.TAB_CONTACT.Controls.Add(Me.FPS_CONTACT)
         Me.TAB_CONTACT.Controls.Add(Me.FPS_CONTACT_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_CONTACT, resources.GetString("TAB_CONTACT.Error"))
         Me.TAB_CONTACT.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_CONTACT, CType(resources.GetObject("TAB_CONTACT.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_CONTACT, CType(resources.GetObject("TAB_CONTACT.IconPadding"), Integer))
         Me.TAB_CONTACT.Name = "TAB_CONTACT"
         '
         'FPS_CONTACT
@@ -869,10 +857,7 @@ Partial Class FRM_Site
         Me.TAB_STORES.BackgroundImage = Nothing
         Me.TAB_STORES.Controls.Add(Me.FPS_STORES)
         Me.TAB_STORES.Controls.Add(Me.FPS_STORES_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_STORES, resources.GetString("TAB_STORES.Error"))
         Me.TAB_STORES.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_STORES, CType(resources.GetObject("TAB_STORES.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_STORES, CType(resources.GetObject("TAB_STORES.IconPadding"), Integer))
         Me.TAB_STORES.Name = "TAB_STORES"
         '
         'FPS_STORES
@@ -996,10 +981,7 @@ Partial Class FRM_Site
         Me.TAB_IMPORTLICENCE.BackgroundImage = Nothing
         Me.TAB_IMPORTLICENCE.Controls.Add(Me.FPS_IMPORTLICENCE)
         Me.TAB_IMPORTLICENCE.Controls.Add(Me.FPS_IMPORTLICENCE_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_IMPORTLICENCE, resources.GetString("TAB_IMPORTLICENCE.Error"))
         Me.TAB_IMPORTLICENCE.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_IMPORTLICENCE, CType(resources.GetObject("TAB_IMPORTLICENCE.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_IMPORTLICENCE, CType(resources.GetObject("TAB_IMPORTLICENCE.IconPadding"), Integer))
         Me.TAB_IMPORTLICENCE.Name = "TAB_IMPORTLICENCE"
         '
         'FPS_IMPORTLICENCE
@@ -1095,10 +1077,7 @@ Partial Class FRM_Site
         resources.ApplyResources(Me.TAB_NOTE, "TAB_NOTE")
         Me.TAB_NOTE.BackgroundImage = Nothing
         Me.TAB_NOTE.Controls.Add(Me.TBX_NOTE)
-        Me.ErrorProvider.SetError(Me.TAB_NOTE, resources.GetString("TAB_NOTE.Error"))
         Me.TAB_NOTE.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_NOTE, CType(resources.GetObject("TAB_NOTE.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_NOTE, CType(resources.GetObject("TAB_NOTE.IconPadding"), Integer))
         Me.TAB_NOTE.Name = "TAB_NOTE"
         '
         'TBX_NOTE

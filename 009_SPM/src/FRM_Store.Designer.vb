@@ -264,10 +264,7 @@ Partial Public Class FRM_Store
         Me.TAB_MAIN_ADDRESS.Controls.Add(Me.LBL_MAIN_WEBSITE)
         Me.TAB_MAIN_ADDRESS.Controls.Add(Me.TBX_MAIN_WEBSITE)
         Me.TAB_MAIN_ADDRESS.Controls.Add(Me.PCT_WEB)
-        Me.ErrorProvider.SetError(Me.TAB_MAIN_ADDRESS, resources.GetString("TAB_MAIN_ADDRESS.Error"))
         Me.TAB_MAIN_ADDRESS.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_MAIN_ADDRESS, CType(resources.GetObject("TAB_MAIN_ADDRESS.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_MAIN_ADDRESS, CType(resources.GetObject("TAB_MAIN_ADDRESS.IconPadding"), Integer))
         Me.TAB_MAIN_ADDRESS.Name = "TAB_MAIN_ADDRESS"
         '
         'LBL_MAIN_STATE
@@ -523,10 +520,7 @@ Partial Public Class FRM_Store
         Me.TAB_CONTACT.BackgroundImage = Nothing
         Me.TAB_CONTACT.Controls.Add(Me.FPS_CONTACT)
         Me.TAB_CONTACT.Controls.Add(Me.FPS_CONTACT_FILTRE)
-        Me.ErrorProvider.SetError(Me.TAB_CONTACT, resources.GetString("TAB_CONTACT.Error"))
         Me.TAB_CONTACT.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_CONTACT, CType(resources.GetObject("TAB_CONTACT.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_CONTACT, CType(resources.GetObject("TAB_CONTACT.IconPadding"), Integer))
         Me.TAB_CONTACT.Name = "TAB_CONTACT"
         '
         'FPS_CONTACT
@@ -593,10 +587,7 @@ Partial Public Class FRM_Store
         resources.ApplyResources(Me.TAB_NOTE, "TAB_NOTE")
         Me.TAB_NOTE.BackgroundImage = Nothing
         Me.TAB_NOTE.Controls.Add(Me.TBX_NOTE)
-        Me.ErrorProvider.SetError(Me.TAB_NOTE, resources.GetString("TAB_NOTE.Error"))
         Me.TAB_NOTE.Font = Nothing
-        Me.ErrorProvider.SetIconAlignment(Me.TAB_NOTE, CType(resources.GetObject("TAB_NOTE.IconAlignment"), System.Windows.Forms.ErrorIconAlignment))
-        Me.ErrorProvider.SetIconPadding(Me.TAB_NOTE, CType(resources.GetObject("TAB_NOTE.IconPadding"), Integer))
         Me.TAB_NOTE.Name = "TAB_NOTE"
         '
         'TBX_NOTE
