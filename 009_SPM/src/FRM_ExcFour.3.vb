@@ -180,6 +180,7 @@ Partial Public Class FRM_ExcFour
         BIND_DEVISEV.DataSource = DonneesStandard
         BIND_Currency.DataSource = DonneesStandard
         Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.Sort = "libelle asc"
 
         Bind_TVA.DataSource = DonneesStandard
 

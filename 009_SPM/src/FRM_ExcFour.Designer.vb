@@ -942,7 +942,6 @@ Partial Class FRM_ExcFour
         '
         Me.Bind_Incoterms.DataMember = "Incoterms"
         Me.Bind_Incoterms.DataSource = GetType(Global.SPM.CDonneeStandard)
-        Me.Bind_Incoterms.Sort = "libelle asc"
         '
         'btn_choosepn
         '

@@ -402,7 +402,6 @@ Partial Class FRM_RepairOrder
         '
         Me.Bind_Incoterms.DataMember = "Incoterms"
         Me.Bind_Incoterms.DataSource = GetType(CDonneeStandard)
-        Me.Bind_Incoterms.Sort = "libelle asc"
         '
         'Label4
         '

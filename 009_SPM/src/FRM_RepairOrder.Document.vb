@@ -33,6 +33,7 @@ Partial Public Class FRM_RepairOrder
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Currency.DataSource = DonneesStandard
         Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.Sort = "libelle asc"
         Bind_TVA.DataSource = DonneesStandard
         Bind_RepairType.DataSource = DonneesStandard
         Bind_testSit.DataSource = DonneesStandard.Depots

@@ -32,6 +32,7 @@ Partial Public Class FRM_RepairReq
 
         Bind_Conditions.DataSource = DonneesStandard
         Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.Sort = "libelle asc"
         Bind_TVA.DataSource = DonneesStandard
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_DevisesA.DataSource = DonneesStandard

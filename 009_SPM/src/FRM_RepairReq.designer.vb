@@ -771,7 +771,6 @@ Partial Class FRM_RepairReq
         '
         Me.Bind_Incoterms.DataMember = "Incoterms"
         Me.Bind_Incoterms.DataSource = GetType(CDonneeStandard)
-        Me.Bind_Incoterms.Sort = "libelle asc"
         '
         'QTYTODELIVERTextBox
         '

@@ -56,7 +56,7 @@ Public Class FRM_Stat_Reappro
         ' Priority must be computed before the sort and before setErrors, so that row positions
         ' match the final order.
         computePriority()
-        m_gb.Bind.Sort = "Priority asc"
+        m_gb.Bind.Sort = "PRIORITY asc"
         setErrors()
         FinAttente()
     End Sub
