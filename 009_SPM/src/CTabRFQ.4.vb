@@ -240,10 +240,10 @@ Partial Public Class CTabRFQ
         RTB_COMMENT.Text = RFQ.Commentaire
 
         'Affichage de la date
-        DTP_DATE.Text = RFQ.DateDevis
+        DTP_DATE.Value = RFQ.DateDevis
 
         'Affichage de la deadline
-        DTP_DEADLINE.Text = RFQ.DeadLine
+        DTP_DEADLINE.Value = RFQ.DeadLine
 
         TBX_VENDOR_REF.Text = RFQ.RefFournisseur
         'Affichage de la criticité

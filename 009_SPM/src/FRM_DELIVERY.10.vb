@@ -222,7 +222,7 @@ Partial Public Class FRM_DELIVERY
         If Not ChargementEnCours Then
             ' Checking stamps the current date. Checking any of the three also ticks Ready to
             ' ship, which stamps its own date and marks the form changed.
-            If CHB_SHIPPED.CheckState = CheckState.Checked Then DTP_SHIPPED.Text = Date.Now
+            If CHB_SHIPPED.CheckState = CheckState.Checked Then DTP_SHIPPED.Value = Date.Now
 
             Update_CheckBoxState_DateVisibility_AWBState(True)
             If CHB_SHIPPED.Checked Then updateReadyToShip()
@@ -231,7 +231,7 @@ Partial Public Class FRM_DELIVERY
 
     Private Sub CHB_HANDDELIVERED_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_HANDDELIVERED.CheckedChanged
         If Not ChargementEnCours Then
-            If CHB_HANDDELIVERED.CheckState = CheckState.Checked Then DTP_HANDDELIVERED.Text = Date.Now
+            If CHB_HANDDELIVERED.CheckState = CheckState.Checked Then DTP_HANDDELIVERED.Value = Date.Now
 
             Update_CheckBoxState_DateVisibility_AWBState(True)
             If CHB_HANDDELIVERED.Checked Then updateReadyToShip()
@@ -240,7 +240,7 @@ Partial Public Class FRM_DELIVERY
 
     Private Sub CHB_COLLECTEDBYFA_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CHB_COLLECTEDBYFA.CheckedChanged
         If Not ChargementEnCours Then
-            If CHB_COLLECTEDBYFA.CheckState = CheckState.Checked Then DTP_COLLECTEDBYFA.Text = Date.Now
+            If CHB_COLLECTEDBYFA.CheckState = CheckState.Checked Then DTP_COLLECTEDBYFA.Value = Date.Now
 
             Update_CheckBoxState_DateVisibility_AWBState(True)
             If CHB_COLLECTEDBYFA.Checked Then updateReadyToShip()

@@ -109,8 +109,8 @@ Partial Public Class FRM_DELIVERY
             ' Both pickers take one captured time, so the note date and customs date start
             ' identical.
             d = Now
-            DTP_DATE.Text = d.ToString
-            DTP_CUSTOMSDATE.Text = d.ToString
+            DTP_DATE.Value = d
+            DTP_CUSTOMSDATE.Value = d
             InitDocNumber() 'Obtient a la volée le prochain numéro de RA
         End If
 

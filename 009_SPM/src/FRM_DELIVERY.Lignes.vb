@@ -29,10 +29,10 @@ Partial Public Class FRM_DELIVERY
         TBX_CUSTOMERREF.Text = Commande.RefClient
         CHB_PARTIAL.Checked = Commande.ExpeditionPartielle
         RTB_PARTIAL.Text = Commande.ComExpPartielle
-        DTP_DATE.Text = Expedition.DateExpedition
+        DTP_DATE.Value = Expedition.DateExpedition
         TBX_AWB.Text = Expedition.AWB
         TBX_EXPORTDOC.Text = Expedition.EX1EUR1
-        DTP_CUSTOMSDATE.Text = Expedition.DateDocDouane
+        DTP_CUSTOMSDATE.Value = Expedition.DateDocDouane
         ' MiseAJourClasseExpedition enregistre une boîte vide comme 0.
         If Not Expedition.NumeroItem = 0 Then TBX_ITEM.Text = Expedition.NumeroItem
         RTB_COMMENT.Text = Expedition.Commentaire

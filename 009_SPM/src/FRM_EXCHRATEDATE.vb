@@ -10,7 +10,7 @@ Public Class FRM_EXCHRATEDATE
 
     Public Sub New(ByVal ExchangeRateDate As Date, ByVal IsModification As Boolean)
         Me.New()
-        Me.DTP_RATEDATE.Text = CType(ExchangeRateDate, String)
+        Me.DTP_RATEDATE.Value = ExchangeRateDate
         Me.m_IsModification = IsModification
         ' Setting the text above can raise ValueChanged and set this flag, so it is cleared
         ' afterwards to keep the starting date from counting as a change.

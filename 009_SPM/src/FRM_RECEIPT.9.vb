@@ -347,7 +347,7 @@ Partial Public Class FRM_RECEIPT
         Text = Text & " -- " & Reception.Numero
         TBX_NUMBER.Text = Reception.Numero
         TBX_BOE.Text = Reception.BL
-        DTP_DATE.Text = Reception.DateReception
+        DTP_DATE.Value = Reception.DateReception
         ' An unchecked picker stands for Nothing, the same value MiseAJourClasseReception stores
         ' when the picker is unchecked.
         If Not Reception.DatePhysically = Nothing Then
@@ -358,7 +358,7 @@ Partial Public Class FRM_RECEIPT
         End If
         TBX_AWB.Text = Reception.AWB
         TBX_IMPORTDOC.Text = Reception.IM4IM5
-        DTP_CUSTOMSDATE.Text = Reception.DateDocDouane
+        DTP_CUSTOMSDATE.Value = Reception.DateDocDouane
         ' An item number of 0 leaves the box empty. This matches MiseAJourClasseReception, which
         ' saves an empty box as 0.
         If Not Reception.NumeroItem = 0 Then TBX_ITEM.Text = Reception.NumeroItem
