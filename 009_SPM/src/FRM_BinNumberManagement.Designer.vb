@@ -143,7 +143,6 @@ Partial Class FRM_BinNumberManagement
         'Bind
         '
         Me.Bind.DataMember = "VDETAILBINNUMBER"
-        Me.Bind.DataSource = GetType(TalvoVia.DTS_VDETAILBINNUMBER)
         '
         'btn_obso
         '

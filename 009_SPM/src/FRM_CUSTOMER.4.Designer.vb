@@ -895,7 +895,6 @@ Partial Class FRM_CUSTOMER
         'bind_pack_UOM
         '
         Me.bind_pack_UOM.DataMember = "Poids"
-        Me.bind_pack_UOM.DataSource = GetType(CDonneeStandard)
         '
         'cbx_template
         '
@@ -1386,7 +1385,6 @@ Partial Class FRM_CUSTOMER
         'BindIncoterm
         '
         Me.BindIncoterm.DataMember = "Incoterms"
-        Me.BindIncoterm.DataSource = GetType(CDonneeStandard)
         '
         'Label4
         '

@@ -522,7 +522,6 @@ Partial Class FRM_ExcClient
         'Bind_Line
         '
         Me.Bind_Line.DataMember = "TBL_EXC_LGNCMDCLIENT"
-        Me.Bind_Line.DataSource = GetType(TalvoVia.DTS_Exc_LgnCmdClient)
         '
         'Label8
         '
@@ -586,7 +585,6 @@ Partial Class FRM_ExcClient
         'Bind_Cmd
         '
         Me.Bind_Cmd.DataMember = "TBL_EXC_CMDCLIENT"
-        Me.Bind_Cmd.DataSource = GetType(TalvoVia.DTS_Exc_CmdClient)
         '
         'chk_DSToRepairShop
         '
@@ -631,7 +629,6 @@ Partial Class FRM_ExcClient
         'Bind_TypeRepair
         '
         Me.Bind_TypeRepair.DataMember = "RepairTypes"
-        Me.Bind_TypeRepair.DataSource = GetType(SPM.CDonneeStandard)
         '
         'btn_choosepn
         '
@@ -687,7 +684,6 @@ Partial Class FRM_ExcClient
         'Bind_Incoterm
         '
         Me.Bind_Incoterm.DataMember = "Incoterms"
-        Me.Bind_Incoterm.DataSource = GetType(SPM.CDonneeStandard)
         '
         'COMMENTAIRETextBox
         '
@@ -715,7 +711,6 @@ Partial Class FRM_ExcClient
         'Bind_TVA
         '
         Me.Bind_TVA.DataMember = "TVA"
-        Me.Bind_TVA.DataSource = GetType(SPM.CDonneeStandard)
         '
         'lbl_Devise3
         '
@@ -864,7 +859,6 @@ Partial Class FRM_ExcClient
         'Bind_DeviseV
         '
         Me.Bind_DeviseV.DataMember = "Devises"
-        Me.Bind_DeviseV.DataSource = GetType(SPM.CDonneeStandard)
         '
         'IDDEVISEAComboBox
         '
@@ -882,7 +876,6 @@ Partial Class FRM_ExcClient
         'Bind_DeviseA
         '
         Me.Bind_DeviseA.DataMember = "Devises"
-        Me.Bind_DeviseA.DataSource = GetType(SPM.CDonneeStandard)
         '
         'Panel2
         '
@@ -1097,7 +1090,6 @@ Partial Class FRM_ExcClient
         'Bind_PriorityLevels
         '
         Me.Bind_PriorityLevels.DataMember = "PriorityLevels"
-        Me.Bind_PriorityLevels.DataSource = GetType(SPM.CDonneeStandard)
         '
         'LBL_folder
         '
@@ -1185,7 +1177,6 @@ Partial Class FRM_ExcClient
         'Bind_Site
         '
         Me.Bind_Site.DataMember = "TBL_Sites"
-        Me.Bind_Site.DataSource = GetType(TalvoVia.DTS_Sites)
         '
         'LBL_SITE
         '
@@ -1288,7 +1279,6 @@ Partial Class FRM_ExcClient
         'Bind_Devise
         '
         Me.Bind_Devise.DataMember = "Devises"
-        Me.Bind_Devise.DataSource = GetType(SPM.CDonneeStandard)
         '
         'LBL_CURRENCY
         '
@@ -1414,7 +1404,6 @@ Partial Class FRM_ExcClient
         'Bind_Condition
         '
         Me.Bind_Condition.DataMember = "Conditions"
-        Me.Bind_Condition.DataSource = GetType(SPM.CDonneeStandard)
         '
         'ErrorProvider
         '

@@ -364,7 +364,6 @@ Partial Class FRM_ExcFour
         'Bind_cmd
         '
         Me.Bind_cmd.DataMember = "TBL_EXC_CMDFOUR"
-        Me.Bind_cmd.DataSource = GetType(Global.TalvoVia.DTS_Exc_CmdFour)
         '
         'TBT_Vendor
         '
@@ -481,7 +480,6 @@ Partial Class FRM_ExcFour
         'Bind_Site
         '
         Me.Bind_Site.DataMember = "TBL_Sites"
-        Me.Bind_Site.DataSource = GetType(Global.TalvoVia.DTS_Sites)
         '
         'LBL_SITE
         '
@@ -573,7 +571,6 @@ Partial Class FRM_ExcFour
         'Bind_PriorityLevel
         '
         Me.Bind_PriorityLevel.DataMember = "PriorityLevels"
-        Me.Bind_PriorityLevel.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'TBX_CUSTOMER_REF
         '
@@ -633,7 +630,6 @@ Partial Class FRM_ExcFour
         'Bind_Currency
         '
         Me.Bind_Currency.DataMember = "Devises"
-        Me.Bind_Currency.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'LBL_CURRENCY
         '
@@ -936,12 +932,10 @@ Partial Class FRM_ExcFour
         'Bind_Line
         '
         Me.Bind_Line.DataMember = "TBL_EXC_LGNCMDFOUR"
-        Me.Bind_Line.DataSource = GetType(Global.TalvoVia.DTS_Exc_LgnCmdFour)
         '
         'Bind_Incoterms
         '
         Me.Bind_Incoterms.DataMember = "Incoterms"
-        Me.Bind_Incoterms.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'btn_choosepn
         '
@@ -982,7 +976,6 @@ Partial Class FRM_ExcFour
         'Bind_RepairType
         '
         Me.Bind_RepairType.DataMember = "RepairTypes"
-        Me.Bind_RepairType.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'ctx_rfdn_open
         '
@@ -1018,7 +1011,6 @@ Partial Class FRM_ExcFour
         'Bind_TVA
         '
         Me.Bind_TVA.DataMember = "TVA"
-        Me.Bind_TVA.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'lbl_Devise2
         '
@@ -1117,7 +1109,6 @@ Partial Class FRM_ExcFour
         'Bind_ReceivingCondition
         '
         Me.Bind_ReceivingCondition.DataMember = "Conditions"
-        Me.Bind_ReceivingCondition.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'tbx_certif
         '
@@ -1144,7 +1135,6 @@ Partial Class FRM_ExcFour
         'Bind_testSit
         '
         Me.Bind_testSit.DataMember = "TBL_CacheDepot"
-        Me.Bind_testSit.DataSource = GetType(Global.TalvoVia.DTS_CacheDepot)
         Me.Bind_testSit.Filter = ""
         '
         'IDCONDComboBox
@@ -1162,7 +1152,6 @@ Partial Class FRM_ExcFour
         'Bind_Condition
         '
         Me.Bind_Condition.DataMember = "Conditions"
-        Me.Bind_Condition.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'DESCRIPTIONTextBox
         '
@@ -1302,7 +1291,6 @@ Partial Class FRM_ExcFour
         'Bind_DeviseV
         '
         Me.Bind_DeviseV.DataMember = "Devises"
-        Me.Bind_DeviseV.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'Panel1
         '

@@ -130,7 +130,6 @@ Partial Class FRM_InterOutletAnalysis
         'Bind
         '
         Me.Bind.DataMember = "TBL_STAT_INTEROUTLETANALYSIS"
-        Me.Bind.DataSource = GetType(TalvoVia.DTS_Stat_InterOutletAnalysis)
         '
         'DataGridViewTextBoxColumn1
         '

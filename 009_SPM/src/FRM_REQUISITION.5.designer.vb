@@ -526,7 +526,6 @@ Partial Class FRM_REQUISITION
         'bind_consigne
         '
         Me.bind_consigne.DataMember = "TBL_CMDCLIENT_CONSIGNEEXP"
-        Me.bind_consigne.DataSource = GetType(TalvoVia.DTS_cmdclient_consigneexp)
         '
         'lbl_cmdparent
         '

@@ -324,7 +324,6 @@ Partial Class FRM_RepairOrder
         'Bind_Line
         '
         Me.Bind_Line.DataMember = "TBL_REP_LGNCMDFOUR"
-        Me.Bind_Line.DataSource = GetType(TalvoVia.DTS_rep_lgncmdfour)
         '
         'tbx_warranty_hours
         '
@@ -359,7 +358,6 @@ Partial Class FRM_RepairOrder
         'Bind_cmd
         '
         Me.Bind_cmd.DataMember = "TBL_REP_CMDFOUR"
-        Me.Bind_cmd.DataSource = GetType(TalvoVia.DTS_rep_cmdfour)
         '
         'Label11
         '
@@ -385,7 +383,6 @@ Partial Class FRM_RepairOrder
         'Bind_RepairType
         '
         Me.Bind_RepairType.DataMember = "RepairTypes"
-        Me.Bind_RepairType.DataSource = GetType(CDonneeStandard)
         '
         'cbx_incoterms
         '
@@ -401,7 +398,6 @@ Partial Class FRM_RepairOrder
         'Bind_Incoterms
         '
         Me.Bind_Incoterms.DataMember = "Incoterms"
-        Me.Bind_Incoterms.DataSource = GetType(CDonneeStandard)
         '
         'Label4
         '
@@ -478,7 +474,6 @@ Partial Class FRM_RepairOrder
         'Bind_testSit
         '
         Me.Bind_testSit.DataMember = "TBL_CacheDepot"
-        Me.Bind_testSit.DataSource = GetType(TalvoVia.DTS_CacheDepot)
         Me.Bind_testSit.Filter = ""
         '
         'IDDEPOTRECELabel
@@ -512,7 +507,6 @@ Partial Class FRM_RepairOrder
         'Bind_Condition
         '
         Me.Bind_Condition.DataMember = "Conditions"
-        Me.Bind_Condition.DataSource = GetType(CDonneeStandard)
         '
         'DESCRIPTIONLabel
         '
@@ -575,7 +569,6 @@ Partial Class FRM_RepairOrder
         'Bind_TVA
         '
         Me.Bind_TVA.DataMember = "TVA"
-        Me.Bind_TVA.DataSource = GetType(CDonneeStandard)
         '
         'lbl_Devise3
         '
@@ -718,7 +711,6 @@ Partial Class FRM_RepairOrder
         'Bind_DeviseV
         '
         Me.Bind_DeviseV.DataMember = "Devises"
-        Me.Bind_DeviseV.DataSource = GetType(CDonneeStandard)
         '
         'SplitContainer1
         '
@@ -1018,7 +1010,6 @@ Partial Class FRM_RepairOrder
         'Bind_Site
         '
         Me.Bind_Site.DataMember = "TBL_Sites"
-        Me.Bind_Site.DataSource = GetType(TalvoVia.DTS_Sites)
         '
         'LBL_SITE
         '
@@ -1055,7 +1046,6 @@ Partial Class FRM_RepairOrder
         'Bind_PriorityLevel
         '
         Me.Bind_PriorityLevel.DataMember = "PriorityLevels"
-        Me.Bind_PriorityLevel.DataSource = GetType(CDonneeStandard)
         '
         'TBX_CUSTOMER_REF
         '
@@ -1094,7 +1084,6 @@ Partial Class FRM_RepairOrder
         'Bind_Currency
         '
         Me.Bind_Currency.DataMember = "Devises"
-        Me.Bind_Currency.DataSource = GetType(CDonneeStandard)
         '
         'LBL_CURRENCY
         '
@@ -1187,7 +1176,6 @@ Partial Class FRM_RepairOrder
         'bindtest
         '
         Me.bindtest.DataMember = "UOMs"
-        Me.bindtest.DataSource = GetType(CDonneeStandard)
         '
         '$this
         '

@@ -409,7 +409,6 @@ Partial Class FRM_RepairReq
         'Bind_Line
         '
         Me.Bind_Line.DataMember = "TBL_REP_LGNCMDCLIENT"
-        Me.Bind_Line.DataSource = GetType(TalvoVia.DTS_rep_lgncmdclient)
         '
         'Label12
         '
@@ -447,7 +446,6 @@ Partial Class FRM_RepairReq
         'Bind_Cmd
         '
         Me.Bind_Cmd.DataMember = "TBL_REP_CMDCLIENT"
-        Me.Bind_Cmd.DataSource = GetType(TalvoVia.DTS_rep_cmdclient)
         '
         'Label11
         '
@@ -571,7 +569,6 @@ Partial Class FRM_RepairReq
         'Bind_RepairType
         '
         Me.Bind_RepairType.DataMember = "RepairTypes"
-        Me.Bind_RepairType.DataSource = GetType(CDonneeStandard)
         Me.Bind_RepairType.Sort = ""
         '
         'btn_choosepn
@@ -647,7 +644,6 @@ Partial Class FRM_RepairReq
         'Bind_Conditions
         '
         Me.Bind_Conditions.DataMember = "Conditions"
-        Me.Bind_Conditions.DataSource = GetType(CDonneeStandard)
         '
         'Label4
         '
@@ -770,7 +766,6 @@ Partial Class FRM_RepairReq
         'Bind_Incoterms
         '
         Me.Bind_Incoterms.DataMember = "Incoterms"
-        Me.Bind_Incoterms.DataSource = GetType(CDonneeStandard)
         '
         'QTYTODELIVERTextBox
         '
@@ -925,7 +920,6 @@ Partial Class FRM_RepairReq
         'Bind_TVA
         '
         Me.Bind_TVA.DataMember = "TVA"
-        Me.Bind_TVA.DataSource = GetType(CDonneeStandard)
         '
         'Label9
         '
@@ -1399,7 +1393,6 @@ Partial Class FRM_RepairReq
         'Bind_DeviseV
         '
         Me.Bind_DeviseV.DataMember = "Devises"
-        Me.Bind_DeviseV.DataSource = GetType(CDonneeStandard)
         '
         'MISCCOSTSLabel
         '
@@ -1442,7 +1435,6 @@ Partial Class FRM_RepairReq
         'Bind_DevisesA
         '
         Me.Bind_DevisesA.DataMember = "Devises"
-        Me.Bind_DevisesA.DataSource = GetType(CDonneeStandard)
         '
         'COMMENTAIRELabel
         '
@@ -2172,7 +2164,6 @@ Partial Class FRM_RepairReq
         'Bind_UOM
         '
         Me.Bind_UOM.DataMember = "Uoms"
-        Me.Bind_UOM.DataSource = GetType(CDonneeStandard)
         '
         'CDonneeStandardBindingSource
         '

@@ -53,7 +53,6 @@ Partial Class FRM_Scrap
         'Bind_Scrap
         '
         Me.Bind_Scrap.DataMember = "TBL_SCRAP"
-        Me.Bind_Scrap.DataSource = GetType(TalvoVia.DTS_Scrap)
         '
         'Comment
         '
@@ -92,7 +91,6 @@ Partial Class FRM_Scrap
         'Bind_Devise
         '
         Me.Bind_Devise.DataMember = "Devises"
-        Me.Bind_Devise.DataSource = GetType(CDonneeStandard)
         '
         'Label2
         '

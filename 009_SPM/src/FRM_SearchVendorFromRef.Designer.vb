@@ -150,7 +150,6 @@ Partial Class FRM_SearchVendorFromRef
         'bind
         '
         Me.bind.DataMember = "GET_SEARCH_VENDOR_FROM_PN"
-        Me.bind.DataSource = GetType(TalvoVia.DTS_SearchVendorFromPN)
         '
         'Label1
         '

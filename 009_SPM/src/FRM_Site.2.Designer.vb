@@ -1258,7 +1258,6 @@ Partial Class FRM_Site
         'bind_print
         '
         Me.bind_print.DataMember = "TBL_INFOSSITE_PRINT"
-        Me.bind_print.DataSource = GetType(TalvoVia.DTS_Infossite_Print)
         '
         'Capital
         '

@@ -246,7 +246,6 @@ Partial Class FRM_VendorAnalysis
         'Bind
         '
         Me.Bind.DataMember = "STAT_POPERFOUR"
-        Me.Bind.DataSource = GetType(TalvoVia.DTS_POPerVendor)
         '
         'Label1
         '

@@ -143,7 +143,6 @@ Partial Class USR_Contact
         'Bind_Contact
         '
         Me.Bind_Contact.DataMember = "TBL_CONTACT"
-        Me.Bind_Contact.DataSource = GetType(TalvoVia.DTS_rep_contactcmdclient)
         '
         'DataGridViewTextBoxColumn1
         '

@@ -116,7 +116,6 @@ Partial Class USR_DeliveryAddress
         'Bind_Address
         '
         Me.Bind_Address.DataMember = "TBL_InfoLivraison"
-        Me.Bind_Address.DataSource = GetType(TalvoVia.DTS_CoordLivraison)
         '
         'FADRESSE1TextBox
         '

@@ -157,7 +157,6 @@ Partial Class USR_General
         'Bind_Site
         '
         Me.Bind_Site.DataMember = "TBL_Sites"
-        Me.Bind_Site.DataSource = GetType(TalvoVia.DTS_Sites)
         '
         'LBL_SITE
         '
@@ -192,7 +191,6 @@ Partial Class USR_General
         'Bind_PriorityLevel
         '
         Me.Bind_PriorityLevel.DataMember = "PriorityLevels"
-        Me.Bind_PriorityLevel.DataSource = GetType(CDonneeStandard)
         '
         'TBX_CUSTOMER_REF
         '
@@ -223,7 +221,6 @@ Partial Class USR_General
         'Bind_Devises
         '
         Me.Bind_Devises.DataMember = "Devises"
-        Me.Bind_Devises.DataSource = GetType(CDonneeStandard)
         '
         'LBL_CURRENCY
         '

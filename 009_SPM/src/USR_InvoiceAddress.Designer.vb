@@ -165,7 +165,6 @@ Partial Class USR_InvoiceAddress
 		'Bind_Address
 		'
 		Me.Bind_Address.DataMember = "TBL_InfoFacturation"
-		Me.Bind_Address.DataSource = GetType(TalvoVia.DTS_CoordFacturation)
 		'
 		'FADRESSE2TextBox
 		'
@@ -280,7 +279,6 @@ Partial Class USR_InvoiceAddress
 		'Bind_DelaisPayement
 		'
 		Me.Bind_DelaisPayement.DataMember = "DelaisPayements"
-		Me.Bind_DelaisPayement.DataSource = GetType(CDonneeStandard)
 		'
 		'CBX_Delais
 		'
@@ -311,7 +309,6 @@ Partial Class USR_InvoiceAddress
 		'Bind_ModePayement
 		'
 		Me.Bind_ModePayement.DataMember = "ModePayements"
-		Me.Bind_ModePayement.DataSource = GetType(CDonneeStandard)
 		'
 		'btn_Outlet
 		'

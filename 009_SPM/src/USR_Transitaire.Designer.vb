@@ -59,7 +59,6 @@ Partial Class USR_Transitaire
         'Bind_Transitaire
         '
         Me.Bind_Transitaire.DataMember = "TBL_REP_INFOSTRANSITAIRECMDCLIENT"
-        Me.Bind_Transitaire.DataSource = GetType(TalvoVia.DTS_rep_transitaireCmdClient)
         '
         'CBX_FORWARDING_AGENT_NAME
         '

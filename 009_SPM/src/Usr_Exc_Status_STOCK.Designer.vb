@@ -139,7 +139,6 @@ Partial Class Usr_Exc_Status_STOCK
         'bind_cmd
         '
         Me.bind_cmd.DataMember = "TBL_EXC_CMDCLIENT"
-        Me.bind_cmd.DataSource = GetType(TalvoVia.DTS_Exc_CmdClient)
         '
         'TBX_VALIDATEDBY
         '

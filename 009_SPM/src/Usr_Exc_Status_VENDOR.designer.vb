@@ -147,7 +147,6 @@ Partial Class Usr_Exc_Status_VENDOR
         'bind_cmd
         '
         Me.bind_cmd.DataMember = "TBL_EXC_CMDCLIENT"
-        Me.bind_cmd.DataSource = GetType(TalvoVia.DTS_Exc_CmdClient)
         '
         'TBX_VALIDATEDBY
         '

@@ -187,7 +187,6 @@ Partial Class frm_Item
         '
         Me.bind_lgne.AllowNew = False
         Me.bind_lgne.DataMember = "TBL_LGNE"
-        Me.bind_lgne.DataSource = GetType(TalvoVia.dts_receiptEntry)
         '
         'TabControl1
         '
@@ -313,7 +312,6 @@ Partial Class frm_Item
         'bind_condition
         '
         Me.bind_condition.DataMember = "Conditions"
-        Me.bind_condition.DataSource = GetType(SPM.CDonneeStandard)
         '
         'tbx_certif
         '
@@ -422,7 +420,6 @@ Partial Class frm_Item
         'bind_devise
         '
         Me.bind_devise.DataMember = "Devises"
-        Me.bind_devise.DataSource = GetType(SPM.CDonneeStandard)
         '
         'cbx_uom
         '

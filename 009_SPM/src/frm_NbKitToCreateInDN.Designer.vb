@@ -40,7 +40,6 @@ Partial Class frm_NbKitToCreateInDN
         'Bind_Synthese
         '
         Me.Bind_Synthese.DataMember = "TBL_VKIT_SYNTHESE"
-        Me.Bind_Synthese.DataSource = GetType(TalvoVia.DTS_KIT_Synthese)
         '
         'btn_ok
         '

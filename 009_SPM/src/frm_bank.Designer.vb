@@ -124,7 +124,6 @@ Partial Class frm_bank
         'Bind_bank
         '
         Me.Bind_bank.DataMember = "TBL_BANK"
-        Me.Bind_bank.DataSource = GetType(TalvoVia.DTS_Bank)
         '
         'Label1
         '
@@ -432,12 +431,10 @@ Partial Class frm_bank
         'Bind_account
         '
         Me.Bind_account.DataMember = "TBL_BANK_ACCOUNT"
-        Me.Bind_account.DataSource = GetType(TalvoVia.DTS_Bank_Account)
         '
         'Bind_Devise
         '
         Me.Bind_Devise.DataMember = "Devises"
-        Me.Bind_Devise.DataSource = GetType(CDonneeStandard)
         '
         'chk_devise
         '

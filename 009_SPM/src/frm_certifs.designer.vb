@@ -95,7 +95,6 @@ Partial Class frm_certifs
         'Bind_certifLibelle
         '
         Me.Bind_certifLibelle.DataMember = "Certifications"
-        Me.Bind_certifLibelle.DataSource = GetType(Global.SPM.CDonneeStandard)
         '
         'IDDataGridViewTextBoxColumn
         '
@@ -142,7 +141,6 @@ Partial Class frm_certifs
         'bind_certif
         '
         Me.bind_certif.DataMember = "TBL_CERTIF_LGNE"
-        Me.bind_certif.DataSource = GetType(Global.TalvoVia.dts_certif)
         '
         'TextBox1
         '

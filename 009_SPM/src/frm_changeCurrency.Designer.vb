@@ -59,7 +59,6 @@ Partial Class frm_changeCurrency
         'bind
         '
         Me.bind.DataMember = "Devises"
-        Me.bind.DataSource = GetType(SPM.CDonneeStandard)
         '
         'Label1
         '

@@ -83,7 +83,6 @@ Partial Class frm_numdocManager
         'Bind_Document
         '
         Me.Bind_Document.DataMember = "TBL_SOUSTYPEDOC"
-        Me.Bind_Document.DataSource = GetType(TalvoVia.DTS_SousTypeDoc)
         '
         'cbx_outlet
         '
@@ -123,7 +122,6 @@ Partial Class frm_numdocManager
         'Bind_formatTypeCompteur_1
         '
         Me.Bind_formatTypeCompteur_1.DataMember = "TBL_FORMATTYPECOMPTEUR"
-        Me.Bind_formatTypeCompteur_1.DataSource = GetType(TalvoVia.DTS_formatTypeCompteur)
         '
         'grid_format
         '
@@ -170,7 +168,6 @@ Partial Class frm_numdocManager
         'Bind_formatTypeCompteur_2
         '
         Me.Bind_formatTypeCompteur_2.DataMember = "TBL_FORMATTYPECOMPTEUR"
-        Me.Bind_formatTypeCompteur_2.DataSource = GetType(TalvoVia.DTS_formatTypeCompteur)
         '
         'Label6
         '

@@ -174,7 +174,6 @@ Partial Class frm_salesAnalysis
         'Bind
         '
         Me.Bind.DataMember = "STAT_POPERFOUR"
-        Me.Bind.DataSource = GetType(TalvoVia.DTS_POPerVendor)
         '
         'PictureBox1
         '

@@ -175,7 +175,6 @@ Partial Class frm_stat_LeadtimePerformance
         'bind_criticity
         '
         Me.bind_criticity.DataMember = "PriorityLevels"
-        Me.bind_criticity.DataSource = GetType(SPM.CDonneeStandard)
         '
         'cbx_origin
         '
@@ -193,7 +192,6 @@ Partial Class frm_stat_LeadtimePerformance
         'bind_origin
         '
         Me.bind_origin.DataMember = "DataTable1"
-        Me.bind_origin.DataSource = GetType(TalvoVia.Dataset_Simple)
         '
         'lbl_criticity
         '

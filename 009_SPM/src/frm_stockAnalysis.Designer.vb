@@ -242,7 +242,6 @@ Partial Class frm_stockAnalysis
         'Bind_Cond
         '
         Me.Bind_Cond.DataMember = "Conditions"
-        Me.Bind_Cond.DataSource = GetType(CDonneeStandard)
         '
         'chk_cond
         '

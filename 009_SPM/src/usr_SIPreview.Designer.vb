@@ -72,7 +72,6 @@ Partial Class usr_SIPreview
         'Bind
         '
         Me.Bind.DataMember = "tbl_stockimport"
-        Me.Bind.DataSource = GetType(TalvoVia.dts_stockimport)
         '
         'grid
         '

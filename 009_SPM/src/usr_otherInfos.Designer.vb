@@ -70,12 +70,10 @@ Partial Class usr_otherInfos
         'bind_devise
         '
         Me.bind_devise.DataMember = "DEVISES"
-        Me.bind_devise.DataSource = GetType(SPM.CDonneeStandard)
         '
         'bind_uom
         '
         Me.bind_uom.DataMember = "UOMS"
-        Me.bind_uom.DataSource = GetType(SPM.CDonneeStandard)
         '
         'cbx_cond
         '
@@ -92,7 +90,6 @@ Partial Class usr_otherInfos
         'bind_cond
         '
         Me.bind_cond.DataMember = "CONDITIONS"
-        Me.bind_cond.DataSource = GetType(SPM.CDonneeStandard)
         '
         'Label1
         '
