@@ -108,6 +108,12 @@ Public Class CGridBinder
 
     End Sub
 
+    ' Mono's grid maps its columns to the fields only when its own DataSource is set: bind it again
+    ' when the source or member of m_bind changes.
+    Private Sub m_bind_SourceChanged(ByVal sender As Object, ByVal e As EventArgs) Handles m_bind.DataSourceChanged, m_bind.DataMemberChanged
+        m_grid.DataSource = Nothing : m_grid.DataSource = m_bind
+    End Sub
+
     Public Sub setReadonlyColor(ByVal Color As Color)
         ' Every descriptor column must have a grid column of the same name.
         For Each ligneColonne As DTS_SpreadColonnes.TBL_SpreadColonneRow In m_gd.SpreadColonne.Rows
