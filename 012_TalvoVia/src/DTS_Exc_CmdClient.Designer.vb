@@ -689,8 +689,10 @@ Partial Public Class DTS_Exc_CmdClient
             MyBase.Columns.Add(Me.columnNUMDOC)
             Me.columnDSTOCUSTOMER = New Global.System.Data.DataColumn("DSTOCUSTOMER", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDSTOCUSTOMER)
+            Me.columnDSTOCUSTOMER.DefaultValue = False
             Me.columnDSTOFOUR = New Global.System.Data.DataColumn("DSTOFOUR", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDSTOFOUR)
+            Me.columnDSTOFOUR.DefaultValue = False
             Me.columnCRITICITE = New Global.System.Data.DataColumn("CRITICITE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCRITICITE)
             Me.columnSTATUT = New Global.System.Data.DataColumn("STATUT", GetType(String), Nothing, Global.System.Data.MappingType.Element)

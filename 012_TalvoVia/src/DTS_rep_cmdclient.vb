@@ -759,7 +759,7 @@ Public Class DTS_rep_cmdclient
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Private Sub InitClass()
-            ' No column sets AllowDBNull to False, a DefaultValue, AutoIncrement or a unique
+            ' No column sets AllowDBNull to False, a DefaultValue (but the drop-ship boxes), AutoIncrement or a unique
             ' constraint, and no primary key is declared. So every column may hold DBNull, and
             ' duplicate ID values are accepted even with EnforceConstraints True.
             Me.columnID = New Global.System.Data.DataColumn("ID", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
@@ -820,8 +820,10 @@ Public Class DTS_rep_cmdclient
             MyBase.Columns.Add(Me.columnCUST_ACKNOWLEDGMENT)
             Me.columnDSToRepairShop = New Global.System.Data.DataColumn("DSToRepairShop", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDSToRepairShop)
+            Me.columnDSToRepairShop.DefaultValue = False
             Me.columnDSToCustomer = New Global.System.Data.DataColumn("DSToCustomer", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDSToCustomer)
+            Me.columnDSToCustomer.DefaultValue = False
         End Sub
         
         ''' <summary>
