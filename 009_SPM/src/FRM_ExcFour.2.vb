@@ -53,7 +53,7 @@ Partial Public Class FRM_ExcFour
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Condition.DataSource = DonneesStandard
         Bind_ReceivingCondition.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
         Bind_PriorityLevel.DataSource = DonneesStandard
         Bind_Currency.DataSource = DonneesStandard

@@ -179,7 +179,7 @@ Partial Public Class FRM_ExcFour
         bind_PriorityLevel.DataSource = DonneesStandard
         BIND_DEVISEV.DataSource = DonneesStandard
         BIND_Currency.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
 
         Bind_TVA.DataSource = DonneesStandard

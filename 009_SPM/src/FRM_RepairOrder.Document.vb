@@ -32,7 +32,7 @@ Partial Public Class FRM_RepairOrder
         Bind_PriorityLevel.DataSource = DonneesStandard
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Currency.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
         Bind_TVA.DataSource = DonneesStandard
         Bind_RepairType.DataSource = DonneesStandard

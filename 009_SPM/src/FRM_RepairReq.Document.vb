@@ -31,7 +31,7 @@ Partial Public Class FRM_RepairReq
         If m_req Is Nothing Then m_req = New CRepairReq
 
         Bind_Conditions.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
         Bind_TVA.DataSource = DonneesStandard
         Bind_DeviseV.DataSource = DonneesStandard
