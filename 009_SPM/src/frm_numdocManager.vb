@@ -559,7 +559,7 @@ Public Class frm_numdocManager
     ''' The editing fields are usable only while a counter row is visible for the current format.
     ''' </summary>
     Private Sub Bind_formatTypeCompteur_2_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Bind_formatTypeCompteur_2.PositionChanged
-        If Bind_formatTypeCompteur_2.Count = 0 OrElse Bind_formatTypeCompteur_2.Current Is Nothing Then
+        If Bind_formatTypeCompteur_2.Position < 0 Then
             tbx_currentValue.Enabled = False
             tbx_digits.Enabled = False
             tbx_outletSpecific.Enabled = False
