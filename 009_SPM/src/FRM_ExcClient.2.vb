@@ -165,9 +165,9 @@ Partial Public Class FRM_ExcClient
     End Sub
 
     Private Sub bindDoc()
-        Bind_Cmd.DataSource = m_exc.CMD
+        Bind_Cmd.DataSource = m_exc.CMD.Table
         If m_exc.Ligne IsNot Nothing Then
-            Bind_Line.DataSource = m_exc.Line
+            Bind_Line.DataSource = m_exc.Line.Table
         End If
         ' Both bindings are reset even when there is no line, so Bind_Line keeps its earlier
         ' source.

@@ -49,8 +49,8 @@ Partial Public Class FRM_RepairReq
         Dim chargement As Boolean = Doc.ChargementEnCours
         Doc.ChargementEnCours = True
         UsR_General1.setReq(m_req, Me)
-        If m_req.Ligne IsNot Nothing Then Bind_Line.DataSource = m_req.Line
-        Bind_Cmd.DataSource = m_req.CMD
+        If m_req.Ligne IsNot Nothing Then Bind_Line.DataSource = m_req.Line.Table
+        Bind_Cmd.DataSource = m_req.CMD.Table
         Bind_Line.ResetBindings(False)
         Bind_Cmd.ResetBindings(False)
 

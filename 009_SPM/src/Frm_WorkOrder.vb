@@ -437,6 +437,7 @@ Public Class Frm_WorkOrder
         initUserDoc()
 
         bindCombos()
+        initCartouche()
         bindDoc()
 
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREA Then
@@ -446,7 +447,6 @@ Public Class Frm_WorkOrder
 
 
         initDTP()
-        initCartouche()
 
         Bind_Site.ResetBindings(False)
 
@@ -507,7 +507,7 @@ Public Class Frm_WorkOrder
     End Sub
 
     Private Sub bindDoc()
-        Bind_Cmd.DataSource = m_wo.CMD
+        Bind_Cmd.DataSource = m_wo.CMD.Table
         Bind_Cmd.ResetBindings(False)
     End Sub
 
