@@ -48,6 +48,7 @@ Public Class CPackingList
         Me.m_dtsLgn = New dts_lgnPackingList
 
         Dim dr As dts_packingList.TBL_PACKINGLISTRow = m_dts.TBL_PACKINGLIST.NewTBL_PACKINGLISTRow
+        dr.DATEPACKING = Now
         m_dts.TBL_PACKINGLIST.AddTBL_PACKINGLISTRow(dr)
         m_dts.AcceptChanges()
     End Sub
