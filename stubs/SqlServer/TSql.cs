@@ -291,8 +291,9 @@ namespace SqlServerStandIn
         private static bool SetOperand(List<Node> before, Node next)
         {
             var prev = before.Count > 0 ? before[before.Count - 1] : null;
-            return (prev == null || prev.IsWord("UNION") || prev.IsWord("ALL") || prev.IsWord("EXCEPT") || prev.IsWord("INTERSECT"))
-                && (next == null || next.IsWord("UNION") || next.IsWord("EXCEPT") || next.IsWord("INTERSECT") || next.IsWord("ORDER") || next.IsOp(";"));
+            bool afterSetOp = prev != null && (prev.IsWord("UNION") || prev.IsWord("ALL") || prev.IsWord("EXCEPT") || prev.IsWord("INTERSECT"));
+            return (afterSetOp || prev == null) && next != null && (next.IsWord("UNION") || next.IsWord("EXCEPT") || next.IsWord("INTERSECT"))
+                || afterSetOp && (next == null || next.IsWord("ORDER") || next.IsOp(";"));
         }
 
         private static bool InsertSource(List<Node> before)
