@@ -158,4 +158,15 @@ Public Class DatabaseGapTests
         Assert.Equal(2, CInt(vendor("TOTAL")))
     End Sub
 
+    ' Grid 2116 and its view: the customer credit notes of the accounting lists.
+    <Fact>
+    Public Sub CustomerCreditNotesAreListed()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSTATUT) VALUES (9198, 3, 'CNC-T1', 3, 61)")
+        Dim dts As New dts_listeCNC
+
+        Call New RSCustomerInvoice().getListeCNC(PeldeRex.eModeLoading.All).datasetBinary.ReadDataIntoDataSet(dts)
+
+        Assert.Equal("CNC-T1", dts.TBL_VLIST_CNC.Rows.Cast(Of dts_listeCNC.TBL_VLIST_CNCRow)().Single().NUMDOC)
+    End Sub
+
 End Class
