@@ -3012,6 +3012,8 @@ CREATE TABLE [dbo].[LGNCMDFOUR_DELAY] (
 	[ID] int identity(1,1) not null primary key,
 	[IDLGNCMDFOUR] int,
 	[DELAY_JUSTIFIED] bit,
-	[COMMENT] varchar(8000)
+	[COMMENT] varchar(8000),
+	[USER] int,
+	[DATE] datetime
 )
 GO

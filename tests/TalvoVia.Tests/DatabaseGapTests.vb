@@ -169,4 +169,19 @@ Public Class DatabaseGapTests
         Assert.Equal("CNC-T1", dts.TBL_VLIST_CNC.Rows.Cast(Of dts_listeCNC.TBL_VLIST_CNCRow)().Single().NUMDOC)
     End Sub
 
+    ' A grid save (CDataSetAdapter) writes its TOSAVE columns and [USER], [DATE]: the justification of a late PO line.
+    <Fact>
+    Public Sub ALatePOLineKeepsItsJustification()
+        Dim dts As New dts_stat_supplier_delay
+        Dim row As dts_stat_supplier_delay.TBL_lgncmdfour_delayRow = dts.TBL_lgncmdfour_delay.NewTBL_lgncmdfour_delayRow()
+        row.idlgncmdfour = 9199
+        row.DELAY_JUSTIFIED = True
+        row.COMMENT = "Strike at the carrier"
+        dts.TBL_lgncmdfour_delay.AddTBL_lgncmdfour_delayRow(row)
+
+        Call New RSVendor().saveSupplierLeadtimeAnalysis(1, dts)
+
+        Assert.Equal("Strike at the carrier", CStr(Scalar(m_db, "SELECT COMMENT FROM LGNCMDFOUR_DELAY WHERE IDLGNCMDFOUR = 9199")))
+    End Sub
+
 End Class
