@@ -533,13 +533,12 @@ CREATE TABLE [dbo].[CONTACTCMDCLIENT] (
 	[VILLE] varchar(1000),
 	[ETAT] varchar(1000),
 	[FONCTION] varchar(1000),
-	[NOMSITE] varchar(1000),
+	[SITA] varchar(1000),
 	[NOTE] varchar(8000),
 	[DEFAUT] bit,
 	[USER] int,
 	[DATE] datetime,
-	[IDCONTACTORIGINE] int,
-	[SITA] varchar(1000)
+	[IDCONTACTORIGINE] int
 )
 GO
 
