@@ -98,6 +98,8 @@ Partial Public Class FRM_ExcClient
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub FRM_ExcClient_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' Mono gives no binding context to the controls added to this box once the form had one: its combos get it here.
+        GPB_GENERAL.BindingContext = BindingContext
         ' Sites must be loaded first: initDocNumber and initUserDoc read CBX_SITE.SelectedValue.
         loadSites()
 
@@ -142,13 +144,10 @@ Partial Public Class FRM_ExcClient
     ''' <remarks></remarks>
     Private Sub initCartouche()
 
-        ' Only empty fields are filled, so an existing order keeps its stored date, currency and
+        ' Only empty fields are filled, so an existing order keeps its stored currency and
         ' priority.
         With m_exc.CMD
 
-
-            '----| date de la commande
-            If .IsDATECMDNull Then .DATECMD = DTP_DATE.Value
 
             '----| devise du document
             If .IsIDCURRENCYNull Then .IDCURRENCY = GetIDDeviseDefaut()
@@ -283,6 +282,9 @@ Partial Public Class FRM_ExcClient
             value = m_exc.CMD.USER_DOC
             TBX_USER.Text = value
         End If
+        ' The dates are set before bindDoc, as Mono's binding throws on an empty date.
+        If m_exc.CMD.IsDATECMDNull Then m_exc.CMD.DATECMD = DTP_DATE.Value
+        If m_exc.CMD.IsDATERECEPTIONCMDNull Then m_exc.CMD.DATERECEPTIONCMD = DTP_DateReception.Value
         m_exc.Dataset.AcceptChanges()
 
         setTitle()
