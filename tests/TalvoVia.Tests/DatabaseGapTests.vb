@@ -56,6 +56,17 @@ Public Class DatabaseGapTests
         Assert.Equal("QTN-" & (CInt(first.Substring(4)) + 1).ToString("000000"), second)
     End Sub
 
+    ' The customer invoice window shows its root and counter (getRacineNumdoc); its save takes getNextDocNumber: the same number.
+    <Fact>
+    Public Sub AnInvoiceNumberReadsTheSameInTheWindowAndOnSave()
+        Dim shown As RSCustomerInvoice.CInvoiceNumDoc = New RSCustomerInvoice().getRacineNumdoc(1, False, 0)
+        Dim rs As New RSDocType
+        Dim idFormat As Integer = CInt(rs.getFormatSubTypeDoc("ORD", "BD_CustomerInvoice", 1).Tables(0).Rows(0)(0))
+
+        Assert.Equal("CI-", shown.racine)
+        Assert.Equal(shown.racine & shown.NumericField, rs.getNextDocNumber(idFormat, True))
+    End Sub
+
     ' (SELECT ...) UNION (SELECT ...): the base unit of the part and its other units.
     <Fact>
     Public Sub APartListsItsUnitsOfMeasure()
