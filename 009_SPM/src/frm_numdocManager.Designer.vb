@@ -113,7 +113,7 @@ Partial Class frm_numdocManager
         '
         'tbx_racine
         '
-        Me.tbx_racine.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Bind_Document, "racine", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.tbx_racine.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Bind_Document, "racine", True))
         Me.tbx_racine.Location = New System.Drawing.Point(385, 12)
         Me.tbx_racine.Name = "tbx_racine"
         Me.tbx_racine.Size = New System.Drawing.Size(100, 20)
