@@ -25,6 +25,12 @@ Public Class FRM_BinNumberManagement
     Private m_chargement As Boolean = False
     Private Const CONST_NBMAX As Integer = 100
 
+    ' Mono's grid maps its columns to the fields only when its own DataSource is set: bind it again
+    ' when the source of Bind changes.
+    Private Sub Bind_DataSourceChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Bind.DataSourceChanged
+        dtg.DataSource = Nothing : dtg.DataSource = Bind
+    End Sub
+
     Private Sub btn_create_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_create.Click
         createBinNumber()
     End Sub

@@ -4,6 +4,12 @@ Public Class FRM_SearchVendorFromRef
     Dim m_dts As DTS_SearchVendorFromPN
     Dim m_gridSel As CDatagridviewSelectionManager
 
+    ' Mono's grid maps its columns to the fields only when its own DataSource is set: bind it again
+    ' when the source of bind changes.
+    Private Sub bind_DataSourceChanged(ByVal sender As Object, ByVal e As EventArgs) Handles bind.DataSourceChanged
+        grid.DataSource = Nothing : grid.DataSource = bind
+    End Sub
+
     Private Sub btn_refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_refresh.Click
         DebutAttente()
         m_dts = New DTS_SearchVendorFromPN
