@@ -158,4 +158,30 @@ Public Class DatabaseGapTests
         Assert.Equal(2, CInt(vendor("TOTAL")))
     End Sub
 
+    ' Grid 2116 and its view: the customer credit notes of the accounting lists.
+    <Fact>
+    Public Sub CustomerCreditNotesAreListed()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSTATUT) VALUES (9198, 3, 'CNC-T1', 3, 61)")
+        Dim dts As New dts_listeCNC
+
+        Call New RSCustomerInvoice().getListeCNC(PeldeRex.eModeLoading.All).datasetBinary.ReadDataIntoDataSet(dts)
+
+        Assert.Equal("CNC-T1", dts.TBL_VLIST_CNC.Rows.Cast(Of dts_listeCNC.TBL_VLIST_CNCRow)().Single().NUMDOC)
+    End Sub
+
+    ' A grid save (CDataSetAdapter) writes its TOSAVE columns and [USER], [DATE]: the justification of a late PO line.
+    <Fact>
+    Public Sub ALatePOLineKeepsItsJustification()
+        Dim dts As New dts_stat_supplier_delay
+        Dim row As dts_stat_supplier_delay.TBL_lgncmdfour_delayRow = dts.TBL_lgncmdfour_delay.NewTBL_lgncmdfour_delayRow()
+        row.idlgncmdfour = 9199
+        row.DELAY_JUSTIFIED = True
+        row.COMMENT = "Strike at the carrier"
+        dts.TBL_lgncmdfour_delay.AddTBL_lgncmdfour_delayRow(row)
+
+        Call New RSVendor().saveSupplierLeadtimeAnalysis(1, dts)
+
+        Assert.Equal("Strike at the carrier", CStr(Scalar(m_db, "SELECT COMMENT FROM LGNCMDFOUR_DELAY WHERE IDLGNCMDFOUR = 9199")))
+    End Sub
+
 End Class
