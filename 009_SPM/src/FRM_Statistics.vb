@@ -444,7 +444,7 @@ Public Class FRM_Statistics
             For j = 0 To Taille - 1
                 ' Table 2 must hold NbSite × Taille rows, ordered by site and then by column. With
                 ' 13 columns, site 1 starts at row 13. Fewer rows raise IndexOutOfRangeException.
-                arrObj1(j) = DS.Tables(2).Rows(i * Taille + j)
+                arrObj1(j) = DS.Tables(2).Rows(i * Taille + j)(0)
             Next
             MonTable.Rows.Add(arrObj1)
         Next

@@ -920,6 +920,8 @@ namespace SqlServerStandIn
                 {
                     var it = items[k];
                     if (it.Any(x => x.IsOp("*"))) break;
+                    string varType; // a bare variable: the type of its DECLARE
+                    if (result.DeclTypes[k] == "" && it[0].T != null && it[0].T.Kind == TokKind.Var && f.Types.TryGetValue(it[0].T.Text, out varType)) { result.DeclTypes[k] = Types.Declared(varType); continue; }
                     if (result.DeclTypes[k] != "" || it.Count < 2) continue;
                     int e = it.Count > 2 && it[1].IsOp("=") ? 2 : 0;
                     if (e + 1 >= it.Count || !it[e + 1].IsParen) continue;
