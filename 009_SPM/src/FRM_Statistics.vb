@@ -413,6 +413,8 @@ Public Class FRM_Statistics
             OneReq = "EXEC CALCULSTATISTIQUES_NBREQ_SITE_MOIS " + Me.CBX_YEAR.Text + "," + InterSite.ToString
 
             ds = webFreeRequest.ExecuteRequest(OneReq)
+            ' The cross table names its own columns: a site, then one per month.
+            FPS_RESULT_Sheet1.AutoGenerateColumns = True
             FPS_RESULT_Sheet1.DataSource = ConstruitCrossTable(ds)
             Me.nbline.Text = ds.Tables(0).Rows.Count
             FinAttente(True)
