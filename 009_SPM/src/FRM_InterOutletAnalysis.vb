@@ -41,6 +41,8 @@ Public Class FRM_InterOutletAnalysis
         ' through that DataMember.
         cds.ReadDataIntoDataSet(DirectCast(dsStat, DataSet))
         Bind.DataSource = dsStat
+        ' Mono maps the grid's columns to the fields only when the grid's own DataSource is set.
+        grid.DataSource = Nothing : grid.DataSource = Bind
         FinAttente(False)
     End Sub
 

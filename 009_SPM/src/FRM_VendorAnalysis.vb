@@ -50,6 +50,8 @@ Public Class FRM_VendorAnalysis
         End Select
         'binding
         Bind.DataSource = dtsResult
+        ' Mono maps the grid's columns to the fields only when the grid's own DataSource is set.
+        grid.DataSource = Nothing : grid.DataSource = Bind
         ' Every query must fill STAT_POPERFOUR, the member the grid's BindingSource reads.
         ' Otherwise the grid stays empty and the count shows 0.
         nbline.Text = CStr(dtsResult.STAT_POPERFOUR.Rows.Count)

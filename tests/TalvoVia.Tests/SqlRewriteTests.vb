@@ -30,14 +30,14 @@ Public Class SqlRewriteTests
     <Fact>
     Public Sub RatesOfADayAreSavedListedAndConverted()
         Dim rs As New RSRate
-        rs.save("2024-03-05", Rates(1, 1D, 2, 1.25D, 3, 0.75D), 1)
+        rs.save("2024-03-05", Rates(2, 1D, 1, 1.25D, 3, 0.75D), 2)
 
         Dim listed As DataTable = rs.GetExchangeRates(New Date(2024, 3, 5)).Tables(0)
-        Dim usd As DataRow = listed.Select("IDDEVISE = 2")(0)
+        Dim usd As DataRow = listed.Select("IDDEVISE = 1")(0)
 
         Assert.Equal(1.25D, CDec(usd("TAUX")))
         Assert.Equal("EUR", CStr(usd("DEVISEREF")))
-        Assert.Equal(0.6D, Math.Round(CDec(rs.GetConversionRate(2, 3, New Date(2024, 3, 5), False)), 4))
+        Assert.Equal(0.6D, Math.Round(CDec(rs.GetConversionRate(1, 3, New Date(2024, 3, 5), False)), 4))
         Assert.False(rs.saisieTaux("2024-03-05"))
     End Sub
 

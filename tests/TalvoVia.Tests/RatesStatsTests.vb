@@ -1,0 +1,83 @@
+Imports Xunit
+
+''' <summary>
+''' Exchange rates (typed by hand, imported from the rates feed) and the statistics of the Tools menu,
+''' through the services that their windows call, against the seeded database (EUR is currency 2).
+''' </summary>
+<Collection("Database")>
+Public Class RatesStatsTests
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+    End Sub
+
+    <Fact>
+    Public Sub ARateTypedForADayIsSavedShownAgainAndUsedToConvert()
+        Dim rs As New RSRate
+        Dim day As New Date(2031, 3, 4)
+        Dim rates As DataSet = rs.GetExchangeRates(day)
+        Dim usd As DataRow = rates.Tables(0).Select("IDDEVISE = 1")(0)
+        usd("TAUX") = 1.25D
+        rs.save(day.ToString("MM/dd/yyyy"), rates.GetChanges, 2)
+
+        Assert.Equal(1.25D, CDec(rs.GetExchangeRates(day).Tables(0).Select("IDDEVISE = 1")(0)("TAUX")))
+        ' The rate stays in force on the days after, and converts one euro into 1.25 dollars.
+        Assert.Equal(1.25D, CDec(rs.GetExchangeRates(day.AddDays(3)).Tables(0).Select("IDDEVISE = 1")(0)("TAUX")))
+        Assert.Equal(1.25D, CDec(rs.GetConversionRate(2, 1, day, False)))
+    End Sub
+
+    <Fact>
+    Public Sub ADayBeforeAnyRateListsTheCurrenciesWithARateThatTakesDecimals()
+        Dim rates As DataSet = New RSRate().GetExchangeRates(New Date(2001, 1, 1))
+        Assert.True(rates.Tables(0).Rows.Count >= 3)
+        Assert.True(TypeOf rates.Tables(0).Rows(0)("TAUX") Is DBNull)
+        rates.Tables(0).Rows(0)("TAUX") = 1.25D
+        Assert.Equal(1.25D, CDec(rates.Tables(0).Rows(0)("TAUX")))
+    End Sub
+
+    <Fact>
+    Public Sub TheRatesFeedIsStoredPerEuroForEachDayItGives()
+        Dim db As New AMS_DBTools.CDBAccess
+        db.openBase()
+        Dim rate As New CRate
+        rate.setDbAccess(db)
+        rate.UpdateCompensationRates(eRecuperationMode.Mode90jEuro)
+        db.closeBase()
+
+        Assert.Equal(1.0875D, CDec(Scalar(m_db, "SELECT TAUX FROM TAUX WHERE IDDEVISE = 1 AND IDDEVISEREF = 2 AND [DATE] = @p0", New Date(2026, 12, 11))))
+        Assert.Equal(0.8431D, CDec(Scalar(m_db, "SELECT TAUX FROM TAUX WHERE IDDEVISE = 3 AND IDDEVISEREF = 2 AND [DATE] = @p0", New Date(2026, 12, 9))))
+        ' A currency of the feed that SPM doesn't know (JPY) is left out.
+        Assert.Equal(2, CInt(Scalar(m_db, "SELECT COUNT(*) FROM TAUX WHERE [DATE] = @p0", New Date(2026, 12, 10))))
+    End Sub
+
+    <Fact>
+    Public Sub TheProcessStatisticsGiveTheMonthsThenEmptyTotalAndAverageRows()
+        Execute(m_db, "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, IDSITE, DATECMD, NUMDOC) VALUES (701, 3, 1, @p0, 'REQ-S1')", New Date(2029, 5, 10))
+        Execute(m_db, "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, SELECTION, QTE) VALUES (701, 701, 1, 1)")
+        Dim stat As DataTable = New RSFreeRequest().ExecuteRequest("EXEC CALCULSTATISTIQUES 2029,0,0,0").Tables(0)
+        Assert.Equal(15, stat.Rows.Count)
+        Assert.Equal(1, CInt(stat.Rows(4)("NBREQ")))
+        For i As Integer = 12 To 14
+            Assert.Equal(0, CInt(stat.Rows(i)("NBREQ")))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheVendorAnalysisCountsThePurchaseOrdersAndLinesOfEachVendorPerMonth()
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD, NUMDOC) VALUES (701, 4, 1, @p0, 'PO-S1')", New Date(2028, 2, 3))
+        Execute(m_db, "INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, SELECTION, QTE) VALUES (701, 701, 1, 2)")
+        Execute(m_db, "INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, SELECTION, QTE) VALUES (702, 701, 1, 3)")
+        Dim rs As New RSFreeRequest
+        Dim pos As New DTS_POPerVendor, lines As New DTS_POPerVendor
+        rs.getPOPerVendor(2028, 1).ReadDataIntoDataSet(pos)
+        rs.getItemsPerVendor(2028, 0).ReadDataIntoDataSet(lines)
+
+        Assert.Equal("VEND1", pos.STAT_POPERFOUR(0).VENDOR)
+        Assert.Equal(1, pos.STAT_POPERFOUR(0)._02)
+        Assert.Equal(1, pos.STAT_POPERFOUR(0).TOTAL)
+        Assert.Equal(2, lines.STAT_POPERFOUR(0)._02)
+    End Sub
+
+End Class
