@@ -927,8 +927,7 @@ Public Module Module1
             .Locked = Colonne.Locked
             .HorizontalAlignment = Colonne.HAlign
             If Not Colonne.CellType Is Nothing Then .CellType = Colonne.CellType
-            ' A column bound to a named field keeps its place when the data source is set.
-            If Not String.IsNullOrEmpty(Colonne.Champs) Then .DataField = Colonne.Champs : Sheet.AutoGenerateColumns = False
+            If Not String.IsNullOrEmpty(Colonne.Champs) Then .DataField = Colonne.Champs
         End With
     End Sub
 
