@@ -1,0 +1,161 @@
+Imports Xunit
+
+''' <summary>
+''' What the database of db/ must hold for the saves, rights, numbers, procedures and SQL that the
+''' windows send through TalvoVia's services (issue 19).
+''' </summary>
+<Collection("Database")>
+Public Class DatabaseGapTests
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+    End Sub
+
+    ' CTable.save and modify write [USER] and DATE beside the columns of each list.
+    <Fact>
+    Public Sub GeneralDataAndGroupsSaveAndShowAgain()
+        Dim rs As New RSGeneralData
+        Dim types As RSGeneralData.TypeParametre() = { _
+            RSGeneralData.TypeParametre.ATAChapter, RSGeneralData.TypeParametre.Certification, RSGeneralData.TypeParametre.CertifType, _
+            RSGeneralData.TypeParametre.Cond, RSGeneralData.TypeParametre.Cost, RSGeneralData.TypeParametre.CustomTariffHeading, _
+            RSGeneralData.TypeParametre.DelayPayment, RSGeneralData.TypeParametre.Description, RSGeneralData.TypeParametre.Documentation, _
+            RSGeneralData.TypeParametre.Trace, RSGeneralData.TypeParametre.Effectivity, RSGeneralData.TypeParametre.Family, _
+            RSGeneralData.TypeParametre.ImportLicence, RSGeneralData.TypeParametre.Localisation, RSGeneralData.TypeParametre.Maintenance, _
+            RSGeneralData.TypeParametre.MilitarySpec, RSGeneralData.TypeParametre.ModePayment, RSGeneralData.TypeParametre.NATOSpec, _
+            RSGeneralData.TypeParametre.OtherSpec, RSGeneralData.TypeParametre.Reliability, RSGeneralData.TypeParametre.Job, _
+            RSGeneralData.TypeParametre.VAT, RSGeneralData.TypeParametre.Department, RSGeneralData.TypeParametre.TypeAlternate}
+        For Each t In types
+            Dim id As Integer = rs.save(t, "New " & t.ToString(), 1)
+            Assert.Equal(0, rs.modify(t, id, "Kept " & t.ToString(), 1))
+            Dim liste As DataTable = rs.getListe(t).Tables(0)
+            Assert.True(liste.Select(liste.Columns(0).ColumnName & " = " & id & " AND " & liste.Columns(1).ColumnName & " = 'Kept " & t.ToString() & "'").Length = 1, t.ToString())
+        Next
+        For Each t In {RSGeneralData.TypeParametre.Incoterm, RSGeneralData.TypeParametre.Cond, RSGeneralData.TypeParametre.Commentaire, RSGeneralData.TypeParametre.VendorCategory}
+            Assert.True(rs.saveDoubleElement(t, "D" & CInt(t), "Second " & t.ToString(), 1) > 0, t.ToString())
+        Next
+
+        Dim groups As New RSGroup
+        Dim idGroup As Integer = groups.save("Buyers", 1)
+        groups.modify(idGroup, "Senior buyers", 1)
+
+        Assert.Equal(1, groups.getListe().Tables(0).Select("IDGROUPE = " & idGroup & " AND LIBELLE = 'Senior buyers'").Length)
+    End Sub
+
+    ' The quotation window takes its number as CNumdocTool.getNumdoc does: the site's format, then the next number.
+    <Fact>
+    Public Sub ASecondQuotationGetsTheNumberAfterTheFirst()
+        Dim rs As New RSDocType
+        Dim idFormat As Integer = CInt(rs.getFormatSubTypeDoc("ORD", "BD_Quotation", 1).Tables(0).Rows(0)(0))
+
+        Dim first As String = rs.getNextDocNumber(idFormat, False)
+        Dim second As String = rs.getNextDocNumber(idFormat, False)
+
+        Assert.Matches("^QTN-\d{6}$", first)
+        Assert.Equal("QTN-" & (CInt(first.Substring(4)) + 1).ToString("000000"), second)
+    End Sub
+
+    ' (SELECT ...) UNION (SELECT ...): the base unit of the part and its other units.
+    <Fact>
+    Public Sub APartListsItsUnitsOfMeasure()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN, IDUOMBASE, UNITCANBESPLIT) VALUES (9191, 'UOM-PN', 1, 0)")
+        Execute(m_db, "INSERT INTO UOM (IDUOM, LIBELLE, COEF) VALUES (9192, 'BOX', 12)")
+        Execute(m_db, "INSERT INTO UOMPN (IDREF, IDUOM, VALEUR, DIVISIBLE) VALUES (9191, 9192, '12', 1)")
+        Dim dba As New AMS_DBTools.CDBAccess
+        dba.openBase()
+        Try
+            Dim pn As New CPN
+            pn.setAccesBD(dba)
+            pn.IDRef = 9191
+
+            Dim uoms As DataTable = pn.GetListeUOM().Tables(0)
+
+            Assert.Equal(2, uoms.Rows.Count)
+            Assert.Equal("12", CStr(uoms.Select("IDUOM = 9192")(0)("VALEUR")))
+        Finally
+            dba.closeBase()
+        End Try
+    End Sub
+
+    ' INSERT INTO PREFSPREAD(...) (SELECT ...): a new user gets the default columns of every grid.
+    <Fact>
+    Public Sub ANewUserSavesWithTheDefaultGridColumns()
+        Dim user As New CUser
+        user.Nom = "Moreau"
+        user.Prenom = "Luc"
+        user.Login = "lmoreau"
+        user.Password = "x"
+        user.IDGroupe = 1
+        user.Sites = New Integer() {1}
+
+        Dim id As Integer = New RSUser().save(user, 1)
+
+        Assert.Equal("lmoreau", CStr(Scalar(m_db, "SELECT LOGIN FROM UTILISATEUR WHERE IDUTILISATEUR = @p0", id)))
+        Assert.Equal(CInt(Scalar(m_db, "SELECT COUNT(*) FROM SPREADCOLONNE LEFT JOIN SPREAD ON SPREAD.IDSPREAD = SPREADCOLONNE.IDSPREAD WHERE SPREAD.NEW IS NULL")), _
+                     CInt(Scalar(m_db, "SELECT COUNT(*) FROM PREFSPREAD WHERE IDUTILISATEUR = @p0", id)))
+    End Sub
+
+    ' Module_UserRights looks a right up by name (and category): a right without a row grants nothing.
+    <Fact>
+    Public Sub TheAdminGroupHoldsTheRightsTheWindowsCheck()
+        Dim rights As DataSet = New RSGroup().getRights(1)
+        Dim checked As String(,) = { _
+            {"Category_Parameters", "Right_CustomerExclusivityManager"}, {"Category_Parameters", "Right_CompensationRateManager"}, _
+            {"Category_Parameters", "Right_DocType"}, {"Category_PN", "Right_Pictures"}, {"Category_PO", "Right_Reminder"}, _
+            {"Category_Customer", "Right_Lock"}, {"Category_StockInformation", "Right_BinNumber"}, {"Category_StockInformation", "Right_ILS"}}
+        For i As Integer = 0 To checked.GetLength(0) - 1
+            Dim category As DataRow = rights.Tables("CATEGORIES").Select("LIBELLE = '" & checked(i, 0) & "'").Single()
+            Dim right As DataRow = category.GetChildRows("Categories").Single(Function(r) CStr(r("LIBELLE")) = checked(i, 1))
+            Assert.True(CBool(right("MODIFIER")) AndAlso CBool(right("CREER")) AndAlso CBool(category("CONSULTER")), checked(i, 1))
+        Next
+    End Sub
+
+    ' The procedure GET_SEARCH_VENDOR_FROM_PN: the vendors whose catalogue holds a part number like the one typed.
+    <Fact>
+    Public Sub SearchVendorFromPNFindsTheVendorsOfAPart()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN) VALUES (9193, 'SVP-100-A')")
+        Execute(m_db, "INSERT INTO CATALOGUE (IDCAT, IDTIERS, IDREF) VALUES (9193, 4, 9193)")
+        Dim dts As New DTS_SearchVendorFromPN
+
+        Call New RSPN().getVendorFromPN("SVP-100").ReadDataIntoDataSet(dts)
+
+        Dim found As DTS_SearchVendorFromPN.GET_SEARCH_VENDOR_FROM_PNRow = dts.GET_SEARCH_VENDOR_FROM_PN.Rows.Cast(Of DTS_SearchVendorFromPN.GET_SEARCH_VENDOR_FROM_PNRow)().Single()
+        Assert.Equal("SVP-100-A", found.pn)
+        Assert.Equal(4, found.idtiers)
+    End Sub
+
+    ' The view VDETAILBINNUMBER: a bin holding stock is used and shows its PN and store; an empty bin lists only with the unused ones.
+    <Fact>
+    Public Sub BinNumbersListWithTheirUse()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN) VALUES (9194, 'BIN-PN')")
+        Execute(m_db, "INSERT INTO LOCALISATION (IDLOCALISATION, LIBELLE) VALUES (9194, 'ZB-01')")
+        Execute(m_db, "INSERT INTO LOCALISATION (IDLOCALISATION, LIBELLE) VALUES (9195, 'ZB-02')")
+        Execute(m_db, "INSERT INTO STOCK (IDDEPOT, IDREF, IDLOCALISATION, QTESTOCK, QTECMD) VALUES (2, 9194, 9194, 3, 0)")
+        Dim used As New DTS_VDETAILBINNUMBER
+        Dim all As New DTS_VDETAILBINNUMBER
+
+        Call New RSStore().getBinNumber("ZB-", False).ReadDataIntoDataSet(used)
+        Call New RSStore().getBinNumber("ZB-", True).ReadDataIntoDataSet(all)
+
+        Dim bin As DTS_VDETAILBINNUMBER.VDETAILBINNUMBERRow = used.VDETAILBINNUMBER.Rows.Cast(Of DTS_VDETAILBINNUMBER.VDETAILBINNUMBERRow)().Single()
+        Assert.Equal("BIN-PN", bin.PN)
+        Assert.Equal(CStr(Scalar(m_db, "SELECT NOM FROM TIERS WHERE IDTIERS = 2")), bin.LIBELLE_DEPOT)
+        Assert.Equal(2, all.VDETAILBINNUMBER.Rows.Count)
+    End Sub
+
+    ' The statistics procedures of the vendor analysis: one count per vendor and month of the year.
+    <Fact>
+    Public Sub VendorAnalysisCountsThePurchaseOrdersOfEachMonth()
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD) VALUES (9196, 4, 1, @p0)", New Date(2019, 3, 4))
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD) VALUES (9197, 4, 1, @p0)", New Date(2019, 3, 20))
+        Dim dts As New DTS_POPerVendor
+
+        Call New RSFreeRequest().getPOPerVendor(2019, 1).ReadDataIntoDataSet(dts)
+
+        Dim vendor As DataRow = dts.STAT_POPERFOUR.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(2, CInt(vendor("03")))
+        Assert.Equal(2, CInt(vendor("TOTAL")))
+    End Sub
+
+End Class
