@@ -49,6 +49,7 @@ namespace FarPoint.Win.Spread
         public CellHorizontalAlignment? HAlign;
         public CellVerticalAlignment? VAlign;
         public string DataField;
+        public bool DataFieldSet; // set by the program, not by the columns generated from a data source
         public Font Font;
         public bool Expandable = true, Expanded;
         public Axis CopyStyle()
@@ -121,7 +122,7 @@ namespace FarPoint.Win.Spread
         public CellHorizontalAlignment HorizontalAlignment { get { return A.HAlign ?? CellHorizontalAlignment.General; } set { Set(a => a.HAlign = value); } }
         public CellVerticalAlignment VerticalAlignment { get { return A.VAlign ?? CellVerticalAlignment.General; } set { Set(a => a.VAlign = value); } }
         public bool AllowAutoSort { get { return A.AllowAutoSort; } set { Set(a => a.AllowAutoSort = value); } }
-        public string DataField { get { return A.DataField; } set { Set(a => a.DataField = value); sheet.Rebind(); } }
+        public string DataField { get { return A.DataField; } set { Set(a => { a.DataField = value; a.DataFieldSet = true; }); sheet.Rebind(); } }
         public bool Resizable { get { return A.Resizable; } set { Set(a => a.Resizable = value); } }
         public Color BackColor { get { return A.BackColor; } set { Set(a => a.BackColor = value); } }
         public Color ForeColor { get { return A.ForeColor; } set { Set(a => a.ForeColor = value); } }

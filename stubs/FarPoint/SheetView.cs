@@ -433,7 +433,8 @@ namespace FarPoint.Win.Spread
                         // Child relations show up as list-typed properties: they are child views, not columns.
                         props = new PropertyDescriptorCollection(ListBindingHelper.GetListItemProperties(list).Cast<PropertyDescriptor>()
                             .Where(p => !typeof(IList).IsAssignableFrom(p.PropertyType) && !typeof(IBindingList).IsAssignableFrom(p.PropertyType)).ToArray());
-                        if (AutoGenerateColumns)
+                        // Columns that the program bound to fields (DataField) keep their place: no columns are generated then.
+                        if (AutoGenerateColumns && !cols.Any(c => c.DataFieldSet))
                         {
                             ColumnCount = props.Count;
                             for (int i = 0; i < props.Count; i++)
