@@ -291,6 +291,7 @@ namespace SqlServerStandIn
         private static bool SetOperand(List<Node> before, Node next)
         {
             var prev = before.Count > 0 ? before[before.Count - 1] : null;
+            if (prev == null && next == null) return false; // a lone subquery, e.g. the operand of CAST, keeps its parentheses
             return (prev == null || prev.IsWord("UNION") || prev.IsWord("ALL") || prev.IsWord("EXCEPT") || prev.IsWord("INTERSECT"))
                 && (next == null || next.IsWord("UNION") || next.IsWord("EXCEPT") || next.IsWord("INTERSECT") || next.IsWord("ORDER") || next.IsOp(";"));
         }

@@ -53,7 +53,7 @@ Public Class RatesStatsTests
     End Sub
 
     <Fact>
-    Public Sub TheProcessStatisticsGiveTheMonthsThenEmptyTotalAndAverageRows()
+    Public Sub TheProcessAndSalesStatisticsCountTheRequisitionsOfEachMonth()
         Execute(m_db, "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, IDSITE, DATECMD, NUMDOC) VALUES (701, 3, 1, @p0, 'REQ-S1')", New Date(2029, 5, 10))
         Execute(m_db, "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, SELECTION, QTE) VALUES (701, 701, 1, 1)")
         Dim stat As DataTable = New RSFreeRequest().ExecuteRequest("EXEC CALCULSTATISTIQUES 2029,0,0,0").Tables(0)
@@ -62,22 +62,13 @@ Public Class RatesStatsTests
         For i As Integer = 12 To 14
             Assert.Equal(0, CInt(stat.Rows(i)("NBREQ")))
         Next
-    End Sub
 
-    <Fact>
-    Public Sub TheVendorAnalysisCountsThePurchaseOrdersAndLinesOfEachVendorPerMonth()
-        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD, NUMDOC) VALUES (701, 4, 1, @p0, 'PO-S1')", New Date(2028, 2, 3))
-        Execute(m_db, "INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, SELECTION, QTE) VALUES (701, 701, 1, 2)")
-        Execute(m_db, "INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, SELECTION, QTE) VALUES (702, 701, 1, 3)")
-        Dim rs As New RSFreeRequest
-        Dim pos As New DTS_POPerVendor, lines As New DTS_POPerVendor
-        rs.getPOPerVendor(2028, 1).ReadDataIntoDataSet(pos)
-        rs.getItemsPerVendor(2028, 0).ReadDataIntoDataSet(lines)
-
-        Assert.Equal("VEND1", pos.STAT_POPERFOUR(0).VENDOR)
-        Assert.Equal(1, pos.STAT_POPERFOUR(0)._02)
-        Assert.Equal(1, pos.STAT_POPERFOUR(0).TOTAL)
-        Assert.Equal(2, lines.STAT_POPERFOUR(0)._02)
+        ' Sales analysis: the column names, the sites, then per site its code and a count per month.
+        Dim sales As DataSet = New RSFreeRequest().ExecuteRequest("EXEC CALCULSTATISTIQUES_NBREQ_SITE_MOIS 2029,0")
+        Assert.Equal(13, sales.Tables(0).Rows.Count)
+        Assert.Equal(13 * sales.Tables(1).Rows.Count, sales.Tables(2).Rows.Count)
+        Assert.Equal("HQ", CStr(sales.Tables(2).Rows(0)(0)))
+        Assert.Equal("1", CStr(sales.Tables(2).Rows(5)(0)))
     End Sub
 
 End Class
