@@ -414,7 +414,8 @@ Public Class FRM_Statistics
 
             ds = webFreeRequest.ExecuteRequest(OneReq)
             ' The cross table names its own columns: a site, then one per month.
-            FPS_RESULT_Sheet1.AutoGenerateColumns = True
+            FPS_RESULT_Sheet1.ColumnCount = 0
+            FPS_RESULT_Sheet1.AutoGenerateColumns = True : FPS_RESULT_Sheet1.DataAutoHeadings = True
             FPS_RESULT_Sheet1.DataSource = ConstruitCrossTable(ds)
             Me.nbline.Text = ds.Tables(0).Rows.Count
             FinAttente(True)
