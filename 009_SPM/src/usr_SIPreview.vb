@@ -101,6 +101,8 @@ Public Class usr_SIPreview
 
         Bind.DataMember = dataset.Tables(0).TableName
         Bind.Filter = "PNISFOUND = 1 and ISUOMFOUND = 1"
+        ' Mono maps the grid's columns to the fields only when the grid's own DataSource is set.
+        grid.DataSource = Nothing : grid.DataSource = Bind
 
 
     End Sub

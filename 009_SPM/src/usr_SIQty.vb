@@ -96,6 +96,10 @@ Public Class usr_SIQty
             Else
                 m_obj.Qty = CDec(tbx_qty.Text)
                 m_obj.QtyCol = 0
+                ' Every line takes the constant quantity, as the column mode writes each row's.
+                For Each ligne As CImportPN In m_obj.Result
+                    ligne.QTY = m_obj.Qty
+                Next
             End If
         End If
 
