@@ -244,13 +244,14 @@ Public Class CVendor
         result.Added = collectionPN.Count
         result.Added -= result.Updated
 
+        ' An empty catalogue gives no max: its first ids are 1.
         Dim idCatParPN As New Hashtable
         Dim idCat As Integer
         'créer les éventuels entrées dans catalogue, puis remplir la table prixcat
         For Each item As String In collectionPN
             'créer tout les nouveaux PN
 
-            idCat = CInt(Me.dbAccess.executeRequeteSelectUnique("select max(idcat) + 1 from catalogue"))
+            idCat = CInt(ConvertDBNull(Me.dbAccess.executeRequeteSelectUnique("select max(idcat) + 1 from catalogue"), 1))
             queryString = "insert into catalogue values (" & idCat.ToString & ", " & idtiers.ToString & ", " & item & ", null, " & iduser.ToString & ", '" & datePrice.ToShortDateString & "')"
             Me.dbAccess.executeRequeteAction(queryString)
             idCatParPN.Add(item, idCat)
@@ -277,7 +278,7 @@ Public Class CVendor
             'verifier si le prix de ce PN existe déjà
             prixRow = CType(pricesRow(i), dts_priceList.TBL_PriceRow)
 
-            idPrixCat = CInt(Me.dbAccess.executeRequeteSelectUnique("select max(idprixcat) + 1 from prixcat"))
+            idPrixCat = CInt(ConvertDBNull(Me.dbAccess.executeRequeteSelectUnique("select max(idprixcat) + 1 from prixcat"), 1))
             queryString = "insert into prixcat values(" & idPrixCat.ToString & ", " & idCatParPN(prixRow.IDREF.ToString).ToString & ", " & prixRow.IDCOND & ", " & prixRow.IDUOM & ", " & prixRow.IDDevise & ", "
             queryString &= prixRow.MINVALUE & ", "
 
