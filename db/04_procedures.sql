@@ -75,12 +75,13 @@ BEGIN
 END
 GO
 
--- Currencies with their rate of the day and the reference currency.
+-- Currencies with the rate in force on the day (the last one entered up to it) and the reference currency.
 CREATE PROCEDURE [dbo].[GETCURRENCYRATE] @date datetime
 AS
 BEGIN
 	SELECT DEVISE.IDDEVISE, DEVISE.LIBELLE, DEVISE.TAUXSECU, TAUX.TAUX, TAUX.IDDEVISEREF, DREF.LIBELLE AS DEVISEREF
-	FROM DEVISE LEFT JOIN TAUX ON TAUX.IDDEVISE = DEVISE.IDDEVISE AND TAUX.DATE = @date LEFT JOIN DEVISE DREF ON DREF.IDDEVISE = TAUX.IDDEVISEREF
+	FROM DEVISE LEFT JOIN TAUX ON TAUX.IDDEVISE = DEVISE.IDDEVISE
+		AND TAUX.DATE = (SELECT MAX(T.DATE) FROM TAUX T WHERE T.IDDEVISE = DEVISE.IDDEVISE AND T.DATE <= @date) LEFT JOIN DEVISE DREF ON DREF.IDDEVISE = TAUX.IDDEVISEREF
 	ORDER BY DEVISE.LIBELLE
 END
 GO
@@ -490,7 +491,8 @@ select idmois as MOIS
 ,isnull(#NBDISOPEN.NBLGNEDISOPEN,0)as NBLGNEDISOPEN
 ,isnull(#DN.NBDN,0)as NBDN
 ,isnull(#DN.NBLGNS,0)as NBLGNS
-from mois
+-- the 12 months, the separator, total and average rows (13 to 15) that FRM_Statistics fills
+from (select idmois from mois union all select 13 union all select 14 union all select 15) mois
 left join #QTN on #QTN.MOIS=idmois
 left join #REQ on #REQ.MOIS=idmois
 left join #PO on #PO.MOIS=idmois

@@ -413,6 +413,9 @@ Public Class FRM_Statistics
             OneReq = "EXEC CALCULSTATISTIQUES_NBREQ_SITE_MOIS " + Me.CBX_YEAR.Text + "," + InterSite.ToString
 
             ds = webFreeRequest.ExecuteRequest(OneReq)
+            ' The cross table names its own columns: a site, then one per month.
+            FPS_RESULT_Sheet1.ColumnCount = 0
+            FPS_RESULT_Sheet1.AutoGenerateColumns = True : FPS_RESULT_Sheet1.DataAutoHeadings = True
             FPS_RESULT_Sheet1.DataSource = ConstruitCrossTable(ds)
             Me.nbline.Text = ds.Tables(0).Rows.Count
             FinAttente(True)
@@ -444,7 +447,7 @@ Public Class FRM_Statistics
             For j = 0 To Taille - 1
                 ' Table 2 must hold NbSite × Taille rows, ordered by site and then by column. With
                 ' 13 columns, site 1 starts at row 13. Fewer rows raise IndexOutOfRangeException.
-                arrObj1(j) = DS.Tables(2).Rows(i * Taille + j)
+                arrObj1(j) = DS.Tables(2).Rows(i * Taille + j)(0)
             Next
             MonTable.Rows.Add(arrObj1)
         Next
