@@ -198,9 +198,9 @@ Public Class DatabaseGapTests
     ' Grid 2160 and its procedure: the invoicing status lists an invoice with its sales and costs.
     <Fact>
     Public Sub TheInvoicingStatusListsAnInvoiceWithItsAmounts()
-        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSITE, IDDEVISE, DATEDEBUTECH) VALUES (9200, 1, 'CI-T1', 3, 1, 1, @p0)", New Date(2018, 5, 2))
-        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, QTE, PRIXREMISE, IDDEVISE) VALUES (9200, 9200, 2, 50, 1)")
-        Execute(m_db, "INSERT INTO FRAISFACTURE (IDFRAISFACTURE, IDFACTURE, IDDEVISE, VALEUR) VALUES (9200, 9200, 1, 10)")
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSITE, IDDEVISE, DATEDEBUTECH) VALUES (9200, 1, 'CI-T1', 3, 1, 2, @p0)", New Date(2018, 5, 2))
+        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, QTE, PRIXREMISE, IDDEVISE) VALUES (9200, 9200, 2, 50, 2)")
+        Execute(m_db, "INSERT INTO FRAISFACTURE (IDFRAISFACTURE, IDFACTURE, IDDEVISE, VALEUR) VALUES (9200, 9200, 2, 10)")
         Dim dts As New dts_etatFacturation
 
         Call New RSCustomerInvoice().getEtatFacturation(1, New Date(2018, 5, 1), New Date(2018, 5, 31), 0).ReadDataIntoDataSet(dts)
