@@ -919,9 +919,11 @@ namespace SqlServerStandIn
                 for (int k = 0; k < items.Count && k < result.DeclTypes.Count; k++)
                 {
                     var it = items[k];
-                    if (it.Any(x => x.IsOp("*"))) break;
+                    if (it.Count > 0 && it[it.Count - 1].IsOp("*") && (it.Count == 1 || it[it.Count - 2].IsOp("."))) break; // * or t.*
                     string varType; // a bare variable: the type of its DECLARE
                     if (result.DeclTypes[k] == "" && it[0].T != null && it[0].T.Kind == TokKind.Var && f.Types.TryGetValue(it[0].T.Text, out varType)) { result.DeclTypes[k] = Types.Declared(varType); continue; }
+                    // arithmetic on a decimal column (ISNULL(c.TAUX, 0) * 100) is a decimal, even when every value is whole
+                    if (result.DeclTypes[k] == "" && ArithmeticOnDecimal(it)) { result.DeclTypes[k] = Types.Declared("decimal(38,6)"); continue; }
                     if (result.DeclTypes[k] != "" || it.Count < 2) continue;
                     int e = it.Count > 2 && it[1].IsOp("=") ? 2 : 0;
                     if (e + 1 >= it.Count || !it[e + 1].IsParen) continue;
@@ -937,6 +939,18 @@ namespace SqlServerStandIn
                 }
             f.State.RowCount = result.Rows.Count;
             SendRows(result, f);
+        }
+
+        private bool ArithmeticOnDecimal(List<Node> it)
+        {
+            int c = it.Count >= 3 && it[it.Count - 2].IsWord("AS") ? it.Count - 2 : it.Count;
+            var e = it.Take(c).ToList();
+            if (!e.Any(x => x.IsOp("*") || x.IsOp("/") || x.IsOp("+") || x.IsOp("-")) || e.Any(x => x.IsGroup && x.IsCase || x.T != null && x.T.Kind == TokKind.Str)) return false;
+            Func<List<Node>, bool> refs = null;
+            LoadColumns();
+            HashSet<string> set; // a column of that name is a decimal in some table (UTILISATEUR.TAUX is a bit)
+            refs = ns => ns.Any(x => x.IsParen ? refs(x.Kids) : x.IsName && colTypes.TryGetValue(x.Name, out set) && set.Any(t => t == "T_DECIMAL" || t == "T_NUMERIC" || t == "T_MONEY"));
+            return refs(e);
         }
 
         /// <summary>A select-list item as SQL Server names it: alias = expr becomes expr AS alias; an unnamed expression gets no name.</summary>

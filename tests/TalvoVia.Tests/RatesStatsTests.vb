@@ -38,6 +38,18 @@ Public Class RatesStatsTests
     End Sub
 
     <Fact>
+    Public Sub AMissingCompensationRateComesBackAsADecimalThatTakesAFraction()
+        Execute(m_db, "UPDATE INFOSSITE SET ISDISTRIBUTOR = 1 WHERE IDTIERS = 1")
+        Try
+            Dim rates As DataTable = New RSSite().getCompensationRate().Tables(0)
+            Assert.Equal(0D, CDec(rates.Rows(0)("TAUX")))
+            Assert.Equal(GetType(Decimal), rates.Columns("TAUX").DataType)
+        Finally
+            Execute(m_db, "UPDATE INFOSSITE SET ISDISTRIBUTOR = 0 WHERE IDTIERS = 1")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheRatesFeedIsStoredPerEuroForEachDayItGives()
         Dim db As New AMS_DBTools.CDBAccess
         db.openBase()
