@@ -1,0 +1,112 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' Windows that Mono's Windows Forms stopped where .NET's did not (issue 18), each opened from its
+''' menu in the main window, signed in as admin, against the SQL Server stand-in.
+''' </summary>
+<Collection("Database")>
+Public Class MonoTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+        ' DEV: the server objects in this process, without the exchange-rate warning of the load.
+        SPM.Module1.InitRessources()
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "DEV")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SPM.Module1.m_MDI.Dispose()
+    End Sub
+
+    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
+    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
+        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
+        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+        Return o.GetType().GetField(nom, B).GetValue(o)
+    End Function
+
+    ''' <summary>Clicks a menu of the main window and returns the window it opened.</summary>
+    Private Shared Function Ouvre(Of T As Form)(ByVal menu As String) As T
+        CType(Membre(SPM.Module1.m_MDI, menu), MenuItem).PerformClick()
+        Application.DoEvents()
+        Return SPM.Module1.m_MDI.MdiChildren.OfType(Of T)().Last()
+    End Function
+
+    <Fact>
+    Public Sub TheStoreWindowOpensThoughItsTabPagesHadErrorProviderLines()
+        ' Mono puts the error window in the tab page's parent, a TabControl, which refuses it.
+        Dim Liste As SPM.FRM_Liste = Ouvre(Of SPM.FRM_Liste)("MNU_STORES")
+        CType(Membre(Liste, "CTXMNU_VIEW"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Assert.Single(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Store)())
+    End Sub
+
+    <Fact>
+    Public Sub TheStockAnalysisListsTheConditionsAndShowsTheValuesOfItsGrid()
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Dim cmd As New SqlCommand("INSERT INTO REF (IDREF, PN) VALUES (9001, 'PN-MONO-1'); " &
+                "INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, SN, QTEUOMBASE, IDCOND) VALUES (9001, 2, 9001, 'SN-MONO-1', 3, 1)", cn)
+            cmd.ExecuteNonQuery()
+        End Using
+        Dim Fenetre As SPM.frm_stockAnalysis = Ouvre(Of SPM.frm_stockAnalysis)("MNU_STOCKANALYSIS")
+        ' The condition filter lists the conditions, not the standard data object itself.
+        Dim Conditions As ComboBox = CType(Fenetre.Controls.Find("cbx_cond", True)(0), ComboBox)
+        Assert.Equal(SPM.Module1.DonneesStandard.Conditions.Rows.Count, Conditions.Items.Count)
+        CType(Fenetre.Controls.Find("BTN_EXECUTEREQUEST", True)(0), Button).PerformClick()
+        ' The grid's BindingSource gets its source after the grid is bound to it.
+        Dim Grille As DataGridView = CType(Fenetre.Controls.Find("grid", True)(0), DataGridView)
+        Assert.Equal("PN-MONO-1", Grille.Rows(0).Cells("pn").Value)
+        Assert.Equal("SN-MONO-1", Grille.Rows(0).Cells("sn").Value)
+    End Sub
+
+    <Fact>
+    Public Sub TheRepairOrderSortsItsIncotermsWhereTheirSourceIsSet()
+        Dim Fenetre As SPM.FRM_RepairOrder = Ouvre(Of SPM.FRM_RepairOrder)("mnu_rep_newRO")
+        Dim Incoterms As BindingSource = CType(Membre(Fenetre, "Bind_Incoterms"), BindingSource)
+        Assert.True(Incoterms.IsSorted)
+        Assert.Equal(SPM.Module1.DonneesStandard.Incoterms.Rows.Count, Incoterms.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ANewDeliveryStartsDatedToday()
+        ' Its date pickers are given the date itself: Mono parses their Text in their custom format only.
+        Dim Fenetre As SPM.FRM_DELIVERY = Ouvre(Of SPM.FRM_DELIVERY)("MNU_NewDelivery")
+        Assert.Equal(Date.Today, CType(Fenetre.Controls.Find("DTP_DATE", True)(0), DateTimePicker).Value.Date)
+        Assert.Equal(Date.Today, CType(Fenetre.Controls.Find("DTP_CUSTOMSDATE", True)(0), DateTimePicker).Value.Date)
+    End Sub
+
+    <Fact>
+    Public Sub TheNumberFormatsOpenWithTheirCounterListsFiltered()
+        ' The counter list is filtered empty at the load, where Mono's Current throws.
+        Dim Fenetre As SPM.frm_numdocManager = Ouvre(Of SPM.frm_numdocManager)("mnu_format")
+        Assert.Equal("TBL_FORMATTYPECOMPTEUR", CType(Membre(Fenetre, "Bind_formatTypeCompteur_2"), BindingSource).DataMember)
+        Assert.NotEmpty(CType(Fenetre.Controls.Find("cbx_document", True)(0), ComboBox).Items)
+    End Sub
+
+    <Fact>
+    Public Sub ANewCustomerExchangeBindsItsHeaderWithTheDropShipBoxesUnchecked()
+        Dim Fenetre As SPM.FRM_ExcClient = Ouvre(Of SPM.FRM_ExcClient)("mnu_exc_newFlatClient")
+        Assert.False(CType(Fenetre.Controls.Find("chk_DSToCustomer", True)(0), CheckBox).Checked)
+        Assert.False(CType(Fenetre.Controls.Find("chk_DSToRepairShop", True)(0), CheckBox).Checked)
+        ' Its general box's combos list their items: the site is the outlet of the new order.
+        Dim Sites As ComboBox = CType(Fenetre.Controls.Find("CBX_SITE", True)(0), ComboBox)
+        Assert.NotEmpty(Sites.Items)
+        Dim Exc As TalvoVia.CExcClient = CType(Membre(Fenetre, "m_exc"), TalvoVia.CExcClient)
+        Assert.Equal(CInt(Sites.SelectedValue), Exc.CMD.IDOUTLET)
+    End Sub
+
+End Class
