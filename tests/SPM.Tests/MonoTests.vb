@@ -38,10 +38,24 @@ Public Class MonoTests
         Return o.GetType().GetField(nom, B).GetValue(o)
     End Function
 
-    ''' <summary>Clicks a menu of the main window and returns the window it opened.</summary>
+    ''' <summary>
+    ''' Clicks a menu of the main window and returns the window it opened. A message or error box that
+    ''' the program shows meanwhile is closed and fails the test.
+    ''' </summary>
     Private Shared Function Ouvre(Of T As Form)(ByVal menu As String) As T
-        CType(Membre(SPM.Module1.m_MDI, menu), MenuItem).PerformClick()
-        Application.DoEvents()
+        Dim Boites As New List(Of String)
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           Boites.Add(f.Text & ": " & String.Join(" / ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                           f.Close()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            CType(Membre(SPM.Module1.m_MDI, menu), MenuItem).PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Empty(Boites)
         Return SPM.Module1.m_MDI.MdiChildren.OfType(Of T)().Last()
     End Function
 
