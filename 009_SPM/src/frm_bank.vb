@@ -14,6 +14,8 @@ Public Class frm_bank
     Dim m_idBank As Integer = -2
 
     Dim nolaby As Boolean = False
+    ' Mono raises PositionChanged on every ResetBindings of updateFilter, whose handler calls it again.
+    Dim m_inUpdateFilter As Boolean = False
 
     Public Sub New(ByVal IDTiers As Integer)
 
@@ -94,6 +96,8 @@ Public Class frm_bank
     ''' without an ID leaves the previous filter in place.
     ''' </summary>
     Private Sub updateFilter()
+        If m_inUpdateFilter Then Return
+        m_inUpdateFilter = True
         Bind_bank.EndEdit()
         Bind_account.EndEdit()
 
@@ -108,6 +112,7 @@ Public Class frm_bank
         Else
             BindingNavigatorAddNewItem1.Enabled = False
         End If
+        m_inUpdateFilter = False
 
     End Sub
 
