@@ -399,11 +399,11 @@ Partial Public Class MDI
     End Sub
 
     Private Sub mnu_exc_listFlatClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_exc_listFlatClient.Click
-        OpenFRM_List(TypeDocument.Vendor, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
+        OpenFRM_List(TypeDocument.ExchangeClient, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
     End Sub
 
     Private Sub mnu_exc_listEO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_exc_listEO.Click
-        OpenFRM_List(TypeDocument.EndOwnerCustomer, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
+        OpenFRM_List(TypeDocument.ExchangeOrder, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1)
     End Sub
 
     Private Sub mnu_exc_flatClientCost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_exc_flatClientCost.Click
@@ -441,11 +441,11 @@ Partial Public Class MDI
         End Try
     End Sub
     Private Sub mnu_exc_openEO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_exc_openEO.Click
-        OpenFRM_OpenDoc(TypeDocument.EndOwnerCustomer, ModeOuverture.Historique, Nothing)
+        OpenFRM_OpenDoc(TypeDocument.ExchangeOrder, ModeOuverture.Historique, Nothing)
     End Sub
 
     Private Sub mnu_exc_openExc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_exc_openExc.Click
-        OpenFRM_OpenDoc(TypeDocument.Vendor, ModeOuverture.Historique, Nothing)
+        OpenFRM_OpenDoc(TypeDocument.ExchangeClient, ModeOuverture.Historique, Nothing)
     End Sub
 
     Private Sub mnu_statistics_process_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnu_statistics_process.Click
