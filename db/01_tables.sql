@@ -910,7 +910,7 @@ CREATE TABLE [dbo].[EXCLUSIVITE_CLIENT] (
 GO
 
 CREATE TABLE [dbo].[EXC_CMDCLIENT] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[IDSTATUT] int,
 	[NUMDOC] varchar(1000),
 	[IDTIERS_CUSTOMER] int,
@@ -928,7 +928,7 @@ CREATE TABLE [dbo].[EXC_CMDCLIENT] (
 GO
 
 CREATE TABLE [dbo].[EXC_CMDFOUR] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[NUMDOC] varchar(1000),
 	[IDEXC_CMDCLIENT] int,
 	[IDSTATUT] int,
@@ -1046,7 +1046,7 @@ CREATE TABLE [dbo].[EXC_INFOSTRANSITAIRECMDCLIENT] (
 GO
 
 CREATE TABLE [dbo].[EXC_LGNCMDCLIENT] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[IDDOCPARENT] int,
 	[EXCHANGERATEDATE] datetime,
 	[IDDEVISEV] int,
@@ -1055,7 +1055,7 @@ CREATE TABLE [dbo].[EXC_LGNCMDCLIENT] (
 GO
 
 CREATE TABLE [dbo].[EXC_LGNCMDFOUR] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[IDDOCPARENT] int,
 	[IDDEVISE] int,
 	[IDEXC_LGNCMDCLIENT] int,
@@ -2397,7 +2397,7 @@ CREATE TABLE [dbo].[REMINDER] (
 GO
 
 CREATE TABLE [dbo].[REP_CMDCLIENT] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[IDSTATUT] int,
 	[NUMDOC] varchar(1000),
 	[IDCLIENT] int,
@@ -2414,7 +2414,7 @@ CREATE TABLE [dbo].[REP_CMDCLIENT] (
 GO
 
 CREATE TABLE [dbo].[REP_CMDFOUR] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[NUMDOC] varchar(1000),
 	[IDREP_CMDCLIENT] int,
 	[IDSTATUT] int,
@@ -2564,7 +2564,7 @@ CREATE TABLE [dbo].[REP_INFOSTRANSITAIRECMDFOUR] (
 GO
 
 CREATE TABLE [dbo].[REP_LGNCMDCLIENT] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[IDDOCPARENT] int,
 	[QTYTOREPAIR] decimal(18,4),
 	[IDDEVISEV] int,
@@ -2579,7 +2579,7 @@ CREATE TABLE [dbo].[REP_LGNCMDCLIENT] (
 GO
 
 CREATE TABLE [dbo].[REP_LGNCMDFOUR] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[IDDOCPARENT] int,
 	[IDDEVISE] int,
 	[IDREF] int,
@@ -3014,4 +3014,152 @@ CREATE TABLE [dbo].[LGNCMDFOUR_DELAY] (
 	[DELAY_JUSTIFIED] bit,
 	[COMMENT] varchar(8000)
 )
+GO
+
+-- Repair and exchange windows (issue 21): the header and line tables take their ids from the database (the
+-- grids of CDataSetAdapter insert without the id and read it back by @@identity), and the document tables get
+-- the columns of the typed DataSets that their grids save and load (grids 2009-2066 of 05_seed.sql).
+CREATE TABLE [dbo].[EXC_INFOSTRANSITAIRECMDFOUR] (
+	[ID] int identity(1,1) primary key,
+	[IDDOCPARENT] int,
+	[IDTIERS_TRANSITAIRE] int,
+	[NOMSITE] varchar(1000),
+	[ADRESSE1] varchar(1000),
+	[ADRESSE2] varchar(1000),
+	[ADRESSE3] varchar(1000),
+	[ZC] varchar(1000),
+	[TEL] varchar(1000),
+	[FAX] varchar(1000),
+	[MAIL] varchar(1000),
+	[VILLE] varchar(1000),
+	[ETAT] varchar(1000),
+	[IDPAYS] int,
+	[PAYS] varchar(1000),
+	[COMPTE] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+ALTER TABLE [dbo].[REP_CMDCLIENT] ADD [IDNUMDOC] int, [IDUSER_STATUT] int, [IDBANETTE] int, [IDFORMAT] int, [COMMENTAIRE] varchar(1000), [DATERECEPTIONCMD] datetime, [USER_DOC] varchar(1000), [CRITICITE] varchar(1000), [STATUT] varchar(1000), [USER_STATUT] varchar(1000), [BANETTE] varchar(1000), [BANETTEDESCRIPTION] varchar(1000), [IDCHOIXCLIENT] int, [IDUSER_DOC] int, [QUOTE] varchar(1000), [CUST_ACKNOWLEDGMENT] varchar(1000), [DSToRepairShop] bit, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_LGNCMDCLIENT] ADD [IDCOND] int, [IDINCOTERM] int, [IDREPAIRSTATION] int, [DROPSHIP] bit, [PRIXUNITA] decimal(18,4), [COMMENTAIRE] varchar(1000), [REPAIRLEADTIME] int, [PN] varchar(1000), [DESCRIPTION] varchar(1000), [MISCCOSTS] decimal(18,4), [QTYRECEIVED] int, [TOTALSELLINGPRICE] int, [QTYDELIVERED] int, [MARKUP] int, [SNAttendu] varchar(1000), [REASONFORREMOVAL] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_CONTACTCMDCLIENT] ADD [ID] int, [IDCONTACTORIGINE] int, [IDPAYS] int, [IDTIERS] int, [IDSITE] int, [IDDEPARTEMENT] int, [NOM] varchar(1000), [PRENOM] varchar(1000), [MOBILE] varchar(1000), [TEL] varchar(1000), [DOMICILE] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [FONCTION] varchar(1000), [SITA] varchar(1000), [NOTE] varchar(1000), [DEFAUT] bit, [DEPARTEMENT] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSDELIVERYCMDCLIENT] ADD [IDTable] int, [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSINVOICECMDCLIENT] ADD [IDTable] int, [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSTRANSITAIRECMDCLIENT] ADD [ID] int, [IDTIERS_TRANSITAIRE] int, [ETAT] varchar(1000), [PAYS] varchar(1000), [COMPTE] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSREPAIRCMDCLIENT] ADD [IDTable] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSENVOICMDCLIENT] ADD [ID] int, [IDOPERATEUR] int, [METHODE] varchar(1000), [AUTRE] varchar(1000), [DATEENVOI] datetime, [REMARQUE] varchar(1000), [NUMVERSION] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_CMDFOUR] ADD [IDNUMDOC] int, [IDMODEPAIEMENT] int, [IDDELAISPAIEMENT] int, [IDTVA] int, [IDDEVISE] int, [COMMENTAIRE] varchar(1000), [REFREPAIRSHOP] varchar(1000), [ACCUSERECE] bit, [DATEACCRECE] datetime, [DATELIMITE] datetime, [DATEECHEANCE] datetime, [DATECLOTURE] datetime, [IDUSER_DOC] int, [IDUSER_STATUT] int, [user_doc] varchar(1000), [user_statut] varchar(1000), [IDFORMAT] varchar(1000), [STATUT] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_LGNCMDFOUR] ADD [RANG] int, [IDCOND] int, [IDDEPOTRECE] int, [IDINCOTERM] int, [QTYTOREPAIR] decimal(18,4), [PRIXUNIT] decimal(18,4), [DELAIS] int, [COMMENTAIRE] varchar(1000), [pn] varchar(1000), [DESCRIPTION] varchar(1000), [QTYENVOYE] decimal(18,4), [QTYRECEIVED] int, [EXCHANGERATEDATE] datetime, [REASONFORREMOVAL] varchar(1000), [WARRANTY_MONTH] int, [WARRANTY_HOUR] int, [WARRANTY_CYCLE] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_CONTACTCMDFOUR] ADD [ID] int, [IDCONTACTORIGINE] int, [IDPAYS] int, [IDTIERS] int, [IDSITE] int, [IDDEPARTEMENT] int, [NOM] varchar(1000), [PRENOM] varchar(1000), [MOBILE] varchar(1000), [TEL] varchar(1000), [DOMICILE] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [FONCTION] varchar(1000), [SITA] varchar(1000), [NOTE] varchar(1000), [DEFAUT] bit, [DEPARTEMENT] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSDELIVERYCMDFOUR] ADD [IDTable] int, [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSINVOICECMDFOUR] ADD [IDTable] int, [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSTRANSITAIRECMDFOUR] ADD [ID] int, [IDTIERS_TRANSITAIRE] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [PAYS] varchar(1000), [COMPTE] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSREPAIRCMDFOUR] ADD [IDTable] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_INFOSENVOICMDFOUR] ADD [ID] int, [IDOPERATEUR] int, [METHODE] varchar(1000), [AUTRE] varchar(1000), [DATEENVOI] datetime, [REMARQUE] varchar(1000), [NUMVERSION] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_CMDCLIENT] ADD [IDNUMDOC] int, [IDBANETTE] int, [IDUSER_DOC] int, [IDUSER_STATUT] int, [COMMENT] varchar(1000), [DATERECEPTIONCMD] datetime, [DSTOFOUR] bit, [CRITICITE] varchar(1000), [STATUT] varchar(1000), [USER_DOC] varchar(1000), [USER_STATUT] varchar(1000), [BANETTE] varchar(1000), [IDFORMAT] int, [CUST_ACKNOWLEDGEMENT] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_LGNCMDCLIENT] ADD [IDREF] int, [IDDEVISEA] int, [IDINCOTERM] int, [IDTIERS_FOUR] int, [IDREPAIRTYPE] int, [PRIXUNITA] decimal(18,4), [COMMENT] varchar(1000), [LEADTIME_RETURNFROMCUSTOMER] int, [SNATTENDU] varchar(1000), [PN] varchar(1000), [DESCRIPTION] varchar(1000), [IDLGNE] int, [IDCOND] int, [CONDITION] varchar(1000), [LEADTIME_SENDTOCUSTOMER] int, [NBLATE] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_CONTACTCMDCLIENT] ADD [ID] int, [IDCONTACTORIGINE] int, [IDPAYS] int, [IDTIERS] int, [IDSITE] int, [IDDEPARTEMENT] int, [NOM] varchar(1000), [PRENOM] varchar(1000), [MOBILE] varchar(1000), [TEL] varchar(1000), [DOMICILE] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [FONCTION] varchar(1000), [SITA] varchar(1000), [NOTE] varchar(1000), [DEFAUT] bit, [DEPARTEMENT] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSDELIVERYCMDCLIENT] ADD [IDTable] int, [ETAT] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSINVOICECMDCLIENT] ADD [IDTable] int, [ETAT] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSTRANSITAIRECMDCLIENT] ADD [ID] int, [IDTIERS_TRANSITAIRE] int, [ETAT] varchar(1000), [PAYS] varchar(1000), [COMPTE] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSREPAIRCMDCLIENT] ADD [IDTable] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSENVOICMDCLIENT] ADD [ID] int, [IDOPERATEUR] int, [METHODE] varchar(1000), [AUTRE] varchar(1000), [DATEENVOI] datetime, [REMARQUE] varchar(1000), [NUMVERSION] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_CMDFOUR] ADD [IDNUMDOC] int, [IDMODEPAIEMENT] int, [IDDELAISPAIEMENT] int, [IDTVA] int, [IDDEVISE] int, [COMMENT] varchar(1000), [REFFOUR] varchar(1000), [DATELIMITE] datetime, [DATEECHEANCE] datetime, [IDUSER_DOC] int, [IDUSER_STATUT] int, [user_doc] varchar(1000), [user_statut] varchar(1000), [IDFORMAT] int, [CRITICITE] varchar(1000), [STATUT] varchar(1000), [ISLINKEDWITHECR] bit, [ACKRECEIVED] bit, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_LGNCMDFOUR] ADD [IDREF] int, [IDCOND] int, [IDDEPOTRECE] int, [IDINCOTERM] int, [COMMENT] varchar(1000), [EXCHANGERATEDATE] datetime, [PN] varchar(1000), [DESCRIPTION] varchar(1000), [IDCONDRECEIVING] int, [EXPECTEDSERIAL] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_CONTACTCMDFOUR] ADD [ID] int, [IDCONTACTORIGINE] int, [IDPAYS] int, [IDTIERS] int, [IDSITE] int, [IDDEPARTEMENT] int, [NOM] varchar(1000), [PRENOM] varchar(1000), [MOBILE] varchar(1000), [TEL] varchar(1000), [DOMICILE] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [FONCTION] varchar(1000), [SITA] varchar(1000), [NOTE] varchar(1000), [DEFAUT] bit, [DEPARTEMENT] varchar(1000), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSDELIVERYCMDFOUR] ADD [IDTable] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSINVOICECMDFOUR] ADD [IDTable] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSREPAIRCMDFOUR] ADD [IDTable] int, [NOMSITE] varchar(1000), [ADRESSE1] varchar(1000), [ADRESSE2] varchar(1000), [ADRESSE3] varchar(1000), [ZC] varchar(1000), [VILLE] varchar(1000), [ETAT] varchar(1000), [IDPAYS] int, [TEL] varchar(1000), [FAX] varchar(1000), [MAIL] varchar(1000), [pays] varchar(1000), [ID] int, [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_INFOSENVOICMDFOUR] ADD [ID] int, [IDOPERATEUR] int, [METHODE] varchar(1000), [AUTRE] varchar(1000), [DATEENVOI] datetime, [REMARQUE] varchar(1000), [NUMVERSION] int, [USER] int, [DATE] datetime
+GO
+CREATE TABLE [dbo].[CERTIF_REP_LGNCMDCLIENT] (
+	[ID] int identity(1,1) primary key,
+	[IDDOCPARENT] int,
+	[IDCERTIF] int,
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+CREATE TABLE [dbo].[CERTIF_REP_LGNCMDFOUR] (
+	[ID] int identity(1,1) primary key,
+	[IDDOCPARENT] int,
+	[IDCERTIF] int,
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+CREATE TABLE [dbo].[CERTIF_EXC_LGNCMDCLIENT] (
+	[ID] int identity(1,1) primary key,
+	[IDDOCPARENT] int,
+	[IDCERTIF] int,
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+CREATE TABLE [dbo].[CERTIF_EXC_LGNCMDFOUR] (
+	[ID] int identity(1,1) primary key,
+	[IDDOCPARENT] int,
+	[IDCERTIF] int,
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO
+-- Costs of the line (CFraisManager.save and load).
+ALTER TABLE [dbo].[REP_FRAISLGNCMDCLIENT] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[REP_FRAISLGNCMDFOUR] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_FRAISLGNCMDCLIENT] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
+GO
+ALTER TABLE [dbo].[EXC_FRAISLGNCMDFOUR] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
 GO

@@ -148,7 +148,7 @@ Partial Public Class FRM_ExcClient
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Incoterm.DataSource = DonneesStandard
         Bind_TVA.DataSource = DonneesStandard
-        Bind_TypeRepair.DataSource = DonneesStandard
+        Bind_TypeRepair.DataSource = DonneesStandard.RepairTypes
 
         If m_exc.Ligne IsNot Nothing Then
 
@@ -165,9 +165,9 @@ Partial Public Class FRM_ExcClient
     End Sub
 
     Private Sub bindDoc()
-        Bind_Cmd.DataSource = m_exc.CMD
+        Bind_Cmd.DataSource = m_exc.CMD.Table
         If m_exc.Ligne IsNot Nothing Then
-            Bind_Line.DataSource = m_exc.Line
+            Bind_Line.DataSource = m_exc.Line.Table
         End If
         ' Both bindings are reset even when there is no line, so Bind_Line keeps its earlier
         ' source.

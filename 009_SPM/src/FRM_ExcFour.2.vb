@@ -53,17 +53,17 @@ Partial Public Class FRM_ExcFour
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Condition.DataSource = DonneesStandard
         Bind_ReceivingCondition.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
         Bind_PriorityLevel.DataSource = DonneesStandard
         Bind_Currency.DataSource = DonneesStandard
 
         ' The other reference lists share DonneesStandard; test sites use its Depots list.
         Bind_testSit.DataSource = DonneesStandard.Depots
-        Bind_cmd.DataSource = DirectCast(m_eo, CExcFour).CMD
+        Bind_cmd.DataSource = DirectCast(m_eo, CExcFour).CMD.Table
         Bind_cmd.ResetBindings(False)
 
-        Bind_RepairType.DataSource = DonneesStandard
+        Bind_RepairType.DataSource = DonneesStandard.RepairTypes
         Bind_RepairType.ResetBindings(False)
 
         TBX_STATUS.ReadOnly = True
@@ -148,9 +148,9 @@ Partial Public Class FRM_ExcFour
     Private Sub initDocument()
 
         If DirectCast(m_eo, CExcFour).Ligne IsNot Nothing Then
-            Bind_Line.DataSource = DirectCast(m_eo, CExcFour).Line
+            Bind_Line.DataSource = DirectCast(m_eo, CExcFour).Line.Table
         End If
-        Bind_cmd.DataSource = DirectCast(m_eo, CExcFour).CMD
+        Bind_cmd.DataSource = DirectCast(m_eo, CExcFour).CMD.Table
 
         Bind_Line.ResetBindings(False)
         Bind_cmd.ResetBindings(False)

@@ -179,7 +179,7 @@ Partial Public Class FRM_ExcFour
         bind_PriorityLevel.DataSource = DonneesStandard
         BIND_DEVISEV.DataSource = DonneesStandard
         BIND_Currency.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
 
         Bind_TVA.DataSource = DonneesStandard
@@ -187,10 +187,10 @@ Partial Public Class FRM_ExcFour
     End Sub
     '##ModelId=4CA2028000F5
     Private Sub bindDoc()
-        Bind_cmd.DataSource = m_eo.CMD
+        Bind_cmd.DataSource = m_eo.CMD.Table
         ' Without a line, Bind_Line keeps its previous source.
         If Not m_eo.Ligne Is Nothing Then
-            Bind_Line.DataSource = m_eo.Line
+            Bind_Line.DataSource = m_eo.Line.Table
         End If
         Bind_Line.ResetBindings(False)
         Bind_cmd.ResetBindings(False)

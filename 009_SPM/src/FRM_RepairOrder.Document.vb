@@ -32,15 +32,15 @@ Partial Public Class FRM_RepairOrder
         Bind_PriorityLevel.DataSource = DonneesStandard
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Currency.DataSource = DonneesStandard
-        Bind_Incoterms.DataSource = DonneesStandard
+        Bind_Incoterms.DataSource = DonneesStandard.Incoterms
         Bind_Incoterms.Sort = "libelle asc"
         Bind_TVA.DataSource = DonneesStandard
-        Bind_RepairType.DataSource = DonneesStandard
+        Bind_RepairType.DataSource = DonneesStandard.RepairTypes
         Bind_testSit.DataSource = DonneesStandard.Depots
 
         If m_ro IsNot Nothing Then
-            If m_ro.Ligne IsNot Nothing Then Bind_Line.DataSource = m_ro.Line
-            Bind_cmd.DataSource = m_ro.CMD
+            If m_ro.Ligne IsNot Nothing Then Bind_Line.DataSource = m_ro.Line.Table
+            Bind_cmd.DataSource = m_ro.CMD.Table
             Bind_Line.ResetBindings(False)
             Bind_cmd.ResetBindings(False)
 

@@ -203,7 +203,10 @@ Partial Public Class FRM_RepairReq
 
 #Region "Documents liés"
     Private Sub btn_choosepn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_choosepn.Click
-        If m_req.Ligne Is Nothing OrElse m_req.Line.IsIDREFNull Then Exit Sub
+        If m_req.Ligne Is Nothing OrElse m_req.Line.IsIDREFNull Then
+            choosePN()
+            Exit Sub
+        End If
         DebutAttente()
         Dim frm As New FRM_PN
         frm.IDPN = m_req.Line.IDREF

@@ -121,7 +121,6 @@ Partial Public Class FRM_RepairReq
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
             UsR_InvoiceAddress1.setByTiers(idTiers)
             UsR_DeliveryAddress1.setByTiers(idTiers)
-            UsR_Contact1.setByTiers(idTiers)
             UsR_Transitaire1.SetByTiers(idTiers)
         End If
         setTitle()
