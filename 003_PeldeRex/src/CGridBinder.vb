@@ -1301,7 +1301,9 @@ Public Class CGridBinder
 
         ligneFiltre.Tables(0).Rows.Add(ligneFiltre.Tables(0).NewRow())
 
-        For Each cel As DataGridViewCell In m_grid.Rows(0).Cells
+        ' One cell per grid column: Mono's rows can keep a cell of a column that the rebinding above dropped.
+        For Each col As DataGridViewColumn In m_grid.Columns
+            Dim cel As DataGridViewCell = m_grid.Rows(0).Cells(col.Index)
             Dim temp As String = ""
             If Not cel.Value Is Nothing Then
                 temp = cel.Value.ToString()
