@@ -382,7 +382,10 @@ Partial Public Class FRM_RepairOrder
     End Sub
 
     Private Sub btn_choosepn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_choosepn.Click
-        If m_ro.Ligne Is Nothing OrElse m_ro.Line.IsIDREFNull Then Exit Sub
+        If m_ro.Ligne Is Nothing OrElse m_ro.Line.IsIDREFNull Then
+            choosePN()
+            Exit Sub
+        End If
         DebutAttente()
         Dim frm As New FRM_PN
         frm.IDPN = m_ro.Line.IDREF

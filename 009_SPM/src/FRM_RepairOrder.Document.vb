@@ -38,6 +38,16 @@ Partial Public Class FRM_RepairOrder
         Bind_RepairType.DataSource = DonneesStandard.RepairTypes
         Bind_testSit.DataSource = DonneesStandard.Depots
 
+        If m_ro Is Nothing Then m_ro = New CRepairCmdFour
+        ' Les sélecteurs de dates et la case de livraison directe demandent une valeur : une commande qui
+        ' n'en a pas encore est datée du jour et n'est pas livrée directement.
+        If m_ro.CMD.IsDATECMDNull Then m_ro.CMD.DATECMD = Date.Today
+        If m_ro.CMD.IsDATELIMITENull Then m_ro.CMD.DATELIMITE = Date.Today
+        If m_ro.CMD.IsDATEECHEANCENull Then m_ro.CMD.DATEECHEANCE = Date.Today
+        If m_ro.CMD.IsDSToCustomerNull Then m_ro.CMD.DSToCustomer = False
+        If m_ro.Ligne IsNot Nothing AndAlso m_ro.Line.IsEXCHANGERATEDATENull Then m_ro.Line.EXCHANGERATEDATE = Date.Today
+        TBT_RepairShop.initControl(AddressOf repairShopChanged, True, Nothing)
+        If Not m_ro.CMD.IsIDTIERS_REPAIRSHOPNull Then TBT_RepairShop.initIdTiers(m_ro.CMD.IDTIERS_REPAIRSHOP)
         If m_ro IsNot Nothing Then
             If m_ro.Ligne IsNot Nothing Then Bind_Line.DataSource = m_ro.Line.Table
             Bind_cmd.DataSource = m_ro.CMD.Table
@@ -125,5 +135,132 @@ Partial Public Class FRM_RepairOrder
         m_ro.CMD.IDUSER_DOC = Module1.User.IDUser
         ' Les liaisons se font au chargement de la fenêtre (FRM_RepairOrder_Load).
     End Sub
+
+#Region "Membres du document (CDocMDI)"
+
+    Protected Overrides Sub InitModeOuverture()
+        If ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation Then InhibeRecursifChamps(Me, False)
+    End Sub
+
+    ''' <summary>
+    ''' Les saisies en cours sont poussées dans les lignes avant la comparaison (comme showSaveMessage).
+    ''' </summary>
+    Public Overrides ReadOnly Property Modified() As Boolean
+        Get
+            endEdit()
+            Return m_ro.isModified OrElse UsR_Transitaire1.isModified
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Une commande part vers un atelier de réparation, pour une référence.
+    ''' </summary>
+    Protected Overrides Function verifChampsObligatoires() As eResultatValidation
+        errorProvider.Clear()
+        Dim ok As Boolean = True
+        If m_ro.CMD.IsIDTIERS_REPAIRSHOPNull OrElse m_ro.CMD.IDTIERS_REPAIRSHOP = 0 Then
+            errorProvider.SetError(TBT_RepairShop, GetLocalStr("Various_FieldCompulsory"))
+            ok = False
+        End If
+        If m_ro.Ligne Is Nothing Then
+            errorProvider.SetError(btn_choosepn, GetLocalStr("Various_FieldCompulsory"))
+            ok = False
+        End If
+        If ok Then Return eResultatValidation.Ok
+        Return eResultatValidation.NotOk
+    End Function
+
+    Public Overrides Function getNumdoc() As String
+        If m_ro.CMD.IsNUMDOCNull Then Return ""
+        Return m_ro.CMD.NUMDOC
+    End Function
+
+    Public Overrides Function getIdFormat() As Integer
+        Return CInt(m_ro.CMD.IDFORMAT)
+    End Function
+
+    Public Overrides Function getTitleHeader() As String
+        Return GetLocalStr("Title_RepairOrder")
+    End Function
+
+    ''' <summary>
+    ''' Envoi au serveur des parties modifiées de la commande (sur le modèle de save de FRM_RepairReq),
+    ''' puis reprise des identifiants qu'il a donnés.
+    ''' </summary>
+    Protected Overrides Function save() As Boolean
+        DebutAttente()
+        Me.Validate()
+        endEdit()
+        If verifChampsObligatoires() <> eResultatValidation.Ok Then
+            FinAttente(False)
+            Return False
+        End If
+        Dim ro2 As CRepairCmdFour = m_ro.Clone
+        ro2.FraisManager = m_ro.FraisManager.getObjectToSave
+        m_ro.CMD.COMMENTAIRE = RTB_Comment.Text
+        If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
+            m_ro.CMD.IDUSER_DOC = User.IDUser
+            If m_ro.CMD.RowState <> DataRowState.Added Then
+                m_ro.Dataset.AcceptChanges()
+                m_ro.CMD.SetAdded()
+            End If
+        End If
+        ro2.Dataset = CType(m_ro.Dataset.GetChanges(), DTS_rep_cmdfour)
+        ro2.Contacts = UsR_Contact1.getData.GetChanges
+        If m_ro.Ligne IsNot Nothing Then ro2.Ligne = CType(m_ro.Ligne.GetChanges, DTS_rep_lgncmdfour)
+
+        Dim ret As CSaveReturn = rs_RepairCmdFour.save(ro2, User.IDUser)
+        m_ro.IDDocument = PeldeRex.CIDAffecter.ReAffect(m_ro.Dataset.TBL_REP_CMDFOUR, m_ro.IDDocument, ret.idCmd)
+        Me.Id = m_ro.IDDocument
+        m_ro.CMD.ID = m_ro.IDDocument
+        If m_ro.Ligne IsNot Nothing Then PeldeRex.CIDAffecter.ReAffect(m_ro.Ligne.TBL_REP_LGNCMDFOUR, ret.idLgns, m_ro.SpiderGridIds.IdLignes)
+        m_ro.acceptChanges()
+        UsR_Transitaire1.reinitModified()
+        ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
+        TBT_RepairShop.ReadOnly = True
+        BTN_NUMBER.Enabled = False
+        ' La demande liée suit l'état enregistré de la commande.
+        If m_idRRQ > 0 Then
+            m_MDI.ExectuteRequest(Me, New CRequestObject(m_idRRQ, CDeleteDoc_Infos.eTypeDocument.RRQ, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.RO, m_ro.CMD.NUMDOC))
+        End If
+        FinAttente(False)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' L'atelier choisi est celui de la commande (comme repairStationChanged de la demande).
+    ''' </summary>
+    Private Sub repairShopChanged(ByVal idTiers As Integer)
+        m_ro.CMD.IDTIERS_REPAIRSHOP = idTiers
+        updateRepairAddress()
+    End Sub
+
+    ''' <summary>
+    ''' Une nouvelle commande sans ligne prend sa référence dans la liste des PN du site (comme la demande).
+    ''' </summary>
+    Private Sub choosePN()
+        Dim frm As New FRM_Liste(New FRM_Liste.Liste With {.TypeListe = FRM_Liste.TypeListe.ListePN}, True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, CInt(CBX_SITE.SelectedValue), False, True)
+        frm.MdiParent = m_MDI
+        frm.FenetreParent = Me
+        AddHandler frm.BoutonSelectClick, AddressOf FRM_LISTE_PN_Select
+        frm.Open()
+    End Sub
+
+    Private Sub FRM_LISTE_PN_Select(ByVal sender As Object)
+        Dim selection As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If selection Is Nothing OrElse selection.Count = 0 Then Exit Sub
+        m_ro.Ligne = New DTS_rep_lgncmdfour
+        Dim line As DTS_rep_lgncmdfour.TBL_REP_LGNCMDFOURRow = m_ro.Ligne.TBL_REP_LGNCMDFOUR.NewTBL_REP_LGNCMDFOURRow
+        line.IDREF = CInt(selection(0)(0))
+        line.pn = CStr(selection(0)(2))
+        line.DESCRIPTION = CStr(selection(0)(3))
+        line.QTYTOREPAIR = 1
+        line.EXCHANGERATEDATE = Date.Today
+        m_ro.Ligne.TBL_REP_LGNCMDFOUR.AddTBL_REP_LGNCMDFOURRow(line)
+        Bind_Line.DataSource = m_ro.Line.Table
+        Bind_Line.ResetBindings(False)
+    End Sub
+
+#End Region
 
 End Class
