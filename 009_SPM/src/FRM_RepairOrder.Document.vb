@@ -45,6 +45,9 @@ Partial Public Class FRM_RepairOrder
         If m_ro.CMD.IsDATELIMITENull Then m_ro.CMD.DATELIMITE = Date.Today
         If m_ro.CMD.IsDATEECHEANCENull Then m_ro.CMD.DATEECHEANCE = Date.Today
         If m_ro.CMD.IsDSToCustomerNull Then m_ro.CMD.DSToCustomer = False
+        ' Une commande nouvelle part du premier site de la liste, dans la devise par défaut (comme la demande).
+        If m_ro.CMD.IsIDSITENull Then m_ro.CMD.IDSITE = CInt(CBX_SITE.SelectedValue)
+        If m_ro.CMD.IsIDDEVISENull Then m_ro.CMD.IDDEVISE = GetIDDeviseDefaut()
         If m_ro.Ligne IsNot Nothing AndAlso m_ro.Line.IsEXCHANGERATEDATENull Then m_ro.Line.EXCHANGERATEDATE = Date.Today
         TBT_RepairShop.initControl(AddressOf repairShopChanged, True, Nothing)
         If Not m_ro.CMD.IsIDTIERS_REPAIRSHOPNull Then TBT_RepairShop.initIdTiers(m_ro.CMD.IDTIERS_REPAIRSHOP)
