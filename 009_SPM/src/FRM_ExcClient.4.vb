@@ -451,7 +451,10 @@ Partial Public Class FRM_ExcClient
     ''' Opens the part of the line for viewing.
     ''' </summary>
     Private Sub btn_choosepn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_choosepn.Click
-        If m_exc.Ligne Is Nothing OrElse m_exc.Line.IsIDREFNull Then Exit Sub
+        If m_exc.Ligne Is Nothing OrElse m_exc.Line.IsIDREFNull Then
+            choosePN()
+            Exit Sub
+        End If
         DebutAttente()
         Dim frm As New FRM_PN
         frm.IDPN = m_exc.Line.IDREF
