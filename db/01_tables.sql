@@ -3102,6 +3102,8 @@ ALTER TABLE [dbo].[EXC_INFOSREPAIRCMDFOUR] ADD [IDTable] int, [NOMSITE] varchar(
 GO
 ALTER TABLE [dbo].[EXC_INFOSENVOICMDFOUR] ADD [ID] int, [IDOPERATEUR] int, [METHODE] varchar(1000), [AUTRE] varchar(1000), [DATEENVOI] datetime, [REMARQUE] varchar(1000), [NUMVERSION] int, [USER] int, [DATE] datetime
 GO
+ALTER TABLE [dbo].[SCRAP] ADD [ID] int, [IDDEVISE] int, [FRAIS] decimal(18,4), [LINK] varchar(1000), [DATESCRAP] datetime, [COMMENTAIRE] varchar(1000), [USER] int, [DATE] datetime
+GO
 CREATE TABLE [dbo].[CERTIF_REP_LGNCMDCLIENT] (
 	[ID] int identity(1,1) primary key,
 	[IDDOCPARENT] int,

@@ -55,4 +55,112 @@ Public Class RepairTests
         Assert.Equal(1, liste.Tables(0).Select("NUMDOC = 'RRQ-T1' AND PN = 'REP-PN'").Length)
     End Sub
 
+    ' FRM_RepairOrder: made from a saved requisition (btn_createRO), given its repair shop and prices, saved, listed and reopened.
+    <Fact>
+    Public Sub ARepairOrderMadeFromARequisitionIsSavedListedAndReopened()
+        Dim req As CRepairReq = NewRequisition("RRQ-T2")
+        Dim idReq As Integer = CInt(New RSRepairReq().save(req, 1).idCmd(0))
+        Dim rs As New RSRepairCmdFour
+
+        Dim ro As CRepairCmdFour = rs.getROFromRepReq(idReq)
+        ro.CMD.IDUSER_DOC = 1
+        ro.Line.PRIXLABOR = 120
+        ro.Line.PRIXSPARES = 30
+        ro.Line.EXCHANGERATEDATE = New Date(2026, 3, 6)
+        ro.Dataset.AcceptChanges()
+        ro.CMD.SetAdded()
+        Dim idRo As Integer = CInt(rs.save(ro, 1).idCmd(0))
+        Dim read As CRepairCmdFour = rs.loadDocument(idRo, 1)
+
+        Assert.Equal(4, read.CMD.IDTIERS_REPAIRSHOP)
+        Assert.Equal(idReq, read.CMD.IDREP_CMDCLIENT)
+        Assert.Equal(120D, read.Line.PRIXLABOR)
+        Assert.Equal(2101, read.Line.IDREF)
+        Assert.Equal(1, ListOf(rs.getListe()).Select("IDCMDFOUR = " & idRo & " AND NUMDOCREQ = 'RRQ-T2'").Length)
+    End Sub
+
+    ' FRM_ExcClient and FRM_ExcFour: a customer flat exchange and a vendor exchange order saved, listed and reopened.
+    <Fact>
+    Public Sub ExchangesAreSavedListedAndReopened()
+        Dim rsExc As New RSExcClient
+        Dim exc As New CExcClient
+        exc.CMD.IDTIERS_CUSTOMER = 3
+        exc.CMD.IDOUTLET = 1
+        exc.CMD.IDCURRENCY = 1
+        exc.CMD.IDCRITICITE = 1
+        exc.CMD.IDEXCTYPE = 1
+        exc.CMD.NUMDOC = "EXC-T1"
+        exc.CMD.REFCUSTOMER = "XREF-1"
+        exc.Ligne = New DTS_Exc_LgnCmdClient
+        Dim line = exc.Ligne.TBL_EXC_LGNCMDCLIENT.NewTBL_EXC_LGNCMDCLIENTRow
+        line.IDREF = 2101
+        line.PN = "REP-PN"
+        line.LEADTIME_RETURNFROMCUSTOMER = 10
+        line.EXCHANGERATEDATE = New Date(2026, 3, 5)
+        exc.Ligne.TBL_EXC_LGNCMDCLIENT.AddTBL_EXC_LGNCMDCLIENTRow(line)
+        exc.Dataset.AcceptChanges()
+        exc.CMD.SetAdded()
+        Dim idExc As Integer = CInt(rsExc.save(exc, 1).idCmd(0))
+
+        Dim rsEo As New RSExcFour
+        Dim eo As New CExcFour
+        eo.CMD.IDTIERS_FOUR = 4
+        eo.CMD.IDSITE = 1
+        eo.CMD.IDDEVISE = 1
+        eo.CMD.IDCRITICITE = 1
+        eo.CMD.NUMDOC = "EO-T1"
+        eo.CMD.IDEXC_CMDCLIENT = idExc
+        eo.Ligne = New DTS_Exc_LgnCmdFour
+        Dim eoLine = eo.Ligne.TBL_EXC_LGNCMDFOUR.NewTBL_EXC_LGNCMDFOURRow
+        eoLine.IDREF = 2101
+        eoLine.PRIXEXCHANGE = 80
+        eoLine.EXCHANGERATEDATE = New Date(2026, 3, 5)
+        eo.Ligne.TBL_EXC_LGNCMDFOUR.AddTBL_EXC_LGNCMDFOURRow(eoLine)
+        eo.Dataset.AcceptChanges()
+        eo.CMD.SetAdded()
+        Dim idEo As Integer = CInt(rsEo.save(eo, 1).idCmd(0))
+
+        Dim readExc As CExcClient = rsExc.loadDocument(idExc, 1)
+        Dim readEo As CExcFour = rsEo.loadDocument(idEo, 1)
+        Assert.Equal("XREF-1", readExc.CMD.REFCUSTOMER)
+        Assert.Equal(10, readExc.Line.LEADTIME_RETURNFROMCUSTOMER)
+        Assert.Equal(idExc, readEo.CMD.IDEXC_CMDCLIENT)
+        Assert.Equal(80D, readEo.Line.PRIXEXCHANGE)
+        Assert.Equal(1, ListOf(rsExc.getListe()).Select("NUMDOC = 'EXC-T1'").Length)
+        Assert.Equal(1, ListOf(rsEo.getListe()).Select("NUMDOC = 'EO-T1'").Length)
+    End Sub
+
+    Private Shared Function NewRequisition(ByVal numdoc As String) As CRepairReq
+        Dim req As New CRepairReq
+        req.CMD.IDCLIENT = 3
+        req.CMD.IDSITE = 1
+        req.CMD.IDDEVISE = 1
+        req.CMD.IDCRITICITE = 1
+        req.CMD.NUMDOC = numdoc
+        req.CMD.IDFORMAT = 8
+        req.CMD.IDUSER_DOC = 1
+        req.Ligne = New DTS_rep_lgncmdclient
+        Dim line = req.Ligne.TBL_REP_LGNCMDCLIENT.NewTBL_REP_LGNCMDCLIENTRow
+        line.IDREF = 2101
+        line.PN = "REP-PN"
+        line.QTYTOREPAIR = 2
+        line.IDREPAIRSTATION = 4
+        line.IDREPAIRTYPE = 2
+        line.IDINCOTERM = 1
+        line.IDCOND = 1
+        line.DESCRIPTION = "Pump"
+        line.EXCHANGERATEDATE = New Date(2026, 3, 5)
+        req.Ligne.TBL_REP_LGNCMDCLIENT.AddTBL_REP_LGNCMDCLIENTRow(line)
+        req.Dataset.AcceptChanges()
+        req.CMD.SetAdded()
+        Return req
+    End Function
+
+    Private Shared Function ListOf(ByVal result As AMS_DBTools.CDatasetBinarySerializer) As DataTable
+        Dim liste As New DataSet
+        result.ReadSchemaIntoDataSet(liste)
+        result.ReadDataIntoDataSet(liste)
+        Return liste.Tables(0)
+    End Function
+
 End Class
