@@ -148,7 +148,7 @@ Partial Public Class FRM_ExcClient
         Bind_DeviseV.DataSource = DonneesStandard
         Bind_Incoterm.DataSource = DonneesStandard
         Bind_TVA.DataSource = DonneesStandard
-        Bind_TypeRepair.DataSource = DonneesStandard
+        Bind_TypeRepair.DataSource = DonneesStandard.RepairTypes
 
         If m_exc.Ligne IsNot Nothing Then
 
