@@ -83,8 +83,8 @@ Public Class MonoTests
         CType(Fenetre.Controls.Find("BTN_EXECUTEREQUEST", True)(0), Button).PerformClick()
         ' The grid's BindingSource gets its source after the grid is bound to it.
         Dim Grille As DataGridView = CType(Fenetre.Controls.Find("grid", True)(0), DataGridView)
-        Assert.Equal("PN-MONO-1", Grille.Rows(0).Cells("pn").Value)
-        Assert.Equal("SN-MONO-1", Grille.Rows(0).Cells("sn").Value)
+        Dim Ligne As DataGridViewRow = Grille.Rows.Cast(Of DataGridViewRow)().Single(Function(r) "PN-MONO-1".Equals(r.Cells("pn").Value))
+        Assert.Equal("SN-MONO-1", Ligne.Cells("sn").Value)
     End Sub
 
     <Fact>
