@@ -77,6 +77,8 @@ Partial Public Class FRM_QUOTATION
             Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
             FrmErreur.ShowDialog()
             FrmErreur.Dispose()
+            If flagspecialuse = False Then FinAttente(False)
+            Return 0
         End Try
 
         Nb = NewLignes.GetLength(0)
