@@ -225,9 +225,16 @@ CREATE TABLE [dbo].[CERTIF_LGNDEVISCLIENT] (
 GO
 
 CREATE TABLE [dbo].[CERTIF_LGNDEVISFOUR] (
-	[IDDOCPARENT] int,
-	[IDCERTIF] int,
-	[FICHIER] varchar(1000)
+	[ID] int not null identity(1,1) primary key,
+	[IDDOCPARENT] int references lgndevisfour(idlgndevisfour) on delete cascade,
+	[IDCERTIF] int references certification(idcertification),
+	[IDTIERS_FOUR] int references tiers(idtiers),
+	[IDTRACE] int references trace(idtrace),
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
 )
 GO
 

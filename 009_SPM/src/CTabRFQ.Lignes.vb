@@ -217,11 +217,11 @@ Partial Public Class CTabRFQ
 
 #Region "Enregistrement"
     ''' <summary>
-    ''' Avant l'envoi : les champs passent dans la RFQ, une copie (RFQ et états des contacts) est
-    ''' gardée pour revenir en arrière, et seuls les contacts changés sont envoyés.
+    ''' Avant l'envoi : les champs d'un onglet affiché passent dans la RFQ, une copie (RFQ et états
+    ''' des contacts) est gardée pour revenir en arrière, et seuls les contacts changés sont envoyés.
     ''' </summary>
-    Public Sub PrepareEnregistrement()
-        MiseAJourClasseRFQ()
+    Public Sub PrepareEnregistrement(ByVal OngletAffiche As Boolean)
+        If OngletAffiche Then MiseAJourClasseRFQ()
         RFQSave = CopyObject(RFQ)
         EtatsContactsSave = CopyObject(EtatsContacts)
         If RFQ.Contact IsNot Nothing AndAlso EtatsContacts IsNot Nothing Then

@@ -51,6 +51,11 @@ Partial Public Class FRM_QUOTATION
         Else
             Quotation.IDTVA = 0
         End If
+
+        ' Statut des cases de validation ; un devis envoyé ou clôturé garde le sien.
+        If Quotation.InfosStatut.IDStatut < Global.TalvoVia.Statut.Quotation.Envoyée Then
+            Quotation.InfosStatut.IDStatut = If(CHB_VALIDATED.Checked, Global.TalvoVia.Statut.Quotation.Validée, If(CHB_WAITINGVALIDATION.Checked, Global.TalvoVia.Statut.Quotation.EnAttenteDeValidation, Global.TalvoVia.Statut.Quotation.EnCours))
+        End If
     End Sub
 
     ''' <summary>Ajoute les icônes aux menus contextuels</summary>

@@ -355,6 +355,7 @@ Partial Public Class FRM_QUOTATION
 
                         ' Réinitialisation des booleens de changement
                         ReinitBooleensChangement()
+                        UpdateBtnSendQTN()
 
                         InitModeOuverture()
 

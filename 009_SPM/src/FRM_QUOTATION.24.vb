@@ -545,7 +545,41 @@ Partial Public Class FRM_QUOTATION
 
 #End Region
 
+    ''' <summary>
+    ''' Imprime le devis enregistré (les changements en cours le sont d'abord), comme la liste des
+    ''' devis : le rapport choisi reçoit les données de getPrintInfos, en aperçu sans imprimante.
+    ''' </summary>
     Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
+        If Changement Then
+            If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_Quotation"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No OrElse Not EnregistreQuotation(True) Then Exit Sub
+        End If
+        If Quotation.IDDevis = 0 Then Exit Sub
+        Try
+            Dim fenetreImpression As New Frm_SelectOnlyReport("QUOT")
+            If fenetreImpression.ShowDialog() = DialogResult.OK AndAlso fenetreImpression.FileName <> "" Then
+                DebutAttente()
+                Dim LR As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                LR.Load(fenetreImpression.FileName)
+                LR.SetDataSource(webQuotation.getPrintInfos(New Integer() {Quotation.IDDevis}, -1, Nothing))
+                If fenetreImpression.GetPrinter Is Nothing Then
+                    Dim frm As New FRM_Report(ressource.GetString("Title_Quotation"))
+                    frm.MdiParent = Me.MdiParent
+                    frm.FenetreParent = Me
+                    frm.CRV_Viewer.ReportSource = LR
+                    frm.ExportFileName = Quotation.Numero
+                    frm.Show()
+                Else
+                    LR.PrintOptions.PrinterName = fenetreImpression.GetPrinter
+                    LR.PrintToPrinter(1, False, 0, 0)
+                End If
+            End If
+            fenetreImpression.Dispose()
+        Catch ex As Exception
+            Dim frm As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+            frm.ShowDialog()
+            frm.Dispose()
+        End Try
+        FinAttente(False)
     End Sub
 
     Public Sub CancelDocument() Implements I_MdiDocument.CancelDocument

@@ -237,7 +237,7 @@ Partial Public Class FRM_RFQ
                     ' used.
                     If CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).GetSetChangementRFQ Then
 
-                        CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).PrepareEnregistrement()
+                        CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).PrepareEnregistrement(TABRFQDejaActive(i))
 
                         If TabRFQSauve Is Nothing Then
                             ReDim TabRFQSauve(0)

@@ -196,6 +196,7 @@ Public Module Module1
     Public Sub LitParametres()
         m_SPMRegistryKey = Registry.LocalMachine.CreateSubKey("Software\" & Application.CompanyName & "\" & Application.ProductName)
         m_urlServer = CStr(m_SPMRegistryKey.GetValue("URLSERVER", ""))
+        K_REPORT_FOLDER = CStr(m_SPMRegistryKey.GetValue("Report", ""))
     End Sub
 
     ''' <summary>
