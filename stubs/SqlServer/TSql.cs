@@ -283,7 +283,39 @@ namespace SqlServerStandIn
             a = Additions(a);
             a = Divisions(a);
             a = DateLiterals(a);
+            a = NestedJoins(a);
             return a;
+        }
+
+        // A JOIN whose ON comes after other JOINs (T-SQL's nested joins: A RIGHT JOIN B LEFT JOIN C ON c1 ON c2):
+        // its right side up to its ON is put in parentheses, which SQLite reads (A RIGHT JOIN (B LEFT JOIN C ON c1) ON c2).
+        private static List<Node> NestedJoins(List<Node> nodes)
+        {
+            var r = nodes.Select(x => x.IsParen ? Node.Paren(NestedJoins(x.Kids)) : x).ToList();
+            var open = new Stack<KeyValuePair<Node, bool>>();
+            var wrap = new List<KeyValuePair<Node, Node>>();
+            for (int i = 0; i < r.Count; i++)
+            {
+                if (r[i].IsWord("JOIN") && !(i > 0 && r[i - 1].IsWord("CROSS")))
+                {
+                    if (open.Count > 0) open.Push(new KeyValuePair<Node, bool>(open.Pop().Key, true));
+                    open.Push(new KeyValuePair<Node, bool>(r[i], false));
+                }
+                else if (r[i].IsWord("ON") && open.Count > 0)
+                {
+                    var j = open.Pop();
+                    if (j.Value) wrap.Add(new KeyValuePair<Node, Node>(j.Key, r[i]));
+                }
+                else if (r[i].IsWord("WHERE") || r[i].IsWord("SELECT") || r[i].IsWord("UNION")) open.Clear();
+            }
+            foreach (var w in wrap)
+            {
+                int a = r.IndexOf(w.Key) + 1, b = r.IndexOf(w.Value);
+                var g = Node.Paren(r.GetRange(a, b - a));
+                r.RemoveRange(a, b - a);
+                r.Insert(a, g);
+            }
+            return r;
         }
 
         public static bool IsSelectGroup(Node x) { return x.IsParen && x.Kids.Count > 0 && x.Kids[0].IsWord("SELECT"); }
