@@ -1607,8 +1607,13 @@ Partial Public Class FRM_Liste
             End If
         Else
             ' With no rows returned, the grid is emptied, so results from an earlier filter are
-            ' not left on screen.
-            FPS_LISTE_Sheet1.RowCount = 0
+            ' not left on screen. A bound list takes the columns of the empty result; the two lists
+            ' filled by hand keep theirs.
+            If TypeOf TypeDeListe Is ListeLocaVides OrElse (TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListeContact) Then
+                FPS_LISTE_Sheet1.RowCount = 0
+            Else
+                FPS_LISTE_Sheet1.DataSource = dtListe.Tables(0)
+            End If
             ' The unknown part number message is shown only when a filter array was built. With
             ' LeTableau at Nothing, an empty result shows no message.
             If Not LeTableau Is Nothing Then
@@ -1632,18 +1637,16 @@ Partial Public Class FRM_Liste
             End If
         End If
 
-        ' With an empty grid, the row-based context menu entries are disabled. Only entries that
-        ' are visible are changed, and this method never enables them again when rows come back.
-        If FPS_LISTE_Sheet1.RowCount = 0 Then
-            If CTXMNU_VIEW.Visible Then CTXMNU_VIEW.Enabled = False
-            If CTXMNU_DEL.Visible Then CTXMNU_DEL.Enabled = False
-            If CTXMNU_DUPLICATETO_CUSTOMER.Visible Then CTXMNU_DUPLICATETO_CUSTOMER.Enabled = False
-            If CTXMNU_DUPLICATETO_VENDOR.Visible Then CTXMNU_DUPLICATETO_VENDOR.Enabled = False
-            If CTXMNU_TRANSFORMTOREQUISITION.Visible Then CTXMNU_TRANSFORMTOREQUISITION.Enabled = False
-            If CTXMNU_TRANSFORMTOREPAIRREQUISITION.Visible Then CTXMNU_TRANSFORMTOREPAIRREQUISITION.Enabled = False
-            If CTXMNU_TRANSFORMTOPO.Visible Then CTXMNU_TRANSFORMTOPO.Enabled = False
-            If CTXMNU_PRINT.Visible Then CTXMNU_PRINT.Enabled = False
-        End If
+        ' With an empty grid, the row-based context menu entries are disabled, and enabled again
+        ' when rows come back. Only entries that are visible are changed.
+        If CTXMNU_VIEW.Visible Then CTXMNU_VIEW.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_DEL.Visible Then CTXMNU_DEL.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_DUPLICATETO_CUSTOMER.Visible Then CTXMNU_DUPLICATETO_CUSTOMER.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_DUPLICATETO_VENDOR.Visible Then CTXMNU_DUPLICATETO_VENDOR.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_TRANSFORMTOREQUISITION.Visible Then CTXMNU_TRANSFORMTOREQUISITION.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_TRANSFORMTOREPAIRREQUISITION.Visible Then CTXMNU_TRANSFORMTOREPAIRREQUISITION.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_TRANSFORMTOPO.Visible Then CTXMNU_TRANSFORMTOPO.Enabled = FPS_LISTE_Sheet1.RowCount > 0
+        If CTXMNU_PRINT.Visible Then CTXMNU_PRINT.Enabled = FPS_LISTE_Sheet1.RowCount > 0
 
         ' The header shows two numbers. %1 is the number of rows the list call returned and %2 is
         ' Cpt from the counter service. For example, 50 rows returned with a counter of 1320 put

@@ -261,31 +261,43 @@ Public Class CTools
             isFirstHaving = True
             premierElement = True
 
+            ' Le filtre i est saisi sous la i-ème colonne visible de la liste : d'abord celles de SELECT1
+            ' (les clés ID* y sont cachées, sauf quand toutes les colonnes sont envoyées), puis celles
+            ' de la grille. Chacun filtre sur l'expression de la colonne sous laquelle il est saisi.
+            Dim Toutes As New List(Of String), Propres As New List(Of String)
+            For Each Champ As String In RegularExpressions.Regex.Split(SELECT1, ",(?![^(]*\))")
+                If Champ.Trim = "" Then Continue For
+                Toutes.Add(RegularExpressions.Regex.Replace(Champ, "\s+AS\s+\w+\s*$", "", RegularExpressions.RegexOptions.IgnoreCase).Trim)
+                If Not UCase(RegularExpressions.Regex.Match(Champ, "(\w+)\s*$").Groups(1).Value) Like "ID*" Then Propres.Add(Toutes(Toutes.Count - 1))
+            Next
+            If Filtre.Length - DataSet.Tables(0).Rows.Count = Toutes.Count Then Propres = Toutes
+
             'Gestion des filtres dans la requête
             For indice2 = 0 To Filtre.GetUpperBound(0)
                 If Not Filtre(indice2) = "" Then
+                    Dim Colonne As String = If(indice2 < Propres.Count, Propres(indice2), CStr(DataSet.Tables(0).Rows(indice2 - Propres.Count)("WHERE")))
 
-                    IsHAVING = Mid$(DataSet.Tables(0).Rows(indice2)("WHERE"), 1, 4) = "SUM("
+                    IsHAVING = Mid$(Colonne, 1, 4) = "SUM("
 
                     If IsHAVING Then
                         If isFirstHaving Then
                             'Cas des conditions du Having
-                            ChaineWHERE.Append(" HAVING ").Append(DataSet.Tables(0).Rows(indice2)("WHERE")).Append(Filtre(indice2))
+                            ChaineWHERE.Append(" HAVING ").Append(Colonne).Append(Filtre(indice2))
                             isFirstHaving = False
                         Else
                             'reprise du having
-                            ChaineWHERE.Append(" AND ").Append(DataSet.Tables(0).Rows(indice2)("WHERE")).Append(Filtre(indice2))
+                            ChaineWHERE.Append(" AND ").Append(Colonne).Append(Filtre(indice2))
                         End If
 
                     Else
                         If Not WHERE1 = "" Then
-                            Chaine2.Append(" AND ").Append(DataSet.Tables(0).Rows(indice2)("WHERE")).Append(Filtre(indice2))
+                            Chaine2.Append(" AND ").Append(Colonne).Append(Filtre(indice2))
                         Else
                             If premierElement Then
-                                Chaine2.Append(" WHERE ").Append(DataSet.Tables(0).Rows(indice2)("WHERE")).Append(Filtre(indice2))
+                                Chaine2.Append(" WHERE ").Append(Colonne).Append(Filtre(indice2))
                                 premierElement = False
                             Else
-                                Chaine2.Append(" AND ").Append(DataSet.Tables(0).Rows(indice2)("WHERE")).Append(Filtre(indice2))
+                                Chaine2.Append(" AND ").Append(Colonne).Append(Filtre(indice2))
                             End If
                         End If
                     End If
