@@ -540,13 +540,12 @@ CREATE TABLE [dbo].[CONTACTCMDCLIENT] (
 	[VILLE] varchar(1000),
 	[ETAT] varchar(1000),
 	[FONCTION] varchar(1000),
-	[NOMSITE] varchar(1000),
+	[SITA] varchar(1000),
 	[NOTE] varchar(8000),
 	[DEFAUT] bit,
 	[USER] int,
 	[DATE] datetime,
-	[IDCONTACTORIGINE] int,
-	[SITA] varchar(1000)
+	[IDCONTACTORIGINE] int
 )
 GO
 
@@ -3019,6 +3018,8 @@ CREATE TABLE [dbo].[LGNCMDFOUR_DELAY] (
 	[ID] int identity(1,1) not null primary key,
 	[IDLGNCMDFOUR] int,
 	[DELAY_JUSTIFIED] bit,
-	[COMMENT] varchar(8000)
+	[COMMENT] varchar(8000),
+	[USER] int,
+	[DATE] datetime
 )
 GO

@@ -96,4 +96,108 @@ Public Class DatabaseGapTests
                      CInt(Scalar(m_db, "SELECT COUNT(*) FROM PREFSPREAD WHERE IDUTILISATEUR = @p0", id)))
     End Sub
 
+    ' Module_UserRights looks a right up by name (and category): a right without a row grants nothing.
+    <Fact>
+    Public Sub TheAdminGroupHoldsTheRightsTheWindowsCheck()
+        Dim rights As DataSet = New RSGroup().getRights(1)
+        Dim checked As String(,) = { _
+            {"Category_Parameters", "Right_CustomerExclusivityManager"}, {"Category_Parameters", "Right_CompensationRateManager"}, _
+            {"Category_Parameters", "Right_DocType"}, {"Category_PN", "Right_Pictures"}, {"Category_PO", "Right_Reminder"}, _
+            {"Category_Customer", "Right_Lock"}, {"Category_StockInformation", "Right_BinNumber"}, {"Category_StockInformation", "Right_ILS"}}
+        For i As Integer = 0 To checked.GetLength(0) - 1
+            Dim category As DataRow = rights.Tables("CATEGORIES").Select("LIBELLE = '" & checked(i, 0) & "'").Single()
+            Dim right As DataRow = category.GetChildRows("Categories").Single(Function(r) CStr(r("LIBELLE")) = checked(i, 1))
+            Assert.True(CBool(right("MODIFIER")) AndAlso CBool(right("CREER")) AndAlso CBool(category("CONSULTER")), checked(i, 1))
+        Next
+    End Sub
+
+    ' The procedure GET_SEARCH_VENDOR_FROM_PN: the vendors whose catalogue holds a part number like the one typed.
+    <Fact>
+    Public Sub SearchVendorFromPNFindsTheVendorsOfAPart()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN) VALUES (9193, 'SVP-100-A')")
+        Execute(m_db, "INSERT INTO CATALOGUE (IDCAT, IDTIERS, IDREF) VALUES (9193, 4, 9193)")
+        Dim dts As New DTS_SearchVendorFromPN
+
+        Call New RSPN().getVendorFromPN("SVP-100").ReadDataIntoDataSet(dts)
+
+        Dim found As DTS_SearchVendorFromPN.GET_SEARCH_VENDOR_FROM_PNRow = dts.GET_SEARCH_VENDOR_FROM_PN.Rows.Cast(Of DTS_SearchVendorFromPN.GET_SEARCH_VENDOR_FROM_PNRow)().Single()
+        Assert.Equal("SVP-100-A", found.pn)
+        Assert.Equal(4, found.idtiers)
+    End Sub
+
+    ' The view VDETAILBINNUMBER: a bin holding stock is used and shows its PN and store; an empty bin lists only with the unused ones.
+    <Fact>
+    Public Sub BinNumbersListWithTheirUse()
+        Execute(m_db, "INSERT INTO REF (IDREF, PN) VALUES (9194, 'BIN-PN')")
+        Execute(m_db, "INSERT INTO LOCALISATION (IDLOCALISATION, LIBELLE) VALUES (9194, 'ZB-01')")
+        Execute(m_db, "INSERT INTO LOCALISATION (IDLOCALISATION, LIBELLE) VALUES (9195, 'ZB-02')")
+        Execute(m_db, "INSERT INTO STOCK (IDDEPOT, IDREF, IDLOCALISATION, QTESTOCK, QTECMD) VALUES (2, 9194, 9194, 3, 0)")
+        Dim used As New DTS_VDETAILBINNUMBER
+        Dim all As New DTS_VDETAILBINNUMBER
+
+        Call New RSStore().getBinNumber("ZB-", False).ReadDataIntoDataSet(used)
+        Call New RSStore().getBinNumber("ZB-", True).ReadDataIntoDataSet(all)
+
+        Dim bin As DTS_VDETAILBINNUMBER.VDETAILBINNUMBERRow = used.VDETAILBINNUMBER.Rows.Cast(Of DTS_VDETAILBINNUMBER.VDETAILBINNUMBERRow)().Single()
+        Assert.Equal("BIN-PN", bin.PN)
+        Assert.Equal(CStr(Scalar(m_db, "SELECT NOM FROM TIERS WHERE IDTIERS = 2")), bin.LIBELLE_DEPOT)
+        Assert.Equal(2, all.VDETAILBINNUMBER.Rows.Count)
+    End Sub
+
+    ' The statistics procedures of the vendor analysis: one count per vendor and month of the year.
+    <Fact>
+    Public Sub VendorAnalysisCountsThePurchaseOrdersOfEachMonth()
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD) VALUES (9196, 4, 1, @p0)", New Date(2019, 3, 4))
+        Execute(m_db, "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSITE, DATECMD) VALUES (9197, 4, 1, @p0)", New Date(2019, 3, 20))
+        Dim dts As New DTS_POPerVendor
+
+        Call New RSFreeRequest().getPOPerVendor(2019, 1).ReadDataIntoDataSet(dts)
+
+        Dim vendor As DataRow = dts.STAT_POPERFOUR.Rows.Cast(Of DataRow).Single()
+        Assert.Equal(2, CInt(vendor("03")))
+        Assert.Equal(2, CInt(vendor("TOTAL")))
+    End Sub
+
+    ' Grid 2116 and its view: the customer credit notes of the accounting lists.
+    <Fact>
+    Public Sub CustomerCreditNotesAreListed()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSTATUT) VALUES (9198, 3, 'CNC-T1', 3, 61)")
+        Dim dts As New dts_listeCNC
+
+        Call New RSCustomerInvoice().getListeCNC(PeldeRex.eModeLoading.All).datasetBinary.ReadDataIntoDataSet(dts)
+
+        Assert.Equal("CNC-T1", dts.TBL_VLIST_CNC.Rows.Cast(Of dts_listeCNC.TBL_VLIST_CNCRow)().Single().NUMDOC)
+    End Sub
+
+    ' A grid save (CDataSetAdapter) writes its TOSAVE columns and [USER], [DATE]: the justification of a late PO line.
+    <Fact>
+    Public Sub ALatePOLineKeepsItsJustification()
+        Dim dts As New dts_stat_supplier_delay
+        Dim row As dts_stat_supplier_delay.TBL_lgncmdfour_delayRow = dts.TBL_lgncmdfour_delay.NewTBL_lgncmdfour_delayRow()
+        row.idlgncmdfour = 9199
+        row.DELAY_JUSTIFIED = True
+        row.COMMENT = "Strike at the carrier"
+        dts.TBL_lgncmdfour_delay.AddTBL_lgncmdfour_delayRow(row)
+
+        Call New RSVendor().saveSupplierLeadtimeAnalysis(1, dts)
+
+        Assert.Equal("Strike at the carrier", CStr(Scalar(m_db, "SELECT COMMENT FROM LGNCMDFOUR_DELAY WHERE IDLGNCMDFOUR = 9199")))
+    End Sub
+
+    ' Grid 2160 and its procedure: the invoicing status lists an invoice with its sales and costs.
+    <Fact>
+    Public Sub TheInvoicingStatusListsAnInvoiceWithItsAmounts()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSITE, IDDEVISE, DATEDEBUTECH) VALUES (9200, 1, 'CI-T1', 3, 1, 1, @p0)", New Date(2018, 5, 2))
+        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, QTE, PRIXREMISE, IDDEVISE) VALUES (9200, 9200, 2, 50, 1)")
+        Execute(m_db, "INSERT INTO FRAISFACTURE (IDFRAISFACTURE, IDFACTURE, IDDEVISE, VALEUR) VALUES (9200, 9200, 1, 10)")
+        Dim dts As New dts_etatFacturation
+
+        Call New RSCustomerInvoice().getEtatFacturation(1, New Date(2018, 5, 1), New Date(2018, 5, 31), 0).ReadDataIntoDataSet(dts)
+
+        Dim invoice As dts_etatFacturation.TBL_GET_ETAT_FACTURATIONRow = dts.TBL_GET_ETAT_FACTURATION.Rows.Cast(Of dts_etatFacturation.TBL_GET_ETAT_FACTURATIONRow)().Single()
+        Assert.Equal("CI-T1", invoice.INVOICE)
+        Assert.Equal(100D, invoice.PRIX_PN_SALES)
+        Assert.Equal(110D, invoice.TOTAL)
+    End Sub
+
 End Class
