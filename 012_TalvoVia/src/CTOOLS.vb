@@ -261,12 +261,13 @@ Public Class CTools
             isFirstHaving = True
             premierElement = True
 
-            ' Le filtre i est saisi sous la i-ème colonne visible de la liste : d'abord celles de SELECT1
-            ' (les clés ID* y sont cachées, sauf quand toutes les colonnes sont envoyées), puis celles
-            ' de la grille. Chacun filtre sur l'expression de la colonne sous laquelle il est saisi.
+            ' Un filtre par colonne de la grille (ouverture par numéro) les suit dans l'ordre. Le filtre
+            ' d'une liste a une valeur par colonne visible : d'abord celles de SELECT1 (les clés ID* y sont
+            ' cachées, sauf quand toutes les colonnes sont envoyées), puis celles de la grille ; chacun
+            ' filtre sur l'expression de la colonne sous laquelle il est saisi.
             Dim Toutes As New List(Of String), Propres As New List(Of String)
             For Each Champ As String In RegularExpressions.Regex.Split(SELECT1, ",(?![^(]*\))")
-                If Champ.Trim = "" Then Continue For
+                If Champ.Trim = "" OrElse Filtre.Length <= DataSet.Tables(0).Rows.Count Then Continue For
                 Toutes.Add(RegularExpressions.Regex.Replace(Champ, "\s+AS\s+\w+\s*$", "", RegularExpressions.RegexOptions.IgnoreCase).Trim)
                 If Not UCase(RegularExpressions.Regex.Match(Champ, "(\w+)\s*$").Groups(1).Value) Like "ID*" Then Propres.Add(Toutes(Toutes.Count - 1))
             Next
