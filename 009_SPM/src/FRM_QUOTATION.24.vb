@@ -573,7 +573,6 @@ Partial Public Class FRM_QUOTATION
                     LR.PrintToPrinter(1, False, 0, 0)
                 End If
             End If
-            fenetreImpression.Dispose()
         Catch ex As Exception
             Dim frm As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
             frm.ShowDialog()
