@@ -79,8 +79,9 @@ Partial Public Class FRM_Liste
     ''' <summary>
     ''' Builds the window for the list kind given to New: styles, menus from the user's rights,
     ''' the selection mode, the first load of the list, the filter row laid out on its columns and
-    ''' the filter values handed to New (one per visible filter column, in the order
-    ''' getTableauFiltre reads them), which load the list again.
+    ''' the filter values handed to New (one per visible filter column from the one the list
+    ''' focuses, its document number, in the order getTableauFiltre reads them), which load the
+    ''' list again.
     ''' </summary>
     Private Sub FRM_Liste_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ChargementEnCours = True
@@ -98,7 +99,7 @@ Partial Public Class FRM_Liste
 
         If FiltreChargement IsNot Nothing Then
             Dim j As Integer = 0
-            For i As Integer = 0 To FPS_FILTRE_Sheet1.ColumnCount - 1
+            For i As Integer = FPS_FILTRE_Sheet1.ActiveColumnIndex To FPS_FILTRE_Sheet1.ColumnCount - 1
                 If j > FiltreChargement.GetUpperBound(0) Then Exit For
                 If FPS_FILTRE_Sheet1.Columns(i).Visible Then
                     FPS_FILTRE_Sheet1.Cells(0, i).Value = FiltreChargement(j)
