@@ -648,13 +648,67 @@ Partial Public Class CTabPO
 
         InitChampsObligatoires()
         InitMenuExtender(MenuExtender1)
+        InitCombos()
         MiseEnFormeSpread()
         InitComboSpread(FPS_PO_Sheet1)
+        If PO.IDPO <> 0 Then
+            GetGeneralInfos()
+            AfficheGeneralInfos(False)
+        ElseIf ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
+            DTP_DATE.Value = Now
+            TBX_USER.Text = User.Prenom & " " & User.Nom
+            InitDocNumber()
+        End If
         InitMenus()
         InitModeOuverture()
 
         ChargementEnCours = False
         FinAttente(False)
+    End Sub
+
+    ''' <summary>
+    ''' The header lists (sites of the user and of this PO, priorities, currencies with the default
+    ''' one, payment delays and modes and VAT with an empty first entry) and the status labels.
+    ''' </summary>
+    Private Sub InitCombos()
+        Try
+            CBX_SITE.DisplayMember = "NOM"
+            CBX_SITE.ValueMember = "IDTIERS"
+            CBX_SITE.DataSource = webPO.getListeSites(User.IDUser, PO.IDPO).Tables(0)
+            Dim ds As DataSet = DonneesStandard.getListeSimple(RSCache.TypeListeSimple.PRIORITE)
+            CBX_PRIORITYLEVEL.DisplayMember = ds.Tables(0).Columns(1).ColumnName
+            CBX_PRIORITYLEVEL.ValueMember = ds.Tables(0).Columns(0).ColumnName
+            CBX_PRIORITYLEVEL.DataSource = ds.Tables(0)
+            ds = DonneesStandard.getListeCacheSimple(RSCache.TypeCacheSimple.Devise)
+            CBX_CURRENCY.DisplayMember = ds.Tables(0).Columns(1).ColumnName
+            CBX_CURRENCY.ValueMember = ds.Tables(0).Columns(0).ColumnName
+            CBX_CURRENCY.DataSource = ds.Tables(0)
+            CBX_CURRENCY.SelectedValue = GetIDDeviseDefaut()
+            For Each cbx As KeyValuePair(Of ComboBox, RSCache.TypeListeSimple) In {New KeyValuePair(Of ComboBox, RSCache.TypeListeSimple)(CBX_PAYMENT_DELAY, RSCache.TypeListeSimple.DELAIS_DE_PAIEMENT), _
+                    New KeyValuePair(Of ComboBox, RSCache.TypeListeSimple)(CBX_PAYMENT_MODE, RSCache.TypeListeSimple.MODE_DE_PAIEMENT), _
+                    New KeyValuePair(Of ComboBox, RSCache.TypeListeSimple)(CBX_VAT, RSCache.TypeListeSimple.Tva)}
+                cbx.Key.DisplayMember = "Libelle"
+                cbx.Key.ValueMember = "ID"
+                cbx.Key.DataSource = FillStructureCombo("ID", "LIBELLE", DonneesStandard.getListeSimple(cbx.Value).Tables(0))
+            Next
+            ComboSpreadStatus = New CSpreadCombo(DonneesStandard.getListeStatus(RSCache.TypeStatut.PO), -1)
+        Catch ex As System.Web.Services.Protocols.SoapException
+            Dim ErrorForm As New FRM_Erreur(ressource.GetString("Error_GettingPOInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
+            ErrorForm.ShowDialog()
+            ErrorForm.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Gives a new PO the next number of the PO format of the chosen site, as FRM_RFQ does; the
+    ''' save writes its NUMDOC row with that format.
+    ''' </summary>
+    Private Sub InitDocNumber()
+        Dim DT As DataTable = webDocType.getFormatSubTypeDoc("ORD", "BD_PO", CBX_SITE.SelectedValue).Tables(0)
+        If DT.Rows.Count = 0 Then Exit Sub
+        PO.IDFormat = CInt(DT.Rows(0)("IDFORMAT"))
+        PO.Numero = webDocType.getNextDocNumber(PO.IDFormat, False)
+        TBX_NUMBER.Text = PO.Numero
     End Sub
 
     ''' <summary>

@@ -158,8 +158,8 @@ Partial Public Class FRM_RECEIPT
             miseenformespread()
 
             Dim time As Date = Date.Now
-            Me.DTP_DATE.Text = time.ToString()
-            Me.DTP_CUSTOMSDATE.Text = time.ToString()
+            Me.DTP_DATE.Value = time
+            Me.DTP_CUSTOMSDATE.Value = time
 
             TauxChange = getExchangeRates(CDate(time.ToShortDateString))
 

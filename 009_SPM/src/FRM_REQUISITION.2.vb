@@ -583,6 +583,7 @@ Partial Public Class FRM_REQUISITION
 
         'Mise a jour des jours par rapport au fournisseur
         Dim jours As Integer = rs_Customer.getJoursDefaut(idTiers)
+        initConsigne()
         If jours > 0 Then
             Dim consigne = (From ligne As DTS_cmdclient_consigneexp.TBL_CMDCLIENT_CONSIGNEEXPRow In Requisition.ConsigneExp.TBL_CMDCLIENT_CONSIGNEEXP
                             Select ligne).First

@@ -262,6 +262,8 @@ Partial Public Class FRM_REQUISITION
                 Dim frm As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message + ControlChars.Cr + ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
                 frm.ShowDialog()
                 frm.Dispose()
+                FinAttente(False)
+                Exit Sub
             End Try
 
 

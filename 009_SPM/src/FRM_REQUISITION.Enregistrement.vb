@@ -48,6 +48,7 @@ Partial Public Class FRM_REQUISITION
         InitErrorProvider()
         InitFormatDateHeure_DTP_Date()
         m_InfosTauxConversion = New CConversionDevise
+        TBX_CUSTOMER.initControl(AddressOf FRM_LISTE_CUSTOMER_Closing, True, AddressOf getIDSite)
         ReinitConstantes()
 
         If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
