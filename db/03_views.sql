@@ -1412,3 +1412,16 @@ FROM LGNE l LEFT JOIN LGNEDISPO dispo ON dispo.IDLGNE = l.IDLGNE LEFT JOIN REF O
 	LEFT JOIN UOM uomBase ON uomBase.IDUOM = REF.IDUOMBASE LEFT JOIN RECE r ON r.IDRECE = l.IDRECE
 	LEFT JOIN TIERS rfSite ON rfSite.IDTIERS = r.IDSITE LEFT JOIN VTIERS fabriquant ON fabriquant.IDTIERS = REF.IDFABRICANT
 GO
+
+-- Requisition, PO and receipt (issue 20)
+-- Purchase order list of grid 2109 (CPO.getListe, dts_listeCmdFour.TBL_VLIST_CMDFOUR), with IDFOUR for its filter
+CREATE view [dbo].[VLIST_CMDFOUR]
+AS
+select c.idcmdfour, c.numdoc, 0 as intersite, c.dropshipment, four.code, four.nom, c.reffour, c.operateur
+,c.idstatut, c.idstatut as statut, c.idcriticite, criticite.libelle as criticite, site.nom as site
+,c.datecmd, c.dateech, c.datelimite, c.dateclot, c.idfour, c.idsite
+from cmdfour c
+left join tiers four on four.idtiers = c.idfour
+left join tiers site on site.idtiers = c.idsite
+left join criticite on criticite.idcriticite = c.idcriticite
+GO

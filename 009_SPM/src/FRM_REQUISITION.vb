@@ -112,7 +112,7 @@ Partial Public Class FRM_REQUISITION
 
 
     'Ordre d'apparition des lignes
-    Private RangNouvelleLigne As Integer
+    Private RangNouvelleLigne As Integer = 1
     'Client et Site de facturation
     Private Client As RSCustomer.CustomerSubInfo
     'Gestion du suivi de la session
