@@ -243,24 +243,24 @@ Partial Public Class CTabPO
       TBX_VENDOR.Text = PO.Fournisseur
       RTB_COMMENT.Text = PO.Commentaire
 
-      DTP_DATE.Text = PO.DateCmd
+      DTP_DATE.Value = PO.DateCmd
       'Affichage de la date de délai uniquement si elle existe
       If Not PO.DateLimite = Nothing Then
-         DTP_DEADLINE.Text = PO.DateLimite
+         DTP_DEADLINE.Value = PO.DateLimite
          DTP_DEADLINE.Checked = True
       Else
          DTP_DEADLINE.Checked = False
       End If
       'Affichage de la date d'échéance uniquement si elle existe
       If Not PO.DateEcheance = Nothing Then
-         DTP_DUEDATE.Text = PO.DateEcheance
+         DTP_DUEDATE.Value = PO.DateEcheance
          DTP_DUEDATE.Checked = True
       Else
          DTP_DUEDATE.Checked = False
       End If
       'Affichage de la date "a cloturer avant le" uniquement si elle existe
       If Not PO.DateACloturerAvant = Nothing Then
-         DTP_TOCLOSEBEFORE.Text = PO.DateACloturerAvant
+         DTP_TOCLOSEBEFORE.Value = PO.DateACloturerAvant
          DTP_TOCLOSEBEFORE.Visible = True
          CHB_CLOSEDATE.Checked = True
       Else

@@ -95,7 +95,7 @@ Partial Public Class FRM_REQUISITION
         TBX_CUSTOMER_REF.Text = Requisition.RefClient
         TBX_TRAY.Text = Requisition.Banette
         RTB_COMMENT.Text = Requisition.Commentaire
-        DTP_DATE.Text = Requisition.DateCmd
+        DTP_DATE.Value = Requisition.DateCmd
         ' Sans date de réception, le sélecteur garde sa valeur.
         If Not Requisition.DateReceptionCmd = Nothing Then DTP_RECEIPT.Value = Requisition.DateReceptionCmd
         CHB_PARTIAL.Checked = Requisition.ExpeditionPartielle
