@@ -204,9 +204,16 @@ CREATE TABLE [dbo].[CERTIF_LGNCMDCLIENT] (
 GO
 
 CREATE TABLE [dbo].[CERTIF_LGNCMDFOUR] (
+	[ID] int not null identity(1,1) primary key,
 	[IDDOCPARENT] int,
 	[IDCERTIF] int,
-	[FICHIER] varchar(1000)
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
 )
 GO
 
@@ -235,12 +242,27 @@ CREATE TABLE [dbo].[CERTIF_LGNE] (
 	[ID] int not null primary key,
 	[IDDOCPARENT] int,
 	[IDCERTIF] int,
-	[FICHIER] varchar(1000)
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
 )
 GO
 
 CREATE TABLE [dbo].[CERTIF_PRIXCAT] (
-	[IDDOCPARENT] int
+	[ID] int not null identity(1,1) primary key,
+	[IDDOCPARENT] int,
+	[IDCERTIF] int,
+	[IDTIERS_FOUR] int,
+	[IDTRACE] int,
+	[TRACKINGNUMBER] varchar(1000),
+	[DATECERTIF] datetime,
+	[FICHIER] varchar(1000),
+	[USER] int,
+	[DATE] datetime
 )
 GO
 

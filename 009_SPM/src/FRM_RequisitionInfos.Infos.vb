@@ -19,7 +19,9 @@ Partial Public Class FRM_RequisitionInfos
     Private Sub AfficheInfosVendors(Optional ByVal DisplayAll As Boolean = False)
         Dim DataSet As DataSet
         Try
-            DataSet = webPN.getInfosVendors(IDPN, "REQINFOS_VENDOR", Nothing, User.IDUser, DisplayAll)
+            Dim Infos As TalvoVia.CPN.CInfosWithCertif = webPN.getInfosVendorsWithCertif(IDPN, "REQINFOS_VENDOR", Nothing, User.IDUser, DisplayAll)
+            DataSet = Infos.dts
+            m_dicCertifVendor = Infos.dic
         Catch ex As Web.Services.Protocols.SoapException
             Dim FRM_Err As New FRM_Erreur(ressource.GetString("Error_GettingVendorInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_InfosPN"), FRM_Erreur.MessageErreurIcone.Error)
             FRM_Err.ShowDialog()
