@@ -657,6 +657,7 @@ Partial Public Class CTabPO
         ElseIf ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
             DTP_DATE.Value = Now
             TBX_USER.Text = User.Prenom & " " & User.Nom
+            PO.InfosStatut.IDStatut = TalvoVia.Statut.PO.EnCours
             InitDocNumber()
         End If
         InitMenus()

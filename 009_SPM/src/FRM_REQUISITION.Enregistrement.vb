@@ -62,6 +62,7 @@ Partial Public Class FRM_REQUISITION
             MiseEnFormeSpread()
             DTP_DATE.Value = Now
             TBX_USER.Text = User.Prenom & " " & User.Nom
+            Requisition.InfosStatut.IDStatut = TalvoVia.Statut.Requisition.EnCours
             InitDocNumber()
         End If
 
