@@ -419,7 +419,7 @@ Partial Public Class CTabPO
     '- Evénement click du Boutton BTN_RF - [Créer un RF]
     '- Permet d'ouvrir la fenetre de la réception avec le meme numero de PO 
     '-----------------------------------------------------------------------------------
-    Private Sub BTN_RF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BTN_RF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NEW_RF.Click
         Dim frm As New FRM_RECEIPT
         frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDReception = 0

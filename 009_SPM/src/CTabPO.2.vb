@@ -34,7 +34,7 @@ Partial Public Class CTabPO
     ''' Copies an edited cell into the matching PO line, marks the line changed, updates dependent
     ''' cells and totals, then raises the change events for the split group.
     ''' </summary>
-    Private Sub FPS_PO_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs)
+    Private Sub FPS_PO_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_PO_Sheet1.CellChanged
         Dim index As Integer
         Dim Priorite As Integer
         Dim Qtemodif As Decimal
@@ -314,7 +314,7 @@ Partial Public Class CTabPO
         End If
 
     End Sub
-    Private Sub FPS_PO_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs)
+    Private Sub FPS_PO_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_PO.CellDoubleClick
 
         If e.ColumnHeader = False And e.RowHeader = False Then
             ' Double-click is ignored on headers and on sheet index 1, and only opens the info

@@ -119,57 +119,55 @@ Partial Public Class CTabPO
     Private m_droitModif As Boolean
 
     ' INDEX COLONNES FPS_PO_PN FOR SAVE
-    Public SAVE_FPS_COL_PO_PN_INDEX As Integer
+    Public SAVE_FPS_COL_PO_PN_INDEX As Integer = FPS_COL_PO_PN_INDEX
     ''' <summary>
-    ''' Like the INDEX field above, every column index here is a Public Integer that starts at 0.
-    ''' Until each one is assigned, they all point to column 0, so reading or writing with them too
-    ''' early hits the first column for every one. Because they are Public fields, any caller
-    ''' holding this control can change them.
+    ''' Like the INDEX field above, every column index here starts at its FPS_COL_PO_PN_ constant, as in
+    ''' CTabGlobalPO. Because they are Public fields, any caller holding this control can change them.
     ''' </summary>
-    Public SAVE_FPS_COL_PO_PN_IDLIGNE As Integer
-    Public SAVE_FPS_COL_PO_PN_IDLIGNEPARENT As Integer
-    Public SAVE_FPS_COL_PO_PN_IDLIGNEREAPPRO As Integer
-    Public SAVE_FPS_COL_PO_PN_IDPN As Integer
-    Public SAVE_FPS_COL_PO_PN_IDCOND As Integer
-    Public SAVE_FPS_COL_PO_PN_IDUOM As Integer
-    Public SAVE_FPS_COL_PO_PN_CONVUOMREF As Integer
-    Public SAVE_FPS_COL_PO_PN_DIVUOM As Integer
-    Public SAVE_FPS_COL_PO_PN_IDCURRENCY As Integer
-    Public SAVE_FPS_COL_PO_PN_IDVENDOR As Integer
-    Public SAVE_FPS_COL_PO_PN_IDKITPARENT As Integer
-    Public SAVE_FPS_COL_PO_PN_KIT As Integer
-    Public SAVE_FPS_COL_PO_PN_SELECTION As Integer
-    Public SAVE_FPS_COL_PO_PN_PN As Integer
-    Public SAVE_FPS_COL_PO_PN_DESCRIPTION As Integer
-    Public SAVE_FPS_COL_PO_PN_TYPEALTERNATE As Integer
-    Public SAVE_FPS_COL_PO_PN_CHARACTERISTIC As Integer
-    Public SAVE_FPS_COL_PO_PN_COND As Integer
-    Public SAVE_FPS_COL_PO_PN_UOM As Integer
-    Public SAVE_FPS_COL_PO_PN_QTY As Integer
-    Public SAVE_FPS_COL_PO_PN_QTYRECEIVED As Integer
-    Public SAVE_FPS_COL_PO_PN_STORERECE As Integer
-    Public SAVE_FPS_COL_PO_PN_STOCKUOM As Integer
-    Public SAVE_FPS_COL_PO_PN_UNITPRICE As Integer
-    Public SAVE_FPS_COL_PO_PN_CURRENCY As Integer
-    Public SAVE_FPS_COL_PO_PN_VENDOR As Integer
-    Public SAVE_FPS_COL_PO_PN_MOQ As Integer
-    Public SAVE_FPS_COL_PO_PN_MOV As Integer
-    Public SAVE_FPS_COL_PO_PN_MLV As Integer
-    Public SAVE_FPS_COL_PO_PN_MIN As Integer
-    Public SAVE_FPS_COL_PO_PN_MAX As Integer
-    Public SAVE_FPS_COL_PO_PN_LEADTIME As Integer
-    Public SAVE_FPS_COL_PO_PN_LEADTIMEUNIT As Integer
-    Public SAVE_FPS_COL_PO_PN_LEADTIMEDATE As Integer
-    Public SAVE_FPS_COL_PO_PN_COSTS As Integer
-    Public SAVE_FPS_COL_PO_PN_COSTS_CURRENCY As Integer
-    Public SAVE_FPS_COL_PO_PN_COSTS_BUTTON As Integer
-    Public SAVE_FPS_COL_PO_PN_CERTIFICATION As Integer
-    Public SAVE_FPS_COL_PO_PN_CERTIFICATION_BUTTON As Integer
-    Public SAVE_FPS_COL_PO_PN_INCOTERM As Integer
-    Public SAVE_FPS_COL_PO_PN_TIERSDEST As Integer
-    Public SAVE_FPS_COL_PO_PN_REQNUMBER As Integer
-    Public SAVE_FPS_COL_PO_PN_PRIORITY As Integer
-    Public SAVE_FPS_COL_PO_PN_RFQNUMBER As Integer
+    Public SAVE_FPS_COL_PO_PN_IDLIGNE As Integer = FPS_COL_PO_PN_IDLIGNE
+    Public SAVE_FPS_COL_PO_PN_IDLIGNEPARENT As Integer = FPS_COL_PO_PN_IDLIGNEPARENT
+    Public SAVE_FPS_COL_PO_PN_IDLIGNEREAPPRO As Integer = FPS_COL_PO_PN_IDLIGNEREAPPRO
+    Public SAVE_FPS_COL_PO_PN_IDPN As Integer = FPS_COL_PO_PN_IDPN
+    Public SAVE_FPS_COL_PO_PN_IDCOND As Integer = FPS_COL_PO_PN_IDCOND
+    Public SAVE_FPS_COL_PO_PN_IDUOM As Integer = FPS_COL_PO_PN_IDUOM
+    Public SAVE_FPS_COL_PO_PN_CONVUOMREF As Integer = FPS_COL_PO_PN_CONVUOMREF
+    Public SAVE_FPS_COL_PO_PN_DIVUOM As Integer = FPS_COL_PO_PN_DIVUOM
+    Public SAVE_FPS_COL_PO_PN_IDCURRENCY As Integer = FPS_COL_PO_PN_IDCURRENCY
+    Public SAVE_FPS_COL_PO_PN_IDVENDOR As Integer = FPS_COL_PO_PN_IDVENDOR
+    Public SAVE_FPS_COL_PO_PN_IDKITPARENT As Integer = FPS_COL_PO_PN_IDKITPARENT
+    Public SAVE_FPS_COL_PO_PN_KIT As Integer = FPS_COL_PO_PN_KIT
+    Public SAVE_FPS_COL_PO_PN_SELECTION As Integer = FPS_COL_PO_PN_SELECTION
+    Public SAVE_FPS_COL_PO_PN_PN As Integer = FPS_COL_PO_PN_PN
+    Public SAVE_FPS_COL_PO_PN_DESCRIPTION As Integer = FPS_COL_PO_PN_DESCRIPTION
+    Public SAVE_FPS_COL_PO_PN_TYPEALTERNATE As Integer = FPS_COL_PO_PN_TYPEALTERNATE
+    Public SAVE_FPS_COL_PO_PN_CHARACTERISTIC As Integer = FPS_COL_PO_PN_CHARACTERISTIC
+    Public SAVE_FPS_COL_PO_PN_COND As Integer = FPS_COL_PO_PN_COND
+    Public SAVE_FPS_COL_PO_PN_UOM As Integer = FPS_COL_PO_PN_UOM
+    Public SAVE_FPS_COL_PO_PN_QTY As Integer = FPS_COL_PO_PN_QTY
+    Public SAVE_FPS_COL_PO_PN_QTYRECEIVED As Integer = FPS_COL_PO_PN_QTYRECEIVED
+    Public SAVE_FPS_COL_PO_PN_STORERECE As Integer = FPS_COL_PO_PN_STORERECE
+    Public SAVE_FPS_COL_PO_PN_STOCKUOM As Integer = FPS_COL_PO_PN_STOCKUOM
+    Public SAVE_FPS_COL_PO_PN_UNITPRICE As Integer = FPS_COL_PO_PN_UNITPRICE
+    Public SAVE_FPS_COL_PO_PN_CURRENCY As Integer = FPS_COL_PO_PN_CURRENCY
+    Public SAVE_FPS_COL_PO_PN_VENDOR As Integer = FPS_COL_PO_PN_VENDOR
+    Public SAVE_FPS_COL_PO_PN_MOQ As Integer = FPS_COL_PO_PN_MOQ
+    Public SAVE_FPS_COL_PO_PN_MOV As Integer = FPS_COL_PO_PN_MOV
+    Public SAVE_FPS_COL_PO_PN_MLV As Integer = FPS_COL_PO_PN_MLV
+    Public SAVE_FPS_COL_PO_PN_MIN As Integer = FPS_COL_PO_PN_MIN
+    Public SAVE_FPS_COL_PO_PN_MAX As Integer = FPS_COL_PO_PN_MAX
+    Public SAVE_FPS_COL_PO_PN_LEADTIME As Integer = FPS_COL_PO_PN_LEADTIME
+    Public SAVE_FPS_COL_PO_PN_LEADTIMEUNIT As Integer = FPS_COL_PO_PN_LEADTIMEUNIT
+    Public SAVE_FPS_COL_PO_PN_LEADTIMEDATE As Integer = FPS_COL_PO_PN_LEADTIMEDATE
+    Public SAVE_FPS_COL_PO_PN_COSTS As Integer = FPS_COL_PO_PN_COSTS
+    Public SAVE_FPS_COL_PO_PN_COSTS_CURRENCY As Integer = FPS_COL_PO_PN_COSTS_CURRENCY
+    Public SAVE_FPS_COL_PO_PN_COSTS_BUTTON As Integer = FPS_COL_PO_PN_COSTS_BUTTON
+    Public SAVE_FPS_COL_PO_PN_CERTIFICATION As Integer = FPS_COL_PO_PN_CERTIFICATION
+    Public SAVE_FPS_COL_PO_PN_CERTIFICATION_BUTTON As Integer = FPS_COL_PO_PN_CERTIFICATION_BUTTON
+    Public SAVE_FPS_COL_PO_PN_INCOTERM As Integer = FPS_COL_PO_PN_INCOTERM
+    Public SAVE_FPS_COL_PO_PN_TIERSDEST As Integer = FPS_COL_PO_PN_TIERSDEST
+    Public SAVE_FPS_COL_PO_PN_REQNUMBER As Integer = FPS_COL_PO_PN_REQNUMBER
+    Public SAVE_FPS_COL_PO_PN_PRIORITY As Integer = FPS_COL_PO_PN_PRIORITY
+    Public SAVE_FPS_COL_PO_PN_RFQNUMBER As Integer = FPS_COL_PO_PN_RFQNUMBER
     ''' <summary>
     ''' Public and starting at 0, like the column indexes above.
     ''' </summary>

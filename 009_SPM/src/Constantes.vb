@@ -1679,6 +1679,8 @@ Public Module Constantes
     Public Const FPS_COL_PO_PN_REQNUMBER As Integer = 39
     Public Const FPS_COL_PO_PN_PRIORITY As Integer = 40
     Public Const FPS_COL_PO_PN_RFQNUMBER As Integer = 41
+    Public Const FPS_COL_PO_PN_IDLIGNEREAPPRO As Integer = 42
+    Public Const FPS_COL_PO_PN_QTYRECEIVED As Integer = 43
     Public Const FPS_COL_PO_PN_CHARACTERISTIC As Integer = 16
     ' QUOTATION
     Public Const FPS_COL_QUOTATION_COMMENT_PN_INDEXLIGNE As Integer = 0
