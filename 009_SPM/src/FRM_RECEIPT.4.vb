@@ -629,7 +629,7 @@ Partial Public Class FRM_RECEIPT
     ''' </summary>
     Private Sub FPS_RECEIPT_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_RECEIPT_Sheet1.CellChanged
         If ChargementEnCours Then Exit Sub
-        If FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value Is Nothing Then Exit Sub
+        If FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value Is Nothing OrElse LigneGroupe(e.Row, FPS_RECEIPT_Sheet1) Then Exit Sub
         Dim indice As Integer = CInt(FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value)
         Dim valeur As Object = FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column).Value
         Dim ligne As TalvoVia.CLigneReceipt = Reception.Lignes(indice)
@@ -637,6 +637,14 @@ Partial Public Class FRM_RECEIPT
         Select Case e.Column
             Case SAVE_FPS_COL_RECEIPT_RECEIVEDQTY
                 ligne.QteRecue = CDec(If(valeur, 0D))
+                ' A received quantity on an order line not yet split shows it as its group and split rows,
+                ' the rows that the save checks.
+                If ligne.QteRecue > 0 AndAlso Not LigneSplit(e.Row, FPS_RECEIPT_Sheet1) Then
+                    ChargementEnCours = True
+                    FPS_RECEIPT_Sheet1.RowCount = 0
+                    AfficheLignes(True, 0, Nothing)
+                    ChargementEnCours = False
+                End If
             Case SAVE_FPS_COL_RECEIPT_RECEIVEDUOM
                 ligne.IDUOMReception = CInt(If(valeur, 0))
             Case SAVE_FPS_COL_RECEIPT_RECEIVEDCOND
