@@ -56,6 +56,17 @@ Public Class DatabaseGapTests
         Assert.Equal("QTN-" & (CInt(first.Substring(4)) + 1).ToString("000000"), second)
     End Sub
 
+    ' The customer invoice window shows its root and counter (getRacineNumdoc); its save takes getNextDocNumber: the same number.
+    <Fact>
+    Public Sub AnInvoiceNumberReadsTheSameInTheWindowAndOnSave()
+        Dim shown As RSCustomerInvoice.CInvoiceNumDoc = New RSCustomerInvoice().getRacineNumdoc(1, False, 0)
+        Dim rs As New RSDocType
+        Dim idFormat As Integer = CInt(rs.getFormatSubTypeDoc("ORD", "BD_CustomerInvoice", 1).Tables(0).Rows(0)(0))
+
+        Assert.Equal("CI-", shown.racine)
+        Assert.Equal(shown.racine & shown.NumericField, rs.getNextDocNumber(idFormat, True))
+    End Sub
+
     ' (SELECT ...) UNION (SELECT ...): the base unit of the part and its other units.
     <Fact>
     Public Sub APartListsItsUnitsOfMeasure()
@@ -156,6 +167,48 @@ Public Class DatabaseGapTests
         Dim vendor As DataRow = dts.STAT_POPERFOUR.Rows.Cast(Of DataRow).Single()
         Assert.Equal(2, CInt(vendor("03")))
         Assert.Equal(2, CInt(vendor("TOTAL")))
+    End Sub
+
+    ' Grid 2116 and its view: the customer credit notes of the accounting lists.
+    <Fact>
+    Public Sub CustomerCreditNotesAreListed()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSTATUT) VALUES (9198, 3, 'CNC-T1', 3, 61)")
+        Dim dts As New dts_listeCNC
+
+        Call New RSCustomerInvoice().getListeCNC(PeldeRex.eModeLoading.All).datasetBinary.ReadDataIntoDataSet(dts)
+
+        Assert.Equal("CNC-T1", dts.TBL_VLIST_CNC.Rows.Cast(Of dts_listeCNC.TBL_VLIST_CNCRow)().Single().NUMDOC)
+    End Sub
+
+    ' A grid save (CDataSetAdapter) writes its TOSAVE columns and [USER], [DATE]: the justification of a late PO line.
+    <Fact>
+    Public Sub ALatePOLineKeepsItsJustification()
+        Dim dts As New dts_stat_supplier_delay
+        Dim row As dts_stat_supplier_delay.TBL_lgncmdfour_delayRow = dts.TBL_lgncmdfour_delay.NewTBL_lgncmdfour_delayRow()
+        row.idlgncmdfour = 9199
+        row.DELAY_JUSTIFIED = True
+        row.COMMENT = "Strike at the carrier"
+        dts.TBL_lgncmdfour_delay.AddTBL_lgncmdfour_delayRow(row)
+
+        Call New RSVendor().saveSupplierLeadtimeAnalysis(1, dts)
+
+        Assert.Equal("Strike at the carrier", CStr(Scalar(m_db, "SELECT COMMENT FROM LGNCMDFOUR_DELAY WHERE IDLGNCMDFOUR = 9199")))
+    End Sub
+
+    ' Grid 2160 and its procedure: the invoicing status lists an invoice with its sales and costs.
+    <Fact>
+    Public Sub TheInvoicingStatusListsAnInvoiceWithItsAmounts()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSITE, IDDEVISE, DATEDEBUTECH) VALUES (9200, 1, 'CI-T1', 3, 1, 1, @p0)", New Date(2018, 5, 2))
+        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, QTE, PRIXREMISE, IDDEVISE) VALUES (9200, 9200, 2, 50, 1)")
+        Execute(m_db, "INSERT INTO FRAISFACTURE (IDFRAISFACTURE, IDFACTURE, IDDEVISE, VALEUR) VALUES (9200, 9200, 1, 10)")
+        Dim dts As New dts_etatFacturation
+
+        Call New RSCustomerInvoice().getEtatFacturation(1, New Date(2018, 5, 1), New Date(2018, 5, 31), 0).ReadDataIntoDataSet(dts)
+
+        Dim invoice As dts_etatFacturation.TBL_GET_ETAT_FACTURATIONRow = dts.TBL_GET_ETAT_FACTURATION.Rows.Cast(Of dts_etatFacturation.TBL_GET_ETAT_FACTURATIONRow)().Single()
+        Assert.Equal("CI-T1", invoice.INVOICE)
+        Assert.Equal(100D, invoice.PRIX_PN_SALES)
+        Assert.Equal(110D, invoice.TOTAL)
     End Sub
 
 End Class
