@@ -5,6 +5,50 @@ Partial Public Class CTabPO
     Inherits System.Windows.Forms.UserControl
 
     ''' <summary>
+    ''' Adds parts from the part list of the PO's site, as CTabGlobalPO does; each line then takes its
+    ''' vendor, condition and price from its information window (AjouteInfosPN).
+    ''' </summary>
+    Private Sub CTXMNU_PO_ADD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_PO_ADD.Click
+        Dim Liste As FRM_Liste.Liste
+        Liste.TypeListe = FRM_Liste.TypeListe.ListePN
+        Dim Frm As New FRM_Liste(Liste, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, CInt(CBX_SITE.SelectedValue), True, False, False)
+        Frm.MdiParent = Me.ParentForm.MdiParent
+        Frm.FenetreParent = Me.ParentForm
+        AddHandler Frm.BoutonSelectClick, AddressOf FRM_LISTE_PN_Select
+        If Frm.Open Then FenParent.FenEnfants.Add(Frm)
+    End Sub
+
+    ''' <summary>
+    ''' The picked parts and their interchangeable parts become new lines, ranked as CTabGlobalPO
+    ''' ranks them (a child line takes the rank of the parent line before it).
+    ''' </summary>
+    Private Sub FRM_LISTE_PN_Select(ByVal sender As Object)
+        Dim Choix As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If Choix Is Nothing Then Exit Sub
+        Dim IDPN(Choix.Count - 1) As Integer
+        For i As Integer = 0 To Choix.Count - 1
+            IDPN(i) = Choix(i)(0)
+        Next
+        Dim NewLignes() As CLignePO = webPO.getInterchangePN(IDPN, CBX_SITE.SelectedValue)
+        If NewLignes Is Nothing Then Exit Sub
+        If PO.Lignes Is Nothing Then RangNouvelleLigne = 1
+        Dim RangParent As Integer
+        For Each Ligne As CLignePO In NewLignes
+            Ligne.Rang = RangNouvelleLigne
+            If Ligne.RangParent <> 0 Then Ligne.RangParent = RangParent Else RangParent = RangNouvelleLigne
+            RangNouvelleLigne += 1
+        Next
+        Dim j As Integer = If(PO.Lignes Is Nothing, 0, PO.Lignes.GetUpperBound(0) + 1)
+        ReDim Preserve PO.Lignes(j + NewLignes.GetUpperBound(0))
+        NewLignes.CopyTo(PO.Lignes, j)
+        InitDefautLignePO(j)
+        ChargementEnCours = True
+        AfficheLignes(True, j, Nothing)
+        ChargementEnCours = False
+        SetChangement(True)
+    End Sub
+
+    ''' <summary>
     ''' Applies a supplier offer from FRM_POInfos to a row of the PO sheet. It either fills an empty
     ''' line, appends a ranked line next to an equivalent one, or creates a new block.
     ''' </summary>
@@ -18,6 +62,12 @@ Partial Public Class CTabPO
         ' 4/5 UOM id and text, 6 price, 7/8 currency id and text, 9 lead time, 10 MOQ, 11 MOV, 12
         ' MLV, 13 certificate.
         Dim InfosPN As ArrayList = CType(sender, FRM_POInfos).GetInfosPN
+        ' A PO without a vendor takes the vendor of the first offer applied to it.
+        If PO.IDFournisseur = 0 Then
+            PO.IDFournisseur = InfosPN(0)(0)
+            PO.Fournisseur = InfosPN(0)(1)
+            TBX_VENDOR.Text = PO.Fournisseur
+        End If
         Dim IDLigneGrp As Integer
         Dim PN As String
         Dim DescPN As String
