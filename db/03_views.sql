@@ -142,7 +142,7 @@ GO
 
 CREATE VIEW [dbo].[VRECE] AS
 SELECT RECE.*, CMDFOUR.NUMDOC AS CMDFOUR, TF.CODE AS CODEFOUR, TF.NOM AS NOMFOUR, TT.CODE AS CODETRANS, TT.NOM AS NOMTRANS,
-	CASE WHEN CMDFOUR.DROPSHIPMENT = 1 THEN 1 ELSE 0 END AS ISDROPSHIP
+	CASE WHEN CMDFOUR.DROPSHIPMENT = 1 THEN 1 ELSE 0 END AS ISDROPSHIP, CMDFOUR.DROPSHIPMENT
 FROM RECE LEFT JOIN CMDFOUR ON CMDFOUR.IDCMDFOUR = RECE.IDCMDFOUR LEFT JOIN TIERS TF ON TF.IDTIERS = CMDFOUR.IDFOUR LEFT JOIN TIERS TT ON TT.IDTIERS = RECE.IDTRANS
 GO
 
@@ -1468,4 +1468,17 @@ GO
 CREATE VIEW [dbo].[VREP_CMDCLIENT] AS
 SELECT c.ID, c.IDCRITICITE, c.IDCLIENT, c.IDSITE, c.IDSTATUT, c.IDNUMDOC, c.IDUSER_STATUT, c.IDMODEPAIEMENT, c.IDDELAISPAIEMENT, c.IDTVA, c.IDDEVISE, c.IDBANETTE, c.IDFORMAT, c.COMMENTAIRE, c.REFCLIENT, c.DATECMD, c.DATERECEPTIONCMD, c.NUMDOC, u.PRENOM + ' ' + u.NOM AS USER_DOC, c.CRITICITE, c.STATUT, c.USER_STATUT, c.BANETTE, c.BANETTEDESCRIPTION, c.IDCHOIXCLIENT, c.IDUSER_DOC, c.QUOTE, c.CUST_ACKNOWLEDGMENT, c.DSToRepairShop, c.DSToCustomer
 FROM REP_CMDCLIENT c LEFT JOIN UTILISATEUR u ON u.IDUTILISATEUR = c.IDUSER_DOC
+GO
+
+-- Requisition, PO and receipt (issue 20)
+-- Purchase order list of grid 2109 (CPO.getListe, dts_listeCmdFour.TBL_VLIST_CMDFOUR), with IDFOUR for its filter
+CREATE view [dbo].[VLIST_CMDFOUR]
+AS
+select c.idcmdfour, c.numdoc, 0 as intersite, c.dropshipment, four.code, four.nom, c.reffour, c.operateur
+,c.idstatut, c.idstatut as statut, c.idcriticite, criticite.libelle as criticite, site.nom as site
+,c.datecmd, c.dateech, c.datelimite, c.dateclot, c.idfour, c.idsite
+from cmdfour c
+left join tiers four on four.idtiers = c.idfour
+left join tiers site on site.idtiers = c.idsite
+left join criticite on criticite.idcriticite = c.idcriticite
 GO

@@ -48,6 +48,7 @@ Partial Public Class FRM_REQUISITION
         InitErrorProvider()
         InitFormatDateHeure_DTP_Date()
         m_InfosTauxConversion = New CConversionDevise
+        TBX_CUSTOMER.initControl(AddressOf FRM_LISTE_CUSTOMER_Closing, True, AddressOf getIDSite)
         ReinitConstantes()
 
         If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
@@ -61,6 +62,7 @@ Partial Public Class FRM_REQUISITION
             MiseEnFormeSpread()
             DTP_DATE.Value = Now
             TBX_USER.Text = User.Prenom & " " & User.Nom
+            Requisition.InfosStatut.IDStatut = TalvoVia.Statut.Requisition.EnCours
             InitDocNumber()
         End If
 
