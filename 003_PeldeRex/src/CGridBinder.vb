@@ -1295,7 +1295,9 @@ Public Class CGridBinder
 
         ligneFiltre.Tables(0).Rows.Add(ligneFiltre.Tables(0).NewRow())
 
-        For Each cel As DataGridViewCell In m_grid.Rows(0).Cells
+        ' One cell a column: Mono's rows may keep cells of columns that were removed.
+        For Each col As DataGridViewColumn In m_grid.Columns
+            Dim cel As DataGridViewCell = m_grid.Rows(0).Cells(col.Index)
             Dim temp As String = ""
             If Not cel.Value Is Nothing Then
                 temp = cel.Value.ToString()
