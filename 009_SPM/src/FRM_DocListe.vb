@@ -29,11 +29,11 @@ Public Class FRM_DocListe
         EXCHANGE_CMD_FOUR = EO
         ExchangeFour = EO
         RFE_PACKAGE = EO
+        DELIVERY = PKG
         ' Documents that have no list here.
         Requisition = 7
         CommandeClient = Requisition
         cmdClient = Requisition
-        DELIVERY = 8
     End Enum
     Enum TypeFiltreRepair
         RRQ_All

@@ -146,7 +146,6 @@ Partial Class frm_packingList
         'Bind_Packing
         '
         Me.Bind_Packing.DataMember = "TBL_PACKINGLIST"
-        Me.Bind_Packing.DataSource = GetType(TalvoVia.dts_packingList)
         '
         'TextBox4
         '
@@ -455,7 +454,6 @@ Partial Class frm_packingList
         'Bind_poids
         '
         Me.Bind_poids.DataMember = "Poids"
-        Me.Bind_poids.DataSource = GetType(SPM.CDonneeStandard)
         '
         'tbx_totalGrossWeight
         '

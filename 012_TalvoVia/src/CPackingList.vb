@@ -48,6 +48,8 @@ Public Class CPackingList
         Me.m_dtsLgn = New dts_lgnPackingList
 
         Dim dr As dts_packingList.TBL_PACKINGLISTRow = m_dts.TBL_PACKINGLIST.NewTBL_PACKINGLISTRow
+        ' The packing date picker is bound to this column and shows today's date on a new list.
+        dr.DATEPACKING = Date.Today
         m_dts.TBL_PACKINGLIST.AddTBL_PACKINGLISTRow(dr)
         m_dts.AcceptChanges()
     End Sub
