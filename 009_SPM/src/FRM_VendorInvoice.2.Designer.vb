@@ -259,7 +259,6 @@ Partial Class FRM_VendorInvoice
         'Bind_TypeFacture
         '
         Me.Bind_TypeFacture.DataMember = "TypesFactureRO"
-        Me.Bind_TypeFacture.DataSource = GetType(SPM.CDonneeStandard)
         '
         'TBX_VENDOR
         '

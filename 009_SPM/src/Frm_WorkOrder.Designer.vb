@@ -216,12 +216,10 @@ Partial Class Frm_WorkOrder
         'Bind_Cmd
         '
         Me.Bind_Cmd.DataMember = "TBL_KIT_WORKORDER"
-        Me.Bind_Cmd.DataSource = GetType(TalvoVia.DTS_WO)
         '
         'Bind_Condition
         '
         Me.Bind_Condition.DataMember = "Conditions"
-        Me.Bind_Condition.DataSource = GetType(SPM.CDonneeStandard)
         '
         'TextBox1
         '
@@ -236,7 +234,6 @@ Partial Class Frm_WorkOrder
         'Bind_synthese
         '
         Me.Bind_synthese.DataMember = "TBL_VKIT_SYNTHESE"
-        Me.Bind_synthese.DataSource = GetType(TalvoVia.DTS_KIT_Synthese)
         '
         'Label6
         '
@@ -276,7 +273,6 @@ Partial Class Frm_WorkOrder
         'Bind_Devise
         '
         Me.Bind_Devise.DataMember = "Devises"
-        Me.Bind_Devise.DataSource = GetType(SPM.CDonneeStandard)
         '
         'Label5
         '
@@ -325,7 +321,6 @@ Partial Class Frm_WorkOrder
         'Bind_UOM
         '
         Me.Bind_UOM.DataMember = "uoms"
-        Me.Bind_UOM.DataSource = GetType(SPM.CDonneeStandard)
         '
         'Label3
         '
@@ -384,7 +379,6 @@ Partial Class Frm_WorkOrder
         'Bind_Store
         '
         Me.Bind_Store.DataMember = "TBL_CacheDepot"
-        Me.Bind_Store.DataSource = GetType(TalvoVia.DTS_CacheDepot)
         '
         'Label4
         '
@@ -494,7 +488,6 @@ Partial Class Frm_WorkOrder
         'Bind_Site
         '
         Me.Bind_Site.DataMember = "TBL_Sites"
-        Me.Bind_Site.DataSource = GetType(TalvoVia.DTS_Sites)
         '
         'LBL_SITE
         '

@@ -259,7 +259,6 @@ Partial Class frm_customerInvoice
         'Bind_TypeFacture
         '
         Me.Bind_TypeFacture.DataMember = "TypesFactureRRQ"
-        Me.Bind_TypeFacture.DataSource = GetType(CDonneeStandard)
         '
         'TBX_CUSTOMER
         '
@@ -885,7 +884,6 @@ Partial Class frm_customerInvoice
         'Bind_Bank
         '
         Me.Bind_Bank.DataMember = "TBL_BANK"
-        Me.Bind_Bank.DataSource = GetType(TalvoVia.DTS_Bank)
         '
         'cbx_account
         '
@@ -899,7 +897,6 @@ Partial Class frm_customerInvoice
         'Bind_Account
         '
         Me.Bind_Account.DataMember = "TBL_BANK_ACCOUNT"
-        Me.Bind_Account.DataSource = GetType(TalvoVia.DTS_Bank_Account)
         '
         'Label4
         '
