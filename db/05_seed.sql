@@ -1904,4 +1904,6 @@ INSERT INTO INFOSSITE_BANK ([IDTIERS_OUTLET], [CODE], [BANK], [ADRESS], [TEL], [
 INSERT INTO INFOSSITE_BANK_ACCOUNT ([IDBANK], [CODE], [NOM], [SWIFTCODE], [DEVISE1], [ACCOUNT1], [DEFAUT], [IDDEVISE], [DEFAUTDEVISE], [USER], [DATE]) VALUES (1, 'ACC1', 'Head office EUR account', 'BKHQFRPP', 'EUR', 'FR76 0000 0000 0000', 1, 1, 1, -1, getdate())
 -- The sample customer as the customer window saves it: its exchange-rate date option is a number (0 unless chosen), which the invoice of its requisitions reads
 UPDATE INFOSCLIENT SET EXCHANGERATEDATEOPTION = 0 WHERE IDTIERS = 3 AND EXCHANGERATEDATEOPTION IS NULL
+-- The invoice lists (2183, 2184) show a new invoice, whose status stays unset (0) until it is validated: its status label reads empty
+UPDATE SPREADCOLONNE SET [SELECT] = 'ISNULL(STATUT.LIBELLE, '''') AS STATUT' WHERE IDCOLONNE IN (2183005, 2184005)
 GO

@@ -256,11 +256,10 @@ Partial Public Class frm_customerInvoice
         '----- Vérification du numéro si ce n'est pas un avoir ----
         If Me.m_flagCN = False Then
             ' Credit notes skip the root and digit checks entirely.
+            If Me.m_numdoc Is Nothing Then
+                Me.m_numdoc = webCustomerInvoice.getRacineNumdoc(Me.CBX_SITE.SelectedValue, Me.m_flagCN, Me.m_idFactureParent)
+            End If
             If Me.m_ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation AndAlso Me.m_numdoc.typeCompteur = "BD_NumericField" Then
-                If Me.m_numdoc Is Nothing Then
-                    Me.m_numdoc = webCustomerInvoice.getRacineNumdoc(Me.CBX_SITE.SelectedValue, Me.m_flagCN, Me.m_idFactureParent)
-                End If
-
                 ' si la racine n'est pas identique au num saisie
                 If Me.TBX_NUMBER.Text.StartsWith(Me.m_numdoc.racine) = False Then
                     ErrorProvider.SetError(Me.BTN_NUMBER, GetLocalStr("CreditNote_RacineNumdocInvalide"))
