@@ -507,7 +507,7 @@ Public Class Frm_WorkOrder
     End Sub
 
     Private Sub bindDoc()
-        Bind_Cmd.DataSource = m_wo.CMD
+        Bind_Cmd.DataSource = m_wo.Dataset
         Bind_Cmd.ResetBindings(False)
     End Sub
 
@@ -518,6 +518,11 @@ Public Class Frm_WorkOrder
             m_wo.CMD.IDTIERS_OUTLET = CBX_SITE.SelectedValue
             m_wo.CMD.IDUSER_DOC = User.IDUser
             m_wo.CMD.USER_DOC = User.Prenom & " " & User.Nom
+            ' The four date pickers are bound to these columns and start on today's date.
+            m_wo.CMD.DATE_CREATION = Date.Today
+            m_wo.CMD.DATE_DEADLINE = Date.Today
+            m_wo.CMD.DATE_MANUF = Date.Today
+            m_wo.CMD.DATE_EXP = Date.Today
             tbx_user.Text = m_wo.CMD.USER_DOC
         End If
         m_wo.Dataset.AcceptChanges()
