@@ -437,6 +437,7 @@ Public Class Frm_WorkOrder
         initUserDoc()
 
         bindCombos()
+        initCartouche()
         bindDoc()
 
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREA Then
@@ -446,7 +447,6 @@ Public Class Frm_WorkOrder
 
 
         initDTP()
-        initCartouche()
 
         Bind_Site.ResetBindings(False)
 
@@ -507,7 +507,7 @@ Public Class Frm_WorkOrder
     End Sub
 
     Private Sub bindDoc()
-        Bind_Cmd.DataSource = m_wo.Dataset
+        Bind_Cmd.DataSource = m_wo.CMD.Table
         Bind_Cmd.ResetBindings(False)
     End Sub
 
@@ -518,11 +518,6 @@ Public Class Frm_WorkOrder
             m_wo.CMD.IDTIERS_OUTLET = CBX_SITE.SelectedValue
             m_wo.CMD.IDUSER_DOC = User.IDUser
             m_wo.CMD.USER_DOC = User.Prenom & " " & User.Nom
-            ' The four date pickers are bound to these columns and start on today's date.
-            m_wo.CMD.DATE_CREATION = Date.Today
-            m_wo.CMD.DATE_DEADLINE = Date.Today
-            m_wo.CMD.DATE_MANUF = Date.Today
-            m_wo.CMD.DATE_EXP = Date.Today
             tbx_user.Text = m_wo.CMD.USER_DOC
         End If
         m_wo.Dataset.AcceptChanges()

@@ -515,7 +515,6 @@ Partial Class frm_packingList
         'Bind_lgn
         '
         Me.Bind_lgn.DataMember = "TBL_VLGNEXPCLIENT_PKG"
-        Me.Bind_lgn.DataSource = GetType(TalvoVia.dts_lgnPackingList)
         '
         'Label10
         '
