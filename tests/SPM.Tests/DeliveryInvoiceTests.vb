@@ -1,0 +1,120 @@
+Imports System.Data.SqlClient
+Imports Xunit
+
+''' <summary>
+''' Delivery, packing list and invoices (issue 24) through the server objects as their windows call
+''' them, signed in as admin, against the SQL Server stand-in: a requisition of two reserved lines
+''' (PN-A 3, PN-B 2) taken from stock, and a purchase order received into stock.
+''' </summary>
+<Collection("Database")>
+Public Class DeliveryInvoiceTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+        SPM.Module1.InitRessources()
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "DEV")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        For Each requete In {"DELETE FROM ES WHERE IDLGNE IN (9401, 9402)", "DELETE FROM LGNS WHERE IDLGNS IN (9401, 9402)",
+                         "DELETE FROM LGNEXPCLIENT WHERE IDEXP = 9401", "DELETE FROM EXP WHERE IDEXP = 9401",
+                         "DELETE FROM RESESTOCK WHERE IDCMDCLIENT = 9401", "DELETE FROM ELIGIBILITE WHERE IDLGNCMDCLIENT IN (9401, 9402)",
+                         "DELETE FROM LGNCMDCLIENT WHERE IDCMDCLIENT = 9401", "DELETE FROM INFOSCMDCLIENT WHERE IDCMDCLIENT = 9401",
+                         "DELETE FROM CMDCLIENT WHERE IDCMDCLIENT = 9401", "DELETE FROM LGNE WHERE IDRECE IN (9401, 9402)",
+                         "DELETE FROM RECE WHERE IDRECE IN (9401, 9402)", "DELETE FROM LGNCMDFOUR WHERE IDCMDFOUR = 9401",
+                         "DELETE FROM CMDFOUR WHERE IDCMDFOUR = 9401", "DELETE FROM REF WHERE IDREF IN (9401, 9402)",
+                         "DELETE FROM DESCRIPTION WHERE IDDESCRIPTION IN (9401, 9402)",
+                         "INSERT INTO DESCRIPTION (IDDESCRIPTION, LIBELLE) VALUES (9401, 'Pump')",
+                         "INSERT INTO DESCRIPTION (IDDESCRIPTION, LIBELLE) VALUES (9402, 'Valve')",
+                         "INSERT INTO REF (IDREF, PN, IDDESCRIPTION, IDUOMBASE, SERIALISE) VALUES (9401, 'PN-A', 9401, 1, 0)",
+                         "INSERT INTO REF (IDREF, PN, IDDESCRIPTION, IDUOMBASE, SERIALISE) VALUES (9402, 'PN-B', 9402, 1, 0)",
+                         "INSERT INTO RECE (IDRECE, DATERECE, NUMDOC, IDSITE, SUPPLIERCOC) VALUES (9401, getdate(), 'RF-9401', 1, '')",
+                         "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY, PRIX, IDDEVISE, RANG) VALUES (9401, 9401, 9401, 2, 10, 10, 1, 1, 1, 0, 50, 1, 1)",
+                         "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY, PRIX, IDDEVISE, RANG) VALUES (9402, 9402, 9401, 2, 10, 10, 1, 1, 1, 0, 20, 1, 2)",
+                         "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, IDSTATUT, IDSITE, IDCRITICITE, REFCLIENT, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9401, 3, 'REQ-9401', getdate(), 14, 1, 1, 'CREF1', 1, 1, 1, 1, 1, 0)",
+                         "INSERT INTO INFOSCMDCLIENT (IDINFOSCMDCLIENT, IDCMDCLIENT, LNOMSITE, LADRESSE1, LADRESSE2, LADRESSE3, LZC, LVILLE, LETAT, LIDPAYS, LTEL, LFAX, LMAIL) VALUES (9401, 9401, 'Customer one', '1 Quay st', '', '', '31000', 'Toulouse', '', '1', '', '', '')",
+                         "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, SELECTION, PRIXUNITV, PRIXREMISE, IDDEVISEV, IDCOND, RANG, ITEM, DROPSHIPMENT, EXCHANGERATEDATE) VALUES (9401, 9401, 3, 9401, 1, 1, 100, 100, 1, 1, 1, 1, 0, getdate())",
+                         "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, SELECTION, PRIXUNITV, PRIXREMISE, IDDEVISEV, IDCOND, RANG, ITEM, DROPSHIPMENT, EXCHANGERATEDATE) VALUES (9402, 9401, 2, 9402, 1, 1, 40, 40, 1, 1, 2, 2, 0, getdate())",
+                         "INSERT INTO RESESTOCK (IDLGNE, IDLGNCMDCLIENT, QTEUOMBASE, RANG, IDCMDCLIENT) VALUES (9401, 9401, 3, 1, 9401)",
+                         "INSERT INTO RESESTOCK (IDLGNE, IDLGNCMDCLIENT, QTEUOMBASE, RANG, IDCMDCLIENT) VALUES (9402, 9402, 2, 2, 9401)",
+                         "INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSTATUT, NUMDOC, IDSITE, IDCRITICITE, DATECMD, DROPSHIPMENT, IDTYPE, IDDEVISE, IDTVA) VALUES (9401, 4, 36, 'PO-9401', 1, 1, getdate(), 0, 1, 1, 1)",
+                         "INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, SELECTION, IDREF, QTE, IDUOM, IDCOND, RANG, IDDEVISE, PRIXUNIT) VALUES (9401, 9401, 1, 9401, 4, 1, 1, 1, 1, 25)",
+                         "INSERT INTO RECE (IDRECE, DATERECE, NUMDOC, IDCMDFOUR, IDSITE, SUPPLIERCOC) VALUES (9402, getdate(), 'RF-9402', 9401, 1, '')",
+                         "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY, PRIX, IDDEVISE, RANG, IDLGNCMDFOUR) VALUES (9403, 9401, 9402, 2, 4, 4, 1, 1, 1, 0, 25, 1, 1, 9401)"}
+            Execute(requete)
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+    End Sub
+
+    Private Sub Execute(ByVal requete As String)
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Dim cmd As New SqlCommand(requete, cn)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>The requisition delivered as FRM_DELIVERY ships it: both lines selected, 2 of each.</summary>
+    Private Sub Livre()
+        Execute("INSERT INTO EXP (IDEXP, DATEEXP, NUMDOC, IDCMDCLIENT, IDSITE, IDTYPES) VALUES (9401, getdate(), 'DN-9401', 9401, 1, 1)")
+        For Each i In {9401, 9402}
+            Execute("INSERT INTO LGNS (IDLGNS, QTEUOMBASE, QTE, IDUOM, IDREF, SELECTION, RANG) VALUES (" & i & ", 2, 2, 1, " & i & ", 1, " & (i - 9400) & ")")
+            Execute("INSERT INTO ES (IDLGNE, IDLGNS) VALUES (" & i & ", " & i & ")")
+            Execute("INSERT INTO LGNEXPCLIENT (IDLGNEXPCLIENT, IDEXP, IDLGNS, IDLGNCMDCLIENT) VALUES (" & i & ", 9401, " & i & ", " & i & ")")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub TheDeliveryOfARequisitionPicksItAndTakesItsReservedLinesWithPartNumbersAndQuantities()
+        ' The requisition picker of FRM_DELIVERY (grid 2108) lists it among the requisitions to deliver.
+        Dim Liste As TalvoVia.CListResult = SPM_Core.Module1.rs_Requisition.getListe(PeldeRex.eModeLoading.eForceLoad, Nothing, "and idstatut in (14, 15, 12) ")
+        Dim dts As New TalvoVia.dts_listeCmdClient
+        Liste.datasetBinary.ReadDataIntoDataSet(dts)
+        Assert.Contains(dts.TBL_VLIST_CMDCLIENT.Rows.Cast(Of TalvoVia.dts_listeCmdClient.TBL_VLIST_CMDCLIENTRow), Function(r) r.NUMDOC = "REQ-9401")
+
+        ' CreateDNFromRequisition's lines (DELIVERY_PNRESE, certificates 2134).
+        Dim Lignes() As TalvoVia.CLigneDelivery = SPM.Module1.webDelivery.getInfosLignesRese(9401, "DELIVERY_PN", SPM.Module1.User.IDUser)
+        Assert.Equal(2, Lignes.Length)
+        Assert.Equal({"PN-A", "PN-B"}, Lignes.Select(Function(l) l.PN).ToArray())
+        Assert.Equal({3D, 2D}, Lignes.Select(Function(l) l.QteExpediee).ToArray())
+        Assert.Equal({9401, 9402}, Lignes.Select(Function(l) l.IDLigneEntree).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub APackingListOfADeliveryIsCreatedAndOpensWithTheDeliveryAddress()
+        Livre()
+        Dim IDPackingList As Integer = SPM_Core.Module1.rs_Delivery.creerPackingList(9401, SPM.Module1.User.IDUser)
+        Assert.True(IDPackingList > 0)
+        ' frm_packingList's address control (type PKG) reads the list's address.
+        Dim Adresse As New SPM.USR_DeliveryAddress
+        Dim Coord As TalvoVia.DTS_CoordLivraison = Adresse.getCoordFromIDDocument(SPM.FRM_DocListe.ETypeNewList.PKG, IDPackingList)
+        Assert.Equal("Toulouse", Coord.TBL_InfoLivraison(0).VILLE)
+        ' A new packing list's header starts dated, for its date picker.
+        Assert.False(New TalvoVia.CPackingList().PackingList.IsDATEPACKINGNull)
+    End Sub
+
+    <Fact>
+    Public Sub ACustomerInvoiceOfADeliveryTakesItsLinesAndTheSiteDefaultBank()
+        Livre()
+        Dim Lignes() As TalvoVia.CLigneInvoice = SPM.Module1.webCustomerInvoice.getInfosLignesCmd(9401, "CUSTOMERINVOICE_PN", SPM.Module1.User.IDUser)
+        Assert.Equal(2, Lignes.Length)
+        Assert.Equal(280D, Lignes.Sum(Function(l) l.Qte * l.PrixUnitaireRemise))
+        Dim Banque As TalvoVia.Third.CSite.CBankAndOutlet = SPM.Module1.webSite.getBankAndAccount(1)
+        Assert.Equal(1, Banque.Bank.TBL_BANK.Select("DEFAUT = 1").Length)
+        Assert.Equal(1, Banque.Account.TBL_BANK_ACCOUNT.Select("DEFAUT = 1").Length)
+    End Sub
+
+    <Fact>
+    Public Sub AVendorInvoiceOfAReceivedPurchaseOrderTakesItsReceivedLine()
+        Dim Lignes() As TalvoVia.CLigneInvoice = SPM.Module1.webVendorInvoice.getInfosLignesCmd(9401, "VENDORINVOICE_PN", SPM.Module1.User.IDUser)
+        Assert.Equal(1, Lignes.Length)
+        Assert.Equal(4D, Lignes(0).Qte)
+        Assert.Equal(25D, Lignes(0).PrixUnitaire)
+    End Sub
+End Class
