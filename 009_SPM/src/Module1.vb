@@ -894,8 +894,6 @@ Public Module Module1
         If TypeOf Spread Is FpSpread Then Sheet = CType(Spread, FpSpread).ActiveSheet Else Sheet = CType(Spread, SheetView)
         If Colonnes Is Nothing Then Return
         Sheet.RowCount = 0
-        ' Columns that name their field are bound by that name, not rebuilt from the data source.
-        If Colonnes.Any(Function(c) Not String.IsNullOrEmpty(c.Champs)) Then Sheet.AutoGenerateColumns = False
         Sheet.ColumnCount = Colonnes.Length
         Sheet.OperationMode = Mode
         Sheet.Rows.Default.Height = HauteurLigne
