@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' The import wizards' services (Tools > Price list import), against the seeded database.
+''' The import wizards' services (Tools > PN import, Price list import), against the seeded database.
 ''' </summary>
 <Collection("Database")>
 Public Class ImportTests
@@ -28,6 +28,14 @@ Public Class ImportTests
         Assert.Equal(1, result.Added)
         Assert.Equal(4, CInt(Scalar(m_db, "SELECT IDTIERS FROM CATALOGUE WHERE IDREF = 7601")))
         Assert.Equal(100.5D, CDec(Scalar(m_db, "SELECT PRIX FROM PRIXCAT INNER JOIN CATALOGUE ON CATALOGUE.IDCAT = PRIXCAT.IDCAT WHERE IDREF = 7601")))
+    End Sub
+
+    <Fact>
+    Public Sub APartNumberIsValidOnlyWithTheAllowedCharacters()
+        Dim checks As List(Of CImportPN) = New RSPN().IsPnValid(New ArrayList From {"pn-a 1/2.b", "PN#1"})
+        Assert.True(checks(0).PNISValid)
+        Assert.Equal("PN-A 1/2.B", checks(0).PN)
+        Assert.False(checks(1).PNISValid)
     End Sub
 
 End Class
