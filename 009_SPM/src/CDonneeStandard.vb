@@ -206,11 +206,11 @@ Public Class CDonneeStandard
     ''' removing a load here changes the step count the bar has to cover.
     ''' </summary>
     Private Sub LoadCaches()
-        Dim c As CacheTools.Tiers.CCacheTiers
-        c = CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Customer, False, True)
+        Dim c As SPM_Core.CacheTools.Tiers.CCacheTiers
+        c = SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Customer, False, True)
         c.Refresh(False)
         performStep()
-        c = CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Supplier, False, True)
+        c = SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Supplier, False, True)
         c.Refresh(False)
         performStep()
 

@@ -30,7 +30,7 @@ Public Class CExcClientPrinter
 
         ' codeTiers and libTiers start without a value; whatever this lookup leaves in them is
         ' printed as the customer code and name.
-        SPM.CacheTools.Tiers.CCacheTiers.GetInstance(SPM.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.CLIENT_BILLING, False, False).SearchById(m_exc.CMD.IDTIERS_CUSTOMER, codeTiers, libTiers, Nothing)
+        SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.CLIENT_BILLING, False, False).SearchById(m_exc.CMD.IDTIERS_CUSTOMER, codeTiers, libTiers, Nothing)
         DirectCast(ds.TBL_EXC_CMDCLIENT.Rows(0), TalvoVia.DTS_Exc_PrintFlatStock.TBL_EXC_CMDCLIENTRow).CODE = codeTiers
         DirectCast(ds.TBL_EXC_CMDCLIENT.Rows(0), TalvoVia.DTS_Exc_PrintFlatStock.TBL_EXC_CMDCLIENTRow).NOM = libTiers
         DirectCast(ds.TBL_EXC_CMDCLIENT.Rows(0), TalvoVia.DTS_Exc_PrintFlatStock.TBL_EXC_CMDCLIENTRow).DEVISE = DonneesStandard.getLibelleFromId(CDonneeStandard.eTypeDonneeStandard.DEVISE, m_exc.CMD.IDCURRENCY)

@@ -21,7 +21,7 @@ Public Class CExcFourPrinter
         ds.TBL_EXC_CMDFOUR.Merge(m_frm.EO.Dataset.TBL_EXC_CMDFOUR)
         ds.TBL_EXC_LGNCMDFOUR.Merge(m_frm.EO.Ligne.TBL_EXC_LGNCMDFOUR)
         Dim libTiers As String
-        SPM.CacheTools.Tiers.CCacheTiers.GetInstance(SPM.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.FOURNISSEUR, False, False).SearchById(m_exc.CMD.IDTIERS_FOUR, codeTiers, libTiers, Nothing)
+        SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.FOURNISSEUR, False, False).SearchById(m_exc.CMD.IDTIERS_FOUR, codeTiers, libTiers, Nothing)
         DirectCast(ds.TBL_EXC_CMDFOUR.Rows(0), TalvoVia.DTS_Exc_PrintEO.TBL_EXC_CMDFOURRow).CODE = codeTiers
         DirectCast(ds.TBL_EXC_CMDFOUR.Rows(0), TalvoVia.DTS_Exc_PrintEO.TBL_EXC_CMDFOURRow).NOM = libTiers
         DirectCast(ds.TBL_EXC_CMDFOUR.Rows(0), TalvoVia.DTS_Exc_PrintEO.TBL_EXC_CMDFOURRow).TITRE = m_frm.getTitleHeader.ToUpper

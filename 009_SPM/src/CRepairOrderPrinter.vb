@@ -23,8 +23,8 @@ Public Class CRepairOrderPrinter
         ds.TBL_REP_CMDFOUR.Merge(m_ro.Dataset.TBL_REP_CMDFOUR)
         ds.TBL_REP_LGNCMDFOUR.Merge(m_ro.Ligne.TBL_REP_LGNCMDFOUR)
 
-        Dim ccachetiers As CacheTools.Tiers.CCacheTiers = _
-            CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, _
+        Dim ccachetiers As SPM_Core.CacheTools.Tiers.CCacheTiers = _
+            SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, _
                                                      TalvoVia.RSCache.typeCacheTiers.no, _
                                                      False, False)
         Dim strNomTiers As String

@@ -68,14 +68,14 @@ Public Class CIDTranslator
             Case "VENDOR"
                 Try
                     Dim id As Integer
-                    Dim ctiers As CacheTools.Tiers.CCacheTiers
+                    Dim ctiers As SPM_Core.CacheTools.Tiers.CCacheTiers
                     Dim sname As String
 
                     ' Any failure from here on, such as a null or non-numeric ID, is swallowed
                     ' and leaves the row unchanged.
                     id = dtrow(colName)
 
-                    ctiers = CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Vendor)
+                    ctiers = SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Vendor)
                     sname = ""
                     Dim scode As String = ""
 

@@ -240,7 +240,7 @@ Partial Public Class FRM_CUSTOMER
             ' The customer cache is flagged for checking only on the success branch.
             If EnregistreClient() Then
                 'invalidation du cache si enregistrement en base
-                Tiers.CCacheTiers.CheckDateNextTime(RSCache.typeCacheTiers.Customers)
+                SPM_Core.CacheTools.Tiers.CCacheTiers.CheckDateNextTime(RSCache.typeCacheTiers.Customers)
                 AfficheInfosContact(True)
                 ' A provisional save keeps the window open. It switches to update mode and
                 ' resets the change flags and states, so the saved data becomes the new

@@ -44,7 +44,7 @@ Partial Public Class FRM_ExcClient
     Friend WithEvents LBL_USER As System.Windows.Forms.Label
     Friend WithEvents CBX_CURRENCY As System.Windows.Forms.ComboBox
     Friend WithEvents LBL_CURRENCY As System.Windows.Forms.Label
-    Friend WithEvents tbx_repairStation As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbx_repairStation As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents cbx_repairtypes As System.Windows.Forms.ComboBox
     Friend WithEvents btn_choosepn As System.Windows.Forms.Button
     Friend WithEvents Label4 As System.Windows.Forms.Label

@@ -45,7 +45,7 @@ Partial Class FRM_ExcClient
         Me.Bind_Cmd = New System.Windows.Forms.BindingSource(Me.components)
         Me.chk_DSToRepairShop = New System.Windows.Forms.CheckBox
         Me.tbx_ExpectedSN = New System.Windows.Forms.TextBox
-        Me.tbx_repairStation = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbx_repairStation = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.cbx_repairtypes = New System.Windows.Forms.ComboBox
         Me.Bind_TypeRepair = New System.Windows.Forms.BindingSource(Me.components)
         Me.btn_choosepn = New System.Windows.Forms.Button
@@ -96,7 +96,7 @@ Partial Class FRM_ExcClient
         Me.cbx_PriorityLevels = New System.Windows.Forms.ComboBox
         Me.Bind_PriorityLevels = New System.Windows.Forms.BindingSource(Me.components)
         Me.LBL_folder = New System.Windows.Forms.Label
-        Me.TBT_Customer = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBT_Customer = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.DTP_DateReception = New System.Windows.Forms.DateTimePicker
         Me.TBX_NUMBER = New System.Windows.Forms.TextBox
         Me.BTN_NUMBER = New System.Windows.Forms.Button

@@ -51,7 +51,7 @@ Partial Public Class FRM_ExcClient
     Friend WithEvents pb_leadtime_returnfromcust As System.Windows.Forms.PictureBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents tbx_DeliveryLeadTime As System.Windows.Forms.TextBox
-    Friend WithEvents TBT_Customer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_Customer As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents LBL_cust As System.Windows.Forms.Label
     Friend WithEvents ctx_generateInvoice As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AlertProvider As System.Windows.Forms.ErrorProvider

@@ -7,7 +7,7 @@ Imports SPM_Core.CustomSignature
 
 Imports PeldeRex.CIDAffecter
 
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 
 Partial Public Class FRM_ExcFour
     Inherits CDocMDI

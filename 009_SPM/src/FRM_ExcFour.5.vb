@@ -3,7 +3,7 @@ Imports SPM.Outillage
 
 Imports TalvoVia
 Imports SPM_Core
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 Imports SPM.CacheTools.Contacts
 Imports SPM.CacheTools.User
 Imports SPM.CacheTools.Products

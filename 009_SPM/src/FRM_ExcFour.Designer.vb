@@ -27,7 +27,7 @@ Partial Class FRM_ExcFour
         Me.LBL_DUEDATE = New System.Windows.Forms.Label
         Me.DTP_DUEDATE = New System.Windows.Forms.DateTimePicker
         Me.Bind_cmd = New System.Windows.Forms.BindingSource(Me.components)
-        Me.TBT_Vendor = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBT_Vendor = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.PCB_INTERSITE = New System.Windows.Forms.PictureBox
         Me.DTP_DeadLine = New System.Windows.Forms.DateTimePicker
         Me.LBL_RECEIPT = New System.Windows.Forms.Label
@@ -1432,7 +1432,7 @@ Partial Class FRM_ExcFour
     Friend WithEvents btn_createRF As System.Windows.Forms.Button
     Friend WithEvents btn_createDN As System.Windows.Forms.Button
     Friend WithEvents Bind_cmd As System.Windows.Forms.BindingSource
-    Friend WithEvents TBT_Vendor As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_Vendor As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents PCB_INTERSITE As System.Windows.Forms.PictureBox
     Friend WithEvents DTP_DeadLine As System.Windows.Forms.DateTimePicker
     Friend WithEvents LBL_RECEIPT As System.Windows.Forms.Label

@@ -20,7 +20,7 @@ Imports SPM.Outil
 Imports DRADEREX_DBTools
 Imports PeldeRex
 Imports SPM.CacheTools.ValueList
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 Imports SPM.Win32.Win_Registry
 Imports SPMStatus_Library
 

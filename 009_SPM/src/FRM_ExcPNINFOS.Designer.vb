@@ -29,7 +29,7 @@ Partial Class FRM_ExcPNINFOS
         Me.Tab_Stock = New System.Windows.Forms.TabPage()
         Me.grid = New System.Windows.Forms.DataGridView()
         Me.Tab_Vendor = New System.Windows.Forms.TabPage()
-        Me.tbt_Vendor = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.tbt_Vendor = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         CODETIERSLabel = New System.Windows.Forms.Label()
         Me.TabControl1.SuspendLayout()
         Me.Tab_Stock.SuspendLayout()
@@ -147,6 +147,6 @@ Partial Class FRM_ExcPNINFOS
     Friend WithEvents Tab_Stock As System.Windows.Forms.TabPage
     Friend WithEvents grid As System.Windows.Forms.DataGridView
     Friend WithEvents Tab_Vendor As System.Windows.Forms.TabPage
-    Friend WithEvents tbt_Vendor As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbt_Vendor As SPM_Core.CacheTools.Tiers.TextBoxTiers
 
 End Class

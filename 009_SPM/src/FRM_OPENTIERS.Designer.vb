@@ -22,7 +22,7 @@ Partial Class frm_openTiers
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm_openTiers))
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.TBX_CUSTOMER = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBX_CUSTOMER = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.Label1 = New System.Windows.Forms.Label
         Me.ButtonOK = New System.Windows.Forms.Button
         Me.ButtonCancel = New System.Windows.Forms.Button
@@ -90,5 +90,5 @@ Partial Class frm_openTiers
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ButtonOK As System.Windows.Forms.Button
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button
-    Friend WithEvents TBX_CUSTOMER As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_CUSTOMER As SPM_Core.CacheTools.Tiers.TextBoxTiers
 End Class

@@ -284,7 +284,7 @@ Partial Class FRM_PN
         Me.BTN_PRECITEM = New System.Windows.Forms.Button
         Me.BTN_NEXTITEM = New System.Windows.Forms.Button
         Me.LBL_STOCK_QTY = New System.Windows.Forms.Label
-        Me.TBX_Manufacturer = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBX_Manufacturer = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.Timer_Alternate = New System.Windows.Forms.Timer(Me.components)
         Me.Timer_Kit = New System.Windows.Forms.Timer(Me.components)
         Me.Timer_Quotation = New System.Windows.Forms.Timer(Me.components)

@@ -458,7 +458,7 @@ Partial Public Class FRM_PN
     Friend WithEvents FPS_CUSTOMERINVOICE_Sheet1 As FarPoint.Win.Spread.SheetView
     Friend WithEvents FPS_VENDORINVOICE As FarPoint.Win.Spread.FpSpread
     Friend WithEvents FPS_VENDORINVOICE_Sheet1 As FarPoint.Win.Spread.SheetView
-    Friend WithEvents TBX_Manufacturer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_Manufacturer As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents CTXMNU_CustomerInvoice As System.Windows.Forms.ContextMenu
     Friend WithEvents CTXMNU_CustomerInvoice_View As System.Windows.Forms.MenuItem
     Friend WithEvents MenuExtender2 As VelveVik.MenuExtender

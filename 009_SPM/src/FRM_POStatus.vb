@@ -1,6 +1,6 @@
 Imports TalvoVia
 Imports TalvoVia.RSRequisition
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 Imports FarPoint.Win.Spread
 Public Class FRM_POStatus
     Inherits System.Windows.Forms.Form

@@ -201,7 +201,7 @@ Partial Public Class FRM_QUOTATION
             ' The name found in the client cache must equal the box text. A customer ID whose
             ' cached name differs from what is shown is refused with the same compulsory-field
             ' message.
-            CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, RSCache.typeCacheTiers.Client, False, False).SearchById(Quotation.IDClient, Nothing, Nothing, designation)
+            SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, RSCache.typeCacheTiers.Client, False, False).SearchById(Quotation.IDClient, Nothing, Nothing, designation)
             If designation <> TbxT_Customer.Text Then
                 Me.ErrorProvider.SetError(Me.TbxT_Customer, ressource.GetString("Various_FieldCompulsory"))
                 ChampsCorrect = False

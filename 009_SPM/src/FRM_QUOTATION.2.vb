@@ -13,7 +13,7 @@ Imports SC = System.Convert
 Imports SPM.Estimation
 Imports SPM.CRLightSyntheseDimRules
 Imports SPM.CacheTools
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared

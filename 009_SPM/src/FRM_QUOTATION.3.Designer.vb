@@ -41,7 +41,7 @@ Partial Class FRM_QUOTATION
         Me.CBX_CURRENCY = New System.Windows.Forms.ComboBox
         Me.LBL_CURRENCY = New System.Windows.Forms.Label
         Me.LBL_EXPIRYDATE = New System.Windows.Forms.Label
-        Me.TbxT_Customer = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TbxT_Customer = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.BTN_CHANGETOREQ = New System.Windows.Forms.Button
         Me.TAB_CONTACT = New System.Windows.Forms.TabPage
         Me.FPS_CONTACT = New FarPoint.Win.Spread.FpSpread

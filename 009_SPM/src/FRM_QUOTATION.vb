@@ -430,7 +430,7 @@ Partial Public Class FRM_QUOTATION
     Friend WithEvents CTXMNU_QUOTATION_SEARCH_ADDPN As System.Windows.Forms.MenuItem
     Friend WithEvents CTXMNU_QUOTATION_UNKNOWNPN_REFRESH As System.Windows.Forms.MenuItem
     Friend WithEvents CTXMNU_QUOTATION_REFRESH As System.Windows.Forms.MenuItem
-    Friend WithEvents TbxT_Customer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TbxT_Customer As SPM_Core.CacheTools.Tiers.TextBoxTiers
 
 
 #End Region

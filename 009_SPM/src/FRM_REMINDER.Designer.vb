@@ -38,7 +38,7 @@ Partial Class FRM_REMINDER
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.cbx_site = New System.Windows.Forms.ComboBox()
         Me.RB_SITE = New System.Windows.Forms.RadioButton()
-        Me.TextBoxTiers1 = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TextBoxTiers1 = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.RadioButton2 = New System.Windows.Forms.RadioButton()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.RadioButton5 = New System.Windows.Forms.RadioButton()
@@ -327,7 +327,7 @@ Partial Class FRM_REMINDER
     Friend WithEvents RB_ALL As System.Windows.Forms.RadioButton
     Friend WithEvents TBX_PO As System.Windows.Forms.TextBox
     Friend WithEvents Grid As System.Windows.Forms.DataGridView
-    Friend WithEvents TextBoxTiers1 As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TextBoxTiers1 As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents ctx As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ctx_modify As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton

@@ -1,6 +1,6 @@
 Imports SPM.Cache
 
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 
 Imports SPM.VESA.PN
 Imports SPM.VESA.CHARACTERISTIC

@@ -183,7 +183,7 @@ Partial Public Class FRM_REQUISITION
         Dim idCust = wo.CMD.IDTIERS_OUTLET
 
         FRM_LISTE_CUSTOMER_Closing(idCust)
-        Dim listCust = CacheTools.Tiers.CCacheTiers.GetInstance(CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, RSCache.typeCacheTiers.ClientsGroupe, False, False)
+        Dim listCust = SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, RSCache.typeCacheTiers.ClientsGroupe, False, False)
 
 
         Dim cust As String

@@ -7,7 +7,7 @@ Partial Class FRM_REQUISITION
     Friend WithEvents CTXMNU_REQUISITION_DELETE_PO As System.Windows.Forms.MenuItem
     Friend WithEvents PCB_INTERSITE As System.Windows.Forms.PictureBox
     Friend WithEvents btn_POStatus As System.Windows.Forms.Button
-    Friend WithEvents TBX_CUSTOMER As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_CUSTOMER As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents TAB_INVOICE As System.Windows.Forms.TabPage
     Friend WithEvents FPS_Invoice As FarPoint.Win.Spread.FpSpread
     Friend WithEvents FPS_Invoice_Sheet1 As FarPoint.Win.Spread.SheetView

@@ -19,7 +19,7 @@ Partial Class FRM_REQUISITION
         Me.TAB_MAIN = New System.Windows.Forms.TabPage
         Me.BTN_CONSOLIDATE = New System.Windows.Forms.Button
         Me.GPB_GENERAL = New System.Windows.Forms.GroupBox
-        Me.TBX_CUSTOMER = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBX_CUSTOMER = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.PCB_INTERSITE = New System.Windows.Forms.PictureBox
         Me.TBX_TRAY = New System.Windows.Forms.TextBox
         Me.BTN_TRAY = New System.Windows.Forms.Button

@@ -17,7 +17,7 @@ Partial Class FRM_RepairOrder
     Friend WithEvents tab_history As System.Windows.Forms.TabPage
     Friend WithEvents tab_invoice As System.Windows.Forms.TabPage
     Friend WithEvents GPB_GENERAL As System.Windows.Forms.GroupBox
-    Friend WithEvents TBT_RepairShop As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_RepairShop As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents PCB_INTERSITE As System.Windows.Forms.PictureBox
     Friend WithEvents DTP_DeadLine As System.Windows.Forms.DateTimePicker
     Friend WithEvents LBL_RECEIPT As System.Windows.Forms.Label

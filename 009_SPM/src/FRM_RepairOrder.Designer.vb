@@ -111,7 +111,7 @@ Partial Class FRM_RepairOrder
         Me.GPB_GENERAL = New System.Windows.Forms.GroupBox()
         Me.LBL_DUEDATE = New System.Windows.Forms.Label()
         Me.DTP_DUEDATE = New System.Windows.Forms.DateTimePicker()
-        Me.TBT_RepairShop = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TBT_RepairShop = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.PCB_INTERSITE = New System.Windows.Forms.PictureBox()
         Me.DTP_DeadLine = New System.Windows.Forms.DateTimePicker()
         Me.LBL_RECEIPT = New System.Windows.Forms.Label()

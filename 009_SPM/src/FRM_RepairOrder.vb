@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports DRADEREX_DBTools.CSQLServerTableTools
 Imports PeldeRex
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 Imports System.Collections.Generic
 Imports WelreRex
 Imports TalvoVia

@@ -48,7 +48,7 @@ Partial Class FRM_RepairReq
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents btn_createRF As System.Windows.Forms.Button
     Friend WithEvents btn_choosepn As System.Windows.Forms.Button
-    Friend WithEvents tbx_repairStation As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbx_repairStation As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents errorProvider As System.Windows.Forms.ErrorProvider
     Friend WithEvents Tab_Transitaire As System.Windows.Forms.TabPage
     Friend WithEvents UsR_Transitaire1 As SPM.USR_Transitaire

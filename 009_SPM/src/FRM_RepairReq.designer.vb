@@ -42,7 +42,7 @@ Partial Class FRM_RepairReq
         Me.Bind_Cmd = New System.Windows.Forms.BindingSource(Me.components)
         Me.chk_DSToRepairShop = New System.Windows.Forms.CheckBox
         Me.tbx_ExpectedSN = New System.Windows.Forms.TextBox
-        Me.tbx_repairStation = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbx_repairStation = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.cbx_repairType = New System.Windows.Forms.ComboBox
         Me.Bind_RepairType = New System.Windows.Forms.BindingSource(Me.components)
         Me.btn_choosepn = New System.Windows.Forms.Button

@@ -1,5 +1,5 @@
 Imports TalvoVia
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

@@ -501,7 +501,7 @@ Partial Public Class FRM_Site
             Changement = True
             ' The customer cache is flagged for a date check only on a user change, not during
             ' a load.
-            CacheTools.Tiers.CCacheTiers.CheckDateNextTime(TalvoVia.RSCache.typeCacheTiers.Customer)
+            SPM_Core.CacheTools.Tiers.CCacheTiers.CheckDateNextTime(TalvoVia.RSCache.typeCacheTiers.Customer)
         End If
 
     End Sub
@@ -510,7 +510,7 @@ Partial Public Class FRM_Site
         If ChargementEnCours = False Then
             Changement = True
             ' Same as for customers, but for the vendor cache.
-            CacheTools.Tiers.CCacheTiers.CheckDateNextTime(TalvoVia.RSCache.typeCacheTiers.Vendor)
+            SPM_Core.CacheTools.Tiers.CCacheTiers.CheckDateNextTime(TalvoVia.RSCache.typeCacheTiers.Vendor)
         End If
     End Sub
 

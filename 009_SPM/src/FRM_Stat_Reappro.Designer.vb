@@ -34,13 +34,13 @@ Partial Class FRM_Stat_Reappro
         Me.nbLine = New System.Windows.Forms.ToolStripStatusLabel()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.cbx_manuf = New System.Windows.Forms.CheckBox()
-        Me.TBT_Manuf = New SPM.CacheTools.Tiers.TextBoxTiers()
-        Me.TBT_Vendor = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TBT_Manuf = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
+        Me.TBT_Vendor = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.cbx_vendor = New System.Windows.Forms.CheckBox()
         Me.cbx_famille = New System.Windows.Forms.ComboBox()
         Me.chk_famille = New System.Windows.Forms.CheckBox()
         Me.cbx_cust = New System.Windows.Forms.CheckBox()
-        Me.TBT_Customer = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TBT_Customer = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.btn_Options = New System.Windows.Forms.Button()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -615,14 +615,14 @@ Partial Class FRM_Stat_Reappro
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents TBT_Customer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_Customer As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents cbx_cust As System.Windows.Forms.CheckBox
     Friend WithEvents cbx_famille As System.Windows.Forms.ComboBox
     Friend WithEvents chk_famille As System.Windows.Forms.CheckBox
     Friend WithEvents cbx_vendor As System.Windows.Forms.CheckBox
-    Friend WithEvents TBT_Vendor As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_Vendor As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents cbx_manuf As System.Windows.Forms.CheckBox
-    Friend WithEvents TBT_Manuf As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_Manuf As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents RB_VendorWithPriceList As System.Windows.Forms.RadioButton
     Friend WithEvents RB_VendorInUse As System.Windows.Forms.RadioButton
     Friend WithEvents Label13 As System.Windows.Forms.Label

@@ -29,7 +29,7 @@ Partial Public Class FRM_VENDOR
             RetireElementsInchanges()
             If EnregistreFournisseur() Then
                 'invalidation du cache si enregistrement en base
-                Tiers.CCacheTiers.CheckDateNextTime(RSCache.typeCacheTiers.Vendor)
+                SPM_Core.CacheTools.Tiers.CCacheTiers.CheckDateNextTime(RSCache.typeCacheTiers.Vendor)
                 If EnregistrementProvisoire Then
                     ModeOuverture = ModeOuverture.Mise_a_Jour
                     InitMenus()

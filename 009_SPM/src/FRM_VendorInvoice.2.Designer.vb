@@ -26,7 +26,7 @@ Partial Class FRM_VendorInvoice
         Me.Label2 = New System.Windows.Forms.Label()
         Me.cbx_typefacture = New System.Windows.Forms.ComboBox()
         Me.Bind_TypeFacture = New System.Windows.Forms.BindingSource(Me.components)
-        Me.TBX_VENDOR = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TBX_VENDOR = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.LBL_VENDOR = New System.Windows.Forms.Label()
         Me.TBX_TRAY = New System.Windows.Forms.TextBox()
         Me.BTN_TRAY = New System.Windows.Forms.Button()

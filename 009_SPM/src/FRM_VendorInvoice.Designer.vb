@@ -49,5 +49,5 @@ Partial Class FRM_VendorInvoice
     Friend WithEvents LBL_Linked As System.Windows.Forms.Label
     Friend WithEvents TBX_Linked As System.Windows.Forms.TextBox
     Friend WithEvents BTN_CreditNote As System.Windows.Forms.Button
-    Friend WithEvents TBX_VENDOR As CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_VENDOR As SPM_Core.CacheTools.Tiers.TextBoxTiers
 End Class

@@ -22,7 +22,7 @@ Partial Class USR_General
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(USR_General))
         Me.GPB_GENERAL = New System.Windows.Forms.GroupBox()
-        Me.TextBoxTiers1 = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TextBoxTiers1 = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.PCB_INTERSITE = New System.Windows.Forms.PictureBox()
         Me.TBX_TRAY = New System.Windows.Forms.TextBox()
         Me.BTN_TRAY = New System.Windows.Forms.Button()
@@ -251,7 +251,7 @@ Partial Class USR_General
 
     End Sub
     Friend WithEvents GPB_GENERAL As System.Windows.Forms.GroupBox
-    Friend WithEvents TextBoxTiers1 As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TextBoxTiers1 As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents PCB_INTERSITE As System.Windows.Forms.PictureBox
     Friend WithEvents TBX_TRAY As System.Windows.Forms.TextBox
     Friend WithEvents BTN_TRAY As System.Windows.Forms.Button

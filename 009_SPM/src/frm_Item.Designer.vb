@@ -146,7 +146,7 @@ Partial Class frm_Item
         Me.btn_pn = New System.Windows.Forms.Button
         Me.PictureBox2 = New System.Windows.Forms.PictureBox
         Me.Label43 = New System.Windows.Forms.Label
-        Me.TBX_Manufacturer = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBX_Manufacturer = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.EP_DIS = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.EP = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.EP_BookOrder = New System.Windows.Forms.ErrorProvider(Me.components)
@@ -1506,7 +1506,7 @@ Partial Class frm_Item
     Friend WithEvents TextBox20 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox19 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox18 As System.Windows.Forms.TextBox
-    Friend WithEvents TBX_Manufacturer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_Manufacturer As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents TBX_ATA As System.Windows.Forms.TextBox
     Friend WithEvents TBX_NHA As System.Windows.Forms.TextBox
     Friend WithEvents TBX_DESCRIPTION As System.Windows.Forms.TextBox

@@ -48,7 +48,7 @@ Partial Class frm_certifs
         Me.btn_file = New System.Windows.Forms.Button()
         Me.EP = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn()
-        Me.TBT_orga = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TBT_orga = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -452,7 +452,7 @@ Partial Class frm_certifs
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
     Friend WithEvents btn_file As System.Windows.Forms.Button
     Friend WithEvents EP As System.Windows.Forms.ErrorProvider
-    Friend WithEvents TBT_orga As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBT_orga As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents cbx_certif As System.Windows.Forms.ComboBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
 End Class

@@ -24,7 +24,7 @@ Partial Class frm_customerInvoice
         Me.Label2 = New System.Windows.Forms.Label
         Me.cbx_typefacture = New System.Windows.Forms.ComboBox
         Me.Bind_TypeFacture = New System.Windows.Forms.BindingSource(Me.components)
-        Me.TBX_CUSTOMER = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.TBX_CUSTOMER = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.CBX_OPTIONEXCHANGERATEDATE = New System.Windows.Forms.ComboBox
         Me.LBL_EXCHANGERATEDATEOPTION = New System.Windows.Forms.Label
         Me.TBX_TRAY = New System.Windows.Forms.TextBox

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 Imports VB = Microsoft.VisualBasic
 Imports SPM.Facture.C_Globale
 Imports SPM.NumeroPrefixe
@@ -247,5 +247,5 @@ Partial Public Class frm_customerInvoice
     ''' through epCN in place, and clearing epCN leaves those of ErrorProvider.
     ''' </summary>
     Friend WithEvents epCN As System.Windows.Forms.ErrorProvider
-    Friend WithEvents TBX_CUSTOMER As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_CUSTOMER As SPM_Core.CacheTools.Tiers.TextBoxTiers
 End Class

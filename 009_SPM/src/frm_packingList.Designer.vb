@@ -34,7 +34,7 @@ Partial Class frm_packingList
         Me.cbx_print = New System.Windows.Forms.ComboBox
         Me.TextBox2 = New System.Windows.Forms.TextBox
         Me.TextBox1 = New System.Windows.Forms.TextBox
-        Me.tbt_customer = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbt_customer = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.cbx_site = New System.Windows.Forms.ComboBox
         Me.Label8 = New System.Windows.Forms.Label
         Me.Label15 = New System.Windows.Forms.Label
@@ -600,7 +600,7 @@ Partial Class frm_packingList
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Bind_lgn As System.Windows.Forms.BindingSource
     Friend WithEvents cbx_site As System.Windows.Forms.ComboBox
-    Friend WithEvents tbt_customer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbt_customer As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents ctx As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ctx_remove As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ctx_add As System.Windows.Forms.ToolStripMenuItem

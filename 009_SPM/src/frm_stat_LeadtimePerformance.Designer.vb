@@ -37,10 +37,10 @@ Partial Class frm_stat_LeadtimePerformance
         Me.lbl_origin = New System.Windows.Forms.Label
         Me.chk_customer = New System.Windows.Forms.CheckBox
         Me.lb_customer = New System.Windows.Forms.Label
-        Me.tbt_customer = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbt_customer = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.chk_vendor = New System.Windows.Forms.CheckBox
         Me.lb_vendor = New System.Windows.Forms.Label
-        Me.tbt_vendor = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbt_vendor = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.cbx_site = New System.Windows.Forms.ComboBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -735,7 +735,7 @@ Partial Class frm_stat_LeadtimePerformance
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents chk_vendor As System.Windows.Forms.CheckBox
     Friend WithEvents lb_vendor As System.Windows.Forms.Label
-    Friend WithEvents tbt_vendor As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbt_vendor As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents groupbox2 As System.Windows.Forms.GroupBox
     Friend WithEvents rb_notJustified As System.Windows.Forms.RadioButton
     Friend WithEvents rb_delayed As System.Windows.Forms.RadioButton
@@ -744,7 +744,7 @@ Partial Class frm_stat_LeadtimePerformance
     Friend WithEvents btn_Excel As System.Windows.Forms.Button
     Friend WithEvents chk_customer As System.Windows.Forms.CheckBox
     Friend WithEvents lb_customer As System.Windows.Forms.Label
-    Friend WithEvents tbt_customer As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbt_customer As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents btn_detail As System.Windows.Forms.Button

@@ -26,7 +26,7 @@ Partial Class usr_PNImport_fabriquant_2
         Me.RB_VendorConstant = New System.Windows.Forms.RadioButton()
         Me.RB_VendorAuto = New System.Windows.Forms.RadioButton()
         Me.EP = New System.Windows.Forms.ErrorProvider(Me.components)
-        Me.TBX_VendorConstant = New SPM.CacheTools.Tiers.TextBoxTiers()
+        Me.TBX_VendorConstant = New SPM_Core.CacheTools.Tiers.TextBoxTiers()
         CType(Me.grid, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.EP, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -122,5 +122,5 @@ Partial Class usr_PNImport_fabriquant_2
     Friend WithEvents RB_VendorConstant As System.Windows.Forms.RadioButton
     Friend WithEvents RB_VendorAuto As System.Windows.Forms.RadioButton
     Friend WithEvents EP As System.Windows.Forms.ErrorProvider
-    Friend WithEvents TBX_VendorConstant As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents TBX_VendorConstant As SPM_Core.CacheTools.Tiers.TextBoxTiers
 End Class

@@ -1,4 +1,4 @@
-Imports SPM.CacheTools.Tiers
+Imports SPM_Core.CacheTools.Tiers
 
 ''' <summary>
 ''' Wizard step that sets the manufacturer, either one constant for all rows or a grid column

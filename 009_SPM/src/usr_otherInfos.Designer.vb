@@ -31,7 +31,7 @@ Partial Class usr_otherInfos
         Me.bind_cond = New System.Windows.Forms.BindingSource(Me.components)
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
-        Me.tbt_vendor = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbt_vendor = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.Label5 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
         Me.dtp = New System.Windows.Forms.DateTimePicker
@@ -200,7 +200,7 @@ Partial Class usr_otherInfos
     Friend WithEvents bind_devise As System.Windows.Forms.BindingSource
     Friend WithEvents bind_uom As System.Windows.Forms.BindingSource
     Friend WithEvents bind_cond As System.Windows.Forms.BindingSource
-    Friend WithEvents tbt_vendor As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbt_vendor As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents dtp As System.Windows.Forms.DateTimePicker

@@ -18,7 +18,7 @@ Partial Class DLG_TiersSelector
     Friend WithEvents BTN_Cancel As System.Windows.Forms.Button
     Friend WithEvents BTN_OK As System.Windows.Forms.Button
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
-    Friend WithEvents tbx_Tiers As SPM.CacheTools.Tiers.TextBoxTiers
+    Friend WithEvents tbx_Tiers As SPM_Core.CacheTools.Tiers.TextBoxTiers
     Friend WithEvents Label As System.Windows.Forms.Label
     Friend WithEvents Img_Customer As System.Windows.Forms.PictureBox
     Friend WithEvents Img_Vendor As System.Windows.Forms.PictureBox
@@ -35,7 +35,7 @@ Partial Class DLG_TiersSelector
         Me.BTN_OK = New System.Windows.Forms.Button
         Me.Panel2 = New System.Windows.Forms.Panel
         Me.Label = New System.Windows.Forms.Label
-        Me.tbx_Tiers = New SPM.CacheTools.Tiers.TextBoxTiers
+        Me.tbx_Tiers = New SPM_Core.CacheTools.Tiers.TextBoxTiers
         Me.Img_Customer = New System.Windows.Forms.PictureBox
         Me.Img_Vendor = New System.Windows.Forms.PictureBox
         Me.Img_Manufacturer = New System.Windows.Forms.PictureBox

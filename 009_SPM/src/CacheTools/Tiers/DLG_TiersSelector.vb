@@ -79,7 +79,7 @@ Public Class DLG_TiersSelector
 
         tbx_Tiers.TypeDeTiers = getTypeCacheFromTypeTiers(m_type)
 
-        tbx_Tiers.initControl(New onTiersChange(AddressOf Me.onTiersChange), True, Nothing)
+        tbx_Tiers.initControl(New SPM_Core.CacheTools.Tiers.onTiersChange(AddressOf Me.onTiersChange), True, Nothing)
 
         ' Zero means no preselected partner, so the box starts empty.
         If IDTiers <> 0 Then tbx_Tiers.initIdTiers(IDTiers)
