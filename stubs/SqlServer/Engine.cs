@@ -764,7 +764,20 @@ namespace SqlServerStandIn
         {
             if (n[1].IsWord("TRIGGER"))
             {
-                Console.Error.WriteLine("SqlServer stand-in: triggers are not supported, ignored: " + Shorten(TSql.Emit(n)));
+                // CREATE TRIGGER name ON table {AFTER|FOR} INSERT[, UPDATE][, DELETE] AS <one statement> that reads
+                // neither inserted nor deleted: one SQLite trigger for each event (SQLite keeps them in the file)
+                int on = TSql.IndexOfWord(n, "ON", 2), asAt = on < 0 ? -1 : TSql.IndexOfWord(n, "AS", on + 1);
+                var stmt = asAt < 0 ? null : n.Skip(asAt + 1).ToList();
+                while (stmt != null && stmt.Count > 0 && stmt[stmt.Count - 1].IsOp(";")) stmt.RemoveAt(stmt.Count - 1);
+                if (stmt == null || stmt.Count == 0 || stmt.Any(x => x.IsWord("inserted") || x.IsWord("deleted") || x.IsWord("BEGIN") || x.IsOp(";")))
+                {
+                    Console.Error.WriteLine("SqlServer stand-in: triggers other than one plain statement are not supported, ignored: " + Shorten(TSql.Emit(n)));
+                    return;
+                }
+                string name = NameAfter(n, 2), table = NameAfter(n, on + 1), text = TSql.Emit(rw.Rewrite(stmt));
+                foreach (var ev in new[] { "INSERT", "UPDATE", "DELETE" })
+                    if (n.Skip(on + 1).Take(asAt - on - 1).Any(x => x.IsWord(ev)))
+                        ExecDdl("CREATE TRIGGER IF NOT EXISTS " + Ddl.Q(name + "_" + ev) + " AFTER " + ev + " ON " + Ddl.Q(table) + " BEGIN " + text + "; END");
                 return;
             }
             var r = new Routine { IsFunction = n[1].IsWord("FUNCTION") };
