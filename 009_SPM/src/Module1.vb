@@ -180,6 +180,9 @@ Public Module Module1
         Splash.Controls.Add(Barre)
         Splash.Show()
         Splash.Update()
+        ' The third-party caches loaded below keep their file under the names that MDI.New also sets.
+        SPM_Core.Module1.ProductName = Application.ProductName
+        SPM_Core.Module1.CompanyName = Application.CompanyName
         Try
             DonneesStandard = New CDonneeStandard(Barre)
             m_MDI = New MDI
