@@ -3015,3 +3015,17 @@ CREATE TABLE [dbo].[LGNCMDFOUR_DELAY] (
 	[COMMENT] varchar(8000)
 )
 GO
+
+-- Third parties, sites, stores, PN and kits (issue 22)
+-- Print details of a site (grid 2097: CSite.getGeneralInfos/saveInfosPrint, DTS_Infossite_Print), one row a site.
+CREATE TABLE [dbo].[INFOSSITE_PRINT] (
+	[ID] int not null identity(1,1) primary key,
+	[IDTIERS] int,
+	[CAPITAL] varchar(1000),
+	[VAT] varchar(1000),
+	[SIRET] varchar(1000),
+	[MANDATAIRE] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
+GO

@@ -629,6 +629,10 @@ Partial Public Class FRM_Site
         AfficheIcones()
         MiseEnFormeSpread()
         InitMenus()
+        InitModeOuverture()
+        InitCombos()
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then AfficheGeneralInfos()
+        bind_print.DataSource = CSite.InfosPrint
 
         FinAttente(False)
         ChargementEnCours = False

@@ -198,6 +198,72 @@ Partial Public Class FRM_Site
 
 #End Region
 
+#Region "Combos et informations générales"
+
+    ''' <summary>
+    ''' Fills the country, payment delay, currency and VAT combos as FRM_Store does; index 0 of
+    ''' each is the empty choice.
+    ''' </summary>
+    Private Sub InitCombos()
+        Try
+            RemplitCombo(CBX_MAIN_COUNTRY, "IDPAYS", webPays.getListeVisible)
+            RemplitCombo(CBX_DELAY_PAYMENT, "IDDELAISPAIEMENT", webGeneralData.getListe(TalvoVia.RSGeneralData.TypeParametre.DELAIS_PAIEMENT))
+            RemplitCombo(CBX_CURRENCY, "IDDEVISE", webGeneralData.getListe(TalvoVia.RSGeneralData.TypeParametre.DEVISES))
+            RemplitCombo(CBX_VAT, "IDTVA", webGeneralData.getListe(TalvoVia.RSGeneralData.TypeParametre.TVA))
+        Catch ex As Exception
+            AfficheErreur("Error_GettingSitesList", ex)
+        End Try
+    End Sub
+
+    Private Shared Sub RemplitCombo(ByVal cbx As ComboBox, ByVal champID As String, ByVal ds As DataSet)
+        cbx.DisplayMember = "Libelle"
+        cbx.ValueMember = "ID"
+        cbx.DataSource = FillStructureCombo(champID, "LIBELLE", ds.Tables(0))
+        cbx.SelectedIndex = 0
+    End Sub
+
+    ''' <summary>
+    ''' Reads the site back (CSite.IDTiers set by the caller) and shows its general fields and main
+    ''' address, as FRM_Store.AfficheInfosStore does.
+    ''' </summary>
+    Private Sub AfficheGeneralInfos()
+        Try
+            CSite = webSite.getGeneralInfos(CSite.IDTiers)
+        Catch ex As Exception
+            AfficheErreur("Error_GettingSitesList", ex)
+            Exit Sub
+        End Try
+        Me.Text = Me.Text & " -- " & CSite.Code & " - " & CSite.Nom
+        TBX_CODE.Text = CSite.Code
+        TBX_NAME.Text = CSite.Nom
+        TBX_MAIN_WEBSITE.Text = CSite.SiteWeb
+        TBX_NOTE.Text = CSite.Commentaire
+        CHB_AUTODS.Checked = CSite.AutoDS
+        TBX_MOV.Text = CSite.MOV
+        TBX_MLV.Text = CSite.MLV
+        TBX_AOGFEE.Text = CSite.ChargeAOG
+        chk_customer.Checked = CSite.isCustomer
+        chk_vendor.Checked = CSite.isVendor
+        chk_distributor.Checked = CSite.IsDistributor
+        If CSite.IDDevise <> 0 Then CBX_CURRENCY.SelectedValue = CSite.IDDevise
+        If CSite.IDDelaisPaiement <> 0 Then CBX_DELAY_PAYMENT.SelectedValue = CSite.IDDelaisPaiement
+        If CSite.IDTVA <> 0 Then CBX_VAT.SelectedValue = CSite.IDTVA
+        If CSite.CoordPrinc IsNot Nothing Then
+            TBX_MAIN_ADDRESS_1.Text = CSite.CoordPrinc.Adresse1
+            TBX_MAIN_ADDRESS_2.Text = CSite.CoordPrinc.Adresse2
+            TBX_MAIN_ADDRESS_3.Text = CSite.CoordPrinc.Adresse3
+            TBX_MAIN_ZC.Text = CSite.CoordPrinc.ZC
+            TBX_MAIN_CITY.Text = CSite.CoordPrinc.Ville
+            TBX_MAIN_STATE.Text = CSite.CoordPrinc.Etat
+            TBX_MAIN_PHONE.Text = CSite.CoordPrinc.Tel
+            TBX_MAIN_FAX.Text = CSite.CoordPrinc.Fax
+            TBX_MAIN_MAIL.Text = CSite.CoordPrinc.Mail
+            If CSite.CoordPrinc.IDPays <> 0 Then CBX_MAIN_COUNTRY.SelectedValue = CSite.CoordPrinc.IDPays
+        End If
+    End Sub
+
+#End Region
+
 #Region "Mise à jour de la Classe à partir du formulaire"
 
     ''' <summary>
