@@ -138,7 +138,7 @@ Partial Public Class FRM_Store
 
 #Region " MODIFICATIONS UTILS"
 
-    Private Sub TexteChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TexteChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBX_NAME.TextChanged, TBX_CODE.TextChanged, TBX_MAIN_WEBSITE.TextChanged, CBX_CURRENCY.SelectedIndexChanged, CBX_DELAY_PAYMENT.SelectedIndexChanged, CBX_VAT.SelectedIndexChanged
 
         ' Values set while loading do not count as user changes.
         If Not ChargementEnCours Then
@@ -146,7 +146,7 @@ Partial Public Class FRM_Store
         End If
     End Sub
 
-    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
 
         If Not ChargementEnCours Then
             ' Country index 0 is the empty entry, so it counts as blank like an empty text box.

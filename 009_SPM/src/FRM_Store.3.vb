@@ -130,6 +130,28 @@ Partial Public Class FRM_Store
     End Sub
 
     ''' <summary>
+    ''' Joins the window's own set-up as FRM_Site does: grids, menus, mode, combos, then, for an
+    ''' existing store, its general fields.
+    ''' </summary>
+    Private Sub FRM_Store_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ChargementEnCours = True
+        DebutAttente()
+
+        InitStyle(Me)
+        InitChampsObligatoires()
+        InitMenuExtender(MenuExtender1)
+        AfficheIcones()
+        MiseEnFormeSpread()
+        InitMenus()
+        InitModeOuverture()
+        InitCombos()
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then AfficheInfosStore()
+
+        FinAttente(False)
+        ChargementEnCours = False
+    End Sub
+
+    ''' <summary>
     ''' Builds the store window and opens it in the window of WndParent. Returns Nothing when open()
     ''' shows another window already holding this store.
     ''' </summary>
