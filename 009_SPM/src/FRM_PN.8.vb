@@ -690,4 +690,27 @@ Partial Public Class FRM_PN
 #Region "RFQ"
 #End Region
 
+#Region "Description"
+
+    ''' <summary>
+    ''' The description is chosen in the description list (its pick comes back as id and label),
+    ''' as the vendor's price list picks its parts.
+    ''' </summary>
+    Private Sub BTN_DESCRIPTION_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_DESCRIPTION.Click
+        Dim Liste As New FRM_Liste(New FRM_Liste.Liste With {.TypeListe = FRM_Liste.TypeListe.ListeDescription}, True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+        Liste.MdiParent = MdiParent
+        Liste.FenetreParent = Me
+        AddHandler Liste.Closing, AddressOf FRM_LISTE_DESCRIPTION_Closing
+        Liste.Open()
+    End Sub
+
+    Private Sub FRM_LISTE_DESCRIPTION_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim selected As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If selected Is Nothing OrElse selected.Count = 0 Then Exit Sub
+        PN.IDDescription = CInt(selected(0)(0))
+        TBX_DESCRIPTION.Text = CStr(selected(0)(1))
+    End Sub
+
+#End Region
+
 End Class

@@ -21,6 +21,8 @@ Partial Public Class FRM_PN
         InitChampsObligatoires()
         InitErrorProvider()
         AfficheIcones()
+        ' The manufacturer box searches the vendor list and hands its choice to PN.IDFabricant.
+        TBX_Manufacturer.initControl(AddressOf ManufacturerChange, False)
 
         If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
             PN = rs_PN.getInfosFormPN(PN.IDRef, User.IDUser, Nothing, True)
@@ -40,6 +42,10 @@ Partial Public Class FRM_PN
         Changement = False
         ChargementEnCours = False
         FinAttente(False)
+    End Sub
+
+    Private Sub ManufacturerChange(ByVal idTiers As Integer)
+        PN.IDFabricant = idTiers
     End Sub
 
     ''' <summary>

@@ -291,7 +291,8 @@ Public Enum TypeDocument
     ' Lists of the client without a document type of their own.
     CustomerInvoiceStatus = 19
     VendorInvoiceStatus = 20
-    PurchaseNoticeReturned = 21
+    ' The name under which MDI.OpenFRM_OpenDoc tests the part numbers that Stock > PN > Open passes.
+    PurchaseNoticeReturned = PN
     ' The requisition whose line FRM_RequisitionInfos shows.
     requisitionLine = REQ
 End Enum
