@@ -1691,13 +1691,14 @@ CREATE TABLE [dbo].[JOURS] (
 GO
 
 CREATE TABLE [dbo].[KIT] (
-	[IDKIT] int not null primary key,
-	[IDREF] int,
+	[IDKIT] int not null,
+	[IDREF] int not null,
 	[IDUOM] int,
 	[QTE] decimal(18,4),
 	[RANG] int,
 	[DATE] datetime,
-	[USER] int
+	[USER] int,
+	primary key ([IDKIT], [IDREF])
 )
 GO
 

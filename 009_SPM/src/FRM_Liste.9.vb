@@ -606,7 +606,8 @@ Partial Public Class FRM_Liste
                         Dim objID(2) As Object
                         objID(0) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEPN_IDREF).Value
                         objID(1) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEPN_IDDESCRIPTION).Value
-                        objID(2) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEPN_PN).Value
+                        ' The possible-kit list (CPN.getListeKitPossible) has IDDEPOT third, so its part number comes fourth.
+                        objID(2) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEPN_DESC).Value
                         SelectedID.Add(objID)
                     Next
                 Next

@@ -690,7 +690,7 @@ Partial Public Class FRM_PN
 #Region "RFQ"
 #End Region
 
-#Region "Description"
+#Region "Description et composants du kit"
 
     ''' <summary>
     ''' The description is chosen in the description list (its pick comes back as id and label),
@@ -709,6 +709,46 @@ Partial Public Class FRM_PN
         If selected Is Nothing OrElse selected.Count = 0 Then Exit Sub
         PN.IDDescription = CInt(selected(0)(0))
         TBX_DESCRIPTION.Text = CStr(selected(0)(1))
+    End Sub
+
+    ''' <summary>
+    ''' Components are picked in the list of the parts that the kit may hold (id, description id,
+    ''' part number each), one AjouterComponent a part.
+    ''' </summary>
+    Private Sub CTXMNU_KIT_ADD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_KIT_ADD.Click
+        Dim Liste As New FRM_Liste(New FRM_Liste.ListePNKit With {.IDPN = PN.IDRef}, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1, True, False, False)
+        Liste.MdiParent = MdiParent
+        Liste.FenetreParent = Me
+        AddHandler Liste.Closing, AddressOf FRM_LISTE_KIT_Closing
+        Liste.Open()
+    End Sub
+
+    Private Sub FRM_LISTE_KIT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+        Dim selected As ArrayList = CType(sender, FRM_Liste).GetSelectedID
+        If selected Is Nothing Then Exit Sub
+        For i As Integer = 0 To selected.Count - 1
+            AjouterComponent(CInt(selected(i)(0)), CStr(selected(i)(2)))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Quantity and UOM typed in the kit grid go to the component of the row, as the price list
+    ''' grid does for its lines.
+    ''' </summary>
+    Private Sub FPS_KIT_Sheet1_CellChanged(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles FPS_KIT_Sheet1.CellChanged
+        If ChargementEnCours Then Exit Sub
+        Dim index As Integer = CInt(FPS_KIT_Sheet1.Cells(e.Row, SAVE_FPS_COL_PN_KIT_INDEX).Value)
+        Select Case e.Column
+            Case SAVE_FPS_COL_PN_KIT_QTY
+                PN.ComponentsKit(index).Qte = CInt(FPS_KIT_Sheet1.Cells(e.Row, e.Column).Value)
+            Case SAVE_FPS_COL_PN_KIT_UOM
+                PN.ComponentsKit(index).IDUOM = CInt(FPS_KIT_Sheet1.Cells(e.Row, e.Column).Value)
+            Case Else
+                Exit Sub
+        End Select
+        EtatsComponentsKit(index) = Etat.Change
+        ChangementKit = True
+        Changement = True
     End Sub
 
 #End Region
