@@ -1,0 +1,203 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' Sites, stores, part numbers, kits and the third-party boxes (issue 22), through their windows as the
+''' menus open them, in the main window of a single-station start against the SQL Server stand-in.
+''' </summary>
+<Collection("Database")>
+Public Class ThirdPartyTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+        SPM.Module1.InitRessources()
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "DEV")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SPM.Module1.m_MDI.Dispose()
+    End Sub
+
+    Private Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Dim cmd As New SqlCommand(sql, cn)
+            For i As Integer = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ' The windows keep their controls and routines Friend/Private: read and called by name.
+    Private Shared Function Champ(ByVal o As Object, ByVal nom As String) As Object
+        Dim t As Type = o.GetType()
+        Do
+            Dim f As FieldInfo = t.GetField(nom, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase)
+            If f IsNot Nothing Then Return f.GetValue(o)
+            Dim p As PropertyInfo = t.GetProperty(nom, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.IgnoreCase)
+            If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+            t = t.BaseType
+        Loop
+    End Function
+
+    Private Shared Function Appelle(ByVal o As Object, ByVal nom As String, ByVal ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(nom, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
+    End Function
+
+    Private Shared Function Ouvre(Of T As {Form, New})(ByVal mode As SPM_Core.Module1.ModeOuverture, ByVal id As Integer) As T
+        Dim f As New T
+        CallByName(f, "Mode", CallType.Let, CInt(mode))
+        CallByName(f, If(TypeOf f Is SPM.FRM_PN, "IDPN", "IDTiers"), CallType.Let, id)
+        f.MdiParent = SPM.Module1.m_MDI
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>A pick in a list that a window opened: rows selected, then its Select button.</summary>
+    Private Shared Sub Choisit(ByVal ParamArray lignes() As Integer)
+        Dim liste As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim feuille As FarPoint.Win.Spread.SheetView = CType(Champ(liste, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        feuille.SetActiveCell(lignes(0), 1)
+        For Each l In lignes
+            feuille.AddSelection(l, 0, 1, 2)
+        Next
+        CType(Champ(liste, "BTN_SELECT"), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub ASiteIsSavedAndReopenedWithItsCombosFilled()
+        Dim site = Ouvre(Of SPM.FRM_Site)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(site, "TBX_CODE"), TextBox).Text = "SITEB"
+        CType(Champ(site, "TBX_NAME"), TextBox).Text = "Site B"
+        Dim devise As ComboBox = CType(Champ(site, "CBX_CURRENCY"), ComboBox)
+        Assert.True(devise.Items.Count > 2)
+        devise.SelectedIndex = 2
+        Dim idDevise As Integer = CInt(devise.SelectedValue)
+        Assert.True(CBool(Appelle(site, "EnregistreSite", True)))
+        site.Close()
+
+        Dim id As Integer = CInt(Scalar("SELECT IDTIERS FROM TIERS WHERE CODE = 'SITEB'"))
+        Assert.Equal(1L, CLng(Scalar("SELECT COUNT(*) FROM INFOSSITE_PRINT WHERE IDTIERS = @p0", id)))
+        site = Ouvre(Of SPM.FRM_Site)(SPM_Core.Module1.ModeOuverture.Modification, id)
+        Assert.Equal("Site B", CType(Champ(site, "TBX_NAME"), TextBox).Text)
+        Assert.Equal(idDevise, CInt(CType(Champ(site, "CBX_CURRENCY"), ComboBox).SelectedValue))
+        Assert.True(CType(Champ(site, "CBX_MAIN_COUNTRY"), ComboBox).Items.Count > 1)
+        site.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AStoreIsSavedAndReopenedWithItsCombosFilled()
+        Dim store = Ouvre(Of SPM.FRM_Store)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(store, "TBX_CODE"), TextBox).Text = "STOREB"
+        CType(Champ(store, "TBX_NAME"), TextBox).Text = "Store B"
+        CType(Champ(store, "CBX_VAT"), ComboBox).SelectedIndex = 1
+        Dim idTva As Integer = CInt(CType(Champ(store, "CBX_VAT"), ComboBox).SelectedValue)
+        Assert.True(CBool(Champ(store, "Changement")))
+        Assert.True(CBool(Appelle(store, "EnregistreStore", False)))
+        store.Close()
+
+        Dim id As Integer = CInt(Scalar("SELECT IDTIERS FROM TIERS WHERE CODE = 'STOREB'"))
+        store = Ouvre(Of SPM.FRM_Store)(SPM_Core.Module1.ModeOuverture.Modification, id)
+        Assert.Equal("Store B", CType(Champ(store, "TBX_NAME"), TextBox).Text)
+        Assert.Equal(idTva, CInt(CType(Champ(store, "CBX_VAT"), ComboBox).SelectedValue))
+        store.Close()
+    End Sub
+
+    <Fact>
+    Public Sub APartNumberIsSavedWithTheDescriptionPickedAndItsEmptyCodeRefused()
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(pn, "BTN_DESCRIPTION"), Button).PerformClick()
+        Application.DoEvents()
+        Choisit(1)
+        Assert.Equal("SEAL", CType(Champ(pn, "TBX_DESCRIPTION"), TextBox).Text)
+        Dim erreurs As ErrorProvider = CType(Champ(pn, "ErrorProvider"), ErrorProvider)
+        Assert.False(CBool(Appelle(pn, "VerifChampsObligatoires")))
+        Assert.NotEqual("", erreurs.GetError(CType(Champ(pn, "TBX_PN"), Control)))
+        Assert.Equal("", erreurs.GetError(CType(Champ(pn, "BTN_DESCRIPTION"), Control)))
+
+        CType(Champ(pn, "TBX_PN"), TextBox).Text = "PNT-200"
+        Assert.True(CBool(Appelle(pn, "EnregistrePN", False)))
+        pn.Close()
+        Dim id As Integer = CInt(Scalar("SELECT IDREF FROM REF WHERE PN = 'PNT-200'"))
+        Assert.Equal(2, CInt(Scalar("SELECT IDDESCRIPTION FROM REF WHERE IDREF = @p0", id)))
+
+        ' Stock > PN > Open reaches the PN branches of the open dialog and opens the part.
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.PurchaseNoticeReturned, id, SPM_Core.Module1.ModeOuverture.Modification)
+        Application.DoEvents()
+        Dim rouvert As SPM.FRM_PN = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_PN)().Last()
+        Assert.Equal("PNT-200", CType(Champ(rouvert, "TBX_PN"), TextBox).Text)
+        Assert.Equal("SEAL", CType(Champ(rouvert, "TBX_DESCRIPTION"), TextBox).Text)
+        rouvert.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AKitIsBuiltFromTwoPartsAndListedByTheKitBuilder()
+        Dim ids As New List(Of Integer)
+        For Each code In {"KTA-1", "KTB-2"}
+            ids.Add(CInt(Scalar("SELECT ISNULL(MAX(IDREF), 0) + 1 FROM REF")))
+            Scalar("INSERT INTO REF (IDREF, PN, IDDESCRIPTION, KIT, IDUOMBASE) VALUES (@p0, @p1, 1, 0, 1)", ids.Last(), code)
+        Next
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(pn, "TBX_PN"), TextBox).Text = "KTK-3"
+        CType(Champ(pn, "BTN_DESCRIPTION"), Button).PerformClick()
+        Application.DoEvents()
+        Choisit(2)
+        CType(Champ(pn, "CHB_KIT"), CheckBox).Checked = True
+        CType(Champ(pn, "CTXMNU_KIT_ADD"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim liste As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim feuille As FarPoint.Win.Spread.SheetView = CType(Champ(liste, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Dim lignes As New List(Of Integer)
+        For r As Integer = 0 To feuille.RowCount - 1
+            If ids.Contains(CInt(feuille.Cells(r, 0).Value)) Then lignes.Add(r)
+        Next
+        Choisit(lignes.ToArray())
+        Dim kit As FarPoint.Win.Spread.SheetView = CType(Champ(pn, "FPS_KIT_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Assert.Equal(2, kit.RowCount)
+        For r As Integer = 0 To 1
+            kit.Cells(r, CInt(Champ(pn, "SAVE_FPS_COL_PN_KIT_QTY"))).Value = r + 1
+            kit.Cells(r, CInt(Champ(pn, "SAVE_FPS_COL_PN_KIT_UOM"))).Value = 1
+        Next
+        Assert.True(CBool(Appelle(pn, "EnregistrePN", False)))
+        pn.Close()
+
+        Dim idKit As Integer = CInt(Scalar("SELECT IDREF FROM REF WHERE PN = 'KTK-3'"))
+        Assert.Equal(3D, CDec(Scalar("SELECT SUM(QTE) FROM KIT WHERE IDKIT = @p0 AND IDUOM = 1", idKit)))
+        ' Tools > Kit builder lists it.
+        Dim kits As DataTable = SPM.Module1.webPN.getListe("LIST_PNKit", -1, Nothing, SPM.Module1.User.IDUser, False, False, False).Tables(0)
+        Assert.Single(kits.Select("IDREF = " & idKit))
+    End Sub
+
+    <Fact>
+    Public Sub ACustomerSavedAfterTheQuotationBoxLoadedIsPickedInIt()
+        ' The cache that the customer boxes (TextBoxTiers) read, loaded before the customer exists.
+        Dim cache = SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Customer)
+        ' The cache compares the dates to the second.
+        Threading.Thread.Sleep(1100)
+        Dim id As Integer = CInt(Scalar("SELECT ISNULL(MAX(IDTIERS), 0) + 1 FROM TIERS"))
+        Scalar("INSERT INTO TIERS (IDTIERS, CODE, NOM) VALUES (@p0, 'CUSTPICK', 'Customer pick')", id)
+        Scalar("INSERT INTO INFOSCLIENT (IDINFOSCLIENT, IDTIERS) VALUES (@p0, @p0)", id)
+        Scalar("INSERT INTO TIERSTYPETIERS (IDTIERS, IDTYPETIERS) SELECT @p0, IDTYPETIERS FROM TYPETIERS WHERE LIBELLE = 'C'", id)
+        ' As FRM_CUSTOMER's save does.
+        SPM_Core.CacheTools.Tiers.CCacheTiers.CheckDateNextTime(TalvoVia.RSCache.typeCacheTiers.Customers)
+
+        Dim code As String = "CUSTPICK", idTiers As String = "0", nom As String = ""
+        Assert.Equal(-1, cache.SearchFromCode(code, idTiers, nom, SPM_Core.CacheTools.Tiers.CCacheTiers.typeSearch.UniqueExclusive))
+        Assert.Equal(id.ToString, idTiers)
+        Assert.Equal("Customer pick", nom)
+    End Sub
+
+End Class
