@@ -1719,13 +1719,14 @@ CREATE TABLE [dbo].[JOURS] (
 GO
 
 CREATE TABLE [dbo].[KIT] (
-	[IDKIT] int not null primary key,
-	[IDREF] int,
+	[IDKIT] int not null,
+	[IDREF] int not null,
 	[IDUOM] int,
 	[QTE] decimal(18,4),
 	[RANG] int,
 	[DATE] datetime,
-	[USER] int
+	[USER] int,
+	primary key ([IDKIT], [IDREF])
 )
 GO
 
@@ -3194,4 +3195,18 @@ GO
 ALTER TABLE [dbo].[EXC_FRAISLGNCMDCLIENT] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
 GO
 ALTER TABLE [dbo].[EXC_FRAISLGNCMDFOUR] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
+GO
+
+-- Third parties, sites, stores, PN and kits (issue 22)
+-- Print details of a site (grid 2097: CSite.getGeneralInfos/saveInfosPrint, DTS_Infossite_Print), one row a site.
+CREATE TABLE [dbo].[INFOSSITE_PRINT] (
+	[ID] int not null identity(1,1) primary key,
+	[IDTIERS] int,
+	[CAPITAL] varchar(1000),
+	[VAT] varchar(1000),
+	[SIRET] varchar(1000),
+	[MANDATAIRE] varchar(1000),
+	[USER] int,
+	[DATE] datetime
+)
 GO

@@ -1664,6 +1664,26 @@ GROUP BY TIERS.CODE, TIERS.NOM
 ORDER BY VENDOR
 GO
 
+-- Third parties, sites, stores, PN and kits (issue 22)
+-- The third-party caches of the client (RSCache.getListeCacheTiers, getDepot) reload only when their CACHEDATE
+-- row moves: 1 TIERS_VENDOR (VCACHE_VENDOR), 2 TIERS_CUSTOMER_EXCLUSIVITY (customers and EXCLUSIVITE_CLIENT),
+-- 3 TIERS_DEPOT (VCACHE_DEPOT). Each table that those lists read moves the rows that read it.
+CREATE TRIGGER [dbo].[TIERS_CACHEDATE] ON [dbo].[TIERS] AFTER INSERT, UPDATE, DELETE AS
+UPDATE CACHEDATE SET DATEOFLASTMODIFY = GETDATE() WHERE IDCACHE IN (1, 2, 3)
+GO
+CREATE TRIGGER [dbo].[TIERSTYPETIERS_CACHEDATE] ON [dbo].[TIERSTYPETIERS] AFTER INSERT, UPDATE, DELETE AS
+UPDATE CACHEDATE SET DATEOFLASTMODIFY = GETDATE() WHERE IDCACHE IN (1, 2)
+GO
+CREATE TRIGGER [dbo].[EXCLUSIVITE_CLIENT_CACHEDATE] ON [dbo].[EXCLUSIVITE_CLIENT] AFTER INSERT, UPDATE, DELETE AS
+UPDATE CACHEDATE SET DATEOFLASTMODIFY = GETDATE() WHERE IDCACHE = 2
+GO
+CREATE TRIGGER [dbo].[CATTIERS_CACHEDATE] ON [dbo].[CATTIERS] AFTER INSERT, UPDATE, DELETE AS
+UPDATE CACHEDATE SET DATEOFLASTMODIFY = GETDATE() WHERE IDCACHE = 1
+GO
+CREATE TRIGGER [dbo].[DEPOT_CACHEDATE] ON [dbo].[DEPOT] AFTER INSERT, UPDATE, DELETE AS
+UPDATE CACHEDATE SET DATEOFLASTMODIFY = GETDATE() WHERE IDCACHE = 3
+GO
+
 -- Customer invoices of the outlet @IDSITE dated from @DATEFROM to @DATETO with their margin (grid 2160, the invoicing
 -- status of CCustomerInvoice.getEtatFacturation): the delivered parts at their purchase price (PO line of the receipt
 -- line they left from) and stock price (receipt line), the invoiced lines, the invoice's costs; amounts in @IDDEVISE
