@@ -1719,7 +1719,7 @@ CREATE TABLE [dbo].[JOURS] (
 GO
 
 CREATE TABLE [dbo].[KIT] (
-	[IDKIT] int not null primary key,
+	[IDKIT] int not null,
 	[IDREF] int,
 	[IDUOM] int,
 	[QTE] decimal(18,4),
@@ -1737,7 +1737,7 @@ CREATE TABLE [dbo].[KIT_LGNS_SNBN] (
 GO
 
 CREATE TABLE [dbo].[KIT_WORKORDER] (
-	[ID] int not null primary key,
+	[ID] int identity(1,1) primary key,
 	[NUMDOC] varchar(1000),
 	[IDSTATUT] int,
 	[IDTIERS_OUTLET] int
@@ -3194,4 +3194,9 @@ GO
 ALTER TABLE [dbo].[EXC_FRAISLGNCMDCLIENT] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
 GO
 ALTER TABLE [dbo].[EXC_FRAISLGNCMDFOUR] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
+GO
+
+-- Work orders (issue 24): a kit (KIT, one row a part of the kit IDKIT) is built by a work order, whose header
+-- (grid 2074 of CWorkOrder, its id read back by @@identity) takes the columns of DTS_WO.TBL_KIT_WORKORDER.
+ALTER TABLE [dbo].[KIT_WORKORDER] ADD [IDREF] int, [IDTIERS_STORE] int, [IDUOM] int, [IDDEVISE] int, [IDCOND] int, [IDUSER_DOC] int, [IDNUMDOC] int, [IDFORMAT] int, [QTY] decimal(18,4), [UNITPRICE] decimal(18,4), [DATE_CREATION] datetime, [DATE_DEADLINE] datetime, [DATE_MANUF] datetime, [DATE_EXP] datetime, [USER] int, [DATE] datetime
 GO

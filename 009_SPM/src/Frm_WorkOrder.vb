@@ -136,10 +136,10 @@ Public Class Frm_WorkOrder
 
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREA Then
             m_wo.CMD.IDUSER_DOC = User.IDUser
-            ' For a new order whose row is still Added, the whole dataset is accepted and only the
+            ' For a new order whose row is not yet Added, the whole dataset is accepted and only the
             ' header row is re-marked Added. GetChanges below then sends that header as an insert
             ' and nothing else from the other tables.
-            If m_wo.CMD.RowState = DataRowState.Added Then
+            If m_wo.CMD.RowState <> DataRowState.Added Then
                 m_wo.Dataset.AcceptChanges()
                 m_wo.CMD.SetAdded()
             End If
