@@ -1,0 +1,89 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The work order window opened from Stock > Wo > New, signed in as admin, against the SQL Server
+''' stand-in (issue 24): a kit KIT-W of two parts (2 x PN-W1, 1 x PN-W2).
+''' </summary>
+<Collection("Database")>
+Public Class WorkOrderTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+        SPM.Module1.InitRessources()
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "DEV")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Application.DoEvents()
+        For Each requete In {"DELETE FROM KIT WHERE IDKIT = 9601", "DELETE FROM REF WHERE IDREF IN (9601, 9602, 9603)",
+                             "INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, KIT) VALUES (9601, 'KIT-W', 1, 0, 1)",
+                             "INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, KIT) VALUES (9602, 'PN-W1', 1, 0, 0)",
+                             "INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, KIT) VALUES (9603, 'PN-W2', 1, 0, 0)",
+                             "INSERT INTO KIT (IDKIT, IDREF, QTE, IDUOM, RANG) VALUES (9601, 9602, 2, 1, 1)",
+                             "INSERT INTO KIT (IDKIT, IDREF, QTE, IDUOM, RANG) VALUES (9601, 9603, 1, 1, 2)"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SPM.Module1.m_MDI.Dispose()
+    End Sub
+
+    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
+    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
+        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
+        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+        Return o.GetType().GetField(nom, B).GetValue(o)
+    End Function
+
+    ' A new work order of 3 kits KIT-W, saved by File > Save (its first button, Yes), is listed (Stock > Wo > List)
+    ' and reopened with what was typed and the parts its kits need.
+    <Fact>
+    Public Sub AWorkOrderIsSavedListedAndReopened()
+        CType(Membre(SPM.Module1.m_MDI, "mnu_wo_new"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim frm As SPM.Frm_WorkOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last()
+        Dim wo As TalvoVia.KIT.CWorkOrder = CType(Membre(frm, "m_wo"), TalvoVia.KIT.CWorkOrder)
+        frm.setPN(9601, "KIT-W")
+        wo.CMD.QTY = 3
+        wo.CMD.UNITPRICE = 12.5D
+        wo.CMD.IDCOND = 2
+        wo.CMD.DATE_DEADLINE = New Date(2027, 1, 15)
+
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().First().PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            frm.SaveDocument()
+        End Using
+
+        Dim read As TalvoVia.KIT.CWorkOrder = SPM_Core.Module1.rs_WorkOrder.loadDocument(frm.Id, 1)
+        Dim liste As New TalvoVia.DTS_KIT_LISTEWORKORDER
+        SPM_Core.Module1.rs_WorkOrder.getListe().ReadDataIntoDataSet(liste)
+        Dim parts As New TalvoVia.DTS_KIT_DETAILS
+        SPM_Core.Module1.rs_WorkOrder.getKitDetailsByWorkOrder(frm.Id).ReadDataIntoDataSet(parts)
+
+        Assert.Equal("KIT-W", read.CMD.PN)
+        Assert.Equal(3D, read.CMD.QTY)
+        Assert.Equal(12.5D, read.CMD.UNITPRICE)
+        Assert.Equal(New Date(2027, 1, 15), read.CMD.DATE_DEADLINE)
+        Assert.Equal(1, liste.TBL_VKIT_LISTEWO.Select("IDWO = " & frm.Id & " AND KIT = 'KIT-W' AND NUMDOC = '" & read.CMD.NUMDOC & "'").Length)
+        Assert.Equal({"PN-W1:6", "PN-W2:3"}, parts.TBL_VKIT_DETAIL.Select("", "RANG").Select(Function(r) r("PN") & ":" & CDec(r("QTYNEEDED")).ToString("0")).ToArray())
+    End Sub
+
+End Class
