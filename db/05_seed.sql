@@ -3179,7 +3179,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2193
 -- The bank and account of site HQ, chosen by default in the invoice's bank boxes (frm_customerInvoice, grids 2095, 2096)
 INSERT INTO INFOSSITE_BANK ([IDTIERS_OUTLET], [CODE], [BANK], [ADRESS], [TEL], [FAX], [DEFAUT], [CLEARING], [USER], [DATE]) VALUES (1, 'BK1', 'Head office bank', '1 Bank street', '', '', 1, '', -1, getdate())
-INSERT INTO INFOSSITE_BANK_ACCOUNT ([IDBANK], [CODE], [NOM], [SWIFTCODE], [DEVISE1], [ACCOUNT1], [DEFAUT], [IDDEVISE], [DEFAUTDEVISE], [USER], [DATE]) VALUES (1, 'ACC1', 'Head office EUR account', 'BKHQFRPP', 'EUR', 'FR76 0000 0000 0000', 1, 1, 1, -1, getdate())
+INSERT INTO INFOSSITE_BANK_ACCOUNT ([IDBANK], [CODE], [NOM], [SWIFTCODE], [DEVISE1], [ACCOUNT1], [DEFAUT], [IDDEVISE], [DEFAUTDEVISE], [USER], [DATE]) VALUES (1, 'ACC1', 'Head office EUR account', 'BKHQFRPP', 'EUR', 'FR76 0000 0000 0000', 1, 2, 1, -1, getdate())
 -- The sample customer as the customer window saves it: its exchange-rate date option is a number (0 unless chosen), which the invoice of its requisitions reads
 UPDATE INFOSCLIENT SET EXCHANGERATEDATEOPTION = 0 WHERE IDTIERS = 3 AND EXCHANGERATEDATEOPTION IS NULL
 -- The invoice lists (2183, 2184) show a new invoice, whose status stays unset (0) until it is validated: its status label reads empty

@@ -158,7 +158,7 @@ Public Class frm_bank
     End Sub
 
     Private Sub Bind_bank_PositionChanged(sender As Object, e As System.EventArgs) Handles Bind_bank.PositionChanged
-        If Not Bind_bank.Current Is Nothing Then
+        If Bind_bank.Position >= 0 AndAlso Not Bind_bank.Current Is Nothing Then
             setBankEnabled(True)
 
             Dim b As DTS_Bank.TBL_BANKRow = CType(CType(Bind_bank.Current, DataRowView).Row, DTS_Bank.TBL_BANKRow)
@@ -215,7 +215,7 @@ Public Class frm_bank
             setAccountEnabled(False)
         Else
             setBankEnabled(True)
-            If Not Bind_account.Current Is Nothing Then
+            If Bind_account.Position >= 0 AndAlso Not Bind_account.Current Is Nothing Then
                 setAccountEnabled(True)
 
                 Dim row As DTS_Bank_Account.TBL_BANK_ACCOUNTRow = CType(CType(Bind_account.Current, DataRowView).Row, DTS_Bank_Account.TBL_BANK_ACCOUNTRow)
