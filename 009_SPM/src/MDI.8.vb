@@ -21,7 +21,7 @@ Partial Public Class MDI
 
         Dim frm_OpenDoc As Object
         Dim tmpds As DataSet
-        Dim Params(7) As String
+        Dim Params(0) As String
         Dim POS_CB As Integer
         Dim ok_open As Boolean = False
         Dim numDocResult As Integer
