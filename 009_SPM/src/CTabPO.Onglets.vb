@@ -37,6 +37,10 @@ Partial Public Class CTabPO
         End If
     End Sub
 
+    Private Sub BTN_Send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Send.Click
+        Print()
+    End Sub
+
     ''' <summary>
     ''' La commande ne s'envoie qu'enregistrée, sans changement en cours.
     ''' </summary>
@@ -76,7 +80,8 @@ Partial Public Class CTabPO
         End If
         If PO.IDPO = 0 Then Exit Sub
         Try
-            Dim Choix As New FRM_SelectReport("PO", False, FRM_SelectReport.TypeDoc.PO, PO.IDPO)
+            Dim Choix As New FRM_SelectReport("PO", True, FRM_SelectReport.TypeDoc.PO, PO.IDPO)
+            Choix.GetSetInfosEnvoi = PO.InfosEnvoi
             If Choix.ShowDialog = DialogResult.OK AndAlso Choix.FileName <> "" Then
                 DebutAttente()
                 EnregistrementParametresImpression()
@@ -89,6 +94,11 @@ Partial Public Class CTabPO
                 Rapport.CRV_Viewer.ReportSource = Document
                 Rapport.ExportFileName = PO.Numero
                 Rapport.Show()
+                ' Envoyée : la commande passe en attente de réception (setPrintTraceInfo).
+                If Choix.RDB_SENT.Checked Then
+                    webPO.setPrintTraceInfo(PO.IDPO, CType(Choix.GetSetInfosEnvoi, CPO.SEnvoi), True, Nothing)
+                    RefreshDoc()
+                End If
             End If
         Catch ex As Exception
             Dim Msg As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
