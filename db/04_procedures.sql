@@ -147,7 +147,7 @@ BEGIN
 END
 GO
 
--- PO status of a customer's requisition lines (columns as FRM_POStatus reads them).
+-- PO status of a customer's requisition lines, with the PO made from each line (columns as FRM_POStatus reads them).
 CREATE PROCEDURE [dbo].[GETPOSTATUS] @idclient int, @datedebut datetime, @datefin datetime, @pn varchar(1000), @sn varchar(1000),
 	@inprogressonly int, @requisition varchar(1000), @po varchar(1000), @notfullyinvoiced int, @notfullypayed int
 AS
@@ -157,7 +157,7 @@ BEGIN
 		DESCRIPTION.LIBELLE AS Description, l.QTE AS [Qty Ordered], UOM.LIBELLE AS UOM, l.PRIXUNITV AS [Unit Price], DEVISE.LIBELLE AS Currency,
 		l.QTE * l.PRIXUNITV AS [Extended Price], l.SN AS [Serial Number], CAST(NULL AS varchar(1000)) AS [Details of Qty Shipped],
 		0 AS [Qty Delivered], 0 AS flagFullyInvoiced, 0 AS flagFullyPayed, CASE WHEN c.IDSTATUT < 16 THEN 1 ELSE 0 END AS flaginprogress,
-		CAST(NULL AS int) AS idcmdfour, CAST(NULL AS varchar(1000)) AS [PO Numdoc], CAST(NULL AS int) AS idfacture, CAST(NULL AS varchar(1000)) AS [Invoices #],
+		f.IDCMDFOUR AS idcmdfour, f.NUMDOC AS [PO Numdoc], CAST(NULL AS int) AS idfacture, CAST(NULL AS varchar(1000)) AS [Invoices #],
 		CAST(NULL AS varchar(1000)) AS [DN #], l.DROPSHIPMENT AS [Drop Ship], CAST(NULL AS varchar(1000)) AS [Final Destination], REF.DANGEREUX AS HazMat,
 		CAST(NULL AS varchar(1000)) AS [Supplier Code], CAST(NULL AS varchar(1000)) AS [Manufacturer Code], CAST(NULL AS datetime) AS Deadline,
 		CAST(NULL AS varchar(1000)) AS Alternate, CAST(0 AS decimal(18,4)) AS [Bck Order], REF.UNITCANBESPLIT AS UnitCanBeSplit,
@@ -165,6 +165,7 @@ BEGIN
 	FROM LGNCMDCLIENT l INNER JOIN CMDCLIENT c ON c.IDCMDCLIENT = l.IDCMDCLIENT LEFT JOIN REF ON REF.IDREF = l.IDREF
 		LEFT JOIN DESCRIPTION ON DESCRIPTION.IDDESCRIPTION = REF.IDDESCRIPTION LEFT JOIN UOM ON UOM.IDUOM = l.IDUOMV
 		LEFT JOIN DEVISE ON DEVISE.IDDEVISE = l.IDDEVISEV LEFT JOIN STATUT s ON s.IDSTATUT = c.IDSTATUT LEFT JOIN TIERS t ON t.IDTIERS = c.IDCLIENT
+		LEFT JOIN LGNCMDFOUR lf ON lf.IDLGNCMDCLIENT = l.IDLGNCMDCLIENT LEFT JOIN CMDFOUR f ON f.IDCMDFOUR = lf.IDCMDFOUR
 	WHERE c.IDCLIENT = @idclient AND (@datedebut IS NULL OR c.DATECMD >= @datedebut) AND (@datefin IS NULL OR c.DATECMD <= @datefin)
 		AND (@pn IS NULL OR REF.PN LIKE @pn) AND (@sn IS NULL OR l.SN LIKE @sn) AND (@inprogressonly = 0 OR c.IDSTATUT < 16)
 		AND (@requisition IS NULL OR c.NUMDOC = @requisition) AND (@po IS NULL OR c.REFCLIENT = @po)
