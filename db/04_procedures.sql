@@ -155,7 +155,7 @@ BEGIN
 	SELECT c.IDCMDCLIENT AS idcmdclient, c.REFCLIENT AS [PO #], c.NUMDOC AS [Requisition Numdoc], c.DATECMD AS [DATE rcvd],
 		s.LIBELLE AS [PO Status], l.ITEM AS [Item #], REF.PN AS [Part Number], REF.IDREF AS idref, REF.TRIM AS trimpn,
 		DESCRIPTION.LIBELLE AS Description, l.QTE AS [Qty Ordered], UOM.LIBELLE AS UOM, l.PRIXUNITV AS [Unit Price], DEVISE.LIBELLE AS Currency,
-		l.QTE * l.PRIXUNITV AS [Extended Price], l.SN AS [Serial Number], CAST(NULL AS varchar(1000)) AS [Details of Qty Shipped],
+		l.QTE * l.PRIXUNITV AS [Extended Price], l.SN AS [Serial Number], CAST('' AS varchar(1000)) AS [Details of Qty Shipped],
 		0 AS [Qty Delivered], 0 AS flagFullyInvoiced, 0 AS flagFullyPayed, CASE WHEN c.IDSTATUT < 16 THEN 1 ELSE 0 END AS flaginprogress,
 		f.IDCMDFOUR AS idcmdfour, f.NUMDOC AS [PO Numdoc], CAST(NULL AS int) AS idfacture, CAST(NULL AS varchar(1000)) AS [Invoices #],
 		CAST(NULL AS varchar(1000)) AS [DN #], l.DROPSHIPMENT AS [Drop Ship], CAST(NULL AS varchar(1000)) AS [Final Destination], REF.DANGEREUX AS HazMat,

@@ -127,6 +127,7 @@ Public Class FRM_POStatus
         InitStyle(Me)
         initModeOuverture()
         InitCartouche()
+        MiseEnFormeSpread()
         loadListeClient()
         getInterferChars()
         InitErrorProvider()
