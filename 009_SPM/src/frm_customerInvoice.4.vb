@@ -626,6 +626,11 @@ Partial Public Class frm_customerInvoice
         m_numdoc = webCustomerInvoice.getRacineNumdoc(CBX_SITE.SelectedValue, m_flagCN, m_idFactureParent)
         TBX_NUMBER.Text = m_numdoc.racine & m_numdoc.NumericField
         TBX_NUMBER.ReadOnly = Not m_numdoc.isEditable
+        ' A credit note on a counter takes its number at once, as the vendor invoice does.
+        If m_flagCN AndAlso m_numdoc.NumericField <> "" Then
+            Facture.IDFormat = CInt(webDocType.getFormatSubTypeDoc("ORD", "BD_CustomerCreditNote", CBX_SITE.SelectedValue).Tables(0).Rows(0)("IDFORMAT"))
+            TBX_NUMBER.Text = webDocType.getNextDocNumber(Facture.IDFormat, False)
+        End If
     End Sub
 
     ''' <summary>

@@ -110,8 +110,7 @@ Public Class RSCustomerInvoice
                     isEditable = True
             End Select
             ' This must run after the Select: for a credit note linked to a parent, it puts
-            ' the parent's number into the root and clears whatever NumericField the counter
-            ' produced.
+            ' the parent's number into the root in place of the digits the counter produced.
             If idFactureParent <> 0 Then
                 getLinkedInvoice(idFactureParent)
             End If
@@ -131,9 +130,10 @@ Public Class RSCustomerInvoice
             Dim stRequest As String
             stRequest = "select numdoc from facture where idfacture = " & idFactureParent & ""
             dbAccess.openBase()
-            ' Replaces [INVOICE] in the root with the parent invoice's document number.
+            ' Replaces [INVOICE] in the root with the parent invoice's document number, which then
+            ' stands for the counter's digits; a root without it keeps them.
+            If racine.Contains("[INVOICE]") Then NumericField = ""
             racine = racine.Replace("[INVOICE]", CStr(dbAccess.executeRequeteSelectUnique(stRequest, -1)))
-            NumericField = ""
             dbAccess.closeBase()
         End Sub
 
