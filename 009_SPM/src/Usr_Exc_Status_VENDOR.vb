@@ -511,10 +511,10 @@ Partial Public Class Usr_Exc_Status_VENDOR
 #Region "Réquisition Client -  rq 2192"
 
     Private Sub initBtnViewEO()
-        ' Statuses 136 to 141 skip the lookup. Otherwise the lookup runs once and is cached in
-        ' m_idEO.
-        If m_exc.EXC.CMD.IDSTATUT > 135 _
-        AndAlso m_exc.EXC.CMD.IDSTATUT <= 141 Then
+        ' The vendor order exists from status 136 (created) to 141 only: the lookup runs then, once,
+        ' and is cached in m_idEO.
+        If m_exc.EXC.CMD.IDSTATUT <= 135 _
+        OrElse m_exc.EXC.CMD.IDSTATUT > 141 Then
             ' pas de v1 dans ce cas
         ElseIf m_idEO = 0 Then
             ' At least one exc_cmdfour row must reference this order; with none, Rows(0) throws.
