@@ -90,6 +90,8 @@ Partial Public Class FRM_ExcClient
         ' controls are built.
         Doc.ChargementEnCours = True
         InitializeComponent()
+        ' Ready before a vendor exchange's strategy (built by loadDocument, before Load) shows its vendor here.
+        tbx_repairStation.initControl(AddressOf repairStationChanged, True, Nothing)
 
     End Sub
 

@@ -114,7 +114,6 @@ Partial Public Class FRM_ExcClient
         InitModeOuverture()
 
         TBT_Customer.initControl(AddressOf CustomerChanged, True, AddressOf getIdSite)
-        tbx_repairStation.initControl(AddressOf repairStationChanged, True, Nothing)
 
         initDocNumber() ' Init numéro de doc plus tôt car Doc.module.serial retourne stat crée
         initUserDoc()
