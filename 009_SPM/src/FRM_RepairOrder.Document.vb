@@ -217,15 +217,16 @@ Partial Public Class FRM_RepairOrder
         Me.Id = m_ro.IDDocument
         m_ro.CMD.ID = m_ro.IDDocument
         If m_ro.Ligne IsNot Nothing Then PeldeRex.CIDAffecter.ReAffect(m_ro.Ligne.TBL_REP_LGNCMDFOUR, ret.idLgns, m_ro.SpiderGridIds.IdLignes)
-        m_ro.acceptChanges()
-        UsR_Transitaire1.reinitModified()
         ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
         TBT_RepairShop.ReadOnly = True
         BTN_NUMBER.Enabled = False
-        ' La demande liée suit l'état enregistré de la commande.
+        ' La demande liée suit l'état enregistré de la commande. Son rechargement déplace le focus, et la
+        ' boîte quittée repousse sa valeur dans la ligne : les modifications sont acceptées après.
         If m_idRRQ > 0 Then
             m_MDI.ExectuteRequest(Me, New CRequestObject(m_idRRQ, CDeleteDoc_Infos.eTypeDocument.RRQ, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.RO, m_ro.CMD.NUMDOC))
         End If
+        m_ro.acceptChanges()
+        UsR_Transitaire1.reinitModified()
         FinAttente(False)
         Return True
     End Function
