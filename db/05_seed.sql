@@ -3261,3 +3261,13 @@ GO
 -- Repair and exchange windows (issue 21): the condition 11 (NEW) that a vendor exchange (FRM_ExcPNINFOS) and the receipts of repairs give
 INSERT INTO COND ([IDCOND], [LIBELLE]) VALUES (11, 'NEW')
 GO
+-- Repair and exchange windows (issue 21): the receiving stores of a receipt line (FRM_Liste.ListeDepotReception from
+-- FRM_RECEIPT's store button, frm_Item: CStore.getListeReception("LIST_STORERECE"), ids first, then store and location)
+delete from prefspread where idcolonne in (select idcolonne from spreadcolonne where idspread = 2262)
+delete from spreadcolonne where idspread = 2262
+delete from spread where idspread = 2262
+insert into SPREAD (ISPROC, READONLY, FIXE, NEW, NOMVUE, NOMTABLE, NOM, IDSPREAD, ISOBJET, [USER] , [DATE] ) values (0, 1, 0, null, '', 'STOCK', 'LIST_STORERECE', 2262, 0, -1 , getdate() )
+insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, [SELECT], [WHERE], IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 1, 0, 0, 0, 1, 0, 'L', 1, 100, 'T', 'DEPOT', 0, 1, 'Header_Store', 'TIERS.NOM AS DEPOT', 'TIERS.NOM', 2262, '2262001', -1 , getdate() )
+insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, [SELECT], [WHERE], IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 1, 0, 0, 0, 1, 0, 'L', 1, 100, 'T', 'LOCALISATION', 0, 2, 'Header_Location', 'LOCALISATION.LIBELLE AS LOCALISATION', 'LOCALISATION.LIBELLE', 2262, '2262002', -1 , getdate() )
+INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2262
+GO
