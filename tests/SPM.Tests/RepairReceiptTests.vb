@@ -1,0 +1,119 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The receipt (FRM_RECEIPT) that the RF button of a saved repair requisition opens, signed in as admin, against
+''' the SQL Server stand-in (issue 21).
+''' </summary>
+<Collection("Database")>
+Public Class RepairReceiptTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As SqlServerFixture
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+        SPM.Module1.InitRessources()
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "DEV")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Application.DoEvents()
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand("DELETE FROM REF WHERE IDREF = 9711", cn).ExecuteNonQuery()
+            Call New SqlCommand("INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, REPARABLE) VALUES (9711, 'PN-RF', 1, 0, 1)", cn).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        SPM.Module1.m_MDI.Dispose()
+    End Sub
+
+    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
+    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
+        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
+        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+        Return o.GetType().GetField(nom, B).GetValue(o)
+    End Function
+
+    ''' <summary>A click on a check box or button cell of the receipt's grid, as FarPoint hands it to the form.</summary>
+    Private Shared Sub Clic(ByVal frm As SPM.FRM_RECEIPT, ByVal ligne As Integer, ByVal colonne As Integer, ByVal ctl As Control)
+        CType(Membre(frm, "FPS_RECEIPT_Sheet1"), FarPoint.Win.Spread.SheetView).SetActiveCell(ligne, colonne)
+        frm.GetType().GetMethod("FPS_RECEIPT_ButtonClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Membre(frm, "FPS_RECEIPT"), New FarPoint.Win.Spread.EditorNotifyEventArgs(Nothing, ctl, ligne, colonne)})
+    End Sub
+
+    ' The RF button of a saved requisition (btn_createRF: FRM_RECEIPT.CreateRF_FromRepReq) gives its line; the line is
+    ' ticked and given its store from the store button's list, File > Save (Yes) saves it, File > List receipts shows it
+    ' and the receipt reopens with the requisition's line in that store.
+    <Fact>
+    Public Sub TheReceiptOfARepairRequisitionIsSavedListedAndReopened()
+        Dim req As New TalvoVia.CRepairReq
+        req.CMD.IDCLIENT = 3
+        req.CMD.IDSITE = 1
+        req.CMD.IDDEVISE = 1
+        req.CMD.IDCRITICITE = 1
+        req.CMD.NUMDOC = "RRQ-RF1"
+        req.CMD.IDFORMAT = 8
+        req.CMD.IDUSER_DOC = 1
+        req.Ligne = New TalvoVia.DTS_rep_lgncmdclient
+        Dim line = req.Ligne.TBL_REP_LGNCMDCLIENT.NewTBL_REP_LGNCMDCLIENTRow
+        line.IDREF = 9711
+        line.PN = "PN-RF"
+        line.QTYTOREPAIR = 1
+        line.IDREPAIRSTATION = 4
+        line.EXCHANGERATEDATE = Date.Today
+        req.Ligne.TBL_REP_LGNCMDCLIENT.AddTBL_REP_LGNCMDCLIENTRow(line)
+        req.Dataset.AcceptChanges()
+        req.CMD.SetAdded()
+        Dim idReq As Integer = CInt(SPM_Core.Module1.rs_RepairReq.save(req, 1).idCmd(0))
+        SPM.Module1.webPN.DeclarePNStore({9711}, 1) ' as the requisition's PN list does when the PN is chosen
+
+        Dim frm As New SPM.FRM_RECEIPT
+        frm.Mode = 2
+        frm.IDReception = 0
+        frm.MdiParent = SPM.Module1.m_MDI
+        frm.FenetreParent = SPM.Module1.m_MDI
+        Assert.True(frm.open())
+        frm.CreateRF_FromRepReq("RRQ-RF1", idReq)
+        Application.DoEvents()
+        Dim grille = CType(Membre(frm, "FPS_RECEIPT_Sheet1"), FarPoint.Win.Spread.SheetView)
+        grille.Cells(0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION).Value = True
+        Clic(frm, 0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION, New FarPoint.Win.FpCheckBox)
+        Clic(frm, 1, SPM.Constantes.FPS_COL_RECEIPT_STORE_BUTTON, New FarPoint.Win.FpButton)
+        Application.DoEvents()
+        Dim stores As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        CType(Membre(stores, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView).AddSelection(0, 0, 1, 1)
+        CType(Membre(stores, "BTN_SELECT"), Button).PerformClick()
+        Application.DoEvents()
+        Assert.Equal("Main store", grille.Cells(1, SPM.Constantes.FPS_COL_RECEIPT_STORE).Text)
+
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().First().PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            frm.SaveDocument()
+        End Using
+
+        Dim id, idLine As Integer
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            id = CInt(New SqlCommand("SELECT IDRECE FROM RECE WHERE IDREP_CMDCLIENT = " & idReq, cn).ExecuteScalar())
+            idLine = CInt(New SqlCommand("SELECT ID FROM REP_LGNCMDCLIENT WHERE IDDOCPARENT = " & idReq, cn).ExecuteScalar())
+        End Using
+        Dim liste As DataSet = SPM.Module1.webReceipt.getListe("LIST_RECEIPT", Nothing, 1, True)
+        Dim read As TalvoVia.CReceipt = SPM.Module1.webReceipt.getGeneralInfos(id, "RECEIPT_PN", 1)
+        Assert.Equal(1, liste.Tables(0).Select("IDRECE = " & id & " AND NUMDOC = '" & read.Numero & "'").Length)
+        Assert.Equal(idReq, read.IDRep_CmdClient)
+        Assert.Equal({"PN-RF:" & idLine & ":2:1"}, read.Lignes.Select(Function(l) l.PN & ":" & l.idRep_LgnCmdClient & ":" & l.IDDepot & ":" & l.QteRecue.ToString("0")).ToArray())
+    End Sub
+
+End Class
