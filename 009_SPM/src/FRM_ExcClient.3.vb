@@ -114,6 +114,7 @@ Partial Public Class FRM_ExcClient
         InitModeOuverture()
 
         TBT_Customer.initControl(AddressOf CustomerChanged, True, AddressOf getIdSite)
+        If Not m_exc.CMD.IsIDTIERS_CUSTOMERNull Then TBT_Customer.initIdTiers(m_exc.CMD.IDTIERS_CUSTOMER)
 
         initDocNumber() ' Init numéro de doc plus tôt car Doc.module.serial retourne stat crée
         initUserDoc()
