@@ -2855,13 +2855,14 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 -- CDocServer.saveCommande numbers a saved repair or exchange document with max(idnumdoc) + 1: the register starts
 -- with a row 0 that names no document.
 INSERT INTO NUMDOC ([IDNUMDOC], [IDFORMAT], [LIBELLE], [USER], [DATE], [IDSOUSTYPEDOC]) VALUES (0, null, null, -1, getdate(), null)
--- Seeds of the combos of the repair and exchange windows: repair types (RSCache.getListeRepairType, cbx_repairType)
+-- Seeds of the combos of the repair and exchange windows: repair types (RSCache.getListeRepairType, cbx_repairType,
+-- with the condition that a part comes back in from the repair shop: CReceipt.getInfosLigneFromRepOrd)
 -- and the incoterms besides EXW (RSCache INCOTERM list, IDINCOTERMComboBox).
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG]) VALUES (1, 'Repair', 1)
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG]) VALUES (2, 'Overhaul', 2)
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG]) VALUES (3, 'Inspection', 3)
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG]) VALUES (4, 'Modification', 4)
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG]) VALUES (5, 'Test', 5)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (1, 'Repair', 1, 4)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (2, 'Overhaul', 2, 3)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (3, 'Inspection', 3, 4)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (4, 'Modification', 4, 4)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (5, 'Test', 5, 4)
 INSERT INTO INCOTERM ([IDINCOTERM], [LIBELLE], [SIGLE]) VALUES (2, 'Free Carrier', 'FCA')
 INSERT INTO INCOTERM ([IDINCOTERM], [LIBELLE], [SIGLE]) VALUES (3, 'Carriage Paid To', 'CPT')
 INSERT INTO INCOTERM ([IDINCOTERM], [LIBELLE], [SIGLE]) VALUES (4, 'Carriage and Insurance Paid To', 'CIP')
@@ -3270,4 +3271,8 @@ insert into SPREAD (ISPROC, READONLY, FIXE, NEW, NOMVUE, NOMTABLE, NOM, IDSPREAD
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, [SELECT], [WHERE], IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 1, 0, 0, 0, 1, 0, 'L', 1, 100, 'T', 'DEPOT', 0, 1, 'Header_Store', 'TIERS.NOM AS DEPOT', 'TIERS.NOM', 2262, '2262001', -1 , getdate() )
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, [SELECT], [WHERE], IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 1, 0, 0, 0, 1, 0, 'L', 1, 100, 'T', 'LOCALISATION', 0, 2, 'Header_Location', 'LOCALISATION.LIBELLE AS LOCALISATION', 'LOCALISATION.LIBELLE', 2262, '2262002', -1 , getdate() )
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2262
+GO
+-- Repair and exchange windows (issue 21): location 1, that a receipt line without one is given (CLigneReceipt.save)
+-- and whose name a delivery line of the part reads (CDelivery.getInfosLigneFromRepairOrder/FromRepairRequisition)
+INSERT INTO LOCALISATION ([IDLOCALISATION], [LIBELLE], [USER], [DATE]) VALUES (1, '', -1, getdate())
 GO

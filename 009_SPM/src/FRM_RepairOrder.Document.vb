@@ -193,6 +193,9 @@ Partial Public Class FRM_RepairOrder
     Protected Overrides Function save() As Boolean
         DebutAttente()
         Me.Validate()
+        ' Le prix unitaire (main-d'oeuvre + pièces) est écrit par le code dans une boîte en lecture seule que le
+        ' focus ne quitte jamais : sa valeur est poussée dans la ligne ici (l'EndEdit de Mono ne relit pas les boîtes).
+        If m_ro.Ligne IsNot Nothing Then PRIXUNITATextBox.DataBindings("Text").WriteValue()
         endEdit()
         If verifChampsObligatoires() <> eResultatValidation.Ok Then
             FinAttente(False)
