@@ -187,6 +187,15 @@ Partial Public Class FRM_RepairOrder
     End Function
 
     ''' <summary>
+    ''' Type lu par MDI.ExectuteRequest sur chaque fenêtre ouverte (un reçu ou une livraison enregistrés rafraîchissent leur commande).
+    ''' </summary>
+    Public Overrides ReadOnly Property DocType() As CDeleteDoc_Infos.eTypeDocument
+        Get
+            Return CDeleteDoc_Infos.eTypeDocument.RO
+        End Get
+    End Property
+
+    ''' <summary>
     ''' Envoi au serveur des parties modifiées de la commande (sur le modèle de save de FRM_RepairReq),
     ''' puis reprise des identifiants qu'il a donnés.
     ''' </summary>

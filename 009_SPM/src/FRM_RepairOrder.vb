@@ -124,7 +124,7 @@ Partial Public Class FRM_RepairOrder
     ''' Permet de convertir vers toutes les devises affichées à l'écran
     ''' </summary>
     ''' <remarks></remarks>
-    Private m_deviseConverter As CConversionDevise
+    Private m_deviseConverter As New CConversionDevise
     ''' <summary>
     ''' Indique si le CMD réparation a déjà été créé ou non
     ''' </summary>

@@ -78,7 +78,7 @@ Partial Public Class FRM_RepairReq
     Private m_gbInvoice As PeldeRex.CGridBinder
     Private m_idStatutLoaded As Integer
     Private m_selManager As CDatagridviewSelectionManager
-    Private m_deviseConverter As CConversionDevise
+    Private m_deviseConverter As New CConversionDevise
     Private m_validator As CTextBoxDecimalValidator
     Private m_documentCreated As Boolean
 #End Region
