@@ -59,8 +59,9 @@ Public Class RepairDeliveryTests
     End Sub
 
     ' A requisition whose part was received from the customer; its RO button's repair order (FRM_RepairOrder
-    ' .CreateRO_FromRepReq) takes a receiving store, labor and spares prices and a currency and is saved; the RO's RF
-    ' button's receipt (CreateRF_FromRepOrd) takes the part back into that store, reserved for the requisition; the
+    ' .CreateRO_FromRepReq) takes a receiving store, labor and spares prices and a currency and is saved; the RO's DN
+    ' button (CreateDNFromRepairOrder) sends the part to the shop; the RO's RF button's receipt (CreateRF_FromRepOrd)
+    ' takes it back into that store, reserved for the requisition; the
     ' requisition's DN button (CreateDNFromRepairRequisition) takes that part, is saved, and reopens with it, out of stock.
     <Fact>
     Public Sub TheDNButtonOfARepairRequisitionDeliversThePartBackFromItsRepairOrder()
@@ -115,6 +116,18 @@ Public Class RepairDeliveryTests
         Application.DoEvents()
         Assert.False(ro.Modified)
 
+        Dim toShop As New SPM.FRM_DELIVERY
+        toShop.Mode = 2
+        toShop.IDExpedition = 0
+        toShop.MdiParent = SPM.Module1.m_MDI
+        toShop.FenetreParent = SPM.Module1.m_MDI
+        Assert.True(toShop.open())
+        toShop.CreateDNFromRepairOrder(ro.getNumdoc(), ro.Id)
+        Application.DoEvents()
+        Clic(toShop, "FPS_DELIVERY", 0, SPM.Constantes.FPS_COL_DELIVERY_SELECTION, New FarPoint.Win.FpCheckBox)
+        toShop.SaveDocument()
+        Application.DoEvents()
+
         Dim rf As New SPM.FRM_RECEIPT
         rf.Mode = 2
         rf.IDReception = 0
@@ -143,7 +156,7 @@ Public Class RepairDeliveryTests
         Dim id As Integer = CInt(Execute("SELECT IDEXP FROM EXP WHERE IDREP_CMDCLIENT = " & idReq))
         Dim read As TalvoVia.CDelivery = SPM.Module1.webDelivery.getGeneralInfos(id, "DELIVERY_PN", 1)
         Assert.Equal({"PN-DN:" & idBack & ":1"}, read.Lignes.Where(Function(l) l.Selection).Select(Function(l) l.PN & ":" & l.IDLigneEntree & ":" & l.QteExpediee.ToString("0")).ToArray())
-        Assert.Equal(0D, CDec(Execute("SELECT QTEUOMBASE FROM LGNESTOCK WHERE IDLGNE = " & idBack)))
+        Assert.Equal(0D, CDec(Execute("SELECT SUM(QTEUOMBASE) FROM LGNESTOCK WHERE IDLGNE IN (" & idCust & ", " & idBack & ")")))
         Assert.Equal(0, CInt(Execute("SELECT COUNT(*) FROM RESESTOCK WHERE IDREP_LGNCMDCLIENT = " & idLine)))
     End Sub
 
