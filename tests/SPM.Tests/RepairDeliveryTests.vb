@@ -98,7 +98,7 @@ Public Class RepairDeliveryTests
         ' The part as the requisition's receipt (RF button) takes it in, in the main store.
         Dim idCust As Integer = CInt(Execute("SELECT ISNULL(MAX(IDLGNE), 0) + 1 FROM LGNE"))
         Execute("INSERT INTO RECE (IDRECE, DATERECE, NUMDOC, IDREP_CMDCLIENT, IDSITE, SUPPLIERCOC) VALUES (" & idCust & ", getdate(), 'RF-DN1', " & idReq & ", 1, '')")
-        Execute("INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, SN, IDDEPOT, IDLOCALISATION, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY, PRIX, IDDEVISE, RANG, IDREP_LGNCMDCLIENT) VALUES (" & idCust & ", 9721, " & idCust & ", '', 2, 1, 1, 1, 1, 5, 1, 0, 0, 1, 1, " & idLine & ")")
+        Execute("INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, SN, IDDEPOT, IDLOCALISATION, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY, PRIX, IDDEVISE, RANG, IDREP_LGNCMDCLIENT) VALUES (" & idCust & ", 9721, " & idCust & ", 'SN-DN1', 2, 1, 1, 1, 1, 5, 1, 0, 0, 1, 1, " & idLine & ")")
 
         Dim ro As New SPM.FRM_RepairOrder
         ro.ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation
@@ -156,7 +156,7 @@ Public Class RepairDeliveryTests
         Dim id As Integer = CInt(Execute("SELECT IDEXP FROM EXP WHERE IDREP_CMDCLIENT = " & idReq))
         Dim read As TalvoVia.CDelivery = SPM.Module1.webDelivery.getGeneralInfos(id, "DELIVERY_PN", 1)
         Assert.Equal({"PN-DN:" & idBack & ":1"}, read.Lignes.Where(Function(l) l.Selection).Select(Function(l) l.PN & ":" & l.IDLigneEntree & ":" & l.QteExpediee.ToString("0")).ToArray())
-        Assert.Equal(0D, CDec(Execute("SELECT SUM(QTEUOMBASE) FROM LGNESTOCK WHERE IDLGNE IN (" & idCust & ", " & idBack & ")")))
+        Assert.Equal(0, CInt(Execute("SELECT COUNT(*) FROM LGNESTOCK WHERE IDLGNE IN (" & idCust & ", " & idBack & ")")))
         Assert.Equal(0, CInt(Execute("SELECT COUNT(*) FROM RESESTOCK WHERE IDREP_LGNCMDCLIENT = " & idLine)))
     End Sub
 
