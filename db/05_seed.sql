@@ -2856,11 +2856,12 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 -- with a row 0 that names no document.
 INSERT INTO NUMDOC ([IDNUMDOC], [IDFORMAT], [LIBELLE], [USER], [DATE], [IDSOUSTYPEDOC]) VALUES (0, null, null, -1, getdate(), null)
 -- Seeds of the combos of the repair and exchange windows: repair types (RSCache.getListeRepairType, cbx_repairType,
--- with the condition that a part comes back in from the repair shop: CReceipt.getInfosLigneFromRepOrd)
+-- with the condition that a part comes back in from the repair shop: CReceipt.getInfosLigneFromRepOrd, which reads
+-- type 1 as ERepairCondType.Exchange)
 -- and the incoterms besides EXW (RSCache INCOTERM list, IDINCOTERMComboBox).
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (1, 'Repair', 1, 4)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (1, 'Exchange', 1, 3)
 INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (2, 'Overhaul', 2, 3)
-INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (3, 'Inspection', 3, 4)
+INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (3, 'Repair', 3, 4)
 INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (4, 'Modification', 4, 4)
 INSERT INTO CONST_REPAIRTYPE ([ID], [VALEUR], [RANG], [IDCOND]) VALUES (5, 'Test', 5, 4)
 INSERT INTO INCOTERM ([IDINCOTERM], [LIBELLE], [SIGLE]) VALUES (2, 'Free Carrier', 'FCA')
