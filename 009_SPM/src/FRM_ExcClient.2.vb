@@ -16,6 +16,11 @@ Partial Public Class FRM_ExcClient
     Public Overrides Function getTypeDocument() As TalvoVia.TypeDocument
         Return TalvoVia.TypeDocument.ExcClient
     End Function
+    Public Overrides ReadOnly Property DocType() As TalvoVia.CDeleteDoc_Infos.eTypeDocument
+        Get
+            Return TalvoVia.CDeleteDoc_Infos.eTypeDocument.ExcClient
+        End Get
+    End Property
 
     ''' <summary>
     ''' Nothing until a strategy has been assigned, as CreateFlat and CreateCost do.

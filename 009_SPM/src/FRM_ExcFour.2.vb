@@ -192,6 +192,11 @@ Partial Public Class FRM_ExcFour
         DirectCast(m_eo, CExcFour).CMD.user_doc = Module1.User.Prenom & " " & Module1.User.Nom
 
         TBX_USER.Text = DirectCast(m_eo, CExcFour).CMD.user_doc
+        ' The date pickers and the acknowledgement box are bound to these columns: a new order starts on
+        ' today, not acknowledged, as Mono's binding throws on an empty date or box.
+        With DirectCast(m_eo, CExcFour).CMD
+            .DATECMD = Date.Today : .DATELIMITE = Date.Today : .DATEECHEANCE = Date.Today : .ACKRECEIVED = False
+        End With
 
         initDocument()
 

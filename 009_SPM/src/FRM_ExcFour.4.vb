@@ -122,7 +122,7 @@ Partial Public Class FRM_ExcFour
 
             ' Only an order linked to a customer order triggers a refresh of that customer order.
             If (Not m_eo.CMD.IsIDEXC_CMDCLIENTNull) Then
-                m_MDI.ExectuteRequest(Me, New CRequestObject(m_eo.CMD.IDEXC_CMDCLIENT, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_commandeFournisseur, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_CmdClient, m_eo.CMD.NUMDOC))
+                m_MDI.ExectuteRequest(Me, New CRequestObject(m_eo.CMD.IDEXC_CMDCLIENT, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_CmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_commandeFournisseur, m_eo.CMD.NUMDOC))
             End If
 
         Catch ex As Exception
