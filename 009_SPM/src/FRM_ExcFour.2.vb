@@ -184,6 +184,8 @@ Partial Public Class FRM_ExcFour
         ' Combos are bound before initDocument and vendorChanged, because the currency code
         ' selects its value through CBX_CURRENCY.
         bindCombos()
+        ' Mono fills the currency combo only once it is given the binding context: updateDeviseFour reads it below.
+        CBX_CURRENCY.BindingContext = BindingContext
 
         TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
 
