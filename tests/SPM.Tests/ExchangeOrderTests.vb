@@ -1,0 +1,87 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The vendor exchange order (FRM_ExcFour) made from a customer flat exchange, signed in as admin, against
+''' the SQL Server stand-in (issue 21).
+''' </summary>
+<Collection("Database")>
+Public Class ExchangeOrderTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As SqlServerFixture
+    ' An error of the windows is raised to the test, not left to Mono's default (which closes them all).
+    Private ReadOnly m_relance As Threading.ThreadExceptionEventHandler = Sub(s, e) Throw e.Exception
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        m_db = db
+        SPM.Module1.InitRessources()
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "DEV")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        RemoveHandler Application.ThreadException, m_relance
+        SPM.Module1.m_MDI.Dispose()
+    End Sub
+
+    Private Function Scalar(ByVal sql As String) As Object
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Return New SqlCommand(sql, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
+    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
+        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
+        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
+        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
+        Return o.GetType().GetField(nom, B).GetValue(o)
+    End Function
+
+    ' A customer flat exchange waiting for its EO (135), opened as its list does: its Create EO button makes the
+    ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and read back as typed.
+    <Fact>
+    Public Sub AnExchangeOrderIsSavedListedAndReopened()
+        Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &
+                                           "VALUES (135, 'EXC-T97', 3, 2, 0, 1, 1, getdate(), 2, 1, getdate(), 0, 15); SELECT ID FROM EXC_CMDCLIENT WHERE NUMDOC = 'EXC-T97'"))
+        Scalar("INSERT INTO EXC_LGNCMDCLIENT (IDDOCPARENT, EXCHANGERATEDATE, IDDEVISEV, PRIXUNITV, IDREF, IDDEVISEA, IDINCOTERM, IDTIERS_FOUR, PRIXUNITA, PN, DESCRIPTION, IDCOND, LEADTIME_RETURNFROMCUSTOMER, LEADTIME_SENDTOCUSTOMER) " &
+               "VALUES (" & idExc & ", getdate(), 2, 150, 1, 2, 4, 4, 100, 'PN-EO', 'Pump', 11, 10, 5)")
+
+        Dim frm As SPM.FRM_ExcFour
+        AddHandler Application.ThreadException, m_relance
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.DialogResult = DialogResult.Yes
+                                       Next
+                                   End Sub
+            Garde.Start()
+            SPM.CDocMDI.open(Of SPM.FRM_ExcClient)(idExc)
+            Dim exc As SPM.FRM_ExcClient = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcClient)().Last()
+            CType(Membre(Membre(Membre(exc, "Usr_Exc_Status1"), "SelectedUsrStatus"), "btn_createEO"), Button).PerformClick()
+            Application.DoEvents()
+            frm = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last()
+            frm.EO.Line.IDDEPOTRECE = 2
+            frm.EO.CMD.REFFOUR = "VREF-T97"
+            frm.SaveDocument()
+        End Using
+
+        Dim read As TalvoVia.CExcFour = SPM_Core.Module1.rs_ExchangeFour.loadDocument(frm.Id, 1)
+        Dim liste As New TalvoVia.DTS_Exc_ListeCmdFour
+        SPM_Core.Module1.rs_ExchangeFour.getListe().ReadDataIntoDataSet(liste)
+
+        Assert.Equal({"VREF-T97", "4", "2", "PN-EO", "100", "2", "136"},
+                     {read.CMD.REFFOUR, CStr(read.CMD.IDTIERS_FOUR), CStr(read.CMD.IDDEVISE), read.Line.PN, read.Line.PRIXEXCHANGE.ToString("0"), CStr(read.Line.IDDEPOTRECE), CStr(Scalar("SELECT IDSTATUT FROM EXC_CMDCLIENT WHERE ID = " & idExc))})
+        Assert.Equal(1, liste.TBL_VEXC_LISTECMDFOUR.Select("IDCMDFOUR = " & frm.Id & " AND NUMDOCREQ = 'EXC-T97'").Length)
+    End Sub
+
+End Class
