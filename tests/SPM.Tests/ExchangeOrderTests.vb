@@ -48,7 +48,7 @@ Public Class ExchangeOrderTests
     End Function
 
     ' A customer flat exchange waiting for its EO (135), opened as its list does: its Create EO button makes the
-    ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and read back as typed.
+    ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and reopened as typed.
     <Fact>
     Public Sub AnExchangeOrderIsSavedListedAndReopened()
         Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &
@@ -73,9 +73,11 @@ Public Class ExchangeOrderTests
             frm.EO.Line.IDDEPOTRECE = 2
             frm.EO.CMD.REFFOUR = "VREF-T97"
             frm.SaveDocument()
+            frm.Close()
+            SPM.CDocMDI.open(Of SPM.FRM_ExcFour)(frm.Id)
         End Using
 
-        Dim read As TalvoVia.CExcFour = SPM_Core.Module1.rs_ExchangeFour.loadDocument(frm.Id, 1)
+        Dim read As TalvoVia.CExcFour = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last().EO
         Dim liste As New TalvoVia.DTS_Exc_ListeCmdFour
         SPM_Core.Module1.rs_ExchangeFour.getListe().ReadDataIntoDataSet(liste)
 
