@@ -184,6 +184,8 @@ Partial Public Class FRM_ExcFour
         ' Combos are bound before initDocument and vendorChanged, because the currency code
         ' selects its value through CBX_CURRENCY.
         bindCombos()
+        ' Mono fills the currency combo only once it is given the binding context: updateDeviseFour reads it below.
+        CBX_CURRENCY.BindingContext = BindingContext
 
         TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
 
@@ -192,6 +194,11 @@ Partial Public Class FRM_ExcFour
         DirectCast(m_eo, CExcFour).CMD.user_doc = Module1.User.Prenom & " " & Module1.User.Nom
 
         TBX_USER.Text = DirectCast(m_eo, CExcFour).CMD.user_doc
+        ' The date pickers and the acknowledgement box are bound to these columns: a new order starts on
+        ' today, not acknowledged, as Mono's binding throws on an empty date or box.
+        With DirectCast(m_eo, CExcFour).CMD
+            .DATECMD = Date.Today : .DATELIMITE = Date.Today : .DATEECHEANCE = Date.Today : .ACKRECEIVED = False
+        End With
 
         initDocument()
 
