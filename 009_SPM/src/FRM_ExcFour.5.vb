@@ -176,13 +176,14 @@ Partial Public Class FRM_ExcFour
             m_gbRfDn = New CGridBinderSPM(CType(m_eo, CExcFour).SpiderGridIds.IdRFDNTab, grid_rfdn)
             m_sel = New CDatagridviewSelectionManager(grid_rfdn)
             Module1.FinAttente(False)
+            force = True
         End If
 
         If m_gbRfDn Is Nothing Or force Then
 
             m_gbRfDn.setDataSource(rs_ExchangeFour.getRFDNListe(CType(m_eo, CExcFour).CMD.ID))
 
-            grid_rfdn.Sort(grid_rfdn.Columns("date"), System.ComponentModel.ListSortDirection.Ascending)
+            grid_rfdn.Sort(grid_rfdn.Columns("DATE"), System.ComponentModel.ListSortDirection.Ascending)
         Else
             Exit Sub
         End If

@@ -506,14 +506,14 @@ Partial Public Class FRM_RepairOrder
     ''' The receipts and deliveries of the document, read again when force is set.
     ''' </summary>
     Private Sub loadRFDNTab(Optional ByVal force As Boolean = False)
-        If m_gbRfDn Is Nothing Then
+        If m_gb_rfdn Is Nothing Then
             DebutAttente()
-            m_gbRfDn = New CGridBinderSPM(m_ro.SpiderGridIds.IdRFDNTab, grid_rfdn)
+            m_gb_rfdn = New CGridBinderSPM(m_ro.SpiderGridIds.IdRFDNTab, grid_rfdn)
 
             FinAttente(False)
             force = True
         End If
-        If force Then m_gbRfDn.setDataSource(rs_RepairCmdFour.getRFDNListe(m_ro.CMD.ID))
+        If force Then m_gb_rfdn.setDataSource(rs_RepairCmdFour.getRFDNListe(m_ro.CMD.ID))
     End Sub
 
     ''' <summary>
@@ -539,7 +539,5 @@ Partial Public Class FRM_RepairOrder
     End Sub
 
 #End Region
-
-    Private m_gbRfDn As PeldeRex.CGridBinder
 
 End Class
