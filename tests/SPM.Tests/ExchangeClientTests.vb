@@ -41,7 +41,7 @@ Public Class ExchangeClientTests
         SPM.CDocMDI.open(Of SPM.FRM_ExcClient)(id)
         Application.DoEvents()
         Dim frm As SPM.FRM_ExcClient = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcClient)().Last()
-        Dim Champ = Function(nom As String) CType(frm.GetType().GetField("_" & nom, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), Control).Text
+        Dim Champ = Function(nom As String) CType(Membre(frm, nom), Control).Text
         Assert.Equal("EXC-T2", Champ("TBX_NUMBER"))
         Assert.StartsWith("CUST1", Champ("TBT_Customer"))
     End Sub

@@ -39,14 +39,6 @@ Public Class ExchangeOrderTests
         End Using
     End Function
 
-    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
-    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
-        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(nom, B).GetValue(o)
-    End Function
-
     ' A customer flat exchange waiting for its EO (135), opened as its list does: its Create EO button makes the
     ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and reopened as typed.
     <Fact>

@@ -34,7 +34,7 @@ Public Class ExchangeVendorTests
         line.IDTIERS_FOUR = 4
         frm.EXC.Ligne.TBL_EXC_LGNCMDCLIENT.AddTBL_EXC_LGNCMDCLIENTRow(line)
         SPM.CExcClient_Strategy.getStrategyByIDExcType(frm)
-        Dim box = frm.GetType().GetField("_tbx_repairStation", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm)
+        Dim box = Membre(frm, "tbx_repairStation")
         Assert.StartsWith("VEND1", CType(box, Control).Text)
     End Sub
 

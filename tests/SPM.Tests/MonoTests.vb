@@ -30,14 +30,6 @@ Public Class MonoTests
         SPM.Module1.m_MDI.Dispose()
     End Sub
 
-    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
-    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
-        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(nom, B).GetValue(o)
-    End Function
-
     ''' <summary>
     ''' Clicks a menu of the main window and returns the window it opened. A message or error box that
     ''' the program shows meanwhile is closed and fails the test.

@@ -42,22 +42,6 @@ Public Class RepairDeliveryTests
         End Using
     End Function
 
-    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
-    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
-        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(nom, B).GetValue(o)
-    End Function
-
-    ''' <summary>A ticked check box (or a clicked button) of a document's grid, as FarPoint hands it to the form.</summary>
-    Private Shared Sub Clic(ByVal frm As Form, ByVal grille As String, ByVal ligne As Integer, ByVal colonne As Integer, ByVal ctl As Control)
-        Dim feuille = CType(Membre(frm, grille & "_Sheet1"), FarPoint.Win.Spread.SheetView)
-        If TypeOf ctl Is FarPoint.Win.FpCheckBox Then feuille.Cells(ligne, colonne).Value = True
-        feuille.SetActiveCell(ligne, colonne)
-        frm.GetType().GetMethod(grille & "_ButtonClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Membre(frm, grille), New FarPoint.Win.Spread.EditorNotifyEventArgs(Nothing, ctl, ligne, colonne)})
-    End Sub
-
     ' A requisition whose part was received from the customer; its RO button's repair order (FRM_RepairOrder
     ' .CreateRO_FromRepReq) takes a receiving store, labor and spares prices and a currency and is saved; the RO's DN
     ' button (CreateDNFromRepairOrder) sends the part to the shop; the RO's RF button's receipt (CreateRF_FromRepOrd)

@@ -34,20 +34,6 @@ Public Class RepairTabsTests
         SPM.Module1.m_MDI.Dispose()
     End Sub
 
-    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
-    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
-        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(nom, B).GetValue(o)
-    End Function
-
-    ''' <summary>A click on a check box or button cell of the receipt's grid, as FarPoint hands it to the form.</summary>
-    Private Shared Sub Clic(ByVal frm As SPM.FRM_RECEIPT, ByVal ligne As Integer, ByVal colonne As Integer, ByVal ctl As Control)
-        CType(Membre(frm, "FPS_RECEIPT_Sheet1"), FarPoint.Win.Spread.SheetView).SetActiveCell(ligne, colonne)
-        frm.GetType().GetMethod("FPS_RECEIPT_ButtonClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Membre(frm, "FPS_RECEIPT"), New FarPoint.Win.Spread.EditorNotifyEventArgs(Nothing, ctl, ligne, colonne)})
-    End Sub
-
     ' A saved requisition gets its receipt from its RF button (ticked line, store from the store button, File > Save);
     ' the requisition's RF/DN tab lists the receipt and its invoices tab none.
     <Fact>
@@ -81,9 +67,8 @@ Public Class RepairTabsTests
         Assert.True(rf.open())
         rf.CreateRF_FromRepReq("RRQ-TAB1", idReq)
         Application.DoEvents()
-        CType(Membre(rf, "FPS_RECEIPT_Sheet1"), FarPoint.Win.Spread.SheetView).Cells(0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION).Value = True
-        Clic(rf, 0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION, New FarPoint.Win.FpCheckBox)
-        Clic(rf, 1, SPM.Constantes.FPS_COL_RECEIPT_STORE_BUTTON, New FarPoint.Win.FpButton)
+        Clic(rf, "FPS_RECEIPT", 0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION, New FarPoint.Win.FpCheckBox)
+        Clic(rf, "FPS_RECEIPT", 1, SPM.Constantes.FPS_COL_RECEIPT_STORE_BUTTON, New FarPoint.Win.FpButton)
         Application.DoEvents()
         Dim stores As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
         CType(Membre(stores, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView).AddSelection(0, 0, 1, 1)

@@ -28,14 +28,6 @@ Public Class RepairTests
         SPM.Module1.m_MDI.Dispose()
     End Sub
 
-    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
-    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
-        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(nom, B).GetValue(o)
-    End Function
-
     ' File > Save on a new requisition whose line lacks its condition, incoterm and lead time:
     ' FRM_RepairReq.verifLine marks them and CDocMDI.SaveDocument shows its message instead of saving.
     <Fact>

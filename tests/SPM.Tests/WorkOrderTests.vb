@@ -40,14 +40,6 @@ Public Class WorkOrderTests
         SPM.Module1.m_MDI.Dispose()
     End Sub
 
-    ''' <summary>A member of the program's classes (its controls and components are Friend).</summary>
-    Private Shared Function Membre(ByVal o As Object, ByVal nom As String) As Object
-        Const B As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.IgnoreCase
-        Dim p As PropertyInfo = o.GetType().GetProperty(nom, B)
-        If p IsNot Nothing Then Return p.GetValue(o, Nothing)
-        Return o.GetType().GetField(nom, B).GetValue(o)
-    End Function
-
     ' A new work order of 3 kits KIT-W, saved by File > Save (its first button, Yes), is listed (Stock > Wo > List)
     ' and reopened with what was typed and the parts its kits need.
     <Fact>
