@@ -1316,13 +1316,15 @@ namespace SqlServerStandIn
             return tables.TryGetValue(table, out cols) ? cols : new List<KeyValuePair<string, string>>();
         }
 
-        /// <summary>A string literal compared with or stored in a column, in the column's stored form (dates, bits).</summary>
+        /// <summary>A string literal compared with or stored in a column, in the column's stored form (dates, bits).
+        /// Untyped entries (computed columns of views) don't decide.</summary>
         internal string StoredLiteral(string column, string literal)
         {
             LoadColumns();
             HashSet<string> set;
-            if (!colTypes.TryGetValue(column, out set) || set.Count == 0) return literal;
-            return Stored(set, literal);
+            if (!colTypes.TryGetValue(column, out set)) return literal;
+            set = new HashSet<string>(set.Where(t => t != ""));
+            return set.Count == 0 ? literal : Stored(set, literal);
         }
 
         private bool IsBitColumn(string table, string column)
