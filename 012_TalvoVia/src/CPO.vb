@@ -95,11 +95,7 @@ Imports TalvoVia.Third
         If Not r Is Nothing Then
             GDS.load(dts.TBL_REMINDER, r)
         Else
-            If r.IsidcmdfourNull Then
-                GDS.load(dts.TBL_REMINDER)
-            Else
-                GDS.load(dts.TBL_REMINDER, "", "PO_CLOTUREE = 0")
-            End If
+            GDS.load(dts.TBL_REMINDER)
         End If
         Return dts
     End Function
