@@ -78,6 +78,19 @@ Public Class StockToolsTests
         Assert.Equal({"Reserved", "Available", "Available"}, Toutes.TBL_STOCKANALYSIS.Cast(Of dts_stockAnalysis.TBL_STOCKANALYSISRow)().OrderBy(Function(r) r.sn).Select(Function(r) r.STATUS).ToArray())
     End Sub
 
+    ' Stock analysis: the receipt-date filter, as the window writes it, keeps only the lines received
+    ' after the date.
+    <Fact>
+    Public Sub StockAnalysisFiltersOnTheReceiptDate()
+        Recoit(2310, "SAD-2310", 2310, 23101, "SAD-1")
+        Execute("UPDATE RECE SET DATERECE = @p0 WHERE IDRECE = 2310", New Date(2026, 11, 2))
+
+        Dim Lignes = Function(Apres As Date) Lit(SPM_Core.Module1.rs_Store.getStockAnalysis("iddepot = 2 and pn like 'SAD-2310%' and daterece > '" & Apres & "'"), New dts_stockAnalysis).TBL_STOCKANALYSIS.Count
+
+        Assert.Equal(0, Lignes(New Date(2026, 11, 5)))
+        Assert.Equal(1, Lignes(New Date(2026, 10, 30)))
+    End Sub
+
     ' Serial number finder: the received lines whose serial number starts with the text typed.
     <Fact>
     Public Sub TheSerialNumberFinderListsTheLinesOfASerialNumber()
@@ -167,6 +180,57 @@ Public Class StockToolsTests
         Dim Relu = SPM_Core.Module1.rs_DocType.getFormatTypeCompteur().TBL_FORMATTYPECOMPTEUR.Cast(Of DTS_formatTypeCompteur.TBL_FORMATTYPECOMPTEURRow)().Single(Function(r) r.IDFORMAT = 2 AndAlso r.RANG = 1)
         Assert.Equal("41", Relu.VALEUR)
         Assert.Equal(5, Relu.NBDIGIT)
+    End Sub
+
+    ' Number formats: the window shows the sub-types' labels translated; a root edited there is saved
+    ' without them, so the RFQ's format is still found by its sub-type and numbers in the new root.
+    <Fact>
+    Public Sub ANumberFormatsRootIsSavedWithoutTheTranslatedLabel()
+        Dim SousTypes As DTS_SousTypeDoc = SPM_Core.Module1.rs_DocType.getSousTypeDoc()
+        SPM.CDatasetTranslator.getInstance.translate(SousTypes.TBL_SOUSTYPEDOC, SousTypes.TBL_SOUSTYPEDOC.libelleColumn.ColumnName)
+        SousTypes.AcceptChanges()
+        Dim RFQ = SousTypes.TBL_SOUSTYPEDOC.Cast(Of DTS_SousTypeDoc.TBL_SOUSTYPEDOCRow)().Single(Function(r) r.libelle = "RFQ")
+        Dim Racine As String = RFQ.racine
+        RFQ.racine = "RFQ26-"
+        Dim Modifies As New DTS_SousTypeDoc
+        Modifies.Merge(SousTypes.GetChanges())
+        Try
+            SPM_Core.Module1.rs_DocType.saveNumdocFormat(Modifies, New DTS_format, New DTS_formatTypeCompteur, New DTS_formatTypeCompteur, SPM.Module1.User.IDUser)
+
+            Dim Format As DataTable = SPM.Module1.webDocType.getFormatSubTypeDoc("ORD", "BD_RFQ", 1).Tables(0)
+            Assert.StartsWith("RFQ26-", SPM.Module1.webDocType.getNextDocNumber(CInt(Format.Rows(0)("IDFORMAT")), True))
+        Finally
+            Execute("UPDATE SOUSTYPEDOC SET LIBELLE = 'BD_RFQ', RACINE = @p0 WHERE IDSOUSTYPEDOC = @p1", Racine, RFQ.idsoustypedoc)
+        End Try
+    End Sub
+
+    ' UOMs: a new UOM takes a base unit among those the window offers (the seeded EA) and a
+    ' coefficient, and reads them again.
+    <Fact>
+    Public Sub ANewUOMTakesABaseUnitAndACoefficient()
+        Dim Bases As DataTable = SPM.Module1.webGeneralData.getListeUOM().Tables(0)
+        Dim UOM As New CUOMBase
+        UOM.Libelle = "BOX2311"
+        UOM.Unite = CInt(Bases.Select("libelle = 'EA'").Single()("iduom"))
+        UOM.Coef = 12
+
+        Assert.Equal(0, SPM.Module1.webGeneralData.saveUOM(UOM, SPM.Module1.User.IDUser))
+
+        Dim Lu As CUOMBase = SPM.Module1.webGeneralData.getUOM(UOM.IDUOM)
+        Assert.Equal(UOM.Unite, Lu.Unite)
+        Assert.Equal(12D, Lu.Coef)
+    End Sub
+
+    ' Reminders, origin "All": the reminders of the purchase orders of every site and vendor.
+    <Fact>
+    Public Sub TheRemindersOfAllOriginsAreListed()
+        Execute("INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, NUMDOC, IDSITE, IDSTATUT, DATECMD) VALUES (23121, 4, 'PO-23121', 1, 30, @p0), (23122, 23122, 'PO-23122', 23122, 30, @p0)", New Date(2026, 3, 1))
+        Execute("INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, IDREF, QTE, IDUOM, SELECTION) VALUES (23121, 23121, 0, 2, 1, 1), (23122, 23122, 0, 3, 1, 1)")
+        Execute("INSERT INTO REMINDER (IDLGNCMDFOUR, OK, DATERAPPEL) VALUES (23121, 0, @p0), (23122, 0, @p0)", New Date(2026, 3, 20))
+
+        Dim Rappels As dts_reminder = Lit(SPM_Core.Module1.rs_PO.loadReminderByAll(), New dts_reminder)
+
+        Assert.Equal({"PO-23121", "PO-23122"}, Rappels.Tables("TBL_REMINDER").Select("numdoc LIKE 'PO-2312%'", "numdoc").Select(Function(r) CStr(r("numdoc"))).ToArray())
     End Sub
 
     ' Exclusivity and compensation rates: saved as their windows send them, and read again.
