@@ -244,7 +244,31 @@ Partial Public Class MDI
     End Property
 
     Private Sub MNU_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_Save.Click
+        ' The menu and the toolbar leave the focus in the box typed last, and Mono's Validate() does nothing: that box
+        ' is validated first, as Windows' Validate() does, so that its binding writes its value back before the save.
+        If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Me.ActiveMdiChild IsNot Nothing Then ValideControleActif(Me.ActiveMdiChild)
         If Not DocumentActif Is Nothing Then DocumentActif.SaveDocument()
+    End Sub
+
+    ''' <summary>
+    ''' Raises Validating, then Validated unless it is cancelled, on the focused control of a window and on each
+    ''' control that holds it, as Windows' ContainerControl.Validate() does.
+    ''' </summary>
+    Private Shared Sub ValideControleActif(ByVal Fenetre As ContainerControl)
+        Dim Controle As Control = Fenetre.ActiveControl
+        Do While TypeOf Controle Is ContainerControl AndAlso CType(Controle, ContainerControl).ActiveControl IsNot Nothing
+            Controle = CType(Controle, ContainerControl).ActiveControl
+        Loop
+        Const Membres As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Do While Controle IsNot Nothing AndAlso Controle IsNot Fenetre
+            If Controle.CausesValidation Then
+                Dim Annulation As New System.ComponentModel.CancelEventArgs
+                GetType(Control).GetMethod("OnValidating", Membres).Invoke(Controle, New Object() {Annulation})
+                If Annulation.Cancel Then Return
+                GetType(Control).GetMethod("OnValidated", Membres).Invoke(Controle, New Object() {EventArgs.Empty})
+            End If
+            Controle = Controle.Parent
+        Loop
     End Sub
 
     Private Sub MNU_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_Refresh.Click
