@@ -115,4 +115,29 @@ Public Class MonoTests
         Assert.Equal(CInt(Sites.SelectedValue), Exc.CMD.IDOUTLET)
     End Sub
 
+    <Fact>
+    Public Sub AValueTypedLastInTheSiteWindowIsSavedByFileSave()
+        ' File > Save leaves the focus in the box typed last, whose binding Mono writes back only when it is validated.
+        Dim Liste As SPM.FRM_Liste = Ouvre(Of SPM.FRM_Liste)("MNU_SITES")
+        CType(Membre(Liste, "CTXMNU_VIEW"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim Site As SPM.FRM_Site = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Site)().Last()
+        Dim Siret As TextBox = CType(Membre(Site, "tbx_siret"), TextBox)
+        Site.ActiveControl = Siret
+        Siret.Text = "12345678900011"
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().First().PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            CType(Membre(SPM.Module1.m_MDI, "MNU_Save"), MenuItem).PerformClick()
+        End Using
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Assert.Equal("12345678900011", New SqlCommand("SELECT SIRET FROM INFOSSITE_PRINT WHERE IDTIERS = 1", cn).ExecuteScalar())
+        End Using
+    End Sub
+
 End Class
