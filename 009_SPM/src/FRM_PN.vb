@@ -478,8 +478,8 @@ Partial Public Class FRM_PN
     Dim lastindexLigne As Integer
     Dim m_oldEtatCtxmnu_UOM_Remove As Boolean
     ''' <summary>
-    ''' This list starts as Nothing, so it must be created with New before any Add or enumeration.
+    ''' The lines whose availability for sale was changed in the stores tab, sent on the next save.
     ''' </summary>
-    Dim m_availableforsale As List(Of RSReceipt.sAvailableForSale)
+    Dim m_availableforsale As New List(Of RSReceipt.sAvailableForSale)
     Dim m_changementAvailableforSale As Boolean
 End Class
