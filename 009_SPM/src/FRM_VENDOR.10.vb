@@ -122,6 +122,8 @@ Partial Public Class FRM_VENDOR
         FPS_PRICELIST_Sheet1.RowCount += 1
 
         FPS_PRICELIST_Sheet1.Cells(r, FPS_COL_VENDOR_PRICELIST_UOM).CellType = combo
+        ' The line takes the unit shown (the cell changes before the row has its INDEX).
+        Vendor.Catalogue(q).IDUOM = defaultUom
         FPS_PRICELIST_Sheet1.Cells(r, FPS_COL_VENDOR_PRICELIST_UOM).Value = defaultUom
 
 
@@ -733,10 +735,11 @@ Partial Public Class FRM_VENDOR
 #Region "Price list"
     ''' <summary>
     ''' Parts picked in the part list come back as (reference id, description id, part number,
-    ''' description), each one a new catalogue line (AjouterLigneCat).
+    ''' description), each one a new catalogue line (AjouterLigneCat). The list is that of the
+    ''' user's first site, in whose default store a part not stocked there yet is declared.
     ''' </summary>
     Private Sub CTXMNU_PRICELIST_ADD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_PRICELIST_ADD.Click
-        Dim Liste As New FRM_Liste(New FRM_Liste.Liste With {.TypeListe = FRM_Liste.TypeListe.ListePN}, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1, True, False, False)
+        Dim Liste As New FRM_Liste(New FRM_Liste.Liste With {.TypeListe = FRM_Liste.TypeListe.ListePN}, True, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, User.Sites(0), True, False, False)
         Liste.MdiParent = MdiParent
         Liste.FenetreParent = Me
         AddHandler Liste.Closing, AddressOf FRM_LISTE_PN_Closing
