@@ -1497,6 +1497,17 @@ Partial Public Class FRM_Liste
         ' after a list error return before this call.
         Call FinAttente(False)
 
+        ' The contacts, filled by hand below, take the columns of the FPS_COL_LISTECONTACT_*
+        ' constants, which follow the fields read: each column is named after its field, as a bound
+        ' list's column is (so MiseEnPageFiltre hides the ID* ones).
+        If TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListeContact Then
+            FPS_LISTE_Sheet1.ColumnCount = FPS_COL_LISTECONTACT_DEPARTMENT + 1
+            For i = 0 To FPS_COL_LISTECONTACT_DEPARTMENT
+                FPS_LISTE_Sheet1.Columns(i).DataField = dtListe.Tables(0).Columns(i).ColumnName
+                FPS_LISTE_Sheet1.ColumnHeader.Columns(i).Label = dtListe.Tables(0).Columns(i).ColumnName
+            Next
+        End If
+
         ' This line needs dtListe to hold at least one table. An empty first table takes the Else
         ' path, which clears the grid.
         If dtListe.Tables(0).Rows.Count > 0 Then
