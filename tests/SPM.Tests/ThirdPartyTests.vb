@@ -181,6 +181,91 @@ Public Class ThirdPartyTests
         Assert.Single(kits.Select("IDREF = " & idKit))
     End Sub
 
+    ''' <summary>Parts made by SQL, their ids in the order of their codes.</summary>
+    Private Function NouveauxPN(ByVal ParamArray codes() As String) As List(Of Integer)
+        Dim ids As New List(Of Integer)
+        For Each code In codes
+            ids.Add(CInt(Scalar("SELECT ISNULL(MAX(IDREF), 0) + 1 FROM REF")))
+            Scalar("INSERT INTO REF (IDREF, PN, IDDESCRIPTION, KIT, IDUOMBASE) VALUES (@p0, @p1, 1, 0, 1)", ids.Last(), code)
+        Next
+        Return ids
+    End Function
+
+    ''' <summary>The rows of the last list opened whose first cell (the id) is one of ids.</summary>
+    Private Shared Function LignesDe(ByVal ids As List(Of Integer)) As Integer()
+        Dim liste As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim feuille As FarPoint.Win.Spread.SheetView = CType(Champ(liste, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Return Enumerable.Range(0, feuille.RowCount).Where(Function(r) ids.Contains(CInt(feuille.Cells(r, 0).Value))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ASavedPartMadeAKitOfTwoPartsIsSavedAndSavedAgain()
+        Dim ids As List(Of Integer) = NouveauxPN("KSA-1", "KSB-2", "KSK-3")
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(2))
+        CType(Champ(pn, "CHB_KIT"), CheckBox).Checked = True
+        CType(Champ(pn, "CTXMNU_KIT_ADD"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Choisit(LignesDe(ids))
+        Dim kit As FarPoint.Win.Spread.SheetView = CType(Champ(pn, "FPS_KIT_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Dim qte As Integer = CInt(Champ(pn, "SAVE_FPS_COL_PN_KIT_QTY"))
+        Assert.Equal(2, kit.RowCount)
+        For r As Integer = 0 To 1
+            kit.Cells(r, qte).Value = r + 2
+            kit.Cells(r, CInt(Champ(pn, "SAVE_FPS_COL_PN_KIT_UOM"))).Value = 1
+        Next
+        ' The part exists: its save is a modification, as is the second save of the same window.
+        Assert.True(CBool(Appelle(pn, "EnregistrePN", False)))
+        Assert.Equal(5D, CDec(Scalar("SELECT SUM(QTE) FROM KIT WHERE IDKIT = @p0", ids(2))))
+        kit.Cells(1, qte).Value = 6
+        Assert.True(CBool(Appelle(pn, "EnregistrePN", False)))
+        pn.Close()
+        Assert.Equal(8D, CDec(Scalar("SELECT SUM(QTE) FROM KIT WHERE IDKIT = @p0", ids(2))))
+    End Sub
+
+    <Fact>
+    Public Sub TwoPartsAddedToAVendorsPriceListAreSavedWithTheirPricesAndShownOnReopen()
+        ' Parts stocked nowhere: the list declares them in the default store of the user's site.
+        Dim ids As List(Of Integer) = NouveauxPN("PLT-X", "PLT-Y")
+        Dim vendeur = Ouvre(Of SPM.FRM_VENDOR)(SPM_Core.Module1.ModeOuverture.Modification, 4)
+        CType(Champ(vendeur, "CTXMNU_PRICELIST_ADD"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim Boites As New List(Of String)
+        Using Garde As New Timer With {.Interval = 500}
+            ' The question on the parts not located (the one box expected) is answered OK.
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           Boites.Add(String.Join(" / ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                           f.Controls.OfType(Of Button)().First().PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            Choisit(LignesDe(ids))
+        End Using
+        Assert.Equal({"OK / Cancel"}, Boites.ToArray())
+        Dim prix As FarPoint.Win.Spread.SheetView = CType(Champ(vendeur, "FPS_PRICELIST_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Assert.Equal(2, prix.RowCount)
+        For r As Integer = 0 To 1
+            prix.Cells(r, SPM.Constantes.FPS_COL_VENDOR_PRICELIST_COND).Value = 1
+            prix.Cells(r, SPM.Constantes.FPS_COL_VENDOR_PRICELIST_CURRENCY).Value = 2
+            prix.Cells(r, SPM.Constantes.FPS_COL_VENDOR_PRICELIST_UNIT_PRICE).Value = If(CStr(prix.Cells(r, SPM.Constantes.FPS_COL_VENDOR_PRICELIST_PN).Value) = "PLT-X", 12.5D, 7.25D)
+        Next
+        Assert.True(CBool(Appelle(vendeur, "EnregistreVendor", True)))
+        vendeur.Close()
+        Const PrixLu As String = "SELECT PRIX FROM PRIXCAT INNER JOIN CATALOGUE ON CATALOGUE.IDCAT = PRIXCAT.IDCAT WHERE CATALOGUE.IDTIERS = 4 AND CATALOGUE.IDREF = @p0"
+        Assert.Equal(12.5D, CDec(Scalar(PrixLu, ids(0))))
+        Assert.Equal(7.25D, CDec(Scalar(PrixLu, ids(1))))
+
+        ' Reopened, the price list tab reads the lines and their prices.
+        vendeur = Ouvre(Of SPM.FRM_VENDOR)(SPM_Core.Module1.ModeOuverture.Modification, 4)
+        Appelle(vendeur, "AfficheInfosCatalogue", False)
+        prix = CType(Champ(vendeur, "FPS_PRICELIST_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Dim lus = Enumerable.Range(0, prix.RowCount).ToDictionary(Function(r) CStr(prix.Cells(r, SPM.Constantes.FPS_COL_VENDOR_PRICELIST_PN).Value),
+                                                                   Function(r) CDec(prix.Cells(r, SPM.Constantes.FPS_COL_VENDOR_PRICELIST_UNIT_PRICE).Value))
+        Assert.Equal(12.5D, lus("PLT-X"))
+        Assert.Equal(7.25D, lus("PLT-Y"))
+        vendeur.Close()
+    End Sub
+
     <Fact>
     Public Sub ACustomerSavedAfterTheQuotationBoxLoadedIsPickedInIt()
         ' The cache that the customer boxes (TextBoxTiers) read, loaded before the customer exists.
