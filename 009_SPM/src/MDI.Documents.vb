@@ -124,7 +124,7 @@ Partial Public Class MDI
                     frm.Mode = mode
                     frm.IDPN = id
                     AfficheDocument(frm)
-                Case TypeDocument.VendorInvoice, TypeDocument.VendorInvoiceStatus
+                Case TypeDocument.VendorInvoice
                     Dim frm As New FRM_VendorInvoice()
                     frm.Mode = mode
                     frm.IDFacture = id
@@ -134,7 +134,7 @@ Partial Public Class MDI
                     frm.Mode = mode
                     frm.IDFacture = id
                     AfficheDocument(frm)
-                Case TypeDocument.CustomerInvoice, TypeDocument.CustomerInvoiceStatus
+                Case TypeDocument.CustomerInvoice
                     Dim frm As New frm_customerInvoice()
                     frm.Mode = mode
                     frm.IDFacture = id

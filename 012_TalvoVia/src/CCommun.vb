@@ -288,9 +288,9 @@ Public Enum TypeDocument
     ExchangeOrder = EO
     EXCFour = EO
     WorkOrder = WO
-    ' Lists of the client without a document type of their own.
-    CustomerInvoiceStatus = 19
-    VendorInvoiceStatus = 20
+    ' The credit notes, as MDI.OpenFRM_OpenDoc looks them up in the credit note lists.
+    CustomerInvoiceStatus = CNC
+    VendorInvoiceStatus = CNF
     ' The name under which MDI.OpenFRM_OpenDoc tests the part numbers that Stock > PN > Open passes.
     PurchaseNoticeReturned = PN
     ' The requisition whose line FRM_RequisitionInfos shows.

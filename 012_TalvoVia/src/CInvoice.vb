@@ -164,13 +164,13 @@ Public MustInherit Class CInvoice
             StringBuilder.Append(IDUser).Append(", """)
             Select Case IdTypeFacture
                 Case eTypeFacture.CreditNote
-                    iIDSousType = 11
+                    iIDSousType = TypeDocument.CNC
                 Case eTypeFacture.Facture
-                    iIDSousType = 10
+                    iIDSousType = TypeDocument.CInvoice
                 Case eTypeFacture.BonLivraison
-                    iIDSousType = 12
+                    iIDSousType = TypeDocument.VInvoive
                 Case eTypeFacture.BonRetour
-                    iIDSousType = 13
+                    iIDSousType = TypeDocument.CNF
                 Case Else
                     Throw New Exception("cinvoice.save : type de facture '" & IdTypeFacture & "' non géré.")
 
