@@ -178,6 +178,11 @@ Public MustInherit Class CInvoice
             StringBuilder.Append(Date.Now).Append(""", " & iIDSousType & ")")
             dbAccess.executeRequeteAction(StringBuilder.ToString)
             StringBuilder = New StringBuilder
+            ' The number the Number button shows is the format's next one, not taken yet: the save
+            ' takes it, as modifyGeneralInfos does. A number already taken has moved the counter on.
+            Dim DocType As New CDocType
+            DocType.setDBAccess(dbAccess)
+            If DocType.getNextDocNumber(IDFormat, True) = Numero Then DocType.getNextDocNumber(IDFormat, False)
 
         End If
         dbAccess.executeRequeteAction("update numdoc set libelle = '" & Replace(Numero, "'", "''") & "' where idnumdoc = " & IDNumDoc)
