@@ -276,10 +276,11 @@ INSERT INTO TYPEFACTURE ([IDTYPEFACTURE], [LIBELLE], [ISFACTURE]) VALUES (1, 'Cu
 INSERT INTO TYPEFACTURE ([IDTYPEFACTURE], [LIBELLE], [ISFACTURE]) VALUES (2, 'Vendor invoice', 1)
 INSERT INTO TYPEFACTURE ([IDTYPEFACTURE], [LIBELLE], [ISFACTURE]) VALUES (3, 'Customer credit note', 0)
 INSERT INTO TYPEFACTURE ([IDTYPEFACTURE], [LIBELLE], [ISFACTURE]) VALUES (4, 'Vendor credit note', 0)
--- Document types an invoice is made from (idTypeDoc: CCustomerInvoice/CVendorInvoice.getInfosLignes); NOM is a
+-- Document types an invoice is made from (idTypeDoc: CCustomerInvoice/CVendorInvoice.getInfosLignes; the customer
+-- invoice window and its print read 0 as a requisition, 1 as a repair requisition); NOM is a
 -- string key (CDonneeStandard.translate). The updater removes 3 from the customer list.
-INSERT INTO CONST_TYPEFACTURERRQ ([ID], [NOM]) VALUES (1, 'BD_Requisition')
-INSERT INTO CONST_TYPEFACTURERRQ ([ID], [NOM]) VALUES (2, 'BD_RepairRequisition')
+INSERT INTO CONST_TYPEFACTURERRQ ([ID], [NOM]) VALUES (0, 'BD_Requisition')
+INSERT INTO CONST_TYPEFACTURERRQ ([ID], [NOM]) VALUES (1, 'BD_RepairRequisition')
 INSERT INTO CONST_TYPEFACTURERO ([ID], [NOM]) VALUES (1, 'BD_PO')
 INSERT INTO CONST_TYPEFACTURERO ([ID], [NOM]) VALUES (2, 'BD_RepairRO')
 INSERT INTO CONST_TYPEFACTURERO ([ID], [NOM]) VALUES (3, 'BD_ExchangeOrder')

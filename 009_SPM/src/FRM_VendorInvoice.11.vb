@@ -114,6 +114,7 @@ Partial Public Class FRM_VendorInvoice
 
     Private Sub initTypeFacture()
 
+        Bind_TypeFacture.DataSource = DonneesStandard.TypesFactureRO
         ' This selects the invoice type whose value matches the document type of the loaded
         ' invoice.
         cbx_typefacture.SelectedValue = Facture.idTypeDoc

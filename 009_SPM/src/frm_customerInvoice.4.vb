@@ -52,6 +52,7 @@ Partial Public Class frm_customerInvoice
         cbx_optioncalculinvoice.Items.Add(GetLocalStr(CModeCompensation.OnNetRevenue.HeaderResx))
     End Sub
     Private Sub initTypeFacture()
+        Bind_TypeFacture.DataSource = DonneesStandard.TypesFactureRRQ
         cbx_typefacture.SelectedValue = facture.idTypeDoc
     End Sub
     Private Sub FRM_CustomerInvoice_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
