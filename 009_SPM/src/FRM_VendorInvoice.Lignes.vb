@@ -101,6 +101,14 @@ Partial Public Class FRM_VendorInvoice
         If Ligne.PrixUnitaire <> 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_DISCOUNT).Value = 1 - Ligne.PrixUnitaireRemise / Ligne.PrixUnitaire
         CalculMontantFrais(IndexLigne, IndexSpread, IndexSheet)
         afficheCertif(SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_CERTIFICATION), Ligne.Certif)
+        ' La commande fournisseur de la ligne figure (une fois) dans les commandes de la facture.
+        If Facture.idTypeDoc > 1 OrElse Ligne.IDCommande = 0 Then Exit Sub
+        For j As Integer = 0 To FPS_ORDERS_Sheet1.RowCount - 1
+            If CInt(ConvertDBNull(FPS_ORDERS_Sheet1.Cells(j, FPS_COL_VENDORINVOICE_ORDER_IDORDER).Value, 0)) = Ligne.IDCommande Then Exit Sub
+        Next
+        FPS_ORDERS_Sheet1.RowCount += 1
+        FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, FPS_COL_VENDORINVOICE_ORDER_IDORDER).Value = Ligne.IDCommande
+        FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, FPS_COL_VENDORINVOICE_ORDER_NUMBER).Value = Ligne.NumeroCommande
     End Sub
 
     ''' <summary>
