@@ -375,6 +375,8 @@ SELECT IDEXP, NUMDOC, ISDROPSHIP, FLAGINTERSITE, CODECLIENT, NOMCLIENT, CODETRAN
 CMDCLIENT, AWB, DOCEXPORT, DATEEXP, DATEDOCDOUANE, DATEHANDDELIVERED, DATECOLLECTEDBYFA, DATESHIPPED
 , types.libelle as TYPES
 , IDCLIENT -- IDCLIENT: read by the delivery code (select idclient from vlist_delivery)
+, IDSITE, IDPACKINGLIST -- and, with SHIPDATE (as VEXP_SHIPDATE gives it), by the packing list's delivery picker (CListInfos_Delivery)
+, case when DATECOLLECTEDBYFA is null then case when DATESHIPPED is null then DATEHANDDELIVERED else DATESHIPPED end else DATECOLLECTEDBYFA end as SHIPDATE
 FROM VEXP
 left join types on types.idtypes = vexp.idtypes
 GO

@@ -189,8 +189,9 @@ Public Class FRM_NewList
         setTooManyLinesVisibility(False)
     End Sub
 
-    Private Sub FRM_NewList_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
-        ' The filter mode is set again only on the first activation.
+    Private Sub FRM_NewList_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated, Me.Shown
+        ' The filter mode is set again only on the first activation (or first showing: Mono, with no
+        ' window manager, activates no dialog, whose grid then lacks the filter column).
         If Not m_alreadyActivated Then
             m_gb.setModeFiltre(Me)
         End If
