@@ -994,6 +994,9 @@ Public Class CGridBinder
             ' Permet de rajouter une ligne contenant le filtre par dessus la grille
             Dim ligneInfoFiltre As DataRowView = DirectCast(m_bind.AddNew(), DataRowView)
             ligneInfoFiltre("filtre") = 19
+            ' Ended here: Mono's AddNew leaves the position where it was, so the Position below does
+            ' not end the new row, which would stay out of the sort, last under the data.
+            ligneInfoFiltre.EndEdit()
         End If
 
         m_bind.Position = 0
