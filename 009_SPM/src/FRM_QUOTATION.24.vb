@@ -548,6 +548,7 @@ Partial Public Class FRM_QUOTATION
     ''' <summary>
     ''' Imprime le devis enregistré (les changements en cours le sont d'abord), comme la liste des
     ''' devis : le rapport choisi reçoit les données de getPrintInfos, en aperçu sans imprimante.
+    ''' Le choix « envoyé » du rapport trace l'envoi (UpdateStatutAndBTN).
     ''' </summary>
     Public Sub PrintDocument() Implements I_MdiDocument.PrintDocument
         If Changement Then
@@ -555,7 +556,8 @@ Partial Public Class FRM_QUOTATION
         End If
         If Quotation.IDDevis = 0 Then Exit Sub
         Try
-            Dim fenetreImpression As New Frm_SelectOnlyReport("QUOT")
+            Dim fenetreImpression As New FRM_SelectReport("QUOT", True, FRM_SelectReport.TypeDoc.Quotation, Quotation.IDDevis)
+            fenetreImpression.GetSetInfosEnvoi = Quotation.InfosEnvoi
             If fenetreImpression.ShowDialog() = DialogResult.OK AndAlso fenetreImpression.FileName <> "" Then
                 DebutAttente()
                 Dim LR As New CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -571,6 +573,12 @@ Partial Public Class FRM_QUOTATION
                 Else
                     LR.PrintOptions.PrinterName = fenetreImpression.GetPrinter
                     LR.PrintToPrinter(1, False, 0, 0)
+                End If
+                ' Envoyé : l'envoi est tracé, le statut passe à envoyé s'il ne l'est pas déjà (ou clôturé) ;
+                ' l'envoi tracé n'est pas repris par le prochain enregistrement.
+                If fenetreImpression.RDB_SENT.Checked Then
+                    UpdateStatutAndBTN(CType(fenetreImpression.GetSetInfosEnvoi, TalvoVia.CDevisClient.SEnvoi), Quotation.InfosStatut.IDStatut < Global.TalvoVia.Statut.Quotation.Envoyée)
+                    Quotation.InfosEnvoi.IDOperateur = 0
                 End If
             End If
         Catch ex As Exception

@@ -311,6 +311,7 @@ Partial Public Class FRM_QUOTATION
         ' The server trace is always written. Status and buttons are refreshed only when the
         ' status itself changes.
         If flgUpdateStatut = True Then
+            Quotation.InfosStatut.IDStatut = Global.TalvoVia.Statut.Quotation.Envoyée
             UpdateTBXStatut()
             UpdateBtnChangeToReq()
             UpdateBtnSendQTN()
