@@ -356,6 +356,7 @@ Partial Public Class FRM_QUOTATION
                         ' Réinitialisation des booleens de changement
                         ReinitBooleensChangement()
                         UpdateBtnSendQTN()
+                        UpdateTBXStatut()
 
                         InitModeOuverture()
 
