@@ -281,8 +281,9 @@ Partial Public Class FRM_RFQ
                 TabRFQ.GetSetInfosRFQ = MonRFQ
 
                 Dim InfosDevis As New RSRFQ.SInfosDevis
-                ' A new RFQ starts with a quote dated today.
+                ' A new RFQ starts with a quote dated today, at the status set above.
                 InfosDevis.DateDevis = AujourdHui
+                InfosDevis.IDStatut = MonRFQ.InfosStatut.IDStatut
                 TabRFQ.SetInfosDevis = InfosDevis
 
             Else
