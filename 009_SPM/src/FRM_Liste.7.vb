@@ -275,9 +275,10 @@ Partial Public Class FRM_Liste
                     If j > 1 Then
                         txtMessage = ressource.GetString("Question_DeleteSelectedItems")
                     Else
+                        ' The vendor list has its approved column before the code and the name.
                         txtMessage = ressource.GetString("Question_DeleteVendor") & " " & _
-                                    FPS_LISTE_Sheet1.Cells(FPS_LISTE_Sheet1.ActiveRowIndex(), FPS_COL_LISTEFOUR_CODE).Value & " - " & _
-                                    FPS_LISTE_Sheet1.Cells(FPS_LISTE_Sheet1.ActiveRowIndex(), FPS_COL_LISTEFOUR_NOM).Value & " ?"
+                                    FPS_LISTE_Sheet1.Cells(FPS_LISTE_Sheet1.ActiveRowIndex(), FPS_COL_LISTEFOUR_CODE + 1).Value & " - " & _
+                                    FPS_LISTE_Sheet1.Cells(FPS_LISTE_Sheet1.ActiveRowIndex(), FPS_COL_LISTEFOUR_NOM + 1).Value & " ?"
                     End If
                     If MessageBox.Show(txtMessage, ressource.GetString("Title_Vendor"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = System.Windows.Forms.DialogResult.Yes Then
                         DebutAttente()

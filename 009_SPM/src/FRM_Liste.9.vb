@@ -52,11 +52,12 @@ Partial Public Class FRM_Liste
                             ligneFin = FPS_LISTE_Sheet1.GetSelection(i).Row + FPS_LISTE_Sheet1.GetSelection(i).RowCount - 1
                             For ligne As Integer = ligneDebut To ligneFin
                                 ' Same three-slot layout as the client list, but every selected
-                                ' row is taken, not just the active one.
+                                ' row is taken, not just the active one. The vendor list has its
+                                ' approved column (CVendor.getListe) before the code and the name.
                                 Dim objID(2) As Object
                                 objID(0) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEFOUR_IDTIERS).Value
-                                objID(1) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEFOUR_CODE).Value
-                                objID(2) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEFOUR_NOM).Value
+                                objID(1) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEFOUR_CODE + 1).Value
+                                objID(2) = FPS_LISTE_Sheet1.Cells(ligne, FPS_COL_LISTEFOUR_NOM + 1).Value
                                 SelectedID.Add(objID)
                             Next
                         Next

@@ -210,7 +210,8 @@ Partial Public Class FRM_Liste
                 ColonneFocus = Constantes.FPS_COL_LISTEATA_LIBELLE
 
             ElseIf TypeQuoi = TypeListe.ListeFournisseur Then
-                ColonneFocus = Constantes.FPS_COL_LISTEFOUR_CODE
+                ' After the vendor list's approved column.
+                ColonneFocus = Constantes.FPS_COL_LISTEFOUR_CODE + 1
 
             ElseIf TypeQuoi = TypeListe.ListePN Then
                 ColonneFocus = Constantes.FPS_COL_LISTEPN_PN
