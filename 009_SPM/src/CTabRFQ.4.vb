@@ -957,11 +957,45 @@ Partial Public Class CTabRFQ
     End Sub
 
     ''' <summary>
-    ''' Sending goes through the RFQ window's print: pending changes are saved, then one report
-    ''' covering every vendor tab is shown, from which it is exported or sent.
+    ''' Sends this vendor's request, as the quotation does: its pending changes are saved through the
+    ''' RFQ window, its report is chosen with the sending details and shown; sent, the sending is
+    ''' recorded and the request is at status sent, unless it is already sent or further on.
     ''' </summary>
     Private Sub BTN_Send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Send.Click
-        If FormPrincipale IsNot Nothing Then FormPrincipale.PrintDocument()
+        If FormPrincipale Is Nothing Then Exit Sub
+        If Changement OrElse RFQ.IDRFQ = 0 Then
+            If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_RFQ"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.No OrElse Not FormPrincipale.EnregistreRFQ(True) Then Exit Sub
+        End If
+        If RFQ.IDRFQ = 0 Then Exit Sub
+        Try
+            Dim Choix As New FRM_SelectReport("RFQ", True, FRM_SelectReport.TypeDoc.RFQ, RFQ.IDRFQ)
+            Choix.GetSetInfosEnvoi = RFQ.InfosEnvoi
+            If Choix.ShowDialog() = DialogResult.OK AndAlso Choix.FileName <> "" Then
+                DebutAttente()
+                Dim Document As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                Document.Load(Choix.FileName)
+                Document.SetDataSource(webRFQ.getPrintInfos(New Integer() {RFQ.IDRFQ}, -1, Nothing))
+                Dim Rapport As New FRM_Report(ressource.GetString("Title_RFQ"))
+                Rapport.MdiParent = FormPrincipale.MdiParent
+                Rapport.FenetreParent = FormPrincipale
+                Rapport.CRV_Viewer.ReportSource = Document
+                Rapport.ExportFileName = RFQ.Numero
+                Rapport.Show()
+                If Choix.RDB_SENT.Checked Then
+                    Dim ChangeStatut As Boolean = RFQ.InfosStatut.IDStatut < Global.TalvoVia.Statut.RFQ.Envoyée
+                    webRFQ.setPrintTraceInfo(RFQ.IDRFQ, CType(Choix.GetSetInfosEnvoi, CRFQ.SEnvoi), ChangeStatut)
+                    ' The sending recorded is not recorded again by the next save.
+                    RFQ.InfosEnvoi.IDOperateur = 0
+                    If ChangeStatut Then RFQ.InfosStatut.IDStatut = Global.TalvoVia.Statut.RFQ.Envoyée
+                    TBX_STATUS.Text = ressource.GetString(ComboSpreadStatus.SearchValue(RFQ.InfosStatut.IDStatut))
+                End If
+            End If
+        Catch ex As Exception
+            Dim Msg As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_RFQ"), FRM_Erreur.MessageErreurIcone.Error)
+            Msg.ShowDialog()
+            Msg.Dispose()
+        End Try
+        FinAttente(False)
     End Sub
 #End Region
 
