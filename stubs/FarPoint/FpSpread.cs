@@ -88,7 +88,7 @@ namespace FarPoint.Win.Spread
         public bool AllowDragDrop { get; set; }
         public TabStrip TabStrip { get; } = new TabStrip();
         public SheetViewCollection Sheets { get { return sheets; } }
-        public Control EditingControl { get { return editor; } }
+        public Control EditingControl { get { return editor ?? closingEditor; } }
 
         /// <summary>Setting False leaves the cell being edited, keeping what was typed.</summary>
         public bool EditMode { get { return editor != null; } set { if (value) { var s = ActiveSheet; if (s != null) BeginEdit(s, s.ActiveRowIndex, s.ActiveColumnIndex, null); } else EndEdit(true); } }
@@ -769,7 +769,15 @@ namespace FarPoint.Win.Spread
         #endregion
 
         #region editing
-        Control editor; CT.CellType editType; SheetView editSheet; int editRow, editCol;
+        Control editor, closingEditor; CT.CellType editType; SheetView editSheet; int editRow, editCol;
+
+        /// <summary>A cell being edited holds what is typed in its editor (the value that the editor would give it).</summary>
+        internal bool EditorValue(SheetView s, int row, int col, out object value)
+        {
+            value = null;
+            if (editor == null || s != editSheet || row != editRow || col != editCol) return false;
+            try { value = editType.GetEditorValue(); return true; } catch (Exception) { return false; }
+        }
 
         static bool CanEdit(SheetView s) { return s.OperationMode == OperationMode.Normal || s.OperationMode == OperationMode.RowMode; }
 
@@ -840,7 +848,7 @@ namespace FarPoint.Win.Spread
             }
         }
 
-        /// <summary>Leaves edit mode; on commit the editor's value goes to the cell and Change is raised.</summary>
+        /// <summary>Leaves edit mode; on commit the editor's value goes to the cell and Change is raised, then EditModeOff.</summary>
         void EndEdit(bool commit)
         {
             var ctl = editor;
@@ -868,7 +876,9 @@ namespace FarPoint.Win.Spread
             editSheet = null;
             if (hadFocus) Focus();
             Invalidate();
-            EditModeOff?.Invoke(this, EventArgs.Empty);
+            // the editor is still the EditingControl while EditModeOff is raised
+            closingEditor = ctl;
+            try { EditModeOff?.Invoke(this, EventArgs.Empty); } finally { closingEditor = null; }
         }
         #endregion
 

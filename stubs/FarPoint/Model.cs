@@ -72,7 +72,11 @@ namespace FarPoint.Win.Spread
         CellData D { get { return sheet.Data(area, row, col, true); } }
         CellData R { get { return sheet.Data(area, row, col, false); } }
 
-        public object Value { get { return sheet.GetValue(area, row, col); } set { sheet.SetValue(area, row, col, value); } }
+        public object Value
+        {
+            get { object v; return area == Area.Data && sheet.Owner != null && sheet.Owner.EditorValue(sheet, row, col, out v) ? v : sheet.GetValue(area, row, col); }
+            set { sheet.SetValue(area, row, col, value); }
+        }
         public string Text
         {
             get { return sheet.FormatValue(sheet.GetCellType(area, row, col), Value); }
