@@ -45,6 +45,9 @@ Partial Public Class FRM_RepairReq
         ' Pending edits in bound controls are pushed to the data before GetChanges runs, so edits
         ' still in progress are not lost.
         Me.Validate()
+        ' The purchase price (labour + spares) is written by code into a read-only box that focus never leaves: its
+        ' value is pushed into the line here (Mono's EndEdit does not read the boxes back), an empty box keeps the line's.
+        If m_req.Ligne IsNot Nothing AndAlso PRIXUNITATextBox.Text <> "" Then PRIXUNITATextBox.DataBindings("Text").WriteValue()
         Me.endEdit()
         If (Me.verifChampsObligatoires() = eResultatValidation.NotOk) OrElse (Me.verifChampsObligatoires = eResultatValidation.AlertNotOK) Then
             FinAttente(False)
