@@ -204,7 +204,8 @@ Partial Public Class FRM_RepairOrder
         Me.Validate()
         ' Le prix unitaire (main-d'oeuvre + pièces) est écrit par le code dans une boîte en lecture seule que le
         ' focus ne quitte jamais : sa valeur est poussée dans la ligne ici (l'EndEdit de Mono ne relit pas les boîtes).
-        If m_ro.Ligne IsNot Nothing Then PRIXUNITATextBox.DataBindings("Text").WriteValue()
+        ' Une boîte vide (commande faite d'une demande sans prix) laisse la ligne telle quelle, comme .NET.
+        If m_ro.Ligne IsNot Nothing AndAlso PRIXUNITATextBox.Text <> "" Then PRIXUNITATextBox.DataBindings("Text").WriteValue()
         endEdit()
         If verifChampsObligatoires() <> eResultatValidation.Ok Then
             FinAttente(False)
