@@ -422,6 +422,11 @@ Partial Public Class FRM_ExcClient
         m_calcul.calculTotaux()
     End Sub
 
+    Private Sub m_calcul_PropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles m_calcul.PropertyChanged
+        ' Mono's BindingSource does not pass the calculator's changes on to the total, VAT and markup boxes.
+        Bind_Calcul.ResetBindings(False)
+    End Sub
+
     ''' <summary>
     ''' The computed sale price goes into the line. The text box handler is taken off meanwhile so
     ''' that the bound text box does not send the same value back to the calculation.

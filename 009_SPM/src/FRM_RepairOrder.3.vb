@@ -348,6 +348,11 @@ Partial Public Class FRM_RepairOrder
         m_calcul.calculTotaux()
     End Sub
 
+    Private Sub m_calcul_PropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles m_calcul.PropertyChanged
+        ' Mono's BindingSource does not pass the calculator's changes on to the total and VAT boxes.
+        Bind_Calcul.ResetBindings(False)
+    End Sub
+
     Private Sub btn_miscCosts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_miscCosts.Click
         Dim frm As New FRM_Cost(CBX_CURRENCY.SelectedValue, lbl_Devise1.Text, getExchangeRates(CDate(dtp_exchangeRateDate.Value.ToShortDateString)))
         frm.FenetreParent = Me

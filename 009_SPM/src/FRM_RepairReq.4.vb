@@ -389,6 +389,10 @@ Partial Public Class FRM_RepairReq
         ' Any change to the extra costs total recalculates all prices.
         m_calcul.calculTotaux()
     End Sub
+    Private Sub m_calcul_PropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles m_calcul.PropertyChanged
+        ' Mono's BindingSource does not pass the calculator's changes on to the total, VAT and markup boxes.
+        Bind_Calcul.ResetBindings(False)
+    End Sub
     Private Sub m_calcul_PrixVenteChanged(ByVal value As Decimal) Handles m_calcul.PrixVenteChanged
         ' The handler is detached while the computed sale price goes into the row, so the bound
         ' text box refresh does not send the same value back into m_calcul.PrixV; it is attached
