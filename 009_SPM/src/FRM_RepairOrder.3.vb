@@ -326,14 +326,15 @@ Partial Public Class FRM_RepairOrder
         m_calcul.ExchangeRateDate = dtp_exchangeRateDate.Value
     End Sub
 
+    ' The order's price, in its line's currency, is the price that the calculator totals (as in FRM_ExcFour).
     Private Sub IDDEVISEAComboBox_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IDDEVISEAComboBox.SelectedValueChanged
-        m_calcul.IdDeviseA = CInt(IDDEVISEAComboBox.SelectedValue)
+        m_calcul.IdDeviseV = CInt(IDDEVISEAComboBox.SelectedValue)
     End Sub
 
     Private Sub PRIXUNITATextBox_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PRIXUNITATextBox.TextChanged
         Dim prix As Decimal = 0
-        If Decimal.TryParse(PRIXUNITATextBox.Text, prix) AndAlso m_calcul.PrixA <> prix Then
-            m_calcul.PrixA = prix
+        If Decimal.TryParse(PRIXUNITATextBox.Text, prix) AndAlso m_calcul.PrixV <> prix Then
+            m_calcul.PrixV = prix
         End If
     End Sub
 

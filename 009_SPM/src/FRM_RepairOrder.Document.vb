@@ -65,6 +65,7 @@ Partial Public Class FRM_RepairOrder
 
             Bind_Calcul.DataSource = m_calcul
             m_calcul.setFransManager(m_ro.FraisManager)
+            If Not m_ro.CMD.IsIDTIERS_REPAIRSHOPNull Then m_calcul.IdClient = m_ro.CMD.IDTIERS_REPAIRSHOP
             m_calcul.setChargementEnCours(False)
             m_calcul.Qty = 1
             If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation AndAlso m_ro.CMD.IsNUMDOCNull Then initDocNumber()
@@ -249,6 +250,7 @@ Partial Public Class FRM_RepairOrder
     ''' </summary>
     Private Sub repairShopChanged(ByVal idTiers As Integer)
         m_ro.CMD.IDTIERS_REPAIRSHOP = idTiers
+        m_calcul.IdClient = idTiers
         updateRepairAddress()
     End Sub
 
