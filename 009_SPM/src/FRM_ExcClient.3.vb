@@ -153,6 +153,8 @@ Partial Public Class FRM_ExcClient
             If .IsIDCURRENCYNull Then .IDCURRENCY = GetIDDeviseDefaut()
 
             '----| criticité de la commande
+            ' Mono's combo loses its selection when the order's empty priority is pushed to it; .NET keeps the list's position.
+            If .IsIDCRITICITENull Then cbx_PriorityLevels.SelectedIndex = Bind_PriorityLevels.Position
             If .IsIDCRITICITENull Then .IDCRITICITE = cbx_PriorityLevels.SelectedValue
 
         End With

@@ -67,6 +67,8 @@ Public Class USR_General
         Me.Bind_Site.DataSource = rs_RepairReq.getListeSites(User.IDUser)
         Me.Bind_Devises.DataSource = DonneesStandard
         Me.Bind_PriorityLevel.DataSource = DonneesStandard
+        ' Mono's combo loses its selection when its list is reset; .NET keeps it at the list's position.
+        CBX_PRIORITYLEVEL.SelectedIndex = Bind_PriorityLevel.Position
     End Sub
     Private Sub BTN_NUMBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NUMBER.Click
         Dim frmAffect As New FRM_SelectFormat(FRM_SelectFormat.TypeDeDoc.Order, FRM_SelectFormat.SousTypeDeDoc.RRQ, CBX_SITE.SelectedValue)
