@@ -40,8 +40,9 @@ Partial Public Class FRM_RepairReq
         Bind_RepairType.DataSource = DonneesStandard.RepairTypes
         initCbxChoixClient()
         initValidator()
-        AfficheDocument()
+        ' Ready before AfficheDocument shows the line's repair station.
         tbx_repairStation.initControl(AddressOf repairStationChanged, True, Nothing)
+        AfficheDocument()
         InitModeOuverture()
         Doc.ChargementEnCours = False
     End Sub
