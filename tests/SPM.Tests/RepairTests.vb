@@ -19,13 +19,115 @@ Public Class RepairTests
         SPM.Module1.LitParametres()
         SPM.Module1.CreeServices()
         Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        Execute("DELETE FROM TVA WHERE IDTVA = 9034")
+        Execute("INSERT INTO TVA (IDTVA, LIBELLE) VALUES (9034, '20')")
+        Execute("DELETE FROM REF WHERE IDREF = 9734")
+        Execute("INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, REPARABLE) VALUES (9734, 'PN-34', 1, 0, 1)")
         SPM.Module1.CreeFenetrePrincipale()
         SPM.Module1.m_MDI.Show()
         Application.DoEvents()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        m_garde.Dispose()
         SPM.Module1.m_MDI.Dispose()
+    End Sub
+
+    Private Function Execute(ByVal requete As String) As Object
+        Using cn As New System.Data.SqlClient.SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Return New System.Data.SqlClient.SqlCommand(requete, cn).ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>Answers Yes (the first button) to the questions of File > Save.</summary>
+    Private ReadOnly m_garde As New System.Windows.Forms.Timer With {.Interval = 500}
+
+    ''' <summary>
+    ''' A requisition of CUST1 for PN-34 at VEND1, saved with its labour 100 and spares 50 in EUR but no purchase
+    ''' price, opened as the list's Open does.
+    ''' </summary>
+    Private Function OuvreDemande(ByVal numdoc As String) As SPM.FRM_RepairReq
+        Dim req As New TalvoVia.CRepairReq
+        req.CMD.IDCLIENT = 3
+        req.CMD.IDSITE = 1
+        req.CMD.IDDEVISE = 2
+        req.CMD.IDCRITICITE = 1
+        req.CMD.IDTVA = 9034
+        req.CMD.NUMDOC = numdoc
+        req.CMD.REFCLIENT = numdoc
+        req.CMD.IDFORMAT = 8
+        req.CMD.IDUSER_DOC = 1
+        req.CMD.DATECMD = Date.Today
+        req.CMD.DATERECEPTIONCMD = Date.Today
+        req.Ligne = New TalvoVia.DTS_rep_lgncmdclient
+        Dim line = req.Ligne.TBL_REP_LGNCMDCLIENT.NewTBL_REP_LGNCMDCLIENTRow
+        line.IDREF = 9734
+        line.PN = "PN-34"
+        line.DESCRIPTION = "Pump"
+        line.QTYTOREPAIR = 1
+        line.IDREPAIRSTATION = 4
+        line.IDREPAIRTYPE = 2
+        line.IDCOND = 5
+        line.IDINCOTERM = 1
+        line.REPAIRLEADTIME = 10
+        line.IDDEVISEA = 2
+        line.IDDEVISEV = 2
+        line.PRIXLABOR = 100
+        line.PRIXSPARES = 50
+        line.EXCHANGERATEDATE = Date.Today
+        req.Ligne.TBL_REP_LGNCMDCLIENT.AddTBL_REP_LGNCMDCLIENTRow(line)
+        req.Dataset.AcceptChanges()
+        req.CMD.SetAdded()
+        AddHandler m_garde.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                         f.Controls.OfType(Of Button)().First().PerformClick()
+                                     Next
+                                 End Sub
+        m_garde.Start()
+        SPM.CDocMDI.open(Of SPM.FRM_RepairReq)(CInt(SPM_Core.Module1.rs_RepairReq.save(req, 1).idCmd(0)))
+        Application.DoEvents()
+        Return SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairReq)().Last()
+    End Function
+
+    ' Create RO on a requisition saved without its purchase price opens an order whose price box is empty: File >
+    ' Save stores the order (writing the empty box back threw under Mono), and its DN and RF buttons find it saved
+    ' (issue 34).
+    <Fact>
+    Public Sub AnOrderMadeFromARequisitionWithoutPurchasePriceIsSaved()
+        Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-34A")
+        CType(Membre(frm, "btn_createRO"), Button).PerformClick()
+        Application.DoEvents()
+        Dim ro As SPM.FRM_RepairOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
+        Assert.Equal("", CType(Membre(ro, "PRIXUNITATextBox"), TextBox).Text)
+        ro.SaveDocument()
+        Application.DoEvents()
+        Assert.False(ro.Modified)
+        Assert.Equal("VEND1:100", CStr(Execute("SELECT T.CODE + ':' + CAST(CAST(L.PRIXLABOR AS INT) AS VARCHAR) FROM REP_CMDFOUR C JOIN REP_LGNCMDFOUR L ON L.IDDOCPARENT = C.ID JOIN TIERS T ON T.IDTIERS = C.IDTIERS_REPAIRSHOP WHERE C.IDREP_CMDCLIENT = " & frm.Id)))
+    End Sub
+
+    ' Labour 100 + spares 50 and a sale price of 420 typed in a requisition: its purchase price, total, VAT (20 %),
+    ' total incl. VAT and markup show what its CCalculPrix computes, File > Save stores the purchase price, and the
+    ' order made from it shows its total, computed for its repair shop (issue 34).
+    <Fact>
+    Public Sub ARequisitionAndItsOrderShowTheirTotals()
+        Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-34B")
+        Dim Boite = Function(f As Form, nom As String) CType(Membre(f, nom), TextBox)
+        For Each saisie In {"tbx_laborPrice:100", "tbx_sparesPrice:50", "PRIXUNITVTextBox:420"}
+            Dim b As TextBox = Boite(frm, saisie.Split(":"c)(0))
+            b.Text = saisie.Split(":"c)(1)
+            b.DataBindings(0).WriteValue() ' the box left
+        Next
+        Application.DoEvents()
+        Assert.Equal({150D, 420D, 84D, 504D, 180D}, {"PRIXUNITATextBox", "tbx_Total", "tbx_Tva", "tbx_TotalTva", "tbx_markup"}.Select(Function(b) Decimal.Parse(Boite(frm, b).Text)).ToArray())
+        frm.SaveDocument()
+        Application.DoEvents()
+        Assert.Equal(150D, CDec(Execute("SELECT L.PRIXUNITA FROM REP_LGNCMDCLIENT L WHERE L.IDDOCPARENT = " & frm.Id)))
+
+        CType(Membre(frm, "btn_createRO"), Button).PerformClick()
+        Application.DoEvents()
+        Dim ro As SPM.FRM_RepairOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
+        Assert.Equal(150D, Decimal.Parse(Boite(ro, "tbx_Total").Text))
     End Sub
 
     ' File > Save on a new requisition whose line lacks its condition, incoterm and lead time:
