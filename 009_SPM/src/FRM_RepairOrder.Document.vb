@@ -65,6 +65,7 @@ Partial Public Class FRM_RepairOrder
 
             Bind_Calcul.DataSource = m_calcul
             m_calcul.setFransManager(m_ro.FraisManager)
+            If Not m_ro.CMD.IsIDTIERS_REPAIRSHOPNull Then m_calcul.IdClient = m_ro.CMD.IDTIERS_REPAIRSHOP
             m_calcul.setChargementEnCours(False)
             m_calcul.Qty = 1
             If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation AndAlso m_ro.CMD.IsNUMDOCNull Then initDocNumber()
@@ -204,7 +205,8 @@ Partial Public Class FRM_RepairOrder
         Me.Validate()
         ' Le prix unitaire (main-d'oeuvre + pièces) est écrit par le code dans une boîte en lecture seule que le
         ' focus ne quitte jamais : sa valeur est poussée dans la ligne ici (l'EndEdit de Mono ne relit pas les boîtes).
-        If m_ro.Ligne IsNot Nothing Then PRIXUNITATextBox.DataBindings("Text").WriteValue()
+        ' Une boîte vide (commande faite d'une demande sans prix) laisse la ligne telle quelle, comme .NET.
+        If m_ro.Ligne IsNot Nothing AndAlso PRIXUNITATextBox.Text <> "" Then PRIXUNITATextBox.DataBindings("Text").WriteValue()
         endEdit()
         If verifChampsObligatoires() <> eResultatValidation.Ok Then
             FinAttente(False)
@@ -248,6 +250,7 @@ Partial Public Class FRM_RepairOrder
     ''' </summary>
     Private Sub repairShopChanged(ByVal idTiers As Integer)
         m_ro.CMD.IDTIERS_REPAIRSHOP = idTiers
+        m_calcul.IdClient = idTiers
         updateRepairAddress()
     End Sub
 
