@@ -36,7 +36,7 @@ INSERT INTO CONST ([NOM], [VALEUR]) VALUES ('Quotation_PeriodeValiditeDefaut', '
 INSERT INTO CONST ([NOM], [VALEUR]) VALUES ('Quotation_PeriodeValiditeMax', '90')
 GO
 
--- Statuses: one row per code of the Statut enums (012_TalvoVia/src/CConstantes.vb); LIBELLE is <document>_<status>.
+-- Statuses: one row per code of the Statut enums (012_TalvoVia/src/CConstantes.vb); LIBELLE is <document>_<status>, or the Status_ name that CRequisition asks for (REQ 12-13, PO 30-34).
 -- TYPEDOC is the code the readers ask for (RSCache.getListeStatus: PO, QUO, REQ, RFQ; invoices FAC; exchanges EXCSTOCK, EXCVENDOR).
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (1, 'Quotation_EnCours', 'QUO')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (2, 'Quotation_EnAttenteDeValidation', 'QUO')
@@ -47,8 +47,8 @@ INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (6, 'Quotation_Clô
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (7, 'Quotation_ClôturéeRefusée', 'QUO')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (10, 'Requisition_EnCours', 'REQ')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (11, 'Requisition_EnAttenteDeValidation', 'REQ')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (12, 'Requisition_Validée', 'REQ')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (13, 'Requisition_EnAttenteReappro', 'REQ')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (12, 'Status_Validated', 'REQ')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (13, 'Status_InProgressWaitingRestocking', 'REQ')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (14, 'Requisition_EnAttenteExpedition', 'REQ')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (15, 'Requisition_EnCoursExpedition', 'REQ')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (16, 'Requisition_ClôturéeSoldée', 'REQ')
@@ -63,11 +63,11 @@ INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (26, 'RFQ_Clôturé
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (27, 'RFQ_ClôturéeAcceptéeTotalement', 'RFQ')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (28, 'RFQ_ClôturéeRefusée', 'RFQ')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (29, 'RFQ_ClôturéeAnnulée', 'RFQ')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (30, 'PO_EnCours', 'PO')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (31, 'PO_EnAttenteDeValidation', 'PO')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (32, 'PO_Validée', 'PO')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (33, 'PO_EnAttenteReception', 'PO')
-INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (34, 'PO_EnCoursReception', 'PO')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (30, 'Status_InCreation', 'PO')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (31, 'Status_WaitingValidation', 'PO')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (32, 'Status_Validated', 'PO')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (33, 'Status_InProgressWaitingReceipt', 'PO')
+INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (34, 'Status_InProgressInReceipt', 'PO')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (35, 'PO_ClôturéeSoldée', 'PO')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (36, 'PO_ClôturéeTropPercu', 'PO')
 INSERT INTO STATUT ([IDSTATUT], [LIBELLE], [TYPEDOC]) VALUES (37, 'PO_ClôturéeNonSoldée', 'PO')
