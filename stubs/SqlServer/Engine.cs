@@ -937,6 +937,8 @@ namespace SqlServerStandIn
                     if (result.DeclTypes[k] == "" && it[0].T != null && it[0].T.Kind == TokKind.Var && f.Types.TryGetValue(it[0].T.Text, out varType)) { result.DeclTypes[k] = Types.Declared(varType); continue; }
                     // arithmetic on a decimal column (ISNULL(c.TAUX, 0) * 100) is a decimal, even when every value is whole
                     if (result.DeclTypes[k] == "" && ArithmeticOnDecimal(it)) { result.DeclTypes[k] = Types.Declared("decimal(38,6)"); continue; }
+                    // a string literal joined with + (CODE + ' - ' + NOM) is a varchar, even when no row shows it
+                    if (result.DeclTypes[k] == "" && it.Any(x => x.IsOp("+")) && it.Any(x => x.T != null && x.T.Kind == TokKind.Str)) { result.DeclTypes[k] = Types.Declared("varchar(8000)"); continue; }
                     if (result.DeclTypes[k] != "" || it.Count < 2) continue;
                     int e = it.Count > 2 && it[1].IsOp("=") ? 2 : 0;
                     if (e + 1 >= it.Count || !it[e + 1].IsParen) continue;
