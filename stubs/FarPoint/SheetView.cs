@@ -415,10 +415,11 @@ namespace FarPoint.Win.Spread
         object dataSource; internal IList list; PropertyDescriptorCollection props;
         readonly Dictionary<long, SheetView> children = new Dictionary<long, SheetView>();
 
-        /// <summary>A DataSet, DataTable, DataView or list: the rows come from it and bound columns read/write it.</summary>
+        /// <summary>A DataSet, DataTable, DataView or list: the rows come from it and bound columns read/write it.
+        /// A child view answers its parent's source (the DataSet of the relations), as the program reads it.</summary>
         public object DataSource
         {
-            get { return dataSource; }
+            get { return Parent != null ? Parent.DataSource : dataSource; }
             set
             {
                 UnhookList(); children.Clear();
