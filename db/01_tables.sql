@@ -2305,7 +2305,7 @@ CREATE TABLE [dbo].[RECE] (
 	[AWB] varchar(1000),
 	[DATEDOCDOUANE] datetime,
 	[IM4IM5] varchar(1000),
-	[NUMBL] int,
+	[NUMBL] varchar(1000),
 	[IDTRANS] int,
 	[DATE] datetime,
 	[IDNUMDOC] int,
