@@ -67,6 +67,8 @@ Partial Public Class MDI
         initTestCacheLan()
         Me.Text &= " -- " & User.Prenom & " " & User.Nom
 
+        ' Sous Mono, les fenêtres filles lisent une boîte vide comme le nul de sa colonne (LieVidesANull)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler Controls.OfType(Of MdiClient)().First().ControlAdded, Sub(s, a) LieVidesANull(a.Control)
         ' Init : menus + tooltips
         InitMenuExtender(Me.MenuExtender1)
         ' Droits

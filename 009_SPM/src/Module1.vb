@@ -572,6 +572,24 @@ Public Module Module1
     End Sub
 
     ''' <summary>
+    ''' An empty box bound to a column that is not text gives that column's null. Mono's binding fails on it, and
+    ''' Mono's close validates every box, not only the active one as .NET does: a box left empty (or shown empty
+    ''' from a null) kept the window from closing.
+    ''' </summary>
+    Public Sub LieVidesANull(ByVal Controle As Control)
+        For Each Liaison As Binding In Controle.DataBindings
+            AddHandler Liaison.Parse, AddressOf VideANull
+        Next
+        For Each Enfant As Control In Controle.Controls
+            LieVidesANull(Enfant)
+        Next
+    End Sub
+
+    Private Sub VideANull(ByVal sender As Object, ByVal e As ConvertEventArgs)
+        If e.DesiredType IsNot GetType(String) AndAlso TypeOf e.Value Is String AndAlso CStr(e.Value) = "" Then e.Value = DBNull.Value
+    End Sub
+
+    ''' <summary>
     ''' The background of a form and of its containers, by mode (view, modification, creation).
     ''' </summary>
     Public Sub InitBackgroundColor(ByVal Controle As Control, ByVal Couleur As Color)

@@ -558,11 +558,6 @@ Public Class frm_packingList
     Private Sub frm_packingList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         setTitle()
         setAddress()
-        ' An empty count or weight is the column's null, as .NET's formatting reads it (Mono's binding fails on it, and the
-        ' failed validation kept the window from closing).
-        For Each Boite As TextBox In {TextBox1, TextBox2, TextBox3, TextBox4, tbx_totalGrossWeight}
-            AddHandler Boite.DataBindings("Text").Parse, Sub(s, a) If TypeOf a.Value Is String AndAlso CStr(a.Value) = "" Then a.Value = DBNull.Value
-        Next
         m_chargement = False
     End Sub
 

@@ -140,4 +140,21 @@ Public Class MonoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ANewPackingListWithItsCountsLeftEmptyCloses()
+        ' Mono's close validates every box, and its binding failed on the empty counts bound to number columns.
+        Dim Fenetre As SPM.frm_packingList = Ouvre(Of SPM.frm_packingList)("MNU_PACKINGLIST_NEW")
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().ElementAt(1).PerformClick() ' No: the new list is not kept
+                                       Next
+                                   End Sub
+            Garde.Start()
+            Fenetre.Close()
+            Application.DoEvents()
+        End Using
+        Assert.True(Fenetre.IsDisposed)
+    End Sub
+
 End Class
