@@ -396,6 +396,7 @@ Partial Public Class FRM_Site
             Dim f As New FRM_Store
             f.Mode = 2
             f.IDTiers = 0
+            f.IndexDepot = -1
             f.MdiParent = Me.MdiParent
             f.FenetreParent = Me
             AddHandler f.Closing, AddressOf Me.FRM_STORE_Closing

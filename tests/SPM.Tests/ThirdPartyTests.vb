@@ -99,6 +99,29 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub TwoNewStoresOfASiteAreBothListedAndLinkedToIt()
+        Dim site = Ouvre(Of SPM.FRM_Site)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(site, "TBX_CODE"), TextBox).Text = "SITES2"
+        CType(Champ(site, "TBX_NAME"), TextBox).Text = "Site of two stores"
+        ' Stores tab > New, each store saved in its window (which then stands in modification) and closed.
+        For Each code In {"STS2-1", "STS2-2"}
+            CType(Champ(site, "CTXMNU_STORE_NEW"), MenuItem).PerformClick()
+            Application.DoEvents()
+            Dim store As SPM.FRM_Store = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Store)().Last()
+            CType(Champ(store, "TBX_CODE"), TextBox).Text = code
+            CType(Champ(store, "TBX_NAME"), TextBox).Text = "Store " & code
+            Assert.True(CBool(Appelle(store, "EnregistreStore", True)))
+            store.Close()
+            Application.DoEvents()
+        Next
+        Dim stores As FarPoint.Win.Spread.SheetView = CType(Champ(site, "FPS_STORES_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Assert.Equal({"Store STS2-1", "Store STS2-2"}, Enumerable.Range(0, stores.RowCount).Select(Function(r) CStr(stores.Cells(r, SPM.Constantes.FPS_COL_SITE_STORE_NAME).Value)))
+        Assert.True(CBool(Appelle(site, "EnregistreSite", True)))
+        site.Close()
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM RELATIONTIERS INNER JOIN TIERS ON TIERS.IDTIERS = RELATIONTIERS.IDTIERS1 WHERE TIERS.CODE = 'SITES2' AND RELATIONTIERS.TYPE = 'D'")))
+    End Sub
+
+    <Fact>
     Public Sub AStoreIsSavedAndReopenedWithItsCombosFilled()
         Dim store = Ouvre(Of SPM.FRM_Store)(SPM_Core.Module1.ModeOuverture.Creation, 0)
         CType(Champ(store, "TBX_CODE"), TextBox).Text = "STOREB"
