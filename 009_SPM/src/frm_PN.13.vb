@@ -96,25 +96,25 @@ Partial Public Class FRM_PN
     ''' Stop then Start restarts the countdown, so repeated calls within K_TIMER_FILTER produce a
     ''' single tick after input goes quiet. The three methods below work the same way.
     ''' </summary>
-    Private Sub UpdateQuotationList()
+    Private Sub UpdateQuotationList() Handles FPS_QUOTATION_FILTRE.EditChange
         Timer_Quotation.Stop()
         Timer_Quotation.Interval = K_TIMER_FILTER
         Timer_Quotation.Start()
     End Sub
 
-    Private Sub UpdateRequisitionList()
+    Private Sub UpdateRequisitionList() Handles FPS_REQUISITION_FILTRE.EditChange
         Timer_CustOrders.Stop()
         Timer_CustOrders.Interval = K_TIMER_FILTER
         Timer_CustOrders.Start()
     End Sub
 
-    Private Sub UpdateRFQList()
+    Private Sub UpdateRFQList() Handles FPS_RFQ_FILTRE.EditChange
         Timer_RFQ.Stop()
         Timer_RFQ.Interval = K_TIMER_FILTER
         Timer_RFQ.Start()
     End Sub
 
-    Private Sub UpdatePOList()
+    Private Sub UpdatePOList() Handles FPS_PO_FILTRE.EditChange
         Timer_PO.Stop()
         Timer_PO.Interval = K_TIMER_FILTER
         Timer_PO.Start()
