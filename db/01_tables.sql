@@ -721,7 +721,15 @@ CREATE TABLE [dbo].[CRITICITE] (
 GO
 
 CREATE TABLE [dbo].[CUSTOMER_PACKINGLIST] (
-	[IDTIERS] int
+	[ID] int not null identity(1,1) primary key,
+	[IDTIERS] int,
+	[PKG_REQUIRED] bit,
+	[CONTRAT] varchar(1000),
+	[DESCR] varchar(1000),
+	[IDUOM] int,
+	[NOMPRINT] varchar(1000),
+	[USER] int,
+	[DATE] datetime
 )
 GO
 

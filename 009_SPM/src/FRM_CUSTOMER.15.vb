@@ -388,6 +388,8 @@ Partial Public Class FRM_CUSTOMER
         ' An empty packing list gets one blank row so the bound controls have a current record.
         ' That row's state is Added, so getChangement reports a change until it is saved.
         If Customer.Dts_PKG.TBL_CUSTOMER_PACKINGLIST.Rows.Count = 0 Then
+            ' Mono's binding cannot show a null in the check box, which .NET leaves unticked (and saves as 0).
+            Customer.Dts_PKG.TBL_CUSTOMER_PACKINGLIST.PKG_REQUIREDColumn.DefaultValue = False
             Customer.Dts_PKG.TBL_CUSTOMER_PACKINGLIST.Rows.Add(Customer.Dts_PKG.TBL_CUSTOMER_PACKINGLIST.NewRow)
         End If
         bind_pkg.DataSource = Customer.Dts_PKG
