@@ -1351,8 +1351,8 @@ Public Module Constantes
     ' LISTEREQUISITION
     Public Const FPS_COL_LISTEREQUISITION_IDREQUISITION As Integer = 0
     Public Const FPS_COL_LISTEREQUISITION_CODE As Integer = 1
-    Public Const FPS_COL_LISTEREQUISITION_CUSTOMERREF As Integer = 2
-    Public Const FPS_COL_LISTEREQUISITION_TRAY As Integer = 3
+    Public Const FPS_COL_LISTEREQUISITION_CUSTOMERREF As Integer = 4
+    Public Const FPS_COL_LISTEREQUISITION_TRAY As Integer = 9
     ' LISTERFQ
     Public Const FPS_COL_LISTERFQ_IDRFQ As Integer = 0
     Public Const FPS_COL_LISTERFQ_CODE As Integer = 1
