@@ -20,7 +20,8 @@ Public Class DeliveryInvoiceTests
         SPM.Module1.LitParametres()
         SPM.Module1.CreeServices()
         Assert.True(SPM.Module1.Connecte("admin", "admin"))
-        For Each requete In {"DELETE FROM ES WHERE IDLGNE IN (9401, 9402)", "DELETE FROM LGNS WHERE IDLGNS IN (9401, 9402)",
+        For Each requete In {"DELETE FROM FACTURE WHERE IDFACTURE IN (SELECT IDFACTURE FROM LGNFACTURE WHERE IDLGN IN (9401, 9402))",
+                         "DELETE FROM LGNFACTURE WHERE IDLGN IN (9401, 9402)", "DELETE FROM ES WHERE IDLGNE IN (9401, 9402)", "DELETE FROM LGNS WHERE IDLGNS IN (9401, 9402)",
                          "DELETE FROM LGNEXPCLIENT WHERE IDEXP = 9401", "DELETE FROM EXP WHERE IDEXP = 9401",
                          "DELETE FROM RESESTOCK WHERE IDCMDCLIENT = 9401", "DELETE FROM ELIGIBILITE WHERE IDLGNCMDCLIENT IN (9401, 9402)",
                          "DELETE FROM LGNCMDCLIENT WHERE IDCMDCLIENT = 9401", "DELETE FROM INFOSCMDCLIENT WHERE IDCMDCLIENT = 9401",
@@ -52,13 +53,13 @@ Public Class DeliveryInvoiceTests
     Public Sub Dispose() Implements IDisposable.Dispose
     End Sub
 
-    Private Sub Execute(ByVal requete As String)
+    Private Function Execute(ByVal requete As String) As Object
         Using cn As New SqlConnection(m_db.ConnectionString)
             cn.Open()
             Dim cmd As New SqlCommand(requete, cn)
-            cmd.ExecuteNonQuery()
+            Return cmd.ExecuteScalar()
         End Using
-    End Sub
+    End Function
 
     ''' <summary>The requisition delivered as FRM_DELIVERY ships it: both lines selected, 2 of each.</summary>
     Private Sub Livre()
@@ -116,5 +117,51 @@ Public Class DeliveryInvoiceTests
         Assert.Equal(1, Lignes.Length)
         Assert.Equal(4D, Lignes(0).Qte)
         Assert.Equal(25D, Lignes(0).PrixUnitaire)
+    End Sub
+
+    ' The Credit note button of the delivery's customer invoice (2 PN-A, 2 PN-B at 100 and 40): its window credits
+    ' a ticked line with a negative quantity, as its grid and total count it. A ticked line left at 0 is refused;
+    ' at -1 the credit note is saved, and reopens with -1, 1 left to invoice and a total of -100 (issue 41).
+    <Fact>
+    Public Sub ACreditNoteOfACustomerInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
+        Livre()
+        Dim ci As TalvoVia.CCustomerInvoice = InvoiceNumberTests.Facture(New TalvoVia.CCustomerInvoice With {.IDTiers = 3, .Lignes = SPM.Module1.webCustomerInvoice.getInfosLignesCmd(9401, "CUSTOMERINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_CustomerInvoice")
+        ci.IDFacture = SPM.Module1.webCustomerInvoice.save(ci, ci.IDNumDoc, SPM.Module1.User.IDUser)
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Dim Ouvre = Function(avoir As Boolean, id As Integer) As SPM.frm_customerInvoice
+                        Dim f As New SPM.frm_customerInvoice(avoir) With {.Mode = SPM_Core.Module1.ModeOuverture.Modification, .IDFacture = id, .MdiParent = SPM.Module1.m_MDI}
+                        f.open()
+                        Application.DoEvents()
+                        Return f
+                    End Function
+        ' Yes to the questions (create the credit note, save), OK to the refusal.
+        Using Oui As New System.Windows.Forms.Timer With {.Interval = 300}
+            AddHandler Oui.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                         f.Controls.OfType(Of Button)().First().PerformClick()
+                                     Next
+                                 End Sub
+            Oui.Start()
+            Try
+                CType(Membre(Ouvre(False, ci.IDFacture), "BTN_CREDITNOTE"), Button).PerformClick()
+                Dim cn As SPM.frm_customerInvoice = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.frm_customerInvoice)().Last()
+                Dim feuille = CType(Membre(cn, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
+                Clic(cn, "FPS_INVOICE", 0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_SELECTION, New FarPoint.Win.FpCheckBox)
+                cn.SaveDocument()
+                Assert.Equal(0, CInt(Execute("SELECT COUNT(*) FROM FACTURE WHERE IDFACTUREPARENT = " & ci.IDFacture)))
+                feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_QTY).Value = -1D
+                cn.SaveDocument()
+                Assert.Equal(-1D, CDec(Execute("SELECT L.QTE FROM LGNFACTURE L JOIN FACTURE F ON F.IDFACTURE = L.IDFACTURE WHERE L.SELECTIONCREDITNOTE = 1 AND F.IDFACTUREPARENT = " & ci.IDFacture)))
+
+                cn.Close()
+                Dim reouvert As SPM.frm_customerInvoice = Ouvre(True, CInt(Execute("SELECT IDFACTURE FROM FACTURE WHERE IDFACTUREPARENT = " & ci.IDFacture)))
+                feuille = CType(Membre(reouvert, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
+                Assert.Equal({-1D, 1D, -100D}, {CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_QTY).Value), CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_REMAININGQTY).Value),
+                                                CDec(CType(Membre(reouvert, "TBX_TOTALAMOUNT_ET"), TextBox).Text.Replace(" ", ""))})
+            Finally
+                SPM.Module1.m_MDI.Dispose()
+            End Try
+        End Using
     End Sub
 End Class

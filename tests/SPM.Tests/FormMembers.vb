@@ -19,7 +19,7 @@ Friend Module FormMembers
         Dim feuille = CType(Membre(frm, grille & "_Sheet1"), FarPoint.Win.Spread.SheetView)
         If TypeOf ctl Is FarPoint.Win.FpCheckBox Then feuille.Cells(ligne, colonne).Value = True
         feuille.SetActiveCell(ligne, colonne)
-        frm.GetType().GetMethod(grille & "_ButtonClicked", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Membre(frm, grille), New FarPoint.Win.Spread.EditorNotifyEventArgs(Nothing, ctl, ligne, colonne)})
+        frm.GetType().GetMethod(grille & "_ButtonClicked", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(frm, {Membre(frm, grille), New FarPoint.Win.Spread.EditorNotifyEventArgs(Nothing, ctl, ligne, colonne)})
     End Sub
 
 End Module

@@ -29,7 +29,7 @@ Public Class InvoiceNumberTests
     End Sub
 
     ''' <summary>An invoice of Vendor one (or Customer one) on site 1, numbered as the Number button numbers it.</summary>
-    Private Function Facture(Of T As TalvoVia.CInvoice)(ByVal f As T, ByVal sousType As String) As T
+    Friend Shared Function Facture(Of T As TalvoVia.CInvoice)(ByVal f As T, ByVal sousType As String) As T
         f.IDFormat = CInt(SPM.Module1.webDocType.getFormatSubTypeDoc("ORD", sousType, 1).Tables(0).Rows(0)("IDFORMAT"))
         f.Numero = SPM.Module1.webDocType.getNextDocNumber(f.IDFormat, True)
         f.IDSite = 1
