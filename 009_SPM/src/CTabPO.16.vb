@@ -613,6 +613,7 @@ Partial Public Class CTabPO
     ''' </summary>
     Private Sub InitModeOuverture()
         AppliqueModeOuverture(Me, ModeOuverture)
+        AppliqueModeLignes(FPS_PO_Sheet1, ModeOuverture, eCategories.Category_PO)
     End Sub
 
 

@@ -507,6 +507,7 @@ Partial Public Class CTabRFQ
     ''' </summary>
     Public Sub InitModeOuverture()
         AppliqueModeOuverture(Me, ModeOuverture)
+        AppliqueModeLignes(FPS_RFQ_Sheet1, ModeOuverture, eCategories.Category_RFQ)
     End Sub
 
     Public Property Mode() As Integer

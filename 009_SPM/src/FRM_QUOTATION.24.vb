@@ -598,6 +598,7 @@ Partial Public Class FRM_QUOTATION
     ''' </summary>
     Private Sub InitModeOuverture()
         AppliqueModeOuverture(Me, ModeOuverture)
+        AppliqueModeLignes(FPS_PN_Sheet1, ModeOuverture, eCategories.Category_Quotation)
     End Sub
 
 End Class

@@ -731,6 +731,7 @@ Partial Public Class FRM_REQUISITION
     ''' </summary>
     Private Sub InitModeOuverture()
         AppliqueModeOuverture(Me, ModeOuverture)
+        AppliqueModeLignes(FPS_REQUISITION_Sheet1, ModeOuverture, eCategories.Category_Requisition)
     End Sub
 
 End Class

@@ -681,6 +681,7 @@ Partial Public Class FRM_RFQ
     ''' </summary>
     Private Sub InitModeOuverture(ByVal Onglets As Boolean)
         AppliqueModeOuverture(Me, ModeOuverture)
+        AppliqueModeLignes(FPS_RFQ_Sheet1, ModeOuverture, eCategories.Category_RFQ)
         If Onglets Then
             For i As Integer = 1 To TAB_RFQ.TabPages.Count - 1
                 Dim Onglet As CTabRFQ = CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ)

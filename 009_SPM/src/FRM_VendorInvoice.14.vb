@@ -450,6 +450,7 @@ Partial Public Class FRM_VendorInvoice
     ''' </summary>
     Private Sub InitModeOuverture()
         AppliqueModeOuverture(Me, ModeOuverture)
+        AppliqueModeLignes(FPS_INVOICE_Sheet1, ModeOuverture, eCategories.Category_VendorInvoice)
     End Sub
 
 

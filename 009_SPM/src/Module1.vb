@@ -625,6 +625,22 @@ Public Module Module1
     End Sub
 
     ''' <summary>
+    ''' The lines of a document in its opening mode, as the delivery and receipt windows set theirs
+    ''' (their layout leaves them in ExtendedSelect, where no cell can be typed into): outside
+    ''' consultation, for a user who may modify the category, cells are edited and whole rows
+    ''' selected; otherwise rows are only selected.
+    ''' </summary>
+    Friend Sub AppliqueModeLignes(ByVal Lignes As SheetView, ByVal Mode As Integer, ByVal Categorie As eCategories)
+        If Mode <> SPM_Core.Module1.ModeOuverture.Consultation AndAlso GetUserRights(Categorie).R_Modify Then
+            Lignes.OperationMode = OperationMode.Normal
+            Lignes.SelectionPolicy = Model.SelectionPolicy.MultiRange
+            Lignes.SelectionUnit = Model.SelectionUnit.Row
+        Else
+            Lignes.OperationMode = OperationMode.ExtendedSelect
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Enables or disables the context menu items of a control and of its children that change
     ''' the document (their names hold NEW, ADD, DEL, REMOVE, MODIFY or CREATE).
     ''' </summary>
