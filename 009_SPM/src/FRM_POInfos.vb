@@ -497,12 +497,13 @@ Public Class FRM_POInfos
     End Sub
 
     ''' <summary>
-    ''' Opens the order of the active row read-only. Mode and id go through the constructor rather
-    ''' than through properties.
+    ''' Opens the order of the active row, as the PO list does (FRM_PO takes CONSULT, which
+    ''' Visualisation stands on, for its consolidation view); its mode then follows the user's
+    ''' rights. Mode and id go through the constructor rather than through properties.
     ''' </summary>
     Private Sub CTXMNU_PO_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_PO_VIEW.Click
         ' Methode ouvrir Form
-        Dim FEN_PO As New FRM_PO(SPM_Core.Module1.ModeOuverture.Visualisation, FPS_PO_Sheet1.Cells(FPS_PO_Sheet1.ActiveRowIndex, Constantes.FPS_COL_PO_PO_IDPO).Value)
+        Dim FEN_PO As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, FPS_PO_Sheet1.Cells(FPS_PO_Sheet1.ActiveRowIndex, Constantes.FPS_COL_PO_PO_IDPO).Value)
         FEN_PO.MdiParent = MdiParent
         If CType(FEN_PO.open(), Boolean) Then
             FenetresEnfants.Add(FEN_PO)

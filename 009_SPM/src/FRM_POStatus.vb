@@ -1584,7 +1584,7 @@ Public Class FRM_POStatus
         ' Same lookup as for the requisition, on cmdfour.
         Dim ds As DataSet = webFreeRequest.ExecuteRequest("select idcmdfour from cmdfour where numdoc = '" & Replace(numdoc, "'", "''") & "'")
 
-        FRM = New FRM_PO(0, CInt(ds.Tables(0).Rows(0).Item("idcmdfour")))
+        FRM = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, CInt(ds.Tables(0).Rows(0).Item("idcmdfour")))
 
         FRM.MdiParent = MdiParent
 

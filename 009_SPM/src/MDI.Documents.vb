@@ -106,7 +106,9 @@ Partial Public Class MDI
                     frm.IDRFQ = id
                     AfficheDocument(frm)
                 Case TypeDocument.PurchaseOrder
-                    Dim frm As New FRM_PO(mode, id)
+                    ' FRM_PO takes CONSULT (the consultation modes) for its consolidation view: the
+                    ' order opens as the PO list opens it, its mode then set by the user's rights.
+                    Dim frm As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, id)
                     frm.MdiParent = Me
                     If frm.open() Then frm.Show()
                 Case TypeDocument.Receipt
