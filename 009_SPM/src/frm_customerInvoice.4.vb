@@ -578,6 +578,7 @@ Partial Public Class frm_customerInvoice
         initTypeFacture()
         MiseEnFormeSpread()
         MiseEnFormeSpreadInvoice()
+        AppliqueModeLignes(FPS_INVOICE_Sheet1, m_ModeOuverture, eCategories.Category_CustomerInvoice)
 
         If m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
             AfficheGeneralInfos()
