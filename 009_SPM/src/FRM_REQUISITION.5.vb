@@ -622,7 +622,7 @@ Partial Public Class FRM_REQUISITION
 
     Private Sub CTXMNU_PO_VIEW_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_PO_VIEW.Click
         If FPS_PO_GEN_Sheet1.ActiveRowIndex < 0 Then Exit Sub
-        Dim _Frm As New FRM_PO(0, CInt(FPS_PO_GEN_Sheet1.Cells(FPS_PO_GEN_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_GENPO_IDPO).Value))
+        Dim _Frm As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, CInt(FPS_PO_GEN_Sheet1.Cells(FPS_PO_GEN_Sheet1.ActiveRowIndex, Constantes.FPS_COL_REQUISITION_GENPO_IDPO).Value))
         _Frm.MdiParent = Me.MdiParent
         If _Frm.open() Then FenetresEnfants.Add(_Frm)
     End Sub

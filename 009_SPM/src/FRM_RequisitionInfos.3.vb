@@ -9,7 +9,7 @@ Partial Public Class FRM_RequisitionInfos
   Private Sub CTXMNU_PO_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_PO_VIEW.Click
     Dim _Frm As FRM_PO
     ' Opens the order on the active row, even when several rows are selected.
-    _Frm = New FRM_PO(0, CType(Me.FPS_PO_Sheet1.Cells(Me.FPS_PO_Sheet1.ActiveRowIndex, FPS_COL_REQUISITION_PO_IDPO).Value, Integer))
+    _Frm = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, CType(Me.FPS_PO_Sheet1.Cells(Me.FPS_PO_Sheet1.ActiveRowIndex, FPS_COL_REQUISITION_PO_IDPO).Value, Integer))
     _Frm.MdiParent = Me.MdiParent
     If _Frm.open() Then Me.FenetresEnfants.Add(_Frm)
 

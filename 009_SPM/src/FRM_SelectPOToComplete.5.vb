@@ -534,7 +534,7 @@ Partial Public Class FRM_SelectPOToComplete
     Private Sub CTXMNU_CONSOLIDATE_VIEWPO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_CONSOLIDATE_VIEWPO.Click
         Dim sv As SheetView = FPS_POLIST.GetRootWorkbook.GetActiveWorkbook.GetSheetView()
         If sv Is Nothing OrElse sv.Parent Is Nothing OrElse sv.ActiveRowIndex < 0 Then Exit Sub
-        Dim _Frm As New FRM_PO(0, CInt(sv.GetDataView(False)(sv.ActiveRowIndex).Row("IDCMDFOUR")))
+        Dim _Frm As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, CInt(sv.GetDataView(False)(sv.ActiveRowIndex).Row("IDCMDFOUR")))
         _Frm.MdiParent = m_MDI
         _Frm.open()
     End Sub

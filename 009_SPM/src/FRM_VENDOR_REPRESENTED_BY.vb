@@ -300,7 +300,7 @@ Partial Public Class FRM_VENDOR
 
     Private Sub CTXMNU_PO_VIEWPO_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Detail As FRM_PO
-        Detail = New FRM_PO(0, Me.FPS_PO_Sheet1.Cells(Me.FPS_PO_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_PO_IDPO).Value)
+        Detail = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, Me.FPS_PO_Sheet1.Cells(Me.FPS_PO_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_PO_IDPO).Value)
         Detail.MdiParent = Me.MdiParent
         Detail.open()
     End Sub

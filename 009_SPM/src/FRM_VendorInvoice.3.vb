@@ -240,7 +240,7 @@ Partial Public Class FRM_VendorInvoice
         ' viewer here.
         If Facture.idTypeDoc <= 1 Then
             'purchase order
-            CMD = New FRM_PO(0, IDPN)
+            CMD = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, IDPN)
             CMD.MdiParent = MdiParent
             CMD.open()
 
