@@ -436,6 +436,7 @@ Partial Class FRM_RepairOrder
         '
         'QTYTOREPAIRTextBox
         '
+        Me.QTYTOREPAIRTextBox.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Bind_Line, "QTYTOREPAIR", True))
         resources.ApplyResources(Me.QTYTOREPAIRTextBox, "QTYTOREPAIRTextBox")
         Me.QTYTOREPAIRTextBox.Name = "QTYTOREPAIRTextBox"
         Me.QTYTOREPAIRTextBox.ReadOnly = True

@@ -67,7 +67,6 @@ Partial Public Class FRM_RepairOrder
             m_calcul.setFransManager(m_ro.FraisManager)
             If Not m_ro.CMD.IsIDTIERS_REPAIRSHOPNull Then m_calcul.IdClient = m_ro.CMD.IDTIERS_REPAIRSHOP
             m_calcul.setChargementEnCours(False)
-            m_calcul.Qty = 1
             If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation AndAlso m_ro.CMD.IsNUMDOCNull Then initDocNumber()
             updateDeliveryAddress()
         End If

@@ -60,7 +60,6 @@ Partial Public Class FRM_RepairReq
         m_calcul.setFransManager(m_req.FraisManager)
         If Not m_req.CMD.IsIDCLIENTNull Then m_calcul.IdClient = m_req.CMD.IDCLIENT
         m_calcul.setChargementEnCours(False)
-        m_calcul.Qty = 1
         setFrais()
         If m_req.Ligne IsNot Nothing AndAlso Not m_req.Line.IsIDREPAIRSTATIONNull Then tbx_repairStation.initIdTiers(m_req.Line.IDREPAIRSTATION)
 
