@@ -108,7 +108,7 @@ Public Class RepairTests
 
     ' Labour 100 + spares 50 and a sale price of 420 typed in a requisition: its purchase price, total, VAT (20 %),
     ' total incl. VAT and markup show what its CCalculPrix computes, File > Save stores the purchase price, and the
-    ' order made from it shows its total, computed for its repair shop (issue 34).
+    ' order made from it once the customer's unit is received shows its total, computed for its repair shop (issue 34).
     <Fact>
     Public Sub ARequisitionAndItsOrderShowTheirTotals()
         Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-34B")
@@ -124,10 +124,32 @@ Public Class RepairTests
         Application.DoEvents()
         Assert.Equal(150D, CDec(Execute("SELECT L.PRIXUNITA FROM REP_LGNCMDCLIENT L WHERE L.IDDOCPARENT = " & frm.Id)))
 
+        Execute("INSERT INTO LGNE (IDLGNE, IDREF, QTE, QTEUOMBASE, IDREP_LGNCMDCLIENT) VALUES (9734, 9734, 1, 1, " & frm.RepairRequisition.Line.ID & ")")
         CType(Membre(frm, "btn_createRO"), Button).PerformClick()
         Application.DoEvents()
         Dim ro As SPM.FRM_RepairOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
         Assert.Equal(150D, Decimal.Parse(Boite(ro, "tbx_Total").Text))
+    End Sub
+
+    ' A requisition of 2 units sold 300 each, VAT 20 %: its totals are those of its 2 units, typed and reopened
+    ' (issue 39).
+    <Fact>
+    Public Sub AReopenedRequisitionTotalsItsQuantity()
+        Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-39A")
+        Dim Boite = Function(f As Form, nom As String) CType(Membre(f, nom), TextBox)
+        For Each saisie In {"QTYTOREPAIRTextBox:2", "PRIXUNITVTextBox:300"}
+            Dim b As TextBox = Boite(frm, saisie.Split(":"c)(0))
+            b.Text = saisie.Split(":"c)(1)
+            b.DataBindings(0).WriteValue() ' the box left
+        Next
+        frm.SaveDocument()
+        Dim id As Integer = frm.Id
+        frm.Close()
+        Application.DoEvents()
+        SPM.CDocMDI.open(Of SPM.FRM_RepairReq)(id)
+        Application.DoEvents()
+        frm = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairReq)().Last()
+        Assert.Equal({600D, 120D, 720D}, {"tbx_Total", "tbx_Tva", "tbx_TotalTva"}.Select(Function(b) Decimal.Parse(Boite(frm, b).Text)).ToArray())
     End Sub
 
     ' File > Save on a new requisition whose line lacks its condition, incoterm and lead time:
