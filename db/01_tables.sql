@@ -2454,7 +2454,7 @@ CREATE TABLE [dbo].[REP_CMDFOUR] (
 	[IDTIERS_REPAIRSHOP] int,
 	[DATECMD] datetime,
 	[IDCHOIXCLIENT] int,
-	[TEARDOWNREPORT] bit
+	[TEARDOWNREPORT] varchar(1000)
 )
 GO
 
@@ -2655,7 +2655,7 @@ CREATE TABLE [dbo].[RESULTATINSPECTIONS] (
 GO
 
 CREATE TABLE [dbo].[SCRAP] (
-	[IDDOCPARENT] int,
+	[ID] int identity(1,1) primary key,
 	[IDREP_LGNCMDFOUR] int
 )
 GO
@@ -3133,7 +3133,7 @@ ALTER TABLE [dbo].[EXC_INFOSREPAIRCMDFOUR] ADD [IDTable] int, [NOMSITE] varchar(
 GO
 ALTER TABLE [dbo].[EXC_INFOSENVOICMDFOUR] ADD [ID] int, [IDOPERATEUR] int, [METHODE] varchar(1000), [AUTRE] varchar(1000), [DATEENVOI] datetime, [REMARQUE] varchar(1000), [NUMVERSION] int, [USER] int, [DATE] datetime
 GO
-ALTER TABLE [dbo].[SCRAP] ADD [ID] int, [IDDEVISE] int, [FRAIS] decimal(18,4), [LINK] varchar(1000), [DATESCRAP] datetime, [COMMENTAIRE] varchar(1000), [USER] int, [DATE] datetime
+ALTER TABLE [dbo].[SCRAP] ADD [IDDEVISE] int, [FRAIS] decimal(18,4), [LINK] varchar(1000), [DATESCRAP] datetime, [COMMENTAIRE] varchar(1000), [USER] int, [DATE] datetime
 GO
 CREATE TABLE [dbo].[CERTIF_REP_LGNCMDCLIENT] (
 	[ID] int identity(1,1) primary key,
