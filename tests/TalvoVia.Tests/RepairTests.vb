@@ -79,6 +79,37 @@ Public Class RepairTests
         Assert.Equal(1, ListOf(rs.getListe()).Select("IDCMDFOUR = " & idRo & " AND NUMDOCREQ = 'RRQ-T2'").Length)
     End Sub
 
+    ' FRM_RepairOrder: its teardown report (the quotation box's attachment) and its scrap (FRM_Scrap), saved and read
+    ' back; the scrap row keeps its id and its order's line, so that a changed fee is saved on it (issue 39).
+    <Fact>
+    Public Sub ARepairOrderKeepsItsTeardownReportAndItsScrap()
+        Dim idReq As Integer = CInt(New RSRepairReq().save(NewRequisition("RRQ-T39"), 1).idCmd(0))
+        Dim rs As New RSRepairCmdFour
+        Dim ro As CRepairCmdFour = rs.getROFromRepReq(idReq)
+        ro.CMD.IDUSER_DOC = 1
+        ro.Dataset.AcceptChanges()
+        ro.CMD.SetAdded()
+        Dim idRo As Integer = CInt(rs.save(ro, 1).idCmd(0))
+
+        ro = rs.loadDocument(idRo, 1)
+        ro.CMD.TEARDOWNREPORT = "/tmp/teardown-T39.pdf"
+        ro.Scrap = New DTS_Scrap
+        Dim scrap = ro.Scrap.TBL_SCRAP.NewTBL_SCRAPRow
+        scrap.FRAIS = 25
+        scrap.COMMENTAIRE = "Beyond repair"
+        scrap.DATESCRAP = New Date(2026, 3, 7)
+        ro.Scrap.TBL_SCRAP.AddTBL_SCRAPRow(scrap)
+        rs.save(ro, 1)
+        ro = rs.loadDocument(idRo, 1)
+        ro.Scrap.TBL_SCRAP(0).FRAIS = 30
+        rs.save(ro, 1)
+
+        Dim read As CRepairCmdFour = rs.loadDocument(idRo, 1)
+        Assert.Equal("/tmp/teardown-T39.pdf", read.CMD.TEARDOWNREPORT)
+        Assert.Equal({"30", "Beyond repair"}, {read.Scrap.TBL_SCRAP(0).FRAIS.ToString("0"), read.Scrap.TBL_SCRAP(0).COMMENTAIRE})
+        Assert.Equal(read.Scrap.TBL_SCRAP(0).ID, CInt(Scalar(m_db, "SELECT S.ID FROM SCRAP S JOIN REP_LGNCMDFOUR L ON L.ID = S.IDREP_LGNCMDFOUR WHERE L.IDDOCPARENT = " & idRo)))
+    End Sub
+
     ' FRM_ExcClient and FRM_ExcFour: a customer flat exchange and a vendor exchange order saved, listed and reopened.
     <Fact>
     Public Sub ExchangesAreSavedListedAndReopened()
