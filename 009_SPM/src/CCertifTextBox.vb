@@ -63,4 +63,16 @@ Public Class CCertifTextBox
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono's TextBox paints itself and never calls OnPaint, even with UserPaint: there the icon is drawn after it.
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        MyBase.WndProc(m)
+        If m.Msg = &HF AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Using g As Graphics = CreateGraphics()
+                OnPaint(New PaintEventArgs(g, ClientRectangle))
+            End Using
+        End If
+    End Sub
+
 End Class
