@@ -288,6 +288,11 @@ Partial Public Class FRM_ExcFour
         m_calcul.calculTotaux()
     End Sub
 
+    Private Sub m_calcul_PropertyChanged(ByVal sender As Object, ByVal e As System.ComponentModel.PropertyChangedEventArgs) Handles m_calcul.PropertyChanged
+        ' Mono's BindingSource does not pass the calculator's changes on to the total and VAT boxes.
+        Bind_Calcul.ResetBindings(False)
+    End Sub
+
 
 
     Private Sub BTN_NUMBER_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NUMBER.Click
@@ -441,7 +446,7 @@ Partial Public Class FRM_ExcFour
     End Sub
 
     Private m_eo As New CExcFour
-    Private m_calcul As New CCalculPrix
+    Private WithEvents m_calcul As New CCalculPrix
     Private m_validator As New CTextBoxDecimalValidator
     Private m_DSToCustomerChanged As Boolean = False
 
