@@ -546,15 +546,16 @@ Partial Public Class CTabRFQ
 
 #Region "Evènements de la fenêtre principale"
     ''' <summary>
-    ''' The page number is the main number followed by the vendor part (" - code"); a site change
-    ''' clears it.
+    ''' The page number is the main number followed by the vendor part (" - code") that the RFQ
+    ''' holds from its creation, whether the page was shown or not; a site change empties the main
+    ''' number only.
     ''' </summary>
     Private Sub FormPrincipale_NumberChanged(ByVal Numero As String) Handles FormPrincipale.NumberChanged
-        Dim ancien As String = TBX_NUMBER.Text
+        Dim ancien As String = RFQ.Numero
         Dim pos As Integer = If(ancien Is Nothing, -1, ancien.IndexOf(" - "))
         Dim suffixe As String = If(pos >= 0, ancien.Substring(pos), "")
         ChargementEnCours = True
-        TBX_NUMBER.Text = If(Numero = "", "", Numero & suffixe)
+        TBX_NUMBER.Text = Numero & suffixe
         RFQ.Numero = TBX_NUMBER.Text
         ChargementEnCours = False
     End Sub
