@@ -376,14 +376,16 @@ Partial Public Class FRM_RFQ
                 Resultat = False
             End Try
 
-            ' The service returns -1 when the document number is already used. The id is reset to
-            ' 0 so the next attempt creates the request again.
+            ' The service returns -1 when the document number is already used. The ids are reset to
+            ' 0 (those of the vendor RFQs saved before the refusal were rolled back) so the next
+            ' attempt creates the request again.
             If GeneralRFQ.IDGeneralRFQ = -1 Then
                 Dim FRM_Warning As FRM_InfoErreur
                 FRM_Warning = New FRM_InfoErreur(ressource.GetString("Title_RFQ"), ressource.GetString("Error_NumDocUsed"), 0, FRM_InfoErreur.MessageErreurIcone.Warning, 0, False)
                 FRM_Warning.ShowDialog()
                 FRM_Warning.Dispose()
                 GeneralRFQ.IDGeneralRFQ = 0
+                ReDim RFQ(RFQ.GetUpperBound(0))
                 DialogResult = Windows.Forms.DialogResult.No
                 Resultat = False
             End If
