@@ -37,8 +37,8 @@ Imports TalvoVia.Third
 	Public Enum MethodEnvoi
 		Fax
 		Mail
-		Autre
 		SITA
+		Autre
 	End Enum
 
 	<Serializable()> Public Structure SEnvoi
@@ -2125,7 +2125,7 @@ Imports TalvoVia.Third
 			Tool.setAccesBD(dbAccess)
 			IDEnvoi = Tool.getFirstID("INFOSENVOICMDFOUR", "IDENVOI")
 
-			dbAccess.executeRequeteAction("INSERT INTO INFOSENVOICMDFOUR(IDENVOI, IDCMDFOUR, IDOPERATEUR, METHODE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & IDEnvoi & ", " & IDPO & ", " & InfosEnvoi.IDOperateur & ", """ & strMethode & """, """ & InfosEnvoi.DateEnvoi & """, """ & EchapperTexte(InfosEnvoi.Remarque) & """, " & InfosEnvoi.NumVersion & ")")
+			dbAccess.executeRequeteAction("INSERT INTO INFOSENVOICMDFOUR(IDENVOI, IDCMDFOUR, IDOPERATEUR, METHODE, AUTRE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & IDEnvoi & ", " & IDPO & ", " & InfosEnvoi.IDOperateur & ", """ & strMethode & """, """ & EchapperTexte(InfosEnvoi.Autre) & """, """ & InfosEnvoi.DateEnvoi & """, """ & EchapperTexte(InfosEnvoi.Remarque) & """, " & InfosEnvoi.NumVersion & ")")
 
 		End If
 

@@ -67,8 +67,8 @@ Imports System.Data
     Public Enum MethodEnvoi
         Fax
         Mail
-        Autre
         SITA
+        Autre
     End Enum
     ''' <summary>
     ''' Classe contenant les infos du dernier envoi fournisseur
@@ -642,9 +642,9 @@ Imports System.Data
             Dim IDEnvoi As Integer = Tool.getFirstID("INFOSENVOIDEVISFOUR", "IDENVOI")
             ' NumVersion is stored as given, and nothing here increments it. getGeneralInfos loads
             ' the current MAX(NUMVERSION).
-            dbAccess.executeRequeteAction("INSERT INTO INFOSENVOIDEVISFOUR(IDENVOI, IDDEVISFOUR, IDOPERATEUR, METHODE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & _
+            dbAccess.executeRequeteAction("INSERT INTO INFOSENVOIDEVISFOUR(IDENVOI, IDDEVISFOUR, IDOPERATEUR, METHODE, AUTRE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & _
                 IDEnvoi & ", " & IDRFQ & ", " & _
-                InfosEnvoi.IDOperateur & ", """ & Methode & """, """ & _
+                InfosEnvoi.IDOperateur & ", """ & Methode & """, """ & EchappeSQL(InfosEnvoi.Autre) & """, """ & _
                 InfosEnvoi.DateEnvoi & """, """ & EchappeSQL(InfosEnvoi.Remarque) & """, " & _
                 InfosEnvoi.NumVersion & ")")
         End If
