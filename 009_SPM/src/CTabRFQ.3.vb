@@ -215,6 +215,10 @@ Partial Public Class CTabRFQ
             RFQ.IDCriticite = 0
         End If
 
+        ' Statut des cases de validation ; une demande envoyée ou au-delà garde le sien.
+        If RFQ.InfosStatut.IDStatut < Global.TalvoVia.Statut.RFQ.Envoyée Then
+            RFQ.InfosStatut.IDStatut = If(CHB_VALIDATED.Checked, Global.TalvoVia.Statut.RFQ.Validée, If(CHB_WAITINGVALIDATION.Checked, Global.TalvoVia.Statut.RFQ.EnAttenteDeValidation, Global.TalvoVia.Statut.RFQ.EnCours))
+        End If
 
     End Sub
 #End Region

@@ -663,7 +663,7 @@ Partial Public Class FRM_RFQ
     End Sub
 
     Public Sub SaveDocument() Implements I_MdiDocument.SaveDocument
-        If Changement Then
+        If Changement OrElse isDocModified() Then
             If MessageBox.Show(ressource.GetString("Question_Save"), ressource.GetString("Title_RFQ"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 EnregistreRFQ(True)
             End If
