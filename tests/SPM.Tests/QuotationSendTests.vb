@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' A quotation sent from its window and a new RFQ saved from its window, signed in as admin, against the
-''' SQL Server stand-in (issue 33).
+''' SQL Server stand-in (issue 33); an RFQ's vendor numbers, sending methods and validation boxes (issue 40).
 ''' </summary>
 <Collection("Database")>
 Public Class QuotationSendTests
@@ -58,13 +58,7 @@ Public Class QuotationSendTests
         frm.open()
         Application.DoEvents()
 
-        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
-            AddHandler Garde.Tick, Sub()
-                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                           f.Controls.Find("BTN_OK", True).OfType(Of Button)().Concat(f.Controls.OfType(Of Button)()).First().PerformClick()
-                                       Next
-                                   End Sub
-            Garde.Start()
+        Using Garde As System.Windows.Forms.Timer = GardeDialogues()
             CType(Membre(frm, "BTN_Send"), Button).PerformClick()
         End Using
 
@@ -103,5 +97,162 @@ Public Class QuotationSendTests
         Dim IDRFQ As Integer = CType(Membre(frm, "RFQ"), Integer())(0)
         Assert.Equal(CInt(TalvoVia.Statut.RFQ.EnCours), CInt(Valeur("SELECT IDSTATUT FROM DEVISFOUR WHERE IDDEVISFOUR = " & IDRFQ)))
     End Sub
+
+    ' An RFQ of two vendors numbered when only the first vendor's tab had been shown gives each vendor the
+    ' RFQ's number followed by the vendor's code, as its tabs were made (issue 40).
+    <Fact>
+    Public Sub AnRFQNumberedBeforeItsSecondTabIsShownGivesEachVendorItsNumber()
+        Valeur("DELETE FROM TIERSTYPETIERS WHERE IDTIERS = 9401; DELETE FROM INFOSFOUR WHERE IDTIERS = 9401; DELETE FROM TIERS WHERE IDTIERS = 9401")
+        Valeur("INSERT INTO TIERS (IDTIERS, CODE, NOM, IDDEVISE) VALUES (9401, 'VEND40', 'Vendor forty', 2); INSERT INTO INFOSFOUR (IDINFOSFOUR, IDTIERS) VALUES (9401, 9401); INSERT INTO TIERSTYPETIERS (IDTIERS, IDTYPETIERS) VALUES (9401, 1)")
+        Dim frm As SPM.FRM_RFQ = NouvelleRFQ("4", "9401")
+        CType(Membre(frm, "TAB_RFQ"), TabControl).SelectedIndex = 1
+        Application.DoEvents()
+        Numerote(frm)
+
+        Assert.True(frm.EnregistreRFQ(True))
+
+        Dim Numero As String = CType(Membre(frm, "TBX_NUMBER"), TextBox).Text
+        Dim IDs As Integer() = CType(Membre(frm, "RFQ"), Integer())
+        Assert.Equal(Numero & " - VEND1", Valeur("SELECT NUMDOC FROM DEVISFOUR WHERE IDDEVISFOUR = " & IDs(0)))
+        Assert.Equal(Numero & " - VEND40", Valeur("SELECT NUMDOC FROM DEVISFOUR WHERE IDDEVISFOUR = " & IDs(1)))
+    End Sub
+
+    ' The sending method chosen in the report chooser is recorded so for an RFQ and a PO, SITA as SITA and
+    ' Other with its text, and the chooser's Details show them so (issue 40).
+    <Fact>
+    Public Sub TheSendingMethodChosenIsRecordedAndShownForAnRFQAndAPO()
+        SPM.Constantes.K_REPORT_FOLDER = Path.Combine(Path.GetDirectoryName(SqlServerStandIn.Server.DefaultSchemaDir()), "reports")
+        Valeur("DELETE FROM INFOSENVOIDEVISFOUR WHERE IDDEVISFOUR = 9402; DELETE FROM INFOSENVOICMDFOUR WHERE IDCMDFOUR = 9402")
+        For Each Bouton As String In {"RDB_SITA", "RDB_OTHER"}
+            Dim Envoi As Action(Of SPM.FRM_SelectReport) = Sub(f)
+                                                              CType(Membre(f, Bouton), RadioButton).Checked = True
+                                                              If Bouton = "RDB_OTHER" Then CType(Membre(f, "TBX_OTHER"), TextBox).Text = "courier"
+                                                              CType(Membre(f, "BTN_OK"), Button).PerformClick()
+                                                          End Sub
+            SPM.Module1.webRFQ.setPrintTraceInfo(9402, CType(ChoixEnvoi("RFQ", New TalvoVia.CRFQ.SEnvoi, Envoi).GetSetInfosEnvoi, TalvoVia.CRFQ.SEnvoi), False)
+            SPM.Module1.webPO.setPrintTraceInfo(9402, CType(ChoixEnvoi("PO", New TalvoVia.CPO.SEnvoi, Envoi).GetSetInfosEnvoi, TalvoVia.CPO.SEnvoi), False, Nothing)
+        Next
+
+        For Each Document As String In {"RFQ", "PO"}
+            Dim Details As String = Nothing
+            Dim Consulte As Action(Of SPM.FRM_SelectReport) = Sub(f)
+                                                                 CType(Membre(f, "BTN_DETAILS"), Button).PerformClick()
+                                                                 Details = CType(Membre(f, "TBX_DETAILS"), TextBox).Text
+                                                                 CType(Membre(f, "BTN_CANCEL"), Button).PerformClick()
+                                                             End Sub
+            ChoixEnvoi(Document, If(Document = "RFQ", New TalvoVia.CRFQ.SEnvoi, CObj(New TalvoVia.CPO.SEnvoi)), Consulte)
+            Assert.Contains(SPM.Module1.ressource.GetString("Message_BySITA"), Details)
+            Assert.Contains(SPM.Module1.ressource.GetString("Message_ByOther") & " (courier)", Details)
+        Next
+    End Sub
+
+    ' A vendor tab's validation boxes give its status when saved, waiting for validation 21 and both boxes
+    ' 22, File > Save asking once a box is ticked; a sent request stays sent (issue 40).
+    <Fact>
+    Public Sub AnRFQTabsValidationBoxesGiveItsStatusUntilItIsSent()
+        SPM.Constantes.K_REPORT_FOLDER = Path.Combine(Path.GetDirectoryName(SqlServerStandIn.Server.DefaultSchemaDir()), "reports")
+        Dim frm As SPM.FRM_RFQ = NouvelleRFQ("4")
+        Dim Onglets As TabControl = CType(Membre(frm, "TAB_RFQ"), TabControl)
+        Onglets.SelectedIndex = 1
+        Application.DoEvents()
+        CType(Membre(Onglets.TabPages(1).Controls(0), "CHB_WAITINGVALIDATION"), CheckBox).Checked = True
+        Numerote(frm)
+        Assert.True(frm.EnregistreRFQ(True))
+        Dim Statut As String = "SELECT IDSTATUT FROM DEVISFOUR WHERE IDDEVISFOUR = " & CType(Membre(frm, "RFQ"), Integer())(0)
+        Assert.Equal(CInt(TalvoVia.Statut.RFQ.EnAttenteDeValidation), CInt(Valeur(Statut)))
+
+        Onglets.SelectedIndex = 1
+        Application.DoEvents()
+        Dim Onglet As SPM.CTabRFQ = CType(Onglets.TabPages(1).Controls(0), SPM.CTabRFQ)
+        Dim Valide As CheckBox = CType(Membre(Onglet, "CHB_VALIDATED"), CheckBox)
+        Using Garde As System.Windows.Forms.Timer = GardeDialogues()
+            Valide.Checked = True
+            frm.SaveDocument()
+            Assert.Equal(CInt(TalvoVia.Statut.RFQ.Validée), CInt(Valeur(Statut)))
+
+            CType(Membre(Onglet, "BTN_Send"), Button).PerformClick()
+            Valide.Checked = False
+            frm.SaveDocument()
+        End Using
+
+        Assert.Equal(CInt(TalvoVia.Statut.RFQ.Envoyée), CInt(Valeur(Statut)))
+    End Sub
+
+    ''' <summary>
+    ''' A new RFQ (File > New > RFQ) with a line of a part located at the site and the vendors picked in its
+    ''' vendor list for that line, a tab each.
+    ''' </summary>
+    Private Function NouvelleRFQ(ByVal ParamArray IDTiers() As String) As SPM.FRM_RFQ
+        If CInt(Valeur("SELECT COUNT(*) FROM REF WHERE IDREF = 9400")) = 0 Then
+            Valeur("INSERT INTO REF (IDREF, PN, IDUOMBASE, UNITCANBESPLIT) VALUES (9400, 'PN40', 1, 0)")
+            SPM.Module1.webPN.DeclarePNStore({9400}, 1)
+        End If
+        CType(Membre(SPM.Module1.m_MDI, "MNU_NewRFQ"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim frm As SPM.FRM_RFQ = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RFQ)().Last()
+        Choisit(frm, "CTXMNU_RFQ_ADD", "9400")
+        CType(Membre(frm, "FPS_RFQ_Sheet1"), FarPoint.Win.Spread.SheetView).AddSelection(0, 0, 1, 1)
+        Choisit(frm, "CTXMNU_RFQ_ADDVENDOR", IDTiers)
+        Return frm
+    End Function
+
+    ''' <summary>A menu of the RFQ window that opens a list, the rows of these ids picked in it.</summary>
+    Private Sub Choisit(ByVal frm As SPM.FRM_RFQ, ByVal Menu As String, ByVal ParamArray IDs() As String)
+        CType(Membre(frm, Menu), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim Liste As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim Lignes = CType(Membre(Liste, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        For Ligne As Integer = 0 To Lignes.RowCount - 1
+            If IDs.Contains(CStr(Lignes.Cells(Ligne, 0).Value)) Then Lignes.AddSelection(Ligne, 0, 1, 1)
+        Next
+        CType(Membre(Liste, "BTN_SELECT"), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The RFQ's Number button, on its master tab, and the next number of its format.</summary>
+    Private Sub Numerote(ByVal frm As SPM.FRM_RFQ)
+        CType(Membre(frm, "TAB_RFQ"), TabControl).SelectedIndex = 0
+        Application.DoEvents()
+        CType(Membre(frm, "BTN_NUMBER"), Button).PerformClick()
+        Application.DoEvents()
+        CType(Membre(Application.OpenForms.OfType(Of SPM.FRM_SelectFormat)().Last(), "BTN_SELECT"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>A timer that answers every modal dialog with its OK button (or its first one), as a user would.</summary>
+    Private Function GardeDialogues() As System.Windows.Forms.Timer
+        Dim Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+        AddHandler Garde.Tick, Sub()
+                                   For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                       f.Controls.Find("BTN_OK", True).OfType(Of Button)().Concat(f.Controls.OfType(Of Button)()).First().PerformClick()
+                                   Next
+                               End Sub
+        Garde.Start()
+        Return Garde
+    End Function
+
+    ''' <summary>
+    ''' The report chooser of the RFQ or PO 9402 with its last sending details, shown as its windows show it
+    ''' (and left to the collector as they leave it), and what a user does in it.
+    ''' </summary>
+    Private Function ChoixEnvoi(ByVal Document As String, ByVal Infos As Object, ByVal Geste As Action(Of SPM.FRM_SelectReport)) As SPM.FRM_SelectReport
+        Dim Choix As New SPM.FRM_SelectReport(Document, True, If(Document = "RFQ", SPM.FRM_SelectReport.TypeDoc.RFQ, SPM.FRM_SelectReport.TypeDoc.PO), 9402)
+        Choix.GetSetInfosEnvoi = Infos
+        Dim Erreur As Exception = Nothing
+        Using Minuteur As New System.Windows.Forms.Timer With {.Interval = 300}
+            AddHandler Minuteur.Tick, Sub()
+                                          Minuteur.Stop()
+                                          Try
+                                              Geste(Choix)
+                                          Catch ex As Exception
+                                              Erreur = ex
+                                              Choix.Close()
+                                          End Try
+                                      End Sub
+            Minuteur.Start()
+            Choix.ShowDialog()
+        End Using
+        If Erreur IsNot Nothing Then Throw Erreur
+        Return Choix
+    End Function
 
 End Class
