@@ -439,9 +439,10 @@ Partial Public Class FRM_RepairOrder
     End Sub
 
     ''' <summary>
-    ''' Opens the stored tear-down report; a changed link replaces it.
+    ''' Opens the stored tear-down report, if any; a changed link replaces it.
     ''' </summary>
     Private Sub btn_teardown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_teardown.Click
+        If m_ro.CMD.IsTEARDOWNREPORTNull() Then Exit Sub
         Dim fm As New FRM_Attachment(GetLocalStr("RO_TearDownReport"), m_ro.CMD.TEARDOWNREPORT)
         If fm.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso fm.Modified Then
             m_ro.CMD.TEARDOWNREPORT = fm.Link
