@@ -2125,7 +2125,8 @@ Imports TalvoVia.Third
 			Tool.setAccesBD(dbAccess)
 			IDEnvoi = Tool.getFirstID("INFOSENVOICMDFOUR", "IDENVOI")
 
-			dbAccess.executeRequeteAction("INSERT INTO INFOSENVOICMDFOUR(IDENVOI, IDCMDFOUR, IDOPERATEUR, METHODE, AUTRE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & IDEnvoi & ", " & IDPO & ", " & InfosEnvoi.IDOperateur & ", """ & strMethode & """, """ & EchapperTexte(InfosEnvoi.Autre) & """, """ & InfosEnvoi.DateEnvoi & """, """ & EchapperTexte(InfosEnvoi.Remarque) & """, " & InfosEnvoi.NumVersion & ")")
+			dbAccess.executeRequeteAction("INSERT INTO INFOSENVOICMDFOUR(IDENVOI, IDCMDFOUR, IDOPERATEUR, METHODE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & IDEnvoi & ", " & IDPO & ", " & InfosEnvoi.IDOperateur & ", """ & strMethode & """, """ & InfosEnvoi.DateEnvoi & """, """ & EchapperTexte(InfosEnvoi.Remarque) & """, " & InfosEnvoi.NumVersion & ")")
+			CRFQ.EnregistreAutre(dbAccess, "INFOSENVOICMDFOUR", IDEnvoi, InfosEnvoi.Autre)
 
 		End If
 

@@ -642,11 +642,12 @@ Imports System.Data
             Dim IDEnvoi As Integer = Tool.getFirstID("INFOSENVOIDEVISFOUR", "IDENVOI")
             ' NumVersion is stored as given, and nothing here increments it. getGeneralInfos loads
             ' the current MAX(NUMVERSION).
-            dbAccess.executeRequeteAction("INSERT INTO INFOSENVOIDEVISFOUR(IDENVOI, IDDEVISFOUR, IDOPERATEUR, METHODE, AUTRE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & _
+            dbAccess.executeRequeteAction("INSERT INTO INFOSENVOIDEVISFOUR(IDENVOI, IDDEVISFOUR, IDOPERATEUR, METHODE, DATEENVOI, REMARQUE, NUMVERSION) VALUES(" & _
                 IDEnvoi & ", " & IDRFQ & ", " & _
-                InfosEnvoi.IDOperateur & ", """ & Methode & """, """ & EchappeSQL(InfosEnvoi.Autre) & """, """ & _
+                InfosEnvoi.IDOperateur & ", """ & Methode & """, """ & _
                 InfosEnvoi.DateEnvoi & """, """ & EchappeSQL(InfosEnvoi.Remarque) & """, " & _
                 InfosEnvoi.NumVersion & ")")
+            EnregistreAutre(dbAccess, "INFOSENVOIDEVISFOUR", IDEnvoi, InfosEnvoi.Autre)
         End If
     End Sub
 
@@ -673,6 +674,20 @@ Imports System.Data
     ''' <summary>
     ''' Double les guillemets d'une valeur texte insérée dans une requête
     ''' </summary>
+    ''' <summary>
+    ''' Stores the text of the Other sending method on a sending row (of INFOSENVOIDEVISFOUR or
+    ''' INFOSENVOICMDFOUR), in the caller's transaction while that one is live.
+    ''' </summary>
+    Friend Shared Sub EnregistreAutre(ByVal dbAccess As CDBAccess, ByVal Table As String, ByVal IDEnvoi As Integer, ByVal Autre As String)
+        Dim Transaction As SqlClient.SqlTransaction = dbAccess.transaction
+        If Transaction IsNot Nothing AndAlso Transaction.Connection Is Nothing Then Transaction = Nothing
+        Using cmd As New SqlClient.SqlCommand("UPDATE " & Table & " SET AUTRE = @AUTRE WHERE IDENVOI = @IDENVOI", dbAccess.connection, Transaction)
+            cmd.Parameters.AddWithValue("@AUTRE", If(Autre, ""))
+            cmd.Parameters.AddWithValue("@IDENVOI", IDEnvoi)
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Private Shared Function EchappeSQL(ByVal Valeur As String) As String
         ' Nothing stays Nothing, which StringBuilder.Append adds as nothing, so the value is
         ' stored as an empty quoted string.
