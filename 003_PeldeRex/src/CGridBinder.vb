@@ -1180,12 +1180,16 @@ Public Class CGridBinder
             Return -1
         End If
         For i As Integer = 0 To m_grid.Rows(rowFiltreIndexInGrid).Cells.Count - 1
-            ' A column with no saved value is cleared to DBNull.
-            If rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex) Is Nothing Then
-                m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = DBNull.Value
-            Else
-                m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex)
-            End If
+            ' A column with no saved value is cleared to DBNull. A value its column refuses ("" in a date column) is
+            ' left out: .NET's grid raises DataError, which onDataError cancels; Mono's lets the exception through.
+            Try
+                If rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex) Is Nothing Then
+                    m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = DBNull.Value
+                Else
+                    m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex)
+                End If
+            Catch ex As ArgumentException
+            End Try
         Next
         If Not rowFiltre.selectedCellColumnIndex = -1 Then
 
@@ -1330,7 +1334,9 @@ Public Class CGridBinder
 
     Private Function getRowFiltre() As CDatagridViewRowFiltre
         Dim ret As CDatagridViewRowFiltre = New CDatagridViewRowFiltre
-        For Each cel As DataGridViewCell In m_grid.Rows(getRowFiltreIndex()).Cells
+        ' One cell per grid column, as in getLigneFiltre.
+        For Each col As DataGridViewColumn In m_grid.Columns
+            Dim cel As DataGridViewCell = m_grid.Rows(getRowFiltreIndex()).Cells(col.Index)
             Dim val As String = ""
             If Not cel.Value Is Nothing Then
                 val = cel.Value.ToString()
