@@ -900,6 +900,8 @@ Public Class CGridBinder
         m_bind.Filter = ""
         m_bind.Sort = ""
         m_grid.AutoGenerateColumns = False
+        ' Back to the first row: Mono's grid moves to the old position in the new list, beyond its rows when it is shorter.
+        m_bind.Position = 0
         m_bind.DataSource = dts
         m_bind.DataMember = dts.Tables(0).TableName()
         If m_flagModeFiltre Then

@@ -44,6 +44,8 @@ Public Class frm_stockAnalysis
 
         Dim dts As New dts_stockAnalysis()
         serializer.ReadDataIntoDataSet(dts)
+        ' Back to the first row: Mono's grid moves to the old position in the new list, beyond its rows when it is shorter.
+        m_gb.Bind.Position = 0
         m_gb.Bind.DataSource = dts
         nbline.Text = CStr(dts.TBL_STOCKANALYSIS.Rows.Count)
         btn_obso.Visible = False
