@@ -454,7 +454,12 @@ Public Class FRM_DocListe
         ' Row 0 is the filter row, so blanking its cells resets the visible filter criteria. The
         ' data itself is not reloaded here.
         For Each cel As DataGridViewCell In grid_liste2.Rows(0).Cells
-            cel.Value = Nothing
+            ' A column that refuses Nothing (STATUT, an Integer) keeps its value: .NET's grid raises DataError, which
+            ' the binder cancels; Mono's lets the exception through, and the cells after it stayed uncleared.
+            Try
+                cel.Value = Nothing
+            Catch ex As ArgumentException
+            End Try
         Next
     End Sub
 
