@@ -560,7 +560,9 @@ Public Module Module1
     Public Sub InitStyle(ByVal Fenetre As Form)
         If Fenetre Is Nothing OrElse m_MDI Is Nothing OrElse Fenetre Is m_MDI Then Return
         Fenetre.Icon = m_MDI.Icon
-        If Fenetre.MdiParent Is Nothing Then Fenetre.ShowInTaskbar = False
+        ' Once Load is over: the change remakes the window, which Mono, remaking it from Load while it is being made,
+        ' left on screen as a second, dead window of the dialog.
+        If Fenetre.MdiParent Is Nothing Then Fenetre.BeginInvoke(Sub() Fenetre.ShowInTaskbar = False)
     End Sub
 
     ''' <summary>
