@@ -157,4 +157,76 @@ Public Class MonoTests
         Assert.True(Fenetre.IsDisposed)
     End Sub
 
+    Private Sub Execute(ByVal sql As String)
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand(sql, cn).ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>Text typed in the Numdoc cell of a document list's filter row, then Enter.</summary>
+    Private Shared Sub TapeFiltre(ByVal Grille As SPM.CDataGridViewListe, ByVal Texte As String)
+        Grille.CurrentCell = Grille.Rows(0).Cells("NUMDOC")
+        Assert.True(Grille.BeginEdit(True))
+        Grille.EditingControl.Text = Texte
+        GetType(SPM.CDataGridViewListe).GetMethod("ProcessCmdKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Grille, {New Message(), Keys.Enter})
+    End Sub
+
+    ''' <summary>The numbers of the data rows that a document list shows (rows 0 and 1 are its filter rows).</summary>
+    Private Shared Function Numeros(ByVal Grille As DataGridView) As String()
+        Return Grille.Rows.Cast(Of DataGridViewRow)().Where(Function(r) TypeOf r.Cells("filtre").Value Is DBNull).Select(Function(r) CStr(r.Cells("NUMDOC").Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub EnterInTheFilterRowOfTheWorkOrderListFiltersIt()
+        ' Mono's filter row keeps cells of the columns that the rebinding dropped; a code that only lengthens the
+        ' loaded one filters the loaded rows, putting back "" in the date cells, which their column refuses.
+        Execute("INSERT INTO KIT_WORKORDER (NUMDOC, IDSTATUT) VALUES ('WO-I45-1', 160); INSERT INTO KIT_WORKORDER (NUMDOC, IDSTATUT) VALUES ('WO-I45-2', 160)")
+        Dim Grille As SPM.CDataGridViewListe = CType(Membre(Ouvre(Of SPM.FRM_DocListe)("mnu_wo_list"), "grid_liste2"), SPM.CDataGridViewListe)
+        TapeFiltre(Grille, "WO-I45")
+        TapeFiltre(Grille, "WO-I45")
+        Assert.Equal({"WO-I45-1", "WO-I45-2"}, Numeros(Grille))
+        TapeFiltre(Grille, "WO-I45-2")
+        Assert.Equal({"WO-I45-2"}, Numeros(Grille))
+        TapeFiltre(Grille, "ZZZ")
+        Assert.Empty(Numeros(Grille))
+    End Sub
+
+    <Fact>
+    Public Sub TheRepairRequisitionListSearchesAndDisplaysAllWithALowerRowClicked()
+        ' Mono's grid moved to the clicked row's position in the shorter new list; Display all set Nothing in the
+        ' filter row's STATUT, an Integer, which Mono's grid let through.
+        Execute("INSERT INTO REP_CMDCLIENT (NUMDOC, IDCLIENT, IDSTATUT) VALUES ('RRQ-I45-1', 3, 10); INSERT INTO REP_CMDCLIENT (NUMDOC, IDCLIENT, IDSTATUT) VALUES ('RRQ-I45-2', 3, 10)")
+        Dim Liste As SPM.FRM_DocListe = Ouvre(Of SPM.FRM_DocListe)("mnu_rep_listReq")
+        Dim Grille As DataGridView = CType(Membre(Liste, "grid_liste2"), DataGridView)
+        TapeFiltre(CType(Grille, SPM.CDataGridViewListe), "RRQ-I45")
+        Assert.Equal({"RRQ-I45-1", "RRQ-I45-2"}, Numeros(Grille))
+        Grille.CurrentCell = Grille.Rows(3).Cells("NUMDOC")
+        Grille.Rows(0).Cells("NUMDOC").Value = "RRQ-I45-2"
+        CType(Membre(Liste, "Button1"), Button).PerformClick()
+        Assert.Equal({"RRQ-I45-2"}, Numeros(Grille))
+        Grille.CurrentCell = Grille.Rows(2).Cells("NUMDOC")
+        CType(Membre(Liste, "ctx_repReq_displayAll"), ToolStripMenuItem).PerformClick()
+        Assert.Equal({"RRQ-I45-2"}, Numeros(Grille))
+        Assert.True(Grille.Rows(0).Cells("NUMDOC").Value Is Nothing OrElse TypeOf Grille.Rows(0).Cells("NUMDOC").Value Is DBNull)
+    End Sub
+
+    <Fact>
+    Public Sub TheStockAnalysisExtractsFewerLinesWithALowerLineClicked()
+        Execute("INSERT INTO REF (IDREF, PN) VALUES (9451, 'PN-I45-A'); INSERT INTO REF (IDREF, PN) VALUES (9452, 'PN-I45-B'); " &
+            "INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, QTEUOMBASE, IDCOND) VALUES (9451, 2, 9451, 1, 1); INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, QTEUOMBASE, IDCOND) VALUES (9452, 2, 9451, 1, 1); " &
+            "INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, QTEUOMBASE, IDCOND) VALUES (9453, 2, 9451, 1, 1); INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, QTEUOMBASE, IDCOND) VALUES (9454, 2, 9452, 1, 1)")
+        Dim Fenetre As SPM.frm_stockAnalysis = Ouvre(Of SPM.frm_stockAnalysis)("MNU_STOCKANALYSIS")
+        Dim Extraire As Button = CType(Membre(Fenetre, "BTN_EXECUTEREQUEST"), Button)
+        Dim Grille As DataGridView = CType(Membre(Fenetre, "grid"), DataGridView)
+        CType(Membre(Fenetre, "tbx_PN"), TextBox).Text = "PN-I45"
+        Extraire.PerformClick()
+        Assert.Equal(4, Grille.Rows.Count)
+        Grille.CurrentCell = Grille.Rows(3).Cells("pn")
+        CType(Membre(Fenetre, "tbx_PN"), TextBox).Text = "PN-I45-B"
+        Extraire.PerformClick()
+        Assert.Equal("PN-I45-B", Grille.Rows.Cast(Of DataGridViewRow)().Single().Cells("pn").Value)
+        Assert.Equal("1", CType(Membre(Fenetre, "nbline"), ToolStripStatusLabel).Text)
+    End Sub
+
 End Class
