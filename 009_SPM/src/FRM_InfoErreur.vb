@@ -41,6 +41,9 @@ Public Class FRM_InfoErreur
         MyBase.New()
 
         Me.InitializeComponent()
+        ' Out of the taskbar from the start: InitStyle, changing it once the window is made, would have Mono make a
+        ' second window, whose messages then reach this dialog after its caller has disposed it.
+        Me.ShowInTaskbar = False
         Me.Text = Titre
         Me.RTB_ERREUR.Text = MessageErreur
         Me.IDSessionErreur = IDSessionErreur

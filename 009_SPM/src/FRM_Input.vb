@@ -21,6 +21,9 @@ Public Class FRM_Input
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Out of the taskbar from the start: InitStyle, changing it once the window is made, would have Mono make a
+        ' second window, whose messages then reach this dialog after its caller has disposed it.
+        Me.ShowInTaskbar = False
 
         'Add any initialization after the InitializeComponent() call.
         Me.Text = Title

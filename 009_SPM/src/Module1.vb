@@ -560,9 +560,9 @@ Public Module Module1
     Public Sub InitStyle(ByVal Fenetre As Form)
         If Fenetre Is Nothing OrElse m_MDI Is Nothing OrElse Fenetre Is m_MDI Then Return
         Fenetre.Icon = m_MDI.Icon
-        ' Once Load is over: the change remakes the window, which Mono, remaking it from Load while it is being made,
-        ' left on screen as a second, dead window of the dialog.
-        If Fenetre.MdiParent Is Nothing Then Fenetre.BeginInvoke(Sub() Fenetre.ShowInTaskbar = False)
+        ' The change remakes a window already made (InitStyle is called from Load): Mono then left the first one on
+        ' screen, a dead second window of the dialog that took the next clicks; there a dialog made keeps its entry.
+        If Fenetre.MdiParent Is Nothing AndAlso (Type.GetType("Mono.Runtime") Is Nothing OrElse Not Fenetre.IsHandleCreated) Then Fenetre.ShowInTaskbar = False
     End Sub
 
     ''' <summary>
