@@ -900,6 +900,8 @@ Public Class CGridBinder
         m_bind.Filter = ""
         m_bind.Sort = ""
         m_grid.AutoGenerateColumns = False
+        ' Back to the first row: Mono's grid moves to the old position in the new list, beyond its rows when it is shorter.
+        m_bind.Position = 0
         m_bind.DataSource = dts
         m_bind.DataMember = dts.Tables(0).TableName()
         If m_flagModeFiltre Then
@@ -1180,12 +1182,16 @@ Public Class CGridBinder
             Return -1
         End If
         For i As Integer = 0 To m_grid.Rows(rowFiltreIndexInGrid).Cells.Count - 1
-            ' A column with no saved value is cleared to DBNull.
-            If rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex) Is Nothing Then
-                m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = DBNull.Value
-            Else
-                m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex)
-            End If
+            ' A column with no saved value is cleared to DBNull. A value its column refuses ("" in a date column) is
+            ' left out: .NET's grid raises DataError, which onDataError cancels; Mono's lets the exception through.
+            Try
+                If rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex) Is Nothing Then
+                    m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = DBNull.Value
+                Else
+                    m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex)
+                End If
+            Catch ex As ArgumentException
+            End Try
         Next
         If Not rowFiltre.selectedCellColumnIndex = -1 Then
 
@@ -1330,7 +1336,9 @@ Public Class CGridBinder
 
     Private Function getRowFiltre() As CDatagridViewRowFiltre
         Dim ret As CDatagridViewRowFiltre = New CDatagridViewRowFiltre
-        For Each cel As DataGridViewCell In m_grid.Rows(getRowFiltreIndex()).Cells
+        ' One cell per grid column, as in getLigneFiltre.
+        For Each col As DataGridViewColumn In m_grid.Columns
+            Dim cel As DataGridViewCell = m_grid.Rows(getRowFiltreIndex()).Cells(col.Index)
             Dim val As String = ""
             If Not cel.Value Is Nothing Then
                 val = cel.Value.ToString()

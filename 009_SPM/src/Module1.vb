@@ -560,7 +560,9 @@ Public Module Module1
     Public Sub InitStyle(ByVal Fenetre As Form)
         If Fenetre Is Nothing OrElse m_MDI Is Nothing OrElse Fenetre Is m_MDI Then Return
         Fenetre.Icon = m_MDI.Icon
-        If Fenetre.MdiParent Is Nothing Then Fenetre.ShowInTaskbar = False
+        ' The change remakes a window already made (InitStyle is called from Load): Mono then left the first one on
+        ' screen, a dead second window of the dialog that took the next clicks; there a dialog made keeps its entry.
+        If Fenetre.MdiParent Is Nothing AndAlso (Type.GetType("Mono.Runtime") Is Nothing OrElse Not Fenetre.IsHandleCreated) Then Fenetre.ShowInTaskbar = False
     End Sub
 
     ''' <summary>
