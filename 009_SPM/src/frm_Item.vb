@@ -129,6 +129,10 @@ Public Class frm_Item
 
 #Region "Chargement données"
     Private Sub bind()
+        ' A null date leaves its picker as it is, as .NET's formatting does (updateDates unchecks it); Mono's binding threw.
+        For Each Dtp As DateTimePicker In {dtp_manuf, dtp_cure, dtp_exp, dtp_physically, dtp_importDoc}
+            AddHandler Dtp.DataBindings("Value").Format, Sub(s, a) If IsDBNull(a.Value) Then a.Value = DirectCast(DirectCast(s, Binding).Control, DateTimePicker).Value
+        Next
         bind_devise.DataSource = Module1.DonneesStandard
         bind_condition.DataSource = Module1.DonneesStandard
     End Sub
