@@ -146,7 +146,7 @@ Partial Public Class FRM_PN
 
         Try
             Dim DataSet As DataSet = rs_PN.getDetailsStock(PN.IDRef, "PN_STOREDETAILS", Nothing, User.IDUser, True)
-            FPS_STORES_DETAILS_Sheet1.DataSource = DataSet.Tables("Details")
+            FPS_STORES_DETAILS_Sheet1.DataSource = DataSet
             If DataSet.Tables.Contains("Certifications") Then AfficheCertifications(DataSet, FPS_STORES_DETAILS_Sheet1, FPS_COL_PN_STORES_DETAILS_CERTIFICATION)
         Catch ex As Exception
             Dim frm_Error As New FRM_Erreur(ressource.GetString("Error_GettingStockInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PN"), FRM_Erreur.MessageErreurIcone.Error)
