@@ -117,4 +117,16 @@ Public Class DeliveryInvoiceTests
         Assert.Equal(4D, Lignes(0).Qte)
         Assert.Equal(25D, Lignes(0).PrixUnitaire)
     End Sub
+    <Fact>
+    Public Sub ThePrintOfADeliveryHoldsItsSiteHeaderCustomerHeaderAndLines()
+        ' File > Print > Delivery note reads these tables (grids 2041, 2101, 2201-2204) for the report.
+        Livre()
+        Dim Donnees As New TalvoVia.DTS_Bordereau_print
+        SPM.Module1.webDelivery.getBordereau_Print(9401).ReadDataIntoDataSet(Donnees)
+        Assert.Equal("HQ", Donnees.TBL_VCOORD_OUTLET_FOR_PRINT(0).code)
+        Assert.Equal({"Customer one", "Toulouse"}, {Donnees.TBL_VCMDCLIENT_DELIVERYADRESS_PRINT(0).NOM, Donnees.TBL_VCMDCLIENT_DELIVERYADRESS_PRINT(0).VILLE})
+        Assert.Equal("DN-9401", Donnees.TBL_VEXP_PRINT(0).NUMDOC)
+        Assert.Equal({"PN-A:2", "PN-B:2"}, Donnees.TBL_VLGNS_PRINT.Select("", "RANG").Select(Function(r) r("PN") & ":" & CDec(r("QTE")).ToString("0")).ToArray())
+    End Sub
+
 End Class

@@ -157,4 +157,37 @@ Public Class MonoTests
         Assert.True(Fenetre.IsDisposed)
     End Sub
 
+    <Fact>
+    Public Sub TheItemWindowOfALineWithoutDatesOpensAndSavesItsAvailableForSaleBox()
+        ' Mono's binding threw on the null dates of the line's pickers; the line is read and saved through grid 2206 (issue 43).
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand("INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE) VALUES (9043, 'PN-ITEM-43', 1, 0); " &
+                "INSERT INTO RECE (IDRECE, NUMDOC, IDSITE, DATERECE) VALUES (9043, 'RF-ITEM-43', 1, getdate()); " &
+                "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, IDCOND, IDUOM, IDDEVISE, PRIX, QTE, QTEUOMBASE, SELECTION, DISCREPANCY, AVAILABLEFORSALE) VALUES (9043, 9043, 9043, 2, 1, 1, 1, 10, 3, 3, 1, 0, 1)", cn).ExecuteNonQuery()
+        End Using
+        Dim Fenetre As New SPM.frm_Item(9043)
+        Fenetre.MdiParent = SPM.Module1.m_MDI
+        Fenetre.Show()
+        Application.DoEvents()
+        Assert.Equal(3D, Decimal.Parse(CType(Membre(Fenetre, "tbx_qty"), TextBox).Text))
+        Dim Vente As CheckBox = CType(Membre(Fenetre, "CHK_AVAILABLE_FOR_SALE"), CheckBox)
+        Assert.True(Vente.Checked)
+        Vente.Focus()
+        Vente.Checked = False
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().First().PerformClick() ' Yes
+                                       Next
+                                   End Sub
+            Garde.Start()
+            CType(Membre(SPM.Module1.m_MDI, "MNU_Save"), MenuItem).PerformClick() ' File > Save
+        End Using
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Assert.False(CBool(New SqlCommand("SELECT AVAILABLEFORSALE FROM LGNE WHERE IDLGNE = 9043", cn).ExecuteScalar()))
+        End Using
+    End Sub
+
 End Class

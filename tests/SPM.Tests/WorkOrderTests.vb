@@ -78,4 +78,36 @@ Public Class WorkOrderTests
         Assert.Equal({"PN-W1:6", "PN-W2:3"}, parts.TBL_VKIT_DETAIL.Select("", "RANG").Select(Function(r) r("PN") & ":" & CDec(r("QTYNEEDED")).ToString("0")).ToArray())
     End Sub
 
+    ' A work order of 2 kits KIT-W whose parts went to the workshop (DN-9643) and whose kits came back (RF-9643)
+    ' reopens with its sent and made rows (grids 2080, 2081), and a kit line's information window lists it (2082).
+    <Fact>
+    Public Sub AWorkOrderReopensWithItsSentAndMadeRowsAndIsListedForItsKit()
+        For Each requete In {"INSERT INTO KIT_WORKORDER (ID, NUMDOC, IDSTATUT, IDTIERS_OUTLET, IDREF, IDTIERS_STORE, IDUOM, IDDEVISE, IDCOND, IDUSER_DOC, QTY, UNITPRICE, DATE_CREATION, DATE_DEADLINE, DATE_MANUF, DATE_EXP) VALUES (9643, 'WO-9643', 161, 1, 9601, 2, 1, 2, 5, 1, 2, 30, getdate(), getdate(), getdate(), getdate())",
+                             "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL, IDKIT_WORKORDER) VALUES (9643, 1, 'REQ-9643', getdate(), 14, 1, 1, 1, 1, 1, 1, 1, 0, 9643)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, SELECTION, RANG, KIT, IDKIT_WORKORDER) VALUES (9643, 9643, 2, 9601, 1, 1, 1, 1, 9643)",
+                             "INSERT INTO EXP (IDEXP, DATEEXP, NUMDOC, IDSITE, IDKIT_WORKORDER) VALUES (9643, getdate(), 'DN-9643', 1, 9643)",
+                             "INSERT INTO LGNS (IDLGNS, QTEUOMBASE, QTE, IDUOM, IDREF, SELECTION, RANG) VALUES (9643, 4, 4, 1, 9602, 1, 1)",
+                             "INSERT INTO LGNS (IDLGNS, QTEUOMBASE, QTE, IDUOM, IDREF, SELECTION, RANG) VALUES (9644, 2, 2, 1, 9603, 1, 2)",
+                             "INSERT INTO LGNEXPCLIENT (IDLGNEXPCLIENT, IDEXP, IDLGNS) VALUES (9643, 9643, 9643)",
+                             "INSERT INTO LGNEXPCLIENT (IDLGNEXPCLIENT, IDEXP, IDLGNS) VALUES (9644, 9643, 9644)",
+                             "INSERT INTO RECE (IDRECE, DATERECE, NUMDOC, IDSITE, IDKIT_WORKORDER) VALUES (9643, getdate(), 'RF-9643', 1, 9643)",
+                             "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY) VALUES (9643, 9601, 9643, 2, 2, 2, 1, 5, 1, 0)"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+
+        SPM.CDocMDI.open(Of SPM.Frm_WorkOrder)(9643)
+        Application.DoEvents()
+        Dim frm As SPM.Frm_WorkOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last()
+        Dim Lignes = Function(grille As String) CType(Membre(frm, grille), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("NUMDOC").Value) & ":" & CStr(r.Cells("PN").Value)).ToArray()
+        Dim ordres As New TalvoVia.DTS_KIT_PNINFOSREQ
+        SPM_Core.Module1.rs_WorkOrder.getPNInfosReq(9601).ReadDataIntoDataSet(ordres)
+
+        Assert.Equal({"DN-9643:PN-W1", "DN-9643:PN-W2"}, Lignes("grid_PartsInWorkshop"))
+        Assert.Equal({"RF-9643:KIT-W"}, Lignes("Grid_KitReceivedFromWorkShop"))
+        Assert.Equal(1, ordres.TBL_VKIT_PNINFOSREQ.Select("NUMDOC = 'WO-9643' AND QTY = 2").Length)
+    End Sub
+
 End Class
