@@ -492,13 +492,20 @@ Partial Public Class FRM_RepairOrder
             End Select
         End If
         m_ro.CMD.IDSTATUT = Nouveau
+        initStatut(Nouveau)
+    End Sub
+
+    ''' <summary>
+    ''' The boxes of the status frame as the status stands, each step reached ticked (the order loaded, or a step taken).
+    ''' </summary>
+    Private Sub initStatut(ByVal s As Statut.RO)
         Dim Chargement As Boolean = Doc.ChargementEnCours
         Doc.ChargementEnCours = True
         Try
-            CHB_WAITINGVALIDATION.Checked = (Nouveau >= Statut.RO.EnAttenteDeValidation)
-            CHB_VALIDATED.Checked = (Nouveau >= Statut.RO.Validée)
-            chb_quotationSended.Checked = (Nouveau >= Statut.RO.EnAttenteDeChoixClient)
-            chb_CustomerChoice.Checked = (Nouveau >= Statut.RO.EnAttenteDeReparation)
+            CHB_WAITINGVALIDATION.Checked = (s >= Statut.RO.EnAttenteDeValidation)
+            CHB_VALIDATED.Checked = (s >= Statut.RO.Validée)
+            chb_quotationSended.Checked = (s >= Statut.RO.EnAttenteDeChoixClient)
+            chb_CustomerChoice.Checked = (s >= Statut.RO.EnAttenteDeReparation)
         Finally
             Doc.ChargementEnCours = Chargement
         End Try

@@ -69,6 +69,7 @@ Partial Public Class FRM_RepairOrder
             m_calcul.setChargementEnCours(False)
             If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation AndAlso m_ro.CMD.IsNUMDOCNull Then initDocNumber()
             updateDeliveryAddress()
+            initStatut(CType(m_ro.CMD.IDSTATUT, Statut.RO))
         End If
         Doc.ChargementEnCours = False
     End Sub
