@@ -323,6 +323,29 @@ Partial Public Class CDocMDI
         docClose(e)
     End Sub
 
+    ''' <summary>
+    ''' Mono's close validates every box of the window and its binding writes each one back, changed or not, so a window
+    ''' closed right after its save reported changes; .NET's close validates the focused box, and only when it was typed
+    ''' into. Under Mono the close validates the focused box when it shows something else than its data.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return MyBase.ValidateChildren()
+        Dim Controle As Control = ActiveControl
+        Do While TypeOf Controle Is ContainerControl AndAlso CType(Controle, ContainerControl).ActiveControl IsNot Nothing
+            Controle = CType(Controle, ContainerControl).ActiveControl
+        Loop
+        If Controle IsNot Nothing AndAlso Controle.DataBindings.Cast(Of Binding)().Any(AddressOf AutreQueSaDonnee) Then MDI.ValideControleActif(Me)
+        Return True
+    End Function
+
+    Private Shared Function AutreQueSaDonnee(ByVal Liaison As Binding) As Boolean
+        If Not Liaison.IsBinding OrElse Liaison.BindingManagerBase.Current Is Nothing Then Return False
+        Dim Donnee As Object = ComponentModel.TypeDescriptor.GetProperties(Liaison.BindingManagerBase.Current)(Liaison.BindingMemberInfo.BindingField).GetValue(Liaison.BindingManagerBase.Current)
+        Dim Affiche As Object = ComponentModel.TypeDescriptor.GetProperties(Liaison.Control)(Liaison.PropertyName).GetValue(Liaison.Control)
+        If TypeOf Affiche Is String AndAlso TypeOf Donnee Is IFormattable Then Donnee = CType(Donnee, IFormattable).ToString(Liaison.FormatString, Liaison.FormatInfo)
+        Return Convert.ToString(Affiche) <> Convert.ToString(Donnee)
+    End Function
+
     Protected Overridable Function verifRefClient() As Boolean
         Return True
     End Function

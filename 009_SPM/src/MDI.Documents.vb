@@ -256,7 +256,7 @@ Partial Public Class MDI
     ''' Raises Validating, then Validated unless it is cancelled, on the focused control of a window and on each
     ''' control that holds it, as Windows' ContainerControl.Validate() does.
     ''' </summary>
-    Private Shared Sub ValideControleActif(ByVal Fenetre As ContainerControl)
+    Friend Shared Sub ValideControleActif(ByVal Fenetre As ContainerControl)
         Dim Controle As Control = Fenetre.ActiveControl
         Do While TypeOf Controle Is ContainerControl AndAlso CType(Controle, ContainerControl).ActiveControl IsNot Nothing
             Controle = CType(Controle, ContainerControl).ActiveControl
