@@ -345,11 +345,11 @@ Public MustInherit Class CExcClient_Strategy_Stock
 
     Protected Overrides Sub setExcType()
         '//Si sauvegarde avec PN commandé, le mode ouverture est edit, donc l'ExcType ne doit pas être changé.
-        m_frm.EXC.CMD.IDEXCTYPE = getIDType()
-        ' Outside Edit mode, the changes are accepted so that setting the type alone does not
-        ' leave the order row marked as modified. In Edit mode, the assignment stays pending and
-        ' is saved.
+        ' Outside Edit mode, the type is set and accepted so that it alone does not leave the
+        ' order row marked as modified. In Edit mode, the order keeps the type it was loaded with
+        ' (or that the PN infos gave it), so a reopened order is not marked as modified.
         If m_frm.ModeOuverture <> ModeOuverture.Edit Then
+            m_frm.EXC.CMD.IDEXCTYPE = getIDType()
             m_frm.EXC.CMD.AcceptChanges()
         End If
     End Sub
@@ -519,8 +519,8 @@ Public MustInherit Class CExcClient_Strategy_Vendor
 
     Protected Overrides Sub setExcType()
         '//Si sauvegarde avec PN commandé, le mode ouverture est edit, donc l'ExcType ne doit pas être changé.
-        m_frm.EXC.CMD.IDEXCTYPE = getIDType()
         If m_frm.ModeOuverture <> ModeOuverture.Edit Then
+            m_frm.EXC.CMD.IDEXCTYPE = getIDType()
             m_frm.EXC.CMD.AcceptChanges()
         End If
     End Sub
