@@ -103,6 +103,12 @@ Partial Public Class FRM_ExcFour
                 ReAffect(RefDocument, ret.idLgns, CType(m_eo, CExcFour).SpiderGridIds.IdLignes)
             End If
 
+            ' Only an order linked to a customer order triggers a refresh of that customer order. The focus given back
+            ' to this window afterwards makes the box left push its value into the line again (as in the repair
+            ' order): the changes are accepted after it.
+            If (Not m_eo.CMD.IsIDEXC_CMDCLIENTNull) Then
+                m_MDI.ExectuteRequest(Me, New CRequestObject(m_eo.CMD.IDEXC_CMDCLIENT, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_CmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_commandeFournisseur, m_eo.CMD.NUMDOC))
+            End If
             m_eo.acceptChanges()
             UsR_Transitaire1.acceptChanges()
             UsR_DeliveryAddress1.acceptChanges()
@@ -119,11 +125,6 @@ Partial Public Class FRM_ExcFour
 
             BTN_NUMBER.Enabled = False
             m_DSToCustomerChanged = False
-
-            ' Only an order linked to a customer order triggers a refresh of that customer order.
-            If (Not m_eo.CMD.IsIDEXC_CMDCLIENTNull) Then
-                m_MDI.ExectuteRequest(Me, New CRequestObject(m_eo.CMD.IDEXC_CMDCLIENT, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_CmdClient, eRequestType.refresh, TalvoVia.CDeleteDoc_Infos.eTypeDocument.Exc_commandeFournisseur, m_eo.CMD.NUMDOC))
-            End If
 
         Catch ex As Exception
             Throw ex
