@@ -152,6 +152,25 @@ Public Class RepairTests
         Assert.Equal({600D, 120D, 720D}, {"tbx_Total", "tbx_Tva", "tbx_TotalTva"}.Select(Function(b) Decimal.Parse(Boite(frm, b).Text)).ToArray())
     End Sub
 
+    ' An order saved and moved on to 96 (waiting for the customer's choice) opens with its status boxes ticked up to
+    ' its quotation sent, and its customer's choice not (issue 39).
+    <Fact>
+    Public Sub AReopenedOrderShowsItsStatus()
+        Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-39B")
+        CType(Membre(frm, "btn_createRO"), Button).PerformClick()
+        Application.DoEvents()
+        Dim ro As SPM.FRM_RepairOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
+        ro.SaveDocument()
+        Dim id As Integer = ro.Id
+        ro.Close()
+        Application.DoEvents()
+        Execute("UPDATE REP_CMDFOUR SET IDSTATUT = 96 WHERE ID = " & id)
+        SPM.CDocMDI.open(Of SPM.FRM_RepairOrder)(id)
+        Application.DoEvents()
+        ro = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
+        Assert.Equal({True, True, True, False}, {"CHB_WAITINGVALIDATION", "CHB_VALIDATED", "chb_quotationSended", "chb_CustomerChoice"}.Select(Function(b) CType(Membre(ro, b), CheckBox).Checked).ToArray())
+    End Sub
+
     ' File > Save on a new requisition whose line lacks its condition, incoterm and lead time:
     ' FRM_RepairReq.verifLine marks them and CDocMDI.SaveDocument shows its message instead of saving.
     <Fact>
