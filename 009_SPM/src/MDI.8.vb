@@ -148,6 +148,12 @@ Partial Public Class MDI
             Case TypeDocument.Rfq
                 Try
                     tmpds = webRFQ.getListe("LIST_RFQ", Params, User.IDUser, False)
+                    ' A vendor's request is numbered with the RFQ's number and " - " its code (FRM_RFQ):
+                    ' the RFQ's own number finds its requests, the first of which opens it with every tab.
+                    If tmpds.Tables(0).Rows.Count = 0 Then
+                        tmpds = webRFQ.getListe("LIST_RFQ", New String() {" LIKE """ & numdoc & " - %"""}, User.IDUser, False)
+                        Do While tmpds.Tables(0).Rows.Count > 1 : tmpds.Tables(0).Rows.RemoveAt(1) : Loop
+                    End If
 
                 Catch ex As SoapException
                     Dim frm_err1 As New FRM_Erreur("Erreur dans la fonction OpenFRM_OpenDoc", ex.Message & vbCr & ex.StackTrace, "Erreur dans MDI", FRM_Erreur.MessageErreurIcone.Error)
