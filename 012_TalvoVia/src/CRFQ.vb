@@ -1956,7 +1956,7 @@ Imports System.Data
                         IDrefCharact = CInt(dtDistinct.Rows(i).Item("IDREF"))
                     End If
                 Else
-                    IDrefCharact = CInt(dtDistinct.Rows(i).Item("IDREF"))
+                    IDrefCharact = CInt(Converter.ConvertDBNull(dtDistinct.Rows(i).Item("IDREF"), 0))
                 End If
                 'FIN
                 'UN
