@@ -102,8 +102,7 @@ Public Class QuotationSendTests
     ' RFQ's number followed by the vendor's code, as its tabs were made (issue 40).
     <Fact>
     Public Sub AnRFQNumberedBeforeItsSecondTabIsShownGivesEachVendorItsNumber()
-        Valeur("DELETE FROM TIERSTYPETIERS WHERE IDTIERS = 9401; DELETE FROM INFOSFOUR WHERE IDTIERS = 9401; DELETE FROM TIERS WHERE IDTIERS = 9401")
-        Valeur("INSERT INTO TIERS (IDTIERS, CODE, NOM, IDDEVISE) VALUES (9401, 'VEND40', 'Vendor forty', 2); INSERT INTO INFOSFOUR (IDINFOSFOUR, IDTIERS) VALUES (9401, 9401); INSERT INTO TIERSTYPETIERS (IDTIERS, IDTYPETIERS) VALUES (9401, 1)")
+        NouveauVendeur()
         Dim frm As SPM.FRM_RFQ = NouvelleRFQ("4", "9401")
         CType(Membre(frm, "TAB_RFQ"), TabControl).SelectedIndex = 1
         Application.DoEvents()
@@ -176,6 +175,63 @@ Public Class QuotationSendTests
         End Using
 
         Assert.Equal(CInt(TalvoVia.Statut.RFQ.Envoyée), CInt(Valeur(Statut)))
+    End Sub
+
+    ' File > Open > RFQ, the RFQ's number typed, opens the RFQ with its two vendors' tabs, their requests
+    ' numbered with it and their vendor's code (issue 40).
+    <Fact>
+    Public Sub FileOpenFindsAnRFQByItsNumberWithItsVendorsTabs()
+        NouveauVendeur()
+        Dim frm As SPM.FRM_RFQ = NouvelleRFQ("4", "9401")
+        Numerote(frm)
+        Assert.True(frm.EnregistreRFQ(True))
+        Dim Numero As String = CType(Membre(frm, "TBX_NUMBER"), TextBox).Text
+        Using Saisie As New System.Windows.Forms.Timer With {.Interval = 300}
+            AddHandler Saisie.Tick, Sub()
+                                        For Each f In Application.OpenForms.OfType(Of SPM.FRM_OpenDoc)().ToList()
+                                            CType(Membre(f, "TextBox_Name"), TextBox).Text = Numero
+                                            CType(Membre(f, "ButtonOK"), Button).PerformClick()
+                                        Next
+                                    End Sub
+            Saisie.Start()
+            CType(Membre(SPM.Module1.m_MDI, "MNU_OpenRFQ"), MenuItem).PerformClick()
+        End Using
+        Application.DoEvents()
+
+        Dim Ouverte As SPM.FRM_RFQ = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RFQ)().Last()
+        Assert.NotSame(frm, Ouverte)
+        Assert.Equal({Numero & " - VEND1", Numero & " - VEND40"}, CType(Membre(Ouverte, "TAB_RFQ"), TabControl).TabPages.Cast(Of TabPage)().Skip(1).Select(Function(t) t.Text))
+    End Sub
+
+    ' A vendor's request whose RFQ has no line left, its line removed in its window and saved, is sent with
+    ' its Send button as one with lines (issue 40).
+    <Fact>
+    Public Sub AnRFQWithoutLinesIsSent()
+        SPM.Constantes.K_REPORT_FOLDER = Path.Combine(Path.GetDirectoryName(SqlServerStandIn.Server.DefaultSchemaDir()), "reports")
+        Dim frm As SPM.FRM_RFQ = NouvelleRFQ("4")
+        Numerote(frm)
+        Assert.True(frm.EnregistreRFQ(True))
+        Dim IDRFQ As Integer = CType(Membre(frm, "RFQ"), Integer())(0)
+        Dim Lignes = CType(Membre(frm, "FPS_RFQ_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Lignes.ClearSelection()
+        Lignes.AddSelection(0, 0, 1, 1)
+        Dim Onglets As TabControl = CType(Membre(frm, "TAB_RFQ"), TabControl)
+        Using Garde As System.Windows.Forms.Timer = GardeDialogues()
+            CType(Membre(frm, "CTXMNU_RFQ_REMOVE"), MenuItem).PerformClick()
+            frm.SaveDocument()
+            Assert.Equal(0, CInt(Valeur("SELECT COUNT(*) FROM LGNDEVISFOUR INNER JOIN DEVISFOUR ON LGNDEVISFOUR.IDDEVISFOUR = DEVISFOUR.IDDEVISFOURPRINCIPAL WHERE DEVISFOUR.IDDEVISFOUR = " & IDRFQ)))
+            Onglets.SelectedIndex = 1
+            Application.DoEvents()
+            CType(Membre(Onglets.TabPages(1).Controls(0), "BTN_Send"), Button).PerformClick()
+        End Using
+
+        Assert.Equal(CInt(TalvoVia.Statut.RFQ.Envoyée), CInt(Valeur("SELECT IDSTATUT FROM DEVISFOUR WHERE IDDEVISFOUR = " & IDRFQ)))
+    End Sub
+
+    ''' <summary>The vendor VEND40 (9401), made anew.</summary>
+    Private Sub NouveauVendeur()
+        Valeur("DELETE FROM TIERSTYPETIERS WHERE IDTIERS = 9401; DELETE FROM INFOSFOUR WHERE IDTIERS = 9401; DELETE FROM TIERS WHERE IDTIERS = 9401")
+        Valeur("INSERT INTO TIERS (IDTIERS, CODE, NOM, IDDEVISE) VALUES (9401, 'VEND40', 'Vendor forty', 2); INSERT INTO INFOSFOUR (IDINFOSFOUR, IDTIERS) VALUES (9401, 9401); INSERT INTO TIERSTYPETIERS (IDTIERS, IDTYPETIERS) VALUES (9401, 1)")
     End Sub
 
     ''' <summary>
