@@ -311,7 +311,7 @@ Partial Public Class FRM_VendorInvoice
 
     Private Sub updateIhmForCN()
         Me.DTP_STARTINGDATE.Enabled = False
-        FPS_ORDERS.Sheets(1).OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
+        FPS_ORDERS.Sheets(0).OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
     End Sub
 
     Private Sub BTN_CreditNote_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_CreditNote.Click
