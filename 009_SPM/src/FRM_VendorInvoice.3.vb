@@ -511,6 +511,7 @@ Partial Public Class FRM_VendorInvoice
         initTypeFacture()
         MiseEnFormeSpread()
         MiseEnFormeSpreadInvoice()
+        AppliqueModeLignes(FPS_INVOICE_Sheet1, ModeOuverture, eCategories.Category_VendorInvoice)
 
         If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then
             AfficheGeneralInfos()
