@@ -177,7 +177,7 @@ Partial Public Class FRM_VendorInvoice
 
 #Region "Validation et enregistrement"
     ''' <summary>
-    ''' Chaque ligne doit avoir une quantité positive (un avoir : au moins une ligne choisie). Une
+    ''' Chaque ligne doit avoir une quantité positive (un avoir : au moins une ligne choisie, de quantité négative). Une
     ''' ligne en défaut porte une icône et son texte dans l'entête de ligne.
     ''' </summary>
     Private Function ValidateFacture() As Boolean
@@ -192,7 +192,7 @@ Partial Public Class FRM_VendorInvoice
             If Index < 0 Then Continue For
             If m_flagCN AndAlso Not Facture.Lignes(Index).m_SelectionCreditNote Then Continue For
             LigneChoisie = True
-            If Facture.Lignes(Index).Qte <= 0 Then
+            If If(m_flagCN, Facture.Lignes(Index).Qte >= 0, Facture.Lignes(Index).Qte <= 0) Then
                 Valide = False
                 Dim Icone As New GeneralCellType
                 Dim Image As Object = Module1.images.GetObject("Warning")
