@@ -105,12 +105,13 @@ Public Class CLigneInvoice
         & "REF.IDUOMBASE, "
 
         ' For a credit note the quantities come from the origin line, converted to this line's UOM
-        ' through UOMPN. If the credit line's QTE is stored negative, an origin QTE 10 with a
-        ' credit QTE -4 and a factor of 2 gives QTETOTALE 5 and QTERESTANTE 3. The UOMPN subquery
-        ' must return at most one row per IDUOM and IDREF, or SQL Server fails the query.
+        ' through UOMPN (a factor of 1 without a UOMPN row, as for the base unit). If the credit line's
+        ' QTE is stored negative, an origin QTE 10 with a credit QTE -4 and a factor of 2 gives QTETOTALE
+        ' 5 and QTERESTANTE 3. The UOMPN subquery must return at most one row per IDUOM and IDREF, or
+        ' SQL Server fails the query.
         If isCN Then
-            myquery += "lgnfactureorigine.qte /(select valeur from uompn  where IDUOM = LGNFACTURE.IDUOM and idref = REF.IDREF) as QTETOTALE, " _
-            & "(lgnfactureorigine.qte + lgnfacture.qte) / (select valeur from uompn  where IDUOM = LGNFACTURE.IDUOM and idref = REF.IDREF)as QTERESTANTE, "
+            myquery += "lgnfactureorigine.qte /isnull((select valeur from uompn  where IDUOM = LGNFACTURE.IDUOM and idref = REF.IDREF),1) as QTETOTALE, " _
+            & "(lgnfactureorigine.qte + lgnfacture.qte) / isnull((select valeur from uompn  where IDUOM = LGNFACTURE.IDUOM and idref = REF.IDREF),1)as QTERESTANTE, "
 
         Else
             ' The inner LGNFACTURE hides the outer one, so the subtraction counts invoiced base
@@ -471,7 +472,7 @@ Public Class CLigneInvoice
         & "DESCRIPTION.LIBELLE AS DESCRIPTION, " _
         & "REF.IDUOMBASE, "
 
-        ' Unlike the supplier query, a missing UOMPN row falls back to a factor of 1. An origin
+        ' As in the supplier query, a missing UOMPN row falls back to a factor of 1. An origin
         ' QTE 12 with a credit QTE -6 and a factor of 3 gives QTETOTALE 4 and QTERESTANTE 2.
         If isCN Then
             myquery += "lgnfactureorigine.qte /isnull((select valeur from uompn  where IDUOM = LGNFACTURE.IDUOM and idref = REF.IDREF),1) as QTETOTALE, " _
