@@ -79,11 +79,12 @@ Partial Public Class FRM_VendorInvoice
         If Ligne.IDUOM <> 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_UOM).Value = Ligne.IDUOM
         SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_QTY).Value = Ligne.Qte
         SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_INVOICEDQTY).Value = Ligne.QteTotale
-        ' La quantité restante est en unité de base : ce qui restait avant cette facture au plus.
+        ' La quantité restante est en unité de base : ce qui restait avant cette facture au plus. Celle d'un
+        ' avoir est, comme à la saisie, la quantité facturée plus celle (négative) de l'avoir.
         Dim Restante As New NumberCellType
         Restante.MaximumValue = CDbl(Ligne.QteRestante + Ligne.Qte / ValeurUOM(IndexLigne, Ligne.IDUOM))
         SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_REMAININGQTY).CellType = Restante
-        SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_REMAININGQTY).Value = Ligne.QteRestante
+        SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_REMAININGQTY).Value = If(m_flagCN, Ligne.QteTotale + Ligne.Qte / ValeurUOM(IndexLigne, Ligne.IDUOM), Ligne.QteRestante)
         If ComboUOM IsNot Nothing Then
             SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_INVOICEDQTY_UOM).Value = ComboUOM.SearchValue(Ligne.IDUOMBase)
             SheetView.Cells(IndexSpread, SAVE_FPS_COL_INVOICE_REMAININGQTY_UOM).Value = ComboUOM.SearchValue(Ligne.IDUOMBase)
