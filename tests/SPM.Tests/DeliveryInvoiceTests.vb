@@ -20,8 +20,8 @@ Public Class DeliveryInvoiceTests
         SPM.Module1.LitParametres()
         SPM.Module1.CreeServices()
         Assert.True(SPM.Module1.Connecte("admin", "admin"))
-        For Each requete In {"DELETE FROM FACTURE WHERE IDFACTURE IN (SELECT IDFACTURE FROM LGNFACTURE WHERE IDLGN IN (9401, 9402))",
-                         "DELETE FROM LGNFACTURE WHERE IDLGN IN (9401, 9402)", "DELETE FROM ES WHERE IDLGNE IN (9401, 9402)", "DELETE FROM LGNS WHERE IDLGNS IN (9401, 9402)",
+        For Each requete In {"DELETE FROM FACTURE WHERE IDFACTURE IN (SELECT IDFACTURE FROM LGNFACTURE WHERE IDLGN IN (9401, 9402, 9403))",
+                         "DELETE FROM LGNFACTURE WHERE IDLGN IN (9401, 9402, 9403)", "DELETE FROM ES WHERE IDLGNE IN (9401, 9402)", "DELETE FROM LGNS WHERE IDLGNS IN (9401, 9402)",
                          "DELETE FROM LGNEXPCLIENT WHERE IDEXP = 9401", "DELETE FROM EXP WHERE IDEXP = 9401",
                          "DELETE FROM RESESTOCK WHERE IDCMDCLIENT = 9401", "DELETE FROM ELIGIBILITE WHERE IDLGNCMDCLIENT IN (9401, 9402)",
                          "DELETE FROM LGNCMDCLIENT WHERE IDCMDCLIENT = 9401", "DELETE FROM INFOSCMDCLIENT WHERE IDCMDCLIENT = 9401",
@@ -159,6 +159,49 @@ Public Class DeliveryInvoiceTests
                 feuille = CType(Membre(reouvert, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
                 Assert.Equal({-1D, 1D, -100D}, {CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_QTY).Value), CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_REMAININGQTY).Value),
                                                 CDec(CType(Membre(reouvert, "TBX_TOTALAMOUNT_ET"), TextBox).Text.Replace(" ", ""))})
+            Finally
+                SPM.Module1.m_MDI.Dispose()
+            End Try
+        End Using
+    End Sub
+
+    ' The Credit note button of the vendor invoice of the received PO (4 PN-A at 25): as the customer one, its
+    ' window credits a ticked line with a negative quantity. At -1 it is saved, and reopens with -1, 3 left to
+    ' invoice and a total of -25 (the line is in its base unit, which has no UOMPN row).
+    <Fact>
+    Public Sub ACreditNoteOfAVendorInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
+        Dim vi As TalvoVia.CVendorInvoice = InvoiceNumberTests.Facture(New TalvoVia.CVendorInvoice With {.IDTiers = 4, .Lignes = SPM.Module1.webVendorInvoice.getInfosLignesCmd(9401, "VENDORINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_VendorInvoice")
+        vi.IDFacture = SPM.Module1.webVendorInvoice.save(vi, vi.IDNumDoc, SPM.Module1.User.IDUser)
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Dim Ouvre = Function(avoir As Boolean, id As Integer) As SPM.FRM_VendorInvoice
+                        Dim f As New SPM.FRM_VendorInvoice(avoir) With {.Mode = SPM_Core.Module1.ModeOuverture.Modification, .IDFacture = id, .MdiParent = SPM.Module1.m_MDI}
+                        f.open()
+                        Application.DoEvents()
+                        Return f
+                    End Function
+        ' Yes to the questions (create the credit note, save).
+        Using Oui As New System.Windows.Forms.Timer With {.Interval = 300}
+            AddHandler Oui.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                         f.Controls.OfType(Of Button)().First().PerformClick()
+                                     Next
+                                 End Sub
+            Oui.Start()
+            Try
+                CType(Membre(Ouvre(False, vi.IDFacture), "BTN_CreditNote"), Button).PerformClick()
+                Dim cn As SPM.FRM_VendorInvoice = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_VendorInvoice)().Last()
+                Dim feuille = CType(Membre(cn, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
+                Clic(cn, "FPS_INVOICE", 0, SPM.Constantes.FPS_COL_VENDORINVOICE_SELECTION, New FarPoint.Win.FpCheckBox)
+                feuille.Cells(0, SPM.Constantes.FPS_COL_VENDORINVOICE_QTY).Value = -1D
+                cn.SaveDocument()
+                Assert.Equal(-1D, CDec(Execute("SELECT L.QTE FROM LGNFACTURE L JOIN FACTURE F ON F.IDFACTURE = L.IDFACTURE WHERE L.SELECTIONCREDITNOTE = 1 AND F.IDFACTUREPARENT = " & vi.IDFacture)))
+
+                cn.Close()
+                Dim reouvert As SPM.FRM_VendorInvoice = Ouvre(True, CInt(Execute("SELECT IDFACTURE FROM FACTURE WHERE IDFACTUREPARENT = " & vi.IDFacture)))
+                feuille = CType(Membre(reouvert, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
+                Assert.Equal({-1D, 3D, -25D}, {CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_VENDORINVOICE_QTY).Value), CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_VENDORINVOICE_REMAININGQTY).Value),
+                                               CDec(CType(Membre(reouvert, "TBX_TOTALAMOUNT_ET"), TextBox).Text.Replace(" ", ""))})
             Finally
                 SPM.Module1.m_MDI.Dispose()
             End Try
