@@ -446,8 +446,8 @@ Public Class FRM_DocListe
     End Sub
 
     Private Sub ctx_repReq_displayAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_repReq_displayAll.Click
-        refreshData(True)
         clearFilter()
+        refreshData(True)
     End Sub
 
     Private Sub clearFilter()
@@ -507,7 +507,7 @@ Public Class FRM_DocListe
             rs_RepairReq.DeleteDocument(CInt(SelectedRow(0)))
             refreshProcess(p)
             ' Unlike the other delete handlers, this goes through the display-all handler, so the
-            ' filter row is also cleared after reloading.
+            ' filter row is also cleared before reloading.
             ctx_repReq_displayAll_Click(Nothing, Nothing)
             FinAttente(False)
         End If

@@ -195,7 +195,7 @@ Public Class MonoTests
     <Fact>
     Public Sub TheRepairRequisitionListSearchesAndDisplaysAllWithALowerRowClicked()
         ' Mono's grid moved to the clicked row's position in the shorter new list; Display all set Nothing in the
-        ' filter row's STATUT, an Integer, which Mono's grid let through.
+        ' filter row's STATUT, an Integer, which Mono's grid let through, and reloaded before clearing the filter row.
         Execute("INSERT INTO REP_CMDCLIENT (NUMDOC, IDCLIENT, IDSTATUT) VALUES ('RRQ-I45-1', 3, 10); INSERT INTO REP_CMDCLIENT (NUMDOC, IDCLIENT, IDSTATUT) VALUES ('RRQ-I45-2', 3, 10)")
         Dim Liste As SPM.FRM_DocListe = Ouvre(Of SPM.FRM_DocListe)("mnu_rep_listReq")
         Dim Grille As DataGridView = CType(Membre(Liste, "grid_liste2"), DataGridView)
@@ -207,7 +207,8 @@ Public Class MonoTests
         Assert.Equal({"RRQ-I45-2"}, Numeros(Grille))
         Grille.CurrentCell = Grille.Rows(2).Cells("NUMDOC")
         CType(Membre(Liste, "ctx_repReq_displayAll"), ToolStripMenuItem).PerformClick()
-        Assert.Equal({"RRQ-I45-2"}, Numeros(Grille))
+        Assert.Contains("RRQ-I45-1", Numeros(Grille))
+        Assert.Contains("RRQ-I45-2", Numeros(Grille))
         Assert.True(Grille.Rows(0).Cells("NUMDOC").Value Is Nothing OrElse TypeOf Grille.Rows(0).Cells("NUMDOC").Value Is DBNull)
     End Sub
 
