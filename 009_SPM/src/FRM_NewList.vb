@@ -330,8 +330,10 @@ Public Class FRM_NewList
     End Sub
 
     Public Sub DisplayAll()
-        ' If the index is already 0, no event is raised. RefreshData still reloads.
-        Me.CB_FilterList.SelectedIndex = 0
+        ' The empty entry is applied here, as its event is not raised when it is already selected: the filter row
+        ' is cleared, then every row is reloaded.
+        changeFiltreIndexWithoutLoading(0)
+        applyFilter()
         RefreshData()
     End Sub
 End Class

@@ -213,6 +213,22 @@ Public Class MonoTests
     End Sub
 
     <Fact>
+    Public Sub DisplayAllOfTheReceiptsPurchaseOrderListShowsEveryOrderEachTime()
+        ' Display all chose the empty filter, whose event is not raised when it is already chosen: from the second
+        ' time on, the filter row was not cleared and the list reloaded filtered.
+        Execute("INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSTATUT, NUMDOC, IDSITE) VALUES (9461, 4, 33, 'PO-LF-1', 1); INSERT INTO CMDFOUR (IDCMDFOUR, IDFOUR, IDSTATUT, NUMDOC, IDSITE) VALUES (9462, 4, 33, 'PO-LF-2', 1)")
+        Dim Liste As SPM.FRM_NewList = SPM.FRM_NewList.Open(New SPM.CListInfos_PO(SPM.CListInfos_PO.ETypeListePO.POAttenteDeReception))
+        Dim Grille As SPM.CDataGridViewListe = CType(Membre(Liste, "grid"), SPM.CDataGridViewListe)
+        For Each Numero As String In {"PO-LF-2", "PO-LF-1"}
+            TapeFiltre(Grille, Numero)
+            Assert.Equal({Numero}, Numeros(Grille))
+            Liste.DisplayAll()
+            Assert.Contains("PO-LF-1", Numeros(Grille))
+            Assert.Contains("PO-LF-2", Numeros(Grille))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub TheStockAnalysisExtractsFewerLinesWithALowerLineClicked()
         Execute("INSERT INTO REF (IDREF, PN) VALUES (9451, 'PN-I45-A'); INSERT INTO REF (IDREF, PN) VALUES (9452, 'PN-I45-B'); " &
             "INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, QTEUOMBASE, IDCOND) VALUES (9451, 2, 9451, 1, 1); INSERT INTO LGNE (IDLGNE, IDDEPOT, IDREF, QTEUOMBASE, IDCOND) VALUES (9452, 2, 9451, 1, 1); " &
