@@ -110,4 +110,38 @@ Public Class WorkOrderTests
         Assert.Equal(1, ordres.TBL_VKIT_PNINFOSREQ.Select("NUMDOC = 'WO-9643' AND QTY = 2").Length)
     End Sub
 
+    ' The requisition of a work order of 2 kits KIT-W in progress, made by its Create button, is for its site (HQ) as a
+    ' customer and its part lines carry the work order, which then counts them as asked (grid 2076).
+    <Fact>
+    Public Sub AWorkOrdersRequisitionIsForItsSiteAndItsLinesCarryTheWorkOrder()
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand("INSERT INTO KIT_WORKORDER (ID, NUMDOC, IDSTATUT, IDTIERS_OUTLET, IDREF, IDTIERS_STORE, IDUOM, IDDEVISE, IDCOND, IDUSER_DOC, QTY, UNITPRICE, DATE_CREATION, DATE_DEADLINE, DATE_MANUF, DATE_EXP) VALUES (9644, 'WO-9644', 161, 1, 9601, 2, 1, 2, 5, 1, 2, 30, getdate(), getdate(), getdate(), getdate())", cn).ExecuteNonQuery()
+        End Using
+        SPM.CDocMDI.open(Of SPM.Frm_WorkOrder)(9644)
+        Application.DoEvents()
+        Dim frm As SPM.Frm_WorkOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last()
+        CType(Membre(frm, "btn_createReq"), Button).PerformClick()
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        Dim lignes = CType(Membre(Membre(req, "Requisition"), "Lignes"), TalvoVia.CLigneRequisition())
+
+        Assert.Equal("HQ - Head office", CType(Membre(req, "TBX_CUSTOMER"), TextBox).Text)
+        Assert.Equal({"PN-W1:9644", "PN-W2:9644"}, lignes.Select(Function(l) l.PN & ":" & l.IDKIT_WorkOrder).ToArray())
+    End Sub
+
+    ' A work order of 2 kits KIT-W with no requisition orders 2 kits: its synthesis (grid 2079), which its progress bar
+    ' and its receipts' status are reckoned on.
+    <Fact>
+    Public Sub AWorkOrderOrdersItsKits()
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand("INSERT INTO KIT_WORKORDER (ID, NUMDOC, IDSTATUT, IDTIERS_OUTLET, IDREF, IDTIERS_STORE, IDUOM, IDDEVISE, IDCOND, IDUSER_DOC, QTY, UNITPRICE, DATE_CREATION, DATE_DEADLINE, DATE_MANUF, DATE_EXP) VALUES (9645, 'WO-9645', 161, 1, 9601, 2, 1, 2, 5, 1, 2, 30, getdate(), getdate(), getdate(), getdate())", cn).ExecuteNonQuery()
+        End Using
+
+        Dim synthese As TalvoVia.DTS_KIT_Synthese = SPM_Core.Module1.rs_WorkOrder.getSynthese(9645)
+
+        Assert.Equal(2D, synthese.TBL_VKIT_SYNTHESE(0).NBKITORDERED)
+    End Sub
+
 End Class
