@@ -458,7 +458,6 @@ Partial Public Class CRequisition
 
         Me.getInfosQteStock(v, 0, workOrder.CMD.IDTIERS_OUTLET)
         For Each myLn As CLigneRequisition In Me.Lignes
-            myLn.IDKIT_WorkOrder = Me.IDKIT_WorkOrder
 
             Dim rowKit() As DTS_KIT_DETAILS.TBL_VKIT_DETAILRow = dsKits.TBL_VKIT_DETAIL.Select("idref = " & myLn.IDPN)
             ' Lines whose part is not in the kit keep their quantity and origin.
