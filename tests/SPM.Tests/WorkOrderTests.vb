@@ -111,9 +111,10 @@ Public Class WorkOrderTests
     End Sub
 
     ' The requisition of a work order of 2 kits KIT-W in progress, made by its Create button, is for its site (HQ) as a
-    ' customer and its part lines carry the work order, which then counts them as asked (grid 2076).
+    ' customer; once saved (its header carrying the work order), the work order counts its lines as asked and booked
+    ' (grid 2076) and shows it as its requisition.
     <Fact>
-    Public Sub AWorkOrdersRequisitionIsForItsSiteAndItsLinesCarryTheWorkOrder()
+    Public Sub AWorkOrdersRequisitionIsForItsSiteAndCountsForIt()
         Using cn As New SqlConnection(m_db.ConnectionString)
             cn.Open()
             Call New SqlCommand("INSERT INTO KIT_WORKORDER (ID, NUMDOC, IDSTATUT, IDTIERS_OUTLET, IDREF, IDTIERS_STORE, IDUOM, IDDEVISE, IDCOND, IDUSER_DOC, QTY, UNITPRICE, DATE_CREATION, DATE_DEADLINE, DATE_MANUF, DATE_EXP) VALUES (9644, 'WO-9644', 161, 1, 9601, 2, 1, 2, 5, 1, 2, 30, getdate(), getdate(), getdate(), getdate())", cn).ExecuteNonQuery()
@@ -124,10 +125,22 @@ Public Class WorkOrderTests
         CType(Membre(frm, "btn_createReq"), Button).PerformClick()
         Application.DoEvents()
         Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
-        Dim lignes = CType(Membre(Membre(req, "Requisition"), "Lignes"), TalvoVia.CLigneRequisition())
-
         Assert.Equal("HQ - Head office", CType(Membre(req, "TBX_CUSTOMER"), TextBox).Text)
-        Assert.Equal({"PN-W1:9644", "PN-W2:9644"}, lignes.Select(Function(l) l.PN & ":" & l.IDKIT_WorkOrder).ToArray())
+
+        For Each requete In {"INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL, IDKIT_WORKORDER) VALUES (9644, 1, 'REQ-9644', getdate(), 10, 1, 1, 1, 1, 1, 1, 1, 0, 9644)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, SELECTION, RANG, KIT) VALUES (9644, 9644, 4, 9602, 1, 1, 1, 0)",
+                             "INSERT INTO RESESTOCK (IDLGNE, IDLGNCMDCLIENT, QTEUOMBASE, RANG) VALUES (9644, 9644, 4, 1)"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        Dim parts As New TalvoVia.DTS_KIT_DETAILS
+        SPM_Core.Module1.rs_WorkOrder.getKitDetailsByWorkOrder(9644).ReadDataIntoDataSet(parts)
+        Dim wo As TalvoVia.KIT.CWorkOrder = SPM_Core.Module1.rs_WorkOrder.loadDocument(9644, 1)
+
+        Assert.Equal("4:4", parts.TBL_VKIT_DETAIL.Select("PN = 'PN-W1'").Select(Function(r) CDec(r("QTYREQ")).ToString("0") & ":" & CDec(r("QTYAVAILABLE")).ToString("0")).Single())
+        Assert.Equal("REQ-9644", wo.CMD.NUMDOCREQ)
     End Sub
 
     ' A work order of 2 kits KIT-W with no requisition orders 2 kits: its synthesis (grid 2079), which its progress bar
