@@ -54,6 +54,9 @@ Partial Public Class FRM_ExcFour
 
         ' Mise à jour de l'adresse de livraison
         updateDeliveryAddress()
+        ' The site's address loaded for an opened order is accepted, as the order's own load is, so it does not start
+        ' out as modified; a new order keeps it Added to be saved.
+        If ModeOuverture <> SPM_Core.Module1.ModeOuverture.Creation Then UsR_DeliveryAddress1.acceptChanges()
     End Sub
 
     Private Sub Tab_GeneralInfos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tab_GeneralInfos.SelectedIndexChanged

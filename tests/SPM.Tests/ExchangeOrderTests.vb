@@ -40,7 +40,8 @@ Public Class ExchangeOrderTests
     End Function
 
     ' A customer flat exchange waiting for its EO (135), opened as its list does: its Create EO button makes the
-    ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and reopened as typed.
+    ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and reopened as typed, unchanged: the
+    ' address of its site loaded into its delivery tab is not a change (issue 39).
     <Fact>
     Public Sub AnExchangeOrderIsSavedListedAndReopened()
         Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &
@@ -76,6 +77,7 @@ Public Class ExchangeOrderTests
         Assert.Equal({"VREF-T97", "4", "2", "PN-EO", "100", "2", "136"},
                      {read.CMD.REFFOUR, CStr(read.CMD.IDTIERS_FOUR), CStr(read.CMD.IDDEVISE), read.Line.PN, read.Line.PRIXEXCHANGE.ToString("0"), CStr(read.Line.IDDEPOTRECE), CStr(Scalar("SELECT IDSTATUT FROM EXC_CMDCLIENT WHERE ID = " & idExc))})
         Assert.Equal(1, liste.TBL_VEXC_LISTECMDFOUR.Select("IDCMDFOUR = " & frm.Id & " AND NUMDOCREQ = 'EXC-T97'").Length)
+        Assert.False(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last().Modified)
     End Sub
 
 End Class
