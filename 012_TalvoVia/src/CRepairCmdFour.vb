@@ -253,7 +253,7 @@ Public Class CRepairCmdFour
             .IDREF = reqlgne.IDREF
             .IDREP_LGNCMDCLIENT = reqlgne.ID
             .pn = reqlgne.PN
-            .DESCRIPTION = reqlgne.DESCRIPTION
+            If Not reqlgne.IsDESCRIPTIONNull Then .DESCRIPTION = reqlgne.DESCRIPTION
             If Not reqlgne.IsPRIXUNITANull Then .PRIXUNIT = reqlgne.PRIXUNITA
             If Not reqlgne.IsPRIXLABORNull Then .PRIXLABOR = reqlgne.PRIXLABOR
             If Not reqlgne.IsPRIXSPARESNull Then .PRIXSPARES = reqlgne.PRIXSPARES

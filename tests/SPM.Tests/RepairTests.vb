@@ -106,6 +106,18 @@ Public Class RepairTests
         Assert.Equal("VEND1:100", CStr(Execute("SELECT T.CODE + ':' + CAST(CAST(L.PRIXLABOR AS INT) AS VARCHAR) FROM REP_CMDFOUR C JOIN REP_LGNCMDFOUR L ON L.IDDOCPARENT = C.ID JOIN TIERS T ON T.IDTIERS = C.IDTIERS_REPAIRSHOP WHERE C.IDREP_CMDCLIENT = " & frm.Id)))
     End Sub
 
+    ' Create RO on a requisition whose PN has no description (the requisition's box is read-only and unchecked):
+    ' the order is made, its line without description.
+    <Fact>
+    Public Sub AnOrderIsMadeFromARequisitionWithoutDescription()
+        Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-39C")
+        Execute("UPDATE REP_LGNCMDCLIENT SET DESCRIPTION = NULL WHERE IDDOCPARENT = " & frm.Id)
+        CType(Membre(frm, "btn_createRO"), Button).PerformClick()
+        Application.DoEvents()
+        Dim ro As SPM.FRM_RepairOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
+        Assert.Equal("PN-34", CType(Membre(ro, "PNTextBox"), TextBox).Text)
+    End Sub
+
     ' Labour 100 + spares 50 and a sale price of 420 typed in a requisition: its purchase price, total, VAT (20 %),
     ' total incl. VAT and markup show what its CCalculPrix computes, File > Save stores the purchase price, and the
     ' order made from it once the customer's unit is received shows its total, computed for its repair shop (issue 34).
