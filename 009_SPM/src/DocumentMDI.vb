@@ -330,10 +330,7 @@ Partial Public Class CDocMDI
     ''' </summary>
     Public Overrides Function ValidateChildren() As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return MyBase.ValidateChildren()
-        Dim Controle As Control = ActiveControl
-        Do While TypeOf Controle Is ContainerControl AndAlso CType(Controle, ContainerControl).ActiveControl IsNot Nothing
-            Controle = CType(Controle, ContainerControl).ActiveControl
-        Loop
+        Dim Controle As Control = MDI.ControleFocalise(Me)
         If Controle IsNot Nothing AndAlso Controle.DataBindings.Cast(Of Binding)().Any(AddressOf AutreQueSaDonnee) Then MDI.ValideControleActif(Me)
         Return True
     End Function

@@ -257,10 +257,7 @@ Partial Public Class MDI
     ''' control that holds it, as Windows' ContainerControl.Validate() does.
     ''' </summary>
     Friend Shared Sub ValideControleActif(ByVal Fenetre As ContainerControl)
-        Dim Controle As Control = Fenetre.ActiveControl
-        Do While TypeOf Controle Is ContainerControl AndAlso CType(Controle, ContainerControl).ActiveControl IsNot Nothing
-            Controle = CType(Controle, ContainerControl).ActiveControl
-        Loop
+        Dim Controle As Control = ControleFocalise(Fenetre)
         Const Membres As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Do While Controle IsNot Nothing AndAlso Controle IsNot Fenetre
             If Controle.CausesValidation Then
@@ -272,6 +269,17 @@ Partial Public Class MDI
             Controle = Controle.Parent
         Loop
     End Sub
+
+    ''' <summary>
+    ''' The focused control of a window, down through the containers that hold it.
+    ''' </summary>
+    Friend Shared Function ControleFocalise(ByVal Fenetre As ContainerControl) As Control
+        Dim Controle As Control = Fenetre.ActiveControl
+        Do While TypeOf Controle Is ContainerControl AndAlso CType(Controle, ContainerControl).ActiveControl IsNot Nothing
+            Controle = CType(Controle, ContainerControl).ActiveControl
+        Loop
+        Return Controle
+    End Function
 
     Private Sub MNU_Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_Refresh.Click
         If Not DocumentActif Is Nothing AndAlso CBool(DocumentActif.CanBeRefresh) Then DocumentActif.RefreshDocument()

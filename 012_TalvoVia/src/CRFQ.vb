@@ -672,9 +672,6 @@ Imports System.Data
     End Function
 
     ''' <summary>
-    ''' Double les guillemets d'une valeur texte insérée dans une requête
-    ''' </summary>
-    ''' <summary>
     ''' Stores the text of the Other sending method on a sending row (of INFOSENVOIDEVISFOUR or
     ''' INFOSENVOICMDFOUR), in the caller's transaction while that one is live.
     ''' </summary>
@@ -688,6 +685,9 @@ Imports System.Data
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Double les guillemets d'une valeur texte insérée dans une requête
+    ''' </summary>
     Private Shared Function EchappeSQL(ByVal Valeur As String) As String
         ' Nothing stays Nothing, which StringBuilder.Append adds as nothing, so the value is
         ' stored as an empty quoted string.
