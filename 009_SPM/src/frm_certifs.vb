@@ -86,6 +86,9 @@ Public Class frm_certifs
 
         Me.dtp.Format = DateTimePickerFormat.Custom
         Me.dtp.CustomFormat = Module1.DateCell.UserDefinedFormat
+        ' Mono's Binding constructor drops its formattingEnabled argument: given back, a null DATECERTIF is
+        ' reported through BindingComplete as .NET does rather than thrown, and CurrentChanged unticks the picker.
+        Me.dtp.DataBindings("Value").FormattingEnabled = True
 
         bind()
         'initialisation de la forme
@@ -176,6 +179,8 @@ Public Class frm_certifs
 
         ' Selecting the new row shows it in the side controls, and CurrentChanged re-enables them.
         Me.bind_certif.MoveLast()
+        ' Mono raises no CurrentChanged when the first row becomes current, where .NET does.
+        If Me.bind_certif.Count = 1 Then bind_certif_CurrentChanged(Me.bind_certif, EventArgs.Empty)
 
     End Sub
 

@@ -183,6 +183,36 @@ Public Class RepairTests
         Assert.Equal({True, True, True, False}, {"CHB_WAITINGVALIDATION", "CHB_VALIDATED", "chb_quotationSended", "chb_CustomerChoice"}.Select(Function(b) CType(Membre(ro, b), CheckBox).Checked).ToArray())
     End Sub
 
+    ' Certif of a new order's line, Add, OK, twice: the first certificate (its date empty) opens its type combo to a
+    ' choice, the dialog opens again on it, and the second is added beside it (Mono left the combo locked, and threw
+    ' on the empty date bound to the picker) (issue 49).
+    <Fact>
+    Public Sub TwoCertificatesAreAddedToTheLineOfANewOrder()
+        Execute("DELETE FROM CERTIFICATION WHERE IDCERTIFICATION IN (1, 2)")
+        Execute("INSERT INTO CERTIFICATION (IDCERTIFICATION, LIBELLE) VALUES (1, 'EASA Form 1')")
+        Execute("INSERT INTO CERTIFICATION (IDCERTIFICATION, LIBELLE) VALUES (2, 'FAA 8130-3')")
+        Execute("UPDATE CACHEDATE SET DATEOFLASTMODIFY = GETDATE() WHERE NAME = 'LIST_CERTIFICATION'")
+        CType(Membre(SPM.Module1.m_MDI, "mnu_rep_newRO"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim ro As SPM.FRM_RepairOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairOrder)().Last()
+        Dim Types As New List(Of Boolean)
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       Garde.Stop()
+                                       Dim dlg As SPM.frm_certifs = Application.OpenForms.OfType(Of SPM.frm_certifs)().Single()
+                                       CType(Membre(dlg, "btn_add"), Button).PerformClick()
+                                       Types.Add(CType(Membre(dlg, "cbx_certif"), ComboBox).Enabled)
+                                       CType(Membre(dlg, "btn_ok"), Button).PerformClick()
+                                   End Sub
+            For i As Integer = 1 To 2
+                Garde.Start()
+                CType(Membre(ro, "btn_certif"), Button).PerformClick()
+            Next
+        End Using
+        Assert.Equal({True, True}, Types.ToArray())
+        Assert.Equal(2, CType(Membre(ro, "m_ro"), TalvoVia.CRepairCmdFour).Certif.DTS.TBL_CERTIF_LGNE.Rows.Count)
+    End Sub
+
     ' File > Save on a new requisition whose line lacks its condition, incoterm and lead time:
     ' FRM_RepairReq.verifLine marks them and CDocMDI.SaveDocument shows its message instead of saving.
     <Fact>
