@@ -48,6 +48,10 @@ Partial Public Class FRM_RepairOrder
         ' Une commande nouvelle part du premier site de la liste, dans la devise par défaut (comme la demande).
         If m_ro.CMD.IsIDSITENull Then m_ro.CMD.IDSITE = CInt(CBX_SITE.SelectedValue)
         If m_ro.CMD.IsIDDEVISENull Then m_ro.CMD.IDDEVISE = GetIDDeviseDefaut()
+        ' Its priority is the one shown, as the exchange order's: Mono's combo loses its selection when its list is set,
+        ' .NET keeps the list's position.
+        If m_ro.CMD.IsIDCRITICITENull Then CBX_PRIORITYLEVEL.SelectedIndex = Bind_PriorityLevel.Position
+        If m_ro.CMD.IsIDCRITICITENull Then m_ro.CMD.IDCRITICITE = CInt(CBX_PRIORITYLEVEL.SelectedValue)
         If m_ro.Ligne IsNot Nothing AndAlso m_ro.Line.IsEXCHANGERATEDATENull Then m_ro.Line.EXCHANGERATEDATE = Date.Today
         TBT_RepairShop.initControl(AddressOf repairShopChanged, True, Nothing)
         If Not m_ro.CMD.IsIDTIERS_REPAIRSHOPNull Then TBT_RepairShop.initIdTiers(m_ro.CMD.IDTIERS_REPAIRSHOP)
