@@ -408,10 +408,10 @@ Partial Public Class FRM_VendorInvoice
                     TBX_NUMBER.Text = m_numdoc.racine & m_numdoc.NumericField
                     TBX_NUMBER.ReadOnly = Not m_numdoc.isEditable
 
-                    ' Takes the site's default format: a vendor-invoice subtype, or an order
+                    ' Takes the site's default format: a vendor-invoice (credit-note) subtype, or an order
                     ' format with no subtype (-1). If no row exists, the exception lands in the
                     ' Catch below.
-                    Dim idformat As Integer = webFreeRequest.ExecuteRequest("SELECT FORMAT.IDFORMAT FROM FORMAT LEFT JOIN SOUSTYPEDOC ON FORMAT.IDSOUSTYPEDOC = SOUSTYPEDOC.IDSOUSTYPEDOC LEFT JOIN TYPEDOC ON FORMAT.IDTYPEDOC = TYPEDOC.IDTYPEDOC WHERE IDSITE = " & CInt(CBX_SITE.SelectedValue) & " AND DEFAUT = 1 AND (SOUSTYPEDOC.LIBELLE = 'BD_VendorInvoice' OR (FORMAT.IDSOUSTYPEDOC = -1 AND TYPEDOC.LIBELLE = 'BD_Order'))").Tables(0).Rows(0)("idformat")
+                    Dim idformat As Integer = webFreeRequest.ExecuteRequest("SELECT FORMAT.IDFORMAT FROM FORMAT LEFT JOIN SOUSTYPEDOC ON FORMAT.IDSOUSTYPEDOC = SOUSTYPEDOC.IDSOUSTYPEDOC LEFT JOIN TYPEDOC ON FORMAT.IDTYPEDOC = TYPEDOC.IDTYPEDOC WHERE IDSITE = " & CInt(CBX_SITE.SelectedValue) & " AND DEFAUT = 1 AND (SOUSTYPEDOC.LIBELLE = '" & If(m_flagCN, "BD_VendorCreditNote", "BD_VendorInvoice") & "' OR (FORMAT.IDSOUSTYPEDOC = -1 AND TYPEDOC.LIBELLE = 'BD_Order'))").Tables(0).Rows(0)("idformat")
                     Facture.IDFormat = idformat
 
                     ' A new number is fetched unless the numeric part is empty and editable, in

@@ -167,7 +167,8 @@ Public Class DeliveryInvoiceTests
 
     ' The Credit note button of the vendor invoice of the received PO (4 PN-A at 25): as the customer one, its
     ' window credits a ticked line with a negative quantity. At -1 it is saved, and reopens with -1, 3 left to
-    ' invoice and a total of -25 (the line is in its base unit, which has no UOMPN row).
+    ' invoice and a total of -25 (the line is in its base unit, which has no UOMPN row). It is numbered on the
+    ' site's vendor credit-note format (CNF-), not the vendor invoice's (issue 52).
     <Fact>
     Public Sub ACreditNoteOfAVendorInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
         Dim vi As TalvoVia.CVendorInvoice = InvoiceNumberTests.Facture(New TalvoVia.CVendorInvoice With {.IDTiers = 4, .Lignes = SPM.Module1.webVendorInvoice.getInfosLignesCmd(9401, "VENDORINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_VendorInvoice")
@@ -196,6 +197,7 @@ Public Class DeliveryInvoiceTests
                 feuille.Cells(0, SPM.Constantes.FPS_COL_VENDORINVOICE_QTY).Value = -1D
                 cn.SaveDocument()
                 Assert.Equal(-1D, CDec(Execute("SELECT L.QTE FROM LGNFACTURE L JOIN FACTURE F ON F.IDFACTURE = L.IDFACTURE WHERE L.SELECTIONCREDITNOTE = 1 AND F.IDFACTUREPARENT = " & vi.IDFacture)))
+                Assert.StartsWith("CNF-", CStr(Execute("SELECT NUMDOC FROM FACTURE WHERE IDFACTUREPARENT = " & vi.IDFacture)))
 
                 cn.Close()
                 Dim reouvert As SPM.FRM_VendorInvoice = Ouvre(True, CInt(Execute("SELECT IDFACTURE FROM FACTURE WHERE IDFACTUREPARENT = " & vi.IDFacture)))
