@@ -430,7 +430,8 @@ Partial Public Class FRM_REQUISITION
     ''' <summary>
     ''' Opens the information window (stock, vendors, RFQs, quotations, POs) of the part on the
     ''' active line. A split line shows the part of the line heading its block, as AjouteInfosPN
-    ''' reads it back; a kit line also gets the work order tab.
+    ''' reads it back; a kit line (its KIT column, as Insert kit data reads it) also gets the work
+    ''' order tab, which lists the work orders of its kit.
     ''' </summary>
     Private Sub CTXMNU_REQUISITION_VIEW_INFOS_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_REQUISITION_VIEW_INFOS.Click, CTXMNU_KIT_VIEW_INFOS.Click
         Dim sv As SheetView = FPS_REQUISITION.ActiveSheet
@@ -442,7 +443,7 @@ Partial Public Class FRM_REQUISITION
         End While
         If rang <> ligne Then rang += 1
 
-        Dim frmInfos As New FRM_RequisitionInfos(typeDocument.requisitionLine, sender Is CTXMNU_KIT_VIEW_INFOS)
+        Dim frmInfos As New FRM_RequisitionInfos(typeDocument.requisitionLine, sv.Cells(ligne, SAVE_FPS_COL_REQUISITION_PN_KIT).Value = True)
         frmInfos.SetIDPN = CInt(sv.Cells(ligne, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value)
         frmInfos.SetLibellePN = LTrim(CStr(sv.Cells(rang, SAVE_FPS_COL_REQUISITION_PN_PN).Value))
         frmInfos.SetNumberReq = TBX_NUMBER.Text

@@ -152,7 +152,7 @@ Partial Public Class FRM_RequisitionInfos
   End Sub
 
   Private Sub ctx_wo_new_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_wo_new.Click
-    CDocMDI.create(Of Frm_WorkOrder)()
+    CDocMDI.create(Of Frm_WorkOrder)().setPN(IDPN, LibellePN)
   End Sub
 
   ''' <summary>

@@ -157,4 +157,33 @@ Public Class WorkOrderTests
         Assert.Equal(2D, synthese.TBL_VKIT_SYNTHESE(0).NBKITORDERED)
     End Sub
 
+    ' A customer's requisition with a KIT-W line: the line's View > Infos has the work-order tab, which lists WO-9646 of
+    ' KIT-W (grid 2082), and its New makes a work order for KIT-W.
+    <Fact>
+    Public Sub AKitLinesInformationWindowListsTheWorkOrdersOfItsKit()
+        For Each requete In {"INSERT INTO KIT_WORKORDER (ID, NUMDOC, IDSTATUT, IDTIERS_OUTLET, IDREF, IDTIERS_STORE, IDUOM, IDDEVISE, IDCOND, IDUSER_DOC, QTY, UNITPRICE, DATE_CREATION, DATE_DEADLINE, DATE_MANUF, DATE_EXP) VALUES (9646, 'WO-9646', 161, 1, 9601, 2, 1, 2, 5, 1, 2, 30, getdate(), getdate(), getdate(), getdate())",
+                             "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, DATERECEPTIONCMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9646, 3, 'REQ-9646', getdate(), getdate(), 10, 1, 1, 1, 2, 1, 1, 1, 0)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, IDUOMA, IDCOND, IDTIERSORIGINE, SELECTION, RANG, KIT, EXCHANGERATEDATE) VALUES (9646, 9646, 1, 9601, 1, 1, 1, 2, 1, 1, 1, getdate())"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.Requisition, 9646, SPM_Core.Module1.ModeOuverture.Modification)
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        CType(Membre(req, "FPS_REQUISITION_Sheet1"), FarPoint.Win.Spread.SheetView).SetActiveCell(0, 10)
+        CType(Membre(req, "CTXMNU_REQUISITION_VIEW_INFOS"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim infos As SPM.FRM_RequisitionInfos = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RequisitionInfos)().Last()
+        CType(Membre(infos, "TAB_INFOS_PN"), TabControl).SelectedTab = CType(Membre(infos, "TAB_WORKORDER"), TabPage)
+        Application.DoEvents()
+        Dim ordres = CType(Membre(infos, "grid_wo"), DataGridView).Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("NUMDOC").Value)).ToArray()
+        CType(Membre(infos, "ctx_wo_new"), ToolStripMenuItem).PerformClick()
+        Application.DoEvents()
+
+        Assert.Contains("WO-9646", ordres)
+        Assert.Equal("KIT-W", CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last(), "tbx_Kit"), TextBox).Text)
+    End Sub
+
 End Class
