@@ -438,6 +438,8 @@ Public Class Frm_WorkOrder
 
         bindCombos()
         initCartouche()
+        ' Mono's TabControl hands no binding context down to its pages: the Process tab's bound boxes (tbx_req) get the form's here.
+        Tab_Process.BindingContext = BindingContext
         bindDoc()
 
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREA Then

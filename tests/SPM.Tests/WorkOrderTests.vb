@@ -186,4 +186,21 @@ Public Class WorkOrderTests
         Assert.Equal("KIT-W", CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last(), "tbx_Kit"), TextBox).Text)
     End Sub
 
+    ' A work order whose requisition REQ-9647 was made, reopened, shows it in its requisition box (Process tab).
+    <Fact>
+    Public Sub AReopenedWorkOrderShowsItsRequisition()
+        For Each requete In {"INSERT INTO KIT_WORKORDER (ID, NUMDOC, IDSTATUT, IDTIERS_OUTLET, IDREF, IDTIERS_STORE, IDUOM, IDDEVISE, IDCOND, IDUSER_DOC, QTY, UNITPRICE, DATE_CREATION, DATE_DEADLINE, DATE_MANUF, DATE_EXP) VALUES (9647, 'WO-9647', 161, 1, 9601, 2, 1, 2, 5, 1, 2, 30, getdate(), getdate(), getdate(), getdate())",
+                             "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL, IDKIT_WORKORDER) VALUES (9647, 1, 'REQ-9647', getdate(), 10, 1, 1, 1, 1, 1, 1, 1, 0, 9647)"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.CDocMDI.open(Of SPM.Frm_WorkOrder)(9647)
+        Application.DoEvents()
+        Dim frm As SPM.Frm_WorkOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last()
+
+        Assert.Equal("REQ-9647", CType(Membre(frm, "tbx_req"), TextBox).Text)
+    End Sub
+
 End Class
