@@ -330,8 +330,16 @@ Partial Public Class CDocMDI
     ''' </summary>
     Public Overrides Function ValidateChildren() As Boolean
         If Type.GetType("Mono.Runtime") Is Nothing Then Return MyBase.ValidateChildren()
-        Dim Controle As Control = MDI.ControleFocalise(Me)
-        If Controle IsNot Nothing AndAlso Controle.DataBindings.Cast(Of Binding)().Any(AddressOf AutreQueSaDonnee) Then MDI.ValideControleActif(Me)
+        Return ValideFocaliseModifie(Me)
+    End Function
+
+    ''' <summary>
+    ''' Mono's close validation of a window: its focused box, when it shows something else than its data. The windows
+    ''' that are no CDocMDI (the customer's) call it from their own ValidateChildren.
+    ''' </summary>
+    Friend Shared Function ValideFocaliseModifie(ByVal Fenetre As ContainerControl) As Boolean
+        Dim Controle As Control = MDI.ControleFocalise(Fenetre)
+        If Controle IsNot Nothing AndAlso Controle.DataBindings.Cast(Of Binding)().Any(AddressOf AutreQueSaDonnee) Then MDI.ValideControleActif(Fenetre)
         Return True
     End Function
 

@@ -154,6 +154,15 @@ Partial Public Class FRM_CUSTOMER
 
 
     ''' <summary>
+    ''' Mono's close validates every box, and the packing tab's bindings write theirs back into the loaded packing
+    ''' row, which then counts as changed: under Mono, as the document windows do, only the focused box once typed in.
+    ''' </summary>
+    Public Overrides Function ValidateChildren() As Boolean
+        If Type.GetType("Mono.Runtime") Is Nothing Then Return MyBase.ValidateChildren()
+        Return CDocMDI.ValideFocaliseModifie(Me)
+    End Function
+
+    ''' <summary>
     ''' Child windows close first. A child that leaves Abort as its DialogResult vetoes this close,
     ''' and this window then reports Abort the same way to its own owner.
     ''' </summary>
