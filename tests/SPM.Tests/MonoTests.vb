@@ -193,6 +193,16 @@ Public Class MonoTests
     End Sub
 
     <Fact>
+    Public Sub TheFilterRowOfTheWorkOrderListHasItsKitCellUnderItsKitColumn()
+        ' Mono's grid inserted the date lists of the filter row before the cells they replace, pushing the Kit cell out.
+        Execute("INSERT INTO KIT_WORKORDER (NUMDOC, IDSTATUT) VALUES ('WO-I51-1', 160)")
+        Dim Grille As SPM.CDataGridViewListe = CType(Membre(Ouvre(Of SPM.FRM_DocListe)("mnu_wo_list"), "grid_liste2"), SPM.CDataGridViewListe)
+        TapeFiltre(Grille, "WO-I51")
+        Assert.Equal(Grille.Columns.Count, Grille.Rows(0).Cells.Count)
+        Assert.IsType(Of DataGridViewTextBoxCell)(Grille.Rows(0).Cells(Grille.Columns("KIT").Index))
+    End Sub
+
+    <Fact>
     Public Sub TheRepairRequisitionListSearchesAndDisplaysAllWithALowerRowClicked()
         ' Mono's grid moved to the clicked row's position in the shorter new list; Display all set Nothing in the
         ' filter row's STATUT, an Integer, which Mono's grid let through, and reloaded before clearing the filter row.
