@@ -1099,9 +1099,6 @@ Public Class CGridBinder
                 ' Only the cell in row 0, the filter row, is replaced; data rows keep their normal
                 ' cells.
                 Me.m_grid.Rows(0).Cells(row.NOMCHAMPS) = combo
-                ' Mono's grid inserts the new cell before the one it replaces, which stays and pushes the next cells out of
-                ' their columns: it is taken out.
-                If m_grid.Rows(0).Cells.Count > m_grid.Columns.Count Then m_grid.Rows(0).Cells.RemoveAt(m_grid.Columns(row.NOMCHAMPS).Index + 1)
             End If
 
             If row.COLUMNTYPE = "TC" Then
@@ -1145,9 +1142,11 @@ Public Class CGridBinder
                 comboTc.DataSource = dtTc
 
                 m_grid.Rows(0).Cells(row.NOMCHAMPS) = comboTc
-                If m_grid.Rows(0).Cells.Count > m_grid.Columns.Count Then m_grid.Rows(0).Cells.RemoveAt(m_grid.Columns(row.NOMCHAMPS).Index + 1)
             End If
 
+            ' A date or TC cell placed above: Mono's grid inserts it before the one it replaces, which stays and pushes the next
+            ' cells out of their columns, so that one is taken out.
+            If m_grid.Rows(0).Cells.Count > m_grid.Columns.Count Then m_grid.Rows(0).Cells.RemoveAt(m_grid.Columns(row.NOMCHAMPS).Index + 1)
         Next
     End Sub
 
