@@ -25,7 +25,7 @@ GO
 
 CREATE TABLE [dbo].[BLOCK] (
 	[IDBLOCK] int not null primary key,
-	[ACTIVETAB] bit,
+	[ACTIVETAB] int,
 	[HEIGHT] int,
 	[IDUTILISATEUR] int,
 	[POSX] int,
