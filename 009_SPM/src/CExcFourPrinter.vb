@@ -67,8 +67,8 @@ Public Class CExcFourPrinter
         ' Merged even when the site has no header, unlike the customer request.
         ds.TBL_VCOORD_OUTLET_FOR_PRINT.Merge(CPrinter.getTblCartouche(m_exc.CMD.IDSITE))
 
-        ' Adds the mail and initials of the user who set the current status.
-        ds.TBL.Merge(CPrinter.getMailAndInitiale(m_exc.CMD.IDUSER_STATUT))
+        ' Adds the mail and initials of the user who set the current status, once the order has one.
+        If Not m_exc.CMD.IsIDUSER_STATUTNull Then ds.TBL.Merge(CPrinter.getMailAndInitiale(m_exc.CMD.IDUSER_STATUT))
         ' Copy is needed because a DataTable can belong to only one DataSet.
         ds.Tables.Add(rs_Site.getInfosPrint(m_exc.CMD.IDSITE).Tables(0).Copy)
         Return ds

@@ -80,4 +80,34 @@ Public Class ExchangeOrderTests
         Assert.False(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last().Modified)
     End Sub
 
+    ' An EO saved and not yet validated has no validating user: File > Print builds its data with its vendor, header and
+    ' line, and no initials, where it failed on IDUSER_STATUT (issue 57).
+    <Fact>
+    Public Sub AnExchangeOrderNotYetValidatedIsPrinted()
+        Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &
+                                           "VALUES (135, 'EXC-T57', 3, 2, 0, 1, 1, getdate(), 2, 1, getdate(), 0, 15); SELECT ID FROM EXC_CMDCLIENT WHERE NUMDOC = 'EXC-T57'"))
+        Scalar("INSERT INTO EXC_LGNCMDCLIENT (IDDOCPARENT, EXCHANGERATEDATE, IDDEVISEV, PRIXUNITV, IDREF, IDDEVISEA, IDINCOTERM, IDTIERS_FOUR, PRIXUNITA, PN, DESCRIPTION, IDCOND, LEADTIME_RETURNFROMCUSTOMER, LEADTIME_SENDTOCUSTOMER) " &
+               "VALUES (" & idExc & ", getdate(), 2, 150, 1, 2, 4, 4, 100, 'PN-T57', 'Pump', 11, 10, 5)")
+
+        Dim frm As SPM.FRM_ExcFour
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.DialogResult = DialogResult.Yes
+                                       Next
+                                   End Sub
+            Garde.Start()
+            SPM.CDocMDI.open(Of SPM.FRM_ExcClient)(idExc)
+            Dim exc As SPM.FRM_ExcClient = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcClient)().Last()
+            CType(Membre(Membre(Membre(exc, "Usr_Exc_Status1"), "SelectedUsrStatus"), "btn_createEO"), Button).PerformClick()
+            Application.DoEvents()
+            frm = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last()
+            frm.EO.Line.IDDEPOTRECE = 2
+            frm.SaveDocument()
+        End Using
+
+        Dim ds As TalvoVia.DTS_Exc_PrintEO = CType(New SPM.CExcFourPrinter(frm, frm.EO).getDataset(), TalvoVia.DTS_Exc_PrintEO)
+        Assert.Equal({"VEND1", "PN-T57", "0"}, {ds.TBL_EXC_CMDFOUR(0).CODE, ds.TBL_EXC_LGNCMDFOUR(0).PN, CStr(ds.TBL.Rows.Count)})
+    End Sub
+
 End Class
