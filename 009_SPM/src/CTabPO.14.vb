@@ -550,7 +550,8 @@ Partial Public Class CTabPO
             ErrorProvider.SetError(TBX_NUMBER, ressource.GetString("Various_FieldCompulsory"))
             ChampsValides = False
         End If
-        If TBX_VENDOR.Text.Trim = "" Then
+        ' The vendor is the PO's own, taken from the offer of its lines: a name only typed in the box is none.
+        If TBX_VENDOR.Text.Trim = "" OrElse PO.IDFournisseur = 0 Then
             ErrorProvider.SetError(TBX_VENDOR, ressource.GetString("Various_FieldCompulsory"))
             ChampsValides = False
         End If
