@@ -436,7 +436,7 @@ Partial Public Class FRM_VENDOR
     ''' counts as empty). Emptied, a saved address keeps its id with no type, and an unsaved one
     ''' is dropped; contacts of the main site then lose it.
     ''' </summary>
-    Private Sub CoordPrincipaleChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_MAIN_ADDRESS_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
+    Private Sub CoordPrincipaleChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_MAIN_ADDRESS_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged, TBX_MAIN_STATE.TextChanged
         If ChargementEnCours Then Exit Sub
         If TBX_MAIN_ADDRESS_1.Text <> "" Or TBX_MAIN_ADDRESS_2.Text <> "" Or TBX_MAIN_ADDRESS_3.Text <> "" _
             Or TBX_MAIN_ZC.Text <> "" Or TBX_MAIN_CITY.Text <> "" Or TBX_MAIN_STATE.Text <> "" _
