@@ -346,6 +346,7 @@ Partial Public Class frm_customerInvoice
 
         ChargementEnCours = True
         TBX_CUSTOMER.Text = Facture.Tiers
+        TBX_CUSTOMER.initIdTiers(Facture.IDTiers)
         TBX_USER.Text = User.Prenom & " " & User.Nom
         SetClient(Facture.IDTiers)
         For Each Item As Object In CBX_SITE.Items

@@ -34,11 +34,13 @@ Namespace CacheTools.Tiers
         End Function
         ''' <summary>
         ''' Unlike a pick from the list, this fills and validates without invoking the onTiersChange
-        ''' callback.
+        ''' callback. The text it fills is the one a later focus loss compares with, also when the
+        ''' caret already stood in the box (a credit note filled from its invoice).
         ''' </summary>
         Public Sub initIdTiers(ByVal idTiers As Integer)
             m_interfaceCache.SearchId(idTiers, Text)
             checkIfTextAndIdOk(idTiers) 'Pour l'alarme
+            m_interfaceCache.onGetFocus(Text)
         End Sub
 
         Public Property TypeDeTiers() As typeCacheTiers
