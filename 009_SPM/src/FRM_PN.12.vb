@@ -177,6 +177,7 @@ Partial Class FRM_PN
                     ' re-init all the components
                     InitMenus()
                     InitCombos(False)
+                    AfficheInfosPN(False)
                     InitModeOuverture()
                     ReinitBooleensChangement()
                     ReinitEtats()
