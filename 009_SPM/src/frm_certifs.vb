@@ -179,8 +179,9 @@ Public Class frm_certifs
 
         ' Selecting the new row shows it in the side controls, and CurrentChanged re-enables them.
         Me.bind_certif.MoveLast()
-        ' Mono raises no CurrentChanged when the first row becomes current, where .NET does.
-        If Me.bind_certif.Count = 1 Then bind_certif_CurrentChanged(Me.bind_certif, EventArgs.Empty)
+        ' Mono raises no CurrentChanged when the first row becomes current, where .NET does, nor shows
+        ' the row in the bound boxes, so the type box stayed empty.
+        If Me.bind_certif.Count = 1 Then bind_certif_CurrentChanged(Me.bind_certif, EventArgs.Empty) : Me.bind_certif.ResetBindings(False)
 
     End Sub
 
