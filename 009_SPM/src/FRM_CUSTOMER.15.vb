@@ -244,6 +244,13 @@ Partial Public Class FRM_CUSTOMER
         If Customer.Dts_PKG Is Nothing Then
             Return Me.Changement
         End If
+        ' Mono's binding writes a box back whenever it is validated (left, or the window activated), changed or not, so
+        ' the row was Modified with no field different; .NET writes a box back only once it was changed.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For Each Ligne As DataRow In Customer.Dts_PKG.TBL_CUSTOMER_PACKINGLIST.Select("", "", DataViewRowState.ModifiedCurrent)
+                If Ligne.Table.Columns.Cast(Of DataColumn)().All(Function(c) Convert.ToString(Ligne(c, DataRowVersion.Original)) = Convert.ToString(Ligne(c))) Then Ligne.RejectChanges()
+            Next
+        End If
         If Me.Changement OrElse Not Customer.Dts_PKG.GetChanges Is Nothing Then
             Return True
         End If
