@@ -325,7 +325,7 @@ Partial Public Class FRM_QUOTATION
 
         ' The method returns False when required fields are missing, validation fails, errors are
         ' not accepted or the server save fails. Only the server failure restores saved state.
-        If VerifChampsObligatoires() And ValidateQuotation() Then
+        If VerifChampsObligatoires() And ValidateQuotation(True) Then
             If AcceptErrors() Then
                 DebutAttente()
 

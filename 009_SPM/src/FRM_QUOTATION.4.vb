@@ -124,7 +124,10 @@ Partial Public Class FRM_QUOTATION
 
         For i = 0 To NewLignes.GetUpperBound(0)
             CType(NewLignes(i), CLigneDevisClient).m_ExchangeRateDate = Date.Now
+            'mettre par défault la devise du devis (celle des PN du stock vient de Quotation.IDDevise)
+            CType(NewLignes(i), CLigneDevisClient).IDDeviseVente = CInt(CBX_CURRENCY.SelectedValue)
         Next
+        Quotation.IDDevise = CInt(CBX_CURRENCY.SelectedValue)
 
         FPS_PN.ActiveSheet.ClearSelection() 'suppression de la selection
         MajLibelleMenuContextuel(False)

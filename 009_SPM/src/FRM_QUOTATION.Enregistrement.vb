@@ -11,10 +11,11 @@ Partial Public Class FRM_QUOTATION
     ''' l'enregistrement ; une ligne sans prix de vente donne un avertissement. Chaque ligne en cause
     ''' porte une icône et son texte dans l'entête de ligne ; les avertissements restent dans
     ''' avertissements pour AcceptErrors. Appelée aussi à chaque changement (afficheAvertissements),
-    ''' elle n'ouvre donc aucun message.
+    ''' elle n'ouvre de message que sur demande (Message, à l'enregistrement) pour les lignes refusées.
     ''' </summary>
-    Private Function ValidateQuotation() As Boolean
+    Private Function ValidateQuotation(Optional ByVal Message As Boolean = False) As Boolean
         Dim Valide As Boolean = True
+        Dim Refus As New System.Text.StringBuilder
         avertissements = New ArrayList
         If Quotation Is Nothing OrElse Quotation.Lignes Is Nothing Then Return True
         FPS_PN_Sheet1.RowHeader.ColumnCount = Math.Max(FPS_PN_Sheet1.RowHeader.ColumnCount, 2)
@@ -31,6 +32,7 @@ Partial Public Class FRM_QUOTATION
             If Obligatoires.Count > 0 Then
                 Valide = False
                 Texte = ressource.GetString("Various_FieldCompulsory") & " : " & String.Join(", ", Obligatoires.ToArray)
+                Refus.Append(FPS_PN_Sheet1.Cells(Ligne, SAVE_FPS_COL_QUOTATION_PN_PN).Text).Append(" : ").AppendLine(Texte)
             ElseIf LigneDevis.PrixUnitaireVente = 0 Then
                 Texte = ressource.GetString("Various_FieldCompulsory") & " : " & ressource.GetString("Header_SalePrice")
                 avertissements.Add(New CAvertissement(Ligne, Texte))
@@ -44,6 +46,7 @@ Partial Public Class FRM_QUOTATION
                 FPS_PN_Sheet1.RowHeader.Columns(1).Visible = True
             End If
         Next
+        If Not Valide AndAlso Message Then MessageBox.Show(Refus.ToString, ressource.GetString("Title_Quotation"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Return Valide
     End Function
 
