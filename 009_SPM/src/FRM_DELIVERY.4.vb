@@ -594,10 +594,7 @@ Partial Public Class FRM_DELIVERY
         If Expedition.Lignes IsNot Nothing Then premier = Expedition.Lignes.GetUpperBound(0) + 1
         ReDim Preserve Expedition.Lignes(premier + selected.Count - 1)
         For i As Integer = 0 To selected.Count - 1
-            Dim ligne As New TalvoVia.CLigneDelivery
-            ligne.IDPN = CInt(selected(i)(0))
-            ligne.PN = CStr(selected(i)(2))
-            ligne.Description = CStr(selected(i)(3))
+            Dim ligne As TalvoVia.CLigneDelivery = webDelivery.getPNInfos(New Integer() {CInt(selected(i)(0))})(0)
             ligne.Rang = RangNouvelleLigne
             RangNouvelleLigne += 1
             Expedition.Lignes(premier + i) = ligne
