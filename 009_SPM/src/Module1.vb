@@ -932,7 +932,8 @@ Public Module Module1
         Dim Sheet As SheetView
         If TypeOf Spread Is FpSpread Then Sheet = CType(Spread, FpSpread).ActiveSheet Else Sheet = CType(Spread, SheetView)
         If Colonnes Is Nothing Then Return
-        Sheet.RowCount = 0
+        ' A bound sheet (the stock lines under a store) keeps the rows of its source.
+        If Sheet.DataSource Is Nothing Then Sheet.RowCount = 0
         Sheet.ColumnCount = Colonnes.Length
         Sheet.OperationMode = Mode
         Sheet.Rows.Default.Height = HauteurLigne
