@@ -254,6 +254,11 @@ Partial Public Class FRM_REQUISITION
         Else
             Requisition.IDTVA = 0
         End If
+
+        ' Statut des cases de validation ; une réquisition validée ou au-delà garde le sien.
+        If Requisition.InfosStatut.IDStatut < TalvoVia.Statut.Requisition.Validée Then
+            Requisition.InfosStatut.IDStatut = If(CHB_VALIDATED.Checked, TalvoVia.Statut.Requisition.Validée, If(CHB_WAITINGVALIDATION.Checked, TalvoVia.Statut.Requisition.EnAttenteDeValidation, TalvoVia.Statut.Requisition.EnCours))
+        End If
         If CBX_FORWARDING_AGENT_ACCOUNT.SelectedIndex <> -1 Then
             ' The combo position is used directly as an index into Transitaire.Comptes, so the
             ' items must be listed in the same order as Comptes.

@@ -113,6 +113,8 @@ Partial Public Class FRM_REQUISITION
         If Not Requisition.InfosStatut.IDStatut = 0 Then
             TBX_STATUS.Text = ressource.GetString(ComboSpreadStatus.SearchValue(Requisition.InfosStatut.IDStatut))
         End If
+        CHB_WAITINGVALIDATION.Checked = Requisition.InfosStatut.IDStatut >= TalvoVia.Statut.Requisition.EnAttenteDeValidation
+        CHB_VALIDATED.Checked = Requisition.InfosStatut.IDStatut >= TalvoVia.Statut.Requisition.Validée
         updateCbxCurrency()
 
         ' Les lignes en dernier, après l'en-tête et les combos. Au rechargement, les feuilles
