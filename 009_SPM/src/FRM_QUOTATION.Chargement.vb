@@ -50,6 +50,8 @@ Partial Public Class FRM_QUOTATION
             InitDocNumber()
         End If
 
+        LBL_CURRENCY_IAT.Text = CBX_CURRENCY.Text
+        LBL_CURRENCY_WT.Text = CBX_CURRENCY.Text
         InitMenus()
         InitModeOuverture()
         UpdateBtnChangeToReq()
@@ -87,6 +89,7 @@ Partial Public Class FRM_QUOTATION
         UpdateTBXStatut()
         CHB_WAITINGVALIDATION.Checked = Quotation.InfosStatut.IDStatut >= Global.TalvoVia.Statut.Quotation.EnAttenteDeValidation
         CHB_VALIDATED.Checked = Quotation.InfosStatut.IDStatut >= Global.TalvoVia.Statut.Quotation.Validée
+        GetCustomerInfos()
         updateCbxCurrency()
 
         FPS_PN_Sheet1.RowCount = 0
