@@ -344,7 +344,7 @@ Partial Public Class FRM_CUSTOMER
         End Try
 
         'Renseigne les informations concernant le tiers
-        Text &= " -- " & Customer.Code & " - " & Customer.Nom
+        Text = New System.Resources.ResourceManager(GetType(FRM_CUSTOMER)).GetString("$this.Text") & " -- " & Customer.Code & " - " & Customer.Nom
         TBX_CODE.Text = Customer.Code
         TBX_NAME.Text = Customer.Nom
         TBX_SALESPERSON.Text = Customer.Commercial
