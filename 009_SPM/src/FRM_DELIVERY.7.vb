@@ -430,7 +430,7 @@ Partial Public Class FRM_DELIVERY
             Expedition = webDelivery.getGeneralInfos(Expedition.IDExpedition, "DELIVERY_PN", User.IDUser)
             CLastDocumentsManager.getInstance.addDocuments(Expedition.NumeroBL, TypeDocument.BL)
             flagSelAndSave.Clear()
-            For Each ligneExp As CLigneDelivery In Expedition.Lignes
+            For Each ligneExp As CLigneDelivery In If(Expedition.Lignes, New CLigneDelivery() {})
                 ' CInt(True) is -1, so the And keeps IDLigne unchanged: selected with IDLigne 42
                 ' gives 42, which is true. An unselected line, or one with IDLigne 0, gives 0 and
                 ' is left out.

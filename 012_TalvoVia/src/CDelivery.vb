@@ -903,7 +903,7 @@ Public Class CDelivery
         Ligne.setAccesBD(Me.dbAccess)
         Resultat = Ligne.getListe(Me.IDCmdClient, Me.IDExpedition, Spread, IDUser)
 
-        If Resultat.Tables(0).Rows.Count > 0 Then
+        If Resultat IsNot Nothing AndAlso Resultat.Tables(0).Rows.Count > 0 Then
             Rang = 1
             For i = 0 To Resultat.Tables(0).Rows.Count - 1
                 If Me.Lignes Is Nothing Then
@@ -2682,8 +2682,7 @@ Public Class CDelivery
 #Region "gestion reference COC en cas de recopie automatique"
 
     ''' <summary>
-    ''' Supplier COC of the receipts behind this delivery's lines. When there are several, the first
-    ''' row is used.
+    ''' Supplier COC of the receipts behind this delivery's lines, only when they share a single one.
     ''' </summary>
     Private Function GetUniqueCOCFromListLgns(ByVal Idexp As Integer) As String
         Dim req As String
@@ -2699,7 +2698,7 @@ Public Class CDelivery
 
         dts = Me.dbAccess.executeRequeteSelect(req)
 
-        If dts.Tables.Count = 1 Then
+        If dts.Tables(0).Rows.Count = 1 Then
             Return CStr(dts.Tables(0).Rows(0).Item("suppliercoc"))
         Else
             Return Nothing
