@@ -88,6 +88,15 @@ Public Class DeliveryInvoiceTests
     End Sub
 
     <Fact>
+    Public Sub AReturnToVendorIsSavedAndTakesItsQuantityFromStock()
+        Execute("DELETE FROM EXP WHERE NUMDOC = 'DN-9409'")
+        Dim rtv As New TalvoVia.CDelivery With {.IDTypeSortie = 2, .IDSite = 1, .NumeroBL = "DN-9409", .DateExpedition = Now,
+            .Lignes = {New TalvoVia.CLigneDelivery With {.IDLigneEntree = 9402, .IDPN = 9402, .QteExpediee = 2, .IDUOMExpedition = 1, .Selection = True, .Rang = 1}}}
+        Assert.True(SPM.Module1.webDelivery.save(rtv, rtv.IDNumDoc, SPM.Module1.User.IDUser, Nothing, False) > 0)
+        Assert.Equal(8D, CDec(Execute("SELECT QTESTOCKUOMBASE FROM LGNEDISPO WHERE IDLGNE = 9402")))
+    End Sub
+
+    <Fact>
     Public Sub APackingListOfADeliveryIsCreatedAndOpensWithTheDeliveryAddress()
         Livre()
         Dim IDPackingList As Integer = SPM_Core.Module1.rs_Delivery.creerPackingList(9401, SPM.Module1.User.IDUser)
