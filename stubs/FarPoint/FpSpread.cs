@@ -831,7 +831,8 @@ namespace FarPoint.Win.Spread
             if (editor != null) EditChange?.Invoke(this, new EditorNotifyEventArgs(ViewOf(editSheet), editor, editRow, editCol));
         }
         void EditorKeyPress(object sender, KeyPressEventArgs e) { OnKeyPress(e); }
-        void EditorLeave(object sender, EventArgs e) { if (editor != null && !ContainsFocus) EndEdit(true); }
+        // Tab out of the editor: Mono raises Leave before the focus has moved, so whether it left the grid is read once it has.
+        void EditorLeave(object sender, EventArgs e) { if (editor != null) BeginInvoke((Action)(() => { if (editor != null && !ContainsFocus) EndEdit(true); })); }
         void EditorKeyDown(object sender, KeyEventArgs e)
         {
             switch (e.KeyCode)
