@@ -63,6 +63,8 @@ Partial Public Class FRM_REQUISITION
             DTP_DATE.Value = Now
             TBX_USER.Text = User.Prenom & " " & User.Nom
             Requisition.InfosStatut.IDStatut = TalvoVia.Statut.Requisition.EnCours
+            ' La devise de l'en-tête, que getInfosQteStock donne aux lignes ajoutées avant l'enregistrement.
+            Requisition.IDDevise = CBX_CURRENCY.SelectedValue
             InitDocNumber()
         End If
 
