@@ -248,7 +248,10 @@ Partial Public Class FRM_DELIVERY
             If stock.UOM IsNot Nothing Then .UOM = stock.UOM
         End With
         EtatsLignes(indexLigne) = Etat.Change
+        ' Une ligne de split (sous sa ligne de groupe) reprend ensuite sa mise en forme, comme à l'affichage.
+        Dim EstSplit As Boolean = LigneSplit(indexSpread, FPS_DELIVERY_Sheet1)
         AfficheInfosCommunesLigne(indexLigne, indexSpread, FPS_DELIVERY_Sheet1)
+        If EstSplit Then AfficheLigneSplit(indexSpread, FPS_DELIVERY_Sheet1)
         SetFlagChangement(True)
     End Sub
 
