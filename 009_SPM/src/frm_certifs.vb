@@ -147,6 +147,13 @@ Public Class frm_certifs
 
     End Sub
 
+    Private Sub grid_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles grid.CellFormatting
+        ' Mono's combo column shows the certification's id itself, where .NET shows its name (DisplayMember).
+        If Type.GetType("Mono.Runtime") Is Nothing OrElse e.Value Is Nothing OrElse IsDBNull(e.Value) Then Return
+        e.Value = Module1.DonneesStandard.getLibelleFromId(CDonneeStandard.eTypeDonneeStandard.CERTIFICATION, CInt(e.Value))
+        e.FormattingApplied = True
+    End Sub
+
     Private Sub bind()
         Dim ds As DataSet = SPM_Core.Module1.rs_Receipt.getListeTrace
         Me.cbx_trace.DataSource = ds.Tables(0)
