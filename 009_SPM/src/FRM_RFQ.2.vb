@@ -417,6 +417,7 @@ Partial Public Class FRM_RFQ
             GeneralRFQ.IDFormat = CType(sender, FRM_SelectFormat).getNumber(2)
             TBX_NUMBER.Text = CType(sender, FRM_SelectFormat).getNumber(1)
             GeneralRFQ.Numero = TBX_NUMBER.Text
+            Me.Text = Me.Text.Split(New String() {" -- "}, StringSplitOptions.None)(0) & " -- " & GeneralRFQ.Numero
 
             If TAB_RFQ.TabPages.Count > 1 Then
                 For i = 1 To TAB_RFQ.TabPages.Count - 1
