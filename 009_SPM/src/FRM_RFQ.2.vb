@@ -421,6 +421,7 @@ Partial Public Class FRM_RFQ
 
             If TAB_RFQ.TabPages.Count > 1 Then
                 For i = 1 To TAB_RFQ.TabPages.Count - 1
+                    TAB_RFQ.TabPages(i).Text = TBX_NUMBER.Text & " - " & TAB_RFQ.TabPages(i).Tag(1)
                     'Activation des onglets si le numéro de document a été changé
                     If Not TABRFQDejaActive(i) AndAlso RFQ(i - 1) <> 0 Then
                         Try
