@@ -417,9 +417,11 @@ Partial Public Class FRM_RFQ
             GeneralRFQ.IDFormat = CType(sender, FRM_SelectFormat).getNumber(2)
             TBX_NUMBER.Text = CType(sender, FRM_SelectFormat).getNumber(1)
             GeneralRFQ.Numero = TBX_NUMBER.Text
+            Me.Text = Me.Text.Split(New String() {" -- "}, StringSplitOptions.None)(0) & " -- " & GeneralRFQ.Numero
 
             If TAB_RFQ.TabPages.Count > 1 Then
                 For i = 1 To TAB_RFQ.TabPages.Count - 1
+                    TAB_RFQ.TabPages(i).Text = TBX_NUMBER.Text & " - " & TAB_RFQ.TabPages(i).Tag(1)
                     'Activation des onglets si le numéro de document a été changé
                     If Not TABRFQDejaActive(i) AndAlso RFQ(i - 1) <> 0 Then
                         Try
