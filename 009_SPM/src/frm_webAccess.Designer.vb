@@ -95,6 +95,7 @@ Partial Class frm_webAccess
         Me.tbx_password.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.Bind, "Password", True))
         Me.tbx_password.Location = New System.Drawing.Point(146, 39)
         Me.tbx_password.Name = "tbx_password"
+        Me.tbx_password.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.tbx_password.Size = New System.Drawing.Size(222, 20)
         Me.tbx_password.TabIndex = 5
         '
