@@ -2682,7 +2682,8 @@ Public Class CDelivery
 #Region "gestion reference COC en cas de recopie automatique"
 
     ''' <summary>
-    ''' Supplier COC of the receipts behind this delivery's lines, only when they share a single one.
+    ''' Supplier COC of the receipts behind this delivery's lines. When there are several, the first
+    ''' row is used.
     ''' </summary>
     Private Function GetUniqueCOCFromListLgns(ByVal Idexp As Integer) As String
         Dim req As String
@@ -2698,7 +2699,7 @@ Public Class CDelivery
 
         dts = Me.dbAccess.executeRequeteSelect(req)
 
-        If dts.Tables(0).Rows.Count = 1 Then
+        If dts.Tables(0).Rows.Count > 0 Then
             Return CStr(dts.Tables(0).Rows(0).Item("suppliercoc"))
         Else
             Return Nothing
