@@ -803,9 +803,4 @@ Partial Public Class MDI
         frm.ShowDialog(Me)
     End Sub
 
-    Private Sub ctx_open_vendor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_open_vendor.Click
-        Dim frm As New frm_openTiers(frm_openTiers.eSearchMode.vendor, True)
-        frm.ShowDialog(Me)
-    End Sub
-
 End Class
