@@ -152,7 +152,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,d.operateur
@@ -169,7 +169,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select d.operateur
 ,d.iddevisclient,c.idcmdclient
@@ -197,7 +197,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,codename as OPERATEUR
@@ -215,7 +215,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select codename as operateur
 ,d.iddevisclient,c.idcmdclient
