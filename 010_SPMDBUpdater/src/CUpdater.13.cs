@@ -256,8 +256,8 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n\r\n" +
     
@@ -270,8 +270,8 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by OPERATEUR\r\n\r\n" +
     
@@ -297,9 +297,9 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG en SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "left join vtiers on vtiers.idtiers=c.idclient\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "left join vtiers on vtiers.idtiers=d.idclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n\r\n" +
     
@@ -312,9 +312,9 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG en SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "left join vtiers on vtiers.idtiers=c.idclient\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "left join vtiers on vtiers.idtiers=d.idclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by OPERATEUR\r\n\r\n" +
     
