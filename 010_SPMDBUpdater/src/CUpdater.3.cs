@@ -122,7 +122,7 @@ namespace SPM_DBUpdater
                     "left join rece on rece.idrece = lgne.idrece" + "\r\n" +
                     "left join statut on statut.idstatut = facture.idstatut" + "\r\n" +
                     "left join vtiers on vtiers.idtiers = facture.idtiers" + "\r\n" +
-                    "where idtypefacture = 1 or idtypefacture = 3" + "\r\n" +
+                    "where idtypefacture = 2 or idtypefacture = 4" + "\r\n" +
                     "group by facture.idfacture, facture.numdoc, facture.datedebutech, statut.libelle, facture.reftiers, vtiers.codename, lgnfacture.idref" + "\r\n" +
                     "GO" + "\r\n" +
                     "" + "\r\n" +
