@@ -124,7 +124,7 @@ BEGIN
 	-- Il est par contre possible d'avoir plusieurs coordonnées pour les Livraison, Factures...
 	-- Donc impossible d'ajouter une contrainte.
 	-- Même si c'est peu probable que le bug vienne de là, on peut refaire le test à l'update
-	if(select count(idcoord) from coord where idtiers in (select distinct idtiers from inserted where idtype=1) and idtype=1)>0
+	if exists(select idtiers from coord where idtiers in (select distinct idtiers from inserted where idtype=1) and idtype=1 group by idtiers having count(idcoord)>1)
 	RAISERROR  ('SPM INTERNAL ERROR: ***MULTIPLE MAIN ADDRESS IN TABLE [COORD] DETECTED***',11,1)
 END
 GO
@@ -307,8 +307,7 @@ LEFT join TIERS mnf on mnf.IDTIERS=REF.IDFABRICANT
 LEFT join COORD cmnf on cmnf.idtype=1 and cmnf.IDTIERS=REF.IDFABRICANT
 LEFT join PAYS pmnf on pmnf.IDPAYS=cmnf.IDPAYS
 left join [DESCRIPTION] d on d.IDDESCRIPTION=REF.IDDESCRIPTION
-left join lgnfacture lfac on lfac.idlgn=lexp.idlgns
-left join FACTURE fac on fac.IDFACTURE=lfac.idfacture
+left join (lgnfacture lfac inner join FACTURE fac on fac.IDFACTURE=lfac.idfacture and fac.idtypefacture=1) on lfac.idlgn=lexp.idlgns
 left join UOM on uom.IDUOM=lgns.IDUOM
 left join ES on ES.IDLGNS=lgns.IDLGNS
 left join lgne on lgne.IDLGNE=ES.IDLGNE
