@@ -38,9 +38,9 @@ ID int not null primary key
 go
 
 insert into jours values (1, 'Monday')
-insert into jours values (2, 'Thursday')
+insert into jours values (2, 'Tuesday')
 insert into jours values (3, 'Wednesday')
-insert into jours values (4, 'Tuesday')
+insert into jours values (4, 'Thursday')
 insert into jours values (5, 'Friday')
 insert into jours values (6, 'Saturday')
 insert into jours values (7, 'Sunday')
