@@ -363,14 +363,14 @@ begin
 	insert into FORMATTYPECOMPTEUR values (129, 65, 1, 0, 'ELRIVIO', 'ELRIVIO', null, null, 72, GETDATE())
 	insert into FORMATTYPECOMPTEUR values (130, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 
-	insert into FORMATTYPECOMPTEUR values (131, 65, 1, 0, 'MGL', 'MGL', null, null, 72, GETDATE())
-	insert into FORMATTYPECOMPTEUR values (132, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (131, 66, 1, 0, 'MGL', 'MGL', null, null, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (132, 66, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 
-	insert into FORMATTYPECOMPTEUR values (133, 65, 1, 0, 'PELLAFEN', 'PELLAFEN', null, null, 72, GETDATE())
-	insert into FORMATTYPECOMPTEUR values (134, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (133, 67, 1, 0, 'PELLAFEN', 'PELLAFEN', null, null, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (134, 67, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 
-	insert into FORMATTYPECOMPTEUR values (135, 65, 1, 0, 'EVMERIX', 'EVMERIX', null, null, 72, GETDATE())
-	insert into FORMATTYPECOMPTEUR values (136, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (135, 68, 1, 0, 'EVMERIX', 'EVMERIX', null, null, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (136, 68, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 end
 go
 
