@@ -921,7 +921,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,codename as OPERATEUR
@@ -939,7 +939,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select codename as operateur
 ,d.iddevisclient,c.idcmdclient
@@ -970,7 +970,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,case when @Operateur=0 then d.operateur else isnull(u.libelle,'') end as OPERATEUR--,d.operateur-- JDOE_09NOV09
@@ -988,7 +988,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select case when @Operateur=0 then d.operateur else isnull(u.libelle,'') end as OPERATEUR--,d.operateur-- JDOE_09NOV09
 ,d.iddevisclient,c.idcmdclient
