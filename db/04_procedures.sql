@@ -1237,7 +1237,7 @@ select MOIS,OPERATEUR,count(*) as NB from
 from lgncmdclient lc
 left join cmdclient c on c.idcmdclient=lc.idcmdclient
 left join vtiers on vtiers.idtiers=c.idclient
-where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1
+where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1
 group by MOIS,OPERATEUR
 end
 GO
@@ -1261,7 +1261,7 @@ select MOIS,OPERATEUR,count(*) as NB from
 --,isnull(count(lc.idlgncmdclient),0) as NB
 from lgncmdclient lc
 left join cmdclient c on c.idcmdclient=lc.idcmdclient
-where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1
+where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1
 group by MOIS,OPERATEUR
 end
 GO
