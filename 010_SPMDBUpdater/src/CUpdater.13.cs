@@ -203,7 +203,7 @@ namespace SPM_DBUpdater
                 "--,isnull(count(lc.idlgncmdclient),0) as NB\r\n" +
                 "from lgncmdclient lc\r\n" +
                 "left join cmdclient c on c.idcmdclient=lc.idcmdclient\r\n" +
-                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1\r\n" +
+                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n" +
                 "end\r\n" +
                 "GO\r\n\r\n\r\n" +
@@ -226,7 +226,7 @@ namespace SPM_DBUpdater
                 "from lgncmdclient lc\r\n" +
                 "left join cmdclient c on c.idcmdclient=lc.idcmdclient\r\n" +
                 "left join vtiers on vtiers.idtiers=c.idclient\r\n" +
-                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1\r\n" +
+                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n" +
                 "end\r\n" +
                 "GO\r\n\r\n" +
