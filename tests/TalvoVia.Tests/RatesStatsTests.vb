@@ -83,4 +83,28 @@ Public Class RatesStatsTests
         Assert.Equal("1", CStr(sales.Tables(2).Rows(5)(0)))
     End Sub
 
+    ' The Sales analysis window (frm_salesAnalysis): a quote of operator ZOP turned into two validated
+    ' orders, and an order without quote still waiting for validation.
+    <Fact>
+    Public Sub TheSalesAnalysisCountsAQuoteTurnedIntoTwoOrdersOnceAndLeavesAnUnvalidatedOrderOut()
+        Execute(m_db, "INSERT INTO DEVISCLIENT (IDDEVISCLIENT, IDCLIENT, IDSITE, DATEDEVIS, IDSTATUT, OPERATEUR) VALUES (3701, 3, 1, @p0, 4, 'ZOP')", New Date(2037, 3, 5))
+        Execute(m_db, "INSERT INTO LGNDEVISCLIENT (IDLGNDEVISCLIENT, IDDEVISCLIENT, SELECTION) VALUES (3701, 3701, 1)")
+        For Each id As Integer In {3701, 3702, 3703}
+            Execute(m_db, "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, IDSITE, DATECMD, IDSTATUT) VALUES (@p0, 3, 1, @p1, @p2)", id, New Date(2037, 3, 10), If(id = 3703, 11, 13))
+            Execute(m_db, "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, SELECTION) VALUES (@p0, @p0, 1)", id)
+        Next
+        Execute(m_db, "UPDATE LGNCMDCLIENT SET IDLGNDEVISCLIENT = 3701 WHERE IDLGNCMDCLIENT IN (3701, 3702)")
+
+        ' Analysis by quote operator (0) or by customer (2): OPERATEUR=TOTAL of each row.
+        Dim totals = Function(decoupage As Integer, content As eContent) As String()
+                         Dim dts As New dts_stat_SalesAnalysis
+                         Call New RSRequisition().getStat_SalesAnalysis(2037, 0, CType(decoupage, eDecoupage), content).ReadDataIntoDataSet(dts)
+                         Return dts.TBL_STAT_SALES_ANALYSIS.Cast(Of dts_stat_SalesAnalysis.TBL_STAT_SALES_ANALYSISRow)().Select(Function(r) r.OPERATEUR & "=" & r.TOTAL).ToArray()
+                     End Function
+        Assert.Equal({"ZOP=100"}, totals(0, eContent.TransformationRate))
+        Assert.Equal({"CUST1 - Customer one=100"}, totals(2, eContent.TransformationRate))
+        Assert.Equal({"ZOP=2"}, totals(0, eContent.RequisitionItems))
+        Assert.Equal({"CUST1 - Customer one=2"}, totals(2, eContent.RequisitionItems))
+    End Sub
+
 End Class
