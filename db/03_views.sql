@@ -1077,8 +1077,8 @@ select idcmdclient
 ,min(dateeligibilite) as DATEELIGIBILITE
 ,min(REQ_EXPECTED_SHIPPING_DATE) as REQ_EXPECTED_SHIPPING_DATE
 ,(select COUNT(IDLGNCMDCLIENT) from lgncmdclient l where l.IDCMDCLIENT=v.IDCMDCLIENT ) as NBITEM
-,COUNT(IDLGNCMDCLIENT) as NBITEMBOOKED 
-,sum(case when dateeligibilite is null then 0 else 1 end) as NBITEMELIGIBLE 
+,COUNT(distinct IDLGNCMDCLIENT) as NBITEMBOOKED 
+,COUNT(distinct case when dateeligibilite is null then null else IDLGNCMDCLIENT end) as NBITEMELIGIBLE 
 from VPICKING_LIST v
 group by IDCMDCLIENT
 GO
