@@ -87,6 +87,19 @@ Public Class DeliveryInvoiceTests
         Assert.Equal({9401, 9402}, Lignes.Select(Function(l) l.IDLigneEntree).ToArray())
     End Sub
 
+    ' The Order preparation window (frm_orderPreparation): PN-A also reserved from the received lot, and
+    ' both lines made eligible, still count two booked and two eligible lines.
+    <Fact>
+    Public Sub TheOrderPreparationCountsALineReservedFromTwoLotsOnce()
+        Execute("INSERT INTO RESESTOCK (IDLGNE, IDLGNCMDCLIENT, QTEUOMBASE, RANG, IDCMDCLIENT) VALUES (9403, 9401, 1, 3, 9401)")
+        SPM_Core.Module1.rs_Requisition.setEligibility(9401, True)
+        SPM_Core.Module1.rs_Requisition.setEligibility(9402, True)
+        Dim dts As New TalvoVia.dts_orderPreparation
+        SPM_Core.Module1.rs_Delivery.getOrderPreparation(1).ReadDataIntoDataSet(dts)
+        Dim Commande As DataRow = dts.Tables("TBL_VORDERPREPARATION").Select("IDCMDCLIENT = 9401").Single()
+        Assert.Equal({2, 2, 2}, {CInt(Commande("NBITEM")), CInt(Commande("NBITEMBOOKED")), CInt(Commande("NBITEMELIGIBLE"))})
+    End Sub
+
     <Fact>
     Public Sub AReturnToVendorIsSavedAndTakesItsQuantityFromStock()
         Execute("DELETE FROM EXP WHERE NUMDOC = 'DN-9409'")
