@@ -1200,7 +1200,7 @@ left join lgne on lgne.idlgne=es.idlgne
 --left join lgnedispo on lgnedispo.idlgne=lgne.idlgne
 left join stock on stock.idref=ref.idref and stock.iddepot=lgne.iddepot
 left join lgncmdclient on lgncmdclient.idlgncmdclient=lgnexpclient.idlgncmdclient
-left join cmdclient on cmdclient.idcmdclient=lgncmdclient.idlgncmdclient
+left join cmdclient on cmdclient.idcmdclient=lgncmdclient.idcmdclient
 where (@idfamille=0 or ref.idfamille = @IDFAMILLE)
 and exp.dateexp>=@datedebutperiode and lgne.iddepot=@IDDEPOT and not(lgnexpclient.idlgncmdclient is null) 
 and (@IDCUSTOMER=0 or cmdclient.idclient=@IDCUSTOMER)
