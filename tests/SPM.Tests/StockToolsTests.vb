@@ -130,6 +130,19 @@ Public Class StockToolsTests
         Assert.Equal("STORE", Ligne("STORE"))
     End Sub
 
+    ' Inventory: the fees of a receipt line count once in the line's total, not once per unit left
+    ' (2 at 10 with 6 of fees is 26), by site and by store.
+    <Fact>
+    Public Sub TheInventoryTotalCountsTheFeesOfALineOnce()
+        Recoit(2315, "INF-2315", 2315, 23151, "INF-1")
+        Execute("UPDATE LGNE SET PRIX = 10, IDDEVISE = 2 WHERE IDLGNE = 23151")
+        Execute("INSERT INTO FRAISLGNE (IDFRAISLGNE, IDLGNE, IDFRAIS, IDDEVISE, VALEUR) VALUES (23151, 23151, 1, 2, '6')")
+
+        For Each Stock As dts_getOutletInventory In {Lit(SPM_Core.Module1.rs_Site.getStockInventoryBySite(1, False, Date.MinValue), New dts_getOutletInventory), Lit(SPM_Core.Module1.rs_Site.getStockInventoryByStore(2, Date.MinValue), New dts_getOutletInventory)}
+            Assert.Equal(26D, CDec(Stock.Tables(0).Select("PN = 'INF-2315'").Single()("TOTAL")))
+        Next
+    End Sub
+
     ' Discrepancy manager: the discrepancies of the receipt lines (grid 2162), open ones and those
     ' approved by quality apart.
     <Fact>
