@@ -1097,7 +1097,7 @@ select c1.idtiers
 ,fc.DATEDEB as CERTIF_ISSUE_DATE 
 ,fc.DATEFIN as CERTIF_EXPIRY_DATE
 ,fc.COMMENTAIRE as COMMENT
-,case when (fc.DATEFIN is null) then 9999 else DATEDIFF(day,fc.DATEFIN,GETDATE()) end as NBJOUR_BEFORE_EXPIRY
+,case when (fc.DATEFIN is null) then 9999 else DATEDIFF(day,GETDATE(),fc.DATEFIN) end as NBJOUR_BEFORE_EXPIRY
  from
 (select i.idinfosfour,i.IDTIERS,i.IDUSERAPPROVED,i.dateapproved
 ,(select top 1 IDCERTIFFOURCODE from fourcertif fc where fc.idinfosfour=i.idinfosfour and DATEFIN is not null) as IDCERTIFFOURCODE

@@ -195,6 +195,18 @@ Public Class DatabaseGapTests
         Assert.Equal("Strike at the carrier", CStr(Scalar(m_db, "SELECT COMMENT FROM LGNCMDFOUR_DELAY WHERE IDLGNCMDFOUR = 9199")))
     End Sub
 
+    ' Grid 3541 and its view, read by the vendor certifications window: a certificate that expires in 30 days has 30 days left.
+    <Fact>
+    Public Sub AVendorCertificateCountsTheDaysLeftBeforeItExpires()
+        Execute(m_db, "INSERT INTO INFOSFOUR (IDINFOSFOUR, IDTIERS) VALUES (9201, 9201)")
+        Execute(m_db, "INSERT INTO FOURCERTIF (IDINFOSFOUR, IDCERTIFFOURCODE, DATEFIN) VALUES (9201, 1, @p0)", Date.Today.AddDays(30))
+        Dim dts As New dts_vendorCertifications
+
+        Call New RSVendor().getVendorCertifications().ReadDataIntoDataSet(dts)
+
+        Assert.Equal(30, dts.TBL_INFOSFOUR.Single(Function(r) r.IDTIERS = 9201).NBJOUR_BEFORE_EXPIRY)
+    End Sub
+
     ' Grid 2160 and its procedure: the invoicing status lists an invoice with its sales and costs.
     <Fact>
     Public Sub TheInvoicingStatusListsAnInvoiceWithItsAmounts()
