@@ -1269,7 +1269,7 @@ left join lgne on lgne.idlgne = lgnfacture.idlgn
 left join rece on rece.idrece = lgne.idrece
 left join statut on statut.idstatut = facture.idstatut
 left join vtiers on vtiers.idtiers = facture.idtiers
-where idtypefacture = 1 or idtypefacture = 3
+where idtypefacture = 2 or idtypefacture = 4
 group by facture.idfacture, facture.numdoc, facture.datedebutech, statut.libelle, facture.reftiers, vtiers.codename, lgnfacture.idref
 GO
 

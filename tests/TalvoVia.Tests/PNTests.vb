@@ -31,4 +31,17 @@ Public Class PNTests
         Assert.Equal(3D, CDec(Scalar(m_db, "SELECT QTEUOMBASE FROM LGNFACTURE WHERE IDLGNFACTURE = 77201")))
     End Sub
 
+    <Fact>
+    Public Sub ThePartsVendorInvoicesAreItsVendorInvoicesOnly()
+        ' FRM_PN's vendor invoice grid: part 7721 is on a vendor invoice and on a customer invoice.
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS) VALUES (77211, 2, 'VI77211', 4)")
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS) VALUES (77212, 1, 'CI77212', 3)")
+        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, IDREF) VALUES (77211, 77211, 7721)")
+        Execute(m_db, "INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, IDREF) VALUES (77212, 77212, 7721)")
+
+        Dim ds As DataSet = New RSPN().getInfosVendorInvoice(7721)
+
+        Assert.Equal({"VI77211"}, ds.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("numdoc"))).ToArray())
+    End Sub
+
 End Class
