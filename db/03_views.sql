@@ -1155,7 +1155,7 @@ LEFT join TIERS mnf on mnf.IDTIERS=REF.IDFABRICANT
 LEFT join COORD cmnf on cmnf.idtype=1 and cmnf.IDTIERS=REF.IDFABRICANT
 LEFT join PAYS pmnf on pmnf.IDPAYS=cmnf.IDPAYS
 left join [DESCRIPTION] d on d.IDDESCRIPTION=REF.IDDESCRIPTION
-left join lgnfacture lfac2 on lfac2.idlgn=lexp.idlgns -- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
+left join lgnfacture lfac2 on lfac2.idlgn=lexp.idlgns and lfac2.idfacture in (select idfacture from facture where idtypefacture=1) -- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
 left join FACTURE fac on fac.IDFACTURE=lfac2.idfacture and fac.idTypeFacture=1 --PAUL_18MAY2010 : Seule la trace de la facture client (même pas la CN) nous interresse
 left join lgnfacture lfac on lfac.idlgn=lexp.idlgns and lfac.IDFACTURE=fac.IDFACTURE-- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
 left join UOM on uom.IDUOM=lgns.IDUOM

@@ -122,6 +122,17 @@ Public Class DeliveryInvoiceTests
         Assert.False(New TalvoVia.CPackingList().PackingList.IsDATEPACKINGNull)
     End Sub
 
+    ' The receipt line of PN-A is on a vendor invoice, whose line shares its id with the shipped line of PN-A.
+    <Fact>
+    Public Sub APackingListListsAShippedLineWhoseStockLineIsOnAVendorInvoice()
+        Execute("INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS) VALUES (9401, 2, 'VI-9401', 4)")
+        Execute("INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, IDLGN, IDREF, QTE) VALUES (9401, 9401, 9401, 9401, 10)")
+        Livre()
+        Dim IDPackingList As Integer = SPM_Core.Module1.rs_Delivery.creerPackingList(9401, SPM.Module1.User.IDUser)
+        Dim Lignes As DataTable = SPM_Core.Module1.rs_Delivery.getPackingListFromID(IDPackingList).Lines.Tables("TBL_VLGNEXPCLIENT_PKG")
+        Assert.Equal({"PN-A", "PN-B"}, Lignes.Rows.Cast(Of DataRow).Select(Function(l) CStr(l("PN"))).OrderBy(Function(pn) pn).ToArray())
+    End Sub
+
     <Fact>
     Public Sub ACustomerInvoiceOfADeliveryTakesItsLinesAndTheSiteDefaultBank()
         Livre()
