@@ -35,6 +35,28 @@ Public Class CUpdaterTests
     End Sub
 
     ''' <summary>
+    ''' With spm_distribution 2, step 2.6.1.2 gives each of the four packing list formats (65 to 68)
+    ''' its own prefix and counter.
+    ''' </summary>
+    <Fact>
+    Public Sub Main_OnDistribution2_GivesEachPackingListFormatItsCounters()
+        Execute("delete from versionbdd",
+                "insert into versionbdd values ('2.6.1.0', '2000-01-01')",
+                "alter table packinglist drop column NUMDOC",
+                "delete from SPREADCOLONNE where IDCOLONNE = 2155018",
+                "delete from SOUSTYPEDOC where IDSOUSTYPEDOC = 19",
+                "update CONST set VALEUR = '2' where NOM = 'SPM_Distribution'")
+        Try
+            Dim log As String = Nothing
+            Assert.Equal(0, RunUpdater(log))
+
+            Assert.Equal(4, CInt(Scalar("select count(distinct IDFORMAT) from FORMATTYPECOMPTEUR where IDFORMATTYPECOMPTEUR between 129 and 136")))
+        Finally
+            Execute("update CONST set VALEUR = '1' where NOM = 'SPM_Distribution'")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' 2.6.0.3 has no step in the sources (updateVersion2_6_1_0): the program logs the error of
     ''' DoUpdate and exits with -1.
     ''' </summary>
