@@ -3055,7 +3055,7 @@ CREATE TABLE [dbo].[LGNCMDFOUR_DELAY] (
 )
 GO
 
--- Repair and exchange windows (issue 21): the header and line tables take their ids from the database (the
+-- Repair and exchange windows: the header and line tables take their ids from the database (the
 -- grids of CDataSetAdapter insert without the id and read it back by @@identity), and the document tables get
 -- the columns of the typed DataSets that their grids save and load (grids 2009-2066 of 05_seed.sql).
 CREATE TABLE [dbo].[EXC_INFOSTRANSITAIRECMDFOUR] (
@@ -3205,7 +3205,7 @@ GO
 ALTER TABLE [dbo].[EXC_FRAISLGNCMDFOUR] ADD [IDFRAIS] int, [IDDEVISE] int, [VALEUR] decimal(18,4), [USER] int, [DATE] datetime
 GO
 
--- Third parties, sites, stores, PN and kits (issue 22)
+-- Third parties, sites, stores, PN and kits
 -- Print details of a site (grid 2097: CSite.getGeneralInfos/saveInfosPrint, DTS_Infossite_Print), one row a site.
 CREATE TABLE [dbo].[INFOSSITE_PRINT] (
 	[ID] int not null identity(1,1) primary key,
@@ -3219,7 +3219,7 @@ CREATE TABLE [dbo].[INFOSSITE_PRINT] (
 )
 GO
 
--- Work orders (issue 24): a kit (KIT, one row a part of the kit IDKIT) is built by a work order, whose header
+-- Work orders: a kit (KIT, one row a part of the kit IDKIT) is built by a work order, whose header
 -- (grid 2074 of CWorkOrder, its id read back by @@identity) takes the columns of DTS_WO.TBL_KIT_WORKORDER.
 ALTER TABLE [dbo].[KIT_WORKORDER] ADD [IDREF] int, [IDTIERS_STORE] int, [IDUOM] int, [IDDEVISE] int, [IDCOND] int, [IDUSER_DOC] int, [IDNUMDOC] int, [IDFORMAT] int, [QTY] decimal(18,4), [UNITPRICE] decimal(18,4), [DATE_CREATION] datetime, [DATE_DEADLINE] datetime, [DATE_MANUF] datetime, [DATE_EXP] datetime, [USER] int, [DATE] datetime
 GO

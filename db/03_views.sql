@@ -1442,7 +1442,7 @@ FROM LGNE l LEFT JOIN LGNEDISPO dispo ON dispo.IDLGNE = l.IDLGNE LEFT JOIN REF O
 	LEFT JOIN TIERS rfSite ON rfSite.IDTIERS = r.IDSITE LEFT JOIN VTIERS fabriquant ON fabriquant.IDTIERS = REF.IDFABRICANT
 GO
 
--- Database gaps (issue 19)
+-- Database gaps
 -- Credit notes of vendors (FRM_Liste, grid 2127 of the 010_SPMDBUpdater script 2.1.73.x), as VLISTE_FACTUREFOUR lists invoices;
 -- STATUT is the status id, as the list's typed table (dts_listeCNF) holds it in an Integer column.
 CREATE VIEW [dbo].[VLIST_CNF] AS
@@ -1465,7 +1465,7 @@ LEFT JOIN BANETTE ON FACTURE.IDBANETTE = BANETTE.IDBANETTE
 WHERE FACTURE.IDTYPEFACTURE = 3
 GO
 
--- Stock tools, parameters and users (issue 23)
+-- Stock tools, parameters and users
 -- Package receipt (frm_packageReceipt, CReceipt.getUnpacking, grid 2205): the PO lines still to receive, with their
 -- last reminder (unpacking state) and the requisition they serve.
 CREATE VIEW [dbo].[VRECEIPT_UNPACKING] AS
@@ -1483,7 +1483,7 @@ FROM LGNCMDFOUR lf INNER JOIN CMDFOUR cf ON cf.IDCMDFOUR = lf.IDCMDFOUR LEFT JOI
 WHERE lf.SELECTION = 1 AND lf.QTE > ISNULL((SELECT SUM(LGNE.QTE) FROM LGNE WHERE LGNE.IDLGNCMDFOUR = lf.IDLGNCMDFOUR), 0)
 GO
 
--- Repair and exchange windows (issue 21)
+-- Repair and exchange windows
 -- Contacts of a third party, copied into a new repair or exchange document that has none (grid 2013, CRepair.saveContacts).
 CREATE VIEW [dbo].[VREP_CONTACT_TIERS] AS
 SELECT IDCONTACT AS ID, IDCONTACT AS IDCONTACTORIGINE, IDPAYS, IDTIERS, IDSITE, IDDEPARTEMENT, CAST(NULL AS int) AS IDDOCPARENT, NOM, PRENOM, MOBILE, TEL,
@@ -1496,7 +1496,7 @@ SELECT c.ID, c.IDCRITICITE, c.IDCLIENT, c.IDSITE, c.IDSTATUT, c.IDNUMDOC, c.IDUS
 FROM REP_CMDCLIENT c LEFT JOIN UTILISATEUR u ON u.IDUTILISATEUR = c.IDUSER_DOC
 GO
 
--- Requisition, PO and receipt (issue 20)
+-- Requisition, PO and receipt
 -- Purchase order list of grid 2109 (CPO.getListe, dts_listeCmdFour.TBL_VLIST_CMDFOUR), with IDFOUR for its filter
 CREATE view [dbo].[VLIST_CMDFOUR]
 AS
@@ -1509,7 +1509,7 @@ left join tiers site on site.idtiers = c.idsite
 left join criticite on criticite.idcriticite = c.idcriticite
 GO
 
--- Work orders (issue 24)
+-- Work orders
 -- Header of a work order (grid 2074, CWorkOrder): the columns of KIT_WORKORDER, its kit's PN, the author's name, the
 -- quantity in the kit's base unit (QTY / coefficient of its unit, 1 for the base unit), its requisition and number.
 ALTER VIEW [dbo].[VKIT_WORKORDER] AS
@@ -1557,7 +1557,7 @@ FROM (SELECT KIT_WORKORDER.ID,
 	ISNULL((SELECT SUM(LGNE.QTE) FROM LGNE INNER JOIN RECE ON RECE.IDRECE = LGNE.IDRECE WHERE RECE.IDKIT_WORKORDER = KIT_WORKORDER.ID), 0) AS NBKITCREATED
 	FROM KIT_WORKORDER) s
 GO
--- Repair and exchange windows (issue 21)
+-- Repair and exchange windows
 -- Receipts and deliveries of the repair documents (grids 2026 and 2027, CRepair.getRFDNListe): one row a selected line,
 -- RF 1 for a receipt; a repair order's documents count for its requisition too.
 CREATE VIEW [dbo].[VREP_RFDN_CMDCLIENT_PLUS_CMDFOUR] AS
@@ -1610,7 +1610,7 @@ LEFT JOIN TYPES ON TYPES.IDTYPES = EXP.IDTYPES
 LEFT JOIN TIERS ON TIERS.IDTIERS = EXP.IDTRANS
 LEFT JOIN COND ON COND.IDCOND = LGNE.IDCOND
 GO
--- Prints, the item window and work orders (issue 43)
+-- Prints, the item window and work orders
 -- Site header of the prints (grid 2041, CSite.getCoordOutletForPrint): the site's code, name and main address, its web site
 -- and its print details (INFOSSITE_PRINT); REG and APE are held nowhere.
 CREATE VIEW [dbo].[VCOORD_OUTLET_FOR_PRINT] AS

@@ -1564,7 +1564,7 @@ group by PN,DESCRIPTION,FABRICANT,DEPOT,CONDITION
 order by PN,DESCRIPTION
 GO
 
--- Database gaps (issue 19)
+-- Database gaps
 -- Vendors of the part numbers like @PN, from their catalogues (Stock > Search vendor from PN, DTS_SearchVendorFromPN).
 CREATE PROCEDURE [dbo].[GET_SEARCH_VENDOR_FROM_PN] @PN varchar(100)
 AS
@@ -1669,7 +1669,7 @@ GROUP BY TIERS.CODE, TIERS.NOM
 ORDER BY VENDOR
 GO
 
--- Third parties, sites, stores, PN and kits (issue 22)
+-- Third parties, sites, stores, PN and kits
 -- The third-party caches of the client (RSCache.getListeCacheTiers, getDepot) reload only when their CACHEDATE
 -- row moves: 1 TIERS_VENDOR (VCACHE_VENDOR), 2 TIERS_CUSTOMER_EXCLUSIVITY (customers and EXCLUSIVITE_CLIENT),
 -- 3 TIERS_DEPOT (VCACHE_DEPOT). Each table that those lists read moves the rows that read it.
@@ -1714,7 +1714,7 @@ FROM (SELECT f.IDFACTURE AS idfacture, f.NUMDOC AS INVOICE, f.DATEDEBUTECH AS [D
 ORDER BY a.[DATE], a.INVOICE
 GO
 
--- Stock tools, parameters and users (issue 23)
+-- Stock tools, parameters and users
 -- Discrepancy manager (Frm_discrepancyManager, CPN.getDiscrepancyManager, grid 2162): the discrepancies of the receipt
 -- lines; 0 or null leaves a filter out, @open keeps those not corrected, @approved those closed by quality.
 CREATE PROCEDURE [dbo].[GET_DISCREPANCY] @idsite int, @datefrom datetime, @dateto datetime, @open bit, @idfour int, @idcust int, @approved bit

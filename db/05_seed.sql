@@ -1854,7 +1854,7 @@ INSERT INTO INFOSFOUR ([IDINFOSFOUR], [IDTIERS], [USER], [DATE]) VALUES (1, 4, -
 INSERT INTO TIERSTYPETIERS ([IDTIERS], [IDTYPETIERS], [USER], [DATE]) VALUES (4, 1, -1, getdate())
 GO
 
--- Rights (issue 19): the categories and rights of Module_UserRights that had no row (a right without one grants nothing),
+-- Rights: the categories and rights of Module_UserRights that had no row (a right without one grants nothing),
 -- each under the category of the menu or window that tests it, granted to the admin's group 1.
 INSERT INTO DROITACCES ([IDDROITACCES], [LIBELLE], [IDCATEGORIE]) VALUES (98, 'Category_Discrepancies', null)
 INSERT INTO DROITACCES ([IDDROITACCES], [LIBELLE], [IDCATEGORIE]) VALUES (99, 'Category_Parameters', null)
@@ -1880,7 +1880,7 @@ INSERT INTO DROITACCES ([IDDROITACCES], [LIBELLE], [IDCATEGORIE]) VALUES (118, '
 INSERT INTO DROITGROUPE ([IDGROUPE], [IDDROITACCES], [CONSULTER], [CREER], [MODIFIER], [SUPPRIMER], [USER], [DATE]) SELECT 1, IDDROITACCES, 1, 1, 1, 1, -1, getdate() FROM DROITACCES WHERE IDDROITACCES >= 98
 GO
 
--- Third parties, sites, stores, PN and kits (issue 22)
+-- Third parties, sites, stores, PN and kits
 -- Site print details (CSite.getGeneralInfos, saveInfosPrint, getInfosPrint: FRM_Site's print tab), filtered on the site.
 insert into SPREAD (ISPROC, READONLY, FIXE, NEW, NOMVUE, NOMTABLE, NOM, IDSPREAD, ISOBJET, [USER] , [DATE] ) values (0, 0, 0, 1, '', 'INFOSSITE_PRINT', 'INFOSSITE_PRINT', 2097, 0, -1 , getdate() )
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE]) values (null, 0, 0, 1, 0, 0, 0, 0, 'L', 0, 100, 'I', 'ID', 0, 0, 'ID', 2097, 2097000, -1 , getdate() )
@@ -1902,7 +1902,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2261
 GO
 
--- Grids that the code loads by name and had no rows (issue 35): CTools.CreerRequeteFiltre adds their columns to the
+-- Grids that the code loads by name and had no rows: CTools.CreerRequeteFiltre adds their columns to the
 -- caller's SELECT, and the filter row of a window filters on their [WHERE] in column order, with the admin's PREFSPREAD.
 -- Stores of a site (CSite.getInfosDepots through CStore.getListeByThird, read by name)
 insert into SPREAD (ISPROC, READONLY, FIXE, NEW, NOMVUE, NOMTABLE, NOM, IDSPREAD, ISOBJET, [USER] , [DATE] ) values (0, 1, 0, null, '', 'DEPOT', 'SITE_STORE', 2263, 0, -1 , getdate() )
@@ -2277,7 +2277,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2302
 GO
 
--- Grids of the database gaps (issue 19)
+-- Grids of the database gaps
 -- Customer credit notes (CCustomerInvoice.getListeCNC: Accounting > List > customer CN), as the invoice list 2114.
 insert into SPREAD (ISPROC, READONLY, FIXE, NEW, NOMVUE, NOMTABLE, NOM, IDSPREAD, ISOBJET, [USER] , [DATE] ) values (0, 0, 0, 2116, 'VLIST_CNC', '', 'VLIST_CNC', 2116, 0, -1 , getdate() )
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 0, 0, 0, 0, 0, 1, 'R', 0, 100, 'T', 'IDFACTURE', 0, 500, 'IDFACTURE', 2116, '2116000', -1 , getdate() )
@@ -2321,7 +2321,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 1, 0, 0, 0, 1, 0, 'L', 1, 100, 'T', 'DEVISE_FACTURE', 0, 13, 'DEVISE_FACTURE', 2160, '2160013', -1 , getdate() )
 GO
 
--- Stock tools, parameters and users (issue 23)
+-- Stock tools, parameters and users
 -- Discrepancy manager (Frm_discrepancyManager, CPN.getDiscrepancyManager: EXEC GET_DISCREPANCY with the filters)
 delete from prefspread where idspread = 2162
 delete from spreadcolonne where idspread = 2162
@@ -2392,7 +2392,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values ('', 0, 0, 0, 0, 0, 1, 0, 'C', 1, 100, 'D', 'REQ_EXPECTED_SHIPPING_DATE', 0, 20, 'Header_ExpDate', 2205, '2205026', -1 , getdate() )
 GO
 
--- Repair and exchange windows (issue 21)
+-- Repair and exchange windows
 -- Grids of the documents of the repair and exchange windows (CSpiderGridIDs of CRepairReq, CRepairCmdFour, CExcClient,
 -- CExcFour): the header (filtered and keyed on ID), the line and the child tables (filtered on IDDOCPARENT, keyed on ID),
 -- each column of the typed DataSet table that CRepair loads and saves; [USER] and [DATE] are written by CDataSetAdapter.
@@ -3251,7 +3251,7 @@ INSERT INTO INCOTERM ([IDINCOTERM], [LIBELLE], [SIGLE]) VALUES (7, 'Free On Boar
 INSERT INTO INCOTERM ([IDINCOTERM], [LIBELLE], [SIGLE]) VALUES (8, 'Cost, Insurance and Freight', 'CIF')
 GO
 
--- Quotation, RFQ and lists (issue 25)
+-- Quotation, RFQ and lists
 -- Lines of a quotation and of an RFQ (CQuotation.getInfosLigne / CGeneralRFQ.getInfosLigne, FRM_QUOTATION and FRM_RFQ): as for the
 -- lists, CTools.CreerRequeteFiltre adds to the loader's ids the [SELECT] of the columns that the user's PREFSPREAD rows show;
 -- the loaders read these columns by name (QUOTATION_PN from VLGNDEVISCLIENT, RFQ_PN from LGNDEVISFOUR and its joins).
@@ -3306,7 +3306,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD IN (2230, 2231)
 GO
 
--- Requisition, PO and receipt (issue 20)
+-- Requisition, PO and receipt
 -- Receipt: purchase orders awaiting their goods (FRM_RECEIPT.BTN_ORDER_Click, CListInfos_PO, CPO.getListe)
 delete from prefspread where idspread = 2109
 delete from spreadcolonne where idspread = 2109
@@ -3513,7 +3513,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2189
 GO
 
--- Delivery, invoices and work orders (issue 24)
+-- Delivery, invoices and work orders
 -- Requisitions to deliver (CListInfos_Requisition, CRequisition.getListe: FRM_DELIVERY's requisition picker)
 delete from prefspread where idcolonne in (select idcolonne from spreadcolonne where idspread = 2108)
 delete from spreadcolonne where idspread = 2108
@@ -3566,7 +3566,7 @@ UPDATE INFOSCLIENT SET EXCHANGERATEDATEOPTION = 0 WHERE IDTIERS = 3 AND EXCHANGE
 UPDATE SPREADCOLONNE SET [SELECT] = 'ISNULL(STATUT.LIBELLE, '''') AS STATUT' WHERE IDCOLONNE IN (2183005, 2184005)
 GO
 
--- Work orders (issue 24)
+-- Work orders
 -- Work order (Frm_WorkOrder, CWorkOrder): header (grid 2074), filtered and keyed on ID, the columns of DTS_WO.TBL_KIT_WORKORDER;
 -- the kit's PN, the author's name, the quantity in base unit and the requisition are read from the view only
 delete from prefspread where idspread = 2074
@@ -3638,10 +3638,10 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 0, 0, 0, 0, 1, 0, 'R', 0, 100, 'T', 'NBKITINPROGRESS', 0, 4, 'NBKITINPROGRESS', 2079, '2079004', -1 , getdate() )
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 0, 0, 0, 0, 1, 0, 'R', 0, 100, 'T', 'NBKITCREATED', 0, 5, 'NBKITCREATED', 2079, '2079005', -1 , getdate() )
 GO
--- Repair and exchange windows (issue 21): the condition 11 (NEW) that a vendor exchange (FRM_ExcPNINFOS) and the receipts of repairs give
+-- Repair and exchange windows: the condition 11 (NEW) that a vendor exchange (FRM_ExcPNINFOS) and the receipts of repairs give
 INSERT INTO COND ([IDCOND], [LIBELLE]) VALUES (11, 'NEW')
 GO
--- Repair and exchange windows (issue 21): the receiving stores of a receipt line (FRM_Liste.ListeDepotReception from
+-- Repair and exchange windows: the receiving stores of a receipt line (FRM_Liste.ListeDepotReception from
 -- FRM_RECEIPT's store button, frm_Item: CStore.getListeReception("LIST_STORERECE"), ids first, then store and location)
 delete from prefspread where idcolonne in (select idcolonne from spreadcolonne where idspread = 2262)
 delete from spreadcolonne where idspread = 2262
@@ -3651,11 +3651,11 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, [SELECT], [WHERE], IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 1, 0, 0, 0, 1, 0, 'L', 1, 100, 'T', 'LOCALISATION', 0, 2, 'Header_Location', 'LOCALISATION.LIBELLE AS LOCALISATION', 'LOCALISATION.LIBELLE', 2262, '2262002', -1 , getdate() )
 INSERT INTO PREFSPREAD (IDUTILISATEUR, IDCOLONNE, RANG, VISIBLE, SELECTTOP, ASCDESC) SELECT 1, IDCOLONNE, RANGDEFAUT, 1, SELECTTOPDEFAUT, 'ASC' FROM SPREADCOLONNE WHERE IDSPREAD = 2262
 GO
--- Repair and exchange windows (issue 21): location 1, that a receipt line without one is given (CLigneReceipt.save)
+-- Repair and exchange windows: location 1, that a receipt line without one is given (CLigneReceipt.save)
 -- and whose name a delivery line of the part reads (CDelivery.getInfosLigneFromRepairOrder/FromRepairRequisition)
 INSERT INTO LOCALISATION ([IDLOCALISATION], [LIBELLE], [USER], [DATE]) VALUES (1, '', -1, getdate())
 GO
--- Repair and exchange windows (issue 21): the tabs of the receipts and deliveries (IdRFDNTab) and of the invoices (idInvoice) of
+-- Repair and exchange windows: the tabs of the receipts and deliveries (IdRFDNTab) and of the invoices (idInvoice) of
 -- the repair and exchange documents, read-only, filtered on the document (the typed DataSet's columns; ids hidden).
 -- Repair requisition (FRM_RepairReq, CRepairReq.getRFDNListe): its receipts and deliveries and those of its repair orders (grid 2026)
 delete from prefspread where idspread = 2026
@@ -3820,7 +3820,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE] ) values (null, 0, 0, 0, 0, 0, 1, 0, 'R', 0, 100, 'T', 'TOTALAMOUNT', 0, 5, 'Header_Amount', 2072, '2072006', -1 , getdate() )
 GO
 
--- The PN window's document tabs and the customer's packing list (issue 42)
+-- The PN window's document tabs and the customer's packing list
 -- Quotations, RFQs, requisitions and POs of a part (FRM_PN.AfficheInfosQuotation/RFQ/Requisition/PO: CPN.GetInfosQuotation,
 -- GetInfosRFQ, GetInfosRequisition, GetInfosPO through CTools.CreerRequeteFiltre): the columns that FRM_PN.MiseEnFormeSpread
 -- binds by name, in the order of the tab's filter row (the ids its caller selects, or, last, the view's ID and ORDERTYPE).
@@ -3898,7 +3898,7 @@ insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COM
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE]) values (null, 0, 1, 0, 1, 0, 1, 0, 'L', 0, 100, 'T', 'DESCR', 0, 4, 'DESCR', 2208, 2208004, -1 , getdate() )
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE]) values (null, 0, 0, 0, 1, 0, 1, 0, 'L', 0, 100, 'I', 'IDUOM', 0, 5, 'IDUOM', 2208, 2208005, -1 , getdate() )
 insert into SPREADCOLONNE (FORMAT, FLAGFILTRE, FLAGTEXT, PRIMARYKEY, TOSAVE, COMPULSORY, VISIBLEDEFAUT, PRIVATE, HALIGN, READONLY, WIDTHDEFAUT, COLUMNTYPE, NOMCHAMPS, LOCK, RANGDEFAUT, HEADER, IDSPREAD, IDCOLONNE, [USER] , [DATE]) values (null, 0, 1, 0, 1, 0, 1, 0, 'L', 0, 100, 'T', 'NOMPRINT', 0, 6, 'NOMPRINT', 2208, 2208006, -1 , getdate() )
--- Prints, the item window and work orders (issue 43)
+-- Prints, the item window and work orders
 -- Delivery note print (FRM_DELIVERY File > Print, CDelivery.getBordereau_Print): the site's print details (grid 2201), filtered on the site, as grid 2097
 delete from prefspread where idspread = 2201
 delete from spreadcolonne where idspread = 2201

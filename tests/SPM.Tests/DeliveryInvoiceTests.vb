@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
-''' Delivery, packing list and invoices (issue 24) through the server objects as their windows call
+''' Delivery, packing list and invoices through the server objects as their windows call
 ''' them, signed in as admin, against the SQL Server stand-in: a requisition of two reserved lines
 ''' (PN-A 3, PN-B 2) taken from stock, and a purchase order received into stock.
 ''' </summary>
@@ -154,7 +154,7 @@ Public Class DeliveryInvoiceTests
 
     ' The Credit note button of the delivery's customer invoice (2 PN-A, 2 PN-B at 100 and 40): its window credits
     ' a ticked line with a negative quantity, as its grid and total count it. A ticked line left at 0 is refused;
-    ' at -1 the credit note is saved, and reopens with -1, 1 left to invoice and a total of -100 (issue 41).
+    ' at -1 the credit note is saved, and reopens with -1, 1 left to invoice and a total of -100.
     <Fact>
     Public Sub ACreditNoteOfACustomerInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
         Livre()
@@ -201,7 +201,7 @@ Public Class DeliveryInvoiceTests
     ' The Credit note button of the vendor invoice of the received PO (4 PN-A at 25): as the customer one, its
     ' window credits a ticked line with a negative quantity. At -1 it is saved, and reopens with -1, 3 left to
     ' invoice and a total of -25 (the line is in its base unit, which has no UOMPN row). It is numbered on the
-    ' site's vendor credit-note format (CNF-), not the vendor invoice's (issue 52).
+    ' site's vendor credit-note format (CNF-), not the vendor invoice's.
     <Fact>
     Public Sub ACreditNoteOfAVendorInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
         Dim vi As TalvoVia.CVendorInvoice = InvoiceNumberTests.Facture(New TalvoVia.CVendorInvoice With {.IDTiers = 4, .Lignes = SPM.Module1.webVendorInvoice.getInfosLignesCmd(9401, "VENDORINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_VendorInvoice")

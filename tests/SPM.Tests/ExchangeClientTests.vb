@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' The customer flat exchange window opened again from its list (issue 21), against the SQL Server stand-in.
+''' The customer flat exchange window opened again from its list, against the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class ExchangeClientTests
@@ -47,7 +47,7 @@ Public Class ExchangeClientTests
     End Sub
 
     ' A vendor exchange saved validated and opened again is not marked as changed: Send is enabled at waiting for the
-    ' customer's quotation, and the validation of its boxes by Mono's close leaves nothing to save (issue 39).
+    ' customer's quotation, and the validation of its boxes by Mono's close leaves nothing to save.
     <Fact>
     Public Sub AReopenedExchangeCanBeSentAndClosesUnchanged()
         Dim exc As New TalvoVia.CExcClient

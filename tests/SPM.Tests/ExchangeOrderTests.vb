@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The vendor exchange order (FRM_ExcFour) made from a customer flat exchange, signed in as admin, against
-''' the SQL Server stand-in (issue 21).
+''' the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class ExchangeOrderTests
@@ -41,7 +41,7 @@ Public Class ExchangeOrderTests
 
     ' A customer flat exchange waiting for its EO (135), opened as its list does: its Create EO button makes the
     ' EO, which File > Save (Yes) saves; it is listed (Rep > List > Exc list EO) and reopened as typed, unchanged: the
-    ' address of its site loaded into its delivery tab is not a change (issue 39).
+    ' address of its site loaded into its delivery tab is not a change.
     <Fact>
     Public Sub AnExchangeOrderIsSavedListedAndReopened()
         Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &
@@ -81,7 +81,7 @@ Public Class ExchangeOrderTests
     End Sub
 
     ' An EO saved and not yet validated has no validating user: File > Print builds its data with its vendor, header and
-    ' line, and no initials, where it failed on IDUSER_STATUT (issue 57).
+    ' line, and no initials, where it failed on IDUSER_STATUT.
     <Fact>
     Public Sub AnExchangeOrderNotYetValidatedIsPrinted()
         Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &

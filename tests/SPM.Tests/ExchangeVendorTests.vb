@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' The vendor exchange of the customer exchange window (issue 21), against the SQL Server stand-in.
+''' The vendor exchange of the customer exchange window, against the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class ExchangeVendorTests

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' Invoice numbers (issue 32), signed in as admin, against the SQL Server stand-in: the number the invoice windows'
+''' Invoice numbers, signed in as admin, against the SQL Server stand-in: the number the invoice windows'
 ''' Number button shows (FRM_SelectFormat: the format's next number, not taken), and the numbers that File > Open takes.
 ''' </summary>
 <Collection("Database")>

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
-''' Windows that Mono's Windows Forms stopped where .NET's did not (issue 18), each opened from its
+''' Windows that Mono's Windows Forms stopped where .NET's did not, each opened from its
 ''' menu in the main window, signed in as admin, against the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
@@ -258,7 +258,7 @@ Public Class MonoTests
 
     <Fact>
     Public Sub TheItemWindowOfALineWithoutDatesOpensAndSavesItsAvailableForSaleBox()
-        ' Mono's binding threw on the null dates of the line's pickers; the line is read and saved through grid 2206 (issue 43).
+        ' Mono's binding threw on the null dates of the line's pickers; the line is read and saved through grid 2206.
         Execute("INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE) VALUES (9043, 'PN-ITEM-43', 1, 0); " &
             "INSERT INTO RECE (IDRECE, NUMDOC, IDSITE, DATERECE) VALUES (9043, 'RF-ITEM-43', 1, getdate()); " &
             "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, IDCOND, IDUOM, IDDEVISE, PRIX, QTE, QTEUOMBASE, SELECTION, DISCREPANCY, AVAILABLEFORSALE) VALUES (9043, 9043, 9043, 2, 1, 1, 1, 10, 3, 3, 1, 0, 1)")

@@ -3,7 +3,7 @@ Imports Xunit
 
 ''' <summary>
 ''' A PO sent from its print (CTabPO.Print, Sent chosen in the report chooser) and the PO status of
-''' the customer whose requisition line it was made from (issue 20).
+''' the customer whose requisition line it was made from.
 ''' </summary>
 <Collection("Database")>
 Public Class POSentTests

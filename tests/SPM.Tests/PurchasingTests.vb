@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
-''' Requisition, purchase order and receipt (issue 20) through the program's own classes, with the
+''' Requisition, purchase order and receipt through the program's own classes, with the
 ''' server objects created in this process as the start creates them (single station).
 ''' </summary>
 <Collection("Database")>

@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' A quotation sent from its window and a new RFQ saved from its window, signed in as admin, against the
-''' SQL Server stand-in (issue 33); an RFQ's vendor numbers, sending methods and validation boxes (issue 40).
+''' SQL Server stand-in; an RFQ's vendor numbers, sending methods and validation boxes.
 ''' </summary>
 <Collection("Database")>
 Public Class QuotationSendTests
@@ -99,7 +99,7 @@ Public Class QuotationSendTests
     End Sub
 
     ' An RFQ of two vendors numbered when only the first vendor's tab had been shown gives each vendor the
-    ' RFQ's number followed by the vendor's code, as its tabs were made (issue 40).
+    ' RFQ's number followed by the vendor's code, as its tabs were made.
     <Fact>
     Public Sub AnRFQNumberedBeforeItsSecondTabIsShownGivesEachVendorItsNumber()
         NouveauVendeur()
@@ -117,7 +117,7 @@ Public Class QuotationSendTests
     End Sub
 
     ' The sending method chosen in the report chooser is recorded so for an RFQ and a PO, SITA as SITA and
-    ' Other with its text, and the chooser's Details show them so (issue 40).
+    ' Other with its text, and the chooser's Details show them so.
     <Fact>
     Public Sub TheSendingMethodChosenIsRecordedAndShownForAnRFQAndAPO()
         SPM.Constantes.K_REPORT_FOLDER = Path.Combine(Path.GetDirectoryName(SqlServerStandIn.Server.DefaultSchemaDir()), "reports")
@@ -146,7 +146,7 @@ Public Class QuotationSendTests
     End Sub
 
     ' A vendor tab's validation boxes give its status when saved, waiting for validation 21 and both boxes
-    ' 22, File > Save asking once a box is ticked; a sent request stays sent (issue 40).
+    ' 22, File > Save asking once a box is ticked; a sent request stays sent.
     <Fact>
     Public Sub AnRFQTabsValidationBoxesGiveItsStatusUntilItIsSent()
         SPM.Constantes.K_REPORT_FOLDER = Path.Combine(Path.GetDirectoryName(SqlServerStandIn.Server.DefaultSchemaDir()), "reports")
@@ -178,7 +178,7 @@ Public Class QuotationSendTests
     End Sub
 
     ' File > Open > RFQ, the RFQ's number typed, opens the RFQ with its two vendors' tabs, their requests
-    ' numbered with it and their vendor's code (issue 40).
+    ' numbered with it and their vendor's code.
     <Fact>
     Public Sub FileOpenFindsAnRFQByItsNumberWithItsVendorsTabs()
         NouveauVendeur()
@@ -204,7 +204,7 @@ Public Class QuotationSendTests
     End Sub
 
     ' A vendor's request whose RFQ has no line left, its line removed in its window and saved, is sent with
-    ' its Send button as one with lines (issue 40).
+    ' its Send button as one with lines.
     <Fact>
     Public Sub AnRFQWithoutLinesIsSent()
         SPM.Constantes.K_REPORT_FOLDER = Path.Combine(Path.GetDirectoryName(SqlServerStandIn.Server.DefaultSchemaDir()), "reports")

@@ -4,8 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The delivery (FRM_DELIVERY) that the DN button of a repair requisition opens, once the part came back from the
-''' repair shop on a receipt of the repair order made from it, signed in as admin, against the SQL Server stand-in
-''' (issue 21).
+''' repair shop on a receipt of the repair order made from it, signed in as admin, against the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class RepairDeliveryTests

@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The receipt (FRM_RECEIPT) that the RF button of a saved repair requisition opens, signed in as admin, against
-''' the SQL Server stand-in (issue 21).
+''' the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class RepairReceiptTests

@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The tabs of a repair requisition that list its receipts and deliveries and its invoices (FRM_RepairReq), signed in
-''' as admin, against the SQL Server stand-in (issue 21).
+''' as admin, against the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class RepairTabsTests

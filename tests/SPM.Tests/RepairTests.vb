@@ -3,7 +3,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The repair windows opened from the Rep menu of the main window, signed in as admin, against the
-''' SQL Server stand-in (issue 21).
+''' SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>
 Public Class RepairTests
@@ -91,8 +91,7 @@ Public Class RepairTests
     End Function
 
     ' Create RO on a requisition saved without its purchase price opens an order whose price box is empty: File >
-    ' Save stores the order (writing the empty box back threw under Mono), and its DN and RF buttons find it saved
-    ' (issue 34).
+    ' Save stores the order (writing the empty box back threw under Mono), and its DN and RF buttons find it saved.
     <Fact>
     Public Sub AnOrderMadeFromARequisitionWithoutPurchasePriceIsSaved()
         Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-34A")
@@ -120,7 +119,7 @@ Public Class RepairTests
 
     ' Labour 100 + spares 50 and a sale price of 420 typed in a requisition: its purchase price, total, VAT (20 %),
     ' total incl. VAT and markup show what its CCalculPrix computes, File > Save stores the purchase price, and the
-    ' order made from it once the customer's unit is received shows its total, computed for its repair shop (issue 34).
+    ' order made from it once the customer's unit is received shows its total, computed for its repair shop.
     <Fact>
     Public Sub ARequisitionAndItsOrderShowTheirTotals()
         Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-34B")
@@ -143,8 +142,7 @@ Public Class RepairTests
         Assert.Equal(150D, Decimal.Parse(Boite(ro, "tbx_Total").Text))
     End Sub
 
-    ' A requisition of 2 units sold 300 each, VAT 20 %: its totals are those of its 2 units, typed and reopened
-    ' (issue 39).
+    ' A requisition of 2 units sold 300 each, VAT 20 %: its totals are those of its 2 units, typed and reopened.
     <Fact>
     Public Sub AReopenedRequisitionTotalsItsQuantity()
         Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-39A")
@@ -165,7 +163,7 @@ Public Class RepairTests
     End Sub
 
     ' An order saved and moved on to 96 (waiting for the customer's choice) opens with its status boxes ticked up to
-    ' its quotation sent, and its customer's choice not (issue 39).
+    ' its quotation sent, and its customer's choice not.
     <Fact>
     Public Sub AReopenedOrderShowsItsStatus()
         Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-39B")
@@ -185,7 +183,7 @@ Public Class RepairTests
 
     ' Certif of a new order's line, Add, OK, twice: the first certificate (its date empty) opens its type combo to a
     ' choice, the dialog opens again on it, and the second is added beside it (Mono left the combo locked, and threw
-    ' on the empty date bound to the picker) (issue 49).
+    ' on the empty date bound to the picker).
     <Fact>
     Public Sub TwoCertificatesAreAddedToTheLineOfANewOrder()
         Execute("DELETE FROM CERTIFICATION WHERE IDCERTIFICATION IN (1, 2)")

@@ -3,7 +3,7 @@ Imports Xunit
 
 ''' <summary>
 ''' A PO made from a requisition's lines through its Consolidate dialog (FRM_SelectPOToComplete):
-''' the open POs of the lines' vendor that it lists, and the new PO that its OK button makes (issue 31).
+''' the open POs of the lines' vendor that it lists, and the new PO that its OK button makes.
 ''' </summary>
 <Collection("Database")>
 Public Class RequisitionToPOTests

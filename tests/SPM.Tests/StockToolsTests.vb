@@ -3,7 +3,7 @@ Imports TalvoVia
 Imports Xunit
 
 ''' <summary>
-''' Stock tools, parameters and users (issue 23): the windows of the Stock and Parameters menus and
+''' Stock tools, parameters and users: the windows of the Stock and Parameters menus and
 ''' the services they call, single station, signed in as the seeded admin, on a part in stock
 ''' (PN 2301, store 2 of the site 1).
 ''' </summary>

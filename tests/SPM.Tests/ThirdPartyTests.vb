@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
-''' Sites, stores, part numbers, kits and the third-party boxes (issue 22), through their windows as the
+''' Sites, stores, part numbers, kits and the third-party boxes, through their windows as the
 ''' menus open them, in the main window of a single-station start against the SQL Server stand-in.
 ''' </summary>
 <Collection("Database")>

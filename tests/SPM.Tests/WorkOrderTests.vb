@@ -4,7 +4,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The work order window opened from Stock > Wo > New, signed in as admin, against the SQL Server
-''' stand-in (issue 24): a kit KIT-W of two parts (2 x PN-W1, 1 x PN-W2).
+''' stand-in: a kit KIT-W of two parts (2 x PN-W1, 1 x PN-W2).
 ''' </summary>
 <Collection("Database")>
 Public Class WorkOrderTests

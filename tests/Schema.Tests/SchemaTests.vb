@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Text.RegularExpressions
 
 ''' <summary>
-''' The schema of db/ (issue 5): it loads into the SQL Server stand-in, the main document tables keep
+''' The schema of db/: it loads into the SQL Server stand-in, the main document tables keep
 ''' a row written and read back through CDBAccess, and every view and procedure that the code names
 ''' exists and runs.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' The triggers of db/ (issue 19, item 7) that move CACHEDATE, run by the stand-in as SQLite triggers:
+''' The triggers of db/ that move CACHEDATE, run by the stand-in as SQLite triggers:
 ''' a list that the client holds (RSCache.getListeCacheTiers with the date it kept) comes back only
 ''' once a third party has changed.
 ''' </summary>

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' The number of a credit note made from a customer invoice (frm_customerInvoice, BTN_CREDITNOTE; issue 24).
+''' The number of a credit note made from a customer invoice (frm_customerInvoice, BTN_CREDITNOTE).
 ''' </summary>
 <Collection("Database")>
 Public Class CreditNoteNumberTests

@@ -2,7 +2,7 @@ Imports Xunit
 
 ''' <summary>
 ''' What the database of db/ must hold for the saves, rights, numbers, procedures and SQL that the
-''' windows send through TalvoVia's services (issue 19).
+''' windows send through TalvoVia's services.
 ''' </summary>
 <Collection("Database")>
 Public Class DatabaseGapTests

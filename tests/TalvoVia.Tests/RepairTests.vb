@@ -2,7 +2,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Repair requisitions, repair orders and exchanges saved, listed and read back through their RS
-''' services, as the repair and exchange windows do (issue 21).
+''' services, as the repair and exchange windows do.
 ''' </summary>
 <Collection("Database")>
 Public Class RepairTests
@@ -80,7 +80,7 @@ Public Class RepairTests
     End Sub
 
     ' FRM_RepairOrder: its teardown report (the quotation box's attachment) and its scrap (FRM_Scrap), saved and read
-    ' back; the scrap row keeps its id and its order's line, so that a changed fee is saved on it (issue 39).
+    ' back; the scrap row keeps its id and its order's line, so that a changed fee is saved on it.
     <Fact>
     Public Sub ARepairOrderKeepsItsTeardownReportAndItsScrap()
         Dim idReq As Integer = CInt(New RSRepairReq().save(NewRequisition("RRQ-T39"), 1).idCmd(0))
