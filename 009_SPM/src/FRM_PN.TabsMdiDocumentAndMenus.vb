@@ -16,13 +16,13 @@ Partial Public Class FRM_PN
         aucun
         obligatoire ' type de controle : l'utilisateur ne peut pas quitter le tab uoms
         conseillee
-        ' Names read by the save (FRM_PN.12): the conversion the user is advised or made to do.
+        ' Names read by the save (FRM_PN.SaveAndProperties): the conversion the user is advised or made to do.
         ConversionQuestion = conseillee
         ConversionAuto = obligatoire
     End Enum
 
     ''' <summary>
-    ''' Records the UOM change that the save checks (FRM_PN.12) before leaving the UOM tab.
+    ''' Records the UOM change that the save checks (FRM_PN.SaveAndProperties) before leaving the UOM tab.
     ''' </summary>
     Private Sub setChangementUOM(ByVal type As typeChangementUOM)
         m_typeChangementUOM = type
