@@ -75,9 +75,9 @@ namespace SPM_DBUpdater
 
             m_dba.openBase();
             // The latest row by bdddate is taken as the current version, so two rows with the same
-            // date leave the choice to the server. The cast to Object followed by ToString fails
-            // with a null reference if the query returns null.
-            m_versionBDD = ((Object)m_dba.executeRequeteSelectUnique(_requete, -1)).ToString();
+            // date leave the choice to the server. ToString fails with a null reference if the
+            // query returns null.
+            m_versionBDD = m_dba.executeRequeteSelectUnique(_requete, -1).ToString();
             m_dba.closeBase();
 
             // The check is exact string equality, not ordering. A recorded version newer than
@@ -90,7 +90,6 @@ namespace SPM_DBUpdater
         {
             string[] separators;
             string[] _requetes;
-            string _requete;
 
             // Batches are separated by a newline followed by GO or go; a separator in any other
             // case, or indented, stays inside the batch and reaches the server unsplit. The
@@ -103,11 +102,10 @@ namespace SPM_DBUpdater
 
             foreach (string str in _requetes)
             {
-                _requete = str;
                 // Batches run one after another in script order, inside the transaction opened by
                 // Update. If one batch throws, the rest are skipped, and Update rolls back the
                 // ones already run.
-                m_dba.executeRequeteAction(_requete, -1);
+                m_dba.executeRequeteAction(str, -1);
             }
         }
 
