@@ -398,7 +398,7 @@ Partial Public Class FRM_CUSTOMER
     Private Sub SaveIndex()
         Dim i As Integer
 
-        ReDim IndexCoordLiv(0 To CInt(FPS_DELIVERY_ADDRESS_Sheet1.RowCount) - 1)
+        ReDim IndexCoordLiv(0 To FPS_DELIVERY_ADDRESS_Sheet1.RowCount - 1)
         For i = 0 To (FPS_DELIVERY_ADDRESS_Sheet1.RowCount - 1)
             IndexCoordLiv(i) = CInt(FPS_DELIVERY_ADDRESS_Sheet1.Cells(i, FPS_COL_CUSTOMER_DELIVERY_INDEX).Value)
         Next

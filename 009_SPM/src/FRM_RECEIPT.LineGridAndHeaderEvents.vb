@@ -23,8 +23,8 @@ Partial Public Class FRM_RECEIPT
                     If Me.LigneGroupe(e.Row, FPS_RECEIPT_Sheet1) Then
                         Dim ir As Integer = e.Row + 1
                         While LigneSplit(ir, FPS_RECEIPT_Sheet1)
-                            Reception.Lignes(CInt(FPS_RECEIPT_Sheet1.Cells(CInt(ir), SAVE_FPS_COL_RECEIPT_INDEX).Value)).Selection = CBool(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), e.Column).Value)
-                            EtatsLignes(CInt(FPS_RECEIPT_Sheet1.Cells(CInt(ir), SAVE_FPS_COL_RECEIPT_INDEX).Value)) = Module1.Etat.Change
+                            Reception.Lignes(CInt(FPS_RECEIPT_Sheet1.Cells(ir, SAVE_FPS_COL_RECEIPT_INDEX).Value)).Selection = CBool(FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column).Value)
+                            EtatsLignes(CInt(FPS_RECEIPT_Sheet1.Cells(ir, SAVE_FPS_COL_RECEIPT_INDEX).Value)) = Module1.Etat.Change
                             Changement = True
                             ' Stops at the last grid row so the split test never reads past
                             ' RowCount.
@@ -35,8 +35,8 @@ Partial Public Class FRM_RECEIPT
                             End If
                         End While
                     Else
-                        Reception.Lignes(CInt(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), SAVE_FPS_COL_RECEIPT_INDEX).Value)).Selection = CBool(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), e.Column).Value)
-                        EtatsLignes(FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), SAVE_FPS_COL_RECEIPT_INDEX).Value) = Module1.Etat.Change
+                        Reception.Lignes(CInt(FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value)).Selection = CBool(FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column).Value)
+                        EtatsLignes(FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_INDEX).Value) = Module1.Etat.Change
                         Changement = True
                     End If
             End Select
@@ -148,7 +148,7 @@ Partial Public Class FRM_RECEIPT
                             Dim FormInspectionList As New FRM_INSPECTIONLIST("R"c, CBX_SITE.SelectedValue, saveThisState, numPN)
                             ' An empty discrepancy cell opens the list in mode 0, a filled one in
                             ' mode 1.
-                            If FPS_RECEIPT_Sheet1.Cells(CInt(e.Row), SAVE_FPS_COL_RECEIPT_DISCREPANCY).Value = "" Then
+                            If FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_DISCREPANCY).Value = "" Then
                                 FormInspectionList.Mode = 0
                             Else
                                 FormInspectionList.Mode = 1

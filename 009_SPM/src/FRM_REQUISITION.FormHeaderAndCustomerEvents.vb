@@ -42,7 +42,7 @@ Partial Public Class FRM_REQUISITION
             ' On regarde si c'est une fenetre FRM_REQUISITION
             If TypeOf MDIchild Is FRM_REQUISITION And MDIchild IsNot Me Then
                 ' On la transforme dans la variable fenetre pour l'utiliser par la suite
-                fen = CType(CType(MDIchild, Object), FRM_REQUISITION)
+                fen = CType(MDIchild, FRM_REQUISITION)
                 ' On regarde si elle correspond a la fiche que l'on veut ouvrir
                 If fen.Requisition.idcmdclient = Me.Requisition.idcmdclient Then
                     fenetreDejaOuverte = True

@@ -49,7 +49,7 @@ Partial Public Class FRM_VENDOR
         res.MdiParent = WndParent.MdiParent
         res.FenetreParent = WndParent
         ' The form is handed back only when open() converts to True.
-        If CBool(res.open()) Then Return res
+        If res.open() Then Return res
         Return Nothing
     End Function
 

@@ -39,7 +39,7 @@ Partial Public Class FRM_VendorInvoice
                 ' together with the exchange rate.
                 Case SAVE_FPS_COL_INVOICE_COSTS_BUTTON
                     ' Click sur le bouton pour afficher la gestion des frais
-                    Dim FRM_F As FRM_Cost = New FRM_Cost(CType(Facture, TalvoVia.CInvoice).Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).IDDevise, ComboSpreadCurrency.SearchValue(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_CURRENCY).Value), TauxChange)
+                    Dim FRM_F As FRM_Cost = New FRM_Cost(Facture.Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).IDDevise, ComboSpreadCurrency.SearchValue(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_CURRENCY).Value), TauxChange)
                     FRM_F.FenetreParent = Me
                     FRM_F.MdiParent = Me.MdiParent
                     ' The row and sheet are stored on the child window so the closing handler
@@ -48,8 +48,8 @@ Partial Public Class FRM_VendorInvoice
                     FRM_F.GetSetIndexSheetView = FPS_INVOICE.ActiveSheetIndex
                     FRM_F.Mode = ModeOuverture
                     ' Existing costs are passed only when the line has some.
-                    If CType(Facture, TalvoVia.CInvoice).Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Frais IsNot Nothing Then
-                        FRM_F.GetSetFrais = CType(Facture, TalvoVia.CInvoice).Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Frais
+                    If Facture.Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Frais IsNot Nothing Then
+                        FRM_F.GetSetFrais = Facture.Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Frais
                     End If
                     ' The handler is attached before the window opens so its result is picked up
                     ' when it closes.
@@ -59,7 +59,7 @@ Partial Public Class FRM_VendorInvoice
                         FenetresEnfants.Add(FRM_F)
                     End If
                 Case SAVE_FPS_COL_INVOICE_CERTIFICATION_BUTTON
-                    Dim CertifAppliquee As TalvoVia.CCert = CType(Facture, TalvoVia.CInvoice).Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Certif
+                    Dim CertifAppliquee As TalvoVia.CCert = Facture.Lignes(FPS_INVOICE.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_INVOICE_INDEX).Value).Certif
                     ' A line without a certificate makes this button do nothing.
                     If CertifAppliquee Is Nothing Then Exit Sub
                     Dim frm_cert As New frm_certifs(CertifAppliquee, SPM_Core.Module1.ModeOuverture.ModeConsultation, True)
@@ -79,7 +79,7 @@ Partial Public Class FRM_VendorInvoice
         ' unchanged.
         If FenEnfant.DialogResult = Windows.Forms.DialogResult.Yes Then
             FPS_INVOICE.Sheets(FenEnfant.GetSetIndexSheetView).Cells(FenEnfant.GetSetIndexLigne, SAVE_FPS_COL_INVOICE_COSTS).Value = FenEnfant.GetTotalFrais
-            CType(Facture, TalvoVia.CInvoice).Lignes(FPS_INVOICE.Sheets(FenEnfant.GetSetIndexSheetView).Cells(FenEnfant.GetSetIndexLigne, SAVE_FPS_COL_INVOICE_INDEX).Value).Frais = FenEnfant.GetSetFrais
+            Facture.Lignes(FPS_INVOICE.Sheets(FenEnfant.GetSetIndexSheetView).Cells(FenEnfant.GetSetIndexLigne, SAVE_FPS_COL_INVOICE_INDEX).Value).Frais = FenEnfant.GetSetFrais
             ' The line is marked changed by its invoice index, not by its sheet row.
             EtatsLignes(FPS_INVOICE.Sheets(FenEnfant.GetSetIndexSheetView).Cells(FenEnfant.GetSetIndexLigne, SAVE_FPS_COL_INVOICE_INDEX).Value) = etat.Change
             Changement = True
@@ -124,41 +124,41 @@ Partial Public Class FRM_VendorInvoice
         'Duplication d'une ligne facture
         ChargementEnCours = True
         ' ReDim Preserve keeps the existing lines and adds one empty slot at the end.
-        ReDim Preserve CType(Facture, TalvoVia.CInvoice).Lignes(CType(Facture, TalvoVia.CInvoice).Lignes.GetUpperBound(0) + 1)
+        ReDim Preserve Facture.Lignes(Facture.Lignes.GetUpperBound(0) + 1)
         ' The copy always goes into the last slot of Lignes.
-        Dim ligneDestination As Integer = CType(Facture, TalvoVia.CInvoice).Lignes.GetUpperBound(0)
+        Dim ligneDestination As Integer = Facture.Lignes.GetUpperBound(0)
         ' The source is the active row's invoice index, read from its INDEX cell.
         Dim ligneSource As Integer = FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.ActiveRowIndex, SAVE_FPS_COL_INVOICE_INDEX).Value
-        CType(Facture, TalvoVia.CInvoice).Lignes(ligneDestination) = New TalvoVia.CLigneInvoice()
-        With CType(Facture, TalvoVia.CInvoice).Lignes(ligneDestination)
-            .BN = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).BN
-            If CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).Certif IsNot Nothing Then .Certif = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).Certif.Copy
-            .Condition = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).Condition
-            .DateFab = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).DateFab
-            .DatePeremption = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).DatePeremption
-            .DateSortie = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).DateSortie
-            .Description = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).Description
+        Facture.Lignes(ligneDestination) = New TalvoVia.CLigneInvoice()
+        With Facture.Lignes(ligneDestination)
+            .BN = Facture.Lignes(ligneSource).BN
+            If Facture.Lignes(ligneSource).Certif IsNot Nothing Then .Certif = Facture.Lignes(ligneSource).Certif.Copy
+            .Condition = Facture.Lignes(ligneSource).Condition
+            .DateFab = Facture.Lignes(ligneSource).DateFab
+            .DatePeremption = Facture.Lignes(ligneSource).DatePeremption
+            .DateSortie = Facture.Lignes(ligneSource).DateSortie
+            .Description = Facture.Lignes(ligneSource).Description
             ' Frais is an array, so this assignment makes the new line share the source line's
             ' array. Certif above is copied through Copy instead.
-            .Frais = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).Frais
-            .IDCommande = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDCommande
-            .IDCond = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDCond
-            .IDDevise = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDDevise
-            .IDLigneMouvement = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDLigneMouvement
-            .IDPN = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDPN
-            .IDUOM = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDUOM
-            .IDUOMBase = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).IDUOMBase
-            .NumeroMouvement = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).NumeroMouvement
-            .PN = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).PN
-            .PrixUnitaire = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).PrixUnitaire
-            .PrixUnitaireRemise = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).PrixUnitaireRemise
+            .Frais = Facture.Lignes(ligneSource).Frais
+            .IDCommande = Facture.Lignes(ligneSource).IDCommande
+            .IDCond = Facture.Lignes(ligneSource).IDCond
+            .IDDevise = Facture.Lignes(ligneSource).IDDevise
+            .IDLigneMouvement = Facture.Lignes(ligneSource).IDLigneMouvement
+            .IDPN = Facture.Lignes(ligneSource).IDPN
+            .IDUOM = Facture.Lignes(ligneSource).IDUOM
+            .IDUOMBase = Facture.Lignes(ligneSource).IDUOMBase
+            .NumeroMouvement = Facture.Lignes(ligneSource).NumeroMouvement
+            .PN = Facture.Lignes(ligneSource).PN
+            .PrixUnitaire = Facture.Lignes(ligneSource).PrixUnitaire
+            .PrixUnitaireRemise = Facture.Lignes(ligneSource).PrixUnitaireRemise
             ' Quantities start at zero, so the copy adds nothing until a quantity is entered.
             .Qte = 0
             .QteRestante = 0
             .QteTotale = 0
-            .Rang = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).Rang + 1
-            .SN = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).SN
-            .UOM = CType(Facture, TalvoVia.CInvoice).Lignes(ligneSource).UOM
+            .Rang = Facture.Lignes(ligneSource).Rang + 1
+            .SN = Facture.Lignes(ligneSource).SN
+            .UOM = Facture.Lignes(ligneSource).UOM
         End With
         AfficheLignes(True, ligneDestination, Nothing)
         Changement = True
@@ -287,15 +287,15 @@ Partial Public Class FRM_VendorInvoice
                 Case FPS_COL_VENDORINVOICE_GLOBALCOSTS_VALUE
                     ' State is marked changed only when the value really differs, so rewriting the
                     ' same value leaves EtatsFrais as it was.
-                    If CType(Facture, TalvoVia.CInvoice).Frais(index_cout).Valeur <> FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        CType(Facture, TalvoVia.CInvoice).Frais(index_cout).Valeur = FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value
+                    If Facture.Frais(index_cout).Valeur <> FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Facture.Frais(index_cout).Valeur = FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value
                         EtatsFrais(index_cout) = etat.Change
                         CalculMontantTotalHT()
                         Changement = True
                     End If
                 Case FPS_COL_VENDORINVOICE_GLOBALCOSTS_CURRENCY
-                    If CType(Facture, TalvoVia.CInvoice).Frais(index_cout).IDDevise <> FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value Then
-                        CType(Facture, TalvoVia.CInvoice).Frais(index_cout).IDDevise = FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value
+                    If Facture.Frais(index_cout).IDDevise <> FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value Then
+                        Facture.Frais(index_cout).IDDevise = FPS_COSTS.ActiveSheet.Cells(e.Row, e.Column).Value
                         EtatsFrais(index_cout) = etat.Change
                         CalculMontantTotalHT()
                         Changement = True
@@ -350,32 +350,32 @@ Partial Public Class FRM_VendorInvoice
                     Dim FraisExiste As Boolean = False
                     ' An entry with the same IDFrais is overwritten rather than appended, so
                     ' allocating the same cost again replaces the earlier spread on that line.
-                    If CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais IsNot Nothing Then
-                        For h As Integer = 0 To CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais.GetUpperBound(0)
-                            If CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(h).IDFrais = IDFrais Then
-                                CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(h).Valeur = Math.Round((ValeurFrais * PartLigne), 2)
-                                CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(h).IDDevise = DeviseFrais
+                    If Facture.Lignes(LigneMAJ).Frais IsNot Nothing Then
+                        For h As Integer = 0 To Facture.Lignes(LigneMAJ).Frais.GetUpperBound(0)
+                            If Facture.Lignes(LigneMAJ).Frais(h).IDFrais = IDFrais Then
+                                Facture.Lignes(LigneMAJ).Frais(h).Valeur = Math.Round((ValeurFrais * PartLigne), 2)
+                                Facture.Lignes(LigneMAJ).Frais(h).IDDevise = DeviseFrais
                                 FraisExiste = True
                                 Exit For
                             End If
                         Next
                     End If
                     If Not FraisExiste Then
-                        If CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais Is Nothing Then
+                        If Facture.Lignes(LigneMAJ).Frais Is Nothing Then
                             ' ReDim without Preserve is used only when the line has no cost array
                             ' yet. It creates a single slot.
-                            ReDim CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(0)
+                            ReDim Facture.Lignes(LigneMAJ).Frais(0)
                         Else
-                            ReDim Preserve CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais.GetUpperBound(0) + 1)
+                            ReDim Preserve Facture.Lignes(LigneMAJ).Frais(Facture.Lignes(LigneMAJ).Frais.GetUpperBound(0) + 1)
                         End If
-                        Dim IndexFrais As Integer = CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais.GetUpperBound(0)
+                        Dim IndexFrais As Integer = Facture.Lignes(LigneMAJ).Frais.GetUpperBound(0)
                         ' The new slot holds Nothing until an object is created, so it must be set
                         ' before its fields are filled.
-                        CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(IndexFrais) = New TalvoVia.CFrais
-                        CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(IndexFrais).IDFrais = IDFrais
-                        CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(IndexFrais).Valeur = Math.Round((ValeurFrais * PartLigne), 2)
-                        CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(IndexFrais).IDDevise = DeviseFrais
-                        CType(Facture, TalvoVia.CInvoice).Lignes(LigneMAJ).Frais(IndexFrais).Frais = TitreFrais
+                        Facture.Lignes(LigneMAJ).Frais(IndexFrais) = New TalvoVia.CFrais
+                        Facture.Lignes(LigneMAJ).Frais(IndexFrais).IDFrais = IDFrais
+                        Facture.Lignes(LigneMAJ).Frais(IndexFrais).Valeur = Math.Round((ValeurFrais * PartLigne), 2)
+                        Facture.Lignes(LigneMAJ).Frais(IndexFrais).IDDevise = DeviseFrais
+                        Facture.Lignes(LigneMAJ).Frais(IndexFrais).Frais = TitreFrais
                     End If
                     ' The invoice index and the sheet row are passed separately because sheet row
                     ' l is not the position in Lignes. That position is read from the INDEX
@@ -391,9 +391,9 @@ Partial Public Class FRM_VendorInvoice
         ' 99.99. The 0.01 left over is added to this cost's entry on line IndexLigneFacture, so
         ' the shares add back to the full cost.
         If TotalHT <> ValeurFrais Then
-            For i As Integer = 0 To CType(Facture, TalvoVia.CInvoice).Lignes(IndexLigneFacture).Frais.GetUpperBound(0)
-                If CType(Facture, TalvoVia.CInvoice).Lignes(IndexLigneFacture).Frais(i).IDFrais = IDFrais Then
-                    CType(Facture, TalvoVia.CInvoice).Lignes(IndexLigneFacture).Frais(i).Valeur += (ValeurFrais - TotalHT)
+            For i As Integer = 0 To Facture.Lignes(IndexLigneFacture).Frais.GetUpperBound(0)
+                If Facture.Lignes(IndexLigneFacture).Frais(i).IDFrais = IDFrais Then
+                    Facture.Lignes(IndexLigneFacture).Frais(i).Valeur += (ValeurFrais - TotalHT)
                 End If
             Next
         End If

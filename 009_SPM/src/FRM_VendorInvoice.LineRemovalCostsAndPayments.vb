@@ -234,7 +234,7 @@ Partial Public Class FRM_VendorInvoice
                 'recuperer index et PN
                 For j As Integer = 0 To FPS_INVOICE.Sheets(i).RowCount - 1
                     If FPS_INVOICE.Sheets(i).Cells(j, SAVE_FPS_COL_INVOICE_INDEX).Value <> -1 Then
-                        If Facture.Lignes(CInt(FPS_INVOICE.Sheets(i).Cells(j, SAVE_FPS_COL_INVOICE_INDEX).Value)).Rang > Facture.Lignes(CInt(IndexLigne)).Rang Then
+                        If Facture.Lignes(CInt(FPS_INVOICE.Sheets(i).Cells(j, SAVE_FPS_COL_INVOICE_INDEX).Value)).Rang > Facture.Lignes(IndexLigne).Rang Then
                             Facture.Lignes(CInt(FPS_INVOICE.Sheets(i).Cells(j, SAVE_FPS_COL_INVOICE_INDEX).Value)).Rang -= 1
                             EtatsLignes(CInt(FPS_INVOICE.Sheets(i).Cells(j, SAVE_FPS_COL_INVOICE_INDEX).Value)) = Etat.Change
                         End If
@@ -247,13 +247,13 @@ Partial Public Class FRM_VendorInvoice
 
         ' A line with IDLigne 0 is dropped from the tables and its row's INDEX set to -1; a line
         ' with an ID stays with IDPN 0, marked Change.
-        If Facture.Lignes(CInt(IndexLigne)).IDLigne = 0 Then
-            RetireLignesTableau(SheetView, CInt(IndexLigne))
+        If Facture.Lignes(IndexLigne).IDLigne = 0 Then
+            RetireLignesTableau(SheetView, IndexLigne)
             SheetView.Cells(Ligne, SAVE_FPS_COL_INVOICE_INDEX).Value = -1
         Else
             'Supprimer le pn
-            Facture.Lignes(CInt(IndexLigne)).IDPN = 0
-            EtatsLignes(CInt(IndexLigne)) = Etat.Change
+            Facture.Lignes(IndexLigne).IDPN = 0
+            EtatsLignes(IndexLigne) = Etat.Change
         End If
 
         Changement = True
