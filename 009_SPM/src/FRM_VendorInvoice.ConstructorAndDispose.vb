@@ -19,7 +19,7 @@ Partial Public Class FRM_VendorInvoice
 #End Region
 
     ''' <summary>
-    ''' The only constructor, so every instance gets its credit-note flag here. InitializeComponent
+    ''' Gives the window its credit-note flag (New() leaves it False). InitializeComponent
     ''' must run first, because it creates the controls the rest of the form relies on.
     ''' </summary>
     Public Sub New(ByVal isCN As Boolean)
