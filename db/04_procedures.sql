@@ -573,7 +573,7 @@ select *,QTY*(PRICE+MISC_COSTS)as [TOTAL] from
 ,LGNESEL.SN,LGNESEL.BN,LGNESEL.INTERNALNUMBER
 ,LGNESEL.DATEFAB,LGNESEL.DATESORTIE,LGNESEL.DATEPEREMPTION
 ,RECE.NUMDOC as RF
-,cast(dbo.CalculFrais_lgne(LGNESEL.IDLGNE,2,RECE.DATERECE) as DECIMAL(10,3)) as MISC_COSTS
+,cast(dbo.CalculFrais_lgne(LGNESEL.IDLGNE,2,RECE.DATERECE)/LGNESEL.QTEUOMBASE as DECIMAL(10,3)) as MISC_COSTS
 ,isnull(DANGEREUX,0) as DANGEREUX
 FROM LGNESEL 
 LEFT JOIN ES ON LGNESEL.IDLGNE = ES.IDLGNE 
@@ -631,7 +631,7 @@ select *,QTY*(PRICE+MISC_COSTS)as [TOTAL] from
 ,LGNESEL.SN,LGNESEL.BN,LGNESEL.INTERNALNUMBER
 ,LGNESEL.DATEFAB,LGNESEL.DATESORTIE,LGNESEL.DATEPEREMPTION
 ,RECE.NUMDOC as RF
-,cast(dbo.CalculFrais_lgne(LGNESEL.IDLGNE,2,RECE.DATERECE) as DECIMAL(10,3)) as MISC_COSTS
+,cast(dbo.CalculFrais_lgne(LGNESEL.IDLGNE,2,RECE.DATERECE)/LGNESEL.QTEUOMBASE as DECIMAL(10,3)) as MISC_COSTS
 ,isnull(DANGEREUX,0) as DANGEREUX
 FROM LGNESEL 
 LEFT JOIN ES ON LGNESEL.IDLGNE = ES.IDLGNE 
@@ -921,7 +921,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,codename as OPERATEUR
@@ -939,7 +939,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select codename as operateur
 ,d.iddevisclient,c.idcmdclient
@@ -970,7 +970,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,case when @Operateur=0 then d.operateur else isnull(u.libelle,'') end as OPERATEUR--,d.operateur-- JDOE_09NOV09
@@ -988,7 +988,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select case when @Operateur=0 then d.operateur else isnull(u.libelle,'') end as OPERATEUR--,d.operateur-- JDOE_09NOV09
 ,d.iddevisclient,c.idcmdclient
@@ -1200,7 +1200,7 @@ left join lgne on lgne.idlgne=es.idlgne
 --left join lgnedispo on lgnedispo.idlgne=lgne.idlgne
 left join stock on stock.idref=ref.idref and stock.iddepot=lgne.iddepot
 left join lgncmdclient on lgncmdclient.idlgncmdclient=lgnexpclient.idlgncmdclient
-left join cmdclient on cmdclient.idcmdclient=lgncmdclient.idlgncmdclient
+left join cmdclient on cmdclient.idcmdclient=lgncmdclient.idcmdclient
 where (@idfamille=0 or ref.idfamille = @IDFAMILLE)
 and exp.dateexp>=@datedebutperiode and lgne.iddepot=@IDDEPOT and not(lgnexpclient.idlgncmdclient is null) 
 and (@IDCUSTOMER=0 or cmdclient.idclient=@IDCUSTOMER)
@@ -1237,7 +1237,7 @@ select MOIS,OPERATEUR,count(*) as NB from
 from lgncmdclient lc
 left join cmdclient c on c.idcmdclient=lc.idcmdclient
 left join vtiers on vtiers.idtiers=c.idclient
-where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1
+where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1
 group by MOIS,OPERATEUR
 end
 GO
@@ -1261,7 +1261,7 @@ select MOIS,OPERATEUR,count(*) as NB from
 --,isnull(count(lc.idlgncmdclient),0) as NB
 from lgncmdclient lc
 left join cmdclient c on c.idcmdclient=lc.idcmdclient
-where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1
+where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1
 group by MOIS,OPERATEUR
 end
 GO
@@ -1564,7 +1564,7 @@ group by PN,DESCRIPTION,FABRICANT,DEPOT,CONDITION
 order by PN,DESCRIPTION
 GO
 
--- Database gaps (issue 19)
+-- Database gaps
 -- Vendors of the part numbers like @PN, from their catalogues (Stock > Search vendor from PN, DTS_SearchVendorFromPN).
 CREATE PROCEDURE [dbo].[GET_SEARCH_VENDOR_FROM_PN] @PN varchar(100)
 AS
@@ -1669,7 +1669,7 @@ GROUP BY TIERS.CODE, TIERS.NOM
 ORDER BY VENDOR
 GO
 
--- Third parties, sites, stores, PN and kits (issue 22)
+-- Third parties, sites, stores, PN and kits
 -- The third-party caches of the client (RSCache.getListeCacheTiers, getDepot) reload only when their CACHEDATE
 -- row moves: 1 TIERS_VENDOR (VCACHE_VENDOR), 2 TIERS_CUSTOMER_EXCLUSIVITY (customers and EXCLUSIVITE_CLIENT),
 -- 3 TIERS_DEPOT (VCACHE_DEPOT). Each table that those lists read moves the rows that read it.
@@ -1714,7 +1714,7 @@ FROM (SELECT f.IDFACTURE AS idfacture, f.NUMDOC AS INVOICE, f.DATEDEBUTECH AS [D
 ORDER BY a.[DATE], a.INVOICE
 GO
 
--- Stock tools, parameters and users (issue 23)
+-- Stock tools, parameters and users
 -- Discrepancy manager (Frm_discrepancyManager, CPN.getDiscrepancyManager, grid 2162): the discrepancies of the receipt
 -- lines; 0 or null leaves a filter out, @open keeps those not corrected, @approved those closed by quality.
 CREATE PROCEDURE [dbo].[GET_DISCREPANCY] @idsite int, @datefrom datetime, @dateto datetime, @open bit, @idfour int, @idcust int, @approved bit

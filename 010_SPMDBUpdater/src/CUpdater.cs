@@ -75,9 +75,9 @@ namespace SPM_DBUpdater
 
             m_dba.openBase();
             // The latest row by bdddate is taken as the current version, so two rows with the same
-            // date leave the choice to the server. The cast to Object followed by ToString fails
-            // with a null reference if the query returns null.
-            m_versionBDD = ((Object)m_dba.executeRequeteSelectUnique(_requete, -1)).ToString();
+            // date leave the choice to the server. ToString fails with a null reference if the
+            // query returns null.
+            m_versionBDD = m_dba.executeRequeteSelectUnique(_requete, -1).ToString();
             m_dba.closeBase();
 
             // The check is exact string equality, not ordering. A recorded version newer than
@@ -90,7 +90,6 @@ namespace SPM_DBUpdater
         {
             string[] separators;
             string[] _requetes;
-            string _requete;
 
             // Batches are separated by a newline followed by GO or go; a separator in any other
             // case, or indented, stays inside the batch and reaches the server unsplit. The
@@ -103,11 +102,10 @@ namespace SPM_DBUpdater
 
             foreach (string str in _requetes)
             {
-                _requete = str;
                 // Batches run one after another in script order, inside the transaction opened by
                 // Update. If one batch throws, the rest are skipped, and Update rolls back the
                 // ones already run.
-                m_dba.executeRequeteAction(_requete, -1);
+                m_dba.executeRequeteAction(str, -1);
             }
         }
 
@@ -296,7 +294,7 @@ LEFT join TIERS mnf on mnf.IDTIERS=REF.IDFABRICANT
 LEFT join COORD cmnf on cmnf.idtype=1 and cmnf.IDTIERS=REF.IDFABRICANT
 LEFT join PAYS pmnf on pmnf.IDPAYS=cmnf.IDPAYS
 left join [DESCRIPTION] d on d.IDDESCRIPTION=REF.IDDESCRIPTION
-left join lgnfacture lfac2 on lfac2.idlgn=lexp.idlgns -- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
+left join lgnfacture lfac2 on lfac2.idlgn=lexp.idlgns and lfac2.idfacture in (select idfacture from facture where idtypefacture=1) -- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
 left join FACTURE fac on fac.IDFACTURE=lfac2.idfacture and fac.idTypeFacture=1 --PAUL_18MAY2010 : Seule la trace de la facture client (même pas la CN) nous interresse
 left join lgnfacture lfac on lfac.idlgn=lexp.idlgns and lfac.IDFACTURE=fac.IDFACTURE-- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
 left join UOM on uom.IDUOM=lgns.IDUOM
@@ -363,14 +361,14 @@ begin
 	insert into FORMATTYPECOMPTEUR values (129, 65, 1, 0, 'ELRIVIO', 'ELRIVIO', null, null, 72, GETDATE())
 	insert into FORMATTYPECOMPTEUR values (130, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 
-	insert into FORMATTYPECOMPTEUR values (131, 65, 1, 0, 'MGL', 'MGL', null, null, 72, GETDATE())
-	insert into FORMATTYPECOMPTEUR values (132, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (131, 66, 1, 0, 'MGL', 'MGL', null, null, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (132, 66, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 
-	insert into FORMATTYPECOMPTEUR values (133, 65, 1, 0, 'PELLAFEN', 'PELLAFEN', null, null, 72, GETDATE())
-	insert into FORMATTYPECOMPTEUR values (134, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (133, 67, 1, 0, 'PELLAFEN', 'PELLAFEN', null, null, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (134, 67, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 
-	insert into FORMATTYPECOMPTEUR values (135, 65, 1, 0, 'EVMERIX', 'EVMERIX', null, null, 72, GETDATE())
-	insert into FORMATTYPECOMPTEUR values (136, 65, 2, 1, '0', '0', 1, 6, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (135, 68, 1, 0, 'EVMERIX', 'EVMERIX', null, null, 72, GETDATE())
+	insert into FORMATTYPECOMPTEUR values (136, 68, 2, 1, '0', '0', 1, 6, 72, GETDATE())
 end
 go
 
@@ -431,7 +429,7 @@ LEFT join TIERS mnf on mnf.IDTIERS=REF.IDFABRICANT
 LEFT join COORD cmnf on cmnf.idtype=1 and cmnf.IDTIERS=REF.IDFABRICANT
 LEFT join PAYS pmnf on pmnf.IDPAYS=cmnf.IDPAYS
 left join [DESCRIPTION] d on d.IDDESCRIPTION=REF.IDDESCRIPTION
-left join lgnfacture lfac2 on lfac2.idlgn=lexp.idlgns -- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
+left join lgnfacture lfac2 on lfac2.idlgn=lexp.idlgns and lfac2.idfacture in (select idfacture from facture where idtypefacture=1) -- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
 left join FACTURE fac on fac.IDFACTURE=lfac2.idfacture and fac.idTypeFacture=1 --PAUL_18MAY2010 : Seule la trace de la facture client (même pas la CN) nous interresse
 left join lgnfacture lfac on lfac.idlgn=lexp.idlgns and lfac.IDFACTURE=fac.IDFACTURE-- PAUL_18MAY2010 : pour résoudre le pb des ligne de factures fournisseurs qui se melent
 left join UOM on uom.IDUOM=lgns.IDUOM

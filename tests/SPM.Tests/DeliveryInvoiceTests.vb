@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports Xunit
 
 ''' <summary>
-''' Delivery, packing list and invoices (issue 24) through the server objects as their windows call
+''' Delivery, packing list and invoices through the server objects as their windows call
 ''' them, signed in as admin, against the SQL Server stand-in: a requisition of two reserved lines
 ''' (PN-A 3, PN-B 2) taken from stock, and a purchase order received into stock.
 ''' </summary>
@@ -87,6 +87,19 @@ Public Class DeliveryInvoiceTests
         Assert.Equal({9401, 9402}, Lignes.Select(Function(l) l.IDLigneEntree).ToArray())
     End Sub
 
+    ' The Order preparation window (frm_orderPreparation): PN-A also reserved from the received lot, and
+    ' both lines made eligible, still count two booked and two eligible lines.
+    <Fact>
+    Public Sub TheOrderPreparationCountsALineReservedFromTwoLotsOnce()
+        Execute("INSERT INTO RESESTOCK (IDLGNE, IDLGNCMDCLIENT, QTEUOMBASE, RANG, IDCMDCLIENT) VALUES (9403, 9401, 1, 3, 9401)")
+        SPM_Core.Module1.rs_Requisition.setEligibility(9401, True)
+        SPM_Core.Module1.rs_Requisition.setEligibility(9402, True)
+        Dim dts As New TalvoVia.dts_orderPreparation
+        SPM_Core.Module1.rs_Delivery.getOrderPreparation(1).ReadDataIntoDataSet(dts)
+        Dim Commande As DataRow = dts.Tables("TBL_VORDERPREPARATION").Select("IDCMDCLIENT = 9401").Single()
+        Assert.Equal({2, 2, 2}, {CInt(Commande("NBITEM")), CInt(Commande("NBITEMBOOKED")), CInt(Commande("NBITEMELIGIBLE"))})
+    End Sub
+
     <Fact>
     Public Sub AReturnToVendorIsSavedAndTakesItsQuantityFromStock()
         Execute("DELETE FROM EXP WHERE NUMDOC = 'DN-9409'")
@@ -107,6 +120,17 @@ Public Class DeliveryInvoiceTests
         Assert.Equal("Toulouse", Coord.TBL_InfoLivraison(0).VILLE)
         ' A new packing list's header starts dated, for its date picker.
         Assert.False(New TalvoVia.CPackingList().PackingList.IsDATEPACKINGNull)
+    End Sub
+
+    ' The receipt line of PN-A is on a vendor invoice, whose line shares its id with the shipped line of PN-A.
+    <Fact>
+    Public Sub APackingListListsAShippedLineWhoseStockLineIsOnAVendorInvoice()
+        Execute("INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS) VALUES (9401, 2, 'VI-9401', 4)")
+        Execute("INSERT INTO LGNFACTURE (IDLGNFACTURE, IDFACTURE, IDLGN, IDREF, QTE) VALUES (9401, 9401, 9401, 9401, 10)")
+        Livre()
+        Dim IDPackingList As Integer = SPM_Core.Module1.rs_Delivery.creerPackingList(9401, SPM.Module1.User.IDUser)
+        Dim Lignes As DataTable = SPM_Core.Module1.rs_Delivery.getPackingListFromID(IDPackingList).Lines.Tables("TBL_VLGNEXPCLIENT_PKG")
+        Assert.Equal({"PN-A", "PN-B"}, Lignes.Rows.Cast(Of DataRow).Select(Function(l) CStr(l("PN"))).OrderBy(Function(pn) pn).ToArray())
     End Sub
 
     <Fact>
@@ -130,7 +154,7 @@ Public Class DeliveryInvoiceTests
 
     ' The Credit note button of the delivery's customer invoice (2 PN-A, 2 PN-B at 100 and 40): its window credits
     ' a ticked line with a negative quantity, as its grid and total count it. A ticked line left at 0 is refused;
-    ' at -1 the credit note is saved, and reopens with -1, 1 left to invoice and a total of -100 (issue 41).
+    ' at -1 the credit note is saved, and reopens with -1, 1 left to invoice and a total of -100.
     <Fact>
     Public Sub ACreditNoteOfACustomerInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
         Livre()
@@ -177,7 +201,7 @@ Public Class DeliveryInvoiceTests
     ' The Credit note button of the vendor invoice of the received PO (4 PN-A at 25): as the customer one, its
     ' window credits a ticked line with a negative quantity. At -1 it is saved, and reopens with -1, 3 left to
     ' invoice and a total of -25 (the line is in its base unit, which has no UOMPN row). It is numbered on the
-    ' site's vendor credit-note format (CNF-), not the vendor invoice's (issue 52).
+    ' site's vendor credit-note format (CNF-), not the vendor invoice's.
     <Fact>
     Public Sub ACreditNoteOfAVendorInvoiceIsSavedWithItsNegativeQuantityAndReopensWithIt()
         Dim vi As TalvoVia.CVendorInvoice = InvoiceNumberTests.Facture(New TalvoVia.CVendorInvoice With {.IDTiers = 4, .Lignes = SPM.Module1.webVendorInvoice.getInfosLignesCmd(9401, "VENDORINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_VendorInvoice")

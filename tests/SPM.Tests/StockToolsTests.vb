@@ -3,7 +3,7 @@ Imports TalvoVia
 Imports Xunit
 
 ''' <summary>
-''' Stock tools, parameters and users (issue 23): the windows of the Stock and Parameters menus and
+''' Stock tools, parameters and users: the windows of the Stock and Parameters menus and
 ''' the services they call, single station, signed in as the seeded admin, on a part in stock
 ''' (PN 2301, store 2 of the site 1).
 ''' </summary>
@@ -128,6 +128,19 @@ Public Class StockToolsTests
         Dim Ligne As DataRow = Stock.Tables(0).Select("PN = 'INV-2305'").Single()
         Assert.Equal(2D, CDec(Ligne("QTY")))
         Assert.Equal("STORE", Ligne("STORE"))
+    End Sub
+
+    ' Inventory: the fees of a receipt line count once in the line's total, not once per unit left
+    ' (2 at 10 with 6 of fees is 26), by site and by store.
+    <Fact>
+    Public Sub TheInventoryTotalCountsTheFeesOfALineOnce()
+        Recoit(2315, "INF-2315", 2315, 23151, "INF-1")
+        Execute("UPDATE LGNE SET PRIX = 10, IDDEVISE = 2 WHERE IDLGNE = 23151")
+        Execute("INSERT INTO FRAISLGNE (IDFRAISLGNE, IDLGNE, IDFRAIS, IDDEVISE, VALEUR) VALUES (23151, 23151, 1, 2, '6')")
+
+        For Each Stock As dts_getOutletInventory In {Lit(SPM_Core.Module1.rs_Site.getStockInventoryBySite(1, False, Date.MinValue), New dts_getOutletInventory), Lit(SPM_Core.Module1.rs_Site.getStockInventoryByStore(2, Date.MinValue), New dts_getOutletInventory)}
+            Assert.Equal(26D, CDec(Stock.Tables(0).Select("PN = 'INF-2315'").Single()("TOTAL")))
+        Next
     End Sub
 
     ' Discrepancy manager: the discrepancies of the receipt lines (grid 2162), open ones and those

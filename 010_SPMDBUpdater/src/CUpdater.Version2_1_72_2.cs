@@ -203,7 +203,7 @@ namespace SPM_DBUpdater
                 "--,isnull(count(lc.idlgncmdclient),0) as NB\r\n" +
                 "from lgncmdclient lc\r\n" +
                 "left join cmdclient c on c.idcmdclient=lc.idcmdclient\r\n" +
-                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1\r\n" +
+                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n" +
                 "end\r\n" +
                 "GO\r\n\r\n\r\n" +
@@ -226,7 +226,7 @@ namespace SPM_DBUpdater
                 "from lgncmdclient lc\r\n" +
                 "left join cmdclient c on c.idcmdclient=lc.idcmdclient\r\n" +
                 "left join vtiers on vtiers.idtiers=c.idclient\r\n" +
-                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1\r\n" +
+                "where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n" +
                 "end\r\n" +
                 "GO\r\n\r\n" +
@@ -256,8 +256,8 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n\r\n" +
     
@@ -270,8 +270,8 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by OPERATEUR\r\n\r\n" +
     
@@ -297,9 +297,9 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG en SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "left join vtiers on vtiers.idtiers=c.idclient\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "left join vtiers on vtiers.idtiers=d.idclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by MOIS,OPERATEUR\r\n\r\n" +
     
@@ -312,9 +312,9 @@ namespace SPM_DBUpdater
                 ",iddevisclient,idcmdclient\r\n" +
                 "from devisclient d\r\n" +
                 "--left join cmdclient c on dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient BUG en SQL2000\r\n" +
-                "left join cmdclient c on c.idcmdclient>0\r\n" +
-                "left join vtiers on vtiers.idtiers=c.idclient\r\n" +
-                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4 and dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(c.idcmdclient)=d.iddevisclient\r\n" +
+                "left join (select idcmdclient,dbo.GET_IDDEVISCLIENT_FROM_IDCMDCLIENT(idcmdclient) as iddevis from cmdclient where idcmdclient>0) c on c.iddevis=d.iddevisclient\r\n" +
+                "left join vtiers on vtiers.idtiers=d.idclient\r\n" +
+                "where year(datedevis)=@annee and (@site=0 or d.idsite=@site) and d.idstatut>=4\r\n" +
                 ")as CALCUL1\r\n" +
                 "group by OPERATEUR\r\n\r\n" +
     

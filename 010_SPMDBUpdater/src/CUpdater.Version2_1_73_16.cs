@@ -121,7 +121,7 @@ select MOIS,OPERATEUR,count(*) as NB from
 --,isnull(count(lc.idlgncmdclient),0) as NB
 from lgncmdclient lc
 left join cmdclient c on c.idcmdclient=lc.idcmdclient
-where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=3) AS CALCUL1
+where lc.selection=1 and year(datecmd)=@annee and (@site=0 or c.idsite=@site) and c.idtypereq is null and c.idstatut>=13) AS CALCUL1
 group by MOIS,OPERATEUR
 end
 GO
@@ -139,7 +139,7 @@ begin
 
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select MOIS,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select month(datedevis) as MOIS
 ,case when @Operateur=0 then d.operateur else isnull(u.libelle,'') end as OPERATEUR--,d.operateur-- JDOE_09NOV09
@@ -157,7 +157,7 @@ group by MOIS,OPERATEUR
 print 'Calcul du pourcentage total'--MOIS=13
 INSERT INTO TEMPO_NBPARCORMERCIALPARMOIS 
 select 13,OPERATEUR
-,100*sum(case when idcmdclient is null then 0 else 1 end)/count(distinct iddevisclient) as NB
+,100*count(distinct case when idcmdclient is null then null else iddevisclient end)/count(distinct iddevisclient) as NB
 from (
 select case when @Operateur=0 then d.operateur else isnull(u.libelle,'') end as OPERATEUR--,d.operateur-- JDOE_09NOV09
 ,d.iddevisclient,c.idcmdclient
