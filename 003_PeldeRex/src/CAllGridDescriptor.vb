@@ -36,8 +36,10 @@ Public Class CAllGridDescriptor
     End Function
 
     Public Shared Function getInstance() As CAllGridDescriptor
-        ' Passes Nothing, so calling this after setup clears the provider and later save, initPref
-        ' and loadFiltres go straight to the database.
+        ' Keeps the provider already set; Nothing is passed only when no instance exists yet.
+        If Not m_allGridDescriptor Is Nothing Then
+            Return m_allGridDescriptor
+        End If
         Return getInstance(0, Nothing)
     End Function
 
