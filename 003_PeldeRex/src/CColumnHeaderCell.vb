@@ -30,7 +30,7 @@ Public Class CColumnHeaderCell
     ''' DataGridView is used unchecked, so the cell must belong to a grid.
     ''' </summary>
     Private Sub chooseColor(ByVal sender As Object, ByVal e As EventArgs)
-        Dim cd As New ColorDialog
+        Using cd As New ColorDialog
         ' Opens on the last colour picked in this cell, white at first.
         cd.Color = m_color
         If cd.ShowDialog = DialogResult.OK Then
@@ -38,6 +38,7 @@ Public Class CColumnHeaderCell
             Me.DataGridView.Columns(Me.ColumnIndex).DefaultCellStyle.BackColor = m_color
 
         End If
+        End Using
     End Sub
 
 End Class
