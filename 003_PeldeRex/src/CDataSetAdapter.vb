@@ -149,7 +149,7 @@ Public Class CDataSetAdapter
     Public Sub load(ByRef tbl As DataTable, ByVal r As DataRow, Optional ByVal filtreManuel As String = "")
         m_filtre.Add(r)
         m_filtreManuel = filtreManuel
-        load(tbl)
+        load(tbl, "1", m_filtreManuel)
     End Sub
     Public Sub load(ByRef tbl As DataTable, Optional ByVal param As String = "1", Optional ByVal filtreManuel As String = "")
         Dim requete As String = ""
@@ -194,9 +194,11 @@ Public Class CDataSetAdapter
     Private Sub delete(ByVal r As DataRow)
         Dim tick As Integer = Environment.TickCount
         Dim requete As String = getRequestDelete(r)
-        tick = Environment.TickCount - tick
         beforeDelete(r)
+        tick = Environment.TickCount
         m_dbaccess.executeRequeteAction(requete, -1)
+        tick = Environment.TickCount - tick
+        r.Delete()
         notifier(requete, tick)
     End Sub
 
@@ -386,18 +388,23 @@ Public Class CDataSetAdapter
             End If
 
             'Construire la requete effective
+            Dim ouvert As Boolean = False
             For a As Integer = 0 To listeFiltres.Count - 1
                 Dim c As CFiltreObject = listeFiltres(a)
                 If c.FormattedFilter <> "" Then
                     If Not hasFilter Then
                         hasFilter = True
                         requete &= "where "
+                    ElseIf Not m_spreadColonne.getFiltreRow Is Nothing AndAlso Not ouvert Then
+                        ouvert = True
+                        requete &= " and ("
                     Else
                         requete &= " or "
                     End If
                     requete &= c.FormattedFilter
                 End If
             Next
+            If ouvert Then requete &= ")"
 
             'Ajoute la construction du filtre manuel
 
@@ -467,18 +474,23 @@ Public Class CDataSetAdapter
             End If
 
             'Construire la requete effective
+            Dim ouvert As Boolean = False
             For a As Integer = 0 To listeFiltres.Count - 1
                 Dim c As CFiltreObject = listeFiltres(a)
                 If c.FormattedFilter <> "" Then
                     If Not hasFilter Then
                         hasFilter = True
                         requete &= "where "
+                    ElseIf Not m_spreadColonne.getFiltreRow Is Nothing AndAlso Not ouvert Then
+                        ouvert = True
+                        requete &= " and ("
                     Else
                         requete &= " or "
                     End If
                     requete &= c.FormattedFilter
                 End If
             Next
+            If ouvert Then requete &= ")"
 
             'Ajoute la construction du filtre manuel
             If Not hasFilter And m_filtreManuel <> "" Then
@@ -502,8 +514,9 @@ Public Class CDataSetAdapter
     Private Sub insert(ByVal iduser As Integer, ByVal r As DataRow, ByVal param As String)
         Dim tick As Integer = Environment.TickCount
         Dim requete As String = getRequestInsert(iduser, r, param)
-        tick = Environment.TickCount - tick
+        tick = Environment.TickCount
         m_dbaccess.executeRequeteAction(requete, -1)
+        tick = Environment.TickCount - tick
         notifier(requete, tick)
 
         'recup l'id du spread inseré.
@@ -540,8 +553,9 @@ Public Class CDataSetAdapter
     Private Sub update(ByVal iduser As Integer, ByVal r As DataRow, ByVal param As String)
         Dim tick As Integer = Environment.TickCount
         Dim requete As String = getRequestUpdate(iduser, r, param)
-        tick = Environment.TickCount - tick
+        tick = Environment.TickCount
         m_dbaccess.executeRequeteAction(requete, -1)
+        tick = Environment.TickCount - tick
         afterUpdate(r)
         notifier(requete, tick)
     End Sub
@@ -561,11 +575,12 @@ Public Class CDataSetAdapter
             If r(l.NOMCHAMPS) Is DBNull.Value Then
                 Return "null"
             Else
-                Return "'" & replaceInvalidChars(r(l.NOMCHAMPS).ToString) & "'"
+                Return "'" & r(l.NOMCHAMPS).ToString.Replace("'", "''") & "'"
             End If
         Else
             If r(l.NOMCHAMPS) Is DBNull.Value Then Return "null"
             Dim valeur As String = r(l.NOMCHAMPS).ToString
+            If TypeOf r(l.NOMCHAMPS) Is Decimal OrElse TypeOf r(l.NOMCHAMPS) Is Double OrElse TypeOf r(l.NOMCHAMPS) Is Single Then valeur = Convert.ToString(r(l.NOMCHAMPS), Globalization.CultureInfo.InvariantCulture)
             Dim nombre As Decimal
             If Decimal.TryParse(valeur, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, nombre) Then
                 Return valeur
