@@ -23,8 +23,11 @@ Public Class CFiltre
 
         'verification du premier remplissage de la ligne 
         If (m_rowLoaded Is Nothing) Then
-            ' The first row seen becomes the reference that later values are compared with.
-            m_rowLoaded = row
+            ' A copy of the first row seen becomes the reference that later values are compared with.
+            m_rowLoaded = CType(row.Clone(), DataGridViewRow)
+            For Each rc As DataGridViewCell In row.Cells
+                m_rowLoaded.Cells(rc.ColumnIndex).Value = rc.Value
+            Next
             setRefreshNeeded()
         End If
         For Each c As DataGridViewCell In row.Cells
@@ -61,6 +64,8 @@ Public Class CFiltre
         If m_gb.Grid.Columns(c.ColumnIndex).ValueType.ToString = Type.GetType("System.String").ToString Then
             ' String columns match on a prefix; other types use equality.
             filtre += " and " + colName + " like '" + escapeLikeValue(c.Value.ToString) + "%' "
+        ElseIf m_gb.Grid.Columns(c.ColumnIndex).ValueType Is GetType(DateTime) Then
+            filtre += " and " + colName + " = #" + Convert.ToString(c.Value, System.Globalization.CultureInfo.InvariantCulture) + "# "
         Else
             ' Invariant formatting keeps the expression parseable, for example a decimal point
             ' rather than a comma.
