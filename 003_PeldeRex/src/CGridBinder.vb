@@ -39,6 +39,7 @@ Public Class CGridBinder
     Private m_loadedRowFiltre As CDatagridViewRowFiltre
     Private m_localLoad As IGridLocalLoad
     Private m_firstLoad As Boolean = True
+    Private m_emptyImage As Image = New Bitmap(1, 1)
     Private flagUpdate As Boolean = False
 #End Region
 
@@ -535,7 +536,7 @@ Public Class CGridBinder
             End Try
 
             col.HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter
-            If Not rowColonne.COLUMNTYPE = "I" Then
+            If rowColonne.IsCOLUMNTYPENull() OrElse Not rowColonne.COLUMNTYPE = "I" Then
                 col.HeaderText = temp
             Else
                 col.HeaderCell.ToolTipText = temp
@@ -565,7 +566,7 @@ Public Class CGridBinder
 
             End Select
 
-            If rowColonne.COLUMNTYPE = "D" Then
+            If Not rowColonne.IsCOLUMNTYPENull() AndAlso rowColonne.COLUMNTYPE = "D" Then
                 col.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
             End If
 
@@ -579,9 +580,9 @@ Public Class CGridBinder
             ' Any stored user preference replaces the default rank, visibility and width. A stored
             ' colour of 0 means no colour.
             If isPrefAvailaible(rowColonne) Then ' Utilisateur a deja defini ses preferences
-                col.DisplayIndex = rowColonne.rang
-                col.Visible = rowColonne.visible
-                col.Width = rowColonne.width
+                If Not rowColonne.IsrangNull Then col.DisplayIndex = rowColonne.rang
+                If Not rowColonne.IsvisibleNull Then col.Visible = rowColonne.visible
+                If Not rowColonne.IswidthNull Then col.Width = rowColonne.width
                 If Not rowColonne.IsCOLORNull AndAlso Not CInt(rowColonne.COLOR) = 0 Then
                     col.CellTemplate.Style.BackColor = System.Drawing.Color.FromArgb(CInt(rowColonne.COLOR))
                 End If
@@ -717,7 +718,7 @@ Public Class CGridBinder
 
     Private Sub updateColDescriptor()
         For Each col As DataGridViewColumn In m_grid.Columns
-            m_gd.updatePref(col.Name, col.Width, col.Visible, col.DisplayIndex, col.DefaultCellStyle.BackColor.ToArgb())
+            m_gd.updatePref(col.Name, col.Width, col.Visible, col.DisplayIndex, col.CellTemplate.Style.BackColor.ToArgb())
         Next
     End Sub
 
@@ -778,6 +779,7 @@ Public Class CGridBinder
         updateDescriptor()
         m_frmColumnChooser = New FRM_ColumnChooser(Me, m_textTranslator)
         m_frmColumnChooser.ShowDialog()
+        m_frmColumnChooser.Dispose()
         m_frmColumnChooser = Nothing
     End Sub
     Private Sub showColumnChooser(ByVal sender As Object, ByVal e As EventArgs)
@@ -911,8 +913,13 @@ Public Class CGridBinder
         End If
 
         If Not m_lastColSorted Is Nothing Then
-            ' This replays the last sort through the header-click path on the new data. The order
-            ' shown flips each time it runs.
+            ' This replays the last sort through the header-click path on the new data. The stored
+            ' order is inverted first so the replayed flip keeps the order shown.
+            If m_lastColSorted.sortOrder = SortOrder.Ascending Then
+                m_lastColSorted.sortOrder = SortOrder.Descending
+            ElseIf m_lastColSorted.sortOrder = SortOrder.Descending Then
+                m_lastColSorted.sortOrder = SortOrder.Ascending
+            End If
             onGridColumnSort(m_grid, New DataGridViewCellMouseEventArgs(m_lastColSorted.id, -1, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
         End If
 
@@ -1125,7 +1132,7 @@ Public Class CGridBinder
                         Continue For
                     End If
 
-                    If dtTc.Select("ID = '" & rw(row.NOMCHAMPS.ToString()).ToString() & "'").Length > 0 Then
+                    If dtTc.Select("ID = '" & rw(row.NOMCHAMPS.ToString()).ToString().Replace("'", "''") & "'").Length > 0 Then
                         Continue For
                     End If
 
@@ -1171,7 +1178,7 @@ Public Class CGridBinder
             Else
                 ' An image column with no image gets a 1×1 bitmap, so a missing image shows
                 ' nothing instead of the column's default image.
-                e.Value = New Bitmap(1, 1)
+                e.Value = m_emptyImage
             End If
         End If
     End Sub
@@ -1234,6 +1241,9 @@ Public Class CGridBinder
     End Sub
 
     Private Sub onGridColumnSort(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
+        If e.Button <> MouseButtons.Left Then
+            Return
+        End If
         Dim id As Integer = e.ColumnIndex
         ' verifier si la differente de la grille peut etre triee.
         If m_grid.Columns(id).SortMode = DataGridViewColumnSortMode.NotSortable Then
