@@ -81,7 +81,9 @@ Public Class CExcelWithSmartXLS
                 book.setRangeStyle(style, c, i, c, i)
 
                 ' Datas
-                For Each row As DataRowView In grid.Items
+                For Each item As Object In grid.Items
+                    Dim row As DataRowView = TryCast(item, DataRowView)
+                    If row Is Nothing Then Continue For
                     ' The row index is raised before writing, so row 0 holds the header and the
                     ' first data row lands in row 1.
                     c += 1
@@ -169,7 +171,8 @@ Public Class CExcelWithSmartXLS
                 ' Datas
                 For Each row As System.Windows.Forms.DataGridViewRow In grid.Rows
                     c += 1
-                    If Not TypeOf row.Cells(col.Index).Value Is DBNull Then
+                    If Not TypeOf row.Cells(col.Index).Value Is DBNull _
+                        AndAlso row.Cells(col.Index).Value IsNot Nothing Then
                         If col.ValueType Is GetType(String) _
                             OrElse TypeOf col Is System.Windows.Forms.DataGridViewComboBoxColumn Then
                             ' Combo box columns export the displayed text instead of the
@@ -215,9 +218,20 @@ Public Class CExcelWithSmartXLS
         For Each col As System.Data.DataColumn In ImportDataTable.Tables(0).Columns
             ' Columns are named by ordinal as letters, so ordinal 0 becomes "A" and ordinal 2
             ' becomes "C", matching worksheet column letters.
-            col.ColumnName = Chr(65 + col.Ordinal)
+            col.ColumnName = ColumnLetters(col.Ordinal)
         Next
 
+    End Function
+
+    Private Shared Function ColumnLetters(ByVal ordinal As Integer) As String
+        Dim name As String = ""
+        Dim n As Integer = ordinal + 1
+        While n > 0
+            n -= 1
+            name = Chr(65 + (n Mod 26)) & name
+            n \= 26
+        End While
+        Return name
     End Function
 
 End Class
