@@ -249,6 +249,7 @@ Public Class CGridBinderWPF
         Dim dataBind As Binding
 
         For Each dgRow As DTS_SpreadColonnes.TBL_SpreadColonneRow In Rows
+            dataBind = Nothing
 
             ' A null type gives a plain text column. An unknown type code throws below.
             If dgRow.IsCOLUMNTYPENull Then
@@ -401,8 +402,10 @@ Public Class CGridBinderWPF
                         col = dgDate
                     Case "TC"
                         'nothing must be done here
+                        Continue For
                     Case "S"
                         'nothing must be done here
+                        Continue For
                     Case Else
                         Throw New Exception("CGidBinder.createCols : type de colonne non géré.")
 
@@ -421,7 +424,7 @@ Public Class CGridBinderWPF
             setHeaderAlignment(col, "C")
 
             ' Image columns get no header text.
-            If dgRow.COLUMNTYPE <> "I" Then
+            If dgRow.IsCOLUMNTYPENull OrElse dgRow.COLUMNTYPE <> "I" Then
                 col.Header = headerstr
             Else
 
@@ -442,9 +445,9 @@ Public Class CGridBinderWPF
 
             setContentAlignment(col, dgRow.HALIGN)
             ' Date columns are always centered, whatever their HALIGN.
-            If dgRow.COLUMNTYPE = "D" Then setContentAlignment(col, "C")
+            If Not dgRow.IsCOLUMNTYPENull AndAlso dgRow.COLUMNTYPE = "D" Then setContentAlignment(col, "C")
 
-            If Not dgRow.IsFORMATNull AndAlso dgRow.FORMAT <> "" AndAlso Not dgRow.FORMAT.ToUpper.StartsWith("TRANSLATE") Then
+            If dataBind IsNot Nothing AndAlso Not dgRow.IsFORMATNull AndAlso dgRow.FORMAT <> "" AndAlso Not dgRow.FORMAT.ToUpper.StartsWith("TRANSLATE") Then
                 dataBind.StringFormat = dgRow.FORMAT
             End If
 
@@ -494,6 +497,7 @@ Public Class CGridBinderWPF
     Private Sub setContentAlignment()
         For Each col As Controls.DataGridColumn In m_cols
             setContentAlignment(col, m_gd.getRow(m_colInfos(col).Name).HALIGN)
+            If Not m_gd.getRow(m_colInfos(col).Name).IsCOLUMNTYPENull AndAlso m_gd.getRow(m_colInfos(col).Name).COLUMNTYPE = "D" Then setContentAlignment(col, "C")
         Next
     End Sub
     ''' <summary>
