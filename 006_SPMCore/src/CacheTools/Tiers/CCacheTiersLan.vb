@@ -95,6 +95,8 @@ Namespace CacheTools.Tiers
                     Me.closeFile()
                 End If
             End If
+            If Me.m_data Is Nothing Then Return Nothing
+            Return New CDatasetBinarySerializer(Me.m_data)
         End Function
 
         Private Function readWanDate(ByRef dataset As DataSet) As Boolean
@@ -181,7 +183,11 @@ Namespace CacheTools.Tiers
                 Dim cds As CDatasetBinarySerializer
 
                 'Ouverture sur la bonne position
-                Me.openFile(False) 'si on lit, il doit deja y avoir eu une ecriture ou lecture, donc marche. 
+                If Me.m_stream Is Nothing OrElse Not Me.m_stream.CanRead Then
+                    Me.openFile(False) 'si on lit, il doit deja y avoir eu une ecriture ou lecture, donc marche. 
+                Else
+                    Me.m_stream.Seek(0, SeekOrigin.Begin)
+                End If
 
                 Dim ser As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
                 '1er desrialize date: 
@@ -199,16 +205,17 @@ Namespace CacheTools.Tiers
                 'Fichier corrompu
                 m_dateCache = Nothing
 
-                If Not readWanDate(Me.m_data) Then
+                Dim wanData As DataSet = Nothing
+                If Not readWanDate(wanData) Then
                     'Si read wandate ko, pas de bol, on peut rien faire pour le cache, on suppose qu'on a cache à jour, pas supprimable
                     'Sinon lecture wan ok m_data defini et on lance une mise à jour
                 Else
                     'Ecriture du cache lan
-                    Me.updateLanCache()
+                    Me.updateLanCache(wanData)
                     'Fermeture du fichier apres ecriture
-                    FileClose()
-                    Return Nothing
+                    Me.closeFile()
                 End If
+                Return Me.m_data
             End Try
         End Function
 
@@ -254,7 +261,7 @@ Namespace CacheTools.Tiers
         End Function
 
         Private Sub closeFile()
-            m_stream.Close()
+            If m_stream IsNot Nothing Then m_stream.Close()
         End Sub
 
     End Class
