@@ -30,7 +30,7 @@ Namespace CacheTools.Tiers
 
 #Region "new and search"
         Public Sub New(ByVal typeDeCache As RSCache.typeCacheTiers, ByVal tiersFound As onTiersChange, ByVal mdiParent As Form)
-            m_mdiParent = m_mdiParent
+            m_mdiParent = mdiParent
             m_typeDeCache = typeDeCache
             m_cache = CCacheTiers.GetInstance(CCacheTiers.typeReload.OnlyOnLoad, m_typeDeCache, True, False)
             m_tiersChange = tiersFound
@@ -83,6 +83,7 @@ Namespace CacheTools.Tiers
             Else
                 'Mise à jour du champs ?
             End If
+            frmselect.Dispose()
         End Sub
 #End Region
 
