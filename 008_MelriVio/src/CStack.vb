@@ -39,7 +39,7 @@ Public Class CStack(Of T)
     ''' <summary>Depile le dernier objet</summary>
     Public Function Pop() As T
         Dim obj = Me.Peek
-        m_list.Remove(obj)
+        m_list.RemoveAt(m_list.Count - 1)
         Return obj
     End Function
 
