@@ -117,10 +117,12 @@ Public Class CBreak
                 If ((leadtime(index) Is DBNull.Value _
                     OrElse Decimal.TryParse(CStr(leadtime(index)), row.DELAIS) = False)) Then
                     row.DELAIS = -1
-                    If ((leadtime(index) Is DBNull.Value) = False) Then
-                        row.RAWVALUE = CStr(leadtime(index))
-                    Else
-                        row.RAWVALUE = ""
+                    If (row.IsNull("TARIF") OrElse row.TARIF <> -1) Then
+                        If ((leadtime(index) Is DBNull.Value) = False) Then
+                            row.RAWVALUE = CStr(leadtime(index))
+                        Else
+                            row.RAWVALUE = ""
+                        End If
                     End If
 
                 End If
@@ -141,7 +143,7 @@ Public Class CBreak
             End If
         Next
         For Each row As DataRow In ar
-            row.Delete()
+            m_dts.TBL_Price.Rows.Remove(row)
         Next
 
     End Sub
