@@ -91,9 +91,9 @@ Public Class CBreakManager
     End Sub
 
     Public Sub setVendor(ByVal id As Integer, libelle As String)
+        Me.m_idVendor = id
+        m_vendor = libelle
         For Each elem As dts_priceList.TBL_PriceRow In m_dtsPreview.TBL_Price.Rows
-            Me.m_idVendor = id
-            m_vendor = libelle
         Next
     End Sub
 
