@@ -170,6 +170,7 @@ Public Class CCWO
             Return m_wo.InfosKit.uom
         End Get
         Set(value As String)
+            m_wo.InfosKit.uom = value
             m_wo.flagModified = True
         End Set
     End Property
@@ -411,7 +412,6 @@ Public Class CCWO
         frm.Mode = 1
         frm.MdiParent = m_frm.MdiParent
         frm.FenetreParent = m_frm
-        frm.open()
         If frm.open() Then
             m_frm.FenetresEnfants.Add(frm)
 
@@ -527,6 +527,7 @@ Public Class CCWO
         updateDatas()
 
         m_wo.NumDoc = webWO.annuleResaNumDoc(m_wo.NumDoc, m_wo.idSite)
+        Return True
 
     End Function
 End Class
