@@ -94,7 +94,9 @@ Public Class CCamembert
                 ' For example, 25 gives a 90° slice. Slices start at 0° and follow list order
                 ' clockwise; totals under 100 leave part of the circle unfilled.
                 angle = CType(360 * v.Value / 100, Single)
-                g.FillPie(New SolidBrush(v.Color), pieRect, angleDebut, angle)
+                Using sliceBrush As New SolidBrush(v.Color)
+                    g.FillPie(sliceBrush, pieRect, angleDebut, angle)
+                End Using
                 g.DrawPie(Pens.Black, pieRect, angleDebut, angle)
                 If ShowText Then
                     Dim pCentre As Point = getCentrePart(angleDebut, angle)
