@@ -57,8 +57,8 @@ Public Class CCertifTextBox
             ' Draw the Certif image:
             Dim image As Image = CType(images.GetObject("Certif"), Image)
             ' Centres the icon, e.g. Width 100 and a 16-pixel image give an offset of 50 - 8 = 42.
-            Dim x As Integer = e.ClipRectangle.X + (Width / 2 - image.Width / 2)
-            Dim y As Integer = e.ClipRectangle.Y + (Height / 2 - image.Height / 2) - 1
+            Dim x As Integer = (Width / 2 - image.Width / 2)
+            Dim y As Integer = (Height / 2 - image.Height / 2) - 1
             e.Graphics.DrawImage(image, x, y)
         End If
     End Sub
