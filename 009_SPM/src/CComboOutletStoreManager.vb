@@ -19,10 +19,17 @@ Public Class CComboOutletStoreManager
 
     Private Sub load()
         DebutAttente()
-        m_dts_outlet = webSite.getListeCombo(m_withDistributors)
-        m_dts_store = webStore.getListe_WithOutlet()
-        RempliCBX_Outlet()
-        FinAttente(False)
+        Try
+            m_dts_outlet = webSite.getListeCombo(m_withDistributors)
+            m_dts_store = webStore.getListe_WithOutlet()
+            RempliCBX_Outlet()
+        Catch ex As Web.Services.Protocols.SoapException
+            Dim myErr As New FRM_Erreur("FRM_Inventory_Load", ex.Message & vbCr & ex.StackTrace, "LOAD OUTLET STORE", FRM_Erreur.MessageErreurIcone.Error)
+            myErr.ShowDialog()
+            myErr.Dispose()
+        Finally
+            FinAttente(False)
+        End Try
     End Sub
 
     Private Sub RempliCBX_Outlet()
