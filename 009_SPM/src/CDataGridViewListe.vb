@@ -24,6 +24,7 @@ Public Class CDataGridViewListe
 
     Protected Overrides Sub OnMultiSelectChanged(ByVal e As System.EventArgs)
         MultiSelection = MultiSelect
+        MyBase.OnMultiSelectChanged(e)
     End Sub
 
     ''' <summary>
