@@ -161,6 +161,7 @@ Public Class CDonneeStandard
             CDatasetTranslator.getInstance.translate(m_liste_TypeFactureRO.TBL_CONST_TYPEFACTURE, "nom")
             CDatasetTranslator.getInstance.translate(m_liste_Statut.TBL_STATUT, "LIBELLE")
             CDatasetTranslator.getInstance.translate(m_liste_Jours.Tables(0), "LIBELLE")
+            m_joursTraduit = True
             m_alreadyTranslated = True
         End If
     End Sub
@@ -283,6 +284,7 @@ Public Class CDonneeStandard
     ''' </summary>
     Public Sub ListOfCachesToRefresh_Refresh()
         Dim x As TalvoVia.RSCache.CCacheDatas()
+        If m_ListOfCachesToRefresh.Count = 0 Then Return
         For Each type As TalvoVia.RSCache.TypeCacheSimple In m_ListOfCachesToRefresh
             Dim cac As CCacheSimple = CCacheSimple.GetInstance(type, False)
             Dim newelmt As New TalvoVia.RSCache.CCacheDatas
