@@ -512,7 +512,7 @@ Public MustInherit Class CExcClient_Strategy_Vendor
 
         m_frm.cbx_repairtypes.Enabled = False
         m_frm.tbx_repairStation.Enabled = False
-        m_frm.tbx_repairStation.initIdTiers(m_frm.EXC.Line.IDTIERS_FOUR)
+        If m_frm.EXC.Ligne Is Nothing = False AndAlso m_frm.EXC.Line.IsIDTIERS_FOURNull = False Then m_frm.tbx_repairStation.initIdTiers(m_frm.EXC.Line.IDTIERS_FOUR)
 
     End Sub
 
