@@ -1,6 +1,7 @@
 Imports TalvoVia
 Imports SPM_Core
 Imports PeldeRex
+Imports System.Windows.Forms
 
 ''' <summary>
 ''' Detail view of delayed lines for one customer. It is opened from CLTPref_total_delay.
@@ -123,7 +124,7 @@ Public Class CLTPref_total_delay
 			frm.MdiParent = m_MDI
 			frm.Show()
 		Catch ex As Exception
-
+			MessageBox.Show(ex.Message)
 		End Try
 
 	End Sub
@@ -205,7 +206,7 @@ Public Class CLTPref_sales_synoptic_stat
                 d += CType(row("NB_LINES_DELAYED_BECAUSE_D"), Decimal)
                 e += CType(row("NB_LINES_DELAYED_E"), Decimal)
             Next
-        Else
+        ElseIf m_gb.Bind.Current IsNot Nothing Then
             ' Per-row mode reads the grid's current row, which must be a row of
             ' TBL_STAT_DELAY_SYNOPTIC_PER_CUSTOMER.
             Dim synopticrow As dts_stat_sales_synoptic_stat.TBL_STAT_DELAY_SYNOPTIC_PER_CUSTOMERRow = CType(DirectCast(m_gb.Bind.Current, DataRowView).Row, dts_stat_sales_synoptic_stat.TBL_STAT_DELAY_SYNOPTIC_PER_CUSTOMERRow)
@@ -347,7 +348,7 @@ Public Class CLTPref_sales_synoptic_stat
 			frm.MdiParent = m_MDI
 			frm.Show()
 		Catch ex As Exception
-
+			MessageBox.Show(ex.Message)
 		End Try
 
 	End Sub
@@ -413,7 +414,7 @@ Public Class CLTPref_supplier
 	Protected Overrides Sub me_saveDatas()
 		Dim datas As dts_stat_supplier_delay = CType(CType(m_gb.Bind.DataSource, dts_stat_supplier_delay).GetChanges(), dts_stat_supplier_delay)
 		If datas Is Nothing Then Exit Sub
-		Dim dtsDatas As dts_stat_supplier_delay = CType(datas.GetChanges(), dts_stat_supplier_delay)
+		Dim dtsDatas As dts_stat_supplier_delay = CType(m_gb.Bind.DataSource, dts_stat_supplier_delay)
 		If dtsDatas Is Nothing Then Exit Sub
 		For Each row As dts_stat_supplier_delay.TBL_lgncmdfour_delayRow In datas.TBL_lgncmdfour_delay.Rows
 			' A row without a server id is sent as an insert whatever its current state. SetAdded
@@ -542,7 +543,7 @@ Public Class CLTPref_supplier_stat
 			frm.MdiParent = m_MDI
 			frm.Show()
 		Catch ex As Exception
-
+			MessageBox.Show(ex.Message)
 		End Try
 
 	End Sub
