@@ -13,6 +13,14 @@ Public Class CImageAnimator
         m_timer = New Timer
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso m_timer IsNot Nothing Then
+            m_timer.Stop()
+            m_timer.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
     ''' <summary>
     ''' ImageList associée à l'animation
     ''' </summary>
@@ -51,7 +59,7 @@ Public Class CImageAnimator
 
     Private Sub setCurrent(Optional ByVal init As Boolean = False)
         ' An empty list leaves the current image as it is.
-        If (m_imgList.Images.Count <= 0) Then
+        If (m_imgList Is Nothing OrElse m_imgList.Images.Count <= 0) Then
             Exit Sub
         End If
 
