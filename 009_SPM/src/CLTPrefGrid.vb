@@ -175,14 +175,15 @@ Public MustInherit Class CLTPrefGrid
 
     ''' <summary>
     ''' The exclusion is recorded on the server first. The row is then deleted and AcceptChanges
-    ''' runs, so isModified does not report the removal as a pending change. Filter, rate and line
+    ''' runs on that row, so isModified does not report the removal as a pending change. Filter, rate and line
     ''' count are refreshed last, in that order.
     ''' </summary>
     Private Sub excludeFromStat(ByVal sender As Object, ByVal e As System.EventArgs)
         If getIDTiers() = 0 Then Exit Sub
         rs_Customer.excludeFromStat(getIDTiers())
-        CType(m_gb.Bind.Current, DataRowView).Row.Delete()
-        CType(m_gb.Bind.Current, DataRowView).Row.Table.DataSet.AcceptChanges()
+        Dim row As DataRow = CType(m_gb.Bind.Current, DataRowView).Row
+        row.Delete()
+        If row.RowState = DataRowState.Deleted Then row.AcceptChanges()
         applyLocalFilter()
         updateRate()
         m_frm.updateNBLines()
