@@ -75,6 +75,7 @@ Public Class CLTPref_sales_delay
             frmStat.Show()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
