@@ -78,6 +78,7 @@ Public Class CLTPref_dispatching_delay
             frmStat.Show()
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
