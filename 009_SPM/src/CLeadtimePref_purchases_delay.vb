@@ -68,6 +68,7 @@ Public Class CLTPref_purchases_delay
             frmStat.Show()
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
