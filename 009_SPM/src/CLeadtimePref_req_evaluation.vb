@@ -136,6 +136,7 @@ Public Class CLTPref_req_evaluation_stat
             frmStat.Show()
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
