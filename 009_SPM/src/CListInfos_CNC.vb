@@ -94,7 +94,7 @@ Public Class CListInfos_CNC
 
         If status = GetLocalStr("Status_WaitingValidation") Then
             Dim res As Boolean = webCustomerInvoice.approveInvoice(id, User.Nom & " " & User.Prenom, User.IDUser)
-            da.STATUT = GetLocalStr("Status_Validated")
+            If res Then da.STATUT = GetLocalStr("Status_Validated")
         Else
             Windows.Forms.MessageBox.Show(GetLocalStr("INVOICE_CANTAPPROVE"))
         End If
@@ -191,8 +191,14 @@ Public Class CListInfos_CNC
                     list.Add(row.IDFACTURE)
                 Next
 
-                Dim dts As DataSet = webCustomerInvoice.getPrintInfos(list.ToArray, -1)
-                reportCr.SetDataSource(dts)
+                Try
+                    Dim dts As DataSet = webCustomerInvoice.getPrintInfos(list.ToArray, -1)
+                    reportCr.SetDataSource(dts)
+                Catch
+                    reportCr.Close()
+                    reportCr.Dispose()
+                    Throw
+                End Try
 
                 Dim printerSelect As String = frmReport.GetPrinter
                 If printerSelect Is Nothing Then
@@ -212,7 +218,12 @@ Public Class CListInfos_CNC
                     reportCr.PrintOptions.PrinterName = printerSelect
 
                     ' One copy, uncollated; a page range of 0 to 0 prints every page.
-                    reportCr.PrintToPrinter(1, False, 0, 0)
+                    Try
+                        reportCr.PrintToPrinter(1, False, 0, 0)
+                    Finally
+                        reportCr.Close()
+                        reportCr.Dispose()
+                    End Try
                 End If
             End If
 

@@ -55,6 +55,13 @@ namespace CrystalDecisions.CrystalReports.Engine
             printer.Print(m_printOptions.PrinterName, nCopies, collated, startPageN, endPageN);
         }
 
+        // Lets go of the loaded report and its data.
+        public void Close()
+        {
+            m_fileName = null;
+            m_data = null;
+        }
+
         public void Dispose()
         {
             m_data = null;
