@@ -305,6 +305,7 @@ Public Class CListInfos_Delivery
 
                 Dim alert As New FRM_Erreur(ressource.GetString("Error_DeletingDelivery"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Delivery"), FRM_Erreur.MessageErreurIcone.[Error])
                 alert.ShowDialog()
+                alert.Dispose()
 
             End Try
 
