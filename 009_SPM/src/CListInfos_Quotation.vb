@@ -169,11 +169,12 @@ Public Class CListInfos_Quotation
     Private Sub ctx_Print(ByVal sender As Object, ByVal e As System.EventArgs)
         If Not isSelectedRowOK() Then Exit Sub
         DebutAttente()
+        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Try
             Dim frm As New FRM_SelectReport("QUOT", False, FRM_SelectReport.TypeDoc.Quotation, 0)
             If frm.ShowDialog() = DialogResult.OK Then
                 DebutAttente()
-                Dim report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+                report = New CrystalDecisions.CrystalReports.Engine.ReportDocument
 
                 report.Load(frm.FileName)
 
@@ -212,12 +213,18 @@ Public Class CListInfos_Quotation
                     report.PrintOptions.PrinterName = PrinterName
                     ' Prints one uncollated copy. A page range of 0 to 0 prints all pages.
                     report.PrintToPrinter(1, False, 0, 0)
+                    report.Close()
+                    report.Dispose()
                 End If
 
             End If
 
         Catch ex As Exception
             ' Any failure while loading, fetching data for or printing the report ends up here.
+            If report IsNot Nothing Then
+                report.Close()
+                report.Dispose()
+            End If
             Dim frm As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
             frm.ShowDialog()
             frm.Dispose()
