@@ -166,6 +166,7 @@ Public Class CListInfos_RFQ
                 Reqfrm.Mode = 1
                 Reqfrm.IDRequisition = aIDDocs(2)
                 Reqfrm.MdiParent = Module1.m_MDI
+                Reqfrm.open()
             End If
 
 
@@ -217,7 +218,7 @@ Public Class CListInfos_RFQ
                     errFrm.ShowDialog()
                     errFrm.Dispose()
                 End If
-            Catch ex As Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim err As New FRM_Erreur(Module1.ressource.GetString("Error_DeletingRFQ"), ex.Message & vbCr & ex.StackTrace, Module1.ressource.GetString("Title_RFQ"), FRM_Erreur.MessageErreurIcone.Error)
                 err.ShowDialog()
             End Try
@@ -236,12 +237,13 @@ Public Class CListInfos_RFQ
     Private Sub ctx_Print(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If Me.isSelectedRowOK() = False Then Exit Sub
+        Dim Report As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Try
             Dim frm As New FRM_SelectReport("RFQ", False, FRM_SelectReport.TypeDoc.RFQ, 0)
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Module1.DebutAttente()
 
-                Dim Report As New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+                Report = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
                 Report.Load(frm.FileName)
                 Dim tvRFQ As New List(Of Integer)
                 ' All selected quotes are printed together from one data set.
@@ -271,6 +273,8 @@ Public Class CListInfos_RFQ
                     Report.PrintOptions.PrinterName = myPrinter
                     ' Prints one uncollated copy. Start and end pages of 0 print every page.
                     Report.PrintToPrinter(1, False, 0, 0)
+                    Report.Close()
+                    Report.Dispose()
 
                 End If
 
@@ -280,6 +284,10 @@ Public Class CListInfos_RFQ
             Dim err As New FRM_Erreur(Module1.ressource.GetString("Error_GettingReport"), ex.Message & vbCr & ex.StackTrace, Module1.ressource.GetString("Title_RFQ"), FRM_Erreur.MessageErreurIcone.Error)
             err.ShowDialog()
             err.Dispose()
+            If Report IsNot Nothing Then
+                Report.Close()
+                Report.Dispose()
+            End If
         End Try
         ' Reached after success, after a cancelled dialog and after a caught error.
         Module1.FinAttente(False)
