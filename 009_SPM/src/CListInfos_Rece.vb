@@ -105,6 +105,9 @@ Public Class CListInfos_Rece
 
         ' Receipts flagged AUTOGENERATE cannot be deleted from this menu.
         m_ctxDelete.Enabled = Not row.AUTOGENERATE
+        For Each selRow As dts_listeRece.TBL_VLIST_RECERow In m_liste.SelectedRows
+            If selRow.AUTOGENERATE Then m_ctxDelete.Enabled = False
+        Next
 
     End Sub
 
@@ -205,6 +208,7 @@ Public Class CListInfos_Rece
                         SPM_Core.rs_Receipt.DeleteDocument(idReceipts(cpt))
                         FRM_ElementsToDelete2.refreshProcess(process)
                     End If
+                    frm.Dispose()
                     ' Cancelling one dialog skips only that receipt. cpt still advances, so the
                     ' pairing holds.
                     cpt += 1
