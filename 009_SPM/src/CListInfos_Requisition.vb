@@ -392,6 +392,7 @@ Public Class CListInfos_Requisition
             Dim msg As New FRM_Erreur(ressource.GetString("Error_GettingRequisitionRef"), ex.Message & Chr(13) & ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
             msg.ShowDialog()
             msg.Dispose()
+            FinAttente(False)
             Exit Sub
         End Try
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
