@@ -98,13 +98,14 @@ Public Class CListInfos_WO
         ' modal dialog. The delete runs only when the dialog returns OK.
         Dim Procc As TalvoVia.CProcess = SPM_Core.Module1.rs_WorkOrder.getElementsToDelete(getSelectedRow.IDWO)
         Module1.FinAttente(False)
-        Dim frm As New FRM_ElementsToDelete2(Procc)
+        Using frm As New FRM_ElementsToDelete2(Procc)
         If frm.ShowDialog() = DialogResult.OK Then
             Module1.DebutAttente()
             SPM_Core.Module1.rs_WorkOrder.DeleteDocument(getSelectedRow.IDWO)
             MyBase.m_liste.RefreshData(PeldeRex.eModeLoading.Filtre)
             Module1.FinAttente(False)
         End If
+        End Using
     End Sub
 
 
