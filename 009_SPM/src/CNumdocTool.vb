@@ -47,6 +47,7 @@ Public Class CNumdocTool
         ' Kept before getFormat can overwrite m_lastIdSite, so the old number is cancelled against
         ' its own site.
         Dim tmpLastSite As Integer = m_lastIdSite
+        Dim wasFirst As Boolean = m_isFirst
         ' The first call has no earlier reservation to cancel. With dontAnnule the old number is
         ' released only after the new one is taken.
         If Not m_isFirst Then
@@ -57,7 +58,7 @@ Public Class CNumdocTool
         res.IDFormat = getFormat(idSite)
         res.Numdoc = rs_DocType.getNextDocNumber(res.IDFormat, False)
 
-        If dontAnnule Then tryToAnnuleResa(tmpLastSite, currentNumdoc)
+        If dontAnnule AndAlso Not wasFirst Then tryToAnnuleResa(tmpLastSite, currentNumdoc)
 
         Console.WriteLine("GetNumdoc : idSite = '" & idSite & "', currentNumdoc : '" & currentNumdoc & "', new numdoc : '" & res.Numdoc & "'")
 
@@ -104,16 +105,16 @@ Public Class CNumdocTool
         ' The format is read again only when the site changes. An idSite of 0 or less keeps the
         ' last format.
         If idSite <> m_lastIdSite And idSite > 0 Then
-            m_lastIdSite = idSite
             Dim ds As DataSet
 
-            ds = rs_DocType.getFormatSubTypeDoc("ORD", m_typeDoc, m_lastIdSite)
+            ds = rs_DocType.getFormatSubTypeDoc("ORD", m_typeDoc, idSite)
             ' Exactly one format must exist for this sub-type and site. Zero or several throw, and
             ' the id is taken from the first column.
             If ds.Tables(0).Rows.Count <> 1 Then
                 Throw New Exception("CNumdocTool.getFormat : '" & ds.Tables(0).Rows.Count & "' formats définit pour typeDoc : 'ORD', sousTypeDoc : '" & m_typeDoc & "', idSite : '" & idSite & "'")
             End If
             m_lastFormat = ds.Tables(0).Rows(0)(0)
+            m_lastIdSite = idSite
 
         End If
 
