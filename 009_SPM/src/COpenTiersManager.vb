@@ -8,6 +8,8 @@ Public MustInherit Class COpenTiersManager
     Protected m_frm As frm_openTiers
 
     Protected MustOverride Function getImage() As Bitmap
+
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
     Protected MustOverride Function getTitle() As String
     Protected MustOverride Function getTypeDeTiers() As TalvoVia.RSCache.typeCacheTiers
     Protected MustOverride Sub openDoc()
@@ -18,9 +20,14 @@ Public MustInherit Class COpenTiersManager
     ''' </summary>
     Public Sub New(ByVal frm As frm_openTiers)
         m_frm = frm
-        m_frm.PictureBox1.Image = getImage()
-        Dim pHicon As IntPtr = getImage.GetHicon()
-        m_frm.Icon = System.Drawing.Icon.FromHandle(pHicon)
+        Dim img As Bitmap = getImage()
+        m_frm.PictureBox1.Image = img
+        Dim pHicon As IntPtr = img.GetHicon()
+        Using tmpIcon As System.Drawing.Icon = System.Drawing.Icon.FromHandle(pHicon)
+            m_frm.Icon = CType(tmpIcon.Clone(), System.Drawing.Icon)
+        End Using
+        ' user32 is Windows only: under Mono the call throws and the dialog could not be built.
+        If Type.GetType("Mono.Runtime") Is Nothing Then DestroyIcon(pHicon)
         m_frm.Text = getTitle()
         ' Replaces the designer's customer default, so the vendor dialog searches vendors.
         m_frm.TBX_CUSTOMER.TypeDeTiers = getTypeDeTiers()
