@@ -92,16 +92,19 @@ Public Class CPrinter
         Dim isSent As Boolean = False
         Try
 
-            Dim frm As New FRM_SelectReportNew(infos)
+            Using frm As New FRM_SelectReportNew(infos)
 
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 DebutAttente()
                 ' Set only when the dialog returns OK. Cancel or any exception returns False.
                 isSent = frm.isSent
                 Dim rap As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                rap.Load(frm.FileName)
-                rap.SetDataSource(infos.getDataset)
-                FinAttente(False)
+                Try
+                    rap.Load(frm.FileName)
+                    rap.SetDataSource(infos.getDataset)
+                Finally
+                    FinAttente(False)
+                End Try
                 Dim prt As String = frm.GetPrinter
                 ' With no printer chosen, the report opens as a preview in an MDI child that keeps
                 ' the report as its source.
@@ -115,9 +118,11 @@ Public Class CPrinter
                     rap.PrintOptions.PrinterName = prt
                     ' One copy, not collated. A page range of 0 to 0 prints all pages.
                     rap.PrintToPrinter(1, False, 0, 0)
+                    rap.Close()
+                    rap.Dispose()
                 End If
             End If
-            frm.Dispose()
+            End Using
         Catch ex As Exception
             Dim oFrmError As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_ReceivingCheckList"), FRM_Erreur.MessageErreurIcone.Error)
             oFrmError.ShowDialog()
@@ -153,6 +158,8 @@ Public Class CPrinter
                 Else
                     rap.PrintOptions.PrinterName = prt
                     rap.PrintToPrinter(1, False, 0, 0)
+                    rap.Close()
+                    rap.Dispose()
                 End If
             End If
             frm.Dispose()
