@@ -55,8 +55,8 @@ Public Class CServerChecker
 
             For Each messageItem As TalvoVia.CServerMessageData.sMessage In response.Messages
 
-                ' "hh" is a 12-hour clock with no AM/PM, so 14:30 shows as 02:30.
-                MessageBox.Show(messageItem.message, "Message sent by " + messageItem.sender + " at " + messageItem.date.ToString("dd MM yyyy") + ", " + messageItem.date.ToString("hh:mm") + "            ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+                ' "HH" is a 24-hour clock, so 14:30 shows as 14:30.
+                MessageBox.Show(messageItem.message, "Message sent by " + messageItem.sender + " at " + messageItem.date.ToString("dd MM yyyy") + ", " + messageItem.date.ToString("HH:mm") + "            ", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Next
             Me.m_timer.Start()
         Catch ex As Exception
