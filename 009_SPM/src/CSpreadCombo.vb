@@ -27,7 +27,8 @@ Public Class CSpreadCombo
 
             For Each r In ds.Tables(0).Rows
                 ' Column 0 holds the code and column 1 the display text.
-                lst = New ListItem(r.Item(1), r.Item(0))
+                If r.IsNull(0) Then Continue For
+                lst = New ListItem(If(r.IsNull(1), "", CStr(r.Item(1))), r.Item(0))
                 index = cbo.Items.Add(lst)
                 ' Only this constructor can set the flag. With a negative code in the list, an
                 ' empty selection is returned as -1 instead of 0.
@@ -225,6 +226,7 @@ Public Class CSpreadCombo
         End If
 
         g.FillRectangle(b, r)
+        b.Dispose()
         Dim sf As New StringFormat
         sf.Alignment = StringAlignment.Near
         sf.LineAlignment = StringAlignment.Center
@@ -237,11 +239,15 @@ Public Class CSpreadCombo
             Dim br As New SolidBrush(appearance.ForeColor)
 
             g.DrawString(value.ToString, appearance.Font, br, rf, sf)
+            br.Dispose()
+            sf.Dispose()
             ControlPaint.DrawComboButton(g, New Rectangle(r.Right - 17, r.Y, 17, r.Height), ButtonState.Inactive)
         Else
             appearance.ForeColor = Color.Black
             Dim br As New SolidBrush(appearance.ForeColor)
             g.DrawString(value.ToString, appearance.Font, br, rf, sf)
+            br.Dispose()
+            sf.Dispose()
             ControlPaint.DrawComboButton(g, New Rectangle(r.Right - 17, r.Y, 17, r.Height), ButtonState.Normal)
         End If
 
