@@ -500,6 +500,7 @@ IgnoreInsertion:
                     ' the main line's index, and its Rang is the parent the child is searched
                     ' under.
                     l = AjouteLignesInterchange(IDPNLigneGeneralPO, indexPO, -1)
+                    If l = -1 Then Exit Sub
 
                     For indexLigneIDPN = l To PO(indexPO).Lignes.GetUpperBound(0)
                         If PO(indexPO).Lignes(indexLigneIDPN).IDPN = FPS_PO_Sheet1.Cells(indexLigneSpread, SAVE_FPS_COL_PO_PN_IDPN).Value AndAlso PO(indexPO).Lignes(indexLigneIDPN).RangParent = PO(indexPO).Lignes(l).Rang Then
@@ -594,6 +595,7 @@ IgnoreInsertion:
                     ' highest block, or -1 when there is none, and the returned index is the line
                     ' to fill.
                     l = AjouteLignesInterchange(GeneralPO.Lignes(indexLigneGeneralPO).IDPN, indexPO, lastRangChild)
+                    If l = -1 Then Exit Sub
                     AjouteInfosLignePO(PO(indexPO).Lignes(l), CInt(FPS_PO_Sheet1.Cells(indexLigneSpread, SAVE_FPS_COL_PO_PN_INDEX).Value), True)
 
                 End If

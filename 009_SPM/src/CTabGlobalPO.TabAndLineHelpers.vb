@@ -35,8 +35,9 @@ Partial Public Class CTabGlobalPO
     'Ajouter des lignes d'interchange au PO
     '============================================================================
     Private Function AjouteLignesInterchange(ByVal IDPN As Integer, ByVal indexPO As Integer, Optional ByVal indexLigneInsere As Integer = -1) As Integer
-        ' Returns the index in PO(indexPO).Lignes where the interchange lines were appended. Lines
-        ' always go at the end of the array; indexLigneInsere only decides their Rang.
+        ' Returns the index in PO(indexPO).Lignes where the interchange lines were appended, or -1
+        ' when they could not be fetched. Lines always go at the end of the array;
+        ' indexLigneInsere only decides their Rang.
         Dim LignesPNInterchange() As CLignePO
         Dim NumeroDerniereLigne As Integer = 1
         Try
@@ -47,6 +48,7 @@ Partial Public Class CTabGlobalPO
             Dim frm As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
             frm.ShowDialog()
             frm.Dispose()
+            Return -1
         End Try
 
         'Mise en place des valeurs par défaut
@@ -103,10 +105,10 @@ Partial Public Class CTabGlobalPO
             For j As Integer = 0 To PO(indexPO).Lignes.GetUpperBound(0) - LignesPNInterchange.GetUpperBound(0)
                 If j <> AjouteLignesInterchange Then 'On ne compare pas avec la ligne que l'on vient d'ajouter
                     If PO(indexPO).Lignes(j).RangParent >= PO(indexPO).Lignes(AjouteLignesInterchange).Rang Then
-                        PO(indexPO).Lignes(j).RangParent += 1
+                        PO(indexPO).Lignes(j).RangParent += LignesPNInterchange.GetUpperBound(0) + 1
                     End If
                     If PO(indexPO).Lignes(j).Rang >= PO(indexPO).Lignes(AjouteLignesInterchange).Rang Then
-                        PO(indexPO).Lignes(j).Rang += 1
+                        PO(indexPO).Lignes(j).Rang += LignesPNInterchange.GetUpperBound(0) + 1
                     End If
                 End If
             Next j
