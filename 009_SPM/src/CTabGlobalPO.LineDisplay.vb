@@ -207,7 +207,7 @@ Partial Public Class CTabGlobalPO
         End If
 
         AfficheInfosCommunesLigne(indexLigne, IndexSpreadEcran, SheetView)
-        If IndexSpreadEcran > 0 Then
+        If IndexSpreadEcran > 0 AndAlso SheetView.Cells(IndexSpreadEcran - 1, SAVE_FPS_COL_PO_PN_INDEX).Value <> -1 Then
             If LignePrincipale(GeneralPO.Lignes(SheetView.Cells(IndexSpreadEcran - 1, SAVE_FPS_COL_PO_PN_INDEX).Value)) Then
                 'test ajout 16/04/2013 (Modif Version 2.8)
                 If GeneralPO.Lignes(SheetView.Cells(IndexSpreadEcran - 1, SAVE_FPS_COL_PO_PN_INDEX).Value).PN = GeneralPO.Lignes(indexLigne).PN AndAlso SheetView.Cells(IndexSpreadEcran - 1, SAVE_FPS_COL_PO_PN_IDCOND).Value = GeneralPO.Lignes(indexLigne).IDCond AndAlso SheetView.Cells(IndexSpreadEcran - 1, SAVE_FPS_COL_PO_PN_IDUOM).Value = GeneralPO.Lignes(indexLigne).IDUOM Then
@@ -310,7 +310,7 @@ Partial Public Class CTabGlobalPO
         SheetView.Rows(iSpreadEcran).Border = BordureFineTop
 
         AfficheInfosCommunesLigne(indexLigne, iSpreadEcran, SheetView)
-        If iSpreadEcran > 0 Then
+        If iSpreadEcran > 0 AndAlso SheetView.Cells(iSpreadEcran - 1, SAVE_FPS_COL_PO_PN_INDEX).Value <> -1 Then
             If LigneInterchange(GeneralPO.Lignes(SheetView.Cells(iSpreadEcran - 1, SAVE_FPS_COL_PO_PN_INDEX).Value)) Then
                 'test ajout 16/04/2013 (Modif Version 2.8)
                 If GeneralPO.Lignes(SheetView.Cells(iSpreadEcran - 1, SAVE_FPS_COL_PO_PN_INDEX).Value).PN = GeneralPO.Lignes(indexLigne).PN AndAlso
