@@ -356,6 +356,11 @@ Partial Public Class CTabGlobalPO
             FRMErreur.ShowDialog()
             FRMErreur.Dispose()
             valRet = False
+        Catch ex As Exception
+            Dim FRMErreur As New FRM_Erreur(ressource.GetString("Error_SavingPO"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
+            FRMErreur.ShowDialog()
+            FRMErreur.Dispose()
+            valRet = False
         End Try
 
         Return valRet
