@@ -123,6 +123,8 @@ Partial Public Class CTabGlobalPO
                     Dim Err As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
                     Err.ShowDialog()
                     Err.Dispose()
+                    FinAttente(False)
+                    Exit Sub
                 End Try
 
                 ' Ranks are given in the order the server returns the lines. A child line gets the
