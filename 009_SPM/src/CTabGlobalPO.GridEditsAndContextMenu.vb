@@ -37,7 +37,7 @@ Partial Public Class CTabGlobalPO
                     If Frm.open Then FenetresEnfants.Add(Frm)
                 Case SAVE_FPS_COL_PO_PN_CERTIFICATION_BUTTON
                     Dim oCert = GeneralPO.Lignes(CInt(FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_INDEX).Value)).Certif
-                    Dim FrmC As New frm_certifs(oCert, ModeOuverture.READ, False)
+                    Dim FrmC As New frm_certifs(oCert, ModeOuverture, False)
                     ' The certificates are written back only when the dialog returns OK.
                     If FrmC.ShowDialog = Windows.Forms.DialogResult.OK Then
 
@@ -49,6 +49,7 @@ Partial Public Class CTabGlobalPO
                         GeneralPO.Lignes(CInt(FPS_PO.Sheets(idSheet).Cells(idrow, SAVE_FPS_COL_PO_PN_INDEX).Value)).Certif = FrmC.Certif
                         AfficheCertifications(idSheet, idrow)
                     End If
+                    FrmC.Dispose()
             End Select
         End If
     End Sub
