@@ -22,7 +22,7 @@ Partial Public Class CTabGlobalPO
                                          ByVal rangLigneSplit As Integer, ByVal colonne As Integer, ByVal nouvelleValeur As Object, ByVal Characteristic As Boolean)
         ' si la colonne est apres designation alors elle est decale de la valeur courante
 
-        If colonne > SAVE_FPS_COL_PO_PN_CHARACTERISTIC Then colonne += FPS_COL_PO_PN_NBCHARACTERISTIC
+        If Not Characteristic AndAlso colonne > SAVE_FPS_COL_PO_PN_CHARACTERISTIC Then colonne += FPS_COL_PO_PN_NBCHARACTERISTIC
         Dim IXL, i, indexFoursisseur, ActualRowSpread As Integer
         ' Stays True while the summary sheet is written from a supplier tab, and is reset at the
         ' end.
