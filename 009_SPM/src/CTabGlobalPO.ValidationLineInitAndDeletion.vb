@@ -32,6 +32,7 @@ Partial Public Class CTabGlobalPO
                     DirectCast(Me.TAB_PO.TabPages(TabActiv).Controls(0), CTabPO).AfficheGeneralInfos(False)
                 End If
                 ValidatePO = DirectCast(Me.TAB_PO.TabPages(TabActiv).Controls(0), CTabPO).ValidatePO
+                If Not ValidatePO Then Exit For
             Next
         End If
     End Function
@@ -197,7 +198,7 @@ Partial Public Class CTabGlobalPO
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_IDUOM).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_UOM).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_QTY).Text = ""
-        SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_SELECTION).Value = True
+        SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_SELECTION).Value = False
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_MIN).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_MAX).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_UNITPRICE).Text = ""
