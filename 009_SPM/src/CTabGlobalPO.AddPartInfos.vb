@@ -245,6 +245,8 @@ Partial Public Class CTabGlobalPO
                     Dim err As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
                     err.ShowDialog()
                     err.Dispose()
+                    ChargementEnCours = False
+                    Exit Sub
                 End Try
                 InitDefautLignePO(InfosPN)
 
