@@ -135,8 +135,8 @@ Partial Public Class CTabGlobalPO
                 ' Delivery and invoicing addresses come from the site chosen in CBX_SITE, not from
                 ' the supplier.
                 CoordonneesTemp = webCoord.getDefautInfos(POTemp.IDSite, "L"c)
-                If CoordonneesTemp.NomSite = "" Then CoordonneesTemp.NomSite = ressource.GetString("Various_MainSite")
                 If Not CoordonneesTemp Is Nothing Then
+                    If CoordonneesTemp.NomSite = "" Then CoordonneesTemp.NomSite = ressource.GetString("Various_MainSite")
                     POTemp.CoordLiv = New TalvoVia.Third.CCoordonnees
 
                     POTemp.CoordLiv.Adresse1 = CoordonneesTemp.Adresse1
@@ -165,8 +165,8 @@ Partial Public Class CTabGlobalPO
 
             Try
                 CoordonneesTemp = webCoord.getDefautInfos(POTemp.IDSite, "F"c)
-                If CoordonneesTemp.NomSite = "" Then CoordonneesTemp.NomSite = ressource.GetString("Various_MainSite")
                 If Not CoordonneesTemp Is Nothing Then
+                    If CoordonneesTemp.NomSite = "" Then CoordonneesTemp.NomSite = ressource.GetString("Various_MainSite")
                     POTemp.CoordFact = New TalvoVia.Third.CCoordonnees
 
                     POTemp.CoordFact.Adresse1 = CoordonneesTemp.Adresse1
