@@ -201,7 +201,7 @@ Partial Public Class CTabPO
 
     ''' <summary>
     ''' Removes entry index from the three parallel arrays and lowers the INDEX cells above it, in
-    ''' this sheet only. Rows holding -1 are never lowered.
+    ''' this sheet and every other sheet but sheet 1. Rows holding -1 are never lowered.
     ''' </summary>
     Private Sub RetireLignesTableau(ByVal SheetView As SheetView, ByVal index As Integer)
 
@@ -209,6 +209,15 @@ Partial Public Class CTabPO
         For i As Integer = 0 To SheetView.RowCount - 1
             If SheetView.Cells(i, Me.SAVE_FPS_COL_PO_PN_INDEX).Value > index Then
                 SheetView.Cells(i, Me.SAVE_FPS_COL_PO_PN_INDEX).Value -= 1
+            End If
+        Next
+        For s As Integer = 0 To FPS_PO.Sheets.Count - 1
+            If s <> 1 AndAlso FPS_PO.Sheets(s) IsNot SheetView Then
+                For i As Integer = 0 To FPS_PO.Sheets(s).RowCount - 1
+                    If FPS_PO.Sheets(s).Cells(i, Me.SAVE_FPS_COL_PO_PN_INDEX).Value > index Then
+                        FPS_PO.Sheets(s).Cells(i, Me.SAVE_FPS_COL_PO_PN_INDEX).Value -= 1
+                    End If
+                Next
             End If
         Next
 
