@@ -475,6 +475,7 @@ Partial Public Class CTabPO
                                     NoLigne -= 1
                                 Loop
                                 Dim z As Integer = NoLigne + 1
+                                Centralisation = False
                                 ' As below, And binds before Or here, so this means interchange,
                                 ' or principal and split together.
                                 Do While LigneInterchange(z, SheetView) Or LignePrincipale(z, SheetView) And LigneSplit(z, SheetView)
@@ -620,6 +621,7 @@ Partial Public Class CTabPO
                                     Else
                                         If ModeOuverture = ModeOuverture.ViewApproval Then
                                             Dim NoLignePrincipale As Integer = i
+                                            CmdManValidee = False
                                             ' Walk up over interchange and split rows to the
                                             ' principal row of this block.
                                             Do While LigneInterchange(NoLignePrincipale, SheetView) Or LigneSplit(NoLignePrincipale, SheetView)
@@ -833,7 +835,7 @@ Partial Public Class CTabPO
                                                     Exit Do
                                                 End If
                                             Loop
-                                            SupprimerKit(SheetView, j)
+                                            SupprimerKit(SheetView, NoLigne)
                                         End If
                                     End If
                                 End If
