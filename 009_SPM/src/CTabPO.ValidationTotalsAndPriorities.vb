@@ -492,9 +492,11 @@ Partial Public Class CTabPO
 
             i += 1
         End While
+        ' False when no other row held newPriorite: i has then left the group and nothing was swapped.
+        Dim lignePermutee As Boolean = i <> FPS_PO.Sheets(indexSheetView).RowCount AndAlso LigneSplit(i, FPS_PO.Sheets(indexSheetView))
 
-        ' Only raised in creation mode. By then i points at the row that received ancPriorite.
-        If ModeOuverture = ModeOuverture.Create Then
+        ' Only raised in creation mode, and only when a row received ancPriorite; i points at it.
+        If lignePermutee AndAlso ModeOuverture = ModeOuverture.Create Then
 
             ' When the vendor column lies past the characteristic columns, its index is reduced by
             ' their count. The value is read from the active sheet.
