@@ -84,7 +84,7 @@ Partial Public Class CTabPO
 
         '**********************************************
         If (Not EtatsCommentaires Is Nothing) Then
-            ReDim EtatsCommentaires(PO.Lignes.GetUpperBound(0))
+            ReDim Preserve EtatsCommentaires(PO.Lignes.GetUpperBound(0))
 
             For i = 0 To PO.Lignes.GetUpperBound(0)
                 If (Not EtatsCommentaires(i) Is Nothing) Then
@@ -153,9 +153,9 @@ Partial Public Class CTabPO
         End If
 
         If (Not EtatsCommentaires Is Nothing) Then
-            ' Clone copies only the outer array; the inner per-line arrays are shared, so later
-            ' edits to EtatsCommentaires(i)(k) also show in the saved copy.
-            EtatsCommentairesSave = CType(EtatsCommentaires.Clone, Etat()())
+            ' Both the outer array and the inner per-line arrays are copied, so later edits to
+            ' EtatsCommentaires(i)(k) do not show in the saved copy.
+            EtatsCommentairesSave = CopieEtatsCommentaires(EtatsCommentaires)
         End If
 
     End Sub
@@ -172,10 +172,19 @@ Partial Public Class CTabPO
         End If
 
         If (Not EtatsCommentairesSave Is Nothing) Then
-            EtatsCommentaires = CType(EtatsCommentairesSave.Clone, Etat()())
+            EtatsCommentaires = CopieEtatsCommentaires(EtatsCommentairesSave)
         End If
 
     End Sub
+
+    Private Function CopieEtatsCommentaires(ByVal source As Etat()()) As Etat()()
+        Dim copie As Etat()() = CType(source.Clone, Etat()())
+        Dim i As Integer
+        For i = 0 To copie.GetUpperBound(0)
+            If (Not copie(i) Is Nothing) Then copie(i) = CType(copie(i).Clone, Etat())
+        Next i
+        Return copie
+    End Function
 
     '********************************************************************************************
     '* Restauration des index de ligne et de contact
@@ -466,11 +475,11 @@ Partial Public Class CTabPO
 
         If (System.Windows.Forms.MessageBox.Show(ressource.GetString("Question_CancelPO"), ressource.GetString("Title_PO"), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
             ' The status is only changed in memory; the cancellation is stored by the next save.
-            ' The buttons are not refreshed since Changement is set directly.
+            ' The buttons are refreshed through SetChangement.
             PO.InfosStatut.IDStatut = eStatutPO.Canceled
             UpdateTBXStatut()
             ChangementPO = True
-            Changement = True
+            SetChangement(True)
         End If
 
     End Sub
