@@ -84,7 +84,7 @@ Partial Public Class CTabPO
                     SetChangement(True)
                     CalculMontantTotalHT()
                 End If
-            ElseIf (e.Column = Constantes.FPS_COL_PO_PN_CONVUOMREF) Then
+            ElseIf (e.Column = SAVE_FPS_COL_PO_PN_CONVUOMREF) Then
                 PO.Lignes(index).IDUOM = FPS_PO.ActiveSheet.Cells(e.Row, e.Column).Value
                 Me.EtatsLignes(index) = Etat.Change
 
@@ -302,10 +302,10 @@ Partial Public Class CTabPO
                     End While
                 End If
 
-                ' For a characteristic column the characteristic ID and the active cell's value
+                ' For a characteristic column the characteristic ID and the changed cell's value
                 ' are sent. Other columns send the corrected column.
                 If e.Column >= SAVE_FPS_COL_PO_PN_CHARACTERISTIC AndAlso e.Column < SAVE_FPS_COL_PO_PN_CHARACTERISTIC + FPS_COL_PO_PN_NBCHARACTERISTIC Then
-                    RaiseEvent CellChanged(FPS_PO.ActiveSheetIndex, FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_IDVENDOR).Value, FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_INDEX).Value, index2, CType(TabCaracteristiques(e.Column - SAVE_FPS_COL_PO_PN_CHARACTERISTIC), CCharacteristic).IDCaracteristique, FPS_PO.ActiveSheet.ActiveCell.Value, True)
+                    RaiseEvent CellChanged(FPS_PO.ActiveSheetIndex, FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_IDVENDOR).Value, FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_INDEX).Value, index2, CType(TabCaracteristiques(e.Column - SAVE_FPS_COL_PO_PN_CHARACTERISTIC), CCharacteristic).IDCaracteristique, FPS_PO.ActiveSheet.Cells(e.Row, e.Column).Value, True)
                 Else
                     RaiseEvent CellChanged(FPS_PO.ActiveSheetIndex, FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_IDVENDOR).Value, FPS_PO.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_PO_PN_INDEX).Value, index2, ColCorrige, FPS_PO.ActiveSheet.Cells(e.Row, e.Column).Value, False)
                 End If
