@@ -25,7 +25,7 @@ Partial Public Class CTabPO
                 ' Menu states are recomputed here so they match the selection before the menu
                 ' shows. GetSelection(0) needs at least one range, and the branch above guarantees
                 ' one.
-                FPS_PO_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_PO_Sheet1.GetSelection(0)))
+                FPS_PO_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_PO.ActiveSheet.GetSelection(0)))
             Else
                 If e.Column = SAVE_FPS_COL_PO_PN_CERTIFICATION_BUTTON Then
                     Dim fcert As frm_certifs
