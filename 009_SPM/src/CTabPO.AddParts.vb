@@ -176,6 +176,7 @@ Partial Public Class CTabPO
             PO.Lignes(IdxLigneOrigine).IDPN = IDLigneGrp
             PO.Lignes(IdxLigneOrigine).PN = PN
             PO.Lignes(IdxLigneOrigine).Description = DescPN
+            PO.Lignes(IdxLigneOrigine).IDFournisseur = InfosPN(0)(0)
             PO.Lignes(IdxLigneOrigine).Origine = InfosPN(0)(1)
             PO.Lignes(IdxLigneOrigine).IDCond = InfosPN(0)(2)
             PO.Lignes(IdxLigneOrigine).Condition = InfosPN(0)(3)
