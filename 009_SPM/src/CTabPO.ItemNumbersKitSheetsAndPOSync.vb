@@ -270,7 +270,11 @@ Partial Public Class CTabPO
                     SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTY).Value = Qty
                     SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTYRECEIVED).Value = QtyReceived
                     If QtyReceived >= Qty Then
-                        SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTYRECEIVED).ForeColor = Color.Green
+                        If SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTYRECEIVED).Value = 0 Then
+                            SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTYRECEIVED).ForeColor = Color.Black
+                        Else
+                            SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTYRECEIVED).ForeColor = Color.Green
+                        End If
                     End If
                     If Not PO.DateLimite = Nothing AndAlso PO.DateLimite < Now AndAlso QtyReceived < Qty Then
                         SheetView.Cells(derniereLigneSplit, SAVE_FPS_COL_PO_PN_QTYRECEIVED).ForeColor = Color.Red
