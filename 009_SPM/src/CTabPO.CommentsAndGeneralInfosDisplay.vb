@@ -171,11 +171,11 @@ Partial Public Class CTabPO
 
             'On saute les lignes splittées du groupe
             IndexSplit = IndexLigne + 1
-            ' The loop stops on the last row of the order grid, so IndexSplit never goes past
-            ' RowCount - 1.
+            ' The loop stops just past the last row of the order grid, so IndexSplit never goes
+            ' past RowCount.
             Do While LigneSplit(IndexSplit, FPS_PO_Sheet1)
-               If IndexSplit = FPS_PO_Sheet1.RowCount - 1 Then Exit Do
                IndexSplit += 1
+               If IndexSplit = FPS_PO_Sheet1.RowCount Then Exit Do
             Loop
             ' Setting the loop variable to the row before the first non-split row makes Next
             ' resume there, so the split rows of a group get no rows of their own in the comments
