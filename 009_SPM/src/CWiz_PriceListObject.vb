@@ -201,13 +201,13 @@ Public Class CWiz_PriceListObject
     End Property
     Public Property LTFixe As Integer
         Get
-            Return m_UOMFixeID
+            Return m_LTFixe
         End Get
         Set(value As Integer)
-            If m_UOMFixeID = value Then
+            If m_LTFixe = value Then
             Else
-                m_UOMFixeID = value
-                Me.CheckUOMValid = True
+                m_LTFixe = value
+                Me.CheckLTValid = True
             End If
         End Set
     End Property
@@ -359,7 +359,7 @@ Public Class CWiz_PriceListObject
 
             If Me.UOMFixedMode Then
                 ' In fixed mode every row gets the same unit id, and its label is looked up once.
-                Dim idUOM As Integer = LTFixe
+                Dim idUOM As Integer = UOMFixeID
                 Dim uom As String = DonneesStandard.getLibelleFromId(CDonneeStandard.eTypeDonneeStandard.UOM, idUOM)
 
                 For j As Integer = PNRowIndex To m_dtsRaw.Tables(0).Rows.Count - 1
@@ -482,8 +482,11 @@ Public Class CWiz_PriceListObject
                     If Not ((Decimal.TryParse(CType(dtr(MOQColIndex), String), Nothing) AndAlso Decimal.Parse(CType(dtr(MOQColIndex), String)) >= 0)) Then
                         ' The MOQ entry is marked with "(MOQ) " so it can be told apart from a
                         ' price entry in the same list.
-                        invP.Value = "(MOQ) " & dtr(MOQColIndex)
-                        r.Add(invP)
+                        Dim invM As New CInvalidPrice
+                        invM.PN = invP.PN
+                        invM.Column = invP.Column
+                        invM.Value = "(MOQ) " & dtr(MOQColIndex)
+                        r.Add(invM)
                     End If
                 End If
 
@@ -610,11 +613,13 @@ Public Class CWiz_PriceListObject
 
             rPrice.PN = rPN.PN
 
-            If dicUOMFound.ContainsKey(CStr(dtr(Me.PNColIndex))) Then
-                rUOM = dicUOMFound.Item(CStr(dtr(Me.PNColIndex)))
+            Dim uomKey As String = CStr(dtr(Me.PNColIndex))
+            If Not Me.UOMFixedMode Then uomKey &= ChrW(0) & dtr(Me.UOMColIndex).ToString
+            If dicUOMFound.ContainsKey(uomKey) Then
+                rUOM = dicUOMFound.Item(uomKey)
             Else
                 rUOM = m_resultUOMValid(i - PNRowIndex)
-                dicUOMFound.Add(rUOM.PN, rUOM)
+                dicUOMFound.Add(uomKey, rUOM)
             End If
             rPrice.IDUOM = rUOM.idUOM
             rPrice.UOM = rUOM.UOM
@@ -629,7 +634,7 @@ Public Class CWiz_PriceListObject
             Dim p As Double = 0
             ' Parsing follows the current culture, so the decimal separator must match the machine
             ' settings.
-            If Not (Double.TryParse(CType(dtr(Me.PriceColIndex), String), p) AndAlso Decimal.Parse(CType(dtr(Me.PriceColIndex), String)) >= 0) Then
+            If Not (Double.TryParse(CType(dtr(Me.PriceColIndex), String), p) AndAlso p >= 0) Then
                 Continue For
             End If
 
