@@ -190,16 +190,19 @@ Public Class CCacheTiers
             currentRow = Nothing
 
             If (res = 1) Then
-                result.updateRef(idTiers, code, name, rechercheCodeAndName)
-                Return 1
+                If (m_typeDeCache <> RSCache.typeCacheTiers.membresReseau OrElse m_getIDSite Is Nothing _
+                    OrElse m_data.Tables("Exclu").Select("IDTIERS_CUSTOMER = " & result.m_idTiers & " AND IDTIERS_OUTLET = " & m_getIDSite.Invoke).Length > 0) Then
+                    result.updateRef(idTiers, code, name, rechercheCodeAndName)
+                    Return 1
+                End If
             End If
             If (res = 2) Then
                 'has to filter again for applying exeption for clients 
                 'little bug: in the case of an unique res in to lastResult => exclue may apply more than once
                 If (m_typeDeCache = RSCache.typeCacheTiers.membresReseau) Then
 
-                    ' Only prefix matches reach this filter, because an exact match has already
-                    ' returned. The Exclu table must be present in the dataset.
+                    ' Exact matches are filtered the same way above. The Exclu table must be
+                    ' present in the dataset.
                     If (m_getIDSite Is Nothing) Then
                         Me.m_lastSearchResults.Add(result) 'client without limitation because of an "exclu"
                     Else
@@ -382,8 +385,11 @@ Public Class CCacheTiers
         Dim ds As DataSet = New DataSet
         Dim acds As AMS_DBTools.CDatasetBinarySerializer
         If (flagAttente) Then DebutAttente()
-        acds = getListeTiers()
-        If (flagAttente) Then FinAttente(False)
+        Try
+            acds = getListeTiers()
+        Finally
+            If (flagAttente) Then FinAttente(False)
+        End Try
         ' The flag is cleared even when nothing comes back, so the old data is kept and no reload
         ' is forced on the next search.
         m_flagCheckDateNextTime = False
