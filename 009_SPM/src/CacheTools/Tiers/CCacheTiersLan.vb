@@ -56,17 +56,24 @@ Namespace CacheTools.Tiers
             Return m_dateCache = Nothing OrElse datelan > m_dateCache
         End Function
 
+        Private Function listeCourante() As CDatasetBinarySerializer
+            If m_data Is Nothing Then
+                Return Nothing
+            End If
+            Return New CDatasetBinarySerializer(m_data)
+        End Function
+
 
 
         Public Overrides Function getListeTiers() As CDatasetBinarySerializer
 
             If System.IO.File.Exists(m_FileName) Then
                 If Not openFile(False) Then
-                    Exit Function
+                    Return listeCourante()
                 End If
                 Dim datelan As Date
                 If Not readLanDate(datelan, True) Then
-                    Exit Function
+                    Return listeCourante()
                 End If
 
                 Dim flagUpdateLanCache As Boolean = m_dateCache = Nothing OrElse datelan > m_dateCache
@@ -86,7 +93,7 @@ Namespace CacheTools.Tiers
 
             Else
                 If Not openFile(True) Then
-                    Exit Function
+                    Return listeCourante()
                 End If
                 If Not readWanDate(m_data) Then
                     Exit Function
@@ -94,6 +101,7 @@ Namespace CacheTools.Tiers
                 updateLanCache()
                 closeFile()
             End If
+            Return listeCourante()
         End Function
 
         'on tente de lire le cache sur la base
@@ -168,7 +176,7 @@ Namespace CacheTools.Tiers
         Private Function readLanDataset() As DataSet
             Try
                 Dim myDataset As New DataSet
-                openFile(False)
+                m_stream.Seek(0, System.IO.SeekOrigin.Begin)
                 Dim myConnector As CDatasetBinarySerializer
                 Dim binaryFormatter As New BinaryFormatter
                 binaryFormatter.Deserialize(m_stream)
@@ -183,6 +191,7 @@ Namespace CacheTools.Tiers
                 End If
                 updateLanCache()
                 FileClose()
+                Return m_data
             End Try
         End Function
 
@@ -207,7 +216,9 @@ Namespace CacheTools.Tiers
         End Function
 
         Private Sub closeFile()
-            m_stream.Close()
+            If m_stream IsNot Nothing Then
+                m_stream.Close()
+            End If
         End Sub
 
     End Class
