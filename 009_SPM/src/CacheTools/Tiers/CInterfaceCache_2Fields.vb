@@ -56,7 +56,7 @@ Public Class CInterfaceCache_2Fields
             'resultat unique: on gere la validation du tiers.
 
             'recherche vide qui retourne uniquement le client ""=> pas d'apparition de la liste
-            If OldCode = code Then
+            If OldCode = code AndAlso code = "" Then
                 showList(code, typeDeChamps, p, False, False, name)
             Else
                 If CCacheTiers.GetCodeName(code, name) <> m_OldCodeAndName Then
