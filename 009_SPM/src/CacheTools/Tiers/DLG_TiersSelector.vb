@@ -125,6 +125,9 @@ Public Class DLG_TiersSelector
             Case DLG_TiersSelector.TypeTiers.Vendor
                 Img_Vendor.Visible = True
 
+            Case DLG_TiersSelector.TypeTiers.Repair
+                ' No icon of its own: all stay hidden.
+
             Case Else
                 Throw New Exception("DLG_TiersSelector.initImage : type non supporté.")
         End Select
@@ -173,6 +176,9 @@ Public Class DLG_TiersSelector
 
             Case DLG_TiersSelector.TypeTiers.Repair
                 Return RSCache.typeCacheTiers.Vendor
+
+            Case DLG_TiersSelector.TypeTiers.Customer
+                Return RSCache.typeCacheTiers.Customer
 
             Case DLG_TiersSelector.TypeTiers.Customer_Exclu
                 Return RSCache.typeCacheTiers.Customer
