@@ -46,7 +46,7 @@ Public Class CCalculTypeCreditNote
     Implements ICalculType
     Public Sub CalculLigne(ByRef datas As SCalculData) Implements ICalculType.CalculLigne
         Dim prixDesLignesAutorisees As Double = datas.totalQtyOrdered * datas.unitPrice
-        Dim prixDesLignesDemandees As Double = datas.outstandingQty * (1.0 + (datas.remise / 100.0))
+        Dim prixDesLignesDemandees As Double = datas.outstandingQty * datas.unitPrice * (1.0 + (datas.remise / 100.0))
         datas.totalHT = prixDesLignesAutorisees - prixDesLignesDemandees
         ' For example, a totalHT of 100 with tva 20 gives a totalTVA of 120.
         datas.totalTVA = datas.totalHT * (1.0 + (datas.tva / 100.0))
