@@ -254,12 +254,14 @@ Partial Public Class CDocMDI
                 MessageBox.Show(GetLocalStr("Message_CantBeSaved"), getTitleHeader(), MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 Exit Sub
             ElseIf result = eResultatValidation.AlertOK Then
-                save()
-                CLastDocumentsManager.getInstance().addDocuments(getNumdoc(), getTypeDocument())
+                If save() Then
+                    CLastDocumentsManager.getInstance().addDocuments(getNumdoc(), getTypeDocument())
+                End If
             ElseIf result = eResultatValidation.Ok Then
                 If MessageBox.Show(ressource.GetString("Question_Save"), getTitleHeader(), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-                    save()
-                    CLastDocumentsManager.getInstance().addDocuments(getNumdoc(), getTypeDocument())
+                    If save() Then
+                        CLastDocumentsManager.getInstance().addDocuments(getNumdoc(), getTypeDocument())
+                    End If
                 End If
             End If
         End If
