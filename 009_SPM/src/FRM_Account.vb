@@ -396,6 +396,9 @@ Public Class FRM_Account
 
             Case Else
                 InhibeRecursifChamps(Me, True)
+                If CTXMNU_ACCOUNT_NEW.Visible Then
+                    CTXMNU_ACCOUNT_NEW.Enabled = True
+                End If
                 If Me.ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
                     InitBackgroundColor(Me, K_COLOR_FORM_CREATIONMODE)
                 Else
