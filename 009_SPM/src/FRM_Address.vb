@@ -66,9 +66,9 @@ Public Class FRM_Address
                 If FiscalYr.Coord.IDCoord = Me.Coord.IDCoord Then
                     If FiscalYr.FenParent Is Me.FenParent Then
                         ' Same parent window: the existing window takes this window's mode and
-                        ' re-applies it, so a view request can turn an edit window read-only and
-                        ' the other way round.
-                        If FiscalYr.ModeOuverture <> Me.ModeOuverture Then
+                        ' re-applies it, so a view request can turn an edit window without unsaved
+                        ' changes read-only and the other way round.
+                        If FiscalYr.ModeOuverture <> Me.ModeOuverture AndAlso Not (FiscalYr.Changement AndAlso Me.Mode = ModeOuverture.Consultation) Then
                             FiscalYr.Mode = Me.Mode
                             FiscalYr.InitModeOuverture()
                             Child = Nothing
@@ -182,7 +182,7 @@ Public Class FRM_Address
                 CBX_COUNTRY.ValueMember = "ID"
                 CBX_COUNTRY.DataSource = FillStructureCombo("IDPAYS", "LIBELLE", DSPays.Tables(0))
             End If
-            CBX_COUNTRY.SelectedIndex = 0
+            If CBX_COUNTRY.Items.Count > 0 Then CBX_COUNTRY.SelectedIndex = 0
         Catch ex As Web.Services.Protocols.SoapException
             Dim message As FRM_Erreur = New FRM_Erreur(ressource.GetString("Error_GettingCountriesList"), ex.Message & Chr(13) & ex.StackTrace, ressource.GetString("Title_CountriesList"), FRM_Erreur.MessageErreurIcone.Error)
             message.ShowDialog()
@@ -207,13 +207,17 @@ Public Class FRM_Address
         TBX_PHONE.Text = Coord.Tel
         TBX_FAX.Text = Coord.Fax
         TBX_MAIL.Text = Coord.Mail
-        ' Tries each item until the value matches. With no match the last item stays selected, and
+        ' Tries each item until the value matches. With no match the selection is cleared, and
         ' with 0 the first item set by InitCombos stays.
         If Coord.IDPays <> 0 Then
             For Each Item As Object In CBX_COUNTRY.Items
                 CBX_COUNTRY.SelectedItem = Item
                 If CBX_COUNTRY.SelectedValue = Coord.IDPays Then Exit For
             Next
+            If CBX_COUNTRY.SelectedValue <> Coord.IDPays Then
+                CBX_COUNTRY.SelectedIndex = -1
+                CBX_COUNTRY.SelectedIndex = -1
+            End If
         End If
     End Sub
 
