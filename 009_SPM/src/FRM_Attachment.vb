@@ -46,7 +46,7 @@ Public Class FRM_Attachment
     End Sub
 
     Private Sub btn_document_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_document.Click
-        Dim ofd As New OpenFileDialog
+        Using ofd As New OpenFileDialog
         With ofd
             .Multiselect = False
             If Me.tbx_link.Text <> "" Then
@@ -59,6 +59,7 @@ Public Class FRM_Attachment
                 End Try
             End If
         End With
+        End Using
     End Sub
 
     Private Sub tbx_link_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbx_link.TextChanged
