@@ -11,8 +11,16 @@ Public Class FRM_BandWidth
     Private Sub DoTestB_Bandwidth(ByVal type As e_typetest)
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         ' Non-numeric text fails the implicit conversion to Integer and throws.
-        Dim nb_request As Integer = m_TextBoxNbRequestB.Text
-        Dim request_size As Integer = m_TextBoxRequestSizeB.Text
+        Dim nb_request As Integer
+        Dim request_size As Integer
+        Try
+            nb_request = m_TextBoxNbRequestB.Text
+            request_size = m_TextBoxRequestSizeB.Text
+        Catch ex As InvalidCastException
+            m_TextBoxResultatB.Text = "invalid number of requests or request size"
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            Exit Sub
+        End Try
 
         Dim totaltime As Double = DOTEST(type, m_TextBoxNbRequestB, _
                                          m_TextBoxRequestSizeB, m_TextBoxResultatB)
