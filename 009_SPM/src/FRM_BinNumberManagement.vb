@@ -225,7 +225,7 @@ Public Class FRM_BinNumberManagement
         For Each row As DataGridViewRow In dtg.SelectedRows
             ' One used row, or one row without a store or part, aborts the whole batch before
             ' anything is sent.
-            If row.Cells(col_used.Name).Value = False Then
+            If TypeOf row.Cells(col_used.Name).Value Is DBNull OrElse row.Cells(col_used.Name).Value = False Then
 
                 If TypeOf row.Cells(col_idstore.Name).Value Is DBNull Or TypeOf row.Cells(col_idref.Name).Value Is DBNull Then
                     ' The wait state ends before the modal message is shown.
