@@ -196,6 +196,8 @@ Partial Public Class FRM_CUSTOMER
                     Else
                         FPS_CONTACT_Sheet1.Cells(i, Constantes.FPS_COL_CUSTOMER_CONTACT_SITE).Value = Customer.Contact(i).NomSite
                     End If
+                Else
+                    FPS_CONTACT_Sheet1.Cells(i, Constantes.FPS_COL_CUSTOMER_CONTACT_SITE).Value = Nothing
                 End If
             Next
         Else
@@ -281,9 +283,9 @@ Partial Public Class FRM_CUSTOMER
         'Chargement de la liste des catégories
         Try
             ' Binding the table replaces the sheet's rows, so RowCount in the loop below comes
-            ' from this table. Only a SoapException is caught here.
+            ' from this table.
             FPS_CATEGORY_Sheet1.DataSource = CType(webGeneralData.getListe(TalvoVia.RSGeneralData.TypeParametre.CAT_SOL_CUSTOMER_CATEGORY), DataSet).Tables(0)
-        Catch ex As System.Web.Services.Protocols.SoapException
+        Catch ex As Exception
             'Affichage du message d'erreur
             Dim fr As New FRM_Erreur(ressource.GetString("Error_GettingCustomerCategoriesList"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_CustomerCategoriesList"), FRM_Erreur.MessageErreurIcone.Error)
             fr.ShowDialog()
@@ -317,12 +319,13 @@ Partial Public Class FRM_CUSTOMER
     Private Sub UpdateCBDefaultValue(ByVal Combo As ComboBox, ByVal DefaultValue As Integer)
         ' A default of 0 means none, and the current selection is kept. Each item is selected in
         ' turn until SelectedValue matches, so every step raises the combo's selection events. If
-        ' nothing matches, the last item stays selected.
+        ' nothing matches, the blank first item, which counts as no choice, is selected.
         If DefaultValue <> 0 Then
             For Each elm As Object In Combo.Items
                 Combo.SelectedItem = elm
                 If Combo.SelectedValue = DefaultValue Then Exit For
             Next
+            If Combo.SelectedValue <> DefaultValue Then Combo.SelectedIndex = 0
         End If
     End Sub
 #End Region
