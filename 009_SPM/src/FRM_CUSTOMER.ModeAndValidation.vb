@@ -129,8 +129,8 @@ Partial Public Class FRM_CUSTOMER
         Customer.TermesEtConditions = CHB_TERMS.Checked
         Customer.Commentaire = TBX_NOTE.Text
 
-        ' An empty discount becomes 0. Non-numeric text makes CDec throw, and no check in
-        ' VerifChampsObligatoires covers this field.
+        ' An empty discount becomes 0. Non-numeric text makes CDec throw, so
+        ' VerifChampsObligatoires must pass first.
         If TBX_DISCOUNT.Text <> "" Then
             Customer.Remise = CDec(TBX_DISCOUNT.Text)
         Else
@@ -220,6 +220,7 @@ Partial Public Class FRM_CUSTOMER
         'Texte ERREUR du provider
         ErrorProvider.SetError(TBX_CODE, "")
         ErrorProvider.SetError(TBX_NAME, "")
+        ErrorProvider.SetError(TBX_DISCOUNT, "")
     End Sub
 
     ''' <summary>
@@ -238,6 +239,14 @@ Partial Public Class FRM_CUSTOMER
         If TBX_NAME.Text = "" Then
             ErrorProvider.SetError(TBX_NAME, ressource.GetString("Various_FieldCompulsory"))
             bRetour = False
+        End If
+        If TBX_DISCOUNT.Text <> "" Then
+            Try
+                myDecimal = CDec(TBX_DISCOUNT.Text)
+            Catch ex As Exception
+                ErrorProvider.SetError(TBX_DISCOUNT, ressource.GetString("Various_NumericField"))
+                bRetour = False
+            End Try
         End If
         If Me.CHB_SafetyCaf.Checked = True Then
             ' TryParse runs first and OrElse stops at its failure, so CDbl only ever sees numeric
