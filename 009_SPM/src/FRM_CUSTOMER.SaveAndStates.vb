@@ -121,7 +121,7 @@ Partial Public Class FRM_CUSTOMER
         ' Sheet rows and array positions need not match, so the row is found by the value of
         ' its index cell.
         For i = 0 To FPS_FORWARDAGENT_Sheet1.RowCount - 1
-            If FPS_FORWARDAGENT_Sheet1.Cells.Item(i, FPS_COL_ACCOUNT_INDEX).Value = IndexTransitaire Then
+            If FPS_FORWARDAGENT_Sheet1.Cells.Item(i, FPS_COL_CUSTOMER_FORWARDAGENT_INDEX).Value = IndexTransitaire Then
                 IndexLigne = i
                 Exit For
             End If
@@ -423,15 +423,23 @@ Partial Public Class FRM_CUSTOMER
     Private Sub SaveEtats()
         If EtatsContacts IsNot Nothing Then
             EtatsContactsSave = DirectCast(EtatsContacts.Clone, Etat())
+        Else
+            EtatsContactsSave = Nothing
         End If
         If EtatsCoordLiv IsNot Nothing Then
             EtatsCoordLivSave = DirectCast(EtatsCoordLiv.Clone, Etat())
+        Else
+            EtatsCoordLivSave = Nothing
         End If
         If EtatsCoordFact IsNot Nothing Then
             EtatsCoordFactSave = DirectCast(EtatsCoordFact.Clone, Etat())
+        Else
+            EtatsCoordFactSave = Nothing
         End If
         If EtatsTransitaires IsNot Nothing Then
             EtatsTransitairesSave = DirectCast(EtatsTransitaires.Clone, Etat())
+        Else
+            EtatsTransitairesSave = Nothing
         End If
     End Sub
 
