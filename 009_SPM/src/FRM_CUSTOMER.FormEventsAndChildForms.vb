@@ -363,8 +363,8 @@ Partial Public Class FRM_CUSTOMER
     End Sub
 
     ''' <summary>
-    ''' Trans starts with only IDTiers. Only SoapException is caught; if one occurs, that bare
-    ''' object is what gets added or modified.
+    ''' Trans starts with only IDTiers. Only SoapException is caught; if one occurs, the error is
+    ''' shown and nothing is added or modified.
     ''' </summary>
     Private Sub FRM_FORWARDAGENT_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
@@ -381,6 +381,8 @@ Partial Public Class FRM_CUSTOMER
                 Dim frmerr As New FRM_Erreur(ressource.GetString("Error_GettingForwardAgentInfo"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_ForwardAgent"), FRM_Erreur.MessageErreurIcone.Error)
                 frmerr.ShowDialog()
                 frmerr.Dispose()
+                FinAttente(False)
+                Exit Sub
             End Try
             Select Case frmTrans.GetModeOuverture
                 Case SPM_Core.Module1.ModeOuverture.Creation
