@@ -96,6 +96,10 @@ Partial Public Class FRM_CUSTOMER
         ' Button2 (No) is the default, so pressing Enter on the dialog never deletes anything.
         If (MessageBox.Show(message, ressource.GetString("Title_Contact"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes) Then
             ECs = New System.Collections.ArrayList
+            ' With no selection range, the confirmed active row is the one to delete.
+            If Compteur = 0 AndAlso FPS_CONTACT_Sheet1.ActiveRowIndex >= 0 Then
+                FPS_CONTACT_Sheet1.AddSelection(FPS_CONTACT_Sheet1.ActiveRowIndex, -1, 1, -1)
+            End If
             For y1 As Integer = 0 To CType(FPS_CONTACT_Sheet1.GetSelections.Length, Integer) - 1
                 For y2 As Integer = FPS_CONTACT_Sheet1.GetSelection(y1).Row To FPS_CONTACT_Sheet1.GetSelection(y1).Row + FPS_CONTACT_Sheet1.GetSelection(y1).RowCount - 1
                     ' Collection indices are read from the grid before any row is removed, while
