@@ -208,15 +208,15 @@ Public Class FRM_CalculDevise
     ''' -----------------------------------------------------------------------------
     Private Sub CalculConversion()
         ' In VB an empty string equals Nothing, so an empty amount skips the whole calculation.
-        ' Non-numeric text still gets here from the date handler.
+        ' Callers only come here when the amount is numeric.
         If TBX_VALEUR.Text <> Nothing Then
             Dim values(0 To FPS_CALCULDEVISE_Sheet1.RowCount - 1) As Object
             For Lg As Integer = 0 To FPS_CALCULDEVISE_Sheet1.RowCount - 1
                 Try
-                    ' Commas become dots before Decimal.Parse, which reads with the current
-                    ' culture. A row whose conversion throws keeps Nothing in values.
+                    ' Decimal.Parse reads the amount with the current culture, as IsNumeric does.
+                    ' A row whose conversion throws keeps Nothing in values.
                     values(Lg) = m_convert.ConversionDevise( _
-                                                Decimal.Parse(TBX_VALEUR.Text.Replace(",", ".")), _
+                                                Decimal.Parse(TBX_VALEUR.Text), _
                                                 CInt(CBX_DEVISE.SelectedValue), _
                                                 CInt(FPS_CALCULDEVISE_Sheet1.Cells(Lg, FPS_COL_IDCURRENCY).Value), _
                                                 DTP_DATE.Value, _
@@ -229,9 +229,10 @@ Public Class FRM_CalculDevise
             For Lg As Integer = 0 To FPS_CALCULDEVISE_Sheet1.RowCount - 1
                 Try
                     ' The result is parsed from its string form. If that fails, including for a
-                    ' Nothing entry, the cell keeps its previous value.
+                    ' Nothing entry, the cell is cleared.
                     FPS_CALCULDEVISE_Sheet1.Cells(Lg, FPS_COL_VALUE).Value = Decimal.Parse(CType(values(Lg), String))
                 Catch ex As Exception
+                    FPS_CALCULDEVISE_Sheet1.Cells(Lg, FPS_COL_VALUE).Text = ""
                 End Try
             Next
             ' The amount replaces every "1" in the resource text, then the currency name replaces
@@ -242,13 +243,17 @@ Public Class FRM_CalculDevise
     End Sub
 
     Private Sub DTP_DATE_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DTP_DATE.ValueChanged
-        CalculConversion()
+        If IsNumeric(TBX_VALEUR.Text) Then
+            CalculConversion()
+        End If
     End Sub
 
     Private Sub BTN_REFRESH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_REFRESH.Click
         ' A fresh converter replaces the old one so rates are loaded again before recomputing.
         m_convert = New CConversionDevise
-        CalculConversion()
+        If IsNumeric(TBX_VALEUR.Text) Then
+            CalculConversion()
+        End If
     End Sub
 
     Private Sub FRM_CalculDevise_QueryAccessibilityHelp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.QueryAccessibilityHelpEventArgs) Handles Me.QueryAccessibilityHelp
