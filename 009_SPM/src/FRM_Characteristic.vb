@@ -122,10 +122,10 @@ Public Class FRM_Characteristic
             Select Case e.Column
                 Case FPS_COL_VALUE_LIBELLE
                     Changement = True
-                    ' The hidden index cell of the active row links the grid row to its Valeurs
+                    ' The hidden index cell of the changed row links the grid row to its Valeurs
                     ' entry. Only edits in the label column are copied back; the hidden columns
                     ' are locked.
-                    Caracteristique.Valeurs(FPS_VALUES_Sheet1.Cells(FPS_VALUES_Sheet1.ActiveRowIndex, FPS_COL_VALUE_INDEX).Value).Libelle = FPS_VALUES_Sheet1.Cells(FPS_VALUES_Sheet1.ActiveRowIndex, FPS_COL_VALUE_LIBELLE).Value
+                    Caracteristique.Valeurs(FPS_VALUES_Sheet1.Cells(e.Row, FPS_COL_VALUE_INDEX).Value).Libelle = FPS_VALUES_Sheet1.Cells(e.Row, FPS_COL_VALUE_LIBELLE).Value
             End Select
         End If
     End Sub
