@@ -25,7 +25,8 @@ Public Class FRM_ChoixImpression
             BTN_Autre.Text = "Impossible"
             BTN_Autre.Enabled = False
         End If
-        BTN_Normal.Checked = True
+        BTN_Normal.Checked = (typeNormal IsNot Nothing OrElse typeAutre Is Nothing)
+        BTN_Autre.Checked = Not BTN_Normal.Checked
     End Sub
 
 #End Region
