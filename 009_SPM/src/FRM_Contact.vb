@@ -241,7 +241,7 @@ Friend Class FRM_Contact
               Try
                 webContact.modify(Contact, User.IDUser)
                 DialogResult = System.Windows.Forms.DialogResult.Yes
-              Catch ex As System.Web.Services.Protocols.SoapException
+              Catch ex As Exception
                 Dim ErrForm As FRM_Erreur = New FRM_Erreur(ressource.GetString("Error_ModifyingContact"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Contact"), FRM_Erreur.MessageErreurIcone.Error)
                 ErrForm.ShowDialog()
                 ErrForm.Dispose()
@@ -252,7 +252,7 @@ Friend Class FRM_Contact
               Try
                 webContact.save(Contact, User.IDUser)
                 DialogResult = System.Windows.Forms.DialogResult.Yes
-              Catch ex As System.Web.Services.Protocols.SoapException
+              Catch ex As Exception
                 Dim ErrForm As FRM_Erreur = New FRM_Erreur(ressource.GetString("Error_SavingContact"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Contact"), FRM_Erreur.MessageErreurIcone.Error)
                 ErrForm.ShowDialog()
                 ErrForm.Dispose()
@@ -268,11 +268,11 @@ Friend Class FRM_Contact
             ' the server, and then written back into the parent's grid.
             If m_ModeOuverture = ModeOuverture.Modification Then
               DialogResult = System.Windows.Forms.DialogResult.Yes
-              Changement = False
               Try
                 Dim co As TalvoVia.Third.CContact = ConvertContact(Contact)
                 webContact.modify(co, User.IDUser)
                 updateSheetContactParent(co)
+                Changement = False
               Catch ex As Exception
                 Dim ErrForm As FRM_Erreur = New FRM_Erreur(ressource.GetString("Error_ModifyingContact"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Contact"), FRM_Erreur.MessageErreurIcone.Error)
                 ErrForm.ShowDialog()
@@ -776,6 +776,11 @@ Friend Class FRM_Contact
         Reponse1 = MessageBox.Show(Question1, ressource.GetString("Title_Contact"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
 
         If Reponse1 = System.Windows.Forms.DialogResult.Yes Then
+          InitErrorProvider()
+          If Not VerifChampsObligatoires() Then
+            Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+            Exit Sub
+          End If
 
           Contact.Nom = TBX_LASTNAME.Text
           Contact.Prenom = TBX_FIRSTNAME.Text
