@@ -62,6 +62,7 @@ Public Class FRM_Currency
     End Sub
 
     Private Sub InitErrorProvider()
+        ErrorProvider.SetError(Me.TBX_CURRENCY, "")
         ErrorProvider.SetError(Me.TBX_SECURITY, "")
     End Sub
 
