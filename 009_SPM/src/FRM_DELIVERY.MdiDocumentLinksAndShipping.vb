@@ -313,7 +313,7 @@ Partial Public Class FRM_DELIVERY
     Private Sub BTN_CREATERF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_CREATERF.Click
 
         'verifie s'il reste une qte a recevoir
-        If webDelivery.GetQteARecevoirIntersite(Expedition.IDExpedition) < 0 Then
+        If webDelivery.GetQteARecevoirIntersite(Expedition.IDExpedition) > 0 Then
 
             Dim infos As CRFFromDNManualInfos = Nothing
 
@@ -498,6 +498,7 @@ Partial Public Class FRM_DELIVERY
                     Else
                         Me.ErrorProvider.SetError(Me.tbx_WorkOrder, "Please select a Work order")
                         Me.TAB_MAIN.SelectedTab = Me.TAB_WORKORDER
+                        Return
                     End If
                 Else
                     nbKit = InfoKit.NbKit
