@@ -369,17 +369,8 @@ Partial Public Class FRM_DELIVERY
 
 #Region "Fonctions lourdes"
     Private Sub GetExcClientInfos()
-        Try
-            ' On failure an error is shown and Commande keeps its previous value.
-            Commande = rs_ExchangeClient.getInfosDiversExcClientAsSRequisition(Expedition.m_idExc_CmdClient)
-        Catch ex As Exception
-            Dim ErreurMsg As New FRM_Erreur(ressource.GetString("Error_GettingDeliveryInfo"), _
-                           ex.Message & vbCr & ex.StackTrace, _
-                           ressource.GetString("Title_Receipt"), _
-                           FRM_Erreur.MessageErreurIcone.Error)
-            ErreurMsg.ShowDialog()
-            ErreurMsg.Dispose()
-        End Try
+        ' On failure the exception is passed on to the caller, whose handler shows the error.
+        Commande = rs_ExchangeClient.getInfosDiversExcClientAsSRequisition(Expedition.m_idExc_CmdClient)
     End Sub
 
     Private Sub GetWorkOrderInfos()
@@ -396,16 +387,8 @@ Partial Public Class FRM_DELIVERY
     End Sub
 
     Private Sub GetRepairRequisitionInfos()
-        Try
-            Commande = rs_RepairReq.getInfosDiversRepReqAsSRequisition(Expedition.m_idRep_CmdClient)
-        Catch ex As Exception
-            Dim ErreurMsg As New FRM_Erreur(ressource.GetString("Error_GettingDeliveryInfo"), _
-                           ex.Message & vbCr & ex.StackTrace, _
-                           ressource.GetString("Title_Receipt"), _
-                           FRM_Erreur.MessageErreurIcone.Error)
-            ErreurMsg.ShowDialog()
-            ErreurMsg.Dispose()
-        End Try
+        ' On failure the exception is passed on to the caller, whose handler shows the error.
+        Commande = rs_RepairReq.getInfosDiversRepReqAsSRequisition(Expedition.m_idRep_CmdClient)
     End Sub
 
     Private Sub GetRepairOrderInfos()
