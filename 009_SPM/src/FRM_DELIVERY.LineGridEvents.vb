@@ -425,9 +425,9 @@ Partial Public Class FRM_DELIVERY
                     End If
 
 
-                    ' The quantity is taken from the active cell, so this relies on the change
-                    ' coming from the user editing that cell.
-                    DernierneLigneQte = Me.FPS_DELIVERY_Sheet1.ActiveCell.Value
+                    ' The quantity is taken from the changed cell, whatever the source of the
+                    ' change.
+                    DernierneLigneQte = Qte
                     Dim LigneSplitModifiee As Boolean = False
 
                     ' A row that is not yet split becomes a group head, and the row below becomes
@@ -561,9 +561,9 @@ Partial Public Class FRM_DELIVERY
                         Dim FacteurConversion As Decimal
                         Dim PosRangPrincipale As Integer
 
-                        ' The search starts one row above the edited row, so the edited row itself
-                        ' is never taken as the principal row.
-                        PosRangPrincipale = e.Row - 1
+                        ' The search starts at the edited row, so an ordinary principal row is
+                        ' taken as its own principal row.
+                        PosRangPrincipale = e.Row
                         Do While Not LignePrincipale(PosRangPrincipale, FPS_DELIVERY_Sheet1) OrElse LigneSplit(PosRangPrincipale, FPS_DELIVERY_Sheet1)
                             PosRangPrincipale -= 1
                         Loop
