@@ -31,7 +31,6 @@ Partial Public Class FRM_DELIVERY
             End If
             If DroitsUtilisateur.Tables("CATEGORIES").Rows(i)("LIBELLE") = "Category_Receipt" Then
                 BTN_CREATERF.Visible = DroitsUtilisateur.Tables("CATEGORIES").Rows(i)("CREER")
-                CTXMNU_DELIVERY_VIEW_PN.Visible = DroitsUtilisateur.Tables("CATEGORIES").Rows(i)("CONSULTER")
             End If
         Next
 
