@@ -219,6 +219,7 @@ Partial Public Class FRM_DELIVERY
         SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_DELIVEREDCOND).Value = Expedition.Lignes(IndexLigne).ConditionExpediee
         ' The ordered UOM label is looked up through this row's delivered UOM combo. It falls back
         ' to the base UOM when no ordered UOM is set.
+        If Expedition.Lignes(IndexLigne).UOM IsNot Nothing Then
         If Expedition.Lignes(IndexLigne).IDUOMCommande <> 0 Then
             ' Récupérer UOM commandé  
             SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_ORDEREDUOM).Value = CType(FPS_DELIVERY_Sheet1.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_DELIVEREDUOM).CellType, CSpreadCombo).SearchValue(Expedition.Lignes(IndexLigne).IDUOMCommande)
@@ -226,12 +227,14 @@ Partial Public Class FRM_DELIVERY
             ' Par défaut l'IDUOM Base
             SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_ORDEREDUOM).Value = CType(FPS_DELIVERY_Sheet1.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_DELIVEREDUOM).CellType, CSpreadCombo).SearchValue(Expedition.Lignes(IndexLigne).IDUOMBase)
         End If
+        End If
         ' Récupérer UOM Expedie 
         If Expedition.Lignes(IndexLigne).IDUOMExpedition <> 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_DELIVEREDUOM).Value = Expedition.Lignes(IndexLigne).IDUOMExpedition
 
         Dim ValeurRapportCmd As Decimal
         ' Parcourir les UOM de la ligne pour déterminer 
         ' IDUOM : Valeur UOM commandé
+        If Expedition.Lignes(IndexLigne).UOM IsNot Nothing Then
         For indexUOM As Integer = 0 To Expedition.Lignes(IndexLigne).UOM.GetUpperBound(0)
             If SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_ORDEREDUOM).Value = Expedition.Lignes(IndexLigne).UOM(indexUOM).UOM Then
                 ValeurRapportCmd = Expedition.Lignes(IndexLigne).UOM(indexUOM).Valeur
@@ -249,19 +252,22 @@ Partial Public Class FRM_DELIVERY
                 End If
             End If
         Next
+        End If
 
         ' Récupérer l'index du IDUOM Expedie pour récupérer sa valeur rapport    
         Dim ValeurRapportExp As Decimal
         ' ValeurRapportExp stays 0 when IDUOMExpedition is not in the line's UOM list. The unit
-        ' price below divides by it, and Decimal division by 0 throws DivideByZeroException. As an
+        ' price below divides by it, so the price is shown only when that factor is not 0. As an
         ' example of that price, 5 with an ordered factor of 1 and a delivered factor of 10 shows
         ' 0.5.
+        If Expedition.Lignes(IndexLigne).UOM IsNot Nothing Then
         For indexUOM As Integer = 0 To Expedition.Lignes(IndexLigne).UOM.GetUpperBound(0)
             ' Récupérer la valeur du rapport délivré    
             If Expedition.Lignes(IndexLigne).IDUOMExpedition = Expedition.Lignes(IndexLigne).UOM(indexUOM).IDUOM Then
                 ValeurRapportExp = Expedition.Lignes(IndexLigne).UOM(indexUOM).Valeur
             End If
         Next
+        End If
 
         ' Ordered and remaining quantities are shown only on rows of main PNs.
         If Not LigneInterchange(IndexSpread, FPS_DELIVERY_Sheet1) Then
@@ -275,7 +281,7 @@ Partial Public Class FRM_DELIVERY
         End If
 
         ' Ajout du PrixUnitaire
-        If Expedition.Lignes(IndexLigne).PrixUnitaire <> 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_UNITPRICE).Value = Expedition.Lignes(IndexLigne).PrixUnitaire * ValeurRapportCmd / ValeurRapportExp
+        If Expedition.Lignes(IndexLigne).PrixUnitaire <> 0 AndAlso ValeurRapportExp <> 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_UNITPRICE).Value = Expedition.Lignes(IndexLigne).PrixUnitaire * ValeurRapportCmd / ValeurRapportExp
 
         ' Ajout de la qteExpediee
         If Expedition.Lignes(IndexLigne).QteExpediee <> 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_DELIVERY_DELIVEREDQTY).Value = Expedition.Lignes(IndexLigne).QteExpediee
