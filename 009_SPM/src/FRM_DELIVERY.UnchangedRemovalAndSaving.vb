@@ -128,7 +128,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
                 FPS_DELIVERY_Sheet1.Columns(indexColonne).Label = Expedition.Lignes(indexLigne).Caracteristiques(index).Caracteristique.Caracteristique
 
                 'Visibilité des colonnes porteuses de caractéristiques selon le choix utilisateur
-                FPS_DELIVERY_Sheet1.Columns(indexColonne).Visible = (FPS_COL_DELIVERY_CHARACTERISTIC_VISIBLE AndAlso FPS_DELIVERY_Sheet1.ColumnHeader.Cells(0, SAVE_FPS_COL_DELIVERY_PN).Tag = EtatColonne.Ouvert)
+                FPS_DELIVERY_Sheet1.Columns(indexColonne).Visible = (FPS_COL_DELIVERY_CHARACTERISTIC_VISIBLE AndAlso FPS_DELIVERY_Sheet1.ColumnHeader.Cells(0, SAVE_FPS_COL_DELIVERY_SN).Tag = EtatColonne.Ouvert)
 
                 FPS_DELIVERY_Sheet1.Columns(indexColonne).HorizontalAlignment = CellHorizontalAlignment.Right
                 FPS_DELIVERY_Sheet1.Columns(indexColonne).Locked = True
@@ -417,6 +417,7 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
                     FinAttente(False)
                 End If
             Catch SOAPex As System.Web.Services.Protocols.SoapException
+                FinAttente(False)
                 Dim Erreur As New FRM_Erreur(ressource.GetString("Error_SavingDelivery"), _
                                              SOAPex.Message & ControlChars.Cr & SOAPex.StackTrace, _
                                              ressource.GetString("Title_Delivery"), _
@@ -428,7 +429,9 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
 
             ' Si le numéro renvoyé par la procedure stockée est 0, cela signifie
             ' que l'expédition existe déjà
-            If nIdDelivery = 0 Then
+            If Not Flag_sauvegardeOk Then
+                Me.DialogResult = Windows.Forms.DialogResult.No
+            ElseIf nIdDelivery = 0 Then
                 Dim Erreur As New FRM_InfoErreur(ressource.GetString("Title_Delivery"), _
                 ressource.GetString("Error_ExistingDelivery"), 0, _
                 FRM_InfoErreur.MessageErreurIcone.Warning, TalvoVia.Mode.Aucun, False)
@@ -469,7 +472,9 @@ Partial Public Class FRM_DELIVERY : Inherits Form : Implements I_MdiDocument, ID
                 Flag_sauvegardeOk = False
             End Try
 
-            If nIDDelivery = 0 Then
+            If Not Flag_sauvegardeOk Then
+                Me.DialogResult = Windows.Forms.DialogResult.No
+            ElseIf nIDDelivery = 0 Then
 
                 Dim Erreur As New FRM_InfoErreur(ressource.GetString("Title_Delivery"), _
                 ressource.GetString("Error_ExistingDelivery"), 0, _
