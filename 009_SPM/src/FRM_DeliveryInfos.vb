@@ -129,7 +129,7 @@ Public Class FRM_DeliveryInfos
                 ' Remembers which child sheet was clicked. Add_Pn and the certification button
                 ' read the active row of this view.
                 e.View.Sheets(0).SelectionForeColor = e.View.Sheets(0).Rows(e.Row).ForeColor
-                If CTXMNU_ADD.Visible Then
+                If CTXMNU_ADD.Visible AndAlso ModeOuverture <> SPM_Core.Module1.ModeOuverture.LectureSeule Then
                     CTXMNU_ADD.Enabled = True
                 End If
             End If
@@ -277,6 +277,7 @@ Public Class FRM_DeliveryInfos
                 ' Modal and read-only, so this window waits until the certification dialog is
                 ' closed.
                 certif.ShowDialog()
+                certif.Dispose()
 
 
             End If
@@ -897,10 +898,15 @@ Public Class FRM_DeliveryInfos
                 ' double-click on a store row into no action.
                 Throw New Exception("++++Error : Double click en Parent line not allowed ++++++++++++++++++++")
             End If
+            If Not CTXMNU_ADD.Visible OrElse ModeOuverture = SPM_Core.Module1.ModeOuverture.LectureSeule Then
+                Exit Sub
+            End If
             ' Double-clicking a stock line adds it to the delivery and closes this window.
             Add_Pn()
             Close()
+        Catch ex As Exception When e.View.Parent Is Nothing
         Catch ex As Exception
+            Dim a As New FRM_Erreur(ex.Message, ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Delivery"), FRM_Erreur.MessageErreurIcone.[Error]) : a.ShowDialog() : a.Dispose()
         End Try
 
     End Sub
