@@ -612,7 +612,7 @@ Public Class FRM_DocListe
 
     ''' <summary>
     ''' This handler has no Handles clause and is reached only through a double-click. Errors are
-    ''' rethrown here, while the menu item's handler ctx_excFour_open_Click_1 discards them.
+    ''' rethrown here, while the menu item's handler ctx_excFour_open_Click_1 shows them in a message.
     ''' </summary>
     Private Sub ctx_excFour_Open_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
@@ -643,6 +643,7 @@ Public Class FRM_DocListe
             CDocMDI.open(Of FRM_ExcFour)(CInt(SelectedRow(0)))
             If m_mode <> EModeListe.Standard Then Me.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, GetLocalStr("Title_List_ExchangeOrder"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -740,7 +741,7 @@ Public Class FRM_DocListe
         ' example, 12.5 with "EUR" displays as "12.50 EUR".
         If grid_liste2.Columns(e.ColumnIndex).Name.ToUpper = "TOTALUNITCOST" Then
             Try
-                If e.Value IsNot DBNull.Value OrElse Not e.Value = 0 Then
+                If e.Value IsNot DBNull.Value AndAlso Not e.Value = 0 Then
                     e.Value = CDec(e.Value).ToString("0.00")
                     e.Value &= " " & grid_liste2.Rows(e.RowIndex).Cells("DEVISE").Value
                 End If
@@ -788,6 +789,7 @@ Public Class FRM_DocListe
             refreshData(True)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, GetLocalStr("Title_List_WorkOrder"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -809,6 +811,7 @@ Public Class FRM_DocListe
             refreshData(True)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, GetLocalStr("Title_List_WorkOrder"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
