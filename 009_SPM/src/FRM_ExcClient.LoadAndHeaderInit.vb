@@ -207,14 +207,15 @@ Partial Public Class FRM_ExcClient
     Private Sub updateDeviseClient()
 
         Dim iddeviseTiers As Integer = webCustomer.getDeviseTiers(m_exc.CMD.IDTIERS_CUSTOMER)
-        ' A customer currency locks the combo; otherwise the default is selected and the combo's
-        ' enabled state is left unchanged.
+        ' A customer currency locks the combo; otherwise the default is selected and the combo is
+        ' enabled again.
         If iddeviseTiers > 0 Then
             CBX_CURRENCY.Enabled = False
             CBX_CURRENCY.SelectedValue = iddeviseTiers
             m_exc.CMD.IDCURRENCY = CBX_CURRENCY.SelectedValue
         Else
             iddeviseTiers = GetIDDeviseDefaut()
+            CBX_CURRENCY.Enabled = True
             CBX_CURRENCY.SelectedValue = iddeviseTiers
             m_exc.CMD.IDCURRENCY = CBX_CURRENCY.SelectedValue
         End If
@@ -253,11 +254,15 @@ Partial Public Class FRM_ExcClient
             '-----| Sauvegarder le IDFORMAT et S'il n'y a pas de format -------------------'
             Dim dsSubType As DataSet
             ' When the site has no format for this sub-type, the method exits early: no number is
-            ' reserved, NUMDOC stays unset and nothing is accepted.
+            ' reserved, any previous number is cleared and nothing is accepted.
             dsSubType = webDocType.getFormatSubTypeDoc("ORD", m_strat.getSousTypeDoc(), CBX_SITE.SelectedValue)
 
             '-----| S'il n'y a pas de format -------------------'
-            If dsSubType.Tables(0).Rows.Count = 0 Then Exit Sub
+            If dsSubType.Tables(0).Rows.Count = 0 Then
+                TBX_NUMBER.Text = ""
+                m_exc.CMD.SetNUMDOCNull()
+                Exit Sub
+            End If
             m_exc.CMD.IDFORMAT = dsSubType.Tables(0).Rows(0)("IDFORMAT")
 
             '----| Création ou Recup NUMDOC si c'est un Update
@@ -265,7 +270,7 @@ Partial Public Class FRM_ExcClient
             m_exc.CMD.NUMDOC = TBX_NUMBER.Text
 
         Else
-            If Not m_exc.CMD.IsIDNUMDOCNull Then TBX_NUMBER.Text = m_exc.CMD.NUMDOC
+            If Not m_exc.CMD.IsNUMDOCNull Then TBX_NUMBER.Text = m_exc.CMD.NUMDOC
             BTN_NUMBER.Enabled = False
         End If
 
