@@ -73,6 +73,8 @@ Partial Public Class FRM_ExcClient
             cleRfDn = m_exc.Line.IDLGNE
         End If
 
+        If m_exc.Ligne Is Nothing Then Exit Sub
+
         Me.m_frmPNInfos.open(m_exc.Line.IDREF, m_exc.CMD.IDOUTLET, m_exc.CMD.IDSTATUT, cleRfDn)
 
         ' With repair types disabled, the dialog opens on the vendor tab with the line's current
