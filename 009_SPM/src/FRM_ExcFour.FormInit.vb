@@ -255,8 +255,8 @@ Partial Public Class FRM_ExcFour
     End Sub
     '##ModelId=4C702903025C
     Private Sub setFrais()
-        tbx_frais.Frais = m_eo.FraisManager.Frais
         If Not m_eo.FraisManager Is Nothing Then
+            tbx_frais.Frais = m_eo.FraisManager.Frais
             ' A fee manager already attached to the box is kept; only a missing one is filled in.
             If tbx_frais.FraisManager Is Nothing Then
                 tbx_frais.FraisManager = m_eo.FraisManager
