@@ -127,7 +127,8 @@ Partial Public Class FRM_ExcFour
             m_DSToCustomerChanged = False
 
         Catch ex As Exception
-            Throw ex
+            FinAttente(False)
+            Throw
         End Try
 
         FinAttente(False)
