@@ -172,10 +172,7 @@ Partial Public Class FRM_ExcFour
         results = Not Me.showSaveMessage
         If results Then Exit Sub
 
-        results = Not UsR_Transitaire1.isLoaded
-        If results Then
-            m_eo.Transitaire = UsR_Transitaire1.getTransitaire
-        End If
+        m_eo.Transitaire = UsR_Transitaire1.getTransitaire
 
         CPrinter.PrintWithTraces(New CExcFourPrinter(Me, m_eo))
 
