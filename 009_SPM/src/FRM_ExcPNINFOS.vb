@@ -27,14 +27,15 @@ Public Class FRM_ExcPNINFOS
     End Sub
 
     Public Sub open(idRef As Integer, idOutlet As Integer, idStatut As Integer, Optional idlgne As Integer = 0)
-        ' Compare before overwriting the stored ids, because a change of reference or outlet is
-        ' what forces a fresh query.
-        Dim refChanged As Boolean = m_idref <> idRef OrElse m_idoutlet <> idOutlet
+        ' Compare before overwriting the stored ids, because a change of reference, outlet or line
+        ' is what forces a fresh query.
+        Dim refChanged As Boolean = m_idref <> idRef OrElse m_idoutlet <> idOutlet OrElse m_idlgne <> idlgne
         m_idref = idRef
         m_idoutlet = idOutlet
         m_idlgne = idlgne
-        ' Statuses 113 to 129 and above 132 disable OK, while 130 to 132 and up to 112 leave it
-        ' unchanged.
+        ' Statuses 113 to 129 and above 132 disable OK, while 130 to 132 and up to 112 enable
+        ' it.
+        btn_ok.Enabled = True
         If idStatut < 130 And idStatut > 112 Then
             btn_ok.Enabled = False
         End If
