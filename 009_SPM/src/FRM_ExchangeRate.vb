@@ -193,6 +193,7 @@ Public Class FRM_ExchangeRate
             Dim FRM_Erreur As New FRM_Erreur(ressource.GetString("Error_GettingRatesStartingDate"), ex.Message & Chr(13) & ex.StackTrace, ressource.GetString("Title_ExchangeRates"), Global.SPM.FRM_Erreur.MessageErreurIcone.Error)
             FRM_Erreur.ShowDialog()
             FRM_Erreur.Dispose()
+            DateMin = DateLastUp
 
         End Try
 
@@ -421,7 +422,7 @@ Public Class FRM_ExchangeRate
     End Sub
 
     ''' <summary>
-    ''' Returns False only when the user cancels. Yes sends only the changed rows (GetChanges) with
+    ''' Returns False when the user cancels or the save fails. Yes sends only the changed rows (GetChanges) with
     ''' the selected reference id. The local DateEnCours hides the field, so the form's starting
     ''' date is not changed.
     ''' </summary>
@@ -440,6 +441,7 @@ Public Class FRM_ExchangeRate
                     Dim FRM_Erreur As New FRM_Erreur(ressource.GetString("Error_SavingExchangeRate"), ex.Message & Chr(13) & ex.StackTrace, ressource.GetString("Title_ExchangeRates"), Global.SPM.FRM_Erreur.MessageErreurIcone.Error)
                     FRM_Erreur.ShowDialog()
                     FRM_Erreur.Dispose()
+                    Return False
                 End Try
                 Changement = False
             ElseIf Reponse = Windows.Forms.DialogResult.No Then
