@@ -79,7 +79,7 @@ Public Class FRM_ExchangeRateImport
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If (MessageBox.Show(GetLocalStr("ECB_Import90"), "SPM", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = DialogResult.Yes) Then
-            update(TalvoVia.eRecuperationMode.ModeWeek)
+            update(TalvoVia.eRecuperationMode.Mode90jEuro)
         End If
     End Sub
 
