@@ -195,8 +195,9 @@ Partial Public Class FRM_ForwardAgent
       TBX_NOTE.Text = ForwardAgent.Commentaire
 
       ' An ID of 0 means no value, so the combo is left as it is. Otherwise items are selected one
-      ' by one until SelectedValue matches. If nothing matches, the loop ends with the last item
-      ' selected. Each assignment can raise the combo's selection-change events.
+      ' by one until SelectedValue matches. If nothing matches, the currency combo is then left
+      ' with no selection, while the combos below keep the last item selected. Each assignment
+      ' can raise the combo's selection-change events.
       If ForwardAgent.IDDevise <> 0 Then
          For Each item In CBX_CURRENCY.Items
             CBX_CURRENCY.SelectedItem = item
@@ -204,6 +205,9 @@ Partial Public Class FRM_ForwardAgent
                Exit For
             End If
          Next
+         If CBX_CURRENCY.SelectedValue <> ForwardAgent.IDDevise Then
+            CBX_CURRENCY.SelectedIndex = -1
+         End If
       End If
 
       ' Same search as the currency combo; a 0 ID skips it.
