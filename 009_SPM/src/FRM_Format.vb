@@ -614,6 +614,7 @@ Public Class FRM_Format
                     Format.Compteurs(IDCompteurSpread).NbDigit = CInt(FPS_FORMAT_Sheet1.Cells(I, FPS_COL_FORMAT_NBDIGIT).Value)
 
                 Case NSDocType.CCompteur.TypeDeCompteur.ChampNumerique
+                    Format.Compteurs(IDCompteurSpread).NbDigit = CInt(FPS_FORMAT_Sheet1.Cells(I, FPS_COL_FORMAT_NBDIGIT).Value)
             End Select
         Next I
     End Sub
