@@ -445,7 +445,11 @@ Partial Public Class FRM_ForwardAgent
     '***********************
     Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
         ' Opens the default mail program through a mailto link built from the address as typed.
-        System.Diagnostics.Process.Start("mailto:" & TBX_MAIN_MAIL.Text)
+        Try
+            System.Diagnostics.Process.Start("mailto:" & TBX_MAIN_MAIL.Text)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     '***** Commentaire *****
@@ -842,7 +846,11 @@ Partial Public Class FRM_ForwardAgent
         Dim k As Integer
 
         ' Adds up rows across all selection ranges to choose between the plural question and the
-        ' one naming the active row. With no selection the count is 0 and the active row is named.
+        ' one naming the active row. With no selection the active cell is selected first, so its
+        ' row is named and deleted.
+        If FPS_SITE_ADDRESS_Sheet1.GetSelections.Length = 0 Then
+            FPS_SITE_ADDRESS_Sheet1.AddSelection(FPS_SITE_ADDRESS_Sheet1.ActiveRowIndex, FPS_SITE_ADDRESS_Sheet1.ActiveColumnIndex, 1, 1)
+        End If
         For i As Integer = 0 To FPS_SITE_ADDRESS_Sheet1.GetSelections.GetUpperBound(0)
             nbitems = nbitems + FPS_SITE_ADDRESS_Sheet1.GetSelection(i).RowCount
         Next
