@@ -95,12 +95,13 @@ Partial Public Class FRM_GeneralData
                                 LibelleCond = Cond
                             End If
                         Catch exp As Web.Services.Protocols.SoapException
-                            Dim FErr As New FRM_Erreur(ressource.GetString("Title_Cond"), exp.Message & vbCr & exp.StackTrace, ressource.GetString("Title_Cond"), FRM_Erreur.MessageErreurIcone.Error)
+                            Dim FErr As New FRM_Erreur(ressource.GetString("Error_SavingCond"), exp.Message & vbCr & exp.StackTrace, ressource.GetString("Title_Cond"), FRM_Erreur.MessageErreurIcone.Error)
                             FErr.ShowDialog()
                             FErr.Dispose()
                         End Try
                     End If
                 End If
+                frmCond.Dispose()
             Case "Node_CertifCode"
                 '***Create Certif Code
                 Dim frmCertif As New FRM_Certification
