@@ -62,6 +62,7 @@ Partial Public Class FRM_GeneralData
                                 FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 2).Value = NewCurrency.TauxSecurite
                             End If
                         Catch soapEx As System.Web.Services.Protocols.SoapException
+                            Call FinAttente()
                             Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingCurrency"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_Currency"))
 
                             Call FrmError.ShowDialog()
@@ -83,7 +84,7 @@ Partial Public Class FRM_GeneralData
                 If frmCond.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Dim sCondition As String = Trim(frmCond.GetSetCondition)
                     Dim sPartsBase As String = Trim(frmCond.GetSetPartsBase)
-                    If Not sCondition = condition Or Not sPartsBase = condition Or sPartsBase = sCondition Then
+                    If Not sCondition = condition Or Not sPartsBase = partsBase Then
                         Try
                             Dim retour As Integer
                             Call DebutAttente()
@@ -95,9 +96,9 @@ Partial Public Class FRM_GeneralData
                             Else
                                 FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value = sCondition
                                 FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 2).Value = sPartsBase
-                                frmCond.Dispose()
                             End If
                         Catch soapEx As System.Web.Services.Protocols.SoapException
+                            Call FinAttente()
                             Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ExistingCond"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_Cond"))
                             Call FrmError.ShowDialog()
                             Call FrmError.Dispose()
@@ -105,6 +106,7 @@ Partial Public Class FRM_GeneralData
                     End If
 
                 End If
+                frmCond.Dispose()
             Case "Node_CertifCode"
                 Dim oldCertif As CertifCode
                 ' Column 2 holds the category id and column 3 its display name. Only the code and
@@ -137,6 +139,7 @@ Partial Public Class FRM_GeneralData
                                 FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 3).Value = NewCertif.Categorie
                             End If
                         Catch soapEx As System.Web.Services.Protocols.SoapException
+                            Call FinAttente()
                             Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingCertifCode"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_CertifCode"))
                             Call FrmError.ShowDialog()
                             Call FrmError.Dispose()
@@ -232,7 +235,10 @@ Partial Public Class FRM_GeneralData
                                         ' row could no longer be located.
                                         For j As Integer = 0 To FPS_GENERAL_DATA_Sheet1.RowCount - 1
                                             If FPS_GENERAL_DATA_Sheet1.Cells(j, 0).Value = FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value Then
+                                                Dim activeRow As Integer = FPS_GENERAL_DATA_Sheet1.ActiveRowIndex
                                                 FPS_GENERAL_DATA_Sheet1.RemoveRows(j, 1)
+                                                If j < activeRow Then FPS_GENERAL_DATA_Sheet1.ActiveRowIndex = activeRow - 1
+                                                Exit For
                                             End If
                                         Next
                                         ' The row now points at itself, like the other full
@@ -268,6 +274,7 @@ Partial Public Class FRM_GeneralData
 
 
                         Catch soapEx As System.Web.Services.Protocols.SoapException
+                            Call FinAttente()
                             Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingRelationTypeAlternate"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_RelationTypeAlternate"))
                             Call FrmError.ShowDialog()
                             Call FrmError.Dispose()
@@ -331,6 +338,7 @@ Partial Public Class FRM_GeneralData
                             FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value = NewValue
                         End If
                     Catch soapEx As System.Web.Services.Protocols.SoapException
+                        Call FinAttente()
                         Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingCustomerCategory"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_CustomerCategory"))
                         Call FrmError.ShowDialog()
                         Call FrmError.Dispose()
@@ -357,6 +365,7 @@ Partial Public Class FRM_GeneralData
                             FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value = NewValue
                         End If
                     Catch soapEx As System.Web.Services.Protocols.SoapException
+                        Call FinAttente()
                         Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingVendorCategory"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_VendorCategory"))
                         Call FrmError.ShowDialog()
                         Call FrmError.Dispose()
@@ -390,6 +399,7 @@ Partial Public Class FRM_GeneralData
                                 FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value = NewIncoterm.Libelle
                             End If
                         Catch soapEx As System.Web.Services.Protocols.SoapException
+                            Call FinAttente()
                             Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingIncoterms"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_Incoterms"))
                             Call FrmError.ShowDialog()
                             Call FrmError.Dispose()
@@ -421,6 +431,7 @@ Partial Public Class FRM_GeneralData
                             FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value = NewValue
                         End If
                     Catch soapEx As System.Web.Services.Protocols.SoapException
+                        Call FinAttente()
                         Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingInspection"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_Inspection"))
                         Call FrmError.ShowDialog()
                         Call FrmError.Dispose()
@@ -447,6 +458,7 @@ Partial Public Class FRM_GeneralData
                             FPS_GENERAL_DATA_Sheet1.Cells(FPS_GENERAL_DATA_Sheet1.ActiveRowIndex, 1).Value = NewValue
                         End If
                     Catch soapEx As System.Web.Services.Protocols.SoapException
+                        Call FinAttente()
                         Dim FrmError As New FRM_Erreur(ressource.GetString("Error_ModifyingInspection"), soapEx.Message & vbCr & soapEx.StackTrace, ressource.GetString("Title_Inspection"))
                         Call FrmError.ShowDialog()
                         Call FrmError.Dispose()
