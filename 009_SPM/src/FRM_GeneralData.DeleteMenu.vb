@@ -158,7 +158,7 @@ Partial Public Class FRM_GeneralData
 
                     Try
                         ' Shows the wait state while the service call blocks. FinAttente is
-                        ' reached only when the call returns.
+                        ' reached when the call returns or raises a fault.
                         DebutAttente()
                         ' A negative result means some items are still in use. That number is
                         ' handed to the info form, which shows the conflict. A zero or positive
@@ -171,6 +171,7 @@ Partial Public Class FRM_GeneralData
                             FrmErreur.Dispose()
                         End If
                     Catch ex As SoapException
+                        FinAttente(False)
                         Dim frm As New FRM_Erreur(ressource.GetString("Error_DeletingRelationTypeAlternate"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_RelationTypeAlternate"), FRM_Erreur.MessageErreurIcone.Error)
                         frm.ShowDialog()
                         frm.Dispose()
@@ -218,7 +219,7 @@ Partial Public Class FRM_GeneralData
 
                     Try
                         ' Shows the wait state while the service call blocks. FinAttente is
-                        ' reached only when the call returns.
+                        ' reached when the call returns or raises a fault.
                         DebutAttente()
                         ' The format service takes only the ids, with no parameter type, unlike
                         ' the general data service.
@@ -232,6 +233,7 @@ Partial Public Class FRM_GeneralData
                             frmErreur.Dispose()
                         End If
                     Catch ex As SoapException
+                        FinAttente(False)
                         Dim frmErreur As New FRM_Erreur(ressource.GetString("Error_DeletingFormat"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Format"), FRM_Erreur.MessageErreurIcone.Error)
                         frmErreur.ShowDialog()
                         frmErreur.Dispose()
@@ -278,7 +280,7 @@ Partial Public Class FRM_GeneralData
 
                     Try
                         ' Shows the wait state while the service call blocks. FinAttente is
-                        ' reached only when the call returns.
+                        ' reached when the call returns or raises a fault.
                         DebutAttente()
                         ' The sub-type service takes only the ids, with no parameter type, unlike
                         ' the general data service.
@@ -292,6 +294,7 @@ Partial Public Class FRM_GeneralData
                             frmErreur.Dispose()
                         End If
                     Catch ex As SoapException
+                        FinAttente(False)
                         Dim frmErreur As New FRM_Erreur(ressource.GetString("Error_DeletingDocSubType"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_DocSubType"), FRM_Erreur.MessageErreurIcone.Error)
                         frmErreur.ShowDialog()
                         frmErreur.Dispose()
