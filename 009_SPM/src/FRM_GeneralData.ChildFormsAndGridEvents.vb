@@ -327,7 +327,7 @@ Partial Public Class FRM_GeneralData
                     ' The wait state ends before the message box, so it is not shown behind a busy
                     ' cursor.
                     FinAttente(False)
-                    MsgBox(msg, GetLocalStr("Category_GeneralData"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    MessageBox.Show(msg, GetLocalStr("Category_GeneralData"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     ' True tells the caller to drop the edit instead of saving it.
                     Return True
                 End If
@@ -404,6 +404,7 @@ Partial Public Class FRM_GeneralData
                             End If
 
                         Catch ex As SoapException
+                            FinAttente(False)
                             Dim err = New FRM_Erreur(ressource.GetString("Error_ModifyingCountry"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Country"), FRM_Erreur.MessageErreurIcone.Error)
                             err.ShowDialog()
                             err.Dispose()
