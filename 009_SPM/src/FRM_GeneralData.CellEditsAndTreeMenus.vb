@@ -207,14 +207,16 @@ Partial Public Class FRM_GeneralData
         If FPS_GENERAL_DATA_Sheet1.ChildRelationCount > 0 Then
             For View As Integer = 0 To FPS_GENERAL_DATA_Sheet1.RowCount - 1
                 If FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).RowCount <> 0 Then
-                    ' Only FirstColumn of each extent is copied to the child view.
+                    ' Every column of each extent is copied to the child view.
                     For Each i As FarPoint.Win.Spread.ColumnWidthChangeExtents In e.ColumnList
-                        If i.FirstColumn = 2 Then
-                            ' La colonne du spread parent à une colonne suplementaire
-                            FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).Columns(i.FirstColumn).Width = FPS_GENERAL_DATA_Sheet1.Columns(i.FirstColumn).Width - FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).RowHeader.Columns(0).Width
-                        Else
-                            FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).Columns(i.FirstColumn).Width = FPS_GENERAL_DATA_Sheet1.Columns(i.FirstColumn).Width
-                        End If
+                        For c As Integer = i.FirstColumn To i.LastColumn
+                            If c = 2 Then
+                                ' La colonne du spread parent à une colonne suplementaire
+                                FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).Columns(c).Width = FPS_GENERAL_DATA_Sheet1.Columns(c).Width - FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).RowHeader.Columns(0).Width
+                            Else
+                                FPS_GENERAL_DATA_Sheet1.GetChildView(View, 0).Columns(c).Width = FPS_GENERAL_DATA_Sheet1.Columns(c).Width
+                            End If
+                        Next
                     Next
                 End If
             Next
