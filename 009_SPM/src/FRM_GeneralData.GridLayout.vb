@@ -466,8 +466,9 @@ Partial Public Class FRM_GeneralData
                     End Select
                 Next
 
-            ' Locations reuse the colsCond array and reassign only columns 0 and 1. The two
-            ' lists share that array, so whichever was chosen last determines its settings.
+            ' Locations reuse the colsCond array and reassign all three columns, the third one
+            ' hidden. The two lists share that array, so whichever was chosen last determines
+            ' its settings.
             Case "Node_Location"
                 colsCond(0).HeaderText = "IDLOCA"
                 colsCond(0).Visible = False
@@ -481,6 +482,12 @@ Partial Public Class FRM_GeneralData
                 colsCond(1).Champs = "LIBELLE"
                 colsCond(1).CellType = New TextCellType
                 colsCond(1).Locked = True
+                colsCond(2).HeaderText = "LIBELLE"
+                colsCond(2).Visible = False
+                colsCond(2).Width = FPS_COLWIDTH_ID
+                colsCond(2).Champs = "LIBELLE"
+                colsCond(2).CellType = New TextCellType
+                colsCond(2).Locked = True
                 InitSpread(FPS_GENERAL_DATA, colsCond, 0, OperationMode.ExtendedSelect, 18, True)
 
             ' The VISIBLE checkbox is the only unlocked column here. It becomes editable
