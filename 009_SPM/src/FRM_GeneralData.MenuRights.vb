@@ -28,15 +28,20 @@ Partial Public Class FRM_GeneralData
             End If
         Next
 
-        ' A node must be selected, otherwise reading Tag throws. A tag that matches no case
-        ' changes none of the five items, so they keep the state set for the previous node. The
-        ' menu still goes through MiseEnFormeMenu afterwards.
+        ' A node must be selected, otherwise reading Tag throws. All five items are hidden
+        ' first, so a tag that matches no case leaves them all hidden. The menu still goes
+        ' through MiseEnFormeMenu afterwards.
+        CTXMNU_DEL.Visible = False
+        CTXMNU_MODIFY.Visible = False
+        CTXMNU_NEW.Visible = False
+        CTXMNU_GENERATOR.Visible = False
+        CTXMNU_VISIBLE.Visible = False
         Select Case TREE_GENERAL_DATA.SelectedNode.Tag
 
             ' Every rights case below follows one rule. The first DROITS row whose IDCATEGORIE
             ' equals IDCategorie and whose LIBELLE equals the case's right label wins, and Exit
             ' For ignores any later row with the same pair. If no row matches, or DROITS is empty,
-            ' the loop body never runs and the items keep their previous visibility.
+            ' the loop body never runs and the items stay hidden.
             Case "Node_Currency"
                 'Gestion des droits sur les devises
                 For NumLigne = 0 To DroitsUtilisateur.Tables("DROITS").Rows.Count - 1
