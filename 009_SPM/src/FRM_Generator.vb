@@ -273,9 +273,8 @@ Public Class FRM_Generator
             If e.Column = 2 And FPS_GENERATOR_Sheet1.Cells(e.Row, 0).Value = ressource.GetString("Generator_NumericCounter") Then
                 If FPS_GENERATOR_Sheet1.Cells(e.Row, 2).Text <> "" Then
                     ' Digit count defaults to the length of the maximum: 250 gives 3, so 7 is
-                    ' later written "007". This reads the active cell, which is the cell just
-                    ' edited.
-                    FPS_GENERATOR_Sheet1.Cells(e.Row, 3).Value = Len(FPS_GENERATOR_Sheet1.ActiveCell.Text)
+                    ' later written "007". This reads the maximum cell of the changed row.
+                    FPS_GENERATOR_Sheet1.Cells(e.Row, 3).Value = Len(FPS_GENERATOR_Sheet1.Cells(e.Row, 2).Text)
                 Else
                     FPS_GENERATOR_Sheet1.Cells(e.Row, 3).Value = ""
                 End If
@@ -410,7 +409,6 @@ Public Class FRM_Generator
             ' Starting at the last row makes the rightmost part of the code vary fastest.
             IncrementeCompteur(TableauCompteurs.GetUpperBound(0))
             LSB_RESULTAT.Items.Add(i)
-            BTN_ADD.Enabled = True
             RaiseEvent ElementAjoute()
             ' Keeps this window and the progress form responsive, once per item.
             Application.DoEvents()
@@ -420,6 +418,7 @@ Public Class FRM_Generator
             Next cpt
         Loop
         LSB_RESULTAT.ResumeLayout()
+        BTN_ADD.Enabled = True
         MonFormulaire.Close()
 
 
@@ -496,7 +495,7 @@ Public Class FRM_Generator
                 Case ressource.GetString("Generator_AlphaCounter")
                     ' Compares character codes, so uppercase letters sort before lowercase and "a"
                     ' > "Z".
-                    If Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 1), FarPoint.Win.Spread.Cell).Value) > Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 2), FarPoint.Win.Spread.Cell).Value) Then
+                    If FPS_GENERATOR_Sheet1.Cells(cpt, 1).Text <> "" AndAlso FPS_GENERATOR_Sheet1.Cells(cpt, 2).Text <> "" AndAlso Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 1), FarPoint.Win.Spread.Cell).Value) > Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 2), FarPoint.Win.Spread.Cell).Value) Then
                         Erreur = -2
                     End If
                 Case ressource.GetString("Generator_NumericCounter")
