@@ -131,8 +131,9 @@ Public Class FRM_InfoErreur
                                     ressource.GetString("Title_ErrorInfo"), FRM_Erreur.MessageErreurIcone.Error)
                 frmErr.ShowDialog()
                 frmErr.Dispose()
+            Finally
+                Module1.FinAttente(False)
             End Try
-            Module1.FinAttente(False)
         End If
     End Sub
 
