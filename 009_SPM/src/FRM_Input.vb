@@ -64,7 +64,12 @@ Public Class FRM_Input
 
                 ' The decimal is stored back as text, so the value is normalized in the current
                 ' culture, e.g. "007" becomes "7".
-                ValeurRetour = CDec(TBX_VALEUR.Text)
+                Try
+                    ValeurRetour = CDec(TBX_VALEUR.Text)
+                Catch ex As OverflowException
+                    ErrorProvider1.SetError(TBX_VALEUR, ressource.GetString("Various_NumericField"))
+                    Exit Sub
+                End Try
                 Close()
             Case Else
                 ' In text mode an empty value is accepted, while numeric mode rejects it.
