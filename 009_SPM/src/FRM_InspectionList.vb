@@ -606,7 +606,8 @@ Public Class FRM_INSPECTIONLIST
     Private Sub TBX_CORRECTION_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                                             Handles TBX_CORRECTION.TextChanged, _
                                                     DTP_CORRECTION_DATE.ValueChanged, _
-                                                    DTP_CORRECTION_DATE.ValueChanged, _
+                                                    DTP_DEADLINE.ValueChanged, _
+                                                    DTP_DISCREPANCY_DATE.ValueChanged, _
                                                     TBX_DISCREPANCY.TextChanged, _
                                                     RDB_RETURN.CheckedChanged
 
