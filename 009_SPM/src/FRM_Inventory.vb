@@ -203,7 +203,7 @@ Public Class FRM_Inventory
                     ' e.g. 5 Mar picked at 10:15 becomes 5 Mar 23:59:59.
                     Dim myDate As Date = New Date(myDtp.Year, myDtp.Month, myDtp.Day, 23, 59, 59)
                     ' CInt(True) is -1 in VB, so the accounted-only flag is sent as -1 or 0.
-                    mySrCreateQuery = "EXEC GETOUTLETINVENTORY " & CInt(CBX_OUTLET.SelectedValue).ToString & "," & CInt(CHB_ONLYCOMPTABLE.Checked).ToString & ", '" & myDate & "'"
+                    mySrCreateQuery = "EXEC GETOUTLETINVENTORY " & CInt(CBX_OUTLET.SelectedValue).ToString & "," & CInt(CHB_ONLYCOMPTABLE.Checked).ToString & ", '" & myDate.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 Else
                     mySrCreateQuery = "EXEC GETOUTLETINVENTORY " & CInt(CBX_OUTLET.SelectedValue).ToString & "," & CInt(CHB_ONLYCOMPTABLE.Checked).ToString & ", null"
                 End If
@@ -218,7 +218,7 @@ Public Class FRM_Inventory
             If (DTP_Date.Checked = True) Then
                 Dim myDtp As Date = DTP_Date.Value
                 Dim myDate As Date = New Date(myDtp.Year, myDtp.Month, myDtp.Day, 23, 59, 59)
-                query = "EXEC GETSTOREINVENTORY " & CInt(CBX_STORE.SelectedValue).ToString & ", '" & myDate & "'"
+                query = "EXEC GETSTOREINVENTORY " & CInt(CBX_STORE.SelectedValue).ToString & ", '" & myDate.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Else
                 query = "EXEC GETSTOREINVENTORY " & CInt(CBX_STORE.SelectedValue).ToString & ", null"
             End If
