@@ -333,6 +333,16 @@ Public Class FRM_KitBuilderBak
         End Try
     End Sub
 
+    Private Sub TBX_NBR_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBX_NBR.TextChanged
+        If Not ChargementEnCours Then
+            Try
+                Me.m_WO.NbKit = CDec(Integer.Parse(TBX_NBR.Text))
+            Catch ex As Exception
+
+            End Try
+        End If
+    End Sub
+
     ''' <summary>
     ''' For an existing work order, the kit cannot be changed. For a new one, every top-level
     ''' control is disabled except kit entry, Choose and site, until a kit is chosen.
@@ -579,9 +589,11 @@ Public Class FRM_KitBuilderBak
     Private Sub TBX_UnitPrice_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TBX_UnitPrice.TextChanged
         Try
             Dim Val As Decimal
-            ' Parse errors are rethrown, not ignored as in TBX_NBR_KeyPress. Parsing runs before
-            ' the loading check. Decimal.Parse uses the current culture's decimal separator.
-            Val = CDec(Decimal.Parse(TBX_UnitPrice.Text))
+            ' Text that does not parse is ignored, as in TBX_NBR_KeyPress. Parsing runs before
+            ' the loading check. Decimal.TryParse uses the current culture's decimal separator.
+            If Not Decimal.TryParse(TBX_UnitPrice.Text, Val) Then
+                Return
+            End If
 
             If Not ChargementEnCours Then
                 Me.m_WO.UnitPrice = Val
