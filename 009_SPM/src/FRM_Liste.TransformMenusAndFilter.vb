@@ -31,6 +31,8 @@ Partial Public Class FRM_Liste
                 Dim frm As New FRM_Erreur(ressource.GetString("Error_SavingVendor"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Customer"), FRM_Erreur.MessageErreurIcone.Error)
                 frm.ShowDialog()
                 frm.Dispose()
+                FinAttente(False)
+                Exit Sub
             End Try
 
 
@@ -80,6 +82,8 @@ Partial Public Class FRM_Liste
                 Dim frm As New FRM_Erreur(ressource.GetString("Error_SavingCustomer"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Vendor"), FRM_Erreur.MessageErreurIcone.Error)
                 frm.ShowDialog()
                 frm.Dispose()
+                FinAttente(False)
+                Exit Sub
             End Try
 
 
@@ -247,6 +251,8 @@ Partial Public Class FRM_Liste
             Dim fm As New FRM_Erreur(ressource.GetString("Error_SavingInvoice"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Delivery"), FRM_Erreur.MessageErreurIcone.Error)
             fm.ShowDialog()
             fm.Dispose()
+            FinAttente(False)
+            Exit Sub
         End Try
         FinAttente(False)
         ' gestion des erreurs
