@@ -312,7 +312,7 @@ Partial Public Class FRM_Liste
                     CTXMNU_DUPLICATETO_CUSTOMER.Visible = DroitsUtilisateur.Tables("CATEGORIES").Rows(I).Item("CREER")
                 End If
             Next I
-        ElseIf TypeOf TypeDeListe Is FRM_Liste.Liste AndAlso TypeDeListe.TypeListe = True Then
+        ElseIf TypeOf TypeDeListe Is FRM_Liste.Liste AndAlso TypeDeListe.TypeListe = FRM_Liste.TypeListe.ListePN Then
             For I = 0 To DroitsUtilisateur.Tables("CATEGORIES").Rows.Count - 1
                 If DroitsUtilisateur.Tables("CATEGORIES").Rows(I).Item("LIBELLE") = "Category_PN" Then
                     iIndiceCategorie = I
