@@ -86,8 +86,9 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomersList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        ' Returning here skips FinAttente, the grid refill and the counter header,
+                        ' Returning here skips the grid refill and the counter header,
                         ' so the grid keeps the rows of the previous refresh.
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -824,7 +825,7 @@ Partial Public Class FRM_Liste
                         Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_REAL_VENDORINVOICE, New Integer() {0}, False, False)
                     Catch Ex As Exception
                         Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingInvoiceCount"), Ex.Message & vbCr & _
-                                            Ex.StackTrace, ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
+                                            Ex.StackTrace, ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
                         Exit Sub
@@ -1532,7 +1533,7 @@ Partial Public Class FRM_Liste
                     NewHyper = New FarPoint.Win.Spread.CellType.HyperLinkCellType
 
                     ' The link is set only when MAIL is not an empty string.
-                    If dtListe.Tables(0).Rows(i)("MAIL") <> "" Then
+                    If Not Convert.IsDBNull(dtListe.Tables(0).Rows(i)("MAIL")) AndAlso dtListe.Tables(0).Rows(i)("MAIL") <> "" Then
                         NewHyper.Text = dtListe.Tables(0).Rows(i)("MAIL")
                         NewHyper.Link = "mailto:" & dtListe.Tables(0).Rows(i)("MAIL")
                     End If
