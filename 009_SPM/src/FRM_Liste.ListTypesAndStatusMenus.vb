@@ -206,7 +206,11 @@ Partial Public Class FRM_Liste
             'Modif Customer invoice (15/01/2013)
             Dim reussite As Boolean = webCustomerInvoice.approveInvoice(idInvoice, User.Nom + " " + User.Prenom, User.IDUser)
             ' Updates the cell so the list shows the new status without being reloaded.
-            FPS_LISTE_Sheet1.Cells(FPS_LISTE_Sheet1.ActiveRowIndex, 4).Value = GetLocalStr("Status_Validated")
+            If reussite Then
+                FPS_LISTE_Sheet1.Cells(FPS_LISTE_Sheet1.ActiveRowIndex, 4).Value = GetLocalStr("Status_Validated")
+            Else
+                MessageBox.Show(GetLocalStr("INVOICE_CANTAPPROVE"))
+            End If
         Else
             MessageBox.Show(GetLocalStr("INVOICE_CANTAPPROVE"))
         End If
