@@ -157,11 +157,11 @@ Partial Public Class FRM_Liste
                                         Next
                                     Next
                                 Catch ex As Exception
-                                    ' After the error form is dismissed, execution falls through
-                                    ' to Close and BoutonSelectClick. The caller is still
-                                    ' notified, but only with the rows that were already stocked.
+                                    ' After the error form is dismissed, the form stays open and
+                                    ' no event is raised, as for a return of -1.
                                     Dim f As New FRM_Erreur(ressource.GetString("Error_ModifyingPN"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PN"), FRM_Erreur.MessageErreurIcone.Error)
                                     f.ShowDialog() : f.Dispose()
+                                    Exit Sub
                                 End Try
                             Else
                                 ' Cancelling drops the whole selection for the caller: no close
@@ -223,9 +223,8 @@ Partial Public Class FRM_Liste
 
                             If result = System.Windows.Forms.DialogResult.OK Then
                                 Try
-                                    ' Same outcomes as the part number case: -1 keeps the form
-                                    ' open with no event, and an exception still notifies the
-                                    ' caller with the stocked rows only.
+                                    ' Same outcomes as the part number case: -1 or an exception
+                                    ' keeps the form open with no event.
                                     If webPN.DeclarePNStore(tabPNKit, IDSitePN) = -1 Then
                                         MessageBox.Show(ressource.GetString("Error_NoDefaultStore"), ressource.GetString("Title_PN"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                         Exit Sub
@@ -247,6 +246,7 @@ Partial Public Class FRM_Liste
                                 Catch ex As Exception
                                     Dim f As New FRM_Erreur(ressource.GetString("Error_ModifyingPN"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PN"), FRM_Erreur.MessageErreurIcone.Error)
                                     f.ShowDialog() : f.Dispose()
+                                    Exit Sub
                                 End Try
                             Else
                                 ' Cancelling leaves the form open with no event, so the caller
@@ -895,7 +895,7 @@ Partial Public Class FRM_Liste
         ' by Close, so handlers must not touch the grid.
         If CloseWhenSelect Then Close()
 
-        ' Raised on every path that reaches this line, including after a failed store declaration.
+        ' Raised on every path that reaches this line.
         ' Handlers must read SelectedID here, because the next validation replaces it.
         RaiseEvent BoutonSelectClick(Me)
 
