@@ -50,7 +50,15 @@ Public Class FRM_ModifierPrixPN
         IdDevise = CMB_Currency.SelectedValue
         ' CDec parses with the current culture, so the decimal separator follows the user's
         ' settings.
-        Newprice = CDec(TBX_Newprice.Text)
+        Try
+            Newprice = CDec(TBX_Newprice.Text)
+        Catch excep As InvalidCastException
+            ' Keeps the dialog open so the user can correct the price.
+            Me.DialogResult = Windows.Forms.DialogResult.None
+            TBX_Newprice.SelectAll()
+            TBX_Newprice.Select()
+            Return
+        End Try
        
         Try
             webPN.ModifyPrice(Me.Idlgne, Newprice, IdDevise)
