@@ -65,9 +65,9 @@ Partial Public Class FRM_PN
             If DimensionInM = 0 Or TBX_BOX_LENGTH.Text = "" Or TBX_BOX_WIDTH.Text = "" Or TBX_BOX_HEIGHT.Text = "" Then
                 m_WeightKg = 0
             Else
-                ' Each dimension is divided by the unit factor before multiplying. For example, 60
+                ' Each dimension is multiplied by the unit factor before multiplying. For example, 60
                 ' x 40 x 50 in "cm" with factor 1 gives 120000.
-                m_WeightKg = Convert.ToDecimal(TBX_BOX_LENGTH.Text) / DimensionInM * Convert.ToDecimal(TBX_BOX_WIDTH.Text) / DimensionInM * Convert.ToDecimal(TBX_BOX_HEIGHT.Text) / DimensionInM
+                m_WeightKg = Convert.ToDecimal(TBX_BOX_LENGTH.Text) * DimensionInM * Convert.ToDecimal(TBX_BOX_WIDTH.Text) * DimensionInM * Convert.ToDecimal(TBX_BOX_HEIGHT.Text) * DimensionInM
             End If
             If WeightInKg = 0 Or TBX_BOX_WEIGHT.Text = "" Then
                 volume = 0
@@ -89,15 +89,15 @@ Partial Public Class FRM_PN
                 Case "m"
                     DimensionInM = 0.01D
                 Case "km"
-                    DimensionInM = 0.000001D
+                    DimensionInM = 0.00001D
                 Case "in"
-                    DimensionInM = 2.54D
+                    DimensionInM = 1 / 2.54D
                 Case "ft"
-                    DimensionInM = 30.48D
+                    DimensionInM = 1 / 30.48D
                 Case "yd"
-                    DimensionInM = 91.44D
+                    DimensionInM = 1 / 91.44D
                 Case "mi"
-                    DimensionInM = 160900
+                    DimensionInM = 1D / 160900D
             End Select
 
             '-- Conversion des masses
