@@ -302,7 +302,7 @@ Partial Public Class FRM_PN
 
         Try
             ' There is no check on Current here. Any failure in this block, including having no
-            ' current row, is caught below and ends the handler without a message.
+            ' current row, is caught below and reported to the user in a message box.
             Dim Row = CType(CType(m_gb_history.Bind.Current, DataRowView).Row, dts_vpn_history.TBL_VPN_HISTORYRow)
 
             ' Cases are tested in order and the first match wins. A type matching no constant
@@ -355,7 +355,7 @@ Partial Public Class FRM_PN
             End Select
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, ressource.GetString("Title_PN"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
