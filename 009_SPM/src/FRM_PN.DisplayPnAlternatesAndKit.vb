@@ -321,6 +321,7 @@ Partial Public Class FRM_PN
         Dim Nb As Integer
         Dim TabInter() As CInterchange
         Dim numPos As Integer
+        Dim numRow As Integer = 0
         Dim filter() As String
 
         DebutAttente()
@@ -355,15 +356,16 @@ Partial Public Class FRM_PN
                 ' in the index column, which keeps the row tied to EtatsInterchanges.
                 numPos = Me.m_IDRefFromIndex.IndexOf(TabInter(i).IDRef)
                 If numPos >= 0 Then
-                    FPS_ALTERNATE_Sheet1.Cells(i, FPS_COL_PN_ALTERNATE_INDEX).Value = numPos
-                    FPS_ALTERNATE_Sheet1.Cells(i, FPS_COL_PN_ALTERNATE_IDREF).Value = Me.PN.Interchanges(numPos).IDRef
-                    FPS_ALTERNATE_Sheet1.Cells(i, FPS_COL_PN_ALTERNATE_PN).Value = Me.PN.Interchanges(numPos).PN
-                    FPS_ALTERNATE_Sheet1.Cells(i, FPS_COL_PN_ALTERNATE_COMMENT).Value = Me.PN.Interchanges(numPos).Commentaire
+                    FPS_ALTERNATE_Sheet1.Cells(numRow, FPS_COL_PN_ALTERNATE_INDEX).Value = numPos
+                    FPS_ALTERNATE_Sheet1.Cells(numRow, FPS_COL_PN_ALTERNATE_IDREF).Value = Me.PN.Interchanges(numPos).IDRef
+                    FPS_ALTERNATE_Sheet1.Cells(numRow, FPS_COL_PN_ALTERNATE_PN).Value = Me.PN.Interchanges(numPos).PN
+                    FPS_ALTERNATE_Sheet1.Cells(numRow, FPS_COL_PN_ALTERNATE_COMMENT).Value = Me.PN.Interchanges(numPos).Commentaire
                     If PN.Interchanges(numPos).IDRelation <> 0 Then
-                        FPS_ALTERNATE_Sheet1.Cells(i, FPS_COL_PN_ALTERNATE_RELATION).Value = Me.PN.Interchanges(numPos).IDRelation
+                        FPS_ALTERNATE_Sheet1.Cells(numRow, FPS_COL_PN_ALTERNATE_RELATION).Value = Me.PN.Interchanges(numPos).IDRelation
                     Else
-                        FPS_ALTERNATE_Sheet1.Cells(i, FPS_COL_PN_ALTERNATE_RELATION).Value = -1
+                        FPS_ALTERNATE_Sheet1.Cells(numRow, FPS_COL_PN_ALTERNATE_RELATION).Value = -1
                     End If
+                    numRow += 1
                 Else
                     FPS_ALTERNATE_Sheet1.RowCount -= 1
                 End If
