@@ -67,8 +67,8 @@ Partial Public Class FRM_PN
 
 
       Dim i As Integer
-      ' This inner handler catches any exception, shows its dialog and carries on with the loop
-      ' below using whatever Ds held before.
+      ' This inner handler catches any exception, shows its dialog and skips the rest of the UOM
+      ' combo set-up.
       Try
         ' When useRS is True the UOM list is read from the server for PN.IDRef. Otherwise it is a
         ' copy of PN.ListeUOM, so the Ds work below does not touch the table PN holds.
@@ -82,7 +82,9 @@ Partial Public Class FRM_PN
         fErr = New FRM_Erreur(ressource.GetString("Error_GettingUOMList"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_PN"), FRM_Erreur.MessageErreurIcone.Error)
         fErr.ShowDialog()
         fErr.Dispose()
+        Ds = Nothing
       End Try
+      If Ds Is Nothing Then Exit Try
       ' A list with no rows gives ReDim ComboItem(-1), which is an empty array, so the loop below
       ' is skipped and the UOM combos end up with no items.
       ReDim ComboItem(Ds.Tables(0).Rows.Count - 1)
