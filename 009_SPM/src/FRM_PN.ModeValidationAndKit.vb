@@ -187,10 +187,11 @@ Partial Public Class FRM_PN
                                     FPS_PRICELIST_Sheet1.OperationMode = OperationMode.Normal
                                     FPS_PRICELIST_Sheet1.SelectionUnit = Model.SelectionUnit.Row
                                     FPS_PRICELIST_Sheet1.SelectionPolicy = Model.SelectionPolicy.MultiRange
+                                Else
+                                    ' This button is disabled when the right does not allow
+                                    ' modification.
+                                    BTN_CONVERTUOMBASE.Enabled = False
                                 End If
-                                ' This button is disabled whenever a Right_PriceList row
-                                ' exists, whatever its MODIFIER value.
-                                BTN_CONVERTUOMBASE.Enabled = False
                         End Select
                     End If
                 Next
@@ -541,7 +542,7 @@ Partial Public Class FRM_PN
                         MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 Else
                     ' The server decides whether repairable may be cleared. If not, the box
-                    ' stays unchecked, no message is shown and Changement is not set.
+                    ' is checked again, no message is shown and Changement is not set.
                     Dim bIsAllowed As Boolean = webPN.isAllowedToChangeRepairable(PN.IDRef)
                     If bIsAllowed Then
                         If MessageBox.Show(GetLocalStr("PN_AltSetNotRepairable"), _
@@ -554,10 +555,12 @@ Partial Public Class FRM_PN
                             ' because of m_chbRep.
                             CHB_REPAIRABLE.Checked = True
                         End If
+                    Else
+                        CHB_REPAIRABLE.Checked = True
                     End If
                 End If
             Else
-                If MessageBox.Show(GetLocalStr("PN_AltSetRepairable"), _
+                If chb_rotable.Checked OrElse MessageBox.Show(GetLocalStr("PN_AltSetRepairable"), _
                            GetLocalStr("Title_PN"), _
                            MessageBoxButtons.OKCancel, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.OK Then
                     PN.Reparable = True
