@@ -192,6 +192,7 @@ Partial Public Class FRM_PN
             Dim Erreur As New FRM_Erreur(ressource.GetString("Error_RemovingAlternate"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Alternate"), FRM_Erreur.MessageErreurIcone.Error)
             Erreur.ShowDialog()
             Erreur.Dispose()
+            Return
         End Try
 
         ' The alternate counter is decremented whichever branch was taken above.
@@ -287,7 +288,7 @@ Partial Public Class FRM_PN
 
         FPS_KIT_Sheet1.Cells(Rang, SAVE_FPS_COL_PN_KIT_PN).Value = PN.PN
 
-        FPS_KIT_Sheet1.SortRows(FPS_COL_PN_ALTERNATE_PN, True, True)
+        FPS_KIT_Sheet1.SortRows(SAVE_FPS_COL_PN_KIT_PN, True, True)
         ChangementKit = True
         Changement = True
 
