@@ -511,7 +511,7 @@ Public Class FRM_POStatus
                 If Not m_options.pn = Nothing Then
                     ' The typed part number goes through a Replace with m_interferChar before the
                     ' prefix test against the trimpn column.
-                    If Not CType(dr("trimpn"), System.String).StartsWith(m_options.pn.Replace(m_interferChar.ToCharArray(), "")) Then
+                    If Not CType(dr("trimpn"), System.String).StartsWith(String.Join("", m_options.pn.Split(m_interferChar.ToCharArray()))) Then
                         passeFiltre = False
                     End If
                 End If
@@ -1067,13 +1067,13 @@ Public Class FRM_POStatus
             ErrorProvider1.SetError(tbx_CustomerCode, GetLocalStr("POStatus_InvalidCustomer"))
             valide = False
         End If
+        If valide Then
+            InitErrorProvider()
+        End If
+
         If Not (m_options.PO = "" OrElse m_options.requisition = "") Then
             ErrorProvider1.SetIconAlignment(tbx_Requisition, ErrorIconAlignment.MiddleLeft)
             ErrorProvider1.SetError(tbx_Requisition, GetLocalStr("POStatus_OnlyOneMustBeSelected"))
-        End If
-
-        If valide Then
-            InitErrorProvider()
         End If
 
         Return valide
@@ -1363,7 +1363,7 @@ Public Class FRM_POStatus
             Exit Sub
         End If
 
-        setSpreadObsolete(False)
+        setSpreadObsolete(True)
 
         If m_chargementEnCours OrElse tbx_Requisition.Text = "" Then Exit Sub
 
@@ -1621,16 +1621,17 @@ Public Class FRM_POStatus
     End Sub
 
     ''' <summary>
-    ''' Enables each open item from the data of the clicked row. This replaces what
-    ''' initModeOuverture set from the user's rights.
+    ''' Enables each open item from the data of the clicked row, within what
+    ''' initModeOuverture sets from the user's rights.
     ''' </summary>
     Private Sub FPS_RESULT_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_RESULT.CellClick
         FPS_RESULT_Sheet1.ActiveRowIndex = e.Row
         FPS_RESULT_SelectionChanged(Nothing, Nothing)
-        ctxmnu_open_req.Enabled = Not getNumdoc(col_Requisition, e.Row) = ""
-        ctxmnu_open_PO.Enabled = Not getNumdoc(col_AeroPO, e.Row) = ""
-        ctxmnu_open_PN.Enabled = Not getNumdoc(col_PartNumber, e.Row) = ""
-        ctxmnu_open_Invoice.Enabled = FPS_RESULT_Sheet1.Cells(e.Row, col_Invoice).Value <> ""
+        initModeOuverture()
+        ctxmnu_open_req.Enabled = ctxmnu_open_req.Enabled AndAlso Not getNumdoc(col_Requisition, e.Row) = ""
+        ctxmnu_open_PO.Enabled = ctxmnu_open_PO.Enabled AndAlso Not getNumdoc(col_AeroPO, e.Row) = ""
+        ctxmnu_open_PN.Enabled = ctxmnu_open_PN.Enabled AndAlso Not getNumdoc(col_PartNumber, e.Row) = ""
+        ctxmnu_open_Invoice.Enabled = ctxmnu_open_Invoice.Enabled AndAlso FPS_RESULT_Sheet1.Cells(e.Row, col_Invoice).Value <> ""
     End Sub
 
     Private Sub afficheIcones()
