@@ -89,18 +89,20 @@ Public Class FRM_Publication
     End Sub
 
     Private Sub BTN_EXECUTEREQUEST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_EXECUTEREQUEST.Click
-        ' Paired with FinAttente below, which runs only after the request has returned.
+        ' Paired with FinAttente below, which runs once the request has returned or failed.
         DebutAttente()
         Dim myds As DataSet = Nothing
-        If RadioButton1.Checked = True Then
-            ' The chosen stored procedure alone decides the export format; both results fill the
-            ' same grid.
-            myds = webFreeRequest.ExecuteRequest("EXEC GETEXTRACTILS")
-        ElseIf RadioButton2.Checked = True Then
-            myds = webFreeRequest.ExecuteRequest("EXEC GETEXTRACTPARTSBASE")
-        End If
-
-        FinAttente(True)
+        Try
+            If RadioButton1.Checked = True Then
+                ' The chosen stored procedure alone decides the export format; both results fill the
+                ' same grid.
+                myds = webFreeRequest.ExecuteRequest("EXEC GETEXTRACTILS")
+            ElseIf RadioButton2.Checked = True Then
+                myds = webFreeRequest.ExecuteRequest("EXEC GETEXTRACTPARTSBASE")
+            End If
+        Finally
+            FinAttente(True)
+        End Try
 
         ' Only the first table of the returned set is counted, and the count is set before the
         ' grid is bound.
