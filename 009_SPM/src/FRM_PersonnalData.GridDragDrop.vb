@@ -79,9 +79,9 @@ Partial Public Class FRM_PersonnalData
         End Select
 
 
-        ' A drop is accepted only when both the block's last row and the destination's first row
+        ' A drop is accepted only when both the block's first row and the destination's first row
         ' are at or below this index. That keeps the leading rows of the top-level sheet in place.
-        If (e.RowEnd >= InfoMinDragDrop AndAlso e.DestinationRowBegin >= InfoMinDragDrop) Then
+        If (e.RowBegin >= InfoMinDragDrop AndAlso e.DestinationRowBegin >= InfoMinDragDrop) Then
 
             ' Number of rows in the dragged block. For example, RowBegin 4 and RowEnd 6 give 3
             ' rows.
