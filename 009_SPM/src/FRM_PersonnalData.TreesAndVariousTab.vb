@@ -665,12 +665,12 @@ Partial Public Class FRM_PersonnalData
             ' other label only set ChangementDivers.
             Select Case libelle
                 Case ressource.GetString("Params_TimerWait")
-                    ' The new value comes from the active cell and is written to the timer setting
+                    ' The new value comes from the changed cell and is written to the timer setting
                     ' at once, before any save.
-                    K_TIMER_WAIT = FPS_PREFVARIOUS_Sheet1.ActiveCell.Value
+                    K_TIMER_WAIT = FPS_PREFVARIOUS_Sheet1.Cells(e.Row, e.Column).Value
 
                 Case ressource.GetString("Params_TimerFilter")
-                    K_TIMER_FILTER = FPS_PREFVARIOUS_Sheet1.ActiveCell.Value
+                    K_TIMER_FILTER = FPS_PREFVARIOUS_Sheet1.Cells(e.Row, e.Column).Value
 
             End Select
 
