@@ -169,10 +169,11 @@ Public Class FRM_PriceListChecking
             Exit Sub
         End If
 
-        ' Leaving edit mode commits a value still being edited in the condensed-code and unit
-        ' grids before their cells are read below.
+        ' Leaving edit mode commits a value still being edited in the condensed-code, unit and
+        ' description grids before their cells are read below.
         Me.FPS_PLC_COND.EditMode = False
         Me.FPS_PLC_UOM.EditMode = False
+        Me.FPS_PLC_DESC.EditMode = False
 
         'Demande à l'utilisateur s'il veut valider ses choix || Ask the user to confirm the choices
         Dim Rep As Integer
