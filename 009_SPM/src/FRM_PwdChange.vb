@@ -40,6 +40,9 @@ Public Class FRM_PwdChange
                 InitErrorProvider()
                 If VerifValeurs() Then
                     EnregistrePassword()
+                    If User.Password <> EncryptData(TBX_NEWPWD.Text) Then
+                        e.Cancel = True
+                    End If
                 Else
                     e.Cancel = True
                 End If
@@ -74,11 +77,11 @@ Public Class FRM_PwdChange
     Private Sub EnregistrePassword()
         DebutAttente()
 
-        ' User.Password is set before the call, so it holds the new value even when the service
-        ' call fails.
-        User.Password = EncryptData(TBX_NEWPWD.Text)
+        ' User.Password is set only after the service call succeeds, so it keeps the old value
+        ' when the call fails.
         Try
-            webUser.ModifyPassword(User.IDUser, User.Password)
+            webUser.ModifyPassword(User.IDUser, EncryptData(TBX_NEWPWD.Text))
+            User.Password = EncryptData(TBX_NEWPWD.Text)
         Catch ex As Exception
             Dim myError As New FRM_Erreur(ressource.GetString("Error_ModifyingPassword"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_User"), FRM_Erreur.MessageErreurIcone.Error)
             myError.ShowDialog()
