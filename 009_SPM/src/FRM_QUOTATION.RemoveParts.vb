@@ -166,7 +166,7 @@ Partial Public Class FRM_QUOTATION
                                         If Not LO_CollectionLigneSpreadMAJ.Contains(LO_CollectionRowSelected.Item(L_intCptLigneSup)) Then LO_CollectionLigneSpreadMAJ.Add(LO_CollectionRowSelected.Item(L_intCptLigneSup))
                                         If Not LO_CollectionLigneSpreadASup.Contains(LO_CollectionRowSelected.Item(L_intCptLigneSup)) Then LO_CollectionLigneSpreadASup.Add(LO_CollectionRowSelected.Item(L_intCptLigneSup))
                                     Next
-                                    SheetView.RemoveSpanCell(L_intIndexLignePN + 1, SAVE_FPS_COL_QUOTATION_PN_SELECTION)
+                                    SheetView.RemoveSpanCell(L_intIndexLignePN + 1, SAVE_FPS_COL_QUOTATION_PN_SELECTION + 1)
                                     SheetView.AddSpanCell(LO_CollectionRow.Item(0), SAVE_FPS_COL_QUOTATION_PN_SELECTION + 1, LO_CollectionRow.Item(LO_CollectionRow.Count - 1) - LO_CollectionRow.Item(0) + 1, K_COLSPAN)
                                 ElseIf LO_CollectionRow.Count = 1 Then
                                     TransformSplitToMain(LO_CollectionRow.Item(0), L_intIndexLignePN, SheetView, LO_CollectionLigneSpreadASup, LO_CollectionLigneSpreadMAJ)
@@ -270,7 +270,7 @@ Partial Public Class FRM_QUOTATION
                                     End If
                                     If Not LO_CollectionLigneSpreadASup.Contains(L_intIndexCpt) Then LO_CollectionLigneSpreadASup.Add(L_intIndexCpt)
                                     L_intIndexCpt += 1
-                                    While SheetView.Cells(L_intIndexCpt, SAVE_FPS_COL_QUOTATION_PN_PN).Value = Nothing
+                                    While L_intIndexCpt < SheetView.RowCount AndAlso SheetView.Cells(L_intIndexCpt, SAVE_FPS_COL_QUOTATION_PN_PN).Value = Nothing
                                         If Not LO_CollectionLigneSpreadMAJ.Contains(L_intIndexCpt) Then LO_CollectionLigneSpreadMAJ.Add(L_intIndexCpt)
                                         If Not LO_CollectionLigneSpreadASup.Contains(L_intIndexCpt) Then LO_CollectionLigneSpreadASup.Add(L_intIndexCpt)
                                         SupprimerKit(SheetView, L_intIndexCpt)
@@ -474,7 +474,7 @@ Partial Public Class FRM_QUOTATION
                                         End If
                                         L_intIndexCpt += 1
                                     End While
-                                    SupprimerKit(SheetView, L_intIndexCpt)
+                                    SupprimerKit(SheetView, L_IntIndexLigneUnknow)
                                 End If
                             End If
                         End If
