@@ -168,14 +168,14 @@ Partial Public Class FRM_QUOTATION
         If ComboSpreadQuotationSaleUOM IsNot Nothing AndAlso SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).Value <> 0 Then
             Dim myNumcell As New FarPoint.Win.Spread.CellType.NumberCellType
             myNumcell.DecimalPlaces = 0
-            ' CType to Integer rounds the stored quantity, and an empty cell becomes 0.
-            SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_QTY).Value = CType((SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_QTY).Value), Integer)
             ' The combo index is used directly as an index into the line's UOM array. This holds
             ' only while the combo items are built in the same order as that array, as done at the
             ' top of this method.
             If ComboSpreadQuotationSaleUOM.getIndexFromValue(CType((SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).Value), Integer)) >= 0 Then
                 If CType(Quotation.Lignes(IndexLigne), CLigneDevisClient).UOM(CInt(ComboSpreadQuotationSaleUOM.getIndexFromValue(CType((SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).Value), Integer)))).Divisible Then myNumcell.DecimalPlaces = 2
             End If
+            ' CType to Integer rounds the stored quantity when the UOM is not divisible, and an empty cell becomes 0.
+            If myNumcell.DecimalPlaces = 0 Then SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_QTY).Value = CType((SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_QTY).Value), Integer)
             SheetView.Cells(IndexSpread, SAVE_FPS_COL_QUOTATION_PN_QTY).CellType = myNumcell
         End If
 
