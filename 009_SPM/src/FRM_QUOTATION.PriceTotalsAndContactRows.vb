@@ -108,10 +108,10 @@ Partial Public Class FRM_QUOTATION
 
                         If CBool(Me.FPS_PN_Sheet1.Cells(numLigneDebut, SAVE_FPS_COL_QUOTATION_PN_SELECTION).Value) = True Then
 
-                            ' Every selected line of a group is added, converted from the currency
-                            ' of the first row after the group line at that row's exchange rate
+                            ' Every selected line of a group is added, converted from its own
+                            ' sale currency at its own exchange rate
                             ' date.
-                            montantTotalHT += m_InfosTauxConversion.ConversionDevise(CDec(Me.FPS_PN_Sheet1.Cells(numLigneDebut, SAVE_FPS_COL_QUOTATION_PN_TOTALDISCOUNTEDSALEPRICE).Value), CInt(Me.FPS_PN_Sheet1.Cells(numLigneFin, SAVE_FPS_COL_QUOTATION_PN_SALEUNITPRICE_CURRENCY).Value), CInt(CBX_CURRENCY.SelectedValue), exchangeRateDateAu, True)
+                            montantTotalHT += m_InfosTauxConversion.ConversionDevise(CDec(Me.FPS_PN_Sheet1.Cells(numLigneDebut, SAVE_FPS_COL_QUOTATION_PN_TOTALDISCOUNTEDSALEPRICE).Value), CInt(Me.FPS_PN_Sheet1.Cells(numLigneDebut, SAVE_FPS_COL_QUOTATION_PN_SALEUNITPRICE_CURRENCY).Value), CInt(CBX_CURRENCY.SelectedValue), exchangeRateDateDU, True)
 
                         End If
 
