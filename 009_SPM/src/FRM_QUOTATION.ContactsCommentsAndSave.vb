@@ -509,7 +509,7 @@ Partial Public Class FRM_QUOTATION
 
     Private Sub SaveEtats()
         ' Clone copies only the outer array. For the jagged EtatsCommentaires, the inner arrays
-        ' are the same objects as in the saved copy.
+        ' are cloned one by one as well.
         If EtatsLignes IsNot Nothing Then
             EtatsLignesSave = EtatsLignes.Clone
         End If
@@ -518,6 +518,11 @@ Partial Public Class FRM_QUOTATION
         End If
         If EtatsCommentaires IsNot Nothing Then
             EtatsCommentairesSave = EtatsCommentaires.Clone
+            For i As Integer = 0 To EtatsCommentaires.GetUpperBound(0)
+                If EtatsCommentaires(i) IsNot Nothing Then
+                    EtatsCommentairesSave(i) = EtatsCommentaires(i).Clone
+                End If
+            Next
         End If
     End Sub
 
