@@ -186,6 +186,7 @@ Partial Public Class FRM_QUOTATION
                 UpdateColonneFromDateTauxChange(IndexLigneSpread, IndexLigneData, DatePickerForm.ExchRateDate)
             End If
         End If
+        DatePickerForm.Dispose()
     End Sub
 
 #End Region
