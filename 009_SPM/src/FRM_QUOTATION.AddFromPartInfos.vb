@@ -125,8 +125,8 @@ Partial Public Class FRM_QUOTATION
                         If IsLigneASplitter(fpsQuoteDetail, iref, IDPN, CInt(InfosPN.Item(0)(2))) Then
                             IndexPere = iref
                             ' With an entry line id, an identical line is found by comparing the
-                            ' IDLGNE column, read from FPS_PN_Sheet1, with that id.
-                            If FPS_PN_Sheet1.Cells(iref, SAVE_FPS_COL_QUOTATION_PN_IDLGNE).Value = InfosPN.Item(0)(8) Then
+                            ' IDLGNE column, read from the current sheet, with that id.
+                            If fpsQuoteDetail.Cells(iref, SAVE_FPS_COL_QUOTATION_PN_IDLGNE).Value = InfosPN.Item(0)(8) Then
                                 bHasrelation = True
                             End If
                         End If
@@ -185,7 +185,7 @@ Partial Public Class FRM_QUOTATION
 
                     If IsLigneASplitter(fpsQuoteDetail, ligneDebutGroup, IDPN, CInt(InfosPN.Item(0)(2))) Then
                         IndexPere = ligneDebutGroup
-                        If FPS_PN_Sheet1.Cells(ligneDebutGroup, SAVE_FPS_COL_QUOTATION_PN_IDLGNE).Value = InfosPN.Item(0)(8) Then
+                        If fpsQuoteDetail.Cells(ligneDebutGroup, SAVE_FPS_COL_QUOTATION_PN_IDLGNE).Value = InfosPN.Item(0)(8) Then
                             bHasrelation = True
                         End If
                     End If
@@ -373,8 +373,8 @@ Partial Public Class FRM_QUOTATION
 
                         Try
                             ' Fetches the interchanges of IDPN for the selected site. On failure
-                            ' the error dialog is shown and execution continues after the Try
-                            ' block.
+                            ' the error dialog is shown and the method ends without adding
+                            ' anything.
                             lignePN = webQuotation.getInterchangePN(New Integer() {IDPN}, CInt(CBX_SITE.SelectedValue), 0)
                         Catch ex As Exception
                             Dim e As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), _
@@ -383,6 +383,8 @@ Partial Public Class FRM_QUOTATION
 
                             e.ShowDialog()
                             e.Dispose()
+                            ChargementEnCours = False
+                            Exit Sub
                         End Try
 
                         'en premiere etape on recupere la valeur de nr item
@@ -535,7 +537,7 @@ Partial Public Class FRM_QUOTATION
                         CType(Quotation.Lignes(nbrelignequotenew), CLigneDevisClient).IDLigneEntree = CInt(InfosPN.Item(0)(8))
 
                         CType(Quotation.Lignes(nbrelignequotenew), CLigneDevisClient).m_ExchangeRateDate = Date.Now
-                        CType(Quotation.Lignes(nbrelignequotenew), CLigneDevisClient).m_Item = CType(Quotation.Lignes(PreviousRow), CLigneDevisClient).m_Item
+                        CType(Quotation.Lignes(nbrelignequotenew), CLigneDevisClient).m_Item = CType(Quotation.Lignes(CInt(fpsQuoteDetail.Cells(PreviousRow, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).m_Item
 
                         'Dans le cas d'un PN standard
                         If Not pnStock Then
