@@ -14,7 +14,7 @@ Partial Public Class FRM_QUOTATION
 #Region "context menu"
 
     Private Sub ModifiNumeroItem()
-        Dim f As New FRM_ItemQTN
+        Using f As New FRM_ItemQTN
         Dim IdxSprd As Integer = GetFirstSelectedGroupeLine_SpreadIndex()
         Dim nr As Integer = GetNrItem(IdxSprd)
 
@@ -41,6 +41,7 @@ Partial Public Class FRM_QUOTATION
         'affiche les nouveau numeros d'item
         AfficheNumerosItem(FPS_PN.ActiveSheet)
 
+        End Using
     End Sub
 
     Private Sub CTXMNU_QUOTATION_ITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_QUOTATION_ITEM.Click
