@@ -311,7 +311,7 @@ Partial Public Class FRM_QUOTATION
         Try
             Dim Infos As CCoordonnees = webCoord.getDefautInfos(Quotation.IDClient, "F"c)
             ' An unnamed site is shown with the main-site label.
-            If Infos.NomSite = "" Then Infos.NomSite = ressource.GetString("Various_MainSite")
+            If Infos IsNot Nothing AndAlso Infos.NomSite = "" Then Infos.NomSite = ressource.GetString("Various_MainSite")
             If Not Infos Is Nothing Then AfficheInfosCoord("F"c, Infos)
             TABINVOICINGDejaActive = True  'On initalise l'affichage car on affiche les coord par défaut tout seul
         Catch ex As Exception
@@ -322,7 +322,7 @@ Partial Public Class FRM_QUOTATION
 
         Try
             Dim Infos As CCoordonnees = webCoord.getDefautInfos(Quotation.IDClient, "L"c)
-            If Infos.NomSite = "" Then Infos.NomSite = ressource.GetString("Various_MainSite")
+            If Infos IsNot Nothing AndAlso Infos.NomSite = "" Then Infos.NomSite = ressource.GetString("Various_MainSite")
             If Not Infos Is Nothing Then AfficheInfosCoord("L"c, Infos)
             TABDELIVERYDejaActive = True
         Catch ex As Exception
@@ -426,9 +426,11 @@ Partial Public Class FRM_QUOTATION
                 Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
                 win_erreur0101.ShowDialog()
                 win_erreur0101.Dispose()
+                FinAttente(False)
+                Exit Sub
             End Try
 
-            Dim TblTemp(infosStock.Tables(0).Rows.Count) As CLigneQuotation
+            Dim TblTemp(infosStock.Tables(0).Rows.Count - 1) As CLigneQuotation
             For i As Integer = 0 To Infos.Rows.Count - 1
                 Dim nvLigne As CLigneQuotation = New CLigneQuotation
                 nvLigne.IDPN = CInt(Infos.Rows(i)("IDREF2"))
@@ -459,6 +461,8 @@ Partial Public Class FRM_QUOTATION
             Next
 
             Dim taille As Integer
+            If Quotation.Lignes IsNot Nothing Then taille = Quotation.Lignes.GetUpperBound(0) + 1
+            ReDim Preserve Quotation.Lignes(taille + TblTemp.Length - 1)
             TblTemp.CopyTo(Quotation.Lignes, taille)
             TblTemp = Nothing
 
@@ -523,6 +527,7 @@ Partial Public Class FRM_QUOTATION
         ' ajout des lignes
         Dim incremantInsertRowIndex As Integer
         For Each libelle As String In libelle_PN
+            incremantInsertRowIndex = 0
             If Liste(i) > 0 Then 'on traite les PN connues
                 incremantInsertRowIndex = AjouteListePn(New Integer() {Liste(i)}, idxSpread_debutGroupeActif, LastRangInsertedOrAdded, True, -1)
             ElseIf Not flagIgnoreUnknowPN Then
