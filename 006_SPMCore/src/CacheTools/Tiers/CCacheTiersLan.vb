@@ -164,8 +164,10 @@ Namespace CacheTools.Tiers
             Catch ex As Exception
                 m_dateCache = Nothing
                 'Verif que le cache wan existe:
-                If Not readWanDate(Me.m_data) Then
+                Dim wanData As DataSet = Nothing
+                If Not readWanDate(wanData) Then
                 Else
+                    Me.m_data = wanData
                     Me.closeFile()
                     If flagUpdateLanCache Then
                         m_stream = System.IO.File.Open(m_FileName, FileMode.Create, FileAccess.Write, FileShare.None)
