@@ -1539,6 +1539,7 @@ Public Class CGridBinder
             m_grid.Refresh()
 
         End If
+        c.Dispose()
     End Sub
 
 #End Region
