@@ -45,7 +45,7 @@ Public Class RSPersonnalData
                     If correspondance.ContainsKey(fgrowcolumn.IDFILTREGRID) = False Then Continue For
                     If fgrowcolumn.IsFILTRENull = True Then Continue For
                     If fgrowcolumn.FILTRE = "" Then Continue For
-                    requete = "insert into filtregridcolumn values (" & correspondance.Item(fgrowcolumn.IDFILTREGRID) & ", " & fgrowcolumn.IDSPREADCOLUMN & ", '" & CDataSetAdapter.replaceInvalidChars(fgrowcolumn.FILTRE) & "')"
+                    requete = "insert into filtregridcolumn values (" & correspondance.Item(fgrowcolumn.IDFILTREGRID) & ", " & fgrowcolumn.IDSPREADCOLUMN & ", '" & Replace(fgrowcolumn.FILTRE, "'", "''") & "')"
                     dbAccess.executeRequeteAction(requete)
                 Next
                 correspondance.Clear()
