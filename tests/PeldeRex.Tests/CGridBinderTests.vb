@@ -147,6 +147,22 @@ Public Class CGridBinderTests
     End Sub
 
     <Fact>
+    Public Sub ARowDeletedFromTheListIsGoneFromTheListAndTheDatabaseOnceSaved()
+        exec("insert into STATUT (IDSTATUT, LIBELLE, TYPEDOC) values (@p0, @p1, @p2)", 9901, "Test_ToDelete", "TEST")
+        Dim tbl As DataTable = loadStatuts(9101).Tables(0)
+        tbl.Select("IDSTATUT = 9901")(0).Delete()
+
+        Dim dba As New AMS_DBTools.CDBAccess
+        Dim adapter As New CDataSetAdapter(9101, dba, CAllGridDescriptor.getInstance(), CDataSetAdapter.ETypeFiltrage.FULL)
+        dba.openBase()
+        adapter.save(ID_USER, tbl)
+        dba.closeBase()
+
+        Assert.Empty(tbl.Select("IDSTATUT = 9901"))
+        Assert.Empty(loadStatuts(9101).Tables(0).Select("IDSTATUT = 9901"))
+    End Sub
+
+    <Fact>
     Public Sub FilterModeSetAgainWhenTheListIsShownKeepsTheFilterRow()
         ' FRM_DocListe sets the filter mode in its constructor, before the form is shown, and again
         ' on its first activation.
