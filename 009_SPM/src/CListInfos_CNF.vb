@@ -107,7 +107,7 @@ Public Class CListInfos_CNF
 
         If status = GetLocalStr("Status_WaitingValidation") Then
             Dim res As Boolean = webCustomerInvoice.approveInvoice(id, User.Nom & " " & User.Prenom, User.IDUser)
-            da.STATUT = GetLocalStr("Status_Validated")
+            If res Then da.STATUT = GetLocalStr("Status_Validated")
         Else
             Windows.Forms.MessageBox.Show(GetLocalStr("INVOICE_CANTAPPROVE"))
         End If
