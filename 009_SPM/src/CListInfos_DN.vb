@@ -292,6 +292,7 @@ Public Class CListInfos_Delivery
                         rs_Delivery.DeleteDocument(listOfIDsToDeleteWithNew(cpt))
                         FRM_ElementsToDelete2.refreshProcess(process)
                     End If
+                    frmignore.Dispose()
                     ' The counter advances even when a dialog is cancelled, so later processes
                     ' stay paired with their own IDs.
                     cpt = cpt + 1

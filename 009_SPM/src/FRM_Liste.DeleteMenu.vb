@@ -613,6 +613,7 @@ Partial Public Class FRM_Liste
                                     ' instance, with the process just handled.
                                     FRM_ElementsToDelete2.refreshProcess(item)
                                 End If
+                                popup.Dispose()
 
                                 ' index2 advances whether or not the user confirmed, which
                                 ' keeps the pairing with listeIDReceipt in step.
@@ -682,6 +683,7 @@ Partial Public Class FRM_Liste
                                     rs_Delivery.DeleteDocument(listeIDDelivery.Item(index2))
                                     FRM_ElementsToDelete2.refreshProcess(item)
                                 End If
+                                popup.Dispose()
 
                                 ' Advances on every process, confirmed or not, to stay aligned
                                 ' with listeIDDelivery.
