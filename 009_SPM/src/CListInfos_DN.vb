@@ -448,6 +448,7 @@ Public Class CListInfos_EO
             m_liste.RefreshData(PeldeRex.eModeLoading.REFRESH)
             FinAttente()
         End If
+        frmignore.Dispose()
 
 
     End Sub
@@ -619,6 +620,7 @@ Public Class CListInfos_EXC
             m_liste.RefreshData(PeldeRex.eModeLoading.REFRESH)
             FinAttente()
         End If
+        frmignore.Dispose()
 
 
     End Sub

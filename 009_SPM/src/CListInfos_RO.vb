@@ -117,6 +117,7 @@ Public Class CListInfos_RO
             MyBase.m_liste.RefreshData(PeldeRex.eModeLoading.Filtre)
             Module1.FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub ctx_New(ByVal sender As Object, ByVal e As System.EventArgs)
