@@ -139,15 +139,18 @@ Public Class CPrinter
 
         Try
 
-            Dim frm As New Frm_SelectOnlyReport(infos.getFolderName)
+            Using frm As New Frm_SelectOnlyReport(infos.getFolderName)
 
             ' OK with no template file chosen does nothing.
             If frm.ShowDialog = Windows.Forms.DialogResult.OK AndAlso frm.FileName <> "" Then
                 DebutAttente()
                 Dim rap As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                rap.Load(frm.FileName)
-                rap.SetDataSource(infos.getDataset)
-                FinAttente(False)
+                Try
+                    rap.Load(frm.FileName)
+                    rap.SetDataSource(infos.getDataset)
+                Finally
+                    FinAttente(False)
+                End Try
                 Dim prt As String = frm.GetPrinter
                 If prt Is Nothing Then
                     Dim frmr As New FRM_Report(infos.getDocumentTitle)
@@ -162,7 +165,7 @@ Public Class CPrinter
                     rap.Dispose()
                 End If
             End If
-            frm.Dispose()
+            End Using
         Catch ex As Exception
             Dim oFrmError As New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_ReceivingCheckList"), FRM_Erreur.MessageErreurIcone.Error)
             oFrmError.ShowDialog()
