@@ -287,6 +287,8 @@ Public Class CListInfos_Requisition
                     rapport.PrintOptions.PrinterName = printer
                     ' One copy, not collated. Start and end page 0 prints every page.
                     rapport.PrintToPrinter(1, False, 0, 0)
+                    rapport.Close()
+                    rapport.Dispose()
                 End If
             End If
         Catch ex As Exception
