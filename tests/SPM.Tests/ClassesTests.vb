@@ -219,6 +219,35 @@ Public Class ClassesTests
         Assert.Contains("'2' formats", Plusieurs.Message)
     End Sub
 
+    <Fact>
+    Public Sub ASiteWithoutAFormatStaysWithoutOneWhenAskedAgain()
+        Dim Outil As New SPM.CNumdocTool("BD_Delivery")
+        Outil.getNumdoc(1, "")
+        Assert.ThrowsAny(Of Exception)(Function() Outil.getNumdoc(77, ""))
+        Dim Compteur As Integer = CompteurBL()
+        ' Asked again, the site must not draw from the counter of the site used before.
+        Assert.ThrowsAny(Of Exception)(Function() Outil.getNumdoc(77, ""))
+        Assert.Equal(Compteur, CompteurBL())
+    End Sub
+
+#End Region
+
+#Region "CBreakManager"
+
+    <Fact>
+    Public Sub ABreakRemovedAfterTheUnitsLeavesTheOtherBreakUsable()
+        Dim Gestion As New SPM.CBreakManager
+        Gestion.setPN(New List(Of TalvoVia.CPriceList_PN) From {New TalvoVia.CPriceList_PN("PN-A", 1, True)})
+        Gestion.NewBreak("Q1", 1)
+        Gestion.NewBreak("Q10", 10)
+        Assert.True(Gestion.setUOMs(New List(Of ArrayList) From {New ArrayList From {1, "EA"}}))
+        Gestion.removeBreak(Gestion.Breaks(0))
+        Gestion.Breaks(0).MinValue = 5
+        Gestion.setDevise(1, "EUR")
+        Assert.Equal(1, Gestion.DtsPreview.TBL_Price.Rows.Count)
+        Assert.Equal(5, Gestion.DtsPreview.TBL_Price(0).MINVALUE)
+    End Sub
+
 #End Region
 
 #Region "Recent documents"
