@@ -355,7 +355,7 @@ Partial Public Class CTabGlobalPO
                     FPS_PO.ActiveSheet.ActiveRowIndex = e.Row
                     FPS_PO.ActiveSheet.AddSelection(e.Row, -1, 1, -1)
                     ' Called directly so the context-menu items match the new one-row selection.
-                    FPS_PO_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_PO_Sheet1.GetSelection(0)))
+                    FPS_PO_SelectionChanged(sender, New FarPoint.Win.Spread.SelectionChangedEventArgs(e.View, FPS_PO.ActiveSheet.GetSelection(0)))
                 End If
 
             End If
