@@ -303,6 +303,16 @@ Partial Public Class CTabGlobalPO
                 SheetView.Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value -= 1
             End If
         Next
+        ' Kit sheets point into the same array, so their indexes drop too.
+        For s As Integer = 0 To FPS_PO.Sheets.Count - 1
+            If FPS_PO.Sheets(s) IsNot SheetView Then
+                For i As Integer = 0 To FPS_PO.Sheets(s).RowCount - 1
+                    If FPS_PO.Sheets(s).Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value > indexLigneGeneralPO Then
+                        FPS_PO.Sheets(s).Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value -= 1
+                    End If
+                Next
+            End If
+        Next
         '************** SUPPRESSION DE LA LIGNE TABLEAU GENERAL PO ***********
         For i2 As Integer = indexLigneGeneralPO + 1 To GeneralPO.Lignes.GetUpperBound(0)
             GeneralPO.Lignes(i2 - 1) = GeneralPO.Lignes(i2)
