@@ -23,8 +23,7 @@ Namespace CacheTools.Tiers
         Public Sub onKeyEnterPressed(ByRef code As String, ByRef name As String, ByVal typeDeChamps As CCacheTiers.ChampsRecherche, ByVal p As Point)
 
             Dim retVal As Integer
-            ' Only code is saved, so a search that changes just name still counts as unchanged and
-            ' opens the list.
+            ' Only code is saved: an empty code that the unique match leaves empty opens the list.
             Dim keepchoice As String = code
 
             ' Only byCode and byName are accepted; both fall through with no action, and any other
@@ -45,7 +44,7 @@ Namespace CacheTools.Tiers
                 Me.showList(code, typeDeChamps, p, True, False, name)
             Else
 
-                If code = keepchoice Then
+                If code = keepchoice AndAlso code = "" Then
                     Me.showList(code, typeDeChamps, p, False, False, name)
                 Else
 
