@@ -98,4 +98,16 @@ Public Class CCacheTiersTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub With_a_site_the_full_code_of_a_customer_that_site_does_not_serve_finds_none()
+        Dim code As String = "ALPHA", id As Integer, name As String = ""
+        s_cache.SetIdSite(Function() 2)
+        Try
+            Assert.Equal(0, s_cache.searchFromCodeOrName(code, id, name, CCacheTiers.typeSearch.UniqueOuFiltre, CCacheTiers.ChampsRecherche.byCode))
+            Assert.Equal(0, id)
+        Finally
+            s_cache.SetIdSite(Nothing)
+        End Try
+    End Sub
+
 End Class

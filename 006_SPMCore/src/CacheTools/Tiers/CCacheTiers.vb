@@ -163,8 +163,11 @@ Namespace CacheTools.Tiers
                 dr = Nothing
 
                 If res = 1 Then
-                    resultatutile.updateRef(idTiers, code, name, codeAndname)
-                    Return 1
+                    If m_typeDeCache <> RSCache.typeCacheTiers.Customer_exclu OrElse m_getIDSite Is Nothing _
+                        OrElse m_data.Tables("Exclu").Select("IDTIERS_CUSTOMER = " & resultatutile.m_idTiers & " AND IDTIERS_OUTLET = " & m_getIDSite.Invoke).Length > 0 Then
+                        resultatutile.updateRef(idTiers, code, name, codeAndname)
+                        Return 1
+                    End If
                 ElseIf res = 2 Then
                     If m_typeDeCache = RSCache.typeCacheTiers.Customer_exclu Then
                         If m_getIDSite Is Nothing Then
