@@ -484,7 +484,7 @@ Partial Public Class CTabPO
             Try
                 PO.IDPO = webPO.save(PO, PO.IDNumDoc, User.IDUser)
                 ParentForm.DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As SoapException
+            Catch ex As Exception
                 Dim FRM As New FRM_Erreur(ressource.GetString("Error_SavingPO"), ex.Message + Microsoft.VisualBasic.ControlChars.Cr + ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
                 FRM.ShowDialog()
                 FRM.Dispose()
@@ -506,7 +506,7 @@ Partial Public Class CTabPO
             Try
                 IDPONUmDocIDChanged = webPO.modify(PO, PO.IDNumDoc, User.IDUser)
                 ParentForm.DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As System.Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim FRM As New FRM_Erreur(ressource.GetString("Error_ModifyingPO"), ex.Message + Microsoft.VisualBasic.ControlChars.Cr + ex.StackTrace, ressource.GetString("Title_PO"), FRM_Erreur.MessageErreurIcone.Error)
                 FRM.ShowDialog()
                 FRM.Dispose()
