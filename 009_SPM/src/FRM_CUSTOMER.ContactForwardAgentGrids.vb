@@ -343,6 +343,10 @@ Partial Public Class FRM_CUSTOMER
         ' No is the default answer, as for contacts.
         If (MessageBox.Show(message, ressource.GetString("Title_ForwardAgent"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes) Then
             ECs = New System.Collections.ArrayList
+            ' With no selection range, the confirmed active row is the one to remove.
+            If Compteur = 0 AndAlso FPS_FORWARDAGENT_Sheet1.ActiveRowIndex >= 0 Then
+                FPS_FORWARDAGENT_Sheet1.AddSelection(FPS_FORWARDAGENT_Sheet1.ActiveRowIndex, -1, 1, -1)
+            End If
             For y1 As Integer = 0 To CType(FPS_FORWARDAGENT_Sheet1.GetSelections.Length, Integer) - 1
                 For y2 As Integer = FPS_FORWARDAGENT_Sheet1.GetSelection(y1).Row To FPS_FORWARDAGENT_Sheet1.GetSelection(y1).Row + FPS_FORWARDAGENT_Sheet1.GetSelection(y1).RowCount - 1
                     ' Indices are read before any row is removed, while row numbers still match
