@@ -374,16 +374,8 @@ Partial Public Class FRM_DELIVERY
     End Sub
 
     Private Sub GetWorkOrderInfos()
-        Try
-            Commande = rs_WorkOrder.getInfosDiversWorkOrderAsSRequisition(Expedition.m_idKit_WorkOrder)
-        Catch ex As Exception
-            Dim ErreurMsg As New FRM_Erreur(ressource.GetString("Error_GettingDeliveryInfo"), _
-                           ex.Message & vbCr & ex.StackTrace, _
-                           ressource.GetString("Title_Receipt"), _
-                           FRM_Erreur.MessageErreurIcone.Error)
-            ErreurMsg.ShowDialog()
-            ErreurMsg.Dispose()
-        End Try
+        ' On failure the exception is passed on to the caller, whose handler shows the error.
+        Commande = rs_WorkOrder.getInfosDiversWorkOrderAsSRequisition(Expedition.m_idKit_WorkOrder)
     End Sub
 
     Private Sub GetRepairRequisitionInfos()
@@ -392,16 +384,8 @@ Partial Public Class FRM_DELIVERY
     End Sub
 
     Private Sub GetRepairOrderInfos()
-        Try
-            Commande = rs_RepairCmdFour.getInfosDiversRepairOrderAsSRequisition(Expedition.m_idRep_CmdFour)
-        Catch ex As Exception
-            Dim ErreurMsg As New FRM_Erreur(ressource.GetString("Error_GettingDeliveryInfo"), _
-                           ex.Message & vbCr & ex.StackTrace, _
-                           ressource.GetString("Title_Receipt"), _
-                           FRM_Erreur.MessageErreurIcone.Error)
-            ErreurMsg.ShowDialog()
-            ErreurMsg.Dispose()
-        End Try
+        ' On failure the exception is passed on to the caller, whose handler shows the error.
+        Commande = rs_RepairCmdFour.getInfosDiversRepairOrderAsSRequisition(Expedition.m_idRep_CmdFour)
     End Sub
 
     Private Sub GetExchangeOrderInfos()
