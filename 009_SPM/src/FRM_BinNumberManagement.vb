@@ -253,7 +253,7 @@ Public Class FRM_BinNumberManagement
 
         For Each row As DataGridViewRow In dtg.SelectedRows
             ' Any used row cancels the deletion of all selected bins.
-            If row.Cells(col_used.Name).Value = False Then
+            If TypeOf row.Cells(col_used.Name).Value Is DBNull OrElse row.Cells(col_used.Name).Value = False Then
                 arr.Add(row.Cells(col_idbin.Name).Value)
             Else
                 FinAttente(False)
