@@ -382,11 +382,12 @@ Partial Public Class FRM_CUSTOMER
             'Affiche le pays de la coordonnées
             If Customer.CoordPrinc.IDPays <> 0 Then
                 ' The same selection walk as UpdateCBDefaultValue: if no country id matches, the
-                ' last country stays selected.
+                ' blank first item is selected.
                 For Each elm As Object In CBX_MAIN_COUNTRY.Items
                     CBX_MAIN_COUNTRY.SelectedItem = elm
                     If CBX_MAIN_COUNTRY.SelectedValue = Customer.CoordPrinc.IDPays Then Exit For
                 Next
+                If CBX_MAIN_COUNTRY.SelectedValue <> Customer.CoordPrinc.IDPays Then CBX_MAIN_COUNTRY.SelectedIndex = 0
             End If
         End If
 
