@@ -308,4 +308,15 @@ Public Class ThirdPartyTests
         Assert.Equal("Customer pick", nom)
     End Sub
 
+    <Fact>
+    Public Sub ANewCustomerWithATextDiscountIsRefusedWithoutAnError()
+        Dim client = Ouvre(Of SPM.FRM_CUSTOMER)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(client, "TBX_CODE"), TextBox).Text = "DISCTEXT"
+        CType(Champ(client, "TBX_NAME"), TextBox).Text = "Discount text"
+        CType(Champ(client, "TBX_DISCOUNT"), TextBox).Text = "abc"
+        Assert.False(client.EnregistreCustomer(False))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TIERS WHERE CODE = 'DISCTEXT'")))
+        client.Dispose()
+    End Sub
+
 End Class
