@@ -6,7 +6,7 @@ Partial Public Class FRM_ExcClient
     ''' </summary>
     Protected Overrides Sub loadDocument(ByVal id As Integer)
         m_exc = rs_ExchangeClient.loadDocument(id, Module1.User.IDUser)
-        TBX_NUMBER.Text = m_exc.CMD.NUMDOC
+        If Not m_exc.CMD.IsNUMDOCNull Then TBX_NUMBER.Text = m_exc.CMD.NUMDOC
         m_strat = CExcClient_Strategy.getStrategyByIDExcType(Me)
     End Sub
 
