@@ -98,8 +98,11 @@ Partial Public Class FRM_ExcFour
 
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
             Dim ds As DataSet = webDocType.getFormatSubTypeDoc("ORD", "BD_ExchangeOrder", CbX_SITE.SelectedValue)
-            ' When the site has no number format, the order keeps no number and no format.
+            ' When the site has no number format, any previous number is cleared and nothing is
+            ' drawn.
             If ds.Tables(0).Rows.Count = 0 Then
+                TBX_NUMBER.Text = ""
+                m_eo.CMD.SetNUMDOCNull()
                 Exit Sub
             End If
 
@@ -107,7 +110,7 @@ Partial Public Class FRM_ExcFour
             TBX_NUMBER.Text = webDocType.getNextDocNumber(m_eo.CMD.IDFORMAT, False)
             m_eo.CMD.NUMDOC = TBX_NUMBER.Text
         Else
-            If Not m_eo.CMD.IsIDNUMDOCNull Then
+            If Not m_eo.CMD.IsNUMDOCNull Then
                 TBX_NUMBER.Text = m_eo.CMD.NUMDOC
             End If
             ' Existing orders keep their number; it cannot be drawn again.

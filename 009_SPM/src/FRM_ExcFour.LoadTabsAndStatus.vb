@@ -115,7 +115,7 @@ Partial Public Class FRM_ExcFour
         initValidator()
 
         m_eo = rs_ExchangeFour.loadDocument(id, Module1.User.IDUser)
-        TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
+        If Not CType(m_eo, CExcFour).CMD.IsNUMDOCNull Then TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
 
         initDocument()
 
