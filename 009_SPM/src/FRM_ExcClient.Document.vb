@@ -15,8 +15,8 @@ Partial Public Class FRM_ExcClient
     ''' (comme setFrais de FRM_ExcFour).
     ''' </summary>
     Private Sub setFrais()
-        tbx_frais.Frais = m_exc.FraisManager.Frais
         If Not m_exc.FraisManager Is Nothing Then
+            tbx_frais.Frais = m_exc.FraisManager.Frais
             If tbx_frais.FraisManager Is Nothing Then
                 tbx_frais.FraisManager = m_exc.FraisManager
             End If
