@@ -15,7 +15,7 @@ Partial Public Class FRM_RepairOrder
     Protected Overrides Sub loadDocument(ByVal id As Integer)
         Doc.ChargementEnCours = True
         m_ro = rs_RepairCmdFour.loadDocument(id, Module1.User.IDUser)
-        TBX_NUMBER.Text = m_ro.CMD.NUMDOC
+        If Not m_ro.CMD.IsNUMDOCNull Then TBX_NUMBER.Text = m_ro.CMD.NUMDOC
     End Sub
 
     ''' <summary>
@@ -95,13 +95,17 @@ Partial Public Class FRM_RepairOrder
     Private Sub initDocNumber()
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
             Dim ds As DataSet = webDocType.getFormatSubTypeDoc("ORD", "BD_RepairRO", CBX_SITE.SelectedValue)
-            ' Sans format pour le site, la commande reste sans numéro ni format.
-            If ds.Tables(0).Rows.Count = 0 Then Exit Sub
+            ' Sans format pour le site, un ancien numéro est effacé et aucun n'est tiré.
+            If ds.Tables(0).Rows.Count = 0 Then
+                TBX_NUMBER.Text = ""
+                m_ro.CMD.SetNUMDOCNull()
+                Exit Sub
+            End If
             m_ro.CMD.IDFORMAT = CInt(ds.Tables(0).Rows(0).Item("IDFORMAT"))
             TBX_NUMBER.Text = webDocType.getNextDocNumber(m_ro.CMD.IDFORMAT, False)
             m_ro.CMD.NUMDOC = TBX_NUMBER.Text
         Else
-            If Not m_ro.CMD.IsIDNUMDOCNull Then TBX_NUMBER.Text = m_ro.CMD.NUMDOC
+            If Not m_ro.CMD.IsNUMDOCNull Then TBX_NUMBER.Text = m_ro.CMD.NUMDOC
             Me.BTN_NUMBER.Enabled = False
         End If
     End Sub
