@@ -125,7 +125,7 @@ Partial Public Class FRM_RepairOrder
         End If
 
 
-        If Not UsR_Transitaire1.isLoaded Then m_ro.Transitaire = UsR_Transitaire1.getTransitaire()
+        m_ro.Transitaire = UsR_Transitaire1.getTransitaire()
 
         CPrinter.PrintWithTraces(New CRepairOrderPrinter(m_ro, m_ro))
 
