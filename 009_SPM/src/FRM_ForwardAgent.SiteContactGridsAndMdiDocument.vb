@@ -255,6 +255,10 @@ Partial Public Class FRM_ForwardAgent
 	End Sub
 	Private Sub CTXMNU_CONTACT_DEL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_CONTACT_DEL.Click
 		Dim Count As Integer = 0
+		' With no selection the active cell is selected first, so its row is named and deleted.
+		If FPS_CONTACT_Sheet1.GetSelections.Length = 0 Then
+			FPS_CONTACT_Sheet1.AddSelection(FPS_CONTACT_Sheet1.ActiveRowIndex, FPS_CONTACT_Sheet1.ActiveColumnIndex, 1, 1)
+		End If
 		For i As Integer = 0 To FPS_CONTACT_Sheet1.GetSelections.GetUpperBound(0)
 			Count += FPS_CONTACT_Sheet1.GetSelection(i).RowCount
 		Next
