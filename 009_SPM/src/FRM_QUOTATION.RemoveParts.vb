@@ -330,10 +330,10 @@ Partial Public Class FRM_QUOTATION
                                         If Not LO_CollectionLigneSpreadMAJ.Contains(LO_CollectionRowSelected.Item(L_intCptLigneSup)) Then LO_CollectionLigneSpreadMAJ.Add(LO_CollectionRowSelected.Item(L_intCptLigneSup))
                                         If Not LO_CollectionLigneSpreadASup.Contains(LO_CollectionRowSelected.Item(L_intCptLigneSup)) Then LO_CollectionLigneSpreadASup.Add(LO_CollectionRowSelected.Item(L_intCptLigneSup))
                                     Next
-                                    ' Same span rebuild as for top-level split lines, here
-                                    ' starting at the SELECTION column.
-                                    SheetView.RemoveSpanCell(L_intIndexLignePN + 1, SAVE_FPS_COL_QUOTATION_PN_SELECTION)
-                                    SheetView.AddSpanCell(LO_CollectionRow.Item(0), SAVE_FPS_COL_QUOTATION_PN_SELECTION, LO_CollectionRow.Item(LO_CollectionRow.Count - 1) - LO_CollectionRow.Item(0) + 1, K_COLSPAN)
+                                    ' Same span rebuild as for top-level split lines, starting
+                                    ' after the SELECTION column.
+                                    SheetView.RemoveSpanCell(L_intIndexLignePN + 1, SAVE_FPS_COL_QUOTATION_PN_SELECTION + 1)
+                                    SheetView.AddSpanCell(LO_CollectionRow.Item(0), SAVE_FPS_COL_QUOTATION_PN_SELECTION + 1, LO_CollectionRow.Item(LO_CollectionRow.Count - 1) - LO_CollectionRow.Item(0) + 1, K_COLSPAN)
                                 ElseIf LO_CollectionRow.Count = 1 Then
                                     TransformSplitToMain(LO_CollectionRow.Item(0), L_intIndexLignePN, SheetView, LO_CollectionLigneSpreadASup, LO_CollectionLigneSpreadMAJ)
                                 Else
