@@ -429,11 +429,11 @@ Partial Public Class FRM_DELIVERY
             Case "cm" : divdim = 1
             Case "dm" : divdim = 0.1D
             Case "m" : divdim = 0.01D
-            Case "km" : divdim = 0.000001D
-            Case "in" : divdim = 2.54D
-            Case "ft" : divdim = 30.48D
-            Case "yd" : divdim = 91.44D
-            Case "mi" : divdim = 160900
+            Case "km" : divdim = 0.00001D
+            Case "in" : divdim = 1 / 2.54D
+            Case "ft" : divdim = 1 / 30.48D
+            Case "yd" : divdim = 1 / 91.44D
+            Case "mi" : divdim = 1D / 160900D
         End Select
 
         Dim divpoids As Decimal
