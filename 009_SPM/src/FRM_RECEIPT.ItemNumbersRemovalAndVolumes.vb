@@ -173,15 +173,15 @@ Partial Public Class FRM_RECEIPT
             Case "m"
                 divdim = 0.01D
             Case "km"
-                divdim = 0.000001D
+                divdim = 0.00001D
             Case "in"
-                divdim = 2.54D
+                divdim = 1 / 2.54D
             Case "ft"
-                divdim = 30.48D
+                divdim = 1 / 30.48D
             Case "yd"
-                divdim = 91.44D
+                divdim = 1 / 91.44D
             Case "mi"
-                divdim = 160900
+                divdim = 1D / 160900D
         End Select
 
         Dim divpoids As Decimal
