@@ -140,6 +140,7 @@ Partial Public Class FRM_REQUISITION
         Else
             frmExchRateDate = New FRM_EXCHRATEDATE(Requisition.Lignes(idxLigne).m_ExchangeRateDate, False)
         End If
+        Using frmExchRateDate
         ' Nothing is written unless the dialog returns OK and reports a change.
         If (Not frmExchRateDate.ShowDialog() = DialogResult.OK OrElse Not frmExchRateDate.IsChangement) Then Exit Sub
         If (frmExchRateDate.IsApplyToAllLines) Then
@@ -157,6 +158,7 @@ Partial Public Class FRM_REQUISITION
             Debug.Assert(Not LigneGroupe(idxspread, FPS_REQUISITION.ActiveSheet))
             UpdateColonneFromDateTauxChange(idxspread, idxLigne, frmExchRateDate.ExchRateDate)
         End If
+        End Using
     End Sub
 
 #End Region 'ExchRateDate
