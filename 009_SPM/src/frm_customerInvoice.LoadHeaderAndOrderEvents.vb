@@ -685,7 +685,7 @@ Partial Public Class frm_customerInvoice
     Private Sub CTXMNU_INVOICE_EXCHRATEDATE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_INVOICE_EXCHRATEDATE.Click
         Dim idxspread As Integer = FPS_INVOICE_Sheet1.GetSelection(0).Row
         Dim idxLigne As Integer = CType(FPS_INVOICE_Sheet1.Cells(idxspread, SAVE_FPS_COL_INVOICE_INDEX).Value, Integer)
-        Dim frmExchRateDate As New FRM_EXCHRATEDATE(Facture.Lignes(idxLigne).m_ExchangeRateDate, m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation)
+        Using frmExchRateDate As New FRM_EXCHRATEDATE(Facture.Lignes(idxLigne).m_ExchangeRateDate, m_ModeOuverture <> SPM_Core.Module1.ModeOuverture.Consultation)
 
         If (Not frmExchRateDate.ShowDialog() = DialogResult.OK OrElse Not frmExchRateDate.IsChangement) Then Exit Sub
         If frmExchRateDate.IsApplyToAllLines Then
@@ -697,6 +697,7 @@ Partial Public Class frm_customerInvoice
         Else
             UpdateColonneFromDateTauxChange(idxspread, idxLigne, frmExchRateDate.ExchRateDate)
         End If
+        End Using
     End Sub
 
     ''' <summary>
