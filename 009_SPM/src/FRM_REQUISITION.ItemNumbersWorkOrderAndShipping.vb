@@ -110,7 +110,7 @@ Partial Public Class FRM_REQUISITION
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub ModifiNumeroItem()
-        Dim fitem As New FRM_ItemQTN
+        Using fitem As New FRM_ItemQTN
         ' -1 means no group line is selected.
         Dim index As Integer = GetFirstSelectedGroupeLine_SpreadIndex()
         Dim nritem As Integer = GetNrItem(index)
@@ -133,6 +133,7 @@ Partial Public Class FRM_REQUISITION
         End If
         SetChangement(True)
         AfficheNumeroItem(FPS_REQUISITION.ActiveSheet)
+        End Using
     End Sub
 
 #End Region
