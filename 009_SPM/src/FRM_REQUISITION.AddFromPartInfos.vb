@@ -88,7 +88,7 @@ Partial Public Class FRM_REQUISITION
                 For js = 0 To sheetV.RowCount - 1
                     If Not LigneGroupe(js, sheetV) AndAlso LignePrincipale(js, sheetV) AndAlso LigneASplitter(sheetV, js, IDPN, ArrayPNInfo(0)(2)) Then
                         prev = js
-                        If FPS_REQUISITION_Sheet1.Cells(js, SAVE_FPS_COL_REQUISITION_PN_IDLGNE).Value = ArrayPNInfo(0)(8) Then
+                        If sheetV.Cells(js, SAVE_FPS_COL_REQUISITION_PN_IDLGNE).Value = ArrayPNInfo(0)(8) Then
                             exist = True
                         End If
                     End If
@@ -127,7 +127,7 @@ Partial Public Class FRM_REQUISITION
                 While LigneGroupe(top, sheetV) OrElse LigneInterchange(CType(sheetV.Cells(top, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value, Integer))
                     If LigneASplitter(sheetV, top, IDPN, ArrayPNInfo(0)(2)) Then
                         prev = top
-                        If FPS_REQUISITION_Sheet1.Cells(top, SAVE_FPS_COL_REQUISITION_PN_IDLGNE).Value = ArrayPNInfo(0)(8) Then
+                        If sheetV.Cells(top, SAVE_FPS_COL_REQUISITION_PN_IDLGNE).Value = ArrayPNInfo(0)(8) Then
                             exist = True
                         End If
                     End If
@@ -262,6 +262,8 @@ Partial Public Class FRM_REQUISITION
                                                         , FRM_Erreur.MessageErreurIcone.Error)
                     frmErr.ShowDialog()
                     frmErr.Dispose()
+                    ChargementEnCours = False
+                    Exit Sub
                 End Try
                 Dim ArticleAvant As ValeurpourNrItem = CalculValeurpourNrItem()
                 Dim rg As Integer
