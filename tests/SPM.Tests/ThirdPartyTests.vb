@@ -222,6 +222,18 @@ Public Class ThirdPartyTests
     End Function
 
     <Fact>
+    Public Sub APartsVolumetricWeightsAreWorkedOutInCentimetresFromMillimetresAndInches()
+        ' A 10 x 10 x 10 in part of 1 kg in a 600 x 400 x 500 mm box of 1 kg (units by their place in the combos).
+        Dim ids As List(Of Integer) = NouveauxPN("VWT-1")
+        Scalar("UPDATE REF SET LONGUEUR = 10, LARGEUR = 10, HAUTEUR = 10, IDUNITEDIM = 5, POIDS = 1, IDUNITEPOIDS = 2, LONGUEURBOITE = 600, LARGEURBOITE = 400, HAUTEURBOITE = 500, IDUNITEDIMBOITE = 0, POIDSBOITE = 1, IDUNITEPOIDSBOITE = 2 WHERE IDREF = @p0", ids(0))
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(0))
+        ' 25.4 cm cubed / 6000 and 60 x 40 x 50 cm / 6000.
+        Assert.Equal(Format(2.731D, "#0.000"), CType(Champ(pn, "TBX_VOLWEIGHT"), TextBox).Text)
+        Assert.Equal(Format(20D, "#0.000"), CType(Champ(pn, "TBX_BOX_VOLWEIGHT"), TextBox).Text)
+        pn.Close()
+    End Sub
+
+    <Fact>
     Public Sub ASavedPartMadeAKitOfTwoPartsIsSavedAndSavedAgain()
         Dim ids As List(Of Integer) = NouveauxPN("KSA-1", "KSB-2", "KSK-3")
         Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(2))
