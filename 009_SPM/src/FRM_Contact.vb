@@ -448,7 +448,11 @@ Friend Class FRM_Contact
   End Function
 
   Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
-    System.Diagnostics.Process.Start("mailto:" & TBX_MAIL.Text)
+    Try
+      System.Diagnostics.Process.Start("mailto:" & TBX_MAIL.Text)
+    Catch ex As Exception
+      MessageBox.Show(ex.Message)
+    End Try
   End Sub
 
   Private Sub CBX_SITE_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedIndexChanged
