@@ -511,6 +511,7 @@ Public Class FRM_DocListe
             ctx_repReq_displayAll_Click(Nothing, Nothing)
             FinAttente(False)
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -527,6 +528,7 @@ Public Class FRM_DocListe
             refreshData(True)
             FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -663,6 +665,7 @@ Public Class FRM_DocListe
             refreshData(True)
             FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub ctx_excClient_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_excClient_Delete.Click
@@ -680,6 +683,7 @@ Public Class FRM_DocListe
             refreshData(True)
             FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
