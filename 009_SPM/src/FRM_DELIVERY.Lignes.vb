@@ -538,6 +538,8 @@ Partial Public Class FRM_DELIVERY
         Else
             rptDoc.PrintOptions.PrinterName = selectedPrinter
             rptDoc.PrintToPrinter(1, False, 0, 0)
+            rptDoc.Close()
+            rptDoc.Dispose()
         End If
     End Sub
 

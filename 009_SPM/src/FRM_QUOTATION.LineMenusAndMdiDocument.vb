@@ -574,6 +574,8 @@ Partial Public Class FRM_QUOTATION
                 Else
                     LR.PrintOptions.PrinterName = fenetreImpression.GetPrinter
                     LR.PrintToPrinter(1, False, 0, 0)
+                    LR.Close()
+                    LR.Dispose()
                 End If
                 ' Envoyé : l'envoi est tracé, le statut passe à envoyé s'il ne l'est pas déjà (ou clôturé) ;
                 ' l'envoi tracé n'est pas repris par le prochain enregistrement.

@@ -453,6 +453,8 @@ Partial Public Class FRM_RECEIPT
                         rptDoc.PrintOptions.PrinterName = selectedPrinter
                         ' One uncollated copy; a start and end page of 0 prints all pages.
                         rptDoc.PrintToPrinter(1, False, 0, 0)
+                        rptDoc.Close()
+                        rptDoc.Dispose()
                     End If
                 End If
                 FEN_SelectOnlyReport.Dispose()

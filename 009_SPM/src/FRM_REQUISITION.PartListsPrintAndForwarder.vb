@@ -432,6 +432,8 @@ Partial Public Class FRM_REQUISITION
                         LR.PrintOptions.PrinterName = selectedPrinter
                         ' Prints one copy, not collated. Page 0 to 0 means all pages.
                         LR.PrintToPrinter(1, False, 0, 0)
+                        LR.Close()
+                        LR.Dispose()
                     End If
 
                 End If

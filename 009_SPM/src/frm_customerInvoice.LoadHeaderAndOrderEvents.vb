@@ -296,6 +296,8 @@ Partial Public Class frm_customerInvoice
                     Else
                         rpt.PrintOptions.PrinterName = printer
                         rpt.PrintToPrinter(1, False, 0, 0)
+                        rpt.Close()
+                        rpt.Dispose()
                     End If
 
                 End If
