@@ -109,6 +109,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -129,6 +130,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -152,6 +154,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DescriptionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -176,6 +179,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_MilSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -187,6 +191,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_NATOSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -198,6 +203,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_OtherSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -209,6 +215,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DocumentationList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -220,6 +227,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomTariffHeadingList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -231,6 +239,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -242,6 +251,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -253,6 +263,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ATAChaptersList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -273,6 +284,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -317,6 +329,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -358,6 +371,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -387,6 +401,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_QuotationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -415,6 +430,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -443,6 +459,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -471,6 +488,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -499,6 +517,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -531,6 +550,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RFQList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -551,6 +571,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_SitesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -571,6 +592,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -587,6 +609,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CounterTypesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -607,6 +630,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ReceiptsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -627,6 +651,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DeliveriesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -654,6 +679,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RepairQuotationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -682,6 +708,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RepairRequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -693,6 +720,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_EffectivitiesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -704,6 +732,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CostsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -715,6 +744,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CertificationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -728,6 +758,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_SalesPersonsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -758,6 +789,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -783,6 +815,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -797,6 +830,7 @@ Partial Public Class FRM_Liste
                                             Ex.StackTrace, ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -815,6 +849,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -828,6 +863,7 @@ Partial Public Class FRM_Liste
                                             Ex.StackTrace, ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -843,6 +879,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -865,6 +902,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CommentsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -892,6 +930,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -918,6 +957,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -939,6 +979,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -962,6 +1003,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_CertifCodesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1001,6 +1043,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1033,6 +1076,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1056,6 +1100,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1093,6 +1138,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1131,6 +1177,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1154,6 +1201,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1175,6 +1223,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1197,6 +1246,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_LocationsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1220,6 +1270,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1241,6 +1292,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1264,6 +1316,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1287,6 +1340,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1309,6 +1363,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1339,6 +1394,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1353,6 +1409,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_CharacteristicsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1376,6 +1433,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1404,6 +1462,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1449,6 +1508,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1489,13 +1549,14 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_TraysList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
         End If
 
         ' The wait state ends before the grid is filled. Branches that leave through Exit Sub
-        ' after a list error return before this call.
+        ' after a list error end it themselves before they return.
         Call FinAttente(False)
 
         ' The contacts, filled by hand below, take the columns of the FPS_COL_LISTECONTACT_*
