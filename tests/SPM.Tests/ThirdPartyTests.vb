@@ -99,6 +99,16 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub AContactWithoutAMailIsListedWithTheOthers()
+        Scalar("INSERT INTO CONTACT (IDCONTACT, IDTIERS, IDSITE, NOM, PRENOM, MAIL) VALUES (9301, 1, 1, 'NOMAIL', 'Ann', NULL)")
+        CType(Champ(SPM.Module1.m_MDI, "MNU_CONTACTS"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim liste As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim feuille As FarPoint.Win.Spread.SheetView = CType(Champ(liste, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Assert.Contains(9301, Enumerable.Range(0, feuille.RowCount).Select(Function(r) CInt(feuille.Cells(r, SPM.Constantes.FPS_COL_LISTECONTACT_IDCONTACT).Value)))
+    End Sub
+
+    <Fact>
     Public Sub TwoNewStoresOfASiteAreBothListedAndLinkedToIt()
         Dim site = Ouvre(Of SPM.FRM_Site)(SPM_Core.Module1.ModeOuverture.Creation, 0)
         CType(Champ(site, "TBX_CODE"), TextBox).Text = "SITES2"
