@@ -292,6 +292,7 @@ Public Class CListInfos_Delivery
                         rs_Delivery.DeleteDocument(listOfIDsToDeleteWithNew(cpt))
                         FRM_ElementsToDelete2.refreshProcess(process)
                     End If
+                    frmignore.Dispose()
                     ' The counter advances even when a dialog is cancelled, so later processes
                     ' stay paired with their own IDs.
                     cpt = cpt + 1
@@ -305,6 +306,7 @@ Public Class CListInfos_Delivery
 
                 Dim alert As New FRM_Erreur(ressource.GetString("Error_DeletingDelivery"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Delivery"), FRM_Erreur.MessageErreurIcone.[Error])
                 alert.ShowDialog()
+                alert.Dispose()
 
             End Try
 
@@ -446,6 +448,7 @@ Public Class CListInfos_EO
             m_liste.RefreshData(PeldeRex.eModeLoading.REFRESH)
             FinAttente()
         End If
+        frmignore.Dispose()
 
 
     End Sub
@@ -617,6 +620,7 @@ Public Class CListInfos_EXC
             m_liste.RefreshData(PeldeRex.eModeLoading.REFRESH)
             FinAttente()
         End If
+        frmignore.Dispose()
 
 
     End Sub

@@ -287,6 +287,8 @@ Public Class CListInfos_Requisition
                     rapport.PrintOptions.PrinterName = printer
                     ' One copy, not collated. Start and end page 0 prints every page.
                     rapport.PrintToPrinter(1, False, 0, 0)
+                    rapport.Close()
+                    rapport.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -392,6 +394,7 @@ Public Class CListInfos_Requisition
             Dim msg As New FRM_Erreur(ressource.GetString("Error_GettingRequisitionRef"), ex.Message & Chr(13) & ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
             msg.ShowDialog()
             msg.Dispose()
+            FinAttente(False)
             Exit Sub
         End Try
         If frm.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -32,6 +32,7 @@ Partial Public Class CTabGlobalPO
                     DirectCast(Me.TAB_PO.TabPages(TabActiv).Controls(0), CTabPO).AfficheGeneralInfos(False)
                 End If
                 ValidatePO = DirectCast(Me.TAB_PO.TabPages(TabActiv).Controls(0), CTabPO).ValidatePO
+                If Not ValidatePO Then Exit For
             Next
         End If
     End Function
@@ -197,7 +198,7 @@ Partial Public Class CTabGlobalPO
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_IDUOM).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_UOM).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_QTY).Text = ""
-        SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_SELECTION).Value = True
+        SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_SELECTION).Value = False
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_MIN).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_MAX).Text = ""
         SheetView.Cells(Ligne, SAVE_FPS_COL_PO_PN_UNITPRICE).Text = ""
@@ -300,6 +301,16 @@ Partial Public Class CTabGlobalPO
             If SheetView.Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value > indexLigneGeneralPO Then
                 'mise à jour des index de lignes des autres fournisseurs
                 SheetView.Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value -= 1
+            End If
+        Next
+        ' Kit sheets point into the same array, so their indexes drop too.
+        For s As Integer = 0 To FPS_PO.Sheets.Count - 1
+            If FPS_PO.Sheets(s) IsNot SheetView Then
+                For i As Integer = 0 To FPS_PO.Sheets(s).RowCount - 1
+                    If FPS_PO.Sheets(s).Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value > indexLigneGeneralPO Then
+                        FPS_PO.Sheets(s).Cells(i, SAVE_FPS_COL_PO_PN_INDEX).Value -= 1
+                    End If
+                Next
             End If
         Next
         '************** SUPPRESSION DE LA LIGNE TABLEAU GENERAL PO ***********

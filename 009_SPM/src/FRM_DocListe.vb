@@ -511,6 +511,7 @@ Public Class FRM_DocListe
             ctx_repReq_displayAll_Click(Nothing, Nothing)
             FinAttente(False)
         End If
+        frm.Dispose()
 
     End Sub
 
@@ -527,6 +528,7 @@ Public Class FRM_DocListe
             refreshData(True)
             FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -612,7 +614,7 @@ Public Class FRM_DocListe
 
     ''' <summary>
     ''' This handler has no Handles clause and is reached only through a double-click. Errors are
-    ''' rethrown here, while the menu item's handler ctx_excFour_open_Click_1 discards them.
+    ''' rethrown here, while the menu item's handler ctx_excFour_open_Click_1 shows them in a message.
     ''' </summary>
     Private Sub ctx_excFour_Open_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
@@ -643,6 +645,7 @@ Public Class FRM_DocListe
             CDocMDI.open(Of FRM_ExcFour)(CInt(SelectedRow(0)))
             If m_mode <> EModeListe.Standard Then Me.Close()
         Catch ex As Exception
+            MessageBox.Show(ex.Message, GetLocalStr("Title_List_ExchangeOrder"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -662,6 +665,7 @@ Public Class FRM_DocListe
             refreshData(True)
             FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub ctx_excClient_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_excClient_Delete.Click
@@ -679,6 +683,7 @@ Public Class FRM_DocListe
             refreshData(True)
             FinAttente(False)
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>
@@ -740,7 +745,7 @@ Public Class FRM_DocListe
         ' example, 12.5 with "EUR" displays as "12.50 EUR".
         If grid_liste2.Columns(e.ColumnIndex).Name.ToUpper = "TOTALUNITCOST" Then
             Try
-                If e.Value IsNot DBNull.Value OrElse Not e.Value = 0 Then
+                If e.Value IsNot DBNull.Value AndAlso Not e.Value = 0 Then
                     e.Value = CDec(e.Value).ToString("0.00")
                     e.Value &= " " & grid_liste2.Rows(e.RowIndex).Cells("DEVISE").Value
                 End If
@@ -788,6 +793,7 @@ Public Class FRM_DocListe
             refreshData(True)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, GetLocalStr("Title_List_WorkOrder"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -809,6 +815,7 @@ Public Class FRM_DocListe
             refreshData(True)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message, GetLocalStr("Title_List_WorkOrder"), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

@@ -6,7 +6,7 @@ Partial Public Class FRM_ExcClient
     ''' </summary>
     Protected Overrides Sub loadDocument(ByVal id As Integer)
         m_exc = rs_ExchangeClient.loadDocument(id, Module1.User.IDUser)
-        TBX_NUMBER.Text = m_exc.CMD.NUMDOC
+        If Not m_exc.CMD.IsNUMDOCNull Then TBX_NUMBER.Text = m_exc.CMD.NUMDOC
         m_strat = CExcClient_Strategy.getStrategyByIDExcType(Me)
     End Sub
 
@@ -15,8 +15,8 @@ Partial Public Class FRM_ExcClient
     ''' (comme setFrais de FRM_ExcFour).
     ''' </summary>
     Private Sub setFrais()
-        tbx_frais.Frais = m_exc.FraisManager.Frais
         If Not m_exc.FraisManager Is Nothing Then
+            tbx_frais.Frais = m_exc.FraisManager.Frais
             If tbx_frais.FraisManager Is Nothing Then
                 tbx_frais.FraisManager = m_exc.FraisManager
             End If

@@ -86,8 +86,9 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomersList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        ' Returning here skips FinAttente, the grid refill and the counter header,
+                        ' Returning here skips the grid refill and the counter header,
                         ' so the grid keeps the rows of the previous refresh.
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -108,6 +109,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -128,6 +130,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -151,6 +154,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DescriptionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -175,6 +179,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_MilSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -186,6 +191,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_NATOSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -197,6 +203,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_OtherSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -208,6 +215,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DocumentationList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -219,6 +227,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomTariffHeadingList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -230,6 +239,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -241,6 +251,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -252,6 +263,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ATAChaptersList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -272,6 +284,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -316,6 +329,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -357,6 +371,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -386,6 +401,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_QuotationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -414,6 +430,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -442,6 +459,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -470,6 +488,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -498,6 +517,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -530,6 +550,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RFQList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -550,6 +571,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_SitesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -570,6 +592,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -586,6 +609,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CounterTypesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -606,6 +630,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ReceiptsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -626,6 +651,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DeliveriesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -653,6 +679,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RepairQuotationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -681,6 +708,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RepairRequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -692,6 +720,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_EffectivitiesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -703,6 +732,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CostsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -714,6 +744,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CertificationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -727,6 +758,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_SalesPersonsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -757,6 +789,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -782,6 +815,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -796,6 +830,7 @@ Partial Public Class FRM_Liste
                                             Ex.StackTrace, ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -814,6 +849,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -824,9 +860,10 @@ Partial Public Class FRM_Liste
                         Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_REAL_VENDORINVOICE, New Integer() {0}, False, False)
                     Catch Ex As Exception
                         Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingInvoiceCount"), Ex.Message & vbCr & _
-                                            Ex.StackTrace, ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
+                                            Ex.StackTrace, ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -842,6 +879,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -864,6 +902,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CommentsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -891,6 +930,7 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
+                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -917,6 +957,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -938,6 +979,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -961,6 +1003,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_CertifCodesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1000,6 +1043,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1032,6 +1076,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1055,6 +1100,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1092,6 +1138,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1130,6 +1177,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1153,6 +1201,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1174,6 +1223,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1196,6 +1246,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_LocationsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1219,6 +1270,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1240,6 +1292,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1263,6 +1316,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1286,6 +1340,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1308,6 +1363,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1338,6 +1394,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1352,6 +1409,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_CharacteristicsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1375,6 +1433,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1403,6 +1462,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1448,6 +1508,7 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1488,13 +1549,14 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_TraysList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
+                Call FinAttente(False)
                 Exit Sub
             End Try
 
         End If
 
         ' The wait state ends before the grid is filled. Branches that leave through Exit Sub
-        ' after a list error return before this call.
+        ' after a list error end it themselves before they return.
         Call FinAttente(False)
 
         ' The contacts, filled by hand below, take the columns of the FPS_COL_LISTECONTACT_*
@@ -1532,7 +1594,7 @@ Partial Public Class FRM_Liste
                     NewHyper = New FarPoint.Win.Spread.CellType.HyperLinkCellType
 
                     ' The link is set only when MAIL is not an empty string.
-                    If dtListe.Tables(0).Rows(i)("MAIL") <> "" Then
+                    If Not Convert.IsDBNull(dtListe.Tables(0).Rows(i)("MAIL")) AndAlso dtListe.Tables(0).Rows(i)("MAIL") <> "" Then
                         NewHyper.Text = dtListe.Tables(0).Rows(i)("MAIL")
                         NewHyper.Link = "mailto:" & dtListe.Tables(0).Rows(i)("MAIL")
                     End If

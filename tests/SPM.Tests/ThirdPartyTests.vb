@@ -99,6 +99,16 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub AContactWithoutAMailIsListedWithTheOthers()
+        Scalar("INSERT INTO CONTACT (IDCONTACT, IDTIERS, IDSITE, NOM, PRENOM, MAIL) VALUES (9301, 1, 1, 'NOMAIL', 'Ann', NULL)")
+        CType(Champ(SPM.Module1.m_MDI, "MNU_CONTACTS"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim liste As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim feuille As FarPoint.Win.Spread.SheetView = CType(Champ(liste, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Assert.Contains(9301, Enumerable.Range(0, feuille.RowCount).Select(Function(r) CInt(feuille.Cells(r, SPM.Constantes.FPS_COL_LISTECONTACT_IDCONTACT).Value)))
+    End Sub
+
+    <Fact>
     Public Sub TwoNewStoresOfASiteAreBothListedAndLinkedToIt()
         Dim site = Ouvre(Of SPM.FRM_Site)(SPM_Core.Module1.ModeOuverture.Creation, 0)
         CType(Champ(site, "TBX_CODE"), TextBox).Text = "SITES2"
@@ -222,6 +232,18 @@ Public Class ThirdPartyTests
     End Function
 
     <Fact>
+    Public Sub APartsVolumetricWeightsAreWorkedOutInCentimetresFromMillimetresAndInches()
+        ' A 10 x 10 x 10 in part of 1 kg in a 600 x 400 x 500 mm box of 1 kg (units by their place in the combos).
+        Dim ids As List(Of Integer) = NouveauxPN("VWT-1")
+        Scalar("UPDATE REF SET LONGUEUR = 10, LARGEUR = 10, HAUTEUR = 10, IDUNITEDIM = 5, POIDS = 1, IDUNITEPOIDS = 2, LONGUEURBOITE = 600, LARGEURBOITE = 400, HAUTEURBOITE = 500, IDUNITEDIMBOITE = 0, POIDSBOITE = 1, IDUNITEPOIDSBOITE = 2 WHERE IDREF = @p0", ids(0))
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(0))
+        ' 25.4 cm cubed / 6000 and 60 x 40 x 50 cm / 6000.
+        Assert.Equal(Format(2.731D, "#0.000"), CType(Champ(pn, "TBX_VOLWEIGHT"), TextBox).Text)
+        Assert.Equal(Format(20D, "#0.000"), CType(Champ(pn, "TBX_BOX_VOLWEIGHT"), TextBox).Text)
+        pn.Close()
+    End Sub
+
+    <Fact>
     Public Sub ASavedPartMadeAKitOfTwoPartsIsSavedAndSavedAgain()
         Dim ids As List(Of Integer) = NouveauxPN("KSA-1", "KSB-2", "KSK-3")
         Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(2))
@@ -306,6 +328,17 @@ Public Class ThirdPartyTests
         Assert.Equal(-1, cache.SearchFromCode(code, idTiers, nom, SPM_Core.CacheTools.Tiers.CCacheTiers.typeSearch.UniqueExclusive))
         Assert.Equal(id.ToString, idTiers)
         Assert.Equal("Customer pick", nom)
+    End Sub
+
+    <Fact>
+    Public Sub ANewCustomerWithATextDiscountIsRefusedWithoutAnError()
+        Dim client = Ouvre(Of SPM.FRM_CUSTOMER)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(client, "TBX_CODE"), TextBox).Text = "DISCTEXT"
+        CType(Champ(client, "TBX_NAME"), TextBox).Text = "Discount text"
+        CType(Champ(client, "TBX_DISCOUNT"), TextBox).Text = "abc"
+        Assert.False(client.EnregistreCustomer(False))
+        Assert.Equal(0, CInt(Scalar("SELECT COUNT(*) FROM TIERS WHERE CODE = 'DISCTEXT'")))
+        client.Dispose()
     End Sub
 
 End Class
