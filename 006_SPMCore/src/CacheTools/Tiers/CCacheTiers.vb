@@ -99,6 +99,12 @@ Namespace CacheTools.Tiers
             Return 0
         End Function
 
+        ' A customer cache with a site keeps only the customers that the site serves (table Exclu).
+        Private Function isServedBySite(ByVal idTiers As Integer) As Boolean
+            Return m_typeDeCache <> RSCache.typeCacheTiers.Customer_exclu OrElse m_getIDSite Is Nothing _
+                OrElse m_data.Tables("Exclu").Select("IDTIERS_CUSTOMER = " & idTiers & " AND IDTIERS_OUTLET = " & m_getIDSite.Invoke).Length > 0
+        End Function
+
         Private Function CompareBoth(ByVal CodeOrNametoSearch As String, ByVal CodetoCompare As String, ByVal NametoCompare As String, ByVal type As typeSearch) As Integer
 
             CodeOrNametoSearch = CodeOrNametoSearch.ToUpper
@@ -163,21 +169,12 @@ Namespace CacheTools.Tiers
                 dr = Nothing
 
                 If res = 1 Then
-                    If m_typeDeCache <> RSCache.typeCacheTiers.Customer_exclu OrElse m_getIDSite Is Nothing _
-                        OrElse m_data.Tables("Exclu").Select("IDTIERS_CUSTOMER = " & resultatutile.m_idTiers & " AND IDTIERS_OUTLET = " & m_getIDSite.Invoke).Length > 0 Then
+                    If isServedBySite(resultatutile.m_idTiers) Then
                         resultatutile.updateRef(idTiers, code, name, codeAndname)
                         Return 1
                     End If
                 ElseIf res = 2 Then
-                    If m_typeDeCache = RSCache.typeCacheTiers.Customer_exclu Then
-                        If m_getIDSite Is Nothing Then
-                            m_lastSearchResults.Add(resultatutile)
-                        Else
-                            If m_data.Tables("Exclu").Select("IDTIERS_CUSTOMER = " & resultatutile.m_idTiers & " AND IDTIERS_OUTLET = " & m_getIDSite.Invoke).Length > 0 Then
-                                m_lastSearchResults.Add(resultatutile)
-                            End If
-                        End If
-                    Else
+                    If isServedBySite(resultatutile.m_idTiers) Then
                         m_lastSearchResults.Add(resultatutile)
                     End If
                 End If
