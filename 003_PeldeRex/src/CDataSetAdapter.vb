@@ -192,10 +192,9 @@ Public Class CDataSetAdapter
     ' SECTION ACTION MODIFIANT LE CONTENU DS LA BASE.
 
     Private Sub delete(ByVal r As DataRow)
-        Dim tick As Integer = Environment.TickCount
         Dim requete As String = getRequestDelete(r)
         beforeDelete(r)
-        tick = Environment.TickCount
+        Dim tick As Integer = Environment.TickCount
         m_dbaccess.executeRequeteAction(requete, -1)
         tick = Environment.TickCount - tick
         r.Delete()
@@ -512,9 +511,8 @@ Public Class CDataSetAdapter
     End Function
 
     Private Sub insert(ByVal iduser As Integer, ByVal r As DataRow, ByVal param As String)
-        Dim tick As Integer = Environment.TickCount
         Dim requete As String = getRequestInsert(iduser, r, param)
-        tick = Environment.TickCount
+        Dim tick As Integer = Environment.TickCount
         m_dbaccess.executeRequeteAction(requete, -1)
         tick = Environment.TickCount - tick
         notifier(requete, tick)
@@ -551,9 +549,8 @@ Public Class CDataSetAdapter
     End Function
 
     Private Sub update(ByVal iduser As Integer, ByVal r As DataRow, ByVal param As String)
-        Dim tick As Integer = Environment.TickCount
         Dim requete As String = getRequestUpdate(iduser, r, param)
-        tick = Environment.TickCount
+        Dim tick As Integer = Environment.TickCount
         m_dbaccess.executeRequeteAction(requete, -1)
         tick = Environment.TickCount - tick
         afterUpdate(r)
