@@ -496,8 +496,9 @@ Public Class CGridBinderWPF
     ''' </summary>
     Private Sub setContentAlignment()
         For Each col As Controls.DataGridColumn In m_cols
-            setContentAlignment(col, m_gd.getRow(m_colInfos(col).Name).HALIGN)
-            If Not m_gd.getRow(m_colInfos(col).Name).IsCOLUMNTYPENull AndAlso m_gd.getRow(m_colInfos(col).Name).COLUMNTYPE = "D" Then setContentAlignment(col, "C")
+            Dim dgRow As DTS_SpreadColonnes.TBL_SpreadColonneRow = m_gd.getRow(m_colInfos(col).Name)
+            setContentAlignment(col, dgRow.HALIGN)
+            If Not dgRow.IsCOLUMNTYPENull AndAlso dgRow.COLUMNTYPE = "D" Then setContentAlignment(col, "C")
         Next
     End Sub
     ''' <summary>
