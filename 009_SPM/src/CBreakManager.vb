@@ -93,8 +93,6 @@ Public Class CBreakManager
     Public Sub setVendor(ByVal id As Integer, libelle As String)
         Me.m_idVendor = id
         m_vendor = libelle
-        For Each elem As dts_priceList.TBL_PriceRow In m_dtsPreview.TBL_Price.Rows
-        Next
     End Sub
 
     Public Sub setDate(ByVal datePrice As Date)
