@@ -35,6 +35,7 @@ Partial Public Class FRM_Liste
         '-------------------------------------------------------------------------
 
         Call DebutAttente()
+        Try
 
         ' The filter array is built before any service call. Descriptions, UOM per part number,
         ' certifications and tiers addresses pass True as the second argument; every other list
@@ -88,7 +89,6 @@ Partial Public Class FRM_Liste
                         FrmErreur.Dispose()
                         ' Returning here skips the grid refill and the counter header,
                         ' so the grid keeps the rows of the previous refresh.
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -109,7 +109,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -130,7 +129,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -154,7 +152,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DescriptionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -179,7 +176,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_MilSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -191,7 +187,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_NATOSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -203,7 +198,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_OtherSpecList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -215,7 +209,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DocumentationList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -227,7 +220,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomTariffHeadingList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -239,7 +231,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -251,7 +242,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -263,7 +253,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ATAChaptersList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -284,7 +273,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -329,7 +317,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -371,7 +358,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -401,7 +387,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_QuotationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -430,7 +415,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -459,7 +443,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -488,7 +471,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -517,7 +499,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -550,7 +531,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RFQList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -571,7 +551,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_SitesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -592,7 +571,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -609,7 +587,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CounterTypesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -630,7 +607,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_ReceiptsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -651,7 +627,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_DeliveriesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -679,7 +654,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RepairQuotationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -708,7 +682,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RepairRequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -720,7 +693,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_EffectivitiesList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -732,7 +704,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CostsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -744,7 +715,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CertificationsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -758,7 +728,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_SalesPersonsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -789,7 +758,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -815,7 +783,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -830,7 +797,6 @@ Partial Public Class FRM_Liste
                                             Ex.StackTrace, ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -849,7 +815,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CustomerInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -863,7 +828,6 @@ Partial Public Class FRM_Liste
                                             Ex.StackTrace, ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -879,7 +843,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_VendorInvoiceList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -902,7 +865,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_CommentsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -930,7 +892,6 @@ Partial Public Class FRM_Liste
                                             ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                         FrmErreur.ShowDialog()
                         FrmErreur.Dispose()
-                        Call FinAttente(False)
                         Exit Sub
                     End Try
 
@@ -957,7 +918,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -979,7 +939,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1003,7 +962,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_CertifCodesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1043,7 +1001,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1076,7 +1033,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1100,7 +1056,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1138,7 +1093,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1177,7 +1131,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1201,7 +1154,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1223,7 +1175,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1246,7 +1197,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_LocationsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1270,7 +1220,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1292,7 +1241,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1316,7 +1264,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1340,7 +1287,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1363,7 +1309,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1394,7 +1339,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1409,7 +1353,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_CharacteristicsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1433,7 +1376,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1462,7 +1404,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1508,7 +1449,6 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
@@ -1549,15 +1489,16 @@ Partial Public Class FRM_Liste
                                     ressource.GetString("Title_TraysList"), FRM_Erreur.MessageErreurIcone.Error)
                 FrmErreur.ShowDialog()
                 FrmErreur.Dispose()
-                Call FinAttente(False)
                 Exit Sub
             End Try
 
         End If
 
-        ' The wait state ends before the grid is filled. Branches that leave through Exit Sub
-        ' after a list error end it themselves before they return.
-        Call FinAttente(False)
+        ' The wait state ends before the grid is filled, and also, through Finally, when a branch
+        ' leaves through Exit Sub after a list error.
+        Finally
+            Call FinAttente(False)
+        End Try
 
         ' The contacts, filled by hand below, take the columns of the FPS_COL_LISTECONTACT_*
         ' constants, which follow the fields read: each column is named after its field, as a bound
