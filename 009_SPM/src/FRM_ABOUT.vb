@@ -20,11 +20,7 @@ Public Class FRM_ABOUT
 
     Private Sub LNK_APPCONTACT1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNK_APPCONTACT1.LinkClicked
         ' The link text is the recipient address; editing it changes where mail goes.
-        Try
-            System.Diagnostics.Process.Start("mailto:" & LNK_APPCONTACT1.Text)
-        Catch ex As Exception
-            MessageBox.Show(ex.Message)
-        End Try
+        OuvreMail(LNK_APPCONTACT1.Text)
     End Sub
 
 End Class

@@ -161,11 +161,7 @@ Public Class FRM_Address
 #Region "Evènements"
 
     Private Sub PCT_MAIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
-        Try
-            System.Diagnostics.Process.Start("mailto:" + TBX_MAIL.Text)
-        Catch ex As Exception
-            MessageBox.Show(ex.Message)
-        End Try
+        OuvreMail(TBX_MAIL.Text)
     End Sub
 
     Private Sub TBX_CODE_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TBX_NAME.KeyPress, TBX_ADDRESS_1.KeyPress, TBX_ADDRESS_2.KeyPress, TBX_ADDRESS_3.KeyPress, TBX_CITY.KeyPress, TBX_STATE.KeyPress, TBX_FAX.KeyPress, TBX_MAIL.KeyPress, TBX_PHONE.KeyPress, TBX_ZC.KeyPress

@@ -448,11 +448,7 @@ Friend Class FRM_Contact
   End Function
 
   Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
-    Try
-      System.Diagnostics.Process.Start("mailto:" & TBX_MAIL.Text)
-    Catch ex As Exception
-      MessageBox.Show(ex.Message)
-    End Try
+    OuvreMail(TBX_MAIL.Text)
   End Sub
 
   Private Sub CBX_SITE_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedIndexChanged

@@ -445,11 +445,7 @@ Partial Public Class FRM_ForwardAgent
     '***********************
     Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
         ' Opens the default mail program through a mailto link built from the address as typed.
-        Try
-            System.Diagnostics.Process.Start("mailto:" & TBX_MAIN_MAIL.Text)
-        Catch ex As Exception
-            MessageBox.Show(ex.Message)
-        End Try
+        OuvreMail(TBX_MAIN_MAIL.Text)
     End Sub
 
     '***** Commentaire *****

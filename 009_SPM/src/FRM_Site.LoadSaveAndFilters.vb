@@ -737,11 +737,7 @@ Partial Public Class FRM_Site
     End Sub
 
     Private Sub PCT_MAIL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PCT_MAIL.Click
-        Try
-            Process.Start("mailto:" & TBX_MAIN_MAIL.Text)
-        Catch ex As Exception
-            MessageBox.Show(ex.Message)
-        End Try
+        OuvreMail(TBX_MAIN_MAIL.Text)
     End Sub
 #End Region
 

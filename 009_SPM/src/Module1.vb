@@ -413,6 +413,17 @@ Public Module Module1
     End Function
 
     ''' <summary>
+    ''' Opens the mail program on a message to the address; without one, the error is shown.
+    ''' </summary>
+    Public Sub OuvreMail(ByVal Adresse As String)
+        Try
+            System.Diagnostics.Process.Start("mailto:" & Adresse)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The text without any of the given characters (K_CARACT_PARASITES in part number filters).
     ''' </summary>
     Public Function RetireCaracteres(ByVal Texte As String, ByVal Caracteres As String) As String
