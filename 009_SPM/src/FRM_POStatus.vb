@@ -509,9 +509,9 @@ Public Class FRM_POStatus
                 End If
 
                 If Not m_options.pn = Nothing Then
-                    ' The typed part number goes through a Replace with m_interferChar before the
-                    ' prefix test against the trimpn column.
-                    If Not CType(dr("trimpn"), System.String).StartsWith(String.Join("", m_options.pn.Split(m_interferChar.ToCharArray()))) Then
+                    ' The characters of m_interferChar are taken out of the typed part number
+                    ' before the prefix test against the trimpn column.
+                    If Not CType(dr("trimpn"), System.String).StartsWith(RetireCaracteres(m_options.pn, m_interferChar)) Then
                         passeFiltre = False
                     End If
                 End If
