@@ -177,15 +177,6 @@ Partial Public Class CTabPO
 
     End Sub
 
-    Private Function CopieEtatsCommentaires(ByVal source As Etat()()) As Etat()()
-        Dim copie As Etat()() = CType(source.Clone, Etat()())
-        Dim i As Integer
-        For i = 0 To copie.GetUpperBound(0)
-            If (Not copie(i) Is Nothing) Then copie(i) = CType(copie(i).Clone, Etat())
-        Next i
-        Return copie
-    End Function
-
     '********************************************************************************************
     '* Restauration des index de ligne et de contact
     '********************************************************************************************

@@ -517,12 +517,7 @@ Partial Public Class FRM_QUOTATION
             EtatsContactsSave = EtatsContacts.Clone
         End If
         If EtatsCommentaires IsNot Nothing Then
-            EtatsCommentairesSave = EtatsCommentaires.Clone
-            For i As Integer = 0 To EtatsCommentaires.GetUpperBound(0)
-                If EtatsCommentaires(i) IsNot Nothing Then
-                    EtatsCommentairesSave(i) = EtatsCommentaires(i).Clone
-                End If
-            Next
+            EtatsCommentairesSave = CopieEtatsCommentaires(EtatsCommentaires)
         End If
     End Sub
 

@@ -492,12 +492,8 @@ Partial Public Class FRM_REQUISITION
       EtatsContactsSave = EtatsContacts.Clone
     End If
     If Not EtatsCommentaires Is Nothing Then
-      ' Clone copies only the outer array, so the inner arrays of EtatsCommentaires are cloned
-      ' one by one as well.
-      EtatsCommentairesSave = EtatsCommentaires.Clone
-      For i As Integer = 0 To EtatsCommentaires.GetUpperBound(0)
-        If Not EtatsCommentaires(i) Is Nothing Then EtatsCommentairesSave(i) = EtatsCommentaires(i).Clone
-      Next
+      ' The inner arrays of EtatsCommentaires are copied too, not shared with the saved copy.
+      EtatsCommentairesSave = CopieEtatsCommentaires(EtatsCommentaires)
     End If
 
   End Sub

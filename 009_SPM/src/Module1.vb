@@ -413,6 +413,18 @@ Public Module Module1
     End Function
 
     ''' <summary>
+    ''' A copy of the comment states of each line, the inner arrays copied too.
+    ''' </summary>
+    Public Function CopieEtatsCommentaires(ByVal source As Etat()()) As Etat()()
+        Dim copie As Etat()() = CType(source.Clone, Etat()())
+        Dim i As Integer
+        For i = 0 To copie.GetUpperBound(0)
+            If (Not copie(i) Is Nothing) Then copie(i) = CType(copie(i).Clone, Etat())
+        Next i
+        Return copie
+    End Function
+
+    ''' <summary>
     ''' Opens the mail program on a message to the address; without one, the error is shown.
     ''' </summary>
     Public Sub OuvreMail(ByVal Adresse As String)
