@@ -268,7 +268,7 @@ Partial Public Class FRM_QUOTATION
                 If Me.FPS_COL_QUOTATION_PN_NBCUSTOMERCURRENCY > 0 Then
                     ' An edit in a customer-currency column is converted back into the line's sale
                     ' currency at today's rate. The result is written to the sale unit price cell.
-                    If e.Column >= Me.SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY And e.Column <= Me.SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY + Me.FPS_COL_QUOTATION_PN_NBCUSTOMERCURRENCY Then
+                    If e.Column >= Me.SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY And e.Column < Me.SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY + Me.FPS_COL_QUOTATION_PN_NBCUSTOMERCURRENCY Then
                         Me.FPS_PN.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_QUOTATION_PN_SALEUNITPRICE).Value = Me.m_InfosTauxConversion.ConversionDevise(CDec(Me.FPS_PN.ActiveSheet.Cells(e.Row, e.Column).Value), Me.Client.Devises(e.Column - Me.SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY), CInt(Me.FPS_PN.ActiveSheet.Cells(e.Row, Me.SAVE_FPS_COL_QUOTATION_PN_SALEUNITPRICE_CURRENCY).Value), System.DateTime.Now, True)
                         ' Because the guard flag is set, writing the sale price above does not run
                         ' the SALEUNITPRICE branch. The dependent calculations are therefore
@@ -277,6 +277,7 @@ Partial Public Class FRM_QUOTATION
                         CalculPrixTotal(e.Row, Me.FPS_PN.ActiveSheetIndex)
                         CalculPrixTotalRemise(e.Row, Me.FPS_PN.ActiveSheetIndex)
                         CalculMarge(e.Row, Me.FPS_PN.ActiveSheetIndex)
+                        CalculMontantTotalHT()
                     End If
                 End If
             Catch ex As Exception
@@ -293,25 +294,36 @@ Partial Public Class FRM_QUOTATION
     ''' </summary>
     Private Sub ComboSpreadQuotationSaleUOM_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
         If Not Me.ChargementEnCours Then
-            ' Suppresses CellChanged for the cell writes below. As a result, neither the line nor
-            ' the totals are updated by them.
+            ' Suppresses CellChanged for the cell writes below. The line and the totals are
+            ' therefore updated here directly when the quantity is rounded.
             Me.ChargementEnCours = True
-            Dim index As Integer
-            index = CInt(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)
-            Dim ctNumberInt As New FarPoint.Win.Spread.CellType.NumberCellType
-            ' The unit is found by its position in the combo. The UOM list of the line must be in
-            ' the same order as the combo items.
-            If CType(Me.Quotation.Lignes(index), TalvoVia.CLigneDevisClient).UOM(CInt(CType(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).CellType, CSpreadCombo).getIndexFromValue(CInt(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).Value)))).Divisible = True Then
-                ctNumberInt.DecimalPlaces = 2
-            Else
-                ctNumberInt.DecimalPlaces = 0
-                ' CInt rounds half to even. For example, 2.5 becomes 2 and 3.5 becomes 4.
-                Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).Value = CInt(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).Value)
-            End If
-            ' A new NumberCellType replaces the cell's previous type on every change. Only
-            ' DecimalPlaces is set, and the other settings stay at their defaults.
-            Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).CellType = ctNumberInt
-            Me.ChargementEnCours = False
+            Try
+                Dim index As Integer
+                index = CInt(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)
+                Dim ctNumberInt As New FarPoint.Win.Spread.CellType.NumberCellType
+                ' The unit is found by its position in the combo. The UOM list of the line must be in
+                ' the same order as the combo items.
+                If CType(Me.Quotation.Lignes(index), TalvoVia.CLigneDevisClient).UOM(CInt(CType(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).CellType, CSpreadCombo).getIndexFromValue(CInt(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_SALEUOM).Value)))).Divisible = True Then
+                    ctNumberInt.DecimalPlaces = 2
+                Else
+                    ctNumberInt.DecimalPlaces = 0
+                    ' CInt rounds half to even. For example, 2.5 becomes 2 and 3.5 becomes 4.
+                    Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).Value = CInt(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).Value)
+                    CType(Me.Quotation.Lignes(index), TalvoVia.CLigneDevisClient).Qte = CDec(Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).Value)
+                    CType(Me.Quotation.Lignes(index), TalvoVia.CLigneDevisClient).m_ExchangeRateDate = System.DateTime.Now
+                    Me.EtatsLignes(index) = Etat.Change
+                    SetChangement()
+                    CalculMarge(Me.FPS_PN.ActiveSheet.ActiveRowIndex, Me.FPS_PN.ActiveSheetIndex)
+                    CalculPrixTotal(Me.FPS_PN.ActiveSheet.ActiveRowIndex, Me.FPS_PN.ActiveSheetIndex)
+                    CalculPrixTotalRemise(Me.FPS_PN.ActiveSheet.ActiveRowIndex, Me.FPS_PN.ActiveSheetIndex)
+                    CalculMontantTotalHT()
+                End If
+                ' A new NumberCellType replaces the cell's previous type on every change. Only
+                ' DecimalPlaces is set, and the other settings stay at their defaults.
+                Me.FPS_PN.ActiveSheet.Cells(Me.FPS_PN.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_QUOTATION_PN_QTY).CellType = ctNumberInt
+            Finally
+                Me.ChargementEnCours = False
+            End Try
         End If
     End Sub
 #End Region
