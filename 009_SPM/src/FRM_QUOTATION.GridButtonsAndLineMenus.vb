@@ -62,12 +62,13 @@ Partial Public Class FRM_QUOTATION
 
 
                     Dim monCert As CCert = listeCertif.certif(-1)
-                    Dim monFrmCert As New frm_certifs(listeCertif.certifConcat, ModeOuverture, False)
+                    Dim monFrmCert As New frm_certifs(monCert, ModeOuverture, False)
 
                     If monFrmCert.ShowDialog = DialogResult.OK Then
                         ' A copy is stored so the group does not share the dialog's object; the
                         ' entry replaced is the one at -1 that was passed in.
                         listeCertif.replaceCertif(-1, monFrmCert.Certif.Copy)
+                        CType(Quotation.Lignes(FPS_PN.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value), CLigneDevisClient).Certif = listeCertif
                         EtatsLignes(FPS_PN.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value) = Module1.Etat.Change
                         SetChangement()
                     End If
