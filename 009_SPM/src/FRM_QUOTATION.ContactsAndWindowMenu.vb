@@ -58,9 +58,6 @@ Partial Public Class FRM_QUOTATION
             If Contact.open Then
                 FenetresEnfants.Add(Contact)
             End If
-            If Contact.open Then
-                FenetresEnfants.Add(Contact)
-            End If
         End If
     End Sub
 
