@@ -256,7 +256,7 @@ Partial Public Class FRM_RECEIPT
 
         ' The icon and note are set only when at least one certification row exists. Otherwise the
         ' cell goes back to a plain type with no note, so an old icon does not remain.
-        If Not objCert Is Nothing AndAlso monDataSet.TBL_CERTIF_LGNE.Rows.Count Then
+        If Not monDataSet Is Nothing AndAlso monDataSet.TBL_CERTIF_LGNE.Rows.Count Then
             Dim monModele As New FarPoint.Win.Spread.CellType.GeneralCellType
             monModele.BackgroundImage = New Global.FarPoint.Win.Picture(CType(images.GetObject("Certif"), System.Drawing.Image))
             monModele.BackgroundImage.AlignHorz = Global.FarPoint.Win.HorizontalAlignment.Center
