@@ -123,22 +123,14 @@ Partial Public Class FRM_RECEIPT
                     m_MDI.ExectuteRequest(Me, New CRequestObject(Reception.IDKit_WorkOrder, CDeleteDoc_Infos.eTypeDocument.KitWorkOrder, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.Receipt, TBX_NUMBER.Text))
                 End If
             Catch ex As SoapException
-                ' A SOAP failure on a new receipt goes up to the caller. On a modified receipt it
-                ' is shown here instead.
-                Throw ex
+                ' A SOAP failure on a new receipt ends the wait, is shown here and returns False.
+                FinAttente(False)
+                Dim form As New FRM_Erreur(ressource.GetString("Error_ModifyingReceipt"), ex.Message & Chr(13) & ex.StackTrace, ressource.GetString("Title_Receipt"), FRM_Erreur.MessageErreurIcone.Error)
+                form.ShowDialog()
+                form.Dispose()
+                Return False
             End Try
             Reussite = TraiteErreurSauvegarde(ResultatDAO)
-            If ResultatDAO.m_id = 0 Then
-                info = New FRM_InfoErreur(ressource.GetString("Title_Receipt") _
-                                            , ressource.GetString("Error_ExistingReceipt") _
-                                            , 0 _
-                                            , FRM_InfoErreur.MessageErreurIcone.Warning _
-                                            , TalvoVia.Mode.magasins, False)
-                info.ShowDialog()
-                info.Dispose()
-                Reception.IDReception = 0
-                DialogResult = DialogResult.No
-            End If
         Else
             Try
                 ResultatDAO = webReceipt.SaveModified(Reception, Reception.IDNumDoc, User.IDUser, DocAuto)
