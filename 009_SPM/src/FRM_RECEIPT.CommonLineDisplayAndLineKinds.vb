@@ -84,10 +84,9 @@ Partial Public Class FRM_RECEIPT
             End If
             'si même unité, on affecte la réelle valeur restante de la ligne
             If Reception.Lignes(IndexLigne).IDUOMCommande = Reception.Lignes(IndexLigne).IDUOMReception Then
-                ' A negative remaining quantity shows as 0. If the ordered unit is not in UOM,
-                ' QteCmd stays 0 and the cell shows 0. For example, 3 remaining with a coefficient
-                ' of 12 shows 36.
-                SheetView.Cells(IndexSpread, SAVE_FPS_COL_RECEIPT_REMAININGQTY).Value = Math.Max(Reception.Lignes(IndexLigne).QteRestante * QteCmd, 0)
+                ' A negative remaining quantity shows as 0. For example, 3 remaining with a
+                ' coefficient of 12 shows 3.
+                SheetView.Cells(IndexSpread, SAVE_FPS_COL_RECEIPT_REMAININGQTY).Value = Math.Max(Reception.Lignes(IndexLigne).QteRestante, 0)
 
                 '' si condition commande diff despuis stock
             Else
@@ -112,13 +111,13 @@ Partial Public Class FRM_RECEIPT
         SheetView.Cells(IndexSpread, SAVE_FPS_COL_RECEIPT_STORE).Value = Reception.Lignes(IndexLigne).Depot
 
         If Reception.Lignes(IndexLigne).PrixUnitaire <> 0 Then
-            If QteCmd = 0 Then
+            If QteCmd = 0 OrElse QteUOMReception = 0 Then
                 SheetView.Cells(IndexSpread, SAVE_FPS_COL_RECEIPT_UNITPRICE).Value = Reception.Lignes(IndexLigne).PrixUnitaire
             Else
                 ' This rescales the price by the ordered and received unit coefficients. For
                 ' example, a price of 50 with an ordered coefficient of 10 and a received
-                ' coefficient of 1 shows 500. The received unit must be in UOM with a non-zero
-                ' coefficient, because a Decimal division by zero throws.
+                ' coefficient of 1 shows 500. Both units must be in UOM with non-zero
+                ' coefficients, otherwise the price is shown as it is.
                 SheetView.Cells(IndexSpread, SAVE_FPS_COL_RECEIPT_UNITPRICE).Value = Reception.Lignes(IndexLigne).PrixUnitaire * QteCmd / QteUOMReception
             End If
         End If
