@@ -277,21 +277,22 @@ Partial Public Class FRM_RECEIPT
 
             Reception.IDCriticite = Commande.IDCriticite
             If Reception.IDCriticite <> 0 Then
-                ' Each item is selected in turn until its value matches. If none matches, the last
-                ' item stays selected.
+                ' Each item is selected in turn until its value matches. If none matches, the
+                ' selection is cleared.
                 For Each o In CBX_PRIORITYLEVEL.Items
                     CBX_PRIORITYLEVEL.SelectedItem = o
                     If CBX_PRIORITYLEVEL.SelectedValue = Reception.IDCriticite Then
                         Exit For
                     End If
                 Next
+                If CBX_PRIORITYLEVEL.SelectedValue <> Reception.IDCriticite Then CBX_PRIORITYLEVEL.SelectedIndex = -1
             End If
 
             '22/08/2006
             'Modification pour ajouter id site
             Reception.IDSite = CInt(Commande.IDSite)
             If Reception.IDSite <> 0 Then
-                ' The site is matched the same way as the priority. The last item stays selected
+                ' The site is matched the same way as the priority. The selection is cleared
                 ' when nothing matches.
                 For Each o In CBX_SITE.Items
                     CBX_SITE.SelectedItem = o
@@ -299,6 +300,7 @@ Partial Public Class FRM_RECEIPT
                         Exit For
                     End If
                 Next
+                If CBX_SITE.SelectedValue <> Reception.IDSite Then CBX_SITE.SelectedIndex = -1
             End If
 
             Call UpdateMenuContextAdd()
@@ -347,6 +349,7 @@ Partial Public Class FRM_RECEIPT
         Dim id_pn As Integer = CInt(FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex, Constantes.FPS_COL_RECEIPT_IDPN).Value)
         Dim frmPictures As frm_PicturesManager = New frm_PicturesManager(id_ligne, id_pn, False)
         frmPictures.ShowDialog()
+        frmPictures.Dispose()
     End Sub
 
     Private Sub CTXMNU_RECEIPT_Popup(sender As System.Object, e As System.EventArgs) Handles CTXMNU_RECEIPT.Popup
