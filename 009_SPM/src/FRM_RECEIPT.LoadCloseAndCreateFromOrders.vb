@@ -192,6 +192,8 @@ Partial Public Class FRM_RECEIPT
 
         If m_forceClose Then Exit Sub
 
+        Me.DialogResult = Windows.Forms.DialogResult.None
+
         ' Child windows are closed first. If any of them ends with Abort, this close is cancelled
         ' too, and Abort is passed on so FormClosing skips numbering.
         For Each f As Form In FenetresEnfants
@@ -560,7 +562,7 @@ Partial Public Class FRM_RECEIPT
                     rang = rang + 1
 
                     Dim uom As DataSet = SPM_Core.Module1.rs_PN.GetListeUOM(LigneImp.IDRef)
-                    Dim arrayUOM As CUOM()
+                    Dim arrayUOM As CUOM() = Nothing
                     ' A part with no UOM rows leaves row.UOM as Nothing.
                     If uom.Tables(0).Rows.Count > 0 Then
                         ReDim arrayUOM(uom.Tables(0).Rows.Count - 1)
@@ -569,8 +571,8 @@ Partial Public Class FRM_RECEIPT
                             arrayUOM(i) = New CUOM
                             arrayUOM(i).IDUOM = CInt(c_.ConvertDBNull(uom.Tables(0).Rows(i)("IDUOM"), 0))
                             arrayUOM(i).Divisible = CBool(c_.ConvertDBNull(uom.Tables(0).Rows(i)("DIVISIBLE"), False))
-                            arrayUOM(i).UOM = CStr(c_.ConvertDBNull(uom.Tables(0).Rows(i)("LIBELLE"), False))
-                            arrayUOM(i).Valeur = CDec(c_.ConvertDBNull(uom.Tables(0).Rows(i)("VALEUR"), False))
+                            arrayUOM(i).UOM = CStr(c_.ConvertDBNull(uom.Tables(0).Rows(i)("LIBELLE"), String.Empty))
+                            arrayUOM(i).Valeur = CDec(c_.ConvertDBNull(uom.Tables(0).Rows(i)("VALEUR"), 0))
                         Next
                     End If
                     row.UOM = arrayUOM
