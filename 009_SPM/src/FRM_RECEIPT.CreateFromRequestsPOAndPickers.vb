@@ -402,13 +402,12 @@ Partial Public Class FRM_RECEIPT
                             idx = CInt(FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex + 1, SAVE_FPS_COL_RECEIPT_INDEX).Value)
                         End If
 
-                        ' The exchange and repair link ids come from the first line of the
-                        ' receipt, Reception.Lignes(0). The order-line fields below come from the
-                        ' line at idx.
-                        Reception.Lignes(indexNvlLigne).idExc_LgnCmdClient = Reception.Lignes(0).idExc_LgnCmdClient
-                        Reception.Lignes(indexNvlLigne).idRep_LgnCmdClient = Reception.Lignes(0).idRep_LgnCmdClient
-                        Reception.Lignes(indexNvlLigne).idExc_LgnCmdFour = Reception.Lignes(0).idExc_LgnCmdFour
-                        Reception.Lignes(indexNvlLigne).idRep_LgnCmdFour = Reception.Lignes(0).idRep_LgnCmdFour
+                        ' The exchange and repair link ids come from the line at idx. The
+                        ' order-line fields below come from the same line.
+                        Reception.Lignes(indexNvlLigne).idExc_LgnCmdClient = Reception.Lignes(idx).idExc_LgnCmdClient
+                        Reception.Lignes(indexNvlLigne).idRep_LgnCmdClient = Reception.Lignes(idx).idRep_LgnCmdClient
+                        Reception.Lignes(indexNvlLigne).idExc_LgnCmdFour = Reception.Lignes(idx).idExc_LgnCmdFour
+                        Reception.Lignes(indexNvlLigne).idRep_LgnCmdFour = Reception.Lignes(idx).idRep_LgnCmdFour
 
                         Reception.Lignes(indexNvlLigne).RangParent = Reception.Lignes(idx).Rang
                         Reception.Lignes(indexNvlLigne).IDLigneCmdFour = Reception.Lignes(idx).IDLigneCmdFour
@@ -419,11 +418,11 @@ Partial Public Class FRM_RECEIPT
                         Reception.Lignes(indexNvlLigne).NumeroCmdClient = Reception.Lignes(idx).NumeroCmdClient
 
                         Dim findIdUOM As Boolean = False
-                        ' If the new PN's ordered unit is one of its own UOM entries, the line
-                        ' takes the parent's ordered unit and receives in that same unit.
+                        ' If the parent's ordered unit is one of the new PN's UOM entries, the
+                        ' line takes the parent's ordered unit and receives in that same unit.
                         If Not Reception.Lignes(indexNvlLigne).UOM Is Nothing Then
                             For j As Integer = 0 To Reception.Lignes(indexNvlLigne).UOM.GetUpperBound(0)
-                                If Reception.Lignes(indexNvlLigne).UOM(j).IDUOM = pn(i).IDUOMCommande Then
+                                If Reception.Lignes(indexNvlLigne).UOM(j).IDUOM = Reception.Lignes(idx).IDUOMCommande Then
                                     Reception.Lignes(indexNvlLigne).IDUOMCommande = Reception.Lignes(idx).IDUOMCommande
                                     Reception.Lignes(indexNvlLigne).IDUOMReception = Reception.Lignes(indexNvlLigne).IDUOMCommande
                                     findIdUOM = True
