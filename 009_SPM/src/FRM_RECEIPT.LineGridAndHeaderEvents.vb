@@ -91,6 +91,7 @@ Partial Public Class FRM_RECEIPT
                     If iniDateValue = Nothing OrElse CalendarForm.IsDateChanged Then
                         FPS_RECEIPT_Sheet1.Cells(e.Row, e.Column - 1).Value = CalendarForm.GetDate
                     End If
+                    CalendarForm.Dispose()
                 Case SAVE_FPS_COL_RECEIPT_STORE_BUTTON 'sélection de l'adresse de stockage d'une ligne
                     ' The storage list is limited to this line's part and the site chosen in
                     ' CBX_SITE. The chosen location comes back through FRM_SELECT_STORE_Closing.
@@ -213,11 +214,12 @@ Partial Public Class FRM_RECEIPT
                     Couts.GetSetIndexLigne = e.Row
                     Couts.GetSetIndexSheetView = FPS_RECEIPT.ActiveSheetIndex
                     Dim indexRowGroupe As Integer
-                    ' indexRowGroupe ends as the lowest-index primary row between the active row
-                    ' and row 0. If no row qualifies, it stays 0.
+                    ' indexRowGroupe ends as the nearest primary row at or above the active row.
+                    ' If no row qualifies, it stays 0.
                     For i As Integer = FPS_RECEIPT_Sheet1.ActiveRowIndex To 0 Step -1
                         If Me.LignePrincipale(i, FPS_RECEIPT_Sheet1) Then
                             indexRowGroupe = i
+                            Exit For
                         End If
                     Next
                     ' A selected group opens costs for entry in Modif mode and read-only in
@@ -266,6 +268,7 @@ Partial Public Class FRM_RECEIPT
                         Changement = True
                         FPS_RECEIPT.Refresh()
                     End If
+                    CertForm.Dispose()
             End Select
         End If
     End Sub
