@@ -144,10 +144,10 @@ Partial Public Class FRM_RECEIPT
 
         ' Nombre de lignes de la grille des packages
         FPS_PACKAGES_Sheet1.RowCount += 1
-        ' The new row count is the new package's array slot plus one. With 3 rows, the package
-        ' goes in slot 3 and gets Numero 4. This holds only while Colis has exactly one element
-        ' per grid row.
-        iMaxKey = FPS_PACKAGES_Sheet1.RowCount
+        ' The array length after growth is the new package's array slot plus one. With 3 slots,
+        ' the package goes in slot 3. Deleted packages keep their slots, so the grid row and the
+        ' package number (the row count) are taken apart from the array slot.
+        iMaxKey = If(Reception.Colis Is Nothing, 1, Reception.Colis.Length + 1)
 
         If Reception.Colis Is Nothing Then
             ReDim Reception.Colis(0)
@@ -160,11 +160,11 @@ Partial Public Class FRM_RECEIPT
 
         'Assign de contenus
         Reception.Colis(iMaxKey - 1) = New CPackage
-        Reception.Colis(iMaxKey - 1).Numero = iMaxKey
+        Reception.Colis(iMaxKey - 1).Numero = FPS_PACKAGES_Sheet1.RowCount
         EtatsColis(iMaxKey - 1) = Etat.Change
 
-        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_RECEIPT_PACKAGE_NUMBER).Value = iMaxKey
-        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_RECEIPT_PACKAGE_INDEX).Value = iMaxKey - 1
+        FPS_PACKAGES_Sheet1.Cells(FPS_PACKAGES_Sheet1.RowCount - 1, FPS_COL_RECEIPT_PACKAGE_NUMBER).Value = FPS_PACKAGES_Sheet1.RowCount
+        FPS_PACKAGES_Sheet1.Cells(FPS_PACKAGES_Sheet1.RowCount - 1, FPS_COL_RECEIPT_PACKAGE_INDEX).Value = iMaxKey - 1
 
         'On cache une colonne avec son objet
         Changement = True
@@ -172,8 +172,8 @@ Partial Public Class FRM_RECEIPT
         ' and fills the volume and volume-weight unit cells.
         ChargementEnCours = False
 
-        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_RECEIPT_PACKAGE_DIM_UNIT).Value = 1 'Cm
-        FPS_PACKAGES_Sheet1.Cells(iMaxKey - 1, FPS_COL_RECEIPT_PACKAGE_WEIGHT_UNIT).Value = 2 'Kg
+        FPS_PACKAGES_Sheet1.Cells(FPS_PACKAGES_Sheet1.RowCount - 1, FPS_COL_RECEIPT_PACKAGE_DIM_UNIT).Value = 1 'Cm
+        FPS_PACKAGES_Sheet1.Cells(FPS_PACKAGES_Sheet1.RowCount - 1, FPS_COL_RECEIPT_PACKAGE_WEIGHT_UNIT).Value = 2 'Kg
 
     End Sub
 
