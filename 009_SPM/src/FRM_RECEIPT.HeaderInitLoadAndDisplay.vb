@@ -414,7 +414,7 @@ Partial Public Class FRM_RECEIPT
             tbx_excClient.Text = rs_ExchangeClient.getNumdocFromId(Reception.IDExc_CmdClient)
         End If
         If Not Reception.IDExc_CmdFour = 0 Then
-            setRFType(ReceiptType.ExchangeClient, False)
+            setRFType(ReceiptType.ExchangeOrder, False)
             tbx_eo.Text = rs_ExchangeFour.getNumdocFromId(Reception.IDExc_CmdFour)
         End If
         If Not Reception.IDKit_WorkOrder = 0 Then
