@@ -182,6 +182,7 @@ Public Class FRM_REMINDER
 
     Private Sub vendorChange(ByVal idtiers As Integer)
         m_idVendor = idtiers
+        saveYesNo()
         loadData()
     End Sub
 
