@@ -140,22 +140,24 @@ Partial Public Class FRM_REQUISITION
                                     ' it while IDLIGNEPARENT is not 0 or PN is empty, up to the
                                     ' next row with IDLIGNEPARENT 0 and a PN.
                                     If Not DeleteLine.Contains(n) Then DeleteLine.Add(n)
-                                    Dim Row As Integer = n + 1
-                                    While SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_IDLIGNEPARENT).Value <> 0 _
-                                    Or SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_PN).Value = Nothing
-                                        If SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value <> -1 Then
-                                            If Not SupprLigneReq.Contains(Row) Then
-                                                SupprLigneReq.Add(Row)
+                                    If n <> SheetView.RowCount - 1 Then
+                                        Dim Row As Integer = n + 1
+                                        While SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_IDLIGNEPARENT).Value <> 0 _
+                                        Or SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_PN).Value = Nothing
+                                            If SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value <> -1 Then
+                                                If Not SupprLigneReq.Contains(Row) Then
+                                                    SupprLigneReq.Add(Row)
+                                                End If
                                             End If
-                                        End If
-                                        If Not DeleteLine.Contains(Row) Then
-                                            DeleteLine.Add(Row)
-                                        End If
-                                        SupprimerKit(SheetView, Row)
-                                        ' Stopping at RowCount - 1 keeps the walk from reading
-                                        ' past the last grid row when the block ends the sheet.
-                                        If Row <> SheetView.RowCount - 1 Then Row = Row + 1 Else Exit While
-                                    End While
+                                            If Not DeleteLine.Contains(Row) Then
+                                                DeleteLine.Add(Row)
+                                            End If
+                                            SupprimerKit(SheetView, Row)
+                                            ' Stopping at RowCount - 1 keeps the walk from reading
+                                            ' past the last grid row when the block ends the sheet.
+                                            If Row <> SheetView.RowCount - 1 Then Row = Row + 1 Else Exit While
+                                        End While
+                                    End If
                                     SupprimerKit(SheetView, n)
 
                                 Else
@@ -336,13 +338,15 @@ Partial Public Class FRM_REQUISITION
                                             If Not SupprLigneReq.Contains(Row) Then SupprLigneReq.Add(Row)
                                         End If
                                         If Not DeleteLine.Contains(Row) Then DeleteLine.Add(Row)
-                                        Row += 1
-                                        While SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_PN).Value = Nothing
-                                            If Not SupprLigneReq.Contains(Row) Then SupprLigneReq.Add(Row)
-                                            If Not DeleteLine.Contains(Row) Then DeleteLine.Add(Row)
-                                            SupprimerKit(SheetView, Row)
-                                            If Row <> SheetView.RowCount - 1 Then Row = Row + 1 Else Exit While
-                                        End While
+                                        If Row <> SheetView.RowCount - 1 Then
+                                            Row += 1
+                                            While SheetView.Cells(Row, SAVE_FPS_COL_REQUISITION_PN_PN).Value = Nothing
+                                                If Not SupprLigneReq.Contains(Row) Then SupprLigneReq.Add(Row)
+                                                If Not DeleteLine.Contains(Row) Then DeleteLine.Add(Row)
+                                                SupprimerKit(SheetView, Row)
+                                                If Row <> SheetView.RowCount - 1 Then Row = Row + 1 Else Exit While
+                                            End While
+                                        End If
 
                                         SupprimerKit(SheetView, n)
                                     Else
@@ -523,7 +527,7 @@ Partial Public Class FRM_REQUISITION
                                                 SupprimerKit(SheetView, Row)
                                                 If Row <> SheetView.RowCount - 1 Then Row = Row + 1 Else Exit While
                                             End While
-                                            SupprimerKit(SheetView, Row)
+                                            SupprimerKit(SheetView, KitRow)
 
                                         End If
                                     End If
