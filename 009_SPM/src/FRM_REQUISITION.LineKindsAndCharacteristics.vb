@@ -181,7 +181,7 @@ Partial Public Class FRM_REQUISITION
 
                     Dim i As Integer = TabIndex(indexColonne)
                     Dim comboTab() As ComboItem
-                    Dim comboBehavior As CSpreadCombo
+                    Dim comboBehavior As CSpreadCombo = Nothing
                     If Requisition.Lignes(indexLigne).Caracteristiques(i).Caracteristique.Liste Then
                         ' The combo gets one item per characteristic value, with the value ID as
                         ' its key and its label as the text.
