@@ -274,6 +274,7 @@ Partial Public Class FRM_REQUISITION
         Requisition.Contact(Requisition.Contact.GetUpperBound(0)).Fax = Contact.Fax
         Requisition.Contact(Requisition.Contact.GetUpperBound(0)).Fonction = Contact.Fonction
         Requisition.Contact(Requisition.Contact.GetUpperBound(0)).IDDepartement = Contact.IDDepartement
+        Requisition.Contact(Requisition.Contact.GetUpperBound(0)).Departement = Contact.Departement
         Requisition.Contact(Requisition.Contact.GetUpperBound(0)).IDPays = Contact.IDPays
         Requisition.Contact(Requisition.Contact.GetUpperBound(0)).IDSite = Contact.IDSite
         Requisition.Contact(Requisition.Contact.GetUpperBound(0)).Mail = Contact.Mail
