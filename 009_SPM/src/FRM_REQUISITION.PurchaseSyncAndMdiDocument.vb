@@ -25,6 +25,9 @@ Partial Public Class FRM_REQUISITION
 
     'Contient les références aux fenetres enfants.
 
+    'Flag indiquant si la derniere synchronisation a echoue
+    Private m_SynchroEchec As Boolean
+
 #End Region 'Attribut
 
 #Region "Consolidate PO"
@@ -42,6 +45,7 @@ Partial Public Class FRM_REQUISITION
             Dim Ferreur As New FRM_Erreur(ressource.GetString("Error_GettingRequisitionRef"), ex.Message + System.Convert.ToChar(13) + ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
             Ferreur.ShowDialog()
             Ferreur.Dispose()
+            frmselect.Dispose()
             Return
         End Try
         If frmselect.ShowDialog() = DialogResult.OK Then
@@ -79,6 +83,7 @@ Partial Public Class FRM_REQUISITION
                 btnSaveConsolidate_Click(sender, e)
             End If
         End If
+        frmselect.Dispose()
     End Sub
 
     Private Sub RefreshDoc()
@@ -283,9 +288,11 @@ Partial Public Class FRM_REQUISITION
     ''' </summary>
     Private Sub Synchroniser(ByVal idlgn As Integer, ByVal flagPrendreRestock As Boolean, Optional ByVal flagReappro As Boolean = False)
 
+        m_SynchroEchec = False
         Try
             webRequisition.SynchronizeQuantityInLinkedPOandIntersiteLinks(idlgn, flagPrendreRestock, flagReappro, User.IDUser)
         Catch ex As SoapException
+            m_SynchroEchec = True
             Dim Ferreur As New FRM_Erreur("Erreur dans FRM_REQUISITION:CTXMNU_REQUISITION_SYNCHRONIZE_PO_Click", ex.Message + System.Convert.ToChar(13) + ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
             Ferreur.ShowDialog()
             Ferreur.Dispose()
@@ -403,9 +410,9 @@ Partial Public Class FRM_REQUISITION
                 End If
 
             End If
-            ' suffixe is True only when a synchronisation was requested. Only then is the quantity
-            ' cell reset to the default colour and the menu item disabled.
-            If suffixe Then
+            ' suffixe is True only when a synchronisation was requested. Only when it also succeeded
+            ' is the quantity cell reset to the default colour and the menu item disabled.
+            If suffixe AndAlso Not m_SynchroEchec Then
                 FPS_REQUISITION_Sheet1.Cells(idxspread, SAVE_FPS_COL_REQUISITION_PN_QTY).ForeColor = Constantes.K_COLOR_SPREAD_CELLFORECOLOR
                 CTXMNU_REQUISITION_SYNCHRONIZE_PO.Enabled = False
             End If
