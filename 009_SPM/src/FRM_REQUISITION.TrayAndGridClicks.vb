@@ -296,6 +296,7 @@ Partial Public Class FRM_REQUISITION
 
             Dim idxAux As Integer = 0
             idxAux = idxLigne + 1
+            If idxAux >= FPS_REQUISITION.ActiveSheet.RowCount Then Exit Sub
 
             ' The current state is read from the visibility of the first following row, not from
             ' the header image.
