@@ -69,7 +69,7 @@ Partial Public Class FRM_REQUISITION
                 m_OutilsGestionMenuContextOrigin.UpdateMenuContext(CTXMNU_REQUISITION_VIEW_ORIGIN, l, CType(Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)), CLigneCmdClient).PNDuStock)
             Else
                 CTXMNU_REQUISITION_VIEW_ORIGIN.Enabled = False
-
+                CTXMNU_REQUISITION_VIEW_ORIGIN.Visible = True
             End If
             ' This check runs after the origin test above, so it can re-enable View Origin when
             ' the line comes from a kit work order, even with no origin tiers ID.
@@ -262,7 +262,7 @@ Partial Public Class FRM_REQUISITION
                         If CTXMNU_REQUISITION_SYNCHRONIZE_PO.Visible = True And IsLigneSynchroPO Then
                             CTXMNU_REQUISITION_SYNCHRONIZE_PO.Enabled = True
                         Else
-
+                            CTXMNU_REQUISITION_SYNCHRONIZE_PO.Enabled = False
                         End If
                         If CTXMNU_REQUISITION_DELETE_PO.Visible = True And IsLigneDeadlinePO Then
                             CTXMNU_REQUISITION_DELETE_PO.Enabled = True
