@@ -271,7 +271,7 @@ Partial Public Class FRM_REQUISITION
 
                 ' A price typed in a customer-currency column is converted from that currency
                 ' (Client.Devises, by column offset) into the row's sale unit currency.
-                If e.Column >= SAVE_FPS_COL_REQUISITION_PN_CUSTOMERCURRENCY AndAlso e.Column <= (SAVE_FPS_COL_REQUISITION_PN_CUSTOMERCURRENCY + FPS_COL_REQUISITION_PN_NBCUSTOMERCURRENCY) Then
+                If e.Column >= SAVE_FPS_COL_REQUISITION_PN_CUSTOMERCURRENCY AndAlso e.Column < (SAVE_FPS_COL_REQUISITION_PN_CUSTOMERCURRENCY + FPS_COL_REQUISITION_PN_NBCUSTOMERCURRENCY) Then
                     ' The converted price is written while m_flagCalculEnCours is set, so the
                     ' sale-price case does not run for it. The calls below redo the dependent row
                     ' values instead.
@@ -284,6 +284,7 @@ Partial Public Class FRM_REQUISITION
                 End If
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
                 ' The flag is cleared even after an exception, so recalculation is not left
                 ' disabled for later edits.
@@ -305,6 +306,7 @@ Partial Public Class FRM_REQUISITION
             ' Setting ChargementEnCours makes CellChanged skip both phases for the cell writes
             ' below.
             ChargementEnCours = True
+            Try
             ' The sheet's active row is taken to be the row whose combo changed.
             Dim indexInTabLignes As Integer = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, Me.SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)
             Dim Cell_Qty As New FarPoint.Win.Spread.CellType.NumberCellType
@@ -314,14 +316,17 @@ Partial Public Class FRM_REQUISITION
             Else
                 Cell_Qty.DecimalPlaces = 0
                 ' CInt rounds to the nearest integer, with halves going to the even number: 2.6
-                ' becomes 3, and 2.5 becomes 2. Only the cell changes here. With ChargementEnCours
-                ' set, the line's Qte is not updated by this write.
+                ' becomes 3, and 2.5 becomes 2. With ChargementEnCours set, this write does not
+                ' update the line's Qte, so it is copied to the line explicitly.
                 Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_QTY).Value = CInt(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_QTY).Value)
+                Requisition.Lignes(indexInTabLignes).Qte = CDec(Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_QTY).Value)
             End If
             ' A new NumberCellType replaces the quantity cell's type, so settings from the
             ' previous type are not carried over.
             Me.FPS_REQUISITION.ActiveSheet.Cells(Me.FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_QTY).CellType = Cell_Qty
+            Finally
             ChargementEnCours = False
+            End Try
         End If
     End Sub
 
