@@ -94,13 +94,13 @@ Partial Public Class FRM_REQUISITION
 
                     ' Stock PNs open a read-only merged view. Other PNs open certif(-1) for
                     ' editing in the form's own mode.
-                    If Not Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(FPS_REQUISITION_Sheet1.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).PNDuStock Then
+                    If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).PNDuStock Then
                         Dim fc As New frm_certifs(certifGroupe.certif(-1), ModeOuverture, False)
                         If fc.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                             'une certif a été modifiée
                             certifGroupe.replaceCertif(-1, fc.Certif.Copy())
                             ' The line is marked Change only when the dialog returns OK.
-                            EtatsLignes(FPS_REQUISITION_Sheet1.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value) = Etat.Change
+                            EtatsLignes(FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value) = Etat.Change
                             SetChangement(True)
                         End If
                     Else
@@ -308,6 +308,8 @@ Partial Public Class FRM_REQUISITION
                 Dim form As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
                 form.ShowDialog()
                 form.Dispose()
+                reqKIT = Nothing
+                FPS_REQUISITION.Sheets.Remove(FPS_REQUISITION.Sheets(SheetNbr))
             End Try
             Dim tailleReq As Integer
             'copie des données de kit
