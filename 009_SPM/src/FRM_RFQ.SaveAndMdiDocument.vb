@@ -115,6 +115,15 @@ Partial Public Class FRM_RFQ
         ' 0 and state Change so the deletion reaches the server. Renumbering must run first, since
         ' it reads this line's Rang.
         If GeneralRFQ.Lignes(IndexLigneRFQ).IDLigne = 0 Then
+            For i = 0 To FPS_RFQ.Sheets.Count - 1 Step 1
+                If Not (FPS_RFQ.Sheets(i) Is SheetView) Then
+                    For j = 0 To FPS_RFQ.Sheets(i).RowCount - 1 Step 1
+                        If FPS_RFQ.Sheets(i).Cells(j, SAVE_FPS_COL_RFQ_INDEX).Value > IndexLigneRFQ Then
+                            FPS_RFQ.Sheets(i).Cells(j, SAVE_FPS_COL_RFQ_INDEX).Value -= 1
+                        End If
+                    Next j
+                End If
+            Next i
             RetireLignesTableau(SheetView, IndexLigneRFQ)
             SheetView.Cells(Ligne, SAVE_FPS_COL_RFQ_INDEX).Value = -1
         Else
@@ -369,7 +378,7 @@ Partial Public Class FRM_RFQ
                     RFQ(i - 1) = TabIDRFQ(i)
                 Next i
                 DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As SoapException
+            Catch ex As Exception
                 Dim Dialog As New FRM_Erreur(ressource.GetString("Error_SavingRFQ"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_RFQ"), FRM_Erreur.MessageErreurIcone.Error)
                 Dialog.ShowDialog()
                 Dialog.Dispose()
@@ -396,7 +405,7 @@ Partial Public Class FRM_RFQ
                 IDGeneralRFQ = webRFQ.modify(GeneralRFQ, TableauRFQ, GeneralRFQ.IDNumDoc, User.IDUser)
 
                 DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As SoapException
+            Catch ex As Exception
                 Dim Dialog As New FRM_Erreur(ressource.GetString("Error_ModifyingRFQ"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_RFQ"), FRM_Erreur.MessageErreurIcone.Error)
                 Dialog.ShowDialog()
                 Dialog.Dispose()
