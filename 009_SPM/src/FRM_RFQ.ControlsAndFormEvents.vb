@@ -555,7 +555,6 @@ Partial Public Class FRM_RFQ
                 End If
                 If CType(TAB_RFQ.TabPages(i).Controls(0), CTabRFQ).GetSetChangementRFQ Then
                     ChngRFQ = True
-                    Exit For
                 End If
             Next
         End If
