@@ -252,13 +252,14 @@ Partial Public Class FRM_RFQ
                     ' Tab 0 is skipped. Each later tab holds its vendor id in Tag(0), and the tab
                     ' whose id matches the row's vendor supplies the exchange rate.
                     For j = 1 To TAB_RFQ.TabPages.Count - 1
-                        If CInt(TAB_RFQ.TabPages(j).Tag(0)) = FPS_RFQ_Sheet1.Cells(e.Row, SAVE_FPS_COL_RFQ_IDVENDOR).Value Then
+                        If CInt(TAB_RFQ.TabPages(j).Tag(0)) = FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_IDVENDOR).Value Then
                             'si le selection est un grossiste
                             fenFrais = New FRM_Cost(FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_CURRENCY).Value, ComboSpreadRFQCurrency.SearchValue(FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_CURRENCY).Value), CType(TAB_RFQ.TabPages(j).Controls(0), CTabRFQ).GetTauxChange)
                             Exit For
                         End If
                     Next
 
+                    If fenFrais Is Nothing Then Exit Select
                     fenFrais.FenetreParent = Me
                     fenFrais.MdiParent = Me.MdiParent
                     ' The sheet and row are saved on the form so FRM_Cost_Closing can write back
