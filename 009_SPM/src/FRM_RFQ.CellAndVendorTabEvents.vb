@@ -143,7 +143,7 @@ Partial Public Class FRM_RFQ
             ' into the sheet, so that echo is not raised back as a new CellChanged and the two
             ' handlers cannot loop.
             If Not ModificationEnCours Then
-                RaiseEvent CellChanged(FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_IDVENDOR).Value, FPS_RFQ.ActiveSheetIndex, FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_INDEX).Value, e.Column, FPS_RFQ.ActiveSheet.Cells(e.Row, e.Column).Value)
+                RaiseEvent CellChanged(FPS_RFQ.ActiveSheet.Cells(If(LigneGroupe(e.Row, FPS_RFQ.ActiveSheet), e.Row + 1, e.Row), SAVE_FPS_COL_RFQ_IDVENDOR).Value, FPS_RFQ.ActiveSheetIndex, IndexLigneRFQ, e.Column, FPS_RFQ.ActiveSheet.Cells(e.Row, e.Column).Value)
             End If
         End If
     End Sub
@@ -162,16 +162,20 @@ Partial Public Class FRM_RFQ
                         FPS_RFQ.Sheets(IndexSheetView).Cells(J, Colonne).Value = NouvelleValeur
                         If Colonne = SAVE_FPS_COL_RFQ_UOM Then
                             Dim T As New FarPoint.Win.Spread.CellType.NumberCellType
-                            If GeneralRFQ.Lignes(IndexLigneRFQ).UOM(CType(FPS_RFQ.Sheets(IndexSheetView).Cells(J, Colonne).CellType, CSpreadCombo).getIndexFromValue(NouvelleValeur)).Divisible Then
-                                T.DecimalPlaces = 2
-                            Else
-                                'ON MET A JOUR LA QUANTITE QUI NE DOIT PLUS ETRE DECIMALE
-                                T.DecimalPlaces = 0
-                                ' CInt rounds to the nearest integer and halves to even, e.g. 2.6
-                                ' gives 3 and 2.5 gives 2.
-                                FPS_RFQ.Sheets(IndexSheetView).Cells(J, SAVE_FPS_COL_RFQ_QTY).Value = CInt(FPS_RFQ.Sheets(IndexSheetView).Cells(J, SAVE_FPS_COL_RFQ_QTY).Value)
+                            Dim IndexUOM As Integer = CType(FPS_RFQ.Sheets(IndexSheetView).Cells(J, Colonne).CellType, CSpreadCombo).getIndexFromValue(NouvelleValeur)
+                            ' -1 means the value is not in the combo; the quantity format is then left as it is.
+                            If Not IndexUOM = -1 Then
+                                If GeneralRFQ.Lignes(IndexLigneRFQ).UOM(IndexUOM).Divisible Then
+                                    T.DecimalPlaces = 2
+                                Else
+                                    'ON MET A JOUR LA QUANTITE QUI NE DOIT PLUS ETRE DECIMALE
+                                    T.DecimalPlaces = 0
+                                    ' CInt rounds to the nearest integer and halves to even, e.g. 2.6
+                                    ' gives 3 and 2.5 gives 2.
+                                    FPS_RFQ.Sheets(IndexSheetView).Cells(J, SAVE_FPS_COL_RFQ_QTY).Value = CInt(FPS_RFQ.Sheets(IndexSheetView).Cells(J, SAVE_FPS_COL_RFQ_QTY).Value)
+                                End If
+                                FPS_RFQ.Sheets(IndexSheetView).Cells(J, SAVE_FPS_COL_RFQ_QTY).CellType = T
                             End If
-                            FPS_RFQ.Sheets(IndexSheetView).Cells(J, SAVE_FPS_COL_RFQ_QTY).CellType = T
                         ElseIf Colonne = SAVE_FPS_COL_RFQ_CERTIFICATION Then
                             ' Certification is redisplayed and flagged here; other columns reach
                             ' the model through the sheet's CellChanged handler.
@@ -216,7 +220,7 @@ Partial Public Class FRM_RFQ
         'màj état ligne
         EtatsLignes(IndexLigne) = Etat.Change
         'mise à jour autres rangs
-        For J As Integer = 0 To GeneralRFQ.Lignes(IndexLigne).Commentaires.GetUpperBound(0)
+        For J As Integer = 0 To GeneralRFQ.Lignes(IndexLigne).Commentaires.GetUpperBound(0) - 1
             If GeneralRFQ.Lignes(IndexLigne).Commentaires(J).Rang >= Rang Then
                 GeneralRFQ.Lignes(IndexLigne).Commentaires(J).Rang += 1
                 EtatsCommentaires(IndexLigne)(J) = Etat.Change
@@ -263,7 +267,7 @@ Partial Public Class FRM_RFQ
     Private Sub ComboSpreadRFQSaleUOM_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not ChargementEnCours Then
             ' While ChargementEnCours is set, the CellChanged handlers ignore the quantity rewrite
-            ' below, so the model and the other tabs are not updated by it.
+            ' below, so the model is updated here and the other tabs are not updated by it.
             ChargementEnCours = True
             Dim IndexLigneRFQ As Integer = FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_INDEX).Value
             Dim T As New FarPoint.Win.Spread.CellType.NumberCellType
@@ -276,6 +280,11 @@ Partial Public Class FRM_RFQ
                     'ON MET A JOUR LA QUANTITE QUI NE DOIT PLUS ETRE DECIMALE
                     T.DecimalPlaces = 0
                     FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_QTY).Value = CInt(FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_QTY).Value)
+                    If GeneralRFQ.Lignes(IndexLigneRFQ).Qte <> FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_QTY).Value Then
+                        GeneralRFQ.Lignes(IndexLigneRFQ).Qte = FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_QTY).Value
+                        EtatsLignes(IndexLigneRFQ) = Etat.Change
+                        Changement = True
+                    End If
                 End If
                 FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_QTY).CellType = T
             End If
