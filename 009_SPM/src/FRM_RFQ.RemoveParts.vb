@@ -450,7 +450,7 @@ Partial Public Class FRM_RFQ
                                                 Exit Do
                                             End If
                                         Loop
-                                        SupprimerKit(SheetView, RangeToFill)
+                                        SupprimerKit(SheetView, Indexb)
                                     End If
                                 End If
                             End If
