@@ -110,8 +110,8 @@ Partial Public Class FRM_RFQ
         If Not GeneralRFQ.Lignes(indexLigneRFQ).Frais Is Nothing Then
             MontantFrais = 0
             For I = 1 To TAB_RFQ.TabPages.Count - 1
-                ' The supplier is read from FPS_RFQ_Sheet1 whatever indexSheetView is.
-                If CInt(TAB_RFQ.TabPages(I).Tag(0)) = FPS_RFQ_Sheet1.Cells(indexLigneSpread, SAVE_FPS_COL_RFQ_IDVENDOR).Value Then
+                ' The supplier is read from the sheet given by indexSheetView.
+                If CInt(TAB_RFQ.TabPages(I).Tag(0)) = FPS_RFQ.Sheets(indexSheetView).Cells(indexLigneSpread, SAVE_FPS_COL_RFQ_IDVENDOR).Value Then
                     IndexOngletFournisseur = I
                     Exit For
                 End If
