@@ -34,11 +34,14 @@ Partial Public Class FRM_RepairOrder
         ' Skipped while the document loads, so binding the combo does not write into the line.
         If Doc.ChargementEnCours Then Exit Sub
 
+        Dim hadDevise As Boolean = Not m_ro.Line.IsIDDEVISENull
+        Dim oldDevise As Integer = 0
+        If hadDevise Then oldDevise = m_ro.Line.IDDEVISE
         m_ro.Line.IDDEVISE = CInt(Me.IDDEVISEAComboBox.SelectedValue)
         ' The price boxes stay read-only while the line has no currency.
         enableOrNotPrixUnitA()
 
-        If Not m_ro.Line.IsIDDEVISENull Then
+        If hadDevise Then
             Dim buf As String = tbx_laborPrice.Text
             Dim valuee As Decimal = 0
             ' Both prices must parse as decimals before any conversion is attempted.
@@ -48,8 +51,10 @@ Partial Public Class FRM_RepairOrder
             valuee = 0
             If Not Decimal.TryParse(buf, valuee) Then Return
 
-            m_deviseConverter.ConversionDevise(CDec(tbx_laborPrice.Text), m_ro.Line.IDDEVISE, CInt(Me.IDDEVISEAComboBox.SelectedValue), Me.dtp_exchangeRateDate.Value, True)
-            m_deviseConverter.ConversionDevise(CDec(tbx_sparesPrice.Text), m_ro.Line.IDDEVISE, CInt(Me.IDDEVISEAComboBox.SelectedValue), Me.dtp_exchangeRateDate.Value, True)
+            Dim labor As Decimal = CDec(m_deviseConverter.ConversionDevise(CDec(tbx_laborPrice.Text), oldDevise, m_ro.Line.IDDEVISE, Me.dtp_exchangeRateDate.Value, True))
+            Dim spares As Decimal = CDec(m_deviseConverter.ConversionDevise(CDec(tbx_sparesPrice.Text), oldDevise, m_ro.Line.IDDEVISE, Me.dtp_exchangeRateDate.Value, True))
+            tbx_laborPrice.Text = CStr(labor)
+            tbx_sparesPrice.Text = CStr(spares)
         End If
 
     End Sub
@@ -180,6 +185,10 @@ Partial Public Class FRM_RepairOrder
 
     Private Sub ctx_rfdn_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctx_rfdn.Opening
         ' Invoice generation is disabled for rows whose "rf" flag is set.
+        If grid_rfdn.SelectedCells.Count = 0 Then
+            ctx_generateInvoice.Enabled = False
+            Exit Sub
+        End If
         Dim rf As Boolean = CBool(grid_rfdn.Rows(grid_rfdn.SelectedCells(0).RowIndex).Cells("rf").Value)
         If rf Then
             ctx_generateInvoice.Enabled = False
