@@ -140,7 +140,8 @@ Partial Public Class FRM_RepairReq
                 m_MDI.ExectuteRequest(Me, New CRequestObject(m_idRO, CDeleteDoc_Infos.eTypeDocument.RO, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.RRQ, m_req.CMD.NUMDOC))
             End If
         Catch ex As Exception
-            Throw ex
+            FinAttente(False)
+            Throw
         End Try
         FinAttente(False)
     End Function
