@@ -322,11 +322,16 @@ Partial Public Class FRM_RepairReq
             Return
         End If
 
+        Dim wasDeviseNull As Boolean = m_req.Line.IsIDDEVISEANull()
+        Dim oldDevise As Integer = 0
+        If Not wasDeviseNull Then
+            oldDevise = m_req.Line.IDDEVISEA
+        End If
         m_req.Line.IDDEVISEA = CInt(Me.IDDEVISEAComboBox.SelectedValue)
         Me.enableOrNotPrixUnitA()
         Me.d5.Text = Me.IDDEVISEAComboBox.Text
         Me.d6.Text = Me.IDDEVISEAComboBox.Text
-        If Not m_req.Line.IsIDDEVISEANull() Then
+        If Not wasDeviseNull Then
             Dim memoprix1 As String = Me.tbx_laborPrice.Text
             prix = 0
             If Not Decimal.TryParse(memoprix1, prix) Then
@@ -337,10 +342,12 @@ Partial Public Class FRM_RepairReq
             If Not Decimal.TryParse(memoprix2, prix) Then
                 Return
             End If
-            m_deviseConverter.ConversionDevise(CDec(tbx_laborPrice.Text), _
-                                        m_req.Line.IDDEVISEA, CInt(Me.IDDEVISEAComboBox.SelectedValue), Me.EXCHANGERATEDATEDateTimePicker.Value, True)
-            m_deviseConverter.ConversionDevise(CDec(tbx_sparesPrice.Text), _
-                                        m_req.Line.IDDEVISEA, CInt(Me.IDDEVISEAComboBox.SelectedValue), Me.EXCHANGERATEDATEDateTimePicker.Value, True)
+            Dim laborPrice As Decimal = CDec(m_deviseConverter.ConversionDevise(CDec(memoprix1), _
+                                        oldDevise, m_req.Line.IDDEVISEA, Me.EXCHANGERATEDATEDateTimePicker.Value, True))
+            Dim sparesPrice As Decimal = CDec(m_deviseConverter.ConversionDevise(CDec(memoprix2), _
+                                        oldDevise, m_req.Line.IDDEVISEA, Me.EXCHANGERATEDATEDateTimePicker.Value, True))
+            Me.tbx_laborPrice.Text = CStr(laborPrice)
+            Me.tbx_sparesPrice.Text = CStr(sparesPrice)
         End If
 
 
