@@ -82,7 +82,7 @@ Partial Public Class FRM_RepairReq
 
         ' Rows flagged "rf" cannot generate an invoice. Only the first selected cell's row is
         ' checked.
-        If CBool(grid_rfdn.Rows(grid_rfdn.SelectedCells(0).RowIndex).Cells("rf").Value) Then
+        If grid_rfdn.SelectedCells.Count = 0 OrElse CBool(grid_rfdn.Rows(grid_rfdn.SelectedCells(0).RowIndex).Cells("rf").Value) Then
             ctx_generateInvoice.Enabled = False
             Exit Sub
         Else
@@ -97,13 +97,14 @@ Partial Public Class FRM_RepairReq
 
         Dim _certif As CCert = RepairRequisition.Certif
 
-        Dim form As New frm_certifs(_certif, ModeOuverture, False)
+        Using form As New frm_certifs(_certif, ModeOuverture, False)
 
         ' The certificate is written back only on OK. Cancel leaves m_req.Certif unchanged.
         If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
             m_req.Certif = form.Certif
             setCertifs()
         End If
+        End Using
 
     End Sub
 
