@@ -267,6 +267,9 @@ Partial Public Class FRM_RequisitionInfos
         lineFound = False
         For li = 0 To FPS_STOCK_Sheet1.RowCount - 1
             lineView = FPS_STOCK_Sheet1.GetChildView(li, 0)
+            If lineView Is Nothing Then
+                Continue For
+            End If
             For c = 0 To lineView.RowCount - 1
                 If lineView.IsSelected(c, -1) Then
                     id_tiers = lineView.Cells(c, Constantes.FPS_COL_REQUISITION_STOCK_IDSTORE).Value
