@@ -343,7 +343,7 @@ Partial Public Class FRM_RequisitionInfos
         ' header.
         col(FPS_COL_REQUISITION_STOCK_CERTIFICATION_BUTTON).Visible = FPS_COL_REQUISITION_STOCK_CERTIFICATION_VISIBLE
         col(FPS_COL_REQUISITION_STOCK_CERTIFICATION_BUTTON).CellType = cellbutton2
-        col(FPS_COL_REQUISITION_STOCK_CERTIFICATION_BUTTON).Locked = True
+        col(FPS_COL_REQUISITION_STOCK_CERTIFICATION_BUTTON).Locked = False
 
         ' IDLINEENTREE
         col(idColIDLigneEntree).Visible = False
