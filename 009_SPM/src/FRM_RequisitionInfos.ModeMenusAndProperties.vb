@@ -28,6 +28,9 @@ Partial Public Class FRM_RequisitionInfos
                 If CTXMNU_STOCK_ADD.Visible = True Then
                     CTXMNU_STOCK_ADD.Enabled = False
                 End If
+                If CTXMNU_VENDOR_ADD.Visible = True Then
+                    CTXMNU_VENDOR_ADD.Enabled = False
+                End If
             Case Else
                 InhibeRecursifChamps(Me, True)
                 If ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
