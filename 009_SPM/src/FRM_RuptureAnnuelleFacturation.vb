@@ -32,6 +32,7 @@ Public Class FRM_RuptureAnnuelleFacturation
 
     Private Sub BTN_EXECUTEREQUEST_Click(sender As System.Object, e As System.EventArgs) Handles BTN_EXECUTEREQUEST.Click
         DebutAttente()
+        Try
         ' Called on the previous binder before its columns are cleared and it is replaced.
         If Not m_gb Is Nothing Then
             m_gb.updateDescriptor()
@@ -59,7 +60,9 @@ Public Class FRM_RuptureAnnuelleFacturation
 
         End If
         nbline.Text = grid.RowCount
-        FinAttente(False)
+        Finally
+            FinAttente(False)
+        End Try
 
 
     End Sub
