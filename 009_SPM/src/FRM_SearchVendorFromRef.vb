@@ -50,6 +50,7 @@ Public Class FRM_SearchVendorFromRef
 
         Catch ex As Exception
             FinAttente(False)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -66,6 +67,7 @@ Public Class FRM_SearchVendorFromRef
 
         Catch ex As Exception
             FinAttente(False)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
