@@ -200,7 +200,7 @@ Public Class FRM_SelectFormat
             FRM_ERREUR.Dispose()
         End Try
         ' With no unused number for this format, only the next-number option can be chosen.
-        If FPS_UNUSED_Sheet1.RowCount = 0 Then Me.RDB_UNUSED.Enabled = False
+        Me.RDB_UNUSED.Enabled = (FPS_UNUSED_Sheet1.RowCount <> 0)
     End Sub
 
 
