@@ -106,10 +106,13 @@ Partial Public Class FRM_SelectPOToComplete
                     Dim erreur As New FRM_Erreur(ressource.GetString("Error_SavingPO"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_POConsolidation"), FRM_Erreur.MessageErreurIcone.Error)
                     erreur.ShowDialog()
                     erreur.Dispose()
+                    FinAttente(False)
+                    Me.DialogResult = Windows.Forms.DialogResult.None
+                    Exit Sub
 
                 End Try
-                ' The form closes whether or not reqToPO succeeded, and the error dialog is the
-                ' only trace of a failure.
+                ' The form closes once reqToPO has succeeded; on a failure the error dialog is
+                ' shown and the form stays open.
                 FinAttente(False)
                 Me.Close()
             Else
@@ -189,8 +192,10 @@ Partial Public Class FRM_SelectPOToComplete
                             ' Removes the old quantity's share and adds the new one, in
                             ' requisition units. With uomPN 12, vRea 1, Tag 24 and a new value of
                             ' 36, column 6 changes by -2 +3 = +1.
-                            FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value - (sheet.Cells(e.Row, 5).Tag / uomPN * vRea) + ((sheet.Cells(e.Row, 5).Value / uomPN) * vRea)
-                            FPS_LGNREQ_Sheet1.Cells(lgnReq, 12).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 11).Value - FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value
+                            If uomPN <> 0 Then
+                                FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value - (sheet.Cells(e.Row, 5).Tag / uomPN * vRea) + ((sheet.Cells(e.Row, 5).Value / uomPN) * vRea)
+                                FPS_LGNREQ_Sheet1.Cells(lgnReq, 12).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 11).Value - FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value
+                            End If
 
                             ' Must follow the update above, which reads the old quantity from Tag.
                             sheet.Cells(e.Row, 5).Tag = sheet.Cells(e.Row, 5).Value
@@ -231,8 +236,10 @@ Partial Public Class FRM_SelectPOToComplete
                         Dim daPN = GetValue.FindRows(sheet.Parent.Parent.Cells(sheet.Parent.ParentRowIndex, 4).Value)
                         If daPN.Length Then uomPN = daPN(0).Row("VALEUR")
 
-                        FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value - (sheet.Cells(e.Row, 4).Tag / uomPN * vRea) + ((sheet.Cells(e.Row, 4).Value / uomPN) * vRea)
-                        FPS_LGNREQ_Sheet1.Cells(lgnReq, 12).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 11).Value - FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value
+                        If uomPN <> 0 Then
+                            FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value - (sheet.Cells(e.Row, 4).Tag / uomPN * vRea) + ((sheet.Cells(e.Row, 4).Value / uomPN) * vRea)
+                            FPS_LGNREQ_Sheet1.Cells(lgnReq, 12).Value = FPS_LGNREQ_Sheet1.Cells(lgnReq, 11).Value - FPS_LGNREQ_Sheet1.Cells(lgnReq, 6).Value
+                        End If
 
                         sheet.Cells(e.Row, 4).Tag = sheet.Cells(e.Row, 4).Value
                         UpdateReqLineColorAndDependances(lgnReq)
