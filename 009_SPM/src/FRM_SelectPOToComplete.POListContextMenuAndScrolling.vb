@@ -32,6 +32,7 @@ Partial Public Class FRM_SelectPOToComplete
                 If Not e.View.Sheets(0).IsSelected(e.Row, -1) Then
                     If e.ColumnHeader = False Then
                         FPS_POLIST_Sheet1.ClearSelection()
+                        e.View.Sheets(0).ClearSelection()
                         e.View.Sheets(0).ActiveRowIndex = e.Row
                         e.View.Sheets(0).AddSelection(e.Row, -1, 1, -1)
                     End If
