@@ -163,6 +163,7 @@ Partial Public Class FRM_SelectPOToComplete
     ''' <remarks></remarks>
     Private Sub PermutePriorite(ByVal ancPriorite As Integer, ByVal nvPriorite As Integer, ByVal indexLgnSpread As Integer, ByRef SheetView As SheetView, ByVal IsLgnRese As Boolean)
         ChargementEnCours = True
+        Try
 
         Dim SheetView_parent As SheetView
         ' A reserved line sits one level below the rows it competes with. Level-n rows are then
@@ -222,7 +223,9 @@ Partial Public Class FRM_SelectPOToComplete
             End If
         Next
 
-        ChargementEnCours = False
+        Finally
+            ChargementEnCours = False
+        End Try
 
     End Sub
 
