@@ -356,11 +356,11 @@ Public Class FRM_SelectReport
 
                 Me.TBX_DETAILS.Text = str.ToString()
 
-                ' This flag is set only after a successful load. After a SoapException, the next
-                ' click queries again.
+                ' This flag is set only after a successful load. After a failure, the next click
+                ' queries again.
                 Me.DetailsDejaOuvert = True
 
-            Catch ex As SoapException
+            Catch ex As Exception
                 Dim err As New FRM_Erreur(ressource.GetString("Error_GettingSentInfo"), ex.Message & vbCr & ex.StackTrace, msg, FRM_Erreur.MessageErreurIcone.Error)
                 err.ShowDialog()
                 err.Dispose()
