@@ -119,8 +119,12 @@ Public Class FRM_SelectReportNew
 
             content = GetLocalStr("Message_SentInfos")
 
-            content = content.Replace("%1", Date.Now.ToString(DateCell.UserDefinedFormat))
-            content = content.Replace("%2", row.NUMVERSION)
+            content = content.Replace("%1", row.DATEENVOI.ToString(DateCell.UserDefinedFormat))
+            If row.IsNUMVERSIONNull Then
+                content = content.Replace("%2", "")
+            Else
+                content = content.Replace("%2", row.NUMVERSION)
+            End If
             content = content.Replace("%3", User.Prenom & " " & User.Nom)
             content = content.Replace("%4", methodeText)
             content = content.Replace("%5", row.REMARQUE)
