@@ -94,7 +94,7 @@ Public Class FRM_SerialNumberFinder
                 frm.Show()
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
         FinAttente()
