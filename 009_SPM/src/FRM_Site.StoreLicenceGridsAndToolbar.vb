@@ -108,7 +108,7 @@ Partial Public Class FRM_Site
             End If
         End If
 
-        VideSpreadFiltre(FPS_CONTACT_FILTRE_Sheet1)
+        VideSpreadFiltre(FPS_STORES_FILTRE_Sheet1)
 
         AfficheInfosDepot(True)
     End Sub
