@@ -18,7 +18,7 @@ Partial Public Class FRM_Site
 
 #Region "Événements liés au code du tiers principal"
 
-    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
+    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_STATE.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
         ' Fields filled by code while the form loads raise these events too; this flag keeps
         ' that filling from counting as a user change.
         If ChargementEnCours = False Then
