@@ -162,7 +162,7 @@ Public Class FRM_SousTypeDoc
                 Try
                     SousTypeDoc.IDSousTypeDoc = webDocType.saveSousTypeDoc(SousTypeDoc, User.IDUser)
                     Me.DialogResult = DialogResult.Yes
-                Catch ex As SoapException
+                Catch ex As Exception
                     Dim FRM_Erreur As New FRM_Erreur(ressource.GetString("Error_SavingDocSubType"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_DocSubType"), SPM.FRM_Erreur.MessageErreurIcone.Error)
                     FRM_Erreur.ShowDialog()
                     FRM_Erreur.Dispose()
@@ -183,7 +183,7 @@ Public Class FRM_SousTypeDoc
                 Try
                     Ok = webDocType.modifySousTypeDoc(SousTypeDoc, User.IDUser)
                     Me.DialogResult = DialogResult.Yes
-                Catch ex As SoapException
+                Catch ex As Exception
                     Dim FRM_Erreur As New FRM_Erreur(ressource.GetString("Error_ModifyingDocSubType"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_DocSubType"), SPM.FRM_Erreur.MessageErreurIcone.Error)
                     FRM_Erreur.ShowDialog()
                     FRM_Erreur.Dispose()
