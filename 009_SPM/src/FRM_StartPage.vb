@@ -607,16 +607,18 @@ Partial Public Class FRM_StartPage
     'Ajout de lancement des recherches de tiers et paramêtre sur le lancement du formulaire
     Private Sub LNK_OPEN_CUSTOMER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LNK_OPEN_CUSTOMER.LinkClicked
         ' The search window is modal and owned by m_MDI, so the home page waits until it closes.
-        Dim OpenCustomer As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
+        Using OpenCustomer As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
         'Canevas de la fenetre (voir frm_openTiers.designer.vb)
         OpenCustomer.ShowDialog(m_MDI)
         'Lance la fenetre avec son parent MDi
+        End Using
     End Sub
 
     Private Sub LNK_OPEN_VENDOR_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LNK_OPEN_VENDOR.LinkClicked
         ' This uses the same search window as the customer link, but in vendor mode.
-        Dim OpenCustomer As New frm_openTiers(frm_openTiers.eSearchMode.vendor, True)
+        Using OpenCustomer As New frm_openTiers(frm_openTiers.eSearchMode.vendor, True)
         OpenCustomer.ShowDialog(m_MDI)
+        End Using
     End Sub
 
     Private Sub PCT_ORDER_PREPARATION_Click(sender As Object, e As EventArgs) Handles PCT_ORDER_PREPARATION.Click
