@@ -185,6 +185,7 @@ Public Class FRM_Stat_Reappro
                 frm.Show()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
             FinAttente()
         End Try
