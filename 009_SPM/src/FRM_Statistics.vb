@@ -146,6 +146,16 @@ Public Class FRM_Statistics
         Dim ColHeaderArrayList As ArrayList
         Dim WidthCol As Integer = 70
         Dim colnum As Integer
+        If Choice = 1 Then
+            With FPS_RESULT.ActiveSheet
+                .ColumnHeader.RowCount = 1
+                .RowCount = 0
+                .ColumnCount = 0
+                .DataAutoHeadings = True
+                .AutoGenerateColumns = True
+            End With
+            Exit Sub
+        End If
         colnum = 0
         With Cols(colnum)
             .HeaderText = ressource.GetString("STATHeader_Month")
