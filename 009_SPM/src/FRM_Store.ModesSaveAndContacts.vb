@@ -358,7 +358,7 @@ Partial Public Class FRM_Store
             Try
                 Me.Store.IDTiers = webStore.SaveNew(Me.Store, User.IDUser)
                 DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim err As New FRM_Erreur(ressource.GetString("Error_SavingStore"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
                 err.ShowDialog()
                 err.Dispose()
@@ -588,8 +588,8 @@ Partial Public Class FRM_Store
         FPS_CONTACT_Sheet1.Cells(index2, Constantes.FPS_COL_STORE_CONTACT_FUNCTION).Value = Store.Contact(Index).Fonction
         FPS_CONTACT_Sheet1.Cells(index2, Constantes.FPS_COL_STORE_CONTACT_DEPARTMENT).Value = Store.Contact(Index).Departement
 
-        ' A contact edit is saved straight away without switching the opening mode.
-        EnregistreStore(False)
+        ' A contact edit is saved straight away and the store display is reloaded.
+        EnregistreStore(True)
     End Sub
 
     Private Sub SupprimerContact(ByVal index As Int32)
