@@ -300,12 +300,14 @@ Partial Public Class FRM_Store
                 FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_DEPARTMENT).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Departement
                 If CType(Store, TalvoVia.Third.CThird).Contact(i).IDSite <> 0 Then
                     ' A contact linked to a site with an empty site name is shown as the main
-                    ' site. When IDSite is 0, the site cell is not written.
+                    ' site. When IDSite is 0, the site cell is cleared.
                     If CType(Store, TalvoVia.Third.CThird).Contact(i).NomSite = "" Then
                         FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = ressource.GetString("Various_MainSite")
                     Else
                         FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).NomSite
                     End If
+                Else
+                    FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = Nothing
                 End If
             Next
         Else
