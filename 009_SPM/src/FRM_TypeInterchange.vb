@@ -141,6 +141,7 @@ Public Class FRM_TypeInterchange
             Dim erreur As New FRM_Erreur(ressource.GetString("Error_GettingTypesAlternateList"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_TypesAlternateList"), FRM_Erreur.MessageErreurIcone.Error)
             erreur.ShowDialog()
             erreur.Dispose()
+            Exit Sub
         End Try
 
         With CBX_TYPEALTA
