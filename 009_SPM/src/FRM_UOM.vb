@@ -85,21 +85,28 @@ Public Class FRM_UOM
     ''' </summary>
     Private Function EnregistreUOM() As Boolean
         Dim res As Integer
-        If UOM.IDUOM <> 0 Then
-            ' CDec parses with the current culture, so the decimal separator follows the user's
-            ' regional settings.
-            UOM.Coef = CDec(TBX_Coef.Text)
-            UOM.Defaut = False
-            ' Unchecking the reference box sets SelectedValue to 0. If no row matches,
-            ' CInt(Nothing) also gives 0, which is read back as "no reference unit".
-            UOM.Unite = CInt(CBX_Base_Unit.SelectedValue)
-            UOM.Libelle = TBX_Libelle.Text
-        Else
-            UOM.Coef = CType(TBX_Coef.Text, Decimal)
-            UOM.Defaut = False
-            UOM.Unite = CInt(CBX_Base_Unit.SelectedValue)
-            UOM.Libelle = TBX_Libelle.Text
-        End If
+        Try
+            If UOM.IDUOM <> 0 Then
+                ' CDec parses with the current culture, so the decimal separator follows the user's
+                ' regional settings.
+                UOM.Coef = CDec(TBX_Coef.Text)
+                UOM.Defaut = False
+                ' Unchecking the reference box sets SelectedValue to 0. If no row matches,
+                ' CInt(Nothing) also gives 0, which is read back as "no reference unit".
+                UOM.Unite = CInt(CBX_Base_Unit.SelectedValue)
+                UOM.Libelle = TBX_Libelle.Text
+            Else
+                UOM.Coef = CType(TBX_Coef.Text, Decimal)
+                UOM.Defaut = False
+                UOM.Unite = CInt(CBX_Base_Unit.SelectedValue)
+                UOM.Libelle = TBX_Libelle.Text
+            End If
+        Catch ex As InvalidCastException
+            Dim f As New FRM_Erreur(ressource.GetString("Error_ModifyingTray"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Tray"), FRM_Erreur.MessageErreurIcone.Error)
+            f.ShowDialog()
+            f.Dispose()
+            Return False
+        End Try
         ' IDUOM 0 is created with saveUOM; any other id is updated with modifyUOM.
         If UOM.IDUOM = 0 Then '0 = nouvelle unite à créer
             Try
@@ -110,7 +117,7 @@ Public Class FRM_UOM
                 If res = 0 Then
                     Return True
                 End If
-            Catch ex As System.Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim f As New FRM_Erreur(ressource.GetString("Error_ModifyingTray"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Tray"), FRM_Erreur.MessageErreurIcone.Error)
                 f.ShowDialog()
                 f.Dispose()
@@ -124,7 +131,7 @@ Public Class FRM_UOM
                 If res = 0 Then
                     Return True
                 End If
-            Catch ex As System.Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim f As New FRM_Erreur(ressource.GetString("Error_ModifyingTray"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_Tray"), FRM_Erreur.MessageErreurIcone.Error)
                 f.ShowDialog()
                 f.Dispose()
