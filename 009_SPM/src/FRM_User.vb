@@ -536,9 +536,9 @@ Public Class FRM_User
 
     End Select
 
-    ' Commission starts disabled; when loading ticks the salesperson box, its CheckedChanged
-    ' handler enables it again.
-    TBX_COMMISSION.Enabled = False
+    ' Commission is enabled only for a ticked salesperson outside view mode; when loading ticks
+    ' the salesperson box, its CheckedChanged handler enables it again.
+    TBX_COMMISSION.Enabled = CHB_SALESPERSON.Checked AndAlso Mode <> ModeOuverture.Consultation
 
   End Sub
 
