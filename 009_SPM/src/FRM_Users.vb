@@ -223,8 +223,9 @@ Public Class FRM_Users
                                 e.Cancel = True
                             Case Else
                                 ' Vérifie si le changement de groupe a été pris en compte
+                                Dim NoeudUser As TreeNode = TrouveNoeudUtilisateur(UtilisateurModifie.IDUser)
 
-                                If TREE_USERS.SelectedNode.Parent.Tag <> UtilisateurModifie.IDGroupe Then
+                                If NoeudUser IsNot Nothing AndAlso NoeudUser.Parent.Tag <> UtilisateurModifie.IDGroupe Then
 
                                     Dim NewNode As New TreeNode(MODIF_USER.GetNomPrenom)
                                     NewNode.Tag = UtilisateurModifie.IDUser
@@ -236,10 +237,10 @@ Public Class FRM_Users
 
                                     Next
 
-                                    TREE_USERS.SelectedNode.Remove()
+                                    NoeudUser.Remove()
 
-                                ElseIf TREE_USERS.SelectedNode.Text <> MODIF_USER.GetNomPrenom Then
-                                    TREE_USERS.SelectedNode.Text = MODIF_USER.GetNomPrenom
+                                ElseIf NoeudUser IsNot Nothing AndAlso NoeudUser.Text <> MODIF_USER.GetNomPrenom Then
+                                    NoeudUser.Text = MODIF_USER.GetNomPrenom
                                 End If
                         End Select
 
@@ -258,6 +259,16 @@ Public Class FRM_Users
         MODIF_USER = Nothing
 
     End Sub
+
+    ' Renvoie le noeud utilisateur portant cet ID, ou Nothing
+    Private Function TrouveNoeudUtilisateur(ByVal IDUser As Integer) As TreeNode
+        For Each noeudGroupe As TreeNode In TREE_USERS.Nodes
+            For Each noeud As TreeNode In noeudGroupe.Nodes
+                If CInt(noeud.Tag) = IDUser Then Return noeud
+            Next
+        Next
+        Return Nothing
+    End Function
 
     ' ***************************************************** 
     '               Evénements de l'arborescence
@@ -288,6 +299,7 @@ Public Class FRM_Users
         Else
             ' Un utilisateur est sélectionné
 
+            Changement = False
             FPS_RIGHTS.Visible = False
             CTXMNU_VIEW.Visible = True
             CTXMNU_VIEW.Enabled = True
@@ -362,7 +374,7 @@ Public Class FRM_Users
         sourcenode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
 
         ' Traite que si on est pas sur sa propre node ou si je tente un drag & drop dans le drag & drop
-        If destinationnode IsNot Nothing AndAlso Not destinationnode.Equals(sourcenode) AndAlso destinationnode.Parent Is Nothing Then
+        If destinationnode IsNot Nothing AndAlso sourcenode IsNot Nothing AndAlso Not destinationnode.Equals(sourcenode) AndAlso destinationnode.Parent Is Nothing Then
 
             Try
                 'On modifie ici la base de données avant de modifier l'intreface
@@ -582,6 +594,11 @@ Public Class FRM_Users
         ' space sets the selection to Nothing.
         If e.Button = MouseButtons.Right Then
             Me.TREE_USERS.SelectedNode = Me.TREE_USERS.GetNodeAt(e.X, e.Y)
+            If Me.TREE_USERS.SelectedNode Is Nothing Then
+                CTXMNU_VIEW.Enabled = False
+                CTXMNU_MODIFY.Enabled = False
+                CTXMNU_DEL.Enabled = False
+            End If
         End If
     End Sub
 
@@ -706,6 +723,7 @@ Public Class FRM_Users
             Dim FRM_ErreurAjoutGroupe As New FRM_Erreur(ressource.GetString("Error_SavingGroup"), exSOAP.Message & vbCr & exSOAP.StackTrace, ressource.GetString("Title_Group"), FRM_Erreur.MessageErreurIcone.Error)
             FRM_ErreurAjoutGroupe.ShowDialog()
             FRM_ErreurAjoutGroupe.Dispose()
+            FinAttente()
 
         End Try
     End Sub
@@ -745,6 +763,7 @@ Public Class FRM_Users
                 Dim FRM_ErreurModifGroupe As New FRM_Erreur(ressource.GetString("Error_ModifyingGroup"), exSOAP.Message & vbCr & exSOAP.StackTrace, ressource.GetString("Title_Group"), FRM_Erreur.MessageErreurIcone.Error)
                 FRM_ErreurModifGroupe.ShowDialog()
                 FRM_ErreurModifGroupe.Dispose()
+                FinAttente()
             End Try
         Else 'Si c'est un utilisateur qui est sélectionner
 
