@@ -270,7 +270,7 @@ Partial Public Class FRM_VENDOR
 
         If Not infosContact Is Nothing Then
             FPS_CONTACT_Sheet1.RowCount = infosContact.GetUpperBound(0) + 1
-            For n As Integer = 0 To infosContact.GetUpperBound(0)
+            For n As Integer = infosContact.GetUpperBound(0) To 0 Step -1
                 ' Contacts are matched by ID against the full list that GetContacts loaded, so
                 ' GetContacts must have run first. The index found is a position in
                 ' Vendor.Contact, not in the filtered result, and it is that position that goes in
@@ -302,7 +302,7 @@ Partial Public Class FRM_VENDOR
                 Else
                     ' Peut se passer lorsque le contact a posé en corbeille, et que celui-ci a été sélectionné par le filtre dans la grille
                     ' mais que le contact n'a pas été récupéré par getInfosContact (car son état ne le permet pas)
-                    FPS_CONTACT_Sheet1.RowCount -= 1
+                    FPS_CONTACT_Sheet1.RemoveRows(n, 1)
                 End If
             Next n
         Else
