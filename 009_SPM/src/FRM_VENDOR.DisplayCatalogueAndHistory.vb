@@ -48,6 +48,7 @@ Partial Public Class FRM_VENDOR
         If Me.Vendor.Certifications IsNot Nothing Then
             ' Row count is upper bound + 1, so 5 certifications (upper bound 4) give 5 rows; an
             ' empty array (upper bound -1) gives 0 rows and the loop does not run.
+            FPS_CERTIFICATION_Sheet1.RowCount = 0
             FPS_CERTIFICATION_Sheet1.RowCount = Me.Vendor.Certifications.GetUpperBound(0) + 1
             ' EtatsCertifications holds one state per row, at the same index as Certifications,
             ' and every row starts as Inchange after a load.
@@ -282,11 +283,10 @@ Partial Public Class FRM_VENDOR
         'Affiche les catégories dans l'onglet CATEGORY
         DebutAttente()
         Try
-            ' Only SoapException is caught here, so any other exception from this call leaves the
-            ' method before FinAttente. On a SoapException the sheet keeps its previous data
+            ' On an exception from this call the sheet keeps its previous data
             ' source, and the check loop runs over those rows.
             FPS_CATEGORY_Sheet1.DataSource = webGeneralData.getListe(RSGeneralData.TypeParametre.VENDOR_CATEGORY).Tables(0)
-        Catch ex As System.Web.Services.Protocols.SoapException
+        Catch ex As Exception
             Dim l_Erreur As New FRM_Erreur(ressource.GetString("Error_GettingVendorCategoriesList"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_VendorCategoriesList"), FRM_Erreur.MessageErreurIcone.Error)
             l_Erreur.ShowDialog()
             l_Erreur.Dispose()
