@@ -220,6 +220,7 @@ Partial Public Class FRM_VendorInvoice
         ErrorProvider.SetError(BTN_NUMBER, "")
         ErrorProvider.SetError(TBX_VENDOR, "")
         ErrorProvider.SetError(DTP_DATE, "")
+        ErrorProvider.SetError(CBX_CURRENCY, "")
     End Sub
     ''' <summary>
     ''' Every check runs without stopping at the first failure, so all invalid fields are flagged
