@@ -361,10 +361,12 @@ Partial Public Class FRM_VendorInvoice
         If Facture.Lignes Is Nothing = False Then
 
 
-            For i As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
+            For s As Integer = 0 To FPS_INVOICE.Sheets.Count - 1
+            If s <> 1 Then
+            For i As Integer = 0 To FPS_INVOICE.Sheets(s).RowCount - 1
 
-                If LigneGroupe(i, FPS_INVOICE_Sheet1) = False Then
-                    Dim IndexLigne As Integer = CInt(FPS_INVOICE_Sheet1.Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value)
+                If LigneGroupe(i, FPS_INVOICE.Sheets(s)) = False AndAlso FPS_INVOICE.Sheets(s).Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value <> -1 Then
+                    Dim IndexLigne As Integer = CInt(FPS_INVOICE.Sheets(s).Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value)
 
                     If Facture.Lignes(IndexLigne).Frais Is Nothing = False Then
 
@@ -387,7 +389,7 @@ Partial Public Class FRM_VendorInvoice
 
                                 ' The line's cost amount is recalculated as soon as its
                                 ' allocations change.
-                                CalculMontantFrais(IndexLigne, i, 0)
+                                CalculMontantFrais(IndexLigne, i, s)
 
                                 Exit For
                             End If
@@ -397,6 +399,8 @@ Partial Public Class FRM_VendorInvoice
                     End If
                 End If
 
+            Next
+            End If
             Next
 
         End If
