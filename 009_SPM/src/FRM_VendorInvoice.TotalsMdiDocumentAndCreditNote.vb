@@ -36,7 +36,7 @@ Partial Public Class FRM_VendorInvoice
                 montantET = 0D
                 If Facture.Lignes(id).Qte < 0 Then
                     Dim prixU As Decimal = Facture.Lignes(id).PrixUnitaire
-                    Dim remise As Decimal = Facture.Lignes(id).PrixUnitaireRemise / Facture.Lignes(id).PrixUnitaire
+                    Dim remise As Decimal = If(prixU = 0D, 0D, Facture.Lignes(id).PrixUnitaireRemise / prixU)
 
                     Dim qtetotale As Decimal = Facture.Lignes(id).QteTotale
                     Dim qteFacturee As Decimal = Facture.Lignes(id).Qte
@@ -422,7 +422,7 @@ Partial Public Class FRM_VendorInvoice
 
                         TBX_NUMBER.Text = newNumber
 
-                        Facture.m_NumeroFacture = TBX_NUMBER.Text
+                        Facture.Numero = TBX_NUMBER.Text
 
                     End If
                 End If
