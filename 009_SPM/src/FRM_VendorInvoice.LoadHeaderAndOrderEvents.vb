@@ -71,6 +71,7 @@ Partial Public Class FRM_VendorInvoice
                 If Not EnregistreInvoice(False) Then
                     e.Cancel = True
                     Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+                    Exit Sub
                 Else
                     Me.DialogResult = System.Windows.Forms.DialogResult.Yes
                 End If
@@ -301,6 +302,7 @@ Partial Public Class FRM_VendorInvoice
 
                 FinAttente(False)
             End If
+            FRMListeRepairOrder.Dispose()
 
         ElseIf Facture.idTypeDoc = 3 Then ' ou la facture est un EO
 
@@ -328,6 +330,7 @@ Partial Public Class FRM_VendorInvoice
                 FinAttente(False)
 
             End If
+            FRMListeExcess.Dispose()
         End If
 
     End Sub
@@ -412,6 +415,7 @@ Partial Public Class FRM_VendorInvoice
                                         AfficheLignes(True, l, Nothing)
                                         ChargementEnCours = False
                                         f = True
+                                        Exit For
                                     End If
                                 Next
 
