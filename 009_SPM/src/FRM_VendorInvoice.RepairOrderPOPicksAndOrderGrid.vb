@@ -94,6 +94,8 @@ Partial Public Class FRM_VendorInvoice
                                             AfficheLignes(True, indiceaAfficher, Nothing)
                                             ChargementEnCours = False
                                             FindGroupe = True
+                                            CalculPrixTotal(0, 0)
+                                            Exit For
                                         End If
                                     End If
                                     ' Totals are recalculated after every scanned row, so they
@@ -111,7 +113,11 @@ Partial Public Class FRM_VendorInvoice
                             'traitement des lignes restantes ( rang = -1 )
                             Dim rang As Integer
                             'recherche du dernier rang + 1 référencé 
-                            rang = CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).Rang + 1
+                            If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
+                                rang = 1
+                            Else
+                                rang = CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).Rang + 1
+                            End If
 
                             ' Example: if the last sheet row has Rang 7, two unmatched lines get
                             ' Rang 8 and 9, in newLignes order.
@@ -149,6 +155,7 @@ Partial Public Class FRM_VendorInvoice
                     Dim err As New FRM_Erreur(ressource.GetString("Error_GettingPOInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_VendorInvoice"), FRM_Erreur.MessageErreurIcone.Error)
                     err.ShowDialog()
                     err.Dispose()
+                    Continue For
                 End Try
                 'ajout des lignes order
                 FPS_ORDERS_Sheet1.RowCount += 1
