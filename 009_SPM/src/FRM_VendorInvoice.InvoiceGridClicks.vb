@@ -66,7 +66,7 @@ Partial Public Class FRM_VendorInvoice
                         End If
                 End Select
 
-            ElseIf e.RowHeader AndAlso FPS_INVOICE_Sheet1.RowCount <> 0 AndAlso TypeOf FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType Is FarPoint.Win.Spread.CellType.ButtonCellType AndAlso CType(FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture IsNot Nothing Then
+            ElseIf e.RowHeader AndAlso FPS_INVOICE_Sheet1.RowCount <> 0 AndAlso e.Row + 1 < FPS_INVOICE_Sheet1.RowCount AndAlso TypeOf FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType Is FarPoint.Win.Spread.CellType.ButtonCellType AndAlso CType(FPS_INVOICE_Sheet1.RowHeader.Cells(e.Row, 0).CellType, FarPoint.Win.Spread.CellType.ButtonCellType).Picture IsNot Nothing Then
                 'click sur un bouton dans l'entete de ligne
                 Dim i As Integer = e.Row + 1
                 ' Whether the row just below is visible tells if the group is open, so that row
