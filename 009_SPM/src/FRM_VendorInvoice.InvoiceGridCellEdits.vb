@@ -68,9 +68,9 @@ Partial Public Class FRM_VendorInvoice
                             Dim currentidCurrency As Integer = combo.getIndexFromValue(FPS_INVOICE_Sheet1.Cells(e.Row, SAVE_FPS_COL_INVOICE_UOM).Value)
                             d_Co = Facture.Lignes(i_MainRow).UOM(currentidCurrency).Valeur
                         Else
-                            ' If there is no unit combo and the row is not split, the quantity
-                            ' handling is skipped, but the totals below still run.
-                            If LigneSplit(e.Row, FPS_INVOICE_Sheet1) = False Then Exit Select
+                            ' Without a unit combo the quantity is taken as already in the
+                            ' line's unit.
+                            d_Co = 1
                         End If
 
                         '---------------------------------------------------------------------------------------------
@@ -121,13 +121,15 @@ Partial Public Class FRM_VendorInvoice
                             Dim combo As CSpreadCombo = FPS_INVOICE_Sheet1.Cells(e.Row, SAVE_FPS_COL_INVOICE_UOM).CellType
                             Dim currentidCurrency As Integer = combo.getIndexFromValue(FPS_INVOICE_Sheet1.Cells(e.Row, SAVE_FPS_COL_INVOICE_UOM).Value)
                             d_Cn = Facture.Lignes(i_MainRow).UOM(currentidCurrency).Valeur
+                        Else
+                            d_Cn = 1
                         End If
 
                         '---------------------------------------------------------------------------------------------
                         ChargementEnCours = True
 
-                        If e.Row <> i_GroupRow Then FPS_INVOICE_Sheet1.Cells(i_GroupRow, SAVE_FPS_COL_INVOICE_QTY).Value -= Facture.Lignes(i_MainRow).Qte
-                        If e.Row <> i_GroupRow Then FPS_INVOICE_Sheet1.Cells(i_GroupRow, SAVE_FPS_COL_INVOICE_REMAININGQTY).Value -= Facture.Lignes(i_MainRow).Qte
+                        If e.Row <> i_GroupRow Then FPS_INVOICE_Sheet1.Cells(i_GroupRow, SAVE_FPS_COL_INVOICE_QTY).Value -= Facture.Lignes(i_MainRow).Qte / d_Cn
+                        If e.Row <> i_GroupRow Then FPS_INVOICE_Sheet1.Cells(i_GroupRow, SAVE_FPS_COL_INVOICE_REMAININGQTY).Value -= Facture.Lignes(i_MainRow).Qte / d_Cn
 
                         QteInvoiced = FPS_INVOICE_Sheet1.Cells(e.Row, SAVE_FPS_COL_INVOICE_QTY).Value
                         ' In a credit note the quantity is negative, so the remaining quantity is
@@ -358,7 +360,11 @@ Partial Public Class FRM_VendorInvoice
 
         ' The change handler is then run for the same cell so that the totals are recomputed.
         Call FPS_INVOICE_Sheet1_CellChanged(sender, New FarPoint.Win.Spread.SheetViewEventArgs(e.Row, e.Column))
-        CalculMontantTotalHT()
+        If m_flagCN = False Then
+            CalculMontantTotalHT()
+        Else
+            CalculMontantTotalHT_CN()
+        End If
 
     End Sub
 
