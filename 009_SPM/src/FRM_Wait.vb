@@ -32,7 +32,9 @@ Public Class FRM_Wait
     Private Sub FRM_Wait_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Releases the caller's lock only once the form has loaded, so a thread blocked on that
         ' lock resumes after the window exists.
-        System.Threading.Monitor.Exit(m_objLock)
+        If m_objLock IsNot Nothing Then
+            System.Threading.Monitor.Exit(m_objLock)
+        End If
     End Sub
 
     Public Sub SetFermetureDemandee()
