@@ -86,6 +86,8 @@ Partial Public Class FRM_Liste
             ' The wait state ends after the Try block, so it also ends when the server call fails.
             FinAttente(False)
 
+            If Retour Is Nothing Then Exit Sub
+
             ' The loop stops one short of the last index, so the last slot is never opened as a
             ' PO. With an upper bound of 2, slots 0 and 1 are POs and slot 2 is handled below as a
             ' requisition. A slot holding 0 means nothing was created there.
