@@ -58,9 +58,18 @@ Partial Public Class FRM_PN
         IndexCarac = PN.Caracteristiques.GetUpperBound(0)
         PN.Caracteristiques(IndexCarac) = New CPN.SCaracteristique
         Try
-            ' A failed lookup is ignored, so the element stays as New created it.
+            ' A failed lookup removes the new element again and is reported.
             PN.Caracteristiques(IndexCarac).Caracteristique = SPM_Core.Module1.rs_PN.getCharacteristic(IDCaracteristique)
         Catch ex As Exception
+            If IndexCarac > 0 Then
+                ReDim Preserve PN.Caracteristiques(IndexCarac - 1)
+            Else
+                PN.Caracteristiques = Nothing
+            End If
+            Dim Er As New FRM_Erreur(ressource.GetString("Error_GettingCharacteristicInfo"), ex.Message & vbCr & ex.StackTrace, ressource.GetString("Title_PN"), FRM_Erreur.MessageErreurIcone.Error)
+            Er.ShowDialog()
+            Er.Dispose()
+            Exit Sub
         End Try
         ' EtatsCaracteristiques grows to the same bound as PN.Caracteristiques, and new entries
         ' start in the Change state.
@@ -85,7 +94,7 @@ Partial Public Class FRM_PN
                 Valeurs(i).m_Libelle = PN.Caracteristiques(IndexCarac).Caracteristique.Valeurs(i).Libelle
             Next i
             Combo = New CSpreadCombo(Valeurs, -1)
-            FPS_CHARACTERISTIC_Sheet1.Cells(IndexCarac, FPS_COL_PN_CARACT_VALUE).CellType = Combo
+            FPS_CHARACTERISTIC_Sheet1.Cells(Ligne, FPS_COL_PN_CARACT_VALUE).CellType = Combo
         End If
         ChangementCaracteristique = True
         Changement = True
@@ -178,7 +187,7 @@ Partial Public Class FRM_PN
 
         ' After sorting, the grid row no longer equals IndexDepot, so the index column keeps the
         ' link.
-        FPS_STORES_Sheet1.SortRows(FPS_COL_PN_UOM_LIBELLE, True, True)
+        FPS_STORES_Sheet1.SortRows(FPS_COL_PN_STORES_NAME, True, True)
         ChangementDepots = True
         Changement = True
     End Sub
