@@ -181,6 +181,7 @@ Public Class Frm_WorkOrder
                                                         m_wo.CMD.NUMDOC))
 
         Catch ex As Exception
+            FinAttente()
             Throw ex
         End Try
 
@@ -925,8 +926,11 @@ Public Class Frm_WorkOrder
 
     Private Sub btn_making_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_making.Click
 
+        If Bind_synthese.Current Is Nothing Then
+            Exit Sub
+        End If
         Dim sync As DTS_KIT_Synthese.TBL_VKIT_SYNTHESERow = Bind_synthese.Current.Row
-        If sync.NBKITINPROGRESS = 0 Then
+        If sync.IsNBKITINPROGRESSNull OrElse sync.NBKITINPROGRESS = 0 Then
             Exit Sub
         End If
 
