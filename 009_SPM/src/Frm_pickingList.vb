@@ -37,7 +37,7 @@ Public Class frm_pickingList
         CExcelWithSmartXLS.ExportGrid(grid, "Picking list")
     End Sub
 
-    Private Sub frm_pickingList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click
+    Private Sub frm_pickingList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Click, Me.FormClosing
         m_gb.updateDescriptor()
     End Sub
 
