@@ -11,6 +11,7 @@ Partial Public Class Frm_testFacture
         ' Must follow InitializeComponent, which puts the TestFactureView in eh; Child is typed
         ' UIElement, so this assignment needs an implicit narrowing conversion.
         Dim view As SPM_WPF.TestFactureView = eh.Child
+        vm = New SPM_WPF.TestFactureViewModel(SPM_Core.Module1.rs_TestFacture, DonneesStandard.WPFGridConfig)
         view.DataContext = vm
     End Sub
 
