@@ -348,9 +348,8 @@ Public Class CLignePN
         m_groupe = New LLigneDetail()
         m_qteTotaleToHave = 0
         m_qteMissing = 0
-        m_isAlternate = False
-        ' New part lines start expanded and not composed; isAlternate is not stored by this
-        ' constructor.
+        m_isAlternate = isAlternate
+        ' New part lines start expanded and not composed.
         m_expand = True
         m_isComposee = False
 
@@ -419,7 +418,7 @@ Public Class CLignePN
         End Get
     End Property
     ''' <summary>
-    ''' Recomputes before returning, unlike IsQteCorrect, which reads the stored value.
+    ''' Recomputes before returning, like IsQteCorrect.
     ''' </summary>
     Public ReadOnly Property QteMissing() As Decimal
         Get
@@ -507,10 +506,10 @@ Public Class CLignePN
     End Property
 
     ''' <summary>
-    ''' Reads the missing quantity last stored by setNbrKit or a QteMissing read, so detail changes
-    ''' made since then are not seen.
+    ''' Recomputes the missing quantity from the current detail quantities before checking it.
     ''' </summary>
     Public Function IsQteCorrect() As Boolean
+        CalcQteMissing()
         If m_qteMissing = 0 Then
             Return True
         Else
