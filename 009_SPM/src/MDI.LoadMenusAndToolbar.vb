@@ -133,8 +133,10 @@ Partial Public Class MDI
             ' these steps is swallowed, and the close still goes ahead.
             m_frmBlocnote.save()
             m_frmBlocnote.Close()
-            e.Cancel = False
-
+        Catch ex As Exception
+        End Try
+        e.Cancel = False
+        Try
             webUser.CloseSession(User.IDSession, Application.ProductVersion, False)
         Catch ex As Exception
         End Try
