@@ -79,6 +79,7 @@ Partial Public Class MDI
 
         POS_CB = 0
 
+        Try
         Select Case typeDoc
             Case TypeDocument.Delivery
                 Try
@@ -251,8 +252,10 @@ Partial Public Class MDI
                 MessageBox.Show("Not Found")
                 Exit Sub
         End Select
-        'on arrete l'attente
-        FinAttente(False)
+        Finally
+            'on arrete l'attente
+            FinAttente(False)
+        End Try
         If tmpds Is Nothing OrElse tmpds.Tables(0).Rows.Count <> 1 Then
 
             Select Case typeDoc
@@ -286,13 +289,15 @@ Partial Public Class MDI
             End If
         End If
 
-        If numdoc Is Nothing Then
+        If frm_OpenDoc IsNot Nothing Then
             frm_OpenDoc.Close()
+            frm_OpenDoc.Dispose()
         End If
         If Not ok_open Then 'on envoie une FRM_List
             Dim t_param(10) As String
-            If frm_OpenDoc IsNot Nothing AndAlso Not frm_OpenDoc.LastTextEntered = "" Then
-                t_param(0) = frm_OpenDoc.LastTextEntered
+            ' The dialog is disposed above: numdoc holds the text that was typed in it.
+            If frm_OpenDoc IsNot Nothing AndAlso Not numdoc = "" Then
+                t_param(0) = numdoc
                 OpenFRM_List(typeDoc, False, FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, t_param, True, -1)
             Else
                 Exit Sub
