@@ -213,9 +213,9 @@ Partial Public Class MDI
 
     End Sub
     Private Sub MNU_ShortCuts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_ShortCuts.Click
-        ' The relative path is resolved against the process's current working directory, not the
-        ' application folder. It can fail if the working directory has changed.
-        System.Diagnostics.Process.Start("Support\Shortcuts.htm")
+        ' The path is resolved against the application folder, not the process's current working
+        ' directory.
+        System.Diagnostics.Process.Start(Path.Combine(My.Application.Info.DirectoryPath, "Support\Shortcuts.htm"))
     End Sub
     Private Sub MNU_KitBuilder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_KitBuilder.Click
         OpenFRM_OpenKit()
