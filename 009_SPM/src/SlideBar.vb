@@ -48,6 +48,7 @@ Public Class SlideBar
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
         ' Stopped first so each tick hides the bar once, instead of every 500 ms.
         Me.Timer.Stop()
+        Me.SlideBarOpened = False
         Me.HideSlideBar()
     End Sub
 
@@ -72,6 +73,7 @@ Public Class SlideBar
 
     End Sub
     Private Sub HideSlideBar()
+        RemoveHandler Me.LBL_TAB.MouseEnter, AddressOf SlideBar_MouseEnter
         AddHandler Me.LBL_TAB.MouseEnter, AddressOf SlideBar_MouseEnter
         Select Case Me.SlideBarPosition
             Case EPosition.Bottom, EPosition.Top
