@@ -363,7 +363,7 @@ End Class
 Public Class CSpreadColumn_Int
     Inherits CSpreadColumn
     Public Sub New(ByVal header As String, ByVal width As Integer, ByVal visible As Boolean, Optional ByVal champs As String = "", Optional ByVal locked As Boolean = False)
-        MyBase.New(header, width, visible, SpreadCellType.NumberCellType, CellHorizontalAlignment.Right, champs, locked)
+        MyBase.New(header, width, visible, SpreadCellType.IntCellType, CellHorizontalAlignment.Right, champs, locked)
     End Sub
 End Class
 
