@@ -120,10 +120,8 @@ Public Class USR_Contact
         If SelectedRow Is Nothing OrElse SelectedRow.RowState = DataRowState.Deleted Then Exit Sub
         With CType(Bind_Contact.Current, DataRowView)
             With CType(.Row, DTS_rep_contactcmdclient.TBL_CONTACTRow)
-                ' This only disables the item; nothing in this class enables it again.
-                If .IsIDCONTACTORIGINENull Then
-                    ctxmnu_ViewContact.Enabled = False
-                End If
+                ' The item is enabled only when the row has an origin contact.
+                ctxmnu_ViewContact.Enabled = Not .IsIDCONTACTORIGINENull
             End With
         End With
     End Sub
@@ -192,6 +190,7 @@ Public Class USR_Contact
         contactForm.Open()
     End Sub
     Private Sub ctxmnu_ViewReqContact_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxmnu_ViewReqContact.Click
+        If SelectedRow Is Nothing Then Exit Sub
         Select Case m_type
             Case FRM_DocListe.ETypeNewList.RepairOrderE
                 showROContacts()
