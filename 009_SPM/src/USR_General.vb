@@ -17,6 +17,7 @@ Public Class USR_General
     Public Sub setReq(ByRef req As CRepairReq, ByVal frmReq As FRM_RepairReq)
         m_req = req
         m_frmReq = frmReq
+        bind()
 
         If Not (frmReq.ModeOuverture = 2) Then
 
@@ -36,8 +37,6 @@ Public Class USR_General
             CBX_CURRENCY.SelectedValue = GetIDDeviseDefaut()
         End If
 
-
-        bind()
 
         setBanetteStr()
         InitDocNumber()
@@ -163,8 +162,8 @@ Public Class USR_General
     ''' <summary>
     ''' In mode 2 this cancels the previous number's reservation, takes the site's first format and
     ''' proposes its next number. Otherwise it only shows the stored number and locks the number
-    ''' button. If the site returns no format, the number, format and dataset state are left as they
-    ''' were.
+    ''' button. If the site returns no format, a previously assigned number and format are cleared and
+    ''' the dataset state is left as it was.
     ''' </summary>
     Public Sub InitDocNumber()
         If m_frmReq.Disposing Then
@@ -178,6 +177,11 @@ Public Class USR_General
             Dim ds As DataSet
             ds = webDocType.getFormatSubTypeDoc("ORD", "BD_RepairRequisition", CBX_SITE.SelectedValue)
             If ds.Tables(0).Rows.Count = 0 Then
+                If Not m_req.CMD.IsIDFORMATNull Then
+                    TBX_NUMBER.Text = ""
+                    m_req.CMD.NUMDOC = ""
+                    m_req.CMD.SetIDFORMATNull()
+                End If
                 Exit Sub
             End If
 
@@ -208,13 +212,13 @@ Public Class USR_General
     End Sub
     Private Sub FRM_LISTE_TRAY_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Nothing happens when no tray is returned. Only the first selected row is used: column 0
-        ' is the id, 1 the description shown in TBX_TRAY, and 2 the tray value.
+        ' is the id, 1 the tray value shown in TBX_TRAY, and 2 its description.
         Dim arr As ArrayList = CType(sender, FRM_Liste).GetSelectedID
         If arr IsNot Nothing Then
             Me.TBX_TRAY.Text = arr(0)(1)
             m_req.CMD.IDBANETTE = arr(0)(0)
-            m_req.CMD.BANETTE = arr(0)(2)
-            m_req.CMD.BANETTEDESCRIPTION = arr(0)(1)
+            m_req.CMD.BANETTE = arr(0)(1)
+            m_req.CMD.BANETTEDESCRIPTION = arr(0)(2)
         End If
     End Sub
 
