@@ -80,6 +80,7 @@ Public Class USR_InvoiceAddress
                 Dim datas As CustomerSubInfo = webCustomer.getInfosDiversClient(idTiers)
                 Me.CBX_Delais.SelectedValue = datas.IDDelaisPaiement
                 Me.cbx_Mode.SelectedValue = datas.IDModePaiment
+                m_isLoaded = True
 
             Case Else
                 Throw New Exception("USR_InvoiceAddress.SetByTiers : type '" + Type.ToString + "' non géré")
@@ -110,9 +111,9 @@ Public Class USR_InvoiceAddress
         DebutAttente()
         Select Case Type
             Case FRM_DocListe.ETypeNewList.reqClient
-                Bind_Address.DataSource = rs_RepairCmdFour.getCoordFacturation(idCmd)
-            Case FRM_DocListe.ETypeNewList.cmdClient
                 Bind_Address.DataSource = rs_RepairReq.getCoordFacturation(idCmd)
+            Case FRM_DocListe.ETypeNewList.cmdClient
+                Bind_Address.DataSource = rs_RepairCmdFour.getCoordFacturation(idCmd)
             Case FRM_DocListe.ETypeNewList.excClient
                 Bind_Address.DataSource = rs_ExchangeClient.getCoordFacturation(idCmd)
             Case FRM_DocListe.ETypeNewList.cmdFour
