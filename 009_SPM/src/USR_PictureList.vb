@@ -60,7 +60,7 @@ Public Class USR_PictureList
         Me.lv.View = View.Details
 
         ' Without the view right, the columns stay set up but no row is loaded.
-        If (Not (m_rights.R_View)) Then Return
+        If (Not (m_rights.R_View)) Then FinAttente() : Return
 
         'on récupère toutes les infos sur les photos
         Dim listPhoto As IList(Of CFileInfos_SPM) = rs_PN.GetPhotosInfos(idRef)
@@ -88,7 +88,7 @@ Public Class USR_PictureList
         ' List view shows only the first column, the name.
         If (Not (withPN)) Then Me.lv.View = View.List
 
-        If (Not (m_rights.R_View)) Then Return
+        If (Not (m_rights.R_View)) Then FinAttente() : Return
 
         Dim a = rs_Receipt.GetPhotosInfos(idlgne, withPN)
         'on récupère les infos sur les photos de ligne
@@ -173,8 +173,9 @@ Public Class USR_PictureList
             Dim im As Image
             'on améliore l'image que l'on charge
             Try
-                im = Image.FromFile(OpenFileDialog1.FileName)
-                bData = New CImageWrapper(im)
+                Using src As Image = Image.FromFile(OpenFileDialog1.FileName)
+                    bData = New CImageWrapper(src)
+                End Using
                 im = bData.ToImage
             Catch ex As Exception
                 ' A file Image.FromFile cannot read stops here, before anything reaches the
@@ -218,8 +219,9 @@ Public Class USR_PictureList
             ' SelectedItems(0) keys both the mark and the upload. With nothing selected, the
             ' exception is swallowed and Finally still ends the wait state.
             m_map.Item(Me.lv.SelectedItems(0)).setToDelete()
-            Me.updateServer(m_map.Item(Me.lv.SelectedItems(0)))
-            Me.lv.Items.Remove(Me.lv.SelectedItems(0))
+            If Me.updateServer(m_map.Item(Me.lv.SelectedItems(0))) Then
+                Me.lv.Items.Remove(Me.lv.SelectedItems(0))
+            End If
         Catch ex As Exception
 
         Finally
@@ -247,7 +249,7 @@ Public Class USR_PictureList
             f.Image = DirectCast(res.Data, CImageWrapper).ToImage
             f.Show()
         Catch ex As Exception
-
+            If Me.lv.SelectedItems.Count > 0 Then MessageBox.Show(GetLocalStr("Pictures_LoadError"), "Pictures", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         Finally
             FinAttente()
         End Try
@@ -269,7 +271,7 @@ Public Class USR_PictureList
                 im.Save(sfd.FileName)
             End If
         Catch ex As Exception
-
+            If Me.lv.SelectedItems.Count > 0 Then MessageBox.Show(ex.Message, "Pictures", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
 
