@@ -20,13 +20,13 @@ Public Class USR_RecentDoc
 
     Private Sub ListView_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView.MouseDoubleClick
 
+        ' With nothing selected there is nothing to open; a failure to open is shown to the user.
+        If Me.ListView.SelectedItems.Count = 0 Then Return
         Try
-            ' With nothing selected SelectedItems(0) throws; the empty Catch swallows that and any
-            ' failure to open, so the double-click does nothing.
             Dim row As TalvoVia.DTS_LastDocuments.TBL_LASTDOCUMENTSRow = m_listRows(Me.ListView.SelectedItems(0))
             m_MDI.openByNumdoc(CType(row.IDSOUSTYPEDOC, TalvoVia.TypeDocument), row.NUMDOC)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
