@@ -149,6 +149,7 @@ Public Class USR_Transitaire
 
         m_idTiers = idTiers
 
+        m_chargement = True
         DebutAttente()
         initCombos()
         dts = rs_ForwardAgent.getDefautInfosAsDts_Transitaire(idTiers)
