@@ -67,6 +67,8 @@ Public Class Usr_Exc_Status_STOCK
 
         Select Case status
             Case 130
+                CHB_VALIDATED.Checked = False
+                CHB_WAITINGVALIDATION.Checked = False
                 CHB_VALIDATED.Enabled = False
                 setStatut(110)
             Case 131
