@@ -325,7 +325,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 btn_createRF.Enabled = False
                 btn_createEO.Enabled = True
 
-                chb_quotationSended.Enabled = True
+                chb_quotationSended.Enabled = False
 
                 m_exc.EXC.CMD.IDSTATUT = 135
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForEOCreation")
@@ -341,14 +341,14 @@ Partial Public Class Usr_Exc_Status_VENDOR
 #End Region
 #Region " waiting Delivery "
             Case 137
-                btn_createDN.Enabled = True
+                btn_createDN.Enabled = Not m_modifiedBeforeUpdate
                 m_exc.EXC.CMD.IDSTATUT = 137
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InProgressWaitingDelivery")
 #End Region
 #Region " WaitingReceipt "
             Case 138
                 btn_createDN.Enabled = False
-                btn_createRF.Enabled = True
+                btn_createRF.Enabled = Not m_modifiedBeforeUpdate
                 m_exc.EXC.CMD.IDSTATUT = 138
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InProgressWaitingReceipt")
 #End Region
@@ -383,7 +383,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
 
     ''' <summary>
     ''' Recomputes the status from the checkboxes, based on the row's current IDSTATUT. Only the
-    ''' five cases listed are handled, and any other status throws.
+    ''' statuses listed are handled (135 as 134), and any other status throws.
     ''' </summary>
     Public Sub updateStatut() Implements IUsr_Status.updateStatut
         Select Case CType(m_exc.EXC.CMD.IDSTATUT, Statut.EXC_Vendor)
@@ -405,7 +405,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 Else
                     setStatut(133)
                 End If
-            Case Statut.EXC_Vendor.WaitingForCustChoice
+            Case Statut.EXC_Vendor.WaitingForCustChoice, Statut.EXC_Vendor.EnAttenteDeCreationEO
                 updateStatutChoixClient()
             Case Else
                 Throw New Exception("Usr_Exc_Status_FER.updateStatut : type de statut '" & CType(m_exc.EXC.CMD.IDSTATUT, Statut.EXC_Vendor).ToString & "' non géré.")
