@@ -177,8 +177,14 @@ Public Class frm_CompensationRateManager
         Next
 
 
-        rs_Site.saveCompensations(o_ds)
-        FinAttente(False)
+        Try
+            rs_Site.saveCompensations(o_ds)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            Return
+        Finally
+            FinAttente(False)
+        End Try
 
         ' Setting DialogResult closes the modal form only after the save call returns.
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
