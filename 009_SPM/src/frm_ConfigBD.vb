@@ -121,8 +121,10 @@ Public Class FRM_CONFIGBD
                                 ' Mode 2 saves only the report and update folders, straight under
                                 ' LocalMachine, which needs write access to that hive. The web
                                 ' server values are not saved in this mode.
-                                LocalMachine.CreateSubKey("Software").CreateSubKey(Application.CompanyName).CreateSubKey(Application.ProductName).SetValue("Report", TBX_REPORT.Text)
-                                LocalMachine.CreateSubKey("Software").CreateSubKey(Application.CompanyName).CreateSubKey(Application.ProductName).SetValue("SPMUpdate", TBX_LIVEUPDATE.Text)
+                                Using regSoft As RegistryKey = LocalMachine.CreateSubKey("Software"), regComp As RegistryKey = regSoft.CreateSubKey(Application.CompanyName), regProd As RegistryKey = regComp.CreateSubKey(Application.ProductName)
+                                    regProd.SetValue("Report", TBX_REPORT.Text)
+                                    regProd.SetValue("SPMUpdate", TBX_LIVEUPDATE.Text)
+                                End Using
 
                             Case 3
                                 'Cas ou la config se fait lors d'une première install ou lors de Modifs (Par SPMMAnager) ==> on enregistre tout
