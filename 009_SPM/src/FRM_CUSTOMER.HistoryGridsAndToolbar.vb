@@ -140,7 +140,7 @@ Partial Public Class FRM_CUSTOMER
         Dim frm As New frm_customerInvoice
         frm.IDFacture = CInt(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.ActiveRowIndex, FPS_COL_CUSTOMER_INVOICE_IDINVOICE).Value)
         frm.MdiParent = MdiParent
-        frm.Mode = ModeOuverture
+        frm.Mode = SPM_Core.Module1.ModeOuverture.VIEW
         frm.open()
     End Sub
 
