@@ -1201,7 +1201,7 @@ Partial Class frm_Item
         '
         'TextBox31
         '
-        Me.TextBox31.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bind_lgne, "DEST_TIERS", True))
+        Me.TextBox31.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.bind_lgne, "ORIGIN_TIERS", True))
         Me.TextBox31.Location = New System.Drawing.Point(81, 45)
         Me.TextBox31.Name = "TextBox31"
         Me.TextBox31.ReadOnly = True
