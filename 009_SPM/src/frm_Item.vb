@@ -81,9 +81,10 @@ Public Class frm_Item
         ' Base quantity and unchecked dates are not carried by the bindings. They are copied into
         ' the row here so GetChanges can see them. This method therefore changes the row as well
         ' as testing it.
-        Dim new_qte As Decimal = Decimal.Parse(tbx_baseQty.Text)
+        Dim new_qte As Decimal
+        Dim qteOk As Boolean = Decimal.TryParse(tbx_baseQty.Text, new_qte)
         Dim row = DirectCast(m_item.general.TBL_LGNE.Rows(0), dts_receiptEntry.TBL_LGNERow)
-        If Not new_qte = row.QTEUOMBASE Then row.QTEUOMBASE = new_qte
+        If qteOk AndAlso Not new_qte = row.QTEUOMBASE Then row.QTEUOMBASE = new_qte
 
         If dtp_manuf.Checked = False AndAlso Not row.IsDATEFABNull Then
             row.SetDATEFABNull()
@@ -239,7 +240,7 @@ Public Class frm_Item
             DirectCast(item_save.general.TBL_LGNE.Rows(0), dts_receiptEntry.TBL_LGNERow).QTERESE_PILOTERESA = m_qteRese_piloteResa
         End If
 
-        item_save.cert = m_item.cert.Copy
+        If Not m_item.cert Is Nothing Then item_save.cert = m_item.cert.Copy
 
         If m_item.saveFrais Then
             item_save.saveFrais = True
@@ -262,7 +263,7 @@ Public Class frm_Item
 
         ' Inspections, certificates and reservations change server-side data, so the line is
         ' reloaded to show it.
-        If item_save.saveInspection OrElse m_item.cert.isModified() OrElse m_flagResa Then loadData()
+        If item_save.saveInspection OrElse (Not m_item.cert Is Nothing AndAlso m_item.cert.isModified()) OrElse m_flagResa Then loadData()
     End Sub
 
     Private Function validateData() As Boolean
@@ -287,7 +288,8 @@ Public Class frm_Item
         End If
         ' A negative available quantity blocks the save, for example when the received quantity
         ' drops below shipped plus booked.
-        If Decimal.Parse(tbx_availableQty.Text) < 0 Then
+        Dim availQty As Decimal
+        If Not Decimal.TryParse(tbx_availableQty.Text, availQty) OrElse availQty < 0 Then
             EP.SetError(tbx_availableQty, Module1.GetLocalStr("Error_PositiveValue"))
             ok = False
         End If
@@ -474,7 +476,7 @@ Public Class frm_Item
         frm.Mode = m_modeouverture
         ' An inspection corrected with stock entry opens read-only once stock qty differs from
         ' base qty.
-        If m_item.inspectionList.Discrepancy.Correction.IDOperateurCorrection > 0 Then
+        If Not m_item.inspectionList.Discrepancy Is Nothing AndAlso m_item.inspectionList.Discrepancy.Correction.IDOperateurCorrection > 0 Then
             'Cette inspection a été corrigée
             If m_item.inspectionList.Discrepancy.Correction.EntreeEnStock Then
                 If Not Decimal.Parse(tbx_baseQty.Text) = Decimal.Parse(tbx_stockQty.Text) Then
