@@ -175,7 +175,7 @@ Public Class frm_bank
             If b.IsDEFAUTNull And chk_defaut.Checked Then
                 chk_defaut.Checked = False
             Else
-                If chk_defaut.Checked <> b.DEFAUT Then
+                If Not b.IsDEFAUTNull AndAlso chk_defaut.Checked <> b.DEFAUT Then
                     chk_defaut.Checked = b.DEFAUT
                 End If
             End If
@@ -231,7 +231,7 @@ Public Class frm_bank
                 If row.IsDEFAUTNull And chk_a_default.Checked Then
                     chk_a_default.Checked = False
                 Else
-                    If chk_a_default.Checked <> row.DEFAUT Then
+                    If Not row.IsDEFAUTNull AndAlso chk_a_default.Checked <> row.DEFAUT Then
                         chk_a_default.Checked = row.DEFAUT
                     End If
                 End If
@@ -253,7 +253,7 @@ Public Class frm_bank
         err.Clear()
         Dim ok As Boolean = True
 
-        If infos.Bank.TBL_BANK.Rows.Count > 0 Then
+        If infos.Bank.TBL_BANK.Select().Length > 0 Then
 
             If infos.Bank.TBL_BANK.Select("DEFAUT = 1").Length < 1 Then
                 err.SetError(Me.pb_bank, GetLocalStr("Bank_noDefault"))
