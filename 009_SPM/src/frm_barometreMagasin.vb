@@ -29,10 +29,12 @@ Public Class frm_barometreMagasin
     End Sub
 
     Private Sub FRM_CalculDevise_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing only hides the form, so open() reuses this instance with its view model, site
+        ' A user close only hides the form, so open() reuses this instance with its view model, site
         ' list and handler intact.
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = Windows.Forms.CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub refreshData(ByVal idsite As Integer)
