@@ -111,6 +111,7 @@ Public Class frm_certifs
 
         If m_modeRF Then Me.Text = "Final certificate(s)"
         m_chargement = False
+        bind_certif_CurrentChanged(Me.bind_certif, EventArgs.Empty)
 
     End Sub
 
