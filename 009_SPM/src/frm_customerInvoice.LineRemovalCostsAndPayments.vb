@@ -267,7 +267,7 @@ Partial Public Class frm_customerInvoice
         ' Moves the split row's cells left of the PN column, and its cells past the PN span, onto
         ' the main row, so the main row now shows that line's values.
         SheetView.MoveRange(IndexLigneSplit, 0, IndexLignePrincipale, 0, 1, SAVE_FPS_COL_INVOICE_PN, False)
-        SheetView.MoveRange(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1, IndexLignePrincipale, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1, 1, SheetView.ColumnCount - (SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1), False)
+        SheetView.MoveRange(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan, IndexLignePrincipale, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan, 1, SheetView.ColumnCount - (SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan), False)
         ' Index -1 marks the row as carrying no invoice line, so rank renumbering skips it.
         SheetView.Cells.Item(IndexLigneSplit, SAVE_FPS_COL_INVOICE_INDEX).Value = -1
         Dim j As Integer = IndexLignePrincipale + 1
