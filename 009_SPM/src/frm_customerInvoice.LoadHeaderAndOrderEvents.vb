@@ -304,6 +304,7 @@ Partial Public Class frm_customerInvoice
 
                 f_report_select.Dispose()
             Catch ex As Exception
+                If f_report_select IsNot Nothing Then f_report_select.Dispose()
                 Err = New FRM_Erreur(ressource.GetString("Error_GettingReport"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_Invoice"), FRM_Erreur.MessageErreurIcone.Error)
                 Err.ShowDialog()
                 Err.Dispose()
@@ -525,9 +526,10 @@ Partial Public Class frm_customerInvoice
             CTXMNU_INVOICE_REMOVE_Click(sender, e)
 
             If Suppression Then
-                ' Rows are removed starting from the end of the collected list. Within each block
-                ' the indexes ascend, so deleting a row never shifts a row that is still waiting
+                ' Rows are removed starting from the end of the collected list. The list is sorted
+                ' ascending, so deleting a row never shifts a row that is still waiting
                 ' to be removed.
+                Selection.Sort()
                 For Ligne = Selection.Count - 1 To 0 Step -1
                     FPS_ORDERS_Sheet1.RemoveRows(Selection(Ligne), 1)
                 Next
