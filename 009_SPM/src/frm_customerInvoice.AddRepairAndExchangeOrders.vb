@@ -66,7 +66,7 @@ Partial Public Class frm_customerInvoice
                                 For colParcourue As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
 
                                     ' Group rows have no part to match and are skipped.
-                                    If Not LigneGroupe(colParcourue, FPS_INVOICE_Sheet1) Then
+                                    If Not ligneTrouvee AndAlso Not LigneGroupe(colParcourue, FPS_INVOICE_Sheet1) Then
 
                                         If FPS_INVOICE_Sheet1.Cells(colParcourue, SAVE_FPS_COL_INVOICE_IDPN).Value = iInfo(iLigneSPM).IDPN Then
                                             ' A matching split row is followed past all its split
@@ -162,10 +162,11 @@ Partial Public Class frm_customerInvoice
                                                   FRM_Erreur.MessageErreurIcone.Error)
                     frm_err.ShowDialog()
                     frm_err.Dispose()
+                    Continue For
                 End Try
 
-                ' This runs even when fetching the lines failed, so the order is still listed
-                ' without its lines.
+                ' This runs only when fetching the lines raised no error, so a failed order is
+                ' not listed.
                 FPS_ORDERS_Sheet1.RowCount += 1
                 FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, Constantes.FPS_COL_CUSTOMERINVOICE_ORDER_IDORDER).Value = 0
                 FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, Constantes.FPS_COL_CUSTOMERINVOICE_ORDER_NUMBER).Value = newReq(k).NUMDOC
@@ -175,11 +176,11 @@ Partial Public Class frm_customerInvoice
                 End If
                 ' Column 3 is what the duplicate check reads.
                 FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, 3).Value = newReq(k).IDCMDCLIENT
+                ' Set for each order that is listed.
+                ChangementListeCommande = True
+                Changement = True
 
             Next
-            ' Set once after all new orders, including any whose lines failed to load.
-            ChangementListeCommande = True
-            Changement = True
         End If
 
     End Sub
@@ -229,9 +230,9 @@ Partial Public Class frm_customerInvoice
 
                                 For colParcourue As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
 
-                                    If Not LigneGroupe(colParcourue, FPS_INVOICE_Sheet1) Then
+                                    If Not ligneTrouvee AndAlso Not LigneGroupe(colParcourue, FPS_INVOICE_Sheet1) Then
 
-                                        ' As for repairs, every non-group row with the same IDPN
+                                        ' As for repairs, the first non-group row with the same IDPN
                                         ' takes the line, and the rank follows the last split row
                                         ' of the match.
                                         If FPS_INVOICE_Sheet1.Cells(colParcourue, SAVE_FPS_COL_INVOICE_IDPN).Value = iInfo(iLigneSPM).IDPN Then
@@ -309,9 +310,10 @@ Partial Public Class frm_customerInvoice
                                                   FRM_Erreur.MessageErreurIcone.Error)
                     frm_err.ShowDialog()
                     frm_err.Dispose()
+                    Continue For
                 End Try
 
-                ' This runs even when fetching the lines failed.
+                ' This runs only when fetching the lines raised no error.
                 FPS_ORDERS_Sheet1.RowCount += 1
                 FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, Constantes.FPS_COL_CUSTOMERINVOICE_ORDER_IDORDER).Value = 0
                 FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, Constantes.FPS_COL_CUSTOMERINVOICE_ORDER_NUMBER).Value = newReq(k).NUMDOC
@@ -321,10 +323,10 @@ Partial Public Class frm_customerInvoice
                 End If
                 ' Column 4 is what the duplicate check reads.
                 FPS_ORDERS_Sheet1.Cells(FPS_ORDERS_Sheet1.RowCount - 1, 4).Value = newReq(k).IDCMDCLIENT
+                ChangementListeCommande = True
+                Changement = True
 
             Next
-            ChangementListeCommande = True
-            Changement = True
         End If
 
     End Sub
