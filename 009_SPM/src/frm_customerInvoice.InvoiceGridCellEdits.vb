@@ -135,7 +135,7 @@ Partial Public Class frm_customerInvoice
                                 ' is added, so the entered value replaces the old one instead of
                                 ' adding to it.
                                 FPS_INVOICE_Sheet1.Cells(line, Me.SAVE_FPS_COL_INVOICE_QTY).Value -= (Facture.Lignes(indice).Qte / ValueUOM)
-                                FPS_INVOICE_Sheet1.Cells(line, Me.SAVE_FPS_COL_INVOICE_REMAININGQTY).Value -= Facture.Lignes(indice).Qte
+                                FPS_INVOICE_Sheet1.Cells(line, Me.SAVE_FPS_COL_INVOICE_REMAININGQTY).Value -= (Facture.Lignes(indice).Qte / ValueUOM)
                             End If
 
                             ' en mode CN, la valeur saisi remplace la quantité sans cumul
@@ -257,7 +257,7 @@ Partial Public Class frm_customerInvoice
                         ' Rescales the price from the old unit to the new one. Example: 120 per
                         ' unit worth 12 becomes 60 per unit worth 6. ValueUOMProd was read from
                         ' the old IDUOM, so this must run before IDUOM is replaced.
-                        FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value = (FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value * (ValueUOMProd)) / ValueUOMActuelle
+                        FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value = (FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value * (ValueUOMActuelle)) / ValueUOMProd
                         Facture.Lignes(indice).PrixUnitaire = CType(FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value, Decimal)
                         Facture.Lignes(indice).IDUOM = CType(FPS_INVOICE.ActiveSheet.Cells(e.Row, e.Column).Value, Integer)
                         If Me.Facture.m_ExchangeRateDateOption = PricingDateOption.DateOfLine Then Facture.Lignes(indice).m_ExchangeRateDate = Date.Now
