@@ -26,7 +26,10 @@ Partial Public Class frm_customerInvoice
                     ' The index column holds the position in Facture.Lignes, because the grid row
                     ' number is not the array index.
                     Facture.Lignes(CType(FPS_INVOICE_Sheet1.Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value, Integer)).m_SelectionCreditNote = CType(FPS_INVOICE_Sheet1.Cells(e.Row, e.Column).Value, Boolean)
-                    SelectLigneCN(e)
+                    If m_flagCN Then
+                        Call CalculPrixRemise(i, FPS_INVOICE.ActiveSheetIndex)
+                        Call CalculPrixTotal(i, FPS_INVOICE.ActiveSheetIndex)
+                    End If
                     EtatsLignes(CType(FPS_INVOICE_Sheet1.Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value, Integer)) = Etat.Change
                     Changement = True
                     ' Stops on the last row so LigneSplit is never asked about a row past the end
@@ -106,6 +109,7 @@ Partial Public Class frm_customerInvoice
                     If certInvoice Is Nothing Then Exit Sub
                     Dim ofrmCertifPurch As New frm_certifs(certInvoice, 0, True)
                     ofrmCertifPurch.ShowDialog()
+                    ofrmCertifPurch.Dispose()
             End Select
         End If
     End Sub
