@@ -210,7 +210,7 @@ Partial Public Class frm_customerInvoice
             Else
                 cbx_bank.Text = ""
             End If
-            If Not CType(Facture.BankInfos.Account.TBL_BANK_ACCOUNT.Rows(0), DTS_Bank_Account.TBL_BANK_ACCOUNTRow).IsNOMNull() Then
+            If Facture.BankInfos.Account.TBL_BANK_ACCOUNT.Rows.Count > 0 AndAlso Not CType(Facture.BankInfos.Account.TBL_BANK_ACCOUNT.Rows(0), DTS_Bank_Account.TBL_BANK_ACCOUNTRow).IsNOMNull() Then
                 cbx_account.Text = CType(Facture.BankInfos.Account.TBL_BANK_ACCOUNT.Rows(0), DTS_Bank_Account.TBL_BANK_ACCOUNTRow).NOM
             Else
                 cbx_account.Text = ""
