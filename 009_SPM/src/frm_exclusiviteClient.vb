@@ -112,8 +112,8 @@ Public Class frm_exclusiviteClient
         For Each row As DataGridViewRow In Me.grid.Rows
             Dim drExclu() As DataRow = m_dtsExclu.Tables(0).Select("IDTIERS_CUSTOMER = " & row.Cells("IDTIERS").Value)
             For Each rExclu As DataRow In drExclu
-                Dim col As DataGridViewCheckBoxColumn = getCol(CInt(rExclu("IDTIERS_OUTLET"))).Col
-                row.Cells(col.Name).Value = True
+                Dim m_c As Map_ColID = getCol(CInt(rExclu("IDTIERS_OUTLET")))
+                If m_c IsNot Nothing Then row.Cells(m_c.Col.Name).Value = True
             Next
         Next
 
@@ -160,6 +160,10 @@ Public Class frm_exclusiviteClient
             Next
 
         Next row
+        ' Pairs of outlets without a column are not shown, and are kept as they are.
+        For Each rExclu As DataRow In m_dtsExclu.Tables(0).Rows
+            If getCol(CInt(rExclu("IDTIERS_OUTLET"))) Is Nothing Then dtb.Rows.Add(rExclu("IDTIERS_CUSTOMER"), rExclu("IDTIERS_OUTLET"))
+        Next
 
         dts.Tables.Add(dtb)
 
