@@ -514,6 +514,9 @@ Public Class frm_numdocManager
         Dim rowFormat As DTS_format.TBL_FORMATRow = CType(CType(m_gbFormat.Bind.DataSource, DTS_format).TBL_FORMAT.NewRow, DTS_format.TBL_FORMATRow)
         ' idformat = -1 donc on l'incrémente automatiquement avant de le rentrer dans la base
         rowFormat.DEFAUT = True
+        For Each drv As DataRowView In CType(m_gbFormat.Bind.List, DataView)
+            CType(drv.Row, DTS_format.TBL_FORMATRow).DEFAUT = False
+        Next
         rowFormat.IDSITE = CInt(cbx_outlet.SelectedValue)
         rowFormat.IDSOUSTYPEDOC = CInt(cbx_document.SelectedValue)
         rowFormat.IDTYPEDOC = 1
@@ -566,11 +569,13 @@ Public Class frm_numdocManager
             tbx_racine.Enabled = False
             chk_manual.Enabled = False
         Else
-            tbx_currentValue.Enabled = True
-            tbx_digits.Enabled = True
-            tbx_outletSpecific.Enabled = True
-            tbx_racine.Enabled = True
-            chk_manual.Enabled = True
+            Dim oRights As New Module_UserRights.CUserRights(Module_UserRights.eCategories.Category_Parameters, Module_UserRights.eRights.Right_DocType)
+            Dim canEdit As Boolean = oRights.R_Modify OrElse oRights.R_Create
+            tbx_currentValue.Enabled = canEdit
+            tbx_digits.Enabled = canEdit
+            tbx_outletSpecific.Enabled = canEdit
+            tbx_racine.Enabled = canEdit
+            chk_manual.Enabled = canEdit
         End If
     End Sub
 End Class
