@@ -148,6 +148,7 @@ Partial Class frm_orderPreparation
         '
         'StatusStrip1
         '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.nb})
         Me.StatusStrip1.Location = New System.Drawing.Point(0, 459)
         Me.StatusStrip1.Name = "StatusStrip1"
         Me.StatusStrip1.Size = New System.Drawing.Size(825, 22)
