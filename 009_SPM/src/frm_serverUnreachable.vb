@@ -27,24 +27,26 @@ Public Class frm_serverUnreachable
         Try
             ' Ten-second timeout. An exception is handled the same way as a failed ping.
             If My.Computer.Network.Ping(url, 1000 * 10) = False Then
-                Dim fPIng As New frm_serverUnreachable
-                If fPIng.ShowDialog = Windows.Forms.DialogResult.No Then
+                Using fPIng As New frm_serverUnreachable
+                    If fPIng.ShowDialog <> Windows.Forms.DialogResult.Yes Then
+                        m_PingingInProgres = False
+                        Return ePingState.PingNotOK
+                    Else
+                        m_PingingInProgres = False
+                        Return ePingState.PingReconnected
+                    End If
+                End Using
+            End If
+        Catch ex As Exception
+            Using fPIng As New frm_serverUnreachable
+                If fPIng.ShowDialog <> Windows.Forms.DialogResult.Yes Then
                     m_PingingInProgres = False
                     Return ePingState.PingNotOK
                 Else
                     m_PingingInProgres = False
                     Return ePingState.PingReconnected
                 End If
-            End If
-        Catch ex As Exception
-            Dim fPIng As New frm_serverUnreachable
-            If fPIng.ShowDialog = Windows.Forms.DialogResult.No Then
-                m_PingingInProgres = False
-                Return ePingState.PingNotOK
-            Else
-                m_PingingInProgres = False
-                Return ePingState.PingReconnected
-            End If
+            End Using
         Finally
             ' Clears the flag on every exit path, including the early returns above.
             m_PingingInProgres = False
@@ -65,6 +67,10 @@ Public Class frm_serverUnreachable
         ' Runs the first ping at once, since the timer's first Tick only comes after the
         ' ten-second interval.
         m_timer_Tick(Nothing, Nothing)
+    End Sub
+
+    Private Sub frm_serverUnreachable_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        m_timer.Stop()
     End Sub
 
     Private Sub frm_serverUnreachable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
