@@ -36,6 +36,7 @@ Public Class frm_stockAnalysis
     End Sub
     Private Sub BTN_EXECUTEREQUEST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_EXECUTEREQUEST.Click
         DebutAttente()
+        Try
 
 
 
@@ -49,7 +50,9 @@ Public Class frm_stockAnalysis
         m_gb.Bind.DataSource = dts
         nbline.Text = CStr(dts.TBL_STOCKANALYSIS.Rows.Count)
         btn_obso.Visible = False
-        FinAttente(False)
+        Finally
+            FinAttente(False)
+        End Try
     End Sub
     Private Function getFilter() As String
         Dim Filter As String = ""
@@ -83,15 +86,15 @@ Public Class frm_stockAnalysis
     Private Function getDate() As String
         Dim Filter As String = " and "
         If dtp_debut.Checked AndAlso dtp_fin.Checked Then
-            Filter = Filter & "(daterece > '" & dtp_debut.Value.ToString & "' and daterece < '" & dtp_fin.Value & "' )"
+            Filter = Filter & "(daterece > '" & dtp_debut.Value.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' and daterece < '" & dtp_fin.Value.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' )"
             Return Filter
         End If
         If dtp_debut.Checked Then
-            Filter = Filter & "daterece > '" & dtp_debut.Value & "'"
+            Filter = Filter & "daterece > '" & dtp_debut.Value.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Return Filter
         End If
         If dtp_fin.Checked Then
-            Filter = Filter & "daterece < '" & dtp_fin.Value & "'"
+            Filter = Filter & "daterece < '" & dtp_fin.Value.ToString("yyyy-MM-ddTHH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
             Return Filter
         End If
         Return ""
@@ -116,7 +119,7 @@ Public Class frm_stockAnalysis
             frmPN.MdiParent = m_MDI
             If frmPN.open() Then frmPN.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         FinAttente(False)
     End Sub
@@ -163,7 +166,7 @@ Public Class frm_stockAnalysis
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
         FinAttente(False)
     End Sub
