@@ -40,6 +40,7 @@ Partial Public Class frm_traca_new_RF
     End Sub
     Private Sub frm_traca_new_RF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DebutAttente()
+        Try
         m_selOrigin = New CDatagridviewSelectionManager(Grid_Origine)
         m_selUsage = New CDatagridviewSelectionManager(grid_usage)
 
@@ -85,7 +86,9 @@ Partial Public Class frm_traca_new_RF
             m_gbUsage.setDataSource(m_result.DtsUsage)
         End If
 
+        Finally
         FinAttente(False)
+        End Try
     End Sub
 
     Private Sub ctx_origin_open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_origin_open.Click
