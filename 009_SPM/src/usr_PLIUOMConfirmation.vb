@@ -95,9 +95,10 @@ Public Class usr_PLIUOMConfirmation
         ds2.Tables.Add(tbl)
 
         m_result = res
-        ' N is the number of found rows in the first break, and entries 0 to N-1 of m_result are
-        ' taken. For example, 3 found rows gives m_result(0), (1) and (2).
-        For index As Integer = 0 To obj.BreakManager.DtsPreview.TBL_Price.Select("ISFOUND = 1 and IDBREAK = " & obj.BreakManager.Breaks(0).IDBREAK).Length - 1
+        ' Only the found rows of the first break are listed; each is read from m_result at the
+        ' position of its row in TBL_Price.
+        For Each foundRow As DataRow In obj.BreakManager.DtsPreview.TBL_Price.Select("ISFOUND = 1 and IDBREAK = " & obj.BreakManager.Breaks(0).IDBREAK)
+            Dim index As Integer = obj.BreakManager.DtsPreview.TBL_Price.Rows.IndexOf(foundRow)
             Dim row As DataRow = ds2.Tables(0).NewRow
             row.Item(0) = m_result(index).PN
 
