@@ -128,7 +128,7 @@ Public Class usr_PNImport_Preview
                 row.Item("VALIDREPARABLE") = m_obj.Result(i).FlgValidReparable
                 row.Item("REPARABLE") = m_obj.Result(i).FlgReparable
             End If
-            If m_obj.colReparable = 0 Then
+            If m_obj.colRotable = 0 Then
                 row.Item("ROTABLE") = m_obj.FlgRotable
                 row.Item("VALIDROTABLE") = True
             Else
