@@ -85,7 +85,7 @@ Public Class usr_PNImport_UOM
             For i As Integer = 0 To dtsRaw.Tables(0).Rows.Count - 1
                 If (m_obj.Result(i).PNIsValidAndNew = False) Then
                 Else
-                    Dim UOM As String = CStr(dtsRaw.Tables(0).Rows(i).Item(m_obj.colUOM))
+                    Dim UOM As String = Convert.ToString(dtsRaw.Tables(0).Rows(i).Item(m_obj.colUOM))
                     Dim idUOM As Integer = SPM_Core.Module1.rs_PN.isUOMExiste(UOM)
                     ' An id of 0 means the unit was not found. Each such row adds its value, so
                     ' one unit can be listed more than once.
@@ -107,6 +107,7 @@ Public Class usr_PNImport_UOM
                 m_obj.colUOM = grid.SelectedCells(0).ColumnIndex
             End If
         End If
+        err.Dispose()
         Return ok
     End Function
 
