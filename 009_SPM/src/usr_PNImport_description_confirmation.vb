@@ -27,7 +27,7 @@ Public Class usr_PNImport_description_confirmation
         Next
 
 
-        chk_notFound.Checked = obj.UpdateDESC
+        CHK_UpdateDescription.Checked = obj.UpdateDESC
         m_result = rs_PN.IsPnAndDescValid(m_pns)
 
 
@@ -50,7 +50,7 @@ Public Class usr_PNImport_description_confirmation
             dr(2) = m_result(i).DESCISFound
             obj.Result(i).DESCISFound = m_result(i).DESCISFound
             obj.Result(i).idDESC = m_result(i).idDESC
-            obj.Result(i).DESC = CStr(ds.Tables(0).Rows(i)(obj.ColDESCIndex))
+            obj.Result(i).DESC = Convert.ToString(ds.Tables(0).Rows(i)(obj.ColDESCIndex))
             ' A row is flagged for update only when its PN already exists and ThisDescriptionForPN
             ' returns False; rows with an unknown PN are never flagged.
             If Not obj.Result(i).PNISFound OrElse rs_PN.ThisDescriptionForPN(obj.Result(i).PN, obj.Result(i).DESC) Then
