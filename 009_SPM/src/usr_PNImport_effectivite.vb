@@ -60,14 +60,17 @@ Public Class usr_PNImport_effectivite
             End If
         End If
 
-        If RB_EffectiviteAuto.Checked Then
-            Dim colName As String = Me.grid.Columns(Me.grid.SelectedCells(0).ColumnIndex).Name
+        If RB_EffectiviteAuto.Checked AndAlso Me.TBX_EffectiviteColonne.Text = "" Then
+            Me.EP.SetError(Me.TBX_EffectiviteColonne, "The effectivity column must be selected")
+            ret = False
+        ElseIf RB_EffectiviteAuto.Checked Then
+            Dim colName As String = Me.TBX_EffectiviteColonne.Text
             Dim dsFiltre As DataSet = CType(Process.DataObject, CWiz_importObject_PNImport).DtsRawFiltre
             Dim eff As String
             Dim ideffectivite As Integer
             ' The index comes from the grid bound to DtsRaw but is applied to DtsRawFiltre, so
             ' both tables must share the same column layout.
-            Me.m_obj.colEffectivite = Me.grid.SelectedCells(0).ColumnIndex
+            Me.m_obj.colEffectivite = Me.grid.Columns(colName).Index
             ' Row i of the filtered table must match Result(i), so Result needs at least as many
             ' entries, in the same order.
             For i As Integer = 0 To dsFiltre.Tables(0).Rows.Count - 1
@@ -94,6 +97,7 @@ Public Class usr_PNImport_effectivite
 
         End If
 
+        f.Dispose()
         Return ret
 
     End Function
