@@ -93,9 +93,8 @@ Public Class usr_PNImport_fabriquant_2
         End If
 
         If Me.RB_VendorAuto.Checked Then
-            ' The column index comes from the current grid selection, not from the name shown in
-            ' the text box.
-            m_col = Me.grid.SelectedCells(0).ColumnIndex
+            ' The column index comes from the name shown in the text box.
+            If Me.TBX_VendorNumeroColonne.Text <> "" Then m_col = Me.grid.Columns(Me.TBX_VendorNumeroColonne.Text).Index
 
             If Me.TBX_VendorNumeroColonne.Text = "" Then
                 Me.EP.SetError(Me.TBX_VendorNumeroColonne, "This manufacturer column contains unknow name(s) or code(s) - consul the existing vendor list")
@@ -151,6 +150,7 @@ Public Class usr_PNImport_fabriquant_2
                 End If
             End If
         End If
+        results.Dispose()
         Return resultat
 
     End Function
