@@ -127,6 +127,7 @@ Public Class usr_PNImport_family
 
         End If
 
+        err.Dispose()
         Return retour
     End Function
 
