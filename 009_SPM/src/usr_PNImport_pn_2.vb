@@ -13,7 +13,7 @@ Public Class usr_PNImport_pn_2
 
     ''' <summary>
     ''' The stored cell is read before binding, because binding may raise SelectionChanged and
-    ''' overwrite it. The stored row and column must exist in the first table.
+    ''' overwrite it. The stored cell is selected only if it exists in the first table.
     ''' </summary>
     Public Overrides Sub EnterFromNext()
         m_chargement = False
@@ -27,7 +27,9 @@ Public Class usr_PNImport_pn_2
 
 
         grid.ClearSelection()
-        grid.Rows(m_row).Cells(m_col).Selected = True
+        If m_row >= 0 AndAlso m_row < grid.RowCount AndAlso m_col >= 0 AndAlso m_col < grid.ColumnCount Then
+            grid.Rows(m_row).Cells(m_col).Selected = True
+        End If
 
         Dim i As Integer
         Dim s As String
