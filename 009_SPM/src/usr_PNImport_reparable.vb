@@ -44,7 +44,7 @@ Public Class usr_PNImport_reparable
     End Sub
 
     ''' <summary>
-    ''' Always returns True and only writes the choice to m_obj. colReparable 0 means no column, and
+    ''' Returns False when column mode has no column; otherwise writes the choice to m_obj. colReparable 0 means no column, and
     ''' the confirmation step then skips validation.
     ''' </summary>
     Public Overrides Function AllowNext() As Boolean
@@ -71,6 +71,9 @@ Public Class usr_PNImport_reparable
 
                 Dim dts As DataSet = CType(Process.DataObject, CWiz_importObject_PNImport).DtsRaw
                 m_obj.colReparable = grid.SelectedCells(0).ColumnIndex
+            ElseIf m_obj.colReparable = 0 Then
+                EP.SetError(TBX_ReparableColonne, "Select a cell of the repairable column.")
+                AllowNext = False
             End If
         End If
     End Function
