@@ -98,11 +98,10 @@ Public Class usr_PNImport_reparable_confirmation
 
     Private Sub chk_notFound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_notFound.CheckedChanged
         If chk_notFound.Checked = True Then
-            ' This filter replaces PNISVALID = 1, and RemoveFilter shows all rows, so either
-            ' choice also shows rows with an invalid PN.
-            bind.Filter = "Unvalid = 1"
+            ' Either choice keeps the PNISVALID = 1 filter, so the grid matches the counts.
+            bind.Filter = "Unvalid = 1 and PNISVALID = 1"
         Else
-            bind.RemoveFilter()
+            bind.Filter = "PNISVALID = 1 "
         End If
 
     End Sub
