@@ -36,7 +36,9 @@ Public Class usr_PNImport_rotable
 
     Private Sub grid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grid.CellMouseClick
 
-        Dim NomColonne As String = grid.Columns(grid.SelectedCells.Item(0).ColumnIndex).Name
+        If e.ColumnIndex < 0 Then Exit Sub
+        m_col = e.ColumnIndex
+        Dim NomColonne As String = grid.Columns(m_col).Name
         TBX_RotableColonne.Text = NomColonne
         m_change = True
     End Sub
@@ -60,10 +62,13 @@ Public Class usr_PNImport_rotable
             ' colRotable changes only if a cell was clicked since this page was last entered from
             ' back; otherwise the index from an earlier visit stays.
             If m_change Then
-                Dim NomColonne As String = grid.Columns(grid.SelectedCells.Item(0).ColumnIndex).Name
+                Dim NomColonne As String = grid.Columns(m_col).Name
                 ' The index comes from this grid, which is bound to DtsRaw, but it is read from
                 ' DtsRawFiltre later, so both tables must keep the same column order.
-                m_obj.colRotable = grid.SelectedCells.Item(0).ColumnIndex
+                m_obj.colRotable = m_col
+            ElseIf m_obj.colRotable = 0 Then
+                EP.SetError(TBX_RotableColonne, "Select a cell of the rotable column.")
+                retour = False
             End If
         End If
 
