@@ -118,11 +118,10 @@ Public Class usr_PNImport_rotable_confirmation
     Private Sub chk_notFound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_notFound.CheckedChanged
 
         If chk_notFound.Checked Then
-            ' This replaces the PNISVALID filter, and removing it shows every row, so rows with an
-            ' invalid PN reappear in both cases.
-            bind.Filter = "Unvalid = 1"
+            ' Both states keep the PNISVALID filter, so rows with an invalid PN stay hidden.
+            bind.Filter = "Unvalid = 1 and PNISVALID = 1"
         Else
-            bind.RemoveFilter()
+            bind.Filter = "PNISVALID = 1 "
         End If
     End Sub
 End Class
