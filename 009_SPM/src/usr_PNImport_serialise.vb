@@ -55,14 +55,15 @@ Public Class usr_PNImport_serialise
             m_obj.colSerialise = 0
         End If
         If Me.RB_SerialiseAuto.Checked Then
-            If m_change Then
+            If m_change AndAlso grid.SelectedCells(0).ColumnIndex > 0 Then
                 colname = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
                 dst = CType(Process.DataObject, CWiz_importObject_PNImport).DtsRaw
                 ' The index is later used to read each row of DtsRawFiltre, so the two tables must
                 ' keep the same column order.
                 m_obj.colSerialise = grid.SelectedCells(0).ColumnIndex
-            Else
-
+            ElseIf m_change OrElse m_obj.colSerialise = 0 Then
+                EP.SetError(TBX_SerialiseColonne, "Click the column holding the serialized flag; the first column cannot be used.")
+                isOK = False
             End If
         End If
 
