@@ -89,11 +89,10 @@ Public Class usr_PNImport_serialise_confirmation
 
     Private Sub chk_notFound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_notFound.CheckedChanged
         If Me.chk_notFound.Checked Then
-            ' This filter replaces the PNISVALID filter, and unchecking removes every filter, so
-            ' rows with an invalid PN then show too.
+            ' This filter replaces the PNISVALID filter; unchecking restores it.
             bind.Filter = "Unvalid = 1"
         Else
-            bind.RemoveFilter()
+            bind.Filter = "PNISVALID = 1 "
         End If
     End Sub
 End Class
