@@ -92,7 +92,7 @@ Public Class usr_SIBin
             ' as DtsRawFiltre has rows, in the same order. A returned ID of 0 marks an unknown
             ' bin.
             For i As Integer = 0 To dts.Tables(0).Rows.Count - 1
-                binNumber = CStr(dts.Tables(0).Rows(i)(m_obj.ColBin))
+                binNumber = Convert.ToString(dts.Tables(0).Rows(i)(m_obj.ColBin))
                 binID = SPM_Core.rs_PN.isbinNumberExiste(binNumber)
                 If binID = 0 Then
                     result = False
@@ -117,7 +117,7 @@ Public Class usr_SIBin
         ' True after the check.
         If Me.rb_letPrevious.Checked Then
             m_obj.BinUpdateMode = TalvoVia.CPN.eBinUpdateMode.letPreviousPosition
-            frm.ShowDialog()
+            If Not result Then frm.ShowDialog()
         ElseIf Me.rb_createNew.Checked Then
             m_obj.BinUpdateMode = TalvoVia.CPN.eBinUpdateMode.createAndSetNewPosition
             result = True
@@ -126,6 +126,7 @@ Public Class usr_SIBin
             result = True
         End If
 
+        frm.Dispose()
         Return result
 
     End Function
