@@ -116,7 +116,7 @@ Public Class usr_SICond
 
                 m_obj.ColCond = grid.SelectedCells(0).ColumnIndex
                 For i As Integer = 0 To dt.Tables(0).Rows.Count - 1
-                    Cond = CStr(dt.Tables(0).Rows(i).Item(m_obj.ColCond))
+                    Cond = Convert.ToString(dt.Tables(0).Rows(i).Item(m_obj.ColCond))
                     condCode = rs_PN.getCondID(Cond)
                     ' getCondID returning 0 means the value is not in the reference list. It
                     ' blocks Next only on lines whose PNISFound is set; other lines are passed
@@ -142,7 +142,8 @@ Public Class usr_SICond
                 End If
         End If
         'FIN LIEN AVEC LA GRILLE
-        frm.ShowDialog()
+        If Me.RB_UOMAuto.Checked AndAlso Not result Then frm.ShowDialog()
+        frm.Dispose()
         Return result
     End Function
     Public Overrides Sub onGoNext()
