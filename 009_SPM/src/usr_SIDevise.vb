@@ -98,6 +98,7 @@ Public Class usr_SIDevise
         Dim fc As Boolean = True
         Dim frm As New frm_wizard_invalidFields
         If Not m_visible Then
+            frm.Dispose()
             Return True
         End If
         EP.Clear()
@@ -123,7 +124,7 @@ Public Class usr_SIDevise
             ' in the same order.
             For i = 0 To dts.Tables(0).Rows.Count - 1
 
-                value = dts.Tables(0).Rows(i).Item(m_obj.ColCurrency)
+                value = Convert.ToString(dts.Tables(0).Rows(i).Item(m_obj.ColCurrency))
                 Dim l_IDCurrency = rs_PN.isCurrencyExiste(value)
 
                 ' An unknown currency (ID 0) blocks the step only for rows where PNISFound is set;
@@ -148,6 +149,7 @@ Public Class usr_SIDevise
                 m_obj.ColCurrency = Me.grid.SelectedCells.Item(0).ColumnIndex
             End If
         End If
+        frm.Dispose()
         Return fc
     End Function
 
