@@ -58,9 +58,9 @@ Public Class usr_SIIN
     Private Sub grid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grid.CellMouseClick
         Dim colName As String
 
-        ' Reads the first selected cell, not the clicked one; this relies on a cell being
-        ' selected.
-        colName = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
+        ' Reads the column of the clicked cell or header.
+        If e.ColumnIndex < 0 Then Exit Sub
+        colName = grid.Columns(e.ColumnIndex).Name
         Me.TBX_CondColonne.Text = colName
 
     End Sub
@@ -75,11 +75,19 @@ Public Class usr_SIIN
         Me.EP.Clear()
 
         If Me.RB_FamilyConstant.Checked = True Then
-            Me.m_obj.BNCol = 0
+            Me.m_obj.INCol = 0
+            dts = CType(Me.Process.DataObject, CWiz_StockImportObject).DtsRawFiltre
+            For rowIndex = 0 To dts.Tables(0).Rows.Count - 1
+                Me.m_obj.Result(rowIndex).IN = Nothing
+            Next
         End If
 
         If Me.RB_FamilyAuto.Checked = True Then
 
+            If grid.SelectedCells.Count = 0 Then
+                EP.SetError(Me.TBX_CondColonne, "Please select the internal number column")
+                Return False
+            End If
             col = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
 
             ' The column index comes from the grid, which shows DtsRaw, but is applied to
