@@ -138,6 +138,7 @@ Public Class usr_SIPrice
 
         End If
 
+        frm_error.Dispose()
         Return ret
 
     End Function
