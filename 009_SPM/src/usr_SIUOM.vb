@@ -99,14 +99,17 @@ Public Class usr_SIUOM
             End If
 
         End If
-        If Me.RB_UOMAuto.Checked Then
+        If Me.RB_UOMAuto.Checked AndAlso grid.SelectedCells.Count = 0 Then
+            EP.SetError(Me.TBX_UOMColonne, "A column must be selected")
+            ret = False
+        ElseIf Me.RB_UOMAuto.Checked Then
             Dim libelle As String = Me.grid.Columns(grid.SelectedCells().Item(0).ColumnIndex).Name
             dts = CType(Process.DataObject, CWiz_StockImportObject).DtsRawFiltre
             ' Result(ii) is indexed by row of DtsRawFiltre, so both must hold the same rows in the
             ' same order.
             m_obj.colUOM = grid.SelectedCells.Item(0).ColumnIndex
             For ii As Integer = 0 To dts.Tables(0).Rows.Count - 1 '15/03/2006: on parcourt l'ensemble du fichier et non seulement l'échantillon (pour des cas où la colonne contient de nombreux unités cryptiques)
-                Dim uom_Label As String = CStr(dts.Tables(0).Rows(ii).Item(m_obj.colUOM))
+                Dim uom_Label As String = Convert.ToString(dts.Tables(0).Rows(ii).Item(m_obj.colUOM))
                 Dim idUOM As Integer = rs_pn.isUOMExiste(uom_Label)
                 ' An id of 0 means an unknown unit; it blocks Next only for parts that were found,
                 ' others are skipped and get no unit.
@@ -130,6 +133,7 @@ Public Class usr_SIUOM
                 m_obj.colUOM = grid.SelectedCells().Item(0).ColumnIndex
             End If
         End If
+        fenül.Dispose()
         Return ret
     End Function
 
