@@ -46,8 +46,7 @@ Public Class usr_leadtime
     End Property
 
     Private Sub grid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grid.CellMouseClick
-        ' Only the column name is kept; AllowNext and onGoNext read the column from whichever cell
-        ' is selected at that time.
+        ' Only the column name is kept; AllowNext and onGoNext read the column from this name.
         Dim str_colname As String = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
         TBX_NumeroColonne.Text = str_colname
     End Sub
@@ -70,7 +69,7 @@ Public Class usr_leadtime
 
         'Vérification des contenus de la colonne sélectionnée par l'utilisateur
         If (RB_LeadtimeAuto.Checked) Then
-            Dim str_colname As String = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
+            Dim str_colname As String = If(TBX_NumeroColonne.Text = "", grid.Columns(grid.SelectedCells(0).ColumnIndex).Name, TBX_NumeroColonne.Text)
             For Each brk As CBreak In m_obj.BreakManager.Breaks
 
 
@@ -90,7 +89,7 @@ Public Class usr_leadtime
                     If Not Integer.TryParse(arr.Item(i).ToString, int_a_verifier) Then
                         ' Column 0 of the grid holds the PN; apostrophes are doubled so a PN like
                         ' O'B becomes 'O''B' in the filter.
-                        Dim inP() = CType(CType(m_obj.BreakManager.DtsPreview.TBL_Price, DataTable).Select("PN = '" & Convert.ToString(grid.Rows(i).Cells(0).Value).Replace("'", "''") & "'"), TalvoVia.dts_priceList.TBL_PriceRow())
+                        Dim inP() = CType(CType(m_obj.BreakManager.DtsPreview.TBL_Price, DataTable).Select("PN = '" & Convert.ToString(grid.Rows(int_start + i).Cells(0).Value).Replace("'", "''") & "'"), TalvoVia.dts_priceList.TBL_PriceRow())
                         ' A non-numeric cell is tolerated only when a preview price row exists for
                         ' that PN and its ISFOUND is false.
                         If inP.Length > 0 Then
@@ -129,7 +128,7 @@ Public Class usr_leadtime
         ' identifiées dans la colonne choisie par l'utilisateur
 
         If (RB_LeadtimeAuto.Checked) Then
-            Dim str_colname As String = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
+            Dim str_colname As String = TBX_NumeroColonne.Text
             For Each brk As CBreak In m_obj.BreakManager.Breaks
 
                 Dim arr As New ArrayList()
