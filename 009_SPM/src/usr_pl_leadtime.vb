@@ -56,7 +56,7 @@ Public Class usr_pl_leadtime
         If m_obj.LTFixedMode Then
             m_obj.LTFixe = Me.TBX_LeadtimeConstant.Text
         Else
-            m_obj.LTColIndex = Me.grid.SelectedCells(0).ColumnIndex
+            m_obj.LTColIndex = m_col
         End If
     End Sub
 
@@ -77,6 +77,7 @@ Public Class usr_pl_leadtime
     End Sub
 
     Private Sub grid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles grid.CellMouseClick
+        If e.ColumnIndex < 0 Then Return
         m_col = e.ColumnIndex
         Dim l_name = grid.Columns(grid.SelectedCells(0).ColumnIndex).Name
 
@@ -95,7 +96,7 @@ Public Class usr_pl_leadtime
         m_obj.LTFixedMode = Me.RB_LeadtimeConstant.Checked
         If m_obj.LTFixedMode Then
             ' A blank entry or one with decimals fails TryParse and blocks Next.
-            If Not Integer.TryParse(Me.TBX_LeadtimeConstant.Text, l_i) Then
+            If Not Integer.TryParse(Me.TBX_LeadtimeConstant.Text, l_i) OrElse l_i < 0 Then
                 Me.EP.SetError(Me.TBX_LeadtimeConstant, "The field must be numeric, value '0' or greater")
                 l_bRet = False
             End If
@@ -123,6 +124,7 @@ Public Class usr_pl_leadtime
             End If
         End If
         l_isl.ShowDialog()
+        l_isl.Dispose()
 
         Return l_bRet
     End Function
