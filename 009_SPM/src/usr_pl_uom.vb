@@ -20,6 +20,7 @@ Public Class usr_pl_uom
         m_obj = Process.DataObject
         init_comboUOM()
         Me.RB_UOMConstant.Checked = m_obj.UOMFixedMode
+        Me.RB_UOMAuto.Checked = Not m_obj.UOMFixedMode
     End Sub
 
     Private Sub init_comboUOM()
@@ -147,6 +148,7 @@ Public Class usr_pl_uom
             End If
         End If
 
+        invalidFields.Dispose()
         Return r
     End Function
 End Class
