@@ -42,6 +42,7 @@ Public Class usr_preview
 
 
         DebutAttente()
+        Try
 
         Dim Dataobj As Object = m_process.DataObject
 
@@ -74,7 +75,9 @@ Public Class usr_preview
         sw.Stop()
         Diagnostics.Debug.WriteLine("temps total de la fonction RS_Vendor.UpdatePriceList() :")
         Diagnostics.Debug.WriteLine("-- " & sw.Elapsed.TotalMilliseconds.ToString)
-        FinAttente(False)
+        Finally
+            FinAttente(False)
+        End Try
 
 
     End Sub
