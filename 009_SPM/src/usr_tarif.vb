@@ -60,7 +60,8 @@ Public Class usr_tarif
             ' validation.
             tbx_minqty.Text = ""
         Catch ex As Exception
-            'on montre pas
+            'on signale l'erreur sur le bouton
+            EP.SetError(btn_add, ex.Message)
         End Try
     End Sub
     Private Sub updateTarifs()
