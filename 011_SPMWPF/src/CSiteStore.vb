@@ -99,8 +99,9 @@ Public Class CSiteStoreManager
     End Property
 
     Private Function filterStore(ByVal value As Object) As Boolean
-        ' Keeps stores whose IDSITE equals the selected site's ID; a selected site is
-        ' required.
+        ' Keeps stores whose IDSITE equals the selected site's ID; no store is kept when no
+        ' site is selected.
+        If SelectedSite Is Nothing Then Return False
         Return CType(value, DataRow)("IDSITE") = CType(SelectedSite, DataRow)("ID")
     End Function
 
