@@ -10,8 +10,9 @@ Public Class CustomerInvoiceView
     End Sub
 
     Private Sub CustomerInvoiceView_DataContextChanged(ByVal sender As Object, ByVal e As System.Windows.DependencyPropertyChangedEventArgs) Handles Me.DataContextChanged
-        ' DataContext must be a CustomerInvoiceViewModel; a Nothing context throws here.
+        ' DataContext must be a CustomerInvoiceViewModel; a Nothing context is ignored here.
         Dim viewmodel As CustomerInvoiceViewModel = DataContext
+        If viewmodel Is Nothing Then Return
         viewmodel.GridLgnOther = gridOther
         viewmodel.initGrid()
     End Sub
