@@ -21,7 +21,7 @@ Public Class DiscrepancyManagerView
         ' Grid setup runs again on every DataContext change; the context must be a ViewModelBase.
         Dim vm As ViewModelBase = Me.DataContext
 
-        vm.initGrid(grid)
+        If vm IsNot Nothing Then vm.initGrid(grid)
 
     End Sub
 
