@@ -85,6 +85,9 @@ Public Class DiscrepancyManagerViewModel
     Private Sub extract()
         ' The obsolete flag is cleared before the load starts. A filter changed during the load
         ' turns it back on, showing the result may not match the filters.
+        If m_bwLoad.IsBusy Then
+            Exit Sub
+        End If
         IsDataObsolete = Windows.Visibility.Hidden
         LoadPanelVisibility = Windows.Visibility.Visible
         ' RunWorkerAsync throws InvalidOperationException if the worker is still busy, so this
@@ -95,6 +98,7 @@ Public Class DiscrepancyManagerViewModel
     Private Sub extractAsync()
         ' This changes the culture of the worker thread only, not the UI thread. Text formatting
         ' and parsing done during the query follow en-US rules.
+        m_dtsTmp = Nothing
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
 
 
@@ -147,8 +151,13 @@ Public Class DiscrepancyManagerViewModel
     End Sub
 
     Private Sub extractDone()
-        ' If the query throws, this still runs and rebinds whatever m_dtsTmp held before, which is
-        ' Nothing on the first load.
+        ' If the query throws, m_dtsTmp stays Nothing, the grid keeps its rows and the list is
+        ' marked obsolete.
+        If m_dtsTmp Is Nothing Then
+            setDataObsolete()
+            LoadPanelVisibility = Windows.Visibility.Hidden
+            Exit Sub
+        End If
         Me.Data = m_dtsTmp
         LoadPanelVisibility = Windows.Visibility.Hidden
     End Sub
