@@ -218,11 +218,16 @@ Public Class EtatFacturationViewModel
         m_dtsTmp = ds
     End Sub
 
-    Private Sub extractDone()
-        ' Runs on the UI thread after the worker ends, even if it failed; m_dtsTmp then still
-        ' holds the previous result, or Nothing before the first success.
-        Me.Data = m_dtsTmp
+    Private Sub extractDone(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
+        ' Runs on the UI thread after the worker ends, even if it failed; on failure the previous
+        ' result stays displayed and is marked obsolete.
         LoadPanelVisibility = Visibility.Hidden
+        If e.Error IsNot Nothing Then
+            setDataObsolete()
+            MessageBox.Show(e.Error.Message)
+            Return
+        End If
+        Me.Data = m_dtsTmp
     End Sub
 
 #End Region
