@@ -21,6 +21,6 @@ Public Class PackageReceiptView
 
     Private Sub PackageReceiptView_DataContextChanged(sender As Object, e As System.Windows.DependencyPropertyChangedEventArgs) Handles MyBase.DataContextChanged
         Dim ar = DirectCast(DataContext, ViewModelBase)
-        ar.initGrid(grid)
+        If ar IsNot Nothing Then ar.initGrid(grid)
     End Sub
 End Class
