@@ -20,6 +20,6 @@ Public Class TestFactureView
     Private Sub TestFactureView_DataContextChanged(sender As Object, e As System.Windows.DependencyPropertyChangedEventArgs) Handles MyBase.DataContextChanged
 
         Dim ar = DirectCast(DataContext, ViewModelBase)
-        ar.initGrid(grid)
+        If ar IsNot Nothing Then ar.initGrid(grid)
     End Sub
 End Class
