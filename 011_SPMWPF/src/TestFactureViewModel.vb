@@ -24,6 +24,7 @@ Public Class TestFactureViewModel
 
     Private m_bindingSource As CMLRowManager
     Private m_undoManager As CUndoManager
+    Private m_grid As Microsoft.Windows.Controls.DataGrid
 
     Private m_total As Decimal
 
@@ -35,6 +36,7 @@ Public Class TestFactureViewModel
     Sub New(ByVal id As Integer, ByVal rs As RS_TestFacture, ByVal conf As CWPFGridConfig)
         m_conf = conf
         m_rs = rs
+        m_doc = m_rs.loadDocument(id, m_conf.IDUser)
     End Sub
 
     Public ReadOnly Property Doc() As CTestFacture
@@ -44,6 +46,7 @@ Public Class TestFactureViewModel
     End Property
 
     Public Overrides Sub initGrid(ByVal grid As Microsoft.Windows.Controls.DataGrid)
+        m_grid = grid
         m_gb = New CGridBinderWPF(2164, grid, m_conf.TextTranslator, CGridImageTranslator.getInstance, _
                                   m_conf.IDUser, m_conf.Loader)
 
@@ -85,9 +88,15 @@ Public Class TestFactureViewModel
     End Sub
 
     Public Sub refreshDocument()
-        ' This replaces the document object. References taken earlier, such as the Ligne handed to
-        ' the undo and row managers in initGrid, still point to the previous instance.
+        ' This replaces the document object. When the grid was initialised, the undo and row
+        ' managers are rebuilt on the new Ligne.
         m_doc = m_rs.loadDocument(Doc.IDDocument, m_conf.IDUser)
+        If m_grid IsNot Nothing Then
+            m_undoManager = New CUndoManager(Doc.Ligne)
+            Dim c As New CMLConfig
+            c.RangColumnName = "RANG"
+            m_bindingSource = New CMLRowManager(Me.Doc.Ligne, m_grid, c, m_undoManager)
+        End If
 
 
     End Sub
