@@ -103,9 +103,11 @@ Public Class CDisEdit
 
     Public Sub New(ByVal r As TBL_GET_DISCREPANCYRow, ByVal usr As CUser, ByVal rsr As RSReceipt)
         m_r = r
-        ' Closure date defaults to now; AcceptChanges keeps this default from marking the row
+        ' A missing closure date defaults to now; AcceptChanges keeps this default from marking the row
         ' Modified, so an untouched row closes without a save prompt.
-        m_r.DATECLOTUREQUAL = DateTime.Now
+        If m_r.IsDATECLOTUREQUALNull Then
+            m_r.DATECLOTUREQUAL = DateTime.Now
+        End If
         m_r.AcceptChanges()
         m_user = usr
         ' Approved means a quality user is already recorded.
