@@ -41,11 +41,15 @@ Public Class CUserControlManager
         m_timer.Interval = New TimeSpan(0, 0, 0, 0, 50)
         AddHandler m_timer.Tick, AddressOf refr
         AddHandler m_usr.Loaded, AddressOf Loaded
+        AddHandler m_usr.Unloaded, AddressOf Unloaded
 
     End Sub
 
     Private Sub refr()
         m_usr.InvalidateVisual()
+    End Sub
+    Private Sub Unloaded(sender As Object, e As RoutedEventArgs)
+        m_timer.Stop()
     End Sub
     Private Sub Loaded(sender As Object, e As RoutedEventArgs)
         m_timer.Start()
