@@ -20,10 +20,11 @@ Public Class usr_tbxTiers_proto
     Private Sub tbx_PreviewKeyDown(sender As Object, e As KeyEventArgs) Handles tbx.PreviewKeyDown
         If e.Key = Windows.Input.Key.Down Then
             Dim win As New win_tbxTiers_proto
-            Dim pt As New Point(Canvas.GetLeft(tbx), Canvas.GetTop(tbx))
-            Dim xx As Point = PointFromScreen(pt)
+            Dim pt As Point = tbx.PointToScreen(New Point(0, 0))
+            Dim xx As Point = PresentationSource.FromVisual(tbx).CompositionTarget.TransformFromDevice.Transform(pt)
 
             win.Left = xx.X
+            e.Handled = True
             win.ShowDialog()
 
 
