@@ -110,6 +110,7 @@
                 Return False
             End If
         End If
+        If DTS Is Nothing Then Return False
         If cert.DTS.TBL_CERTIF_LGNE.Rows.Count <> DTS.TBL_CERTIF_LGNE.Rows.Count Then Return False
         For Each row As dts_certif.TBL_CERTIF_LGNERow In DTS.TBL_CERTIF_LGNE.Rows()
             If cert.DTS.TBL_CERTIF_LGNE.Select("IDCERTIF = " & row.IDCERTIF).Length <= 0 Then
