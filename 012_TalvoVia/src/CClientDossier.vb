@@ -25,7 +25,7 @@ Public Class CClientDossier
         Tool.setAccesBD(dbAccess)
 
         dv = New DataView(dbAccess.executeRequeteSelect(StringBuilder.ToString).Tables(0))
-        ds.Tables.Add(dv.Table)
+        ds.Tables.Add(dv.Table.Copy())
 
         Return ds
 
