@@ -59,7 +59,8 @@ Public Class CustomerInvoiceViewModel
 
     Public Sub Refresh()
         ' The panel is shown before the worker starts. RunWorkerAsync throws if a load is still
-        ' running.
+        ' running, so the request is ignored.
+        If m_bwLoad.IsBusy Then Exit Sub
         LoadPanelVisibility = Windows.Visibility.Visible
         m_bwLoad.RunWorkerAsync()
     End Sub

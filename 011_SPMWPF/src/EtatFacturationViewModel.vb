@@ -193,9 +193,10 @@ Public Class EtatFacturationViewModel
 
 
     Private Sub extract()
+        ' RunWorkerAsync throws if a previous load is still running, so the request is ignored.
+        If m_bwLoad.IsBusy Then Exit Sub
         Me.IsDataObsolete = Visibility.Hidden
         Me.LoadPanelVisibility = Visibility.Visible
-        ' RunWorkerAsync throws if a previous load is still running.
         m_bwLoad.RunWorkerAsync()
     End Sub
 

@@ -232,6 +232,7 @@ Public Class PackageReceiptViewModel
     End Property
 
     Private Sub extract()
+        If m_bwLoad.IsBusy Then Exit Sub
         IsDataObsolete = Windows.Visibility.Hidden
         LoadPanelVisibility = Windows.Visibility.Visible
         m_bwLoad.RunWorkerAsync()
@@ -324,6 +325,7 @@ Public Class PackageReceiptViewModel
         End If
     End Sub
     Private Sub saveData()
+        If m_bwSave.IsBusy Then Exit Sub
         IsDataObsolete = Windows.Visibility.Hidden
         LoadPanelVisibility = Windows.Visibility.Visible
         m_bwSave.RunWorkerAsync()
