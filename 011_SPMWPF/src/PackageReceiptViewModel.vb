@@ -253,10 +253,16 @@ Public Class PackageReceiptViewModel
 
     End Sub
 
-    Private Sub extractDone()
+    Private Sub extractDone(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
 
         ' If both workers were running, only the last one to complete rebinds the grid.
         If m_bwLoad.IsBusy OrElse m_bwSave.IsBusy Then
+            Exit Sub
+        End If
+        ' A failed load or save keeps the grid as it is and marks it obsolete.
+        If e.Error IsNot Nothing Then
+            setDataObsolete()
+            LoadPanelVisibility = Windows.Visibility.Hidden
             Exit Sub
         End If
 
