@@ -15,6 +15,6 @@ Class EtatFacturationView
     ''' </summary>
     Private Sub EtatFacturationView_DataContextChanged(sender As Object, e As System.Windows.DependencyPropertyChangedEventArgs) Handles Me.DataContextChanged
         Dim vm As ViewModelBase = Me.DataContext
-        vm.initGrid(grid)
+        If vm IsNot Nothing Then vm.initGrid(grid)
     End Sub
 End Class

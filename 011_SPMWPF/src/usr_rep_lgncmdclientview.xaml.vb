@@ -20,7 +20,7 @@ Public Class usr_rep_lgncmdclientView
     Private Sub InventaireView_DataContextChanged(ByVal sender As Object, ByVal e As System.Windows.DependencyPropertyChangedEventArgs) Handles Me.DataContextChanged
 
         Dim v = CType(DataContext, ViewModelBase)
-        v.initGrid(grid)
+        If v IsNot Nothing Then v.initGrid(grid)
 
     End Sub
 
