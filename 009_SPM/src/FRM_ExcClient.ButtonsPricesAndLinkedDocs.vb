@@ -320,6 +320,10 @@ Partial Public Class FRM_ExcClient
     End Sub
 
     Private Sub ctx_rfdn_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctx_rfdn.Opening
+        If Me.grid_rfdn.SelectedCells.Count = 0 Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ' determination du doctype
         Dim isRfdn As Boolean = CBool(Me.grid_rfdn.Rows(Me.grid_rfdn.SelectedCells(0).RowIndex).Cells("rf").Value)
         Dim idDoc As Integer
