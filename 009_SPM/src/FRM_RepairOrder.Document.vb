@@ -234,7 +234,13 @@ Partial Public Class FRM_RepairOrder
         ro2.Contacts = UsR_Contact1.getData.GetChanges
         If m_ro.Ligne IsNot Nothing Then ro2.Ligne = CType(m_ro.Ligne.GetChanges, DTS_rep_lgncmdfour)
 
-        Dim ret As CSaveReturn = rs_RepairCmdFour.save(ro2, User.IDUser)
+        Dim ret As CSaveReturn
+        Try
+            ret = rs_RepairCmdFour.save(ro2, User.IDUser)
+        Catch
+            FinAttente(False)
+            Throw
+        End Try
         m_ro.IDDocument = PeldeRex.CIDAffecter.ReAffect(m_ro.Dataset.TBL_REP_CMDFOUR, m_ro.IDDocument, ret.idCmd)
         Me.Id = m_ro.IDDocument
         m_ro.CMD.ID = m_ro.IDDocument
