@@ -365,12 +365,13 @@ Partial Public Class FRM_ExcClient
 
     Private Sub btn_certif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_certif.Click
         Dim ck As CCert = EXC.Certif
-        Dim frm As New frm_certifs(ck, ModeOuverture, False)
+        Using frm As New frm_certifs(ck, ModeOuverture, False)
         If (frm.ShowDialog = System.Windows.Forms.DialogResult.OK) Then
             m_exc.Certif = frm.Certif
             setCertifs()
 
         End If
+        End Using
     End Sub
     ' Certifs en plusieurs parties
     Private Sub setCertifs()

@@ -213,12 +213,13 @@ Partial Public Class FRM_ExcFour
         Dim certif As CCert
         certif = m_eo.Certif
 
-        Dim frm As New frm_certifs(certif, Me.ModeOuverture, False)
+        Using frm As New frm_certifs(certif, Me.ModeOuverture, False)
 
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             m_eo.Certif = frm.Certif
             setCertifs()
         End If
+        End Using
 
     End Sub
 

@@ -389,11 +389,12 @@ Partial Public Class FRM_RepairOrder
 
 #Region "Boutons"
     Private Sub btn_certif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_certif.Click
-        Dim frm As New frm_certifs(m_ro.Certif, Me.ModeOuverture, False)
+        Using frm As New frm_certifs(m_ro.Certif, Me.ModeOuverture, False)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             m_ro.Certif = frm.Certif
             tbx_certif.Certif = m_ro.Certif
         End If
+        End Using
     End Sub
 
     Private Sub btn_choosepn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_choosepn.Click

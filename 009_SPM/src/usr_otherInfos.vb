@@ -86,13 +86,14 @@ Public Class usr_otherInfos
 
     Private Sub btn_certif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_certif.Click
         Dim cert As CCert = m_process.DataObject.Certif
-        Dim frmcr As New frm_certifs(cert, SPM_Core.Module1.ModeOuverture.Importation, False)
+        Using frmcr As New frm_certifs(cert, SPM_Core.Module1.ModeOuverture.Importation, False)
         ' The certificates are replaced only on OK, and a cancel leaves them unchanged.
         If frmcr.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             m_process.DataObject.Certif = frmcr.Certif.Copy
             Me.setCertifs()
         End If
+        End Using
     End Sub
     Public Sub setCertifs()
         Me.tbx_certif.Certif = m_process.DataObject.Certif
