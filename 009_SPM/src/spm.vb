@@ -32,8 +32,9 @@ Partial Public Class MDI
     Private Sub cbx_open_vendor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_open_vendor.Click
         ' Modal with this window as owner, so the click handler returns only after the dialog
         ' closes.
-        Dim Ofrm As New frm_openTiers(frm_openTiers.eSearchMode.vendor, True)
+        Using Ofrm As New frm_openTiers(frm_openTiers.eSearchMode.vendor, True)
         Ofrm.ShowDialog(Me)
+        End Using
 
     End Sub
 
