@@ -142,6 +142,15 @@ Public Class RepairTests
         Assert.Equal(150D, Decimal.Parse(Boite(ro, "tbx_Total").Text))
     End Sub
 
+    ' Labour 100 and spares 50 in EUR: choosing USD as the purchase currency shows them converted (1.4 USD to the euro).
+    <Fact>
+    Public Sub ANewPurchaseCurrencyConvertsLabourAndSpares()
+        Dim frm As SPM.FRM_RepairReq = OuvreDemande("RRQ-68A")
+        CType(Membre(frm, "IDDEVISEAComboBox"), ComboBox).SelectedValue = 1
+        Application.DoEvents()
+        Assert.Equal({140D, 70D}, {"tbx_laborPrice", "tbx_sparesPrice"}.Select(Function(b) Decimal.Parse(CType(Membre(frm, b), TextBox).Text)).ToArray())
+    End Sub
+
     ' A requisition of 2 units sold 300 each, VAT 20 %: its totals are those of its 2 units, typed and reopened.
     <Fact>
     Public Sub AReopenedRequisitionTotalsItsQuantity()
