@@ -58,11 +58,11 @@ Partial Public Class FRM_ExcClient
         Dim selected As ArrayList = frm.GetSelectedID
         ' Nothing means the list closed without a selection, so the current tray is kept.
         If selected IsNot Nothing Then
-            ' The selected row holds the tray ID in column 0, the displayed text in 1 and the tray
-            ' value in 2. Only the first row is read because the list is single-select.
+            ' The selected row holds the tray ID in column 0, the tray in 1 and its description
+            ' in 2. Only the first row is read because the list is single-select.
             TBX_TRAY.Text = selected(0)(1)
             m_exc.CMD.IDBANETTE = selected(0)(0)
-            m_exc.CMD.BANETTE = selected(0)(2)
+            m_exc.CMD.BANETTE = selected(0)(1)
         End If
     End Sub
 
