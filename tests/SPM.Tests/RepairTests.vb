@@ -258,4 +258,27 @@ Public Class RepairTests
         End Using
     End Sub
 
+    ' Tray on a new requisition, with the tray TRAY-A of site 1 picked in its list: the request holds TRAY-A as
+    ' its tray and its description as the description, also after the header is copied back before a save.
+    <Fact>
+    Public Sub APickedTrayIsStoredAsTheTrayOfTheRequisition()
+        Execute("DELETE FROM BANETTE WHERE IDBANETTE = 9777")
+        Execute("DELETE FROM DEPARTEMENT WHERE IDDEPARTEMENT = 9777")
+        Execute("INSERT INTO DEPARTEMENT (IDDEPARTEMENT, LIBELLE) VALUES (9777, 'D-A')")
+        Execute("INSERT INTO BANETTE (IDBANETTE, LIBELLE, IDSOUSTYPEDOC, DESCRIPTION, IDDEPARTEMENT, IDSITE) VALUES (9777, 'TRAY-A', 8, 'Tray A', 9777, 1)")
+        CType(Membre(SPM.Module1.m_MDI, "mnu_rep_newReq"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim frm As SPM.FRM_RepairReq = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RepairReq)().Last()
+        Dim general As SPM.USR_General = CType(Membre(frm, "UsR_General1"), SPM.USR_General)
+        CType(Membre(general, "BTN_TRAY"), Button).PerformClick()
+        Application.DoEvents()
+        Dim trays As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+        Dim sheet = CType(Membre(trays, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView)
+        sheet.AddSelection(Enumerable.Range(0, sheet.RowCount).First(Function(r) CStr(sheet.Cells(r, 1).Value) = "TRAY-A"), 0, 1, 1)
+        CType(Membre(trays, "BTN_SELECT"), Button).PerformClick()
+        Application.DoEvents()
+        general.updateReq()
+        Assert.Equal({"TRAY-A", "Tray A"}, {frm.RepairRequisition.CMD.BANETTE, frm.RepairRequisition.CMD.BANETTEDESCRIPTION})
+    End Sub
+
 End Class
