@@ -89,8 +89,8 @@ Public Class usr_PNImport_serialise_confirmation
 
     Private Sub chk_notFound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_notFound.CheckedChanged
         If Me.chk_notFound.Checked Then
-            ' This filter replaces the PNISVALID filter; unchecking restores it.
-            bind.Filter = "Unvalid = 1"
+            ' Both states keep the PNISVALID filter, so rows with an invalid PN stay hidden.
+            bind.Filter = "Unvalid = 1 and PNISVALID = 1"
         Else
             bind.Filter = "PNISVALID = 1 "
         End If
