@@ -65,14 +65,14 @@ Public Class usr_PNImport_reparable
         If RB_ReparableAuto.Checked = True Then
             ' The column is only taken when a cell was clicked since this page was last entered
             ' from the back; otherwise the earlier colReparable stays.
-            If m_change = True Then
+            If m_change = True AndAlso grid.SelectedCells(0).ColumnIndex > 0 Then
                 Dim lColName As String
                 lColName = grid.Columns.Item(grid.SelectedCells(0).ColumnIndex).Name
 
                 Dim dts As DataSet = CType(Process.DataObject, CWiz_importObject_PNImport).DtsRaw
                 m_obj.colReparable = grid.SelectedCells(0).ColumnIndex
-            ElseIf m_obj.colReparable = 0 Then
-                EP.SetError(TBX_ReparableColonne, "Select a cell of the repairable column.")
+            ElseIf m_change OrElse m_obj.colReparable = 0 Then
+                EP.SetError(TBX_ReparableColonne, "Select a cell of the repairable column; the first column cannot be used.")
                 AllowNext = False
             End If
         End If
