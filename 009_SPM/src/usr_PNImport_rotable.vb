@@ -61,13 +61,13 @@ Public Class usr_PNImport_rotable
         If RB_RotableAuto.Checked Then
             ' colRotable changes only if a cell was clicked since this page was last entered from
             ' back; otherwise the index from an earlier visit stays.
-            If m_change Then
+            If m_change AndAlso m_col > 0 Then
                 Dim NomColonne As String = grid.Columns(m_col).Name
                 ' The index comes from this grid, which is bound to DtsRaw, but it is read from
                 ' DtsRawFiltre later, so both tables must keep the same column order.
                 m_obj.colRotable = m_col
-            ElseIf m_obj.colRotable = 0 Then
-                EP.SetError(TBX_RotableColonne, "Select a cell of the rotable column.")
+            ElseIf m_change OrElse m_obj.colRotable = 0 Then
+                EP.SetError(TBX_RotableColonne, "Select a cell of the rotable column; the first column cannot be used.")
                 retour = False
             End If
         End If
