@@ -88,6 +88,9 @@ Public Class usr_SIBN
         If Me.RB_FamilyConstant.Checked Then
             ' A BNCol of 0 means no batch number, and the Enter methods then reselect no cell.
             m_obj.BNCol = 0
+            For Each ligne As CImportPN In m_obj.Result
+                ligne.BN = Nothing
+            Next
         End If
 
         If Me.RB_FamilyAuto.Checked Then
