@@ -76,8 +76,11 @@ Public Class usr_SISN
         EP.Clear()
 
         If RB_FamilyConstant.Checked = True Then
-            ' In this mode the SN values already in Result are left unchanged.
+            ' SN values read from a column on an earlier pass are cleared.
             m_obj.SNCol = 0
+            For Each ligne As CImportPN In m_obj.Result
+                ligne.SN = Nothing
+            Next
         End If
 
         If RB_FamilyAuto.Checked = True Then
