@@ -113,7 +113,7 @@ Public Class usr_pl_leadtime
                 ' Reads column m_col, the column of the last clicked cell; it is 0 until a cell is
                 ' clicked.
                 Dim l_str As String = m_obj.DTSRaw.Tables(0).Rows(l_row).Item(m_col).ToString
-                If Not Integer.TryParse(l_str, l_i) Then
+                If Not Integer.TryParse(l_str, l_i) OrElse l_i < 0 Then
                     l_bRet = False
                     l_isl.add(l_str)
                 End If
