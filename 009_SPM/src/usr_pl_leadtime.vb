@@ -121,9 +121,9 @@ Public Class usr_pl_leadtime
 
             If Not l_bRet Then
                 Me.EP.SetError(Me.TBX_NumeroColonne, "The leadtime must be numeric, value '0' or greater")
+                l_isl.ShowDialog()
             End If
         End If
-        l_isl.ShowDialog()
         l_isl.Dispose()
 
         Return l_bRet
