@@ -161,6 +161,7 @@ Public Class usr_PNImport_Preview
 
 
         DebutAttente()
+        Try
         Dim obj As CWiz_importObject_PNImport = CType(m_process.DataObject, CWiz_importObject_PNImport)
 
         Dim sw As New System.Diagnostics.Stopwatch
@@ -171,8 +172,9 @@ Public Class usr_PNImport_Preview
         sw.Stop()
         Debug.WriteLine("temps total de la fonction RS_Vendor.UpdatePriceList() :")
         Debug.WriteLine("-- " & sw.Elapsed.TotalMilliseconds.ToString)
-
-        FinAttente(False)
+        Finally
+            FinAttente(False)
+        End Try
     End Sub
 
 #End Region
