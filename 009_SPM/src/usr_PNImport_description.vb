@@ -29,8 +29,9 @@ Public Class usr_PNImport_description
         grid.DataSource = bind
         grid.ClearSelection()
 
-        ' Shows the stored column as preselected and highlights the row at rowIndex.
-        grid.Rows(m_row).Cells(m_col).Selected = True
+        ' Shows the stored column as preselected, if the sheet has it, and highlights the row at
+        ' rowIndex.
+        If m_col < grid.ColumnCount Then grid.Rows(m_row).Cells(m_col).Selected = True
         grid.Rows(m_obj.rowIndex).DefaultCellStyle.BackColor = Drawing.Color.LightSteelBlue
 
         Dim i As Integer
