@@ -117,7 +117,7 @@ Public Class usr_PNImport_fabriquant_2
                     'lire chque ligne dont le status = FAB_inconnu
                     If Not m_obj.Result(i).PNIsValidAndNew Then Continue For
 
-                    Dim _name As String = dtsWrong.Tables(0).Rows(i).Item(m_col)
+                    Dim _name As String = Convert.ToString(dtsWrong.Tables(0).Rows(i).Item(m_col))
                     Dim exist As Boolean = cache.searchFromCodeOrName(_name, _id, _name, CCacheTiers.typeSearch.UniqueExclusive, CCacheTiers.ChampsRecherche.byCodeOrName)
                     Dim ligne As DataRow
                     ligne = dtsWrong.Tables(0).NewRow
