@@ -4,7 +4,15 @@ Imports Xunit
 ''' <summary>
 ''' The PN import wizard's pages, given the data object as the earlier pages leave it.
 ''' </summary>
+<Collection("Database")>
 Public Class ImportWizardTests
+
+    Public Sub New(ByVal db As SqlServerFixture)
+        SPM.Module1.LitParametres()
+        SPM.Module1.m_SPMRegistryKey.SetValue("URLSERVER", "MONOPOSTE")
+        SPM.Module1.LitParametres()
+        SPM.Module1.CreeServices()
+    End Sub
 
     ' Preview: repairable is one constant and rotable comes from a column, so each part keeps the
     ' rotable flag read from that column; these rows are what insertPNImport stores.
@@ -22,6 +30,26 @@ Public Class ImportWizardTests
             Dim row As DataRow = CType(Membre(page, "dataset"), DataSet).Tables(0).Rows(0)
             Assert.True(CBool(row("ROTABLE")))
             Assert.True(CBool(row("VALIDROTABLE")))
+        End Using
+    End Sub
+
+    ' Stock import, bins from a column with new bins created: a line whose bin cell is empty is
+    ' checked like any unknown bin, and the step goes on.
+    <Fact>
+    Public Sub StockImportBinStepTakesAnEmptyBinCell()
+        Dim sheet As New DataSet
+        sheet.Tables.Add().Columns.AddRange({New DataColumn("PN"), New DataColumn("BIN")})
+        sheet.Tables(0).Rows.Add("BIN-1", DBNull.Value)
+        Dim obj As New SPM.CWiz_StockImportObject With {.DtsRaw = sheet, .ColBin = 1}
+        obj.Result = New List(Of CImportPN) From {New CImportPN With {.PN = "BIN-1"}}
+        Dim page As New SPM.usr_SIBin With {.Process = New AMS_Wizard.CWizardProcess(obj, "Stock import", Nothing)}
+        Using f As New Form
+            f.Controls.Add(page)
+            f.Show()
+            CType(Membre(page, "RB_uomAuto"), RadioButton).Checked = True
+            CType(Membre(page, "rb_createNew"), RadioButton).Checked = True
+            page.EnterFromNext()
+            Assert.True(page.AllowNext())
         End Using
     End Sub
 
