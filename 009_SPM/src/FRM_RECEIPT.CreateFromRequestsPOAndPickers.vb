@@ -75,12 +75,13 @@ Partial Public Class FRM_RECEIPT
             ' A zero id leaves the combo as it was.
             If Reception.IDCriticite Then
                 ' Each item is selected in turn until SelectedValue equals the wanted id. If none
-                ' matches, the last item stays selected. Every intermediate selection happens
+                ' matches, the selection is cleared. Every intermediate selection happens
                 ' while ChargementEnCours is True.
                 For Each o As Object In CBX_PRIORITYLEVEL.Items
                     CBX_PRIORITYLEVEL.SelectedItem = o
                     If CBX_PRIORITYLEVEL.SelectedValue = Reception.IDCriticite Then Exit For
                 Next
+                If CBX_PRIORITYLEVEL.SelectedValue <> Reception.IDCriticite Then CBX_PRIORITYLEVEL.SelectedIndex = -1
             End If
 
             'Site
@@ -90,6 +91,7 @@ Partial Public Class FRM_RECEIPT
                     CBX_SITE.SelectedItem = o
                     If CBX_SITE.SelectedValue = Reception.IDSite Then Exit For
                 Next
+                If CBX_SITE.SelectedValue <> Reception.IDSite Then CBX_SITE.SelectedIndex = -1
             End If
 
             UpdateMenuContextAdd()
@@ -165,6 +167,7 @@ Partial Public Class FRM_RECEIPT
                     CBX_PRIORITYLEVEL.SelectedItem = o
                     If CBX_PRIORITYLEVEL.SelectedValue = Reception.IDCriticite Then Exit For
                 Next
+                If CBX_PRIORITYLEVEL.SelectedValue <> Reception.IDCriticite Then CBX_PRIORITYLEVEL.SelectedIndex = -1
             End If
 
             'Site
@@ -174,6 +177,7 @@ Partial Public Class FRM_RECEIPT
                     CBX_SITE.SelectedItem = o
                     If CBX_SITE.SelectedValue = Reception.IDSite Then Exit For
                 Next
+                If CBX_SITE.SelectedValue <> Reception.IDSite Then CBX_SITE.SelectedIndex = -1
             End If
 
             UpdateMenuContextAdd()
@@ -255,6 +259,7 @@ Partial Public Class FRM_RECEIPT
                     CBX_PRIORITYLEVEL.SelectedItem = o
                     If CBX_PRIORITYLEVEL.SelectedValue = Reception.IDCriticite Then Exit For
                 Next
+                If CBX_PRIORITYLEVEL.SelectedValue <> Reception.IDCriticite Then CBX_PRIORITYLEVEL.SelectedIndex = -1
             End If
 
             'Site
@@ -264,6 +269,7 @@ Partial Public Class FRM_RECEIPT
                     CBX_SITE.SelectedItem = o
                     If CBX_SITE.SelectedValue = Reception.IDSite Then Exit For
                 Next
+                If CBX_SITE.SelectedValue <> Reception.IDSite Then CBX_SITE.SelectedIndex = -1
             End If
 
             ' This is called with the number still shown, before InitDocNumber replaces it. Only
