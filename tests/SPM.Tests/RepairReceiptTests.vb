@@ -101,4 +101,40 @@ Public Class RepairReceiptTests
         Assert.Equal({"PN-RF:" & idLine & ":2:1"}, read.Lignes.Select(Function(l) l.PN & ":" & l.idRep_LgnCmdClient & ":" & l.IDDepot & ":" & l.QteRecue.ToString("0")).ToArray())
     End Sub
 
+    ' Packages tab: three packages, saved (they have their ids), the second deleted (Yes), then a new one added. The
+    ' deleted package keeps its slot until the save; the new one takes a slot of its own and the next number.
+    <Fact>
+    Public Sub ANewPackageAfterADeletedSavedOneOverwritesNone()
+        Dim frm As New SPM.FRM_RECEIPT
+        frm.Mode = 2
+        frm.IDReception = 0
+        frm.MdiParent = SPM.Module1.m_MDI
+        frm.FenetreParent = SPM.Module1.m_MDI
+        Assert.True(frm.open())
+        Dim nouveau = CType(Membre(frm, "CTXMNU_PACKAGE_NEW"), MenuItem)
+        For i As Integer = 1 To 3
+            nouveau.PerformClick()
+        Next
+        Dim colis = CType(Membre(Membre(frm, "Reception"), "Colis"), TalvoVia.CPackage())
+        For i As Integer = 0 To 2
+            colis(i).IDColis = 11 + i
+        Next
+        Dim grille = CType(Membre(frm, "FPS_PACKAGES_Sheet1"), FarPoint.Win.Spread.SheetView)
+        grille.SetActiveCell(1, 1)
+        grille.AddSelection(1, 0, 1, 1)
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().First().PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            CType(Membre(frm, "CTXMNU_PACKAGE_DELETE"), MenuItem).PerformClick()
+        End Using
+        nouveau.PerformClick()
+        colis = CType(Membre(Membre(frm, "Reception"), "Colis"), TalvoVia.CPackage())
+        Assert.Equal({"11:1", "12:0", "13:2", "0:3"}, colis.Select(Function(c) If(c Is Nothing, "none", c.IDColis & ":" & c.Numero)).ToArray())
+        Assert.Equal({"1", "2", "3"}, Enumerable.Range(0, grille.RowCount).Select(Function(r) grille.Cells(r, SPM.Constantes.FPS_COL_RECEIPT_PACKAGE_NUMBER).Text).ToArray())
+    End Sub
+
 End Class
