@@ -243,6 +243,32 @@ Public Class DeliveryInvoiceTests
         End Using
     End Sub
 
+    ' The unit of the customer invoice's PN-A line (100 per EA) is changed to a box of 12 EA: its unit price
+    ' becomes 1200 per box.
+    <Fact>
+    Public Sub AnInvoiceLineMovedToALargerUnitTakesAProportionallyLargerUnitPrice()
+        Livre()
+        Execute("INSERT INTO UOM (IDUOM, LIBELLE, COEF, DEFAUT, UNITEMESURE) VALUES (9401, 'BOX12', 1, 0, '1')")
+        Execute("INSERT INTO UOMPN (VALEUR, IDUOM, IDREF, DIVISIBLE) VALUES ('12', 9401, 9401, 1)")
+        Try
+            Dim ci As TalvoVia.CCustomerInvoice = InvoiceNumberTests.Facture(New TalvoVia.CCustomerInvoice With {.IDTiers = 3, .Lignes = SPM.Module1.webCustomerInvoice.getInfosLignesCmd(9401, "CUSTOMERINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_CustomerInvoice")
+            ci.IDFacture = SPM.Module1.webCustomerInvoice.save(ci, ci.IDNumDoc, SPM.Module1.User.IDUser)
+            SPM.Module1.CreeFenetrePrincipale()
+            SPM.Module1.m_MDI.Show()
+            Dim f As New SPM.frm_customerInvoice(False) With {.Mode = SPM_Core.Module1.ModeOuverture.Modification, .IDFacture = ci.IDFacture, .MdiParent = SPM.Module1.m_MDI}
+            f.open()
+            Application.DoEvents()
+            Dim feuille = CType(Membre(f, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
+            Assert.Equal(100D, CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UNITPRICE).Value))
+            feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UOM).Value = 9401
+            Assert.Equal(1200D, CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UNITPRICE).Value))
+        Finally
+            SPM.Module1.m_MDI.Dispose()
+            Execute("DELETE FROM UOMPN WHERE IDREF = 9401")
+            Execute("DELETE FROM UOM WHERE IDUOM = 9401")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ThePrintOfADeliveryHoldsItsSiteHeaderCustomerHeaderAndLines()
         ' File > Print > Delivery note reads these tables (grids 2041, 2101, 2201-2204) for the report.
