@@ -35,10 +35,12 @@ Public Class FRM_CalculDevise
 
 
     Private Sub FRM_CalculDevise_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing is cancelled and the form is hidden, so the instance and its amount, currency
-        ' and date stay alive for open() to show again.
-        e.Cancel = True
-        Me.Hide()
+        ' A user close is cancelled and the form is hidden, so the instance and its amount,
+        ' currency and date stay alive for open() to show again.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 
     Private Sub FRM_CalculDevise_HelpRequested(ByVal sender As System.Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested
