@@ -382,7 +382,7 @@ Partial Public Class FRM_Store
             Try
                 reponse = webStore.SaveModify(Me.Store, User.IDUser)
                 DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim err As New FRM_Erreur(ressource.GetString("Error_ModifyingStore"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
                 err.ShowDialog()
                 err.Dispose()
