@@ -200,9 +200,9 @@ Partial Public Class FRM_VENDOR
         FPS_CONTACT_Sheet1.Cells(j, FPS_COL_VENDOR_CONTACT_FUNCTION).Value = Vendor.Contact(IndexContact).Fonction
         FPS_CONTACT_Sheet1.Cells(j, FPS_COL_VENDOR_CONTACT_DEPARTMENT).Value = Vendor.Contact(IndexContact).Departement
 
-        ' Unlike the other edit routines, this one does not raise ChangementContact or Changement
-        ' and calls EnregistreVendor(False) instead.
-        EnregistreVendor(False)
+        ' Unlike the other edit routines, this one does not raise ChangementContact or Changement:
+        ' the edit is saved straight away and the vendor display is reloaded.
+        EnregistreVendor(True)
 
     End Sub
 
