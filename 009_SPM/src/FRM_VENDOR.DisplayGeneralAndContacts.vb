@@ -290,7 +290,7 @@ Partial Public Class FRM_VENDOR
                     FPS_CONTACT_Sheet1.Cells(n, FPS_COL_VENDOR_CONTACT_DEFAULT).Value = Vendor.Contact(nIndex).Defaut
                     FPS_CONTACT_Sheet1.Cells(n, FPS_COL_VENDOR_CONTACT_FUNCTION).Value = Vendor.Contact(nIndex).Fonction
                     FPS_CONTACT_Sheet1.Cells(n, FPS_COL_VENDOR_CONTACT_DEPARTMENT).Value = Vendor.Contact(nIndex).Departement
-                    ' A site ID of 0 leaves the site cell empty. A site with an ID but no name is
+                    ' A site ID of 0 clears the site cell. A site with an ID but no name is
                     ' shown as the main site.
                     If Not Vendor.Contact(nIndex).IDSite = 0 Then
                         If Vendor.Contact(nIndex).NomSite = "" Then
@@ -298,6 +298,8 @@ Partial Public Class FRM_VENDOR
                         Else
                             FPS_CONTACT_Sheet1.Cells(n, FPS_COL_VENDOR_CONTACT_SITE).Value = Vendor.Contact(nIndex).NomSite
                         End If
+                    Else
+                        FPS_CONTACT_Sheet1.Cells(n, FPS_COL_VENDOR_CONTACT_SITE).Value = Nothing
                     End If
                 Else
                     ' Peut se passer lorsque le contact a posé en corbeille, et que celui-ci a été sélectionné par le filtre dans la grille
