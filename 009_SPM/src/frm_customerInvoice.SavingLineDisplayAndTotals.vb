@@ -715,7 +715,7 @@ Partial Public Class frm_customerInvoice
                 montantET = 0D
                 If Facture.Lignes(id).Qte < 0 Then
                     Dim prixU As Decimal = Facture.Lignes(id).PrixUnitaire
-                    Dim remise As Decimal = Facture.Lignes(id).PrixUnitaireRemise / Facture.Lignes(id).PrixUnitaire
+                    Dim remise As Decimal = If(prixU = 0D, 0D, Facture.Lignes(id).PrixUnitaireRemise / prixU)
 
                     Dim qtetotale As Decimal = Facture.Lignes(id).QteTotale
                     Dim qteFacturee As Decimal = Facture.Lignes(id).Qte
