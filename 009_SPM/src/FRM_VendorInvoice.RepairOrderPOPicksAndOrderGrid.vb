@@ -285,6 +285,7 @@ Partial Public Class FRM_VendorInvoice
                                                 AfficheLignes(True, indiceaAfficher, Nothing)
                                                 ChargementEnCours = False
                                                 FindGroupe = True
+                                                Exit For
                                             End If
                                         End If
                                     Next
