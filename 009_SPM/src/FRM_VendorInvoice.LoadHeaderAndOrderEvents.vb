@@ -428,7 +428,11 @@ Partial Public Class FRM_VendorInvoice
                             ' Unmatched lines continue numbering after the rank of the last grid
                             ' row. For example, if the last row has rank 7, two new parts get
                             ' ranks 8 and 9.
-                            p = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
+                                p = 1
+                            Else
+                                p = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            End If
 
                             For fe = 0 To a.GetUpperBound(0)
                                 If a(fe).Rang = -1 Then
