@@ -150,6 +150,30 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub TwoContactsOfAStoreEditedOneAfterTheOtherAreBothSaved()
+        Dim store = Ouvre(Of SPM.FRM_Store)(SPM_Core.Module1.ModeOuverture.Creation, 0)
+        CType(Champ(store, "TBX_CODE"), TextBox).Text = "STOREC"
+        CType(Champ(store, "TBX_NAME"), TextBox).Text = "Store C"
+        Assert.True(CBool(Appelle(store, "EnregistreStore", False)))
+        store.Close()
+        Dim id As Integer = CInt(Scalar("SELECT IDTIERS FROM TIERS WHERE CODE = 'STOREC'"))
+        Scalar("INSERT INTO CONTACT (IDCONTACT, IDTIERS, IDSITE, NOM, PRENOM) VALUES (9311, @p0, 0, 'FIRST', 'Ann'), (9312, @p0, 0, 'SECOND', 'Bea')", id)
+
+        ' On the contacts tab each contact is changed in its window, which saves it at once.
+        store = Ouvre(Of SPM.FRM_Store)(SPM_Core.Module1.ModeOuverture.Modification, id)
+        CType(Champ(store, "TAB_SITE"), TabControl).SelectedTab = CType(Champ(store, "TAB_CONTACT"), TabPage)
+        Application.DoEvents()
+        For Each nom In {"FIRST", "SECOND"}
+            Dim contacts() As TalvoVia.Third.CContact = CType(Champ(Champ(store, "Store"), "Contact"), TalvoVia.Third.CContact())
+            Dim i As Integer = Array.FindIndex(contacts, Function(c) c.Nom = nom)
+            contacts(i).Prenom = "Changed"
+            Appelle(store, "ModifierContact", i, contacts(i))
+        Next
+        store.Close()
+        Assert.Equal(2L, CLng(Scalar("SELECT COUNT(*) FROM CONTACT WHERE IDCONTACT IN (9311, 9312) AND PRENOM = 'Changed'")))
+    End Sub
+
+    <Fact>
     Public Sub APartNumberIsSavedWithTheDescriptionPickedAndItsEmptyCodeRefused()
         Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Creation, 0)
         CType(Champ(pn, "BTN_DESCRIPTION"), Button).PerformClick()
