@@ -146,7 +146,7 @@ Partial Public Class FRM_Store
         End If
     End Sub
 
-    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
+    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_STATE.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
 
         If Not ChargementEnCours Then
             ' Country index 0 is the empty entry, so it counts as blank like an empty text box.
