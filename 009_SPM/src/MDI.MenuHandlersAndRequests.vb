@@ -799,8 +799,9 @@ Partial Public Class MDI
     ''' Shown modally with the main window as owner, so the dialog stays in front of it.
     ''' </summary>
     Private Sub cbx_open_customer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_open_customer.Click
-        Dim frm As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
+        Using frm As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
         frm.ShowDialog(Me)
+        End Using
     End Sub
 
 End Class
