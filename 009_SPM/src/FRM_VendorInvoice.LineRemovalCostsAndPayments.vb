@@ -186,13 +186,12 @@ Partial Public Class FRM_VendorInvoice
     End Sub
 
     ''' <summary>
-    ''' Copies the remaining split row onto the main row, except the PN span and the column after
-    ''' it, making the main row an ordinary line.
+    ''' Copies the remaining split row onto the main row, except the PN span, making the main row an ordinary line.
     ''' </summary>
     Private Sub TransformSplitToMain(ByVal IndexLigneSplit As Integer, ByVal IndexLignePrincipale As Integer, ByVal SheetView As FarPoint.Win.Spread.SheetView, ByRef LignesARetirer As ArrayList, ByRef LignesASupprimer As ArrayList)
         'on transforme la ligne en ligne principale (on ajoute la partie merge et on creer la colonne invoicing
         SheetView.MoveRange(IndexLigneSplit, 0, IndexLignePrincipale, 0, 1, SAVE_FPS_COL_INVOICE_PN, False)
-        SheetView.MoveRange(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1, IndexLignePrincipale, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1, 1, SheetView.ColumnCount - (SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1), False)
+        SheetView.MoveRange(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan, IndexLignePrincipale, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan, 1, SheetView.ColumnCount - (SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan), False)
         ' INDEX -1 marks a row holding no line; SupprimerLigneFacture skips such rows when
         ' renumbering.
         SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_INDEX).Value = -1
