@@ -202,8 +202,9 @@ Partial Public Class FRM_VendorInvoice
             ' Order rows are removed only when the invoice-line removal set Suppression; it is
             ' reset here for the next call.
             If Suppression = True Then
-                ' Rows are removed from the last collected index to the first, so lower indices
-                ' don't shift, as long as they were collected in ascending order.
+                ' Rows are removed from the last index of the sorted list to the first, so lower
+                ' indices don't shift.
+                selectedRows.Sort()
                 For i As Integer = selectedRows.Count - 1 To 0 Step -1
                     FPS_ORDERS_Sheet1.RemoveRows(selectedRows(i), 1)
                 Next
