@@ -116,7 +116,11 @@ Partial Public Class frm_customerInvoice
                             Next
                             'Une fois que l'on a tous bien traité, on resort les lignes inconuses : 
                             'Élargissement du tableau
-                            Rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
+                                Rang = 1
+                            Else
+                                Rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            End If
                             ' Rang starts one above the rank of the line in the last grid row,
                             ' read after the matched lines were shown. For example, with a last
                             ' rank of 20 and two unmatched lines, they get 21 and 22 in fetch
@@ -269,7 +273,11 @@ Partial Public Class frm_customerInvoice
                             Next
                             'Une fois que l'on a tous bien traité, on resort les lignes inconuses : 
                             'Élargissement du tableau
-                            Rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
+                                Rang = 1
+                            Else
+                                Rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            End If
                             ' Unmatched lines get consecutive ranks above the line in the last
                             ' grid row, in fetch order.
                             For iLigneSPM As Integer = 0 To iInfo.GetUpperBound(0)
