@@ -50,6 +50,7 @@ Partial Public Class CTabPO
                         EtatsLignes(FPS_PO.Sheets(nIdxSheet).Cells(Row, SAVE_FPS_COL_PO_PN_INDEX).Value) = Etat.Change
                         Changement = True
                     End If
+                    fcert.Dispose()
                 End If
             End If
         Else
@@ -417,6 +418,7 @@ Partial Public Class CTabPO
                         EtatsLignes(FPS_PO.Sheets(nIdxSheet).Cells(Row, SAVE_FPS_COL_PO_PN_INDEX).Value) = Etat.Change
                         Changement = True
                     End If
+                    fcert.Dispose()
             End Select
         End If
     End Sub

@@ -684,6 +684,7 @@ Partial Public Class CTabRFQ
             AfficheCertifications(FPS_RFQ.ActiveSheetIndex, e.Row)
             RaiseEvent CellChanged(FPS_RFQ.ActiveSheetIndex, index, SAVE_FPS_COL_RFQ_CERTIFICATION, FPS_RFQ.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_RFQ_CERTIFICATION).Value)
         End If
+        frm_cert.Dispose()
     End Sub
 
     ''' <summary>

@@ -702,6 +702,7 @@ Partial Public Class FRM_DELIVERY
                         EtatsLignes(indexLigne) = Etat.Change
                         SetFlagChangement(True)
                     End If
+                    CertForm.Dispose()
             End Select
         End If
     End Sub

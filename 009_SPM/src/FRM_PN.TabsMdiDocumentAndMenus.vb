@@ -407,6 +407,7 @@ Partial Public Class FRM_PN
                         EtatsCatalogue(FPS_PRICELIST_Sheet1.Cells(e.Row, FPS_COL_PN_PRICELIST_INDEX).Value) = Etat.Change
                         afficheCertificationsPriceList(e.Row)
                     End If
+                    FRM.Dispose()
             End Select
         End If
     End Sub

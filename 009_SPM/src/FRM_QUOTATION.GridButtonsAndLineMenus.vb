@@ -72,6 +72,7 @@ Partial Public Class FRM_QUOTATION
                         EtatsLignes(FPS_PN.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value) = Module1.Etat.Change
                         SetChangement()
                     End If
+                    monFrmCert.Dispose()
                     ' Redrawn even when the dialog is cancelled.
                     AfficheCertifications(FPS_PN.ActiveSheetIndex, e.Row)
             End Select

@@ -103,9 +103,11 @@ Partial Public Class FRM_REQUISITION
                             EtatsLignes(FPS_REQUISITION.ActiveSheet.Cells(e.Row, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value) = Etat.Change
                             SetChangement(True)
                         End If
+                        fc.Dispose()
                     Else
                         Dim fc As New frm_certifs(certifGroupe.certifConcat(), SPM_Core.Module1.ModeOuverture.Consultation, True)
                         fc.ShowDialog()
+                        fc.Dispose()
                     End If
 
                     ' Certification cells are redrawn after either dialog.

@@ -298,6 +298,7 @@ Partial Public Class FRM_RFQ
                         EtatsLignes(FPS_RFQ.Sheets(col).Cells(index, SAVE_FPS_COL_RFQ_INDEX).Value) = Module1.Etat.Change
                         Changement = True
                     End If
+                    frm_cert.Dispose()
             End Select
         End If
     End Sub

@@ -418,6 +418,7 @@ Partial Public Class FRM_RequisitionInfos
 
                         Dim frm As New frm_certifs(m_dicCertifStock.Item(idlgne), ModeDocument.Visualisation, True)
                         frm.ShowDialog()
+                        frm.Dispose()
                     End If
             End Select
         End If

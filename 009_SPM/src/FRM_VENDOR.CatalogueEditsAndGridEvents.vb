@@ -853,6 +853,7 @@ Partial Public Class FRM_VENDOR
             ChangementCatalogue = True
             Changement = True
         End If
+        frm.Dispose()
     End Sub
 
     ''' <summary>

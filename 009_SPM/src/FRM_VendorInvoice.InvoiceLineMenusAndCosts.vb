@@ -64,6 +64,7 @@ Partial Public Class FRM_VendorInvoice
                     If CertifAppliquee Is Nothing Then Exit Sub
                     Dim frm_cert As New frm_certifs(CertifAppliquee, SPM_Core.Module1.ModeOuverture.ModeConsultation, True)
                     frm_cert.ShowDialog()
+                    frm_cert.Dispose()
             End Select
         End If
     End Sub

@@ -416,6 +416,7 @@ Public Class frm_Item
             m_item.cert = frm.Certif
             setCertifs()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub setCertifs()
