@@ -58,11 +58,11 @@ Partial Public Class FRM_ExcClient
         Dim selected As ArrayList = frm.GetSelectedID
         ' Nothing means the list closed without a selection, so the current tray is kept.
         If selected IsNot Nothing Then
-            ' The selected row holds the tray ID in column 0, the displayed text in 1 and the tray
-            ' value in 2. Only the first row is read because the list is single-select.
+            ' The selected row holds the tray ID in column 0, the tray in 1 and its description
+            ' in 2. Only the first row is read because the list is single-select.
             TBX_TRAY.Text = selected(0)(1)
             m_exc.CMD.IDBANETTE = selected(0)(0)
-            m_exc.CMD.BANETTE = selected(0)(2)
+            m_exc.CMD.BANETTE = selected(0)(1)
         End If
     End Sub
 
@@ -320,6 +320,10 @@ Partial Public Class FRM_ExcClient
     End Sub
 
     Private Sub ctx_rfdn_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctx_rfdn.Opening
+        If Me.grid_rfdn.SelectedCells.Count = 0 Then
+            e.Cancel = True
+            Exit Sub
+        End If
         ' determination du doctype
         Dim isRfdn As Boolean = CBool(Me.grid_rfdn.Rows(Me.grid_rfdn.SelectedCells(0).RowIndex).Cells("rf").Value)
         Dim idDoc As Integer
@@ -361,12 +365,13 @@ Partial Public Class FRM_ExcClient
 
     Private Sub btn_certif_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_certif.Click
         Dim ck As CCert = EXC.Certif
-        Dim frm As New frm_certifs(ck, ModeOuverture, False)
+        Using frm As New frm_certifs(ck, ModeOuverture, False)
         If (frm.ShowDialog = System.Windows.Forms.DialogResult.OK) Then
             m_exc.Certif = frm.Certif
             setCertifs()
 
         End If
+        End Using
     End Sub
     ' Certifs en plusieurs parties
     Private Sub setCertifs()

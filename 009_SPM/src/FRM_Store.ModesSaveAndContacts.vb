@@ -146,7 +146,7 @@ Partial Public Class FRM_Store
         End If
     End Sub
 
-    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
+    Private Sub CoordPrincipaleChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_MAIN_COUNTRY.SelectedIndexChanged, TBX_MAIN_ADDRESS_1.TextChanged, TBX_MAIN_ZC.TextChanged, TBX_MAIN_CITY.TextChanged, TBX_MAIN_STATE.TextChanged, TBX_MAIN_ADDRESS_2.TextChanged, TBX_MAIN_ADDRESS_3.TextChanged, TBX_MAIN_PHONE.TextChanged, TBX_MAIN_FAX.TextChanged, TBX_MAIN_MAIL.TextChanged
 
         If Not ChargementEnCours Then
             ' Country index 0 is the empty entry, so it counts as blank like an empty text box.
@@ -358,7 +358,7 @@ Partial Public Class FRM_Store
             Try
                 Me.Store.IDTiers = webStore.SaveNew(Me.Store, User.IDUser)
                 DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim err As New FRM_Erreur(ressource.GetString("Error_SavingStore"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
                 err.ShowDialog()
                 err.Dispose()
@@ -382,7 +382,7 @@ Partial Public Class FRM_Store
             Try
                 reponse = webStore.SaveModify(Me.Store, User.IDUser)
                 DialogResult = Windows.Forms.DialogResult.Yes
-            Catch ex As Web.Services.Protocols.SoapException
+            Catch ex As Exception
                 Dim err As New FRM_Erreur(ressource.GetString("Error_ModifyingStore"), ex.Message + vbCr + ex.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
                 err.ShowDialog()
                 err.Dispose()
@@ -588,8 +588,8 @@ Partial Public Class FRM_Store
         FPS_CONTACT_Sheet1.Cells(index2, Constantes.FPS_COL_STORE_CONTACT_FUNCTION).Value = Store.Contact(Index).Fonction
         FPS_CONTACT_Sheet1.Cells(index2, Constantes.FPS_COL_STORE_CONTACT_DEPARTMENT).Value = Store.Contact(Index).Departement
 
-        ' A contact edit is saved straight away without switching the opening mode.
-        EnregistreStore(False)
+        ' A contact edit is saved straight away and the store display is reloaded.
+        EnregistreStore(True)
     End Sub
 
     Private Sub SupprimerContact(ByVal index As Int32)

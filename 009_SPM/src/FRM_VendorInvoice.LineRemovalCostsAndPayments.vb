@@ -186,13 +186,12 @@ Partial Public Class FRM_VendorInvoice
     End Sub
 
     ''' <summary>
-    ''' Copies the remaining split row onto the main row, except the PN span and the column after
-    ''' it, making the main row an ordinary line.
+    ''' Copies the remaining split row onto the main row, except the PN span, making the main row an ordinary line.
     ''' </summary>
     Private Sub TransformSplitToMain(ByVal IndexLigneSplit As Integer, ByVal IndexLignePrincipale As Integer, ByVal SheetView As FarPoint.Win.Spread.SheetView, ByRef LignesARetirer As ArrayList, ByRef LignesASupprimer As ArrayList)
         'on transforme la ligne en ligne principale (on ajoute la partie merge et on creer la colonne invoicing
         SheetView.MoveRange(IndexLigneSplit, 0, IndexLignePrincipale, 0, 1, SAVE_FPS_COL_INVOICE_PN, False)
-        SheetView.MoveRange(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1, IndexLignePrincipale, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1, 1, SheetView.ColumnCount - (SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan + 1), False)
+        SheetView.MoveRange(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan, IndexLignePrincipale, SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan, 1, SheetView.ColumnCount - (SAVE_FPS_COL_INVOICE_PN + SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_PN).ColumnSpan), False)
         ' INDEX -1 marks a row holding no line; SupprimerLigneFacture skips such rows when
         ' renumbering.
         SheetView.Cells(IndexLigneSplit, SAVE_FPS_COL_INVOICE_INDEX).Value = -1
@@ -361,10 +360,12 @@ Partial Public Class FRM_VendorInvoice
         If Facture.Lignes Is Nothing = False Then
 
 
-            For i As Integer = 0 To FPS_INVOICE_Sheet1.RowCount - 1
+            For s As Integer = 0 To FPS_INVOICE.Sheets.Count - 1
+            If s <> 1 Then
+            For i As Integer = 0 To FPS_INVOICE.Sheets(s).RowCount - 1
 
-                If LigneGroupe(i, FPS_INVOICE_Sheet1) = False Then
-                    Dim IndexLigne As Integer = CInt(FPS_INVOICE_Sheet1.Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value)
+                If LigneGroupe(i, FPS_INVOICE.Sheets(s)) = False AndAlso FPS_INVOICE.Sheets(s).Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value <> -1 Then
+                    Dim IndexLigne As Integer = CInt(FPS_INVOICE.Sheets(s).Cells(i, SAVE_FPS_COL_INVOICE_INDEX).Value)
 
                     If Facture.Lignes(IndexLigne).Frais Is Nothing = False Then
 
@@ -387,7 +388,7 @@ Partial Public Class FRM_VendorInvoice
 
                                 ' The line's cost amount is recalculated as soon as its
                                 ' allocations change.
-                                CalculMontantFrais(IndexLigne, i, 0)
+                                CalculMontantFrais(IndexLigne, i, s)
 
                                 Exit For
                             End If
@@ -397,6 +398,8 @@ Partial Public Class FRM_VendorInvoice
                     End If
                 End If
 
+            Next
+            End If
             Next
 
         End If

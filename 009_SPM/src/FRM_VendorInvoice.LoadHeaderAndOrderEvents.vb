@@ -71,6 +71,7 @@ Partial Public Class FRM_VendorInvoice
                 If Not EnregistreInvoice(False) Then
                     e.Cancel = True
                     Me.DialogResult = System.Windows.Forms.DialogResult.Abort
+                    Exit Sub
                 Else
                     Me.DialogResult = System.Windows.Forms.DialogResult.Yes
                 End If
@@ -301,6 +302,7 @@ Partial Public Class FRM_VendorInvoice
 
                 FinAttente(False)
             End If
+            FRMListeRepairOrder.Dispose()
 
         ElseIf Facture.idTypeDoc = 3 Then ' ou la facture est un EO
 
@@ -328,6 +330,7 @@ Partial Public Class FRM_VendorInvoice
                 FinAttente(False)
 
             End If
+            FRMListeExcess.Dispose()
         End If
 
     End Sub
@@ -412,6 +415,7 @@ Partial Public Class FRM_VendorInvoice
                                         AfficheLignes(True, l, Nothing)
                                         ChargementEnCours = False
                                         f = True
+                                        Exit For
                                     End If
                                 Next
 
@@ -424,7 +428,11 @@ Partial Public Class FRM_VendorInvoice
                             ' Unmatched lines continue numbering after the rank of the last grid
                             ' row. For example, if the last row has rank 7, two new parts get
                             ' ranks 8 and 9.
-                            p = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
+                                p = 1
+                            Else
+                                p = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
+                            End If
 
                             For fe = 0 To a.GetUpperBound(0)
                                 If a(fe).Rang = -1 Then

@@ -213,9 +213,9 @@ Partial Public Class MDI
 
     End Sub
     Private Sub MNU_ShortCuts_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_ShortCuts.Click
-        ' The relative path is resolved against the process's current working directory, not the
-        ' application folder. It can fail if the working directory has changed.
-        System.Diagnostics.Process.Start("Support\Shortcuts.htm")
+        ' The path is resolved against the application folder, not the process's current working
+        ' directory.
+        System.Diagnostics.Process.Start(Path.Combine(My.Application.Info.DirectoryPath, "Support\Shortcuts.htm"))
     End Sub
     Private Sub MNU_KitBuilder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MNU_KitBuilder.Click
         OpenFRM_OpenKit()
@@ -799,8 +799,9 @@ Partial Public Class MDI
     ''' Shown modally with the main window as owner, so the dialog stays in front of it.
     ''' </summary>
     Private Sub cbx_open_customer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctx_open_customer.Click
-        Dim frm As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
+        Using frm As New frm_openTiers(frm_openTiers.eSearchMode.customer, True)
         frm.ShowDialog(Me)
+        End Using
     End Sub
 
 End Class

@@ -128,7 +128,7 @@ Public Class usr_PNImport_Preview
                 row.Item("VALIDREPARABLE") = m_obj.Result(i).FlgValidReparable
                 row.Item("REPARABLE") = m_obj.Result(i).FlgReparable
             End If
-            If m_obj.colReparable = 0 Then
+            If m_obj.colRotable = 0 Then
                 row.Item("ROTABLE") = m_obj.FlgRotable
                 row.Item("VALIDROTABLE") = True
             Else
@@ -161,6 +161,7 @@ Public Class usr_PNImport_Preview
 
 
         DebutAttente()
+        Try
         Dim obj As CWiz_importObject_PNImport = CType(m_process.DataObject, CWiz_importObject_PNImport)
 
         Dim sw As New System.Diagnostics.Stopwatch
@@ -171,8 +172,9 @@ Public Class usr_PNImport_Preview
         sw.Stop()
         Debug.WriteLine("temps total de la fonction RS_Vendor.UpdatePriceList() :")
         Debug.WriteLine("-- " & sw.Elapsed.TotalMilliseconds.ToString)
-
-        FinAttente(False)
+        Finally
+            FinAttente(False)
+        End Try
     End Sub
 
 #End Region

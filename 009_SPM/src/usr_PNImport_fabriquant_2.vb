@@ -93,9 +93,8 @@ Public Class usr_PNImport_fabriquant_2
         End If
 
         If Me.RB_VendorAuto.Checked Then
-            ' The column index comes from the current grid selection, not from the name shown in
-            ' the text box.
-            m_col = Me.grid.SelectedCells(0).ColumnIndex
+            ' The column index comes from the name shown in the text box.
+            If Me.TBX_VendorNumeroColonne.Text <> "" Then m_col = Me.grid.Columns(Me.TBX_VendorNumeroColonne.Text).Index
 
             If Me.TBX_VendorNumeroColonne.Text = "" Then
                 Me.EP.SetError(Me.TBX_VendorNumeroColonne, "This manufacturer column contains unknow name(s) or code(s) - consul the existing vendor list")
@@ -118,7 +117,7 @@ Public Class usr_PNImport_fabriquant_2
                     'lire chque ligne dont le status = FAB_inconnu
                     If Not m_obj.Result(i).PNIsValidAndNew Then Continue For
 
-                    Dim _name As String = dtsWrong.Tables(0).Rows(i).Item(m_col)
+                    Dim _name As String = Convert.ToString(dtsWrong.Tables(0).Rows(i).Item(m_col))
                     Dim exist As Boolean = cache.searchFromCodeOrName(_name, _id, _name, CCacheTiers.typeSearch.UniqueExclusive, CCacheTiers.ChampsRecherche.byCodeOrName)
                     Dim ligne As DataRow
                     ligne = dtsWrong.Tables(0).NewRow
@@ -151,6 +150,7 @@ Public Class usr_PNImport_fabriquant_2
                 End If
             End If
         End If
+        results.Dispose()
         Return resultat
 
     End Function

@@ -232,6 +232,7 @@ Public Class PackageReceiptViewModel
     End Property
 
     Private Sub extract()
+        If m_bwLoad.IsBusy Then Exit Sub
         IsDataObsolete = Windows.Visibility.Hidden
         LoadPanelVisibility = Windows.Visibility.Visible
         m_bwLoad.RunWorkerAsync()
@@ -252,10 +253,16 @@ Public Class PackageReceiptViewModel
 
     End Sub
 
-    Private Sub extractDone()
+    Private Sub extractDone(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
 
         ' If both workers were running, only the last one to complete rebinds the grid.
         If m_bwLoad.IsBusy OrElse m_bwSave.IsBusy Then
+            Exit Sub
+        End If
+        ' A failed load or save keeps the grid as it is and marks it obsolete.
+        If e.Error IsNot Nothing Then
+            setDataObsolete()
+            LoadPanelVisibility = Windows.Visibility.Hidden
             Exit Sub
         End If
 
@@ -324,6 +331,7 @@ Public Class PackageReceiptViewModel
         End If
     End Sub
     Private Sub saveData()
+        If m_bwSave.IsBusy Then Exit Sub
         IsDataObsolete = Windows.Visibility.Hidden
         LoadPanelVisibility = Windows.Visibility.Visible
         m_bwSave.RunWorkerAsync()
