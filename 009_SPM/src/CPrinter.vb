@@ -95,32 +95,9 @@ Public Class CPrinter
             Using frm As New FRM_SelectReportNew(infos)
 
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                DebutAttente()
                 ' Set only when the dialog returns OK. Cancel or any exception returns False.
                 isSent = frm.isSent
-                Dim rap As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                Try
-                    rap.Load(frm.FileName)
-                    rap.SetDataSource(infos.getDataset)
-                Finally
-                    FinAttente(False)
-                End Try
-                Dim prt As String = frm.GetPrinter
-                ' With no printer chosen, the report opens as a preview in an MDI child that keeps
-                ' the report as its source.
-                If prt Is Nothing Then
-                    Dim frmr As New FRM_Report(infos.getDocumentTitle)
-                    frmr.MdiParent = m_MDI
-                    frmr.CRV_Viewer.ReportSource = rap
-                    frmr.ExportFileName = infos.getExportName
-                    frmr.Show()
-                Else
-                    rap.PrintOptions.PrinterName = prt
-                    ' One copy, not collated. A page range of 0 to 0 prints all pages.
-                    rap.PrintToPrinter(1, False, 0, 0)
-                    rap.Close()
-                    rap.Dispose()
-                End If
+                AfficheOuImprime(infos, frm.FileName, frm.GetPrinter)
             End If
             End Using
         Catch ex As Exception
@@ -130,6 +107,35 @@ Public Class CPrinter
         End Try
         Return isSent
     End Function
+
+    ''' <summary>
+    ''' Loads the template with the infos' data, then previews it or prints it on the printer chosen.
+    ''' </summary>
+    Private Shared Sub AfficheOuImprime(ByVal infos As CPrinterInfos, ByVal fileName As String, ByVal prt As String)
+        DebutAttente()
+        Dim rap As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Try
+            rap.Load(fileName)
+            rap.SetDataSource(infos.getDataset)
+        Finally
+            FinAttente(False)
+        End Try
+        ' With no printer chosen, the report opens as a preview in an MDI child that keeps the
+        ' report as its source.
+        If prt Is Nothing Then
+            Dim frmr As New FRM_Report(infos.getDocumentTitle)
+            frmr.MdiParent = m_MDI
+            frmr.CRV_Viewer.ReportSource = rap
+            frmr.ExportFileName = infos.getExportName
+            frmr.Show()
+        Else
+            rap.PrintOptions.PrinterName = prt
+            ' One copy, not collated. A page range of 0 to 0 prints all pages.
+            rap.PrintToPrinter(1, False, 0, 0)
+            rap.Close()
+            rap.Dispose()
+        End If
+    End Sub
 
     ''' <summary>
     ''' Same flow as PrintWithTraces, but the template list comes from the infos folder and there is
@@ -143,27 +149,7 @@ Public Class CPrinter
 
             ' OK with no template file chosen does nothing.
             If frm.ShowDialog = Windows.Forms.DialogResult.OK AndAlso frm.FileName <> "" Then
-                DebutAttente()
-                Dim rap As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-                Try
-                    rap.Load(frm.FileName)
-                    rap.SetDataSource(infos.getDataset)
-                Finally
-                    FinAttente(False)
-                End Try
-                Dim prt As String = frm.GetPrinter
-                If prt Is Nothing Then
-                    Dim frmr As New FRM_Report(infos.getDocumentTitle)
-                    frmr.MdiParent = m_MDI
-                    frmr.CRV_Viewer.ReportSource = rap
-                    frmr.ExportFileName = infos.getExportName
-                    frmr.Show()
-                Else
-                    rap.PrintOptions.PrinterName = prt
-                    rap.PrintToPrinter(1, False, 0, 0)
-                    rap.Close()
-                    rap.Dispose()
-                End If
+                AfficheOuImprime(infos, frm.FileName, frm.GetPrinter)
             End If
             End Using
         Catch ex As Exception
