@@ -26,32 +26,25 @@ Public Class frm_serverUnreachable
 
         Try
             ' Ten-second timeout. An exception is handled the same way as a failed ping.
-            If My.Computer.Network.Ping(url, 1000 * 10) = False Then
-                Using fPIng As New frm_serverUnreachable
-                    If fPIng.ShowDialog <> Windows.Forms.DialogResult.Yes Then
-                        m_PingingInProgres = False
-                        Return ePingState.PingNotOK
-                    Else
-                        m_PingingInProgres = False
-                        Return ePingState.PingReconnected
-                    End If
-                End Using
-            End If
+            If My.Computer.Network.Ping(url, 1000 * 10) = False Then Return AttendReconnexion()
         Catch ex As Exception
-            Using fPIng As New frm_serverUnreachable
-                If fPIng.ShowDialog <> Windows.Forms.DialogResult.Yes Then
-                    m_PingingInProgres = False
-                    Return ePingState.PingNotOK
-                Else
-                    m_PingingInProgres = False
-                    Return ePingState.PingReconnected
-                End If
-            End Using
+            Return AttendReconnexion()
         Finally
             ' Clears the flag on every exit path, including the early returns above.
             m_PingingInProgres = False
         End Try
         Return ePingState.PingOK
+    End Function
+
+    ''' <summary>
+    ''' Shows the window until the user closes it. Only Yes, given after a ping that answered,
+    ''' counts as reconnected.
+    ''' </summary>
+    Private Shared Function AttendReconnexion() As ePingState
+        Using fPIng As New frm_serverUnreachable
+            If fPIng.ShowDialog = Windows.Forms.DialogResult.Yes Then Return ePingState.PingReconnected
+            Return ePingState.PingNotOK
+        End Using
     End Function
 
 
