@@ -4,18 +4,9 @@ Imports System.Windows.Input
 
 Public Class usr_tbxTiers_proto
 
-    Private Sub tbx_KeyDown(sender As Object, e As KeyEventArgs) Handles tbx.KeyDown
-        If e.Key = Windows.Input.Key.Down Then
-            Dim win As New win_tbxTiers_proto
-
-            win.ShowDialog()
-
-        End If
-    End Sub
-
     ''' <summary>
-    ''' Tunnels before tbx_KeyDown for the same press. Only this handler moves the window, and only
-    ''' horizontally.
+    ''' Opens the window on the Down key, at the box's left edge (only its left is set). The key is marked
+    ''' handled, so it goes no further.
     ''' </summary>
     Private Sub tbx_PreviewKeyDown(sender As Object, e As KeyEventArgs) Handles tbx.PreviewKeyDown
         If e.Key = Windows.Input.Key.Down Then
