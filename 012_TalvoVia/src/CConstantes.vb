@@ -152,7 +152,7 @@ Namespace Constantes.Statut
         Validée = 62
         PartiellementPayée = 63
         ClôturéeSoldée = 64
-        ClôturéeNonSoldée = ClôturéeSoldée
+        ClôturéeNonSoldée = 65
         Annulée = 66
     End Enum
 
@@ -161,8 +161,8 @@ End Namespace
 Namespace Statut
 
     ''' <summary>
-    ''' These match Constantes.Statut name for name and value for value, except Facture. Integer
-    ''' conversion between the two sets gives the same status everywhere else.
+    ''' These match Constantes.Statut name for name and value for value. Integer
+    ''' conversion between the two sets gives the same status everywhere.
     ''' </summary>
     Public Enum Requisition
         EnCours = 10
