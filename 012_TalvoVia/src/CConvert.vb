@@ -16,11 +16,12 @@
     ''' ToConvertNull.
     ''' </summary>
     Public Shared Function ValueToDbString(ByVal value As Object, Optional ByVal ToConvertNull As Object = Nothing) As String
-        If (TypeOf value Is String AndAlso value IsNot ToConvertNull) OrElse Not (value = ToConvertNull) Then
-            If TypeOf value Is String OrElse TypeOf value Is Date Then
+        If value IsNot Nothing AndAlso ((TypeOf value Is String AndAlso value IsNot ToConvertNull) OrElse Not (value = ToConvertNull)) Then
+            If TypeOf value Is Date Then Return "'" + CDate(value).ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) + "'"
+            If TypeOf value Is String Then
                 Return "'" + value.ToString().Replace("'", "''") + "'"
             End If
-            Return value.ToString()
+            Return Convert.ToString(value, System.Globalization.CultureInfo.InvariantCulture)
         End If
         Return "NULL"
     End Function
