@@ -230,7 +230,12 @@ Public Class CCustomerInvoice
 
         Dim forQueryIdOrigine As DataSet = Nothing
 
-        If (dts.Tables(0).Rows.Count > 0 AndAlso conv.ConvertDBNull(dts.Tables(0).Rows(0)("FLAGINTERSITE"), 0)) Then
+        Dim hasIntersite As Boolean = False
+        For Each rowCmd As DataRow In dts.Tables(0).Rows
+            If conv.ConvertDBNull(rowCmd("FLAGINTERSITE"), 0) Then hasIntersite = True
+        Next
+
+        If hasIntersite Then
             Dim requeteQueryIdOrigine As String = "select top 1 VCMDCLIENT_ORIGINE.* from CMDINFACTURE left join VCMDCLIENT_ORIGINE on VCMDCLIENT_ORIGINE.idcmdclient=CMDINFACTURE.idcmd where CMDINFACTURE.idfacture = " & IDFacture
             forQueryIdOrigine = Me.dbAccess.executeRequeteSelect(requeteQueryIdOrigine)
         End If
@@ -241,7 +246,7 @@ Public Class CCustomerInvoice
         For i As Integer = 0 To nbCmds - 1
             m_InfosCommandes(i) = Nothing
 
-            Dim iscmd As Integer = CInt(dts.Tables(0).Rows(0)("iscmd"))
+            Dim iscmd As Integer = CInt(dts.Tables(0).Rows(i)("iscmd"))
             If iscmd = 0 Then
 
                 m_InfosCommandes(i).idCommande = conv.ConvertDBNull(dts.Tables(0).Rows(i)("ID"), 0)
