@@ -161,10 +161,12 @@ Public Class CCustomerInvoice_PrintInfos_REQ
                     dtAdresses.Rows(0).Item("FNOMSITE") = tmp.Rows(0)("FNOMSITE")
                     dtAdresses.Rows(0).Item("FADRESSE1") = tmp.Rows(0)("FADRESSE1")
                     dtAdresses.Rows(0).Item("FADRESSE2") = tmp.Rows(0)("FADRESSE2")
+                    dtAdresses.Rows(0).Item("FADRESSE3") = tmp.Rows(0)("FADRESSE3")
                     dtAdresses.Rows(0).Item("FZC") = tmp.Rows(0)("FZC")
                     dtAdresses.Rows(0).Item("FVILLE") = tmp.Rows(0)("FVILLE")
                     dtAdresses.Rows(0).Item("FPAYS") = tmp.Rows(0)("FPAYS")
                     dtAdresses.Rows(0).Item("FTEL") = tmp.Rows(0)("FTEL")
+                    dtAdresses.Rows(0).Item("FFAX") = tmp.Rows(0)("FFAX")
                     dtAdresses.Rows(0).Item("FMAIL") = tmp.Rows(0)("FMAIL")
                 End If
             End If
@@ -179,10 +181,12 @@ Public Class CCustomerInvoice_PrintInfos_REQ
                 dtAdresses.Rows(0).Item("LNOMSITE") = dtAdressesFactu.Rows(0)("LNOMSITE")
                 dtAdresses.Rows(0).Item("LADRESSE1") = dtAdressesFactu.Rows(0)("LADRESSE1")
                 dtAdresses.Rows(0).Item("LADRESSE2") = dtAdressesFactu.Rows(0)("LADRESSE2")
+                dtAdresses.Rows(0).Item("LADRESSE3") = dtAdressesFactu.Rows(0)("LADRESSE3")
                 dtAdresses.Rows(0).Item("LZC") = dtAdressesFactu.Rows(0)("LZC")
                 dtAdresses.Rows(0).Item("LVILLE") = dtAdressesFactu.Rows(0)("LVILLE")
                 dtAdresses.Rows(0).Item("LPAYS") = dtAdressesFactu.Rows(0)("LPAYS")
                 dtAdresses.Rows(0).Item("LTEL") = dtAdressesFactu.Rows(0)("LTEL")
+                dtAdresses.Rows(0).Item("LFAX") = dtAdressesFactu.Rows(0)("LFAX")
                 dtAdresses.Rows(0).Item("LMAIL") = dtAdressesFactu.Rows(0)("LMAIL")
             End If
         End If
