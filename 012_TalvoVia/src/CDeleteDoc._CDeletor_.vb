@@ -12,19 +12,21 @@ Public Class CDeleter2(Of TypeDeleteDoc As {CDeleteDoc, New})
     Public Function load(ByVal idDocument As Integer) As CProcess
         Dim dba As New CDBAccess
         dba.openBase()
-        Dim deleter As TypeDeleteDoc = New TypeDeleteDoc
-        deleter.init(idDocument, dba)
-        ' Nothing means no process applies, and the connection is closed before returning.
-        Dim process As CProcess = deleter.FindProcess
-        If process Is Nothing Then
-            dba.closeBase()
-            Return Nothing
-        End If
-        ' This loads the chain and marks the target together with every document created after it.
-        process.Load(deleter)
-        dba.closeBase()
+        Try
+            Dim deleter As TypeDeleteDoc = New TypeDeleteDoc
+            deleter.init(idDocument, dba)
+            ' Nothing means no process applies, and the connection is closed before returning.
+            Dim process As CProcess = deleter.FindProcess
+            If process Is Nothing Then
+                Return Nothing
+            End If
+            ' This loads the chain and marks the target together with every document created after it.
+            process.Load(deleter)
 
-        Return process
+            Return process
+        Finally
+            dba.closeBase()
+        End Try
     End Function
 
     'Classe Générique chargée de déterminer le process de suppression en utilisant Delete du CProcess
@@ -33,6 +35,9 @@ Public Class CDeleter2(Of TypeDeleteDoc As {CDeleteDoc, New})
         Dim dba As New CDBAccess
         ' Loading has already closed its own connection. The write phase below opens a fresh one.
         Dim process As CProcess = Me.load(idDocument)
+        If process Is Nothing Then
+            Return
+        End If
         dba.openBase()
         ' All documents in the process are deleted in one transaction, so a failure on any of them
         ' rolls back every change.
@@ -51,6 +56,9 @@ Public Class CDeleter2(Of TypeDeleteDoc As {CDeleteDoc, New})
     Public Sub close(ByVal idDocument As Integer)
         Dim dba As New CDBAccess
         Dim process As CProcess = Me.load(idDocument)
+        If process Is Nothing Then
+            Return
+        End If
         dba.openBase()
         ' Closing every document in the chain commits or rolls back as a single unit.
         dba.transaction = dba.connection.BeginTransaction()
