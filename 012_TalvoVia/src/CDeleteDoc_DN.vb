@@ -42,7 +42,7 @@ Imports DRADEREX_DBTools
         Next
 
         query = "delete from lgns where idlgns in (" & listeLgne & ")"
-        m_dba.executeRequeteAction(query, -1)
+        If listeLgne <> "" Then m_dba.executeRequeteAction(query, -1)
 
         ' Number and site are read while the exp row still exists; both feed the reservation
         ' cancel below.
@@ -148,7 +148,7 @@ Imports DRADEREX_DBTools
             ' order.
             Throw New Exception("CTreeElementBase_DN.updateLinkedDocs : idType '" & idTypeEXC & "' non géré.")
         End If
-        m_dba.executeRequeteAction("update exc_cmdclient set idstatut = " & idStatutTarget.ToString & " where id = " & _
+        If idTypeEXC <> 0 Then m_dba.executeRequeteAction("update exc_cmdclient set idstatut = " & idStatutTarget.ToString & " where id = " & _
                                                 "(select idexc_cmdclient from exp where idexp = " & m_id & ")", -1)
     End Sub
 
@@ -182,7 +182,7 @@ Imports DRADEREX_DBTools
             ' Rang is always 1. qteuombase is inserted as read.
             query = "insert into resestock (idlgne, qteuombase, rang, idrep_lgncmdclient, idrep_lgncmdfour, idexc_lgncmdclient, idexc_lgncmdfour)" & _
                        " values (" & CConvert.ValueToDbString(idlgne, 0) & ", " & _
-                       row("qteuombase") & ", 1, " & CConvert.ValueToDbString(idlgncmdclient, 0) & ", " & _
+                       IIf(IsDBNull(row("qteuombase")), "NULL", row("qteuombase")) & ", 1, " & CConvert.ValueToDbString(idlgncmdclient, 0) & ", " & _
                        "" & CConvert.ValueToDbString(idlgncmdfour, 0) & ", " & CConvert.ValueToDbString(idexclgncmdclient, 0) & ", " & _
                        "" & CConvert.ValueToDbString(idexclgncmdfour, 0) & ")"
             m_dba.executeRequeteAction(query, -1)
