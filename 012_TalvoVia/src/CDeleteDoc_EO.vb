@@ -21,7 +21,7 @@ Imports DRADEREX_DBTools
         Dim idSite As Integer
 
         ' Runs before exc_lgncmdfour is emptied because its subquery reads those lines.
-        query = "delete from exc_fraislgncmdfour where idexc_lgncmdfour = " & _
+        query = "delete from exc_fraislgncmdfour where idexc_lgncmdfour in " & _
                "(select id from exc_lgncmdfour where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(query, -1)
 
@@ -111,7 +111,7 @@ Imports DRADEREX_DBTools
         Dim query As String
 
         'On suppirme les entrées de resestock
-        query = "delete from resestock where idexc_lgncmdfour = " & _
+        query = "delete from resestock where idexc_lgncmdfour in " & _
                 "(select id from exc_lgncmdfour where iddocparent = " & m_id & " )"
         m_dba.executeRequeteAction(query, -1)
     End Sub
