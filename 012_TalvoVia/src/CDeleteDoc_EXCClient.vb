@@ -18,7 +18,7 @@ Imports DRADEREX_DBTools
         Dim idSite As Integer
 
         ' Runs before exc_lgncmdclient is emptied because its subquery reads those lines.
-        query = "delete from exc_fraislgncmdclient where idexc_lgncmdclient = " & _
+        query = "delete from exc_fraislgncmdclient where idexc_lgncmdclient in " & _
                "(select id from exc_lgncmdclient where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(query, -1)
 
@@ -91,7 +91,7 @@ Imports DRADEREX_DBTools
     Friend Overrides Sub deleteResaOnCloture()
         Dim query As String
 
-        query = "delete from resestock where idexc_lgncmdclient = " & _
+        query = "delete from resestock where idexc_lgncmdclient in " & _
                 "(select id from exc_lgncmdclient where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(query, -1)
     End Sub
