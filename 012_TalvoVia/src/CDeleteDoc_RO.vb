@@ -25,10 +25,10 @@ Public Class CDeleteDoc_RO
     Friend Overrides Sub deleteInternal()
         Dim requete As String
         'Delete scrap
-        requete = "delete from scrap where idrep_lgncmdfour = (select id from rep_lgncmdfour where iddocparent = " & m_id & ")"
+        requete = "delete from scrap where idrep_lgncmdfour in (select id from rep_lgncmdfour where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
         'Delete rep_fraislgncmdfour
-        requete = "delete from rep_fraislgncmdfour where idrep_lgncmdfour = (select id from rep_lgncmdfour where iddocparent = " & m_id & ")"
+        requete = "delete from rep_fraislgncmdfour where idrep_lgncmdfour in (select id from rep_lgncmdfour where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
         'DELETE LGNE
         requete = "delete from rep_lgncmdfour where iddocparent = " & m_id
@@ -125,7 +125,7 @@ Public Class CDeleteDoc_RO
 
     Friend Overrides Sub deleteResaOnCloture()
         'Delete Resa for lines belonging to  RO
-        Dim requete As String = "delete from resestock where idrep_lgncmdfour = (select id from rep_lgncmdfour where iddocparent = " & m_id & ")"
+        Dim requete As String = "delete from resestock where idrep_lgncmdfour in (select id from rep_lgncmdfour where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
     End Sub
 
