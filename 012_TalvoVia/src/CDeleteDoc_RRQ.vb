@@ -25,7 +25,7 @@ Public Class CDeleteDoc_RRQ
         Dim requete As String
 
         'Delete rep_fraislgncmdclient
-        requete = "delete from rep_fraislgncmdclient where idrep_lgncmdclient = (select id from rep_lgncmdclient where iddocparent = " & m_id & ")"
+        requete = "delete from rep_fraislgncmdclient where idrep_lgncmdclient in (select id from rep_lgncmdclient where iddocparent = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
         'Delete LGNE
         requete = "delete from rep_lgncmdclient where iddocparent = " & m_id
