@@ -137,8 +137,11 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
         Dim numDoc As String
         Dim dbAccess As New CDBAccess
         dbAccess.openBase()
-        numDoc = CType(dbAccess.executeRequeteSelectUnique(requete), String)
-        dbAccess.closeBase()
+        Try
+            numDoc = CType(dbAccess.executeRequeteSelectUnique(requete), String)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return numDoc
     End Function
     Function getNumdocFromId1() As String Implements IDocServer.getNumdocFromId
@@ -218,14 +221,13 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
             If n.idFormat < 0 Then
                 Return arrayRe
             End If
-            ' The next idnumdoc is the current maximum plus one. Example: with a maximum of 41 the
-            ' new row gets 42.
-            Dim lastid As Integer = CType(m_dbAccess.executeRequeteSelectUnique("select max(idnumdoc) + 1 from numdoc"), Integer)
             ' The number is inserted only if no numdoc row has the same libelle, so saving the
             ' same document again adds no duplicate.
             Dim existenumdoc As Boolean = m_dbAccess.executeRequeteSelectUnique("select count(idnumdoc) from numdoc where libelle = '" & Replace(n.numdoc, "'", "''") & "'") > 0
             Dim type As Integer = CType(m_dbAccess.executeRequeteSelectUnique("select top 1 idsoustypedoc from format where idformat = " & n.idFormat), Integer)
-            Dim requete As String = "insert into numdoc values (" & lastid & ", " & n.idFormat & ", '" & Replace(n.numdoc, "'", "''") & "', " + CStr(iduser) & ", getdate(), " + CStr(type) + ")"
+            ' The next idnumdoc is the current maximum plus one. Example: with a maximum of 41 the
+            ' new row gets 42.
+            Dim requete As String = "insert into numdoc select isnull(max(idnumdoc), 0) + 1, " & n.idFormat & ", '" & Replace(n.numdoc, "'", "''") & "', " + CStr(iduser) & ", getdate(), " + CStr(type) + " from numdoc with (tablockx, holdlock)"
             If Not existenumdoc Then m_dbAccess.executeRequeteAction(requete)
         End If
         Return arrayRe
