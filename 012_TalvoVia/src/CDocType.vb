@@ -228,9 +228,9 @@ Imports System.Text
         lastCpt = CInt(dbAccess.executeRequeteSelectUnique(requete))
         Dim nbCpt As Integer
         Try
-            ' The counter part is read from the first "0" to the end of the number; if that fails,
+            ' The counter part is read from the trailing digits of the number; if that fails,
             ' the text after the first "/" is used instead, and if neither parses, nbCpt stays 0.
-            nbCpt = CInt(numero.Substring(numero.IndexOf("0"), numero.Length - numero.IndexOf(0)))
+            nbCpt = CInt(numero.Substring(numero.TrimEnd("0123456789".ToCharArray()).Length))
         Catch ex As Exception
             Dim temp As String = numero.Substring(numero.IndexOf("/") + 1, numero.Length - (numero.IndexOf("/") + 1))
             If Integer.TryParse(temp, Nothing) Then
