@@ -147,7 +147,7 @@ Imports AMS_DBTools
         Dim conv As New CConvert
         For Each line As CFrais In m_frais
             sql = "insert into " & nomTable & " (idfrais, " & nomChampsLigne & ", iddevise, valeur, [user], [date]) " _
-            & "values (" & line.IDFrais & ", " & idLigne & ", " & CConvert.ValueToDbString(line.IDDevise, 0) & ", " & line.Valeur & ", " & idUser & ", getdate())"
+            & "values (" & line.IDFrais & ", " & idLigne & ", " & CConvert.ValueToDbString(line.IDDevise, 0) & ", " & line.Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & idUser & ", getdate())"
             dba.executeRequeteAction(sql, -1)
         Next
 
