@@ -389,12 +389,12 @@ Public Class CGeneralRFQ
                         IDPriceCatRow = Tool.getFirstID("PRIXCAT", "IDPRIXCAT")
 
                         dbAccess.executeRequeteAction("INSERT INTO CATALOGUE(IDCAT, IDTIERS, IDREF, MOQ, [USER], DATE) VALUES(" & IDCatalogue & ", " & Lignes(i).IDFournisseur & ", " & Lignes(i).IDPN & ", " & Lignes(i).MOQ & ", " & IDUser & ", """ & Date.Now & """)", -1)
-                        dbAccess.executeRequeteAction("INSERT INTO PRIXCAT(IDPRIXCAT, IDCAT, IDCOND, IDUOM, IDDEVISE, BORNEMIN, BORNEMAX, PRIX, DELAIS, DATEPRIX, [USER], DATE) VALUES(" & IDPriceCatRow & ", " & IDCatalogue & ", " & Lignes(i).IDCond & ", " & Lignes(i).IDUOM & ", " & Lignes(i).IDDevise & ", " & Lignes(i).MinQte & ", " & Lignes(i).MaxQte & ", " & Lignes(i).PrixUnitaire & ", " & Lignes(i).Delais & ", """ & Date.Now & """, " & IDUser & ", """ & Date.Now & """)", -1)
+                        dbAccess.executeRequeteAction("INSERT INTO PRIXCAT(IDPRIXCAT, IDCAT, IDCOND, IDUOM, IDDEVISE, BORNEMIN, BORNEMAX, PRIX, DELAIS, DATEPRIX, [USER], DATE) VALUES(" & IDPriceCatRow & ", " & IDCatalogue & ", " & Lignes(i).IDCond & ", " & Lignes(i).IDUOM & ", " & Lignes(i).IDDevise & ", " & Convert.ToString(Lignes(i).MinQte, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Lignes(i).MaxQte, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Lignes(i).PrixUnitaire, System.Globalization.CultureInfo.InvariantCulture) & ", " & Lignes(i).Delais & ", """ & Date.Now & """, " & IDUser & ", """ & Date.Now & """)", -1)
                     Else
                         ' Updating an existing price leaves the catalogue's MOQ unchanged.
-                        dbAccess.executeRequeteAction("UPDATE PRIXCAT SET PRIX = " & Lignes(i).PrixUnitaire & ", IDDEVISE = " & Lignes(i).IDDevise & ", DATEPRIX = """ & Date.Now & """, DATE = """ & Date.Now & """, [USER] = " & IDUser _
-                                                      & ", BORNEMIN = " & Lignes(i).MinQte _
-                                                      & ", BORNEMAX = " & Lignes(i).MaxQte _
+                        dbAccess.executeRequeteAction("UPDATE PRIXCAT SET PRIX = " & Convert.ToString(Lignes(i).PrixUnitaire, System.Globalization.CultureInfo.InvariantCulture) & ", IDDEVISE = " & Lignes(i).IDDevise & ", DATEPRIX = """ & Date.Now & """, DATE = """ & Date.Now & """, [USER] = " & IDUser _
+                                                      & ", BORNEMIN = " & Convert.ToString(Lignes(i).MinQte, System.Globalization.CultureInfo.InvariantCulture) _
+                                                      & ", BORNEMAX = " & Convert.ToString(Lignes(i).MaxQte, System.Globalization.CultureInfo.InvariantCulture) _
                                                       & ", DELAIS = " & Lignes(i).Delais _
                                                       & " WHERE IDPRIXCAT = " & IDPriceCatRow, -1)
                     End If
