@@ -13,6 +13,10 @@ Public Class CImageWrapper
                 m_bytes = ms.ToArray
             End Using
         Catch ex As Exception
+            Using ms As New System.IO.MemoryStream()
+                img.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+                m_bytes = ms.ToArray
+            End Using
         End Try
     End Sub
     Public Function ToImage() As Image
