@@ -87,6 +87,7 @@ Public Class CImportPN
 
     Public Sub New(ByVal pn As String, ByVal idref As Integer, ByVal desc As Integer)
         m_PN = pn
+        m_idref = idref
         m_PNisFound = Me.PNISFound
         m_PNisValid = Me.PNISValid
         ' desc is an Integer, so DESC holds its text form: 42 is stored as "42". Code that needs
