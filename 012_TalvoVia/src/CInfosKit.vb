@@ -58,7 +58,7 @@ Imports AMS_RemotingProvider
         Dim requete As String
 
         ' Single quotes in sn are doubled to keep the literal closed, e.g. A'1 is sent as 'A''1'.
-        requete = "update lgncmdclient set idUomv = " & Me.idUom & ", prixunitv = " & Me.unitPrice & ", idDevisev = " & Me.idDevise & ", idCond = " & Me.idCond & ", qte = " & Me.qteKit & ", sn = '" & Replace(Me.sn, "'", "''") & "', idRef = " & idKit & " where idWO = " & idWo & ""
+        requete = "update lgncmdclient set idUomv = " & Me.idUom & ", prixunitv = " & Me.unitPrice.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", idDevisev = " & Me.idDevise & ", idCond = " & Me.idCond & ", qte = " & Me.qteKit.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", sn = '" & Replace(Me.sn, "'", "''") & "', idRef = " & idKit & " where idWO = " & idWo & " and kit = 1"
         dbAccess.executeRequeteAction(requete, -1)
         Me.flagModified = False
 
