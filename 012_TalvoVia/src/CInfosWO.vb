@@ -39,11 +39,16 @@ Imports AMS_RemotingProvider
         Dim requete As String
 
         ' Every call writes all four dates, changed or not.
-        requete = "update wo set dateWO = '" & Me.dateWO & "', dateDeadLine = '" & Me.dateDeadLine & "', dateManuf = '" & Me.dateManuf & "', dateExp = '" & Me.dateExp & "' where idwo = " & idwo
+        requete = "update wo set dateWO = " & sqlDate(Me.dateWO) & ", dateDeadLine = " & sqlDate(Me.dateDeadLine) & ", dateManuf = " & sqlDate(Me.dateManuf) & ", dateExp = " & sqlDate(Me.dateExp) & " where idwo = " & idwo
         dbAccess.executeRequeteAction(requete, -1)
         ' Reached only if the update did not throw, so a failed save leaves the flag set.
         Me.flagModified = False
     End Sub
+
+    Private Function sqlDate(ByVal d As Date) As String
+        If d = Date.MinValue Then Return "NULL"
+        Return "'" & d.ToString("yyyy-MM-dd'T'HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
+    End Function
 
 
 End Class
