@@ -203,18 +203,18 @@ Public Class CInspectionList
                 Discrepancy.OperateurDiscrepancy = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("OPERATEURDISCREPANCY"), "")
                 Discrepancy.IDOperateurValidation = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("IDOPDISVAL"), 0)
                 Discrepancy.OperateurValidation = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("OPDISVAL"), "")
-                Discrepancy.DateDiscrepancy = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("DATEDISCREPANCY"), 0)
+                Discrepancy.DateDiscrepancy = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("DATEDISCREPANCY"), DateTime.MinValue)
                 Discrepancy.Discrepancy = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("COMDISCREPANCY"), "")
 
                 Discrepancy.Correction.IDOperateurCorrection = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("IDOPERATEURCORRECTION"), 0)
                 Discrepancy.Correction.OperateurCorrection = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("OPERATEURCORRECTION"), "")
                 Discrepancy.Correction.IDOperateurValidation = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("IDOPCORVAL"), 0)
                 Discrepancy.Correction.OperateurValidation = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("OPCORVAL"), "")
-                Discrepancy.Correction.DateCorrection = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("DATECORRECTION"), 0)
+                Discrepancy.Correction.DateCorrection = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("DATECORRECTION"), DateTime.MinValue)
                 Discrepancy.Correction.Correction = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("COMCORRECTION"), "")
                 Discrepancy.Correction.EntreeEnStock = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("ENTREESTOCK"), False)
 
-                Discrepancy.DateLimite = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("DATELIMITE"), 0)
+                Discrepancy.DateLimite = Converter.ConvertDBNull(rs.Tables(0).Rows(0)("DATELIMITE"), DateTime.MinValue)
 
             Else
 
