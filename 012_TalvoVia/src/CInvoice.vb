@@ -269,11 +269,16 @@ Public MustInherit Class CInvoice
 
     Protected Sub modifyGeneralInfos(ByVal IDUser As Integer)
 
+        Dim _req As String = "select isnull(count(idfacture),0) as count from facture where numdoc = '" & Replace(Numero, "'", "''") & "' and not idfacture = " & IDFacture & ""
+        If dbAccess.executeRequeteSelectUnique(_req) > 0 Then
+            Throw New DuplicateNameException
+        End If
+
         If Me.IDNumDoc = 0 Then
             Tool.setAccesBD(dbAccess)
             IDNumDoc = Tool.getFirstID("NUMDOC", "IDNUMDOC")
             StringBuilder = New StringBuilder
-            StringBuilder.Append("INSERT INTO NUMDOC(IDNUMDOC, IDFORMAT, LIBELLE, [USER], DATE) VALUES(")
+            StringBuilder.Append("INSERT INTO NUMDOC(IDNUMDOC, IDFORMAT, LIBELLE, [USER], DATE,idsoustypedoc) VALUES(")
             StringBuilder.Append(IDNumDoc).Append(", ")
             StringBuilder.Append(IDFormat).Append(", """)
             StringBuilder.Append(Replace(Numero, """", """""")).Append(""", ")
@@ -281,8 +286,19 @@ Public MustInherit Class CInvoice
             StringBuilder.Append(IDUser).Append(", """)
 
             Dim iTypeFacture As Integer = CType(dbAccess.executeRequeteSelectUnique("select idtypefacture from facture where idfacture = " & Me.IDFacture), Integer)
+            Dim iIDSousType As Integer
+            Select Case iTypeFacture
+                Case eTypeFacture.CreditNote
+                    iIDSousType = TypeDocument.CNC
+                Case eTypeFacture.Facture
+                    iIDSousType = TypeDocument.CInvoice
+                Case eTypeFacture.BonLivraison
+                    iIDSousType = TypeDocument.VInvoive
+                Case eTypeFacture.BonRetour
+                    iIDSousType = TypeDocument.CNF
+            End Select
 
-            StringBuilder.Append(Date.Now).Append(""", " & CStr(iTypeFacture) & ")")
+            StringBuilder.Append(Date.Now).Append(""", " & CStr(iIDSousType) & ")")
             dbAccess.executeRequeteAction(StringBuilder.ToString)
             StringBuilder = New StringBuilder
             StringBuilder.Append("UPDATE FORMATTYPECOMPTEUR SET VALEUR = VALEUR + INCREMENT WHERE INCREMENT <> '' AND IDFORMAT = ").Append(IDFormat)
@@ -290,11 +306,6 @@ Public MustInherit Class CInvoice
         Else
             dbAccess.executeRequeteAction(String.Format("update numdoc set libelle = '{0}' where idnumdoc = {1}", Replace(Numero, "'", "''"), IDNumDoc))
 
-        End If
-
-        Dim _req As String = "select isnull(count(idfacture),0) as count from facture where numdoc = '" & Replace(Numero, "'", "''") & "' and not idfacture = " & IDFacture & ""
-        If dbAccess.executeRequeteSelectUnique(_req) > 0 Then
-            Throw New DuplicateNameException
         End If
 
         'Modification de la facture dans la base de données.
