@@ -56,8 +56,11 @@ Public Class CInvoiceNumDoc
     Public Sub getLinkedInvoice(ByVal idFactureParent As Integer)
         Dim req As String = "select numdoc from facture where idfacture = " & idFactureParent & ""
         Me.dbAccess.openBase()
-        Me.racine = racine.Replace("[INVOICE]", CStr(Me.dbAccess.executeRequeteSelectUnique(req)))
-        Me.NumericField = ""
-        Me.dbAccess.closeBase()
+        Try
+            Me.racine = racine.Replace("[INVOICE]", CStr(Me.dbAccess.executeRequeteSelectUnique(req)))
+            Me.NumericField = ""
+        Finally
+            Me.dbAccess.closeBase()
+        End Try
     End Sub
 End Class
