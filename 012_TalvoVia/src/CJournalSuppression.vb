@@ -18,11 +18,11 @@ Public Class CJournalSuppression
         Dim dba As New CDBAccess
         Dim req As String
 
-        req = "select isnull((max(idJournal) + 1),1) as idJournal from JournalSuppression"
+        req = "set nocount on; set xact_abort on; begin tran; declare @idJournal int; " & _
+              "select @idJournal = isnull((max(idJournal) + 1),1) from JournalSuppression with (updlock, holdlock); " & _
+              "insert into JournalSuppression values (@idJournal, " & m_idUser & ", '" & m_date.ToString("yyyyMMdd HH:mm:ss") & "', '" & Replace(m_docType, "'", "''") & "', " & m_idDoc & ", '" & Replace(m_docIdentifier, "'", "''") & "', '" & Replace(m_comment, "'", "''") & "'); " & _
+              "commit tran; select @idJournal as idJournal"
         m_idJournal = dba.executeRequeteSelectUnique(req, -1)
-
-        req = "insert into JournalSuppression values (" & m_idJournal & ", " & m_idUser & ", '" & m_date.ToString("yyyyMMdd HH:mm:ss") & "', '" & Replace(m_docType, "'", "''") & "', " & m_idDoc & ", '" & Replace(m_docIdentifier, "'", "''") & "', '" & Replace(m_comment, "'", "''") & "')"
-        dba.executeRequeteAction(req, -1)
 
     End Sub
 
