@@ -915,11 +915,11 @@ Public Class CLigneInvoice
         strBld.Append(IDUOM).Append(", ")
         strBld.Append(Me.IDDevise).Append(", ")
         strBld.Append(Me.IDLigneMouvement).Append(", ")
-        strBld.Append(Me.Qte).Append(", ")
-        strBld.Append(QteUOMBase).Append(", ")
+        strBld.Append(Me.Qte.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append(QteUOMBase.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         strBld.Append(Me.m_Item).Append(", ")
-        strBld.Append(PrixTotal).Append(", ")
-        strBld.Append(PrixRemiseTotal).Append(", ")
+        strBld.Append(PrixTotal.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append(PrixRemiseTotal.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         strBld.Append(Rang).Append(", """)
         strBld.Append(Me.m_ExchangeRateDate).Append(""", ")
         strBld.Append(Convert.ToSingle(Me.m_SelectionCreditNote)).Append(", ")
@@ -994,7 +994,10 @@ Public Class CLigneInvoice
     Public Sub del()
         dbAccess.executeRequeteAction("DELETE FROM LGNFACTURE WHERE IDLGNFACTURE = " & IDLigne)
         dbAccess.executeRequeteAction("DELETE FROM FRAISLGNFACTURE WHERE IDLGNFACTURE = " & IDLigne)
+        dbAccess.executeRequeteAction("DELETE FROM LGNFACTURE_CARACT WHERE IDLGNFACTURE = " & IDLigne)
 
+        dbAccess.executeRequeteAction("DELETE FROM FRAISPRIXPN WHERE IDPRIXPN IN " _
+                                        & "(SELECT IDPRIXPN FROM PRIXPN WHERE IDLGNFACTURE = " & IDLigne & ")")
         dbAccess.executeRequeteAction("DELETE FROM PRIXPN WHERE IDLGNFACTURE = " & IDLigne)
     End Sub
 
@@ -1028,9 +1031,9 @@ Public Class CLigneInvoice
                                         & Me.IDLigneMouvement & ", " _
                                         & Me.IDLigne & ", " _
                                         & Me.IDDevise & ", " _
-                                        & Me.PrixUnitaireRemise & ", " _
+                                        & Me.PrixUnitaireRemise.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
                                         & "DATECAPTURED, " _
-                                        & Me.Qte & ", " _
+                                        & Me.Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
                                         & IDUser & ", """ _
                                         & Date.Now.ToString & """ " _
                                         & "FROM LGNFACTURE INNER JOIN FACTURE ON LGNFACTURE.IDFACTURE = FACTURE.IDFACTURE " _
@@ -1082,7 +1085,7 @@ Public Class CLigneInvoice
  & " LEFT JOIN EXP ON LGNEXPCLIENT.IDEXP = EXP.IDEXP " _
  & " LEFT JOIN REF ON LGNS.IDREF = REF.IDREF " _
  & " LEFT JOIN DESCRIPTION ON REF.IDDESCRIPTION = DESCRIPTION.IDDESCRIPTION " _
- & "WHERE rep_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
+ & "WHERE rep_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 " & CStr(IIf(idExp <> 0, "AND EXP.IDEXP = " & idExp & " ", "")) & "GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
  & "REF.PN, DESCRIPTION.LIBELLE, " _
  & " REF.IDUOMBASE, LGNS.IDUOM, LGNS.QTEUOMBASE, COND.IDCOND, COND.LIBELLE, rep_LGNCMDCLIENT.PRIXUNITV, " _
  & " rep_LGNCMDCLIENT.IDDEVISEV, " _
@@ -1121,7 +1124,7 @@ Public Class CLigneInvoice
  & " LEFT JOIN EXP ON LGNEXPCLIENT.IDEXP = EXP.IDEXP " _
  & " LEFT JOIN REF ON LGNS.IDREF = REF.IDREF " _
  & " LEFT JOIN DESCRIPTION ON REF.IDDESCRIPTION = DESCRIPTION.IDDESCRIPTION " _
- & "WHERE exc_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
+ & "WHERE exc_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 " & CStr(IIf(idExp <> 0, "AND EXP.IDEXP = " & idExp & " ", "")) & "GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
  & "REF.PN, DESCRIPTION.LIBELLE, " _
  & " REF.IDUOMBASE, LGNS.IDUOM, LGNS.QTEUOMBASE, COND.IDCOND, COND.LIBELLE, exc_LGNCMDCLIENT.PRIXUNITV, " _
  & " exc_LGNCMDCLIENT.IDDEVISEV, " _
