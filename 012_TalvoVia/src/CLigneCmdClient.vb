@@ -310,7 +310,13 @@ Public MustInherit Class CLigneCmdClient
     End Sub
 
     Protected Sub EnregistreCertificationsWithExistingConnection(ByVal IDUser As Integer, ByVal dbaccess As CDBAccess)
-        EnregistreCertifications(IDUser)
+        If Certif Is Nothing Then Exit Sub
+
+        If Certif.certif(-1) IsNot Nothing Then
+            Dim vendor_cert As CCert = Certif.certif(-1)
+            Dim DBCAL As New CCertif_lgncmdclient(dbaccess)
+            DBCAL.save(m_ID, vendor_cert, IDUser)
+        End If
     End Sub
 
     Protected Sub EnregistreCertifications(ByVal IDUser As Integer)
@@ -507,6 +513,8 @@ Public MustInherit Class CLigneCmdClient
             QteCommandeUOMBase = QteCommandeUOMBase - QteDeliveredUOMBase
         End If
 
+        If Qte = 0 OrElse Not Selection Then Return Nothing
+
         Dim DS As DataSet
         StringBuilder = New Text.StringBuilder()
         StringBuilder.Append("EXEC GETLGNEDISPO ").Append(m_ID)
@@ -524,8 +532,6 @@ Public MustInherit Class CLigneCmdClient
         Dim Retour() As SReservation
 
         QteTotaleReservee = 0
-
-        If Qte = 0 OrElse Not Selection Then Return Nothing
 
         While QteTotaleReservee < QteCommandeUOMBase And Index < DS.Tables(0).Rows.Count
 
@@ -606,8 +612,6 @@ Public MustInherit Class CLigneCmdClient
 
     Protected Sub ReserveNouvelleLgne(ByVal LgnERese As SReservation(), Optional ByVal Quantitedejareserve As Decimal = 0)
 
-        If LgnERese Is Nothing Then Exit Sub
-
         'Suppression des anciennes réservations
         'Formation de la requete limitant aux reservations du client
         StringBuilder = New Text.StringBuilder()
@@ -620,8 +624,8 @@ Public MustInherit Class CLigneCmdClient
         For Index = 0 To DS.Tables(0).Rows.Count - 1
             dbAccess.executeRequeteAction("DELETE RESESTOCK WHERE IDLGNCMDCLIENT = " & m_ID & " AND IDLGNE = " & DS.Tables(0).Rows(Index)("IDLGNE"))
         Next
-        'si la ligne s'est retrouvé nouvellement décochée on s'arrete ici
-        If Not Selection Then
+        'si la ligne s'est retrouvé nouvellement décochée (ou sans réservation) on s'arrete ici
+        If Not Selection OrElse LgnERese Is Nothing Then
             Exit Sub
         End If
         'Sinon on continue et enregistre d'abord les nouvelles réservations
@@ -634,7 +638,7 @@ Public MustInherit Class CLigneCmdClient
                 StringBuilder.Append("INSERT INTO RESESTOCK(IDLGNCMDCLIENT, IDLGNE, QTEUOMBASE, RANG) VALUES(")
                 StringBuilder.Append(m_ID).Append(", ")
                 StringBuilder.Append(LgnERese(Index).IDLgnE).Append(", ")
-                StringBuilder.Append(LgnERese(Index).QteRese).Append(", ")
+                StringBuilder.Append(LgnERese(Index).QteRese.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
                 StringBuilder.Append(i).Append(")")
                 dbAccess.executeRequeteAction(StringBuilder.ToString())
                 i += 1
