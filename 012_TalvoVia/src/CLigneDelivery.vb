@@ -469,6 +469,14 @@ Public Class CLigneDelivery
 
         flagerreur = Not Selection OrElse flagDiscrepancy
 
+        ' The quantity this line already took is added back, so the check compares the new
+        ' quantity against stock as if this line had not been taken out yet.
+        Dim qteDispo As Decimal = getQteUomBaseStock(IDLigneEntree, IDLigne)
+
+        If qteDispo < delta Then
+            Throw New Exception(vbCrLf & "Bug CLigneDelivery.modify : somme des quantitées sorties (LGNS) > quantité reçues(LGNE). " & vbCrLf & "Informations: " & vbCrLf & "idlgne = " & Me.IDLigneEntree & vbCrLf & "qteUomBase(à sortir) = " & delta & vbCrLf & "qteDispo = " & qteDispo & vbCrLf)
+        End If
+
         ' The reservation is reduced only when the line moves from not shipped to selected without
         ' a discrepancy. For example, re-saving a line that is already shipped leaves RESESTOCK
         ' untouched.
@@ -491,14 +499,6 @@ Public Class CLigneDelivery
         If Not InspectionList Is Nothing Then
             IDInspectionList = InspectionList.IDInspectionList
             IDDiscrepancy = InspectionList.Discrepancy.IDDiscrepancy
-        End If
-
-        ' The quantity this line already took is added back, so the check compares the new
-        ' quantity against stock as if this line had not been taken out yet.
-        Dim qteDispo As Decimal = getQteUomBaseStock(IDLigneEntree, IDLigne)
-
-        If qteDispo < delta Then
-            Throw New Exception(vbCrLf & "Bug CLigneDelivery.modify : somme des quantitées sorties (LGNS) > quantité reçues(LGNE). " & vbCrLf & "Informations: " & vbCrLf & "idlgne = " & Me.IDLigneEntree & vbCrLf & "qteUomBase(à sortir) = " & delta & vbCrLf & "qteDispo = " & qteDispo & vbCrLf)
         End If
 
         sql = New Text.StringBuilder
@@ -567,7 +567,8 @@ Public Class CLigneDelivery
     Public Sub del(ByVal flagResa As Boolean)
         If flagResa = True Then
             Dim DejaSortie As Boolean
-            Dim ds As DataSet = dbAccess.executeRequeteSelect("SELECT LGNS.DISCREPANCY FROM LGNS WHERE IDLGNS = " & Me.IDLigne)
+            Dim ds As DataSet = dbAccess.executeRequeteSelect("SELECT LGNS.DISCREPANCY, LGNS.QTEUOMBASE FROM LGNS WHERE IDLGNS = " & Me.IDLigne)
+            Dim QteBase As Decimal = Converter.ConvertDBNull(ds.Tables(0).Rows(0).Item("QTEUOMBASE"), 0)
             ' Whether the line was shipped is taken from the Selection value in memory, not from
             ' the stored row.
             DejaSortie = Me.Selection = True AndAlso Not Converter.ConvertDBNull(ds.Tables(0).Rows(0).Item("DISCREPANCY"), False)
@@ -584,20 +585,20 @@ Public Class CLigneDelivery
 
                         If dbAccess.executeRequeteSelectUnique("SELECT 1 FROM RESESTOCK WHERE IDLGNE = " & Me.IDLigneEntree & " AND IDLGNCMDCLIENT = " & Me.IDLigneCmdClient) <> 1 Then
                             ' When no reservation row exists for this order line and incoming
-                            ' line, one is created with RANG 1. Otherwise QteExpediee is added to
+                            ' line, one is created with RANG 1. Otherwise the line's QTEUOMBASE is added to
                             ' the existing row.
-                            dbAccess.executeRequeteAction("INSERT INTO RESESTOCK(IDLGNCMDCLIENT, IDLGNE, QTEUOMBASE, RANG) VALUES(" & Me.IDLigneCmdClient & ", " & Me.IDLigneEntree & ", " & Me.QteExpediee & ", 1)")
+                            dbAccess.executeRequeteAction("INSERT INTO RESESTOCK(IDLGNCMDCLIENT, IDLGNE, QTEUOMBASE, RANG) VALUES(" & Me.IDLigneCmdClient & ", " & Me.IDLigneEntree & ", " & QteBase & ", 1)")
                         Else
-                            dbAccess.executeRequeteAction("UPDATE RESESTOCK SET QTEUOMBASE = QTEUOMBASE + " & Me.QteExpediee & " WHERE IDLGNCMDCLIENT = " & Me.IDLigneCmdClient & " AND IDLGNE = " & Me.IDLigneEntree)
+                            dbAccess.executeRequeteAction("UPDATE RESESTOCK SET QTEUOMBASE = QTEUOMBASE + " & QteBase & " WHERE IDLGNCMDCLIENT = " & Me.IDLigneCmdClient & " AND IDLGNE = " & Me.IDLigneEntree)
                         End If
                     End If
                 Case 2
                     If DejaSortie Then
 
                         If dbAccess.executeRequeteSelectUnique("SELECT 1 FROM RESESTOCK WHERE IDLGNE = " & Me.IDLigneEntree & " AND IDLGNCMDCLIENT = " & Me.IDLigneCmdClient) <> 1 Then
-                            dbAccess.executeRequeteAction("INSERT INTO RESESTOCK(IDLGNCMDCLIENT, IDLGNE, QTEUOMBASE, RANG) VALUES(" & Me.IDLigneCmdClient & ", " & Me.IDLigneEntree & ", " & Me.QteExpediee & ", 1)")
+                            dbAccess.executeRequeteAction("INSERT INTO RESESTOCK(IDLGNCMDCLIENT, IDLGNE, QTEUOMBASE, RANG) VALUES(" & Me.IDLigneCmdClient & ", " & Me.IDLigneEntree & ", " & QteBase & ", 1)")
                         Else
-                            dbAccess.executeRequeteAction("UPDATE RESESTOCK SET QTEUOMBASE = QTEUOMBASE + " & Me.QteExpediee & " WHERE IDLGNCMDCLIENT = " & Me.IDLigneCmdClient & " AND IDLGNE = " & Me.IDLigneEntree)
+                            dbAccess.executeRequeteAction("UPDATE RESESTOCK SET QTEUOMBASE = QTEUOMBASE + " & QteBase & " WHERE IDLGNCMDCLIENT = " & Me.IDLigneCmdClient & " AND IDLGNE = " & Me.IDLigneEntree)
                         End If
                     End If
             End Select
