@@ -1,4 +1,5 @@
 Imports System.Text
+Imports System.Globalization
 Imports DRADEREX_DBTools
 
 <Serializable()> _
@@ -332,16 +333,16 @@ Public Class CLignePO
             .Append(CConvert.ValueToDbString(Me.IDLigneReq)).Append(", ") _
             .Append(Me.IDDevise).Append(", ") _
             .Append(Me.IDIncoterm).Append(", ") _
-            .Append(Me.Qte).Append(", ") _
-            .Append(Me.MinQte).Append(", ") _
-            .Append(Me.MaxQte).Append(", ") _
-            .Append(Me.PrixUnitaire).Append(", ") _
+            .Append(Me.Qte.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append(Me.MinQte.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append(Me.MaxQte.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append(Me.PrixUnitaire.ToString(CultureInfo.InvariantCulture)).Append(", ") _
             .Append(Me.Rang).Append(", ") _
             .Append(Me.Delais).Append(", ") _
             .Append(Me.IDUOM).Append(", ") _
-            .Append(Me.MOQ).Append(", ") _
-            .Append(Me.MOV).Append(", ") _
-            .Append(Me.MLV).Append(", ") _
+            .Append(Me.MOQ.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append(Me.MOV.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append(Me.MLV.ToString(CultureInfo.InvariantCulture)).Append(", ") _
             .Append(Convert.ToSingle(Kit)).Append(", ") _
             .Append(Me.RangKitParent).Append(", ") _
             .Append(Me.Priorite).Append(", ") _
@@ -387,16 +388,16 @@ Public Class CLignePO
             .Append("IDCOND = ").Append(Me.IDCond).Append(", ") _
             .Append("IDDEVISE = ").Append(Me.IDDevise).Append(", ") _
             .Append("IDINCOTERM = ").Append(Me.IDIncoterm).Append(", ") _
-            .Append("QTE = ").Append(Me.Qte).Append(", ") _
-            .Append("BORNEMIN = ").Append(Me.MinQte).Append(", ") _
-            .Append("BORNEMAX = ").Append(Me.MaxQte).Append(", ") _
-            .Append("PRIXUNIT = ").Append(Me.PrixUnitaire).Append(", ") _
+            .Append("QTE = ").Append(Me.Qte.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append("BORNEMIN = ").Append(Me.MinQte.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append("BORNEMAX = ").Append(Me.MaxQte.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append("PRIXUNIT = ").Append(Me.PrixUnitaire.ToString(CultureInfo.InvariantCulture)).Append(", ") _
             .Append("RANG = ").Append(Me.Rang).Append(", ") _
             .Append("DELAIS = ").Append(Me.Delais).Append(", ") _
             .Append("IDUOM = ").Append(Me.IDUOM).Append(", ") _
-            .Append("MOQ = ").Append(Me.MOQ).Append(", ") _
-            .Append("MOV = ").Append(Me.MOV).Append(", ") _
-            .Append("MLV = ").Append(Me.MLV).Append(", ") _
+            .Append("MOQ = ").Append(Me.MOQ.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append("MOV = ").Append(Me.MOV.ToString(CultureInfo.InvariantCulture)).Append(", ") _
+            .Append("MLV = ").Append(Me.MLV.ToString(CultureInfo.InvariantCulture)).Append(", ") _
             .Append("KIT = ").Append(Convert.ToSingle(Kit)).Append(", ") _
             .Append("IDKITPARENT = ").Append(Me.RangKitParent).Append(", ") _
             .Append("IDREFPARENT = ").Append(Me.RangParent).Append(", ") _
@@ -461,7 +462,7 @@ Public Class CLignePO
                                                         " AND LGNDEVISFOUR.IDDEVISE <> 0")
 
 
-            If NbLigneDEvisCompleted = nbLigneDevisSelect Then
+            If nbLigneDevisSelect > 0 AndAlso NbLigneDEvisCompleted = nbLigneDevisSelect Then
                 'Toutes les lignes sont choisies et complètes
                 dbAccess.executeRequeteAction("UPDATE DEVISFOUR" & _
                                               " SET IDSTATUT = " & EStatutBR.Reçue & _
@@ -521,8 +522,8 @@ Public Class CLignePO
                 Me.StockUOM(i) = New CUOM
                 Me.StockUOM(i).IDUOM = Converter.ConvertDBNull(ds.Tables(0).Rows(i)("IDUOM"), 0)
                 Me.StockUOM(i).Divisible = Converter.ConvertDBNull(ds.Tables(0).Rows(i)("DIVISIBLE"), False)
-                Me.StockUOM(i).UOM = Converter.ConvertDBNull(ds.Tables(0).Rows(i)("LIBELLE"), False)
-                Me.StockUOM(i).Valeur = Converter.ConvertDBNull(ds.Tables(0).Rows(i)("VALEUR"), False)
+                Me.StockUOM(i).UOM = Converter.ConvertDBNull(ds.Tables(0).Rows(i)("LIBELLE"), "")
+                Me.StockUOM(i).Valeur = Converter.ConvertDBNull(ds.Tables(0).Rows(i)("VALEUR"), 0)
             Next
         End If
     End Sub
