@@ -1,5 +1,6 @@
 Imports DRADEREX_DBTools
 Imports System.Text
+Imports System.Globalization
 
 <Serializable()> _
 Public Class CLigneRFQ
@@ -118,7 +119,7 @@ Public Structure SCommentaire
                 UOM(i) = New CUOM
                 UOM(i).IDUOM = Converter.ConvertDBNull(dsUOM.Tables(0).Rows(i)("IDUOM"), 0)
                 UOM(i).Divisible = Converter.ConvertDBNull(dsUOM.Tables(0).Rows(i)("DIVISIBLE"), False)
-                UOM(i).UOM = Converter.ConvertDBNull(dsUOM.Tables(0).Rows(i)("LIBELLE"), False)
+                UOM(i).UOM = Converter.ConvertDBNull(dsUOM.Tables(0).Rows(i)("LIBELLE"), "")
                 UOM(i).Valeur = Converter.ConvertDBNull(dsUOM.Tables(0).Rows(i)("VALEUR"), False)
             Next
 
@@ -216,14 +217,14 @@ Public Structure SCommentaire
         StringBuilder.Append(IDLignePO).Append(", ")
         StringBuilder.Append(IDDevise).Append(", ")
         StringBuilder.Append(IDFournisseur).Append(", ")
-        StringBuilder.Append(Qte).Append(", ")
-        StringBuilder.Append(MinQte).Append(", ")
-        StringBuilder.Append(MaxQte).Append(", ")
-        StringBuilder.Append(PrixUnitaire).Append(", ")
+        StringBuilder.Append(Qte.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append(MinQte.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append(MaxQte.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append(PrixUnitaire.ToString(CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append(Rang).Append(", ")
         StringBuilder.Append(Delais).Append(", ")
         StringBuilder.Append(IDUOM).Append(", ")
-        StringBuilder.Append(MOQ).Append(", ")
+        StringBuilder.Append(MOQ.ToString(CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append(Convert.ToSingle(Kit)).Append(", ")
         StringBuilder.Append(RangKitParent).Append(", ")
         StringBuilder.Append(IDUser).Append(", """)
@@ -253,14 +254,14 @@ Public Structure SCommentaire
         StringBuilder.Append("IDCOND = ").Append(IDCond).Append(", ")
         StringBuilder.Append("IDDEVISE = ").Append(IDDevise).Append(", ")
         StringBuilder.Append("IDFOUR = ").Append(IDFournisseur).Append(", ")
-        StringBuilder.Append("QTE = ").Append(Qte).Append(", ")
-        StringBuilder.Append("BORNEMIN = ").Append(MinQte).Append(", ")
-        StringBuilder.Append("BORNEMAX = ").Append(MaxQte).Append(", ")
-        StringBuilder.Append("PRIXUNIT = ").Append(PrixUnitaire).Append(", ")
+        StringBuilder.Append("QTE = ").Append(Qte.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append("BORNEMIN = ").Append(MinQte.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append("BORNEMAX = ").Append(MaxQte.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append("PRIXUNIT = ").Append(PrixUnitaire.ToString(CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append("RANG = ").Append(Rang).Append(", ")
         StringBuilder.Append("DELAIS = ").Append(Delais).Append(", ")
         StringBuilder.Append("IDUOM = ").Append(IDUOM).Append(", ")
-        StringBuilder.Append("MOQ = ").Append(MOQ).Append(", ")
+        StringBuilder.Append("MOQ = ").Append(MOQ.ToString(CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append("KIT = ").Append(Convert.ToSingle(Kit)).Append(", ")
         StringBuilder.Append("IDKITPARENT = ").Append(RangKitParent).Append(", ")
         StringBuilder.Append("IDREFPARENT = ").Append(RangParent).Append(", ")
