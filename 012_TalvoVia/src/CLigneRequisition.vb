@@ -222,7 +222,11 @@ Public Class CLigneRequisition
 
             If QResActuelleUOMRef < QteDeliveredUOMRef Then
                 Dim QReservOK As Decimal = QteDeliveredUOMRef
-                Qte = QReservOK * (Qte / QResActuelleUOMRef)
+                If QResActuelleUOMRef = 0 Then
+                    Qte = Tool.ConvertQteUOMOther(QReservOK, IDPN, IDUOMVente)
+                Else
+                    Qte = QReservOK * (Qte / QResActuelleUOMRef)
+                End If
                 If Qte > 0 Then
                     Tool.setAccesBD(dbAccess)
                     QResActuelleUOMRef = Tool.ConvertQteUOMRef(Qte, IDPN, IDUOMVente)
@@ -285,7 +289,11 @@ Public Class CLigneRequisition
         StringBuilder.Append("AGENT = ").Append(CommAgent).Append(", ")
         StringBuilder.Append("KIT = ").Append(Convert.ToSingle(Kit)).Append(", ")
         StringBuilder.Append("IDKITPARENT = ").Append(RangKitParent).Append(", ")
-        StringBuilder.Append("IDREFPARENT = ").Append(RangParent).Append(", ")
+        If RangParent = 0 Then
+            StringBuilder.Append("IDREFPARENT = null, ")
+        Else
+            StringBuilder.Append("IDREFPARENT = ").Append(RangParent).Append(", ")
+        End If
         StringBuilder.Append("ITEM = ").Append(m_Item).Append(", ")
         StringBuilder.Append("IDKIT_WORKORDER = ").Append(CConvert.ValueToDbString(IDKIT_WorkOrder)).Append(", ")
         StringBuilder.Append("DROPSHIPMENT = ").Append(Convert.ToSingle(DropShipment)).Append(", ")
@@ -324,7 +332,7 @@ Public Class CLigneRequisition
         Qte = QUANTITE
         PrixUnitaireAchat = Ligne.PrixUnitaireAchat
         PrixUnitaireVente = Ligne.PrixUnitaireVente
-        PrixUnitaireRemise = Ligne.PrixUnitaireVente * (1 - RemiseClientAuto)
+        PrixUnitaireRemise = Ligne.PrixUnitaireVente * (1 - RemiseClientAuto / 100D)
         MaxQte = Ligne.MaxQte
         MinQte = Ligne.MinQte
         MOQAchat = Ligne.MOQAchat
