@@ -18,7 +18,7 @@ Public Class CMailer
 
     Public Shared Sub openMailClient(subject As String)
         Try
-            Process.Start("mailto:contact@mailhost.example?subject=" & subject)
+            Process.Start("mailto:contact@mailhost.example?subject=" & Uri.EscapeDataString(subject))
         Catch ex As Exception
 
         End Try
@@ -28,9 +28,11 @@ Public Class CMailer
         Try
 
             Dim mailFrom As String = "SPMserver-" & My.Computer.Name & "@mailhost.example"
-            Dim mail As New MailMessage(mailFrom, MailTo, subject, message)
-            Dim client As New SmtpClient(getSMTPHost)
-            client.Send(mail)
+            Using mail As New MailMessage(mailFrom, MailTo, subject, message)
+                Using client As New SmtpClient(getSMTPHost)
+                    client.Send(mail)
+                End Using
+            End Using
         Catch ex As Exception
         End Try
     End Sub
