@@ -441,7 +441,7 @@ Imports PeldeRex
         Dim diclgnecertif As New Dictionary(Of Integer, CCert)
         For Each r As DataRow In ds.Tables(0).Rows
             Dim idlgnecertif As Integer = CInt(r("idlgnecertif"))
-            If idlgnecertif = 0 Then
+            If idlgnecertif = 0 OrElse diclgnecertif.ContainsKey(idlgnecertif) Then
                 Continue For
             End If
             Dim certifLgne As New CCertif_lgne(dbAccess)
@@ -748,16 +748,16 @@ Imports PeldeRex
         If PN = "" Then
             PN = CStr(dbAccess.executeRequeteSelectUnique("select pn from ref where idref = " & IDRef))
         End If
-        Try
-            fm.deleteFolder(PN)
-        Catch ex As DirectoryNotFoundException
-
-        End Try
         Tool.setAccesBD(dbAccess)
         usage = Tool.DejaUtilise(Me.IDRef, "REF")
         If usage.Count > 0 Then
             ret = usage
         Else
+            Try
+                fm.deleteFolder(PN)
+            Catch ex As DirectoryNotFoundException
+
+            End Try
             Me.StringBuilder = New StringBuilder()
             Me.StringBuilder.Append("DELETE FROM REFEFFECTIVITE WHERE REFEFFECTIVITE.IDREF = ").Append(Me.IDRef)
             dbAccess.executeRequeteAction(Me.StringBuilder.ToString)
