@@ -1,5 +1,6 @@
 Imports DRADEREX_DBTools
 Imports System.Text
+Imports System.Globalization
 
 <Serializable()> _
 Public Class CPackage
@@ -63,13 +64,13 @@ Public Class CPackage
         stringBuilder.Append("INSERT INTO COLIS(IDCOLIS, NUMERO, LONGUEUR, LARGEUR, HAUTEUR, IDUNITEDIM, POIDS, IDUNITEPOIDS, PRIXTRANSPORT, IDDEVISE, COMMENTAIRE, [USER], DATE) VALUES(")
         stringBuilder.Append(IDColis).Append(", ")
         stringBuilder.Append(Numero).Append(", ")
-        stringBuilder.Append(Longueur).Append(", ")
-        stringBuilder.Append(Largeur).Append(", ")
-        stringBuilder.Append(Hauteur).Append(", ")
+        stringBuilder.Append(Longueur.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        stringBuilder.Append(Largeur.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        stringBuilder.Append(Hauteur.ToString(CultureInfo.InvariantCulture)).Append(", ")
         stringBuilder.Append(IDUniteDimension).Append(", ")
-        stringBuilder.Append(Poids).Append(", ")
+        stringBuilder.Append(Poids.ToString(CultureInfo.InvariantCulture)).Append(", ")
         stringBuilder.Append(IDUnitePoids).Append(", ")
-        stringBuilder.Append(PrixTransporteur).Append(", ")
+        stringBuilder.Append(PrixTransporteur.ToString(CultureInfo.InvariantCulture)).Append(", ")
         stringBuilder.Append(IDDevise).Append(", """)
         stringBuilder.Append(Replace(Commentaire, """", """""")).Append(""", ")
         stringBuilder.Append(IDUser).Append(", """)
@@ -84,13 +85,13 @@ Public Class CPackage
 
         stringBuilder.Append("UPDATE COLIS SET ")
         stringBuilder.Append("NUMERO = ").Append(Numero).Append(", ")
-        stringBuilder.Append("LONGUEUR = ").Append(Longueur).Append(", ")
-        stringBuilder.Append("LARGEUR = ").Append(Largeur).Append(", ")
-        stringBuilder.Append("HAUTEUR = ").Append(Hauteur).Append(", ")
+        stringBuilder.Append("LONGUEUR = ").Append(Longueur.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        stringBuilder.Append("LARGEUR = ").Append(Largeur.ToString(CultureInfo.InvariantCulture)).Append(", ")
+        stringBuilder.Append("HAUTEUR = ").Append(Hauteur.ToString(CultureInfo.InvariantCulture)).Append(", ")
         stringBuilder.Append("IDUNITEDIM = ").Append(IDUniteDimension).Append(", ")
-        stringBuilder.Append("POIDS = ").Append(Poids).Append(", ")
+        stringBuilder.Append("POIDS = ").Append(Poids.ToString(CultureInfo.InvariantCulture)).Append(", ")
         stringBuilder.Append("IDUNITEPOIDS = ").Append(IDUnitePoids).Append(", ")
-        stringBuilder.Append("PRIXTRANSPORT = ").Append(PrixTransporteur).Append(", ")
+        stringBuilder.Append("PRIXTRANSPORT = ").Append(PrixTransporteur.ToString(CultureInfo.InvariantCulture)).Append(", ")
         stringBuilder.Append("IDDEVISE = ").Append(IDDevise).Append(", ")
         stringBuilder.Append("COMMENTAIRE = """).Append(Replace(Commentaire, """", """""")).Append(""", ")
         stringBuilder.Append("[USER] = ").Append(IDUser).Append(", ")
