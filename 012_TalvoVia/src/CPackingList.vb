@@ -115,7 +115,7 @@ Public Class CPackingList
                 "" & iduom & ", getdate(), '" & Replace(contrat, "'", "''") & "', '" & Replace(newNumDoc, "'", "''") & "', 1, " & idUser & ", getdate())"
 
         m_dba.executeRequeteAction(sqlQuery, -1)
-        sqlQuery = "select max(id) from packinglist"
+        sqlQuery = "select @@identity"
         idPkg = m_dba.executeRequeteSelectUnique(sqlQuery, -1)
 
         sqlQuery = "update exp set idpackinglist = " & idPkg & " where idexp = " & idDN
@@ -164,16 +164,16 @@ Public Class CPackingList
                 dra = dtsAddress.TBL_InfoLivraison.NewTBL_InfoLivraisonRow
 
                 With dsAddr.Tables(0).Rows(0)
-                    dra.NOMSITE = .Item("lnomsite")
-                    dra.ADRESSE1 = .Item("ladresse1")
-                    dra.ADRESSE2 = .Item("ladresse2")
-                    dra.ADRESSE3 = .Item("ladresse3")
-                    dra.ZC = .Item("lzc")
-                    dra.VILLE = .Item("lville")
-                    dra.ETAT = .Item("letat")
-                    dra.IDPAYS = .Item("lidpays")
-                    dra.TEL = .Item("ltel")
-                    dra.FAX = .Item("lfax")
+                    dra.Item("NOMSITE") = .Item("lnomsite")
+                    dra.Item("ADRESSE1") = .Item("ladresse1")
+                    dra.Item("ADRESSE2") = .Item("ladresse2")
+                    dra.Item("ADRESSE3") = .Item("ladresse3")
+                    dra.Item("ZC") = .Item("lzc")
+                    dra.Item("VILLE") = .Item("lville")
+                    dra.Item("ETAT") = .Item("letat")
+                    dra.Item("IDPAYS") = .Item("lidpays")
+                    dra.Item("TEL") = .Item("ltel")
+                    dra.Item("FAX") = .Item("lfax")
                     dtsAddress.TBL_InfoLivraison.AddTBL_InfoLivraisonRow(dra)
                 End With
             ElseIf .Item("idrep_cmdclient") > 0 Then
@@ -334,13 +334,13 @@ Public Class CPackingList
                 If dr.IsPOIDSNETNull Then
                     sqlQuery &= "null, "
                 Else
-                    sqlQuery &= dr.POIDSNET & ", "
+                    sqlQuery &= dr.POIDSNET.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", "
                 End If
                 sqlQuery &= "poidsnettotal = "
                 If dr.IsPOIDSNETTOTALNull Then
                     sqlQuery &= "null "
                 Else
-                    sqlQuery &= dr.POIDSNETTOTAL & " "
+                    sqlQuery &= dr.POIDSNETTOTAL.ToString(System.Globalization.CultureInfo.InvariantCulture) & " "
                 End If
                 sqlQuery &= "where idlgnexpclient = " & dr.IDLGNEXPCLIENT
                 m_dba.executeRequeteAction(sqlQuery, -1)
