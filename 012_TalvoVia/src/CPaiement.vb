@@ -38,12 +38,12 @@ Public Class CPaiement
                                       IDFacture & ", " & _
                                       IDModePaiement & ", """ & _
                                       DatePaiement & """, " & _
-                                      Montant & ", """ & _
+                                      Montant.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", """ & _
                                       EscapeText(Remarque) & """, """ & _
                                       EscapeText(Reference) & """, """ & _
                                       EscapeText(Banque) & """, """ & _
                                       EscapeText(Compte) & """, " & _
-                                      Taux & ", " & _
+                                      Taux.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                       IDUser & ", """ & _
                                       Date.Now.ToString & """)", -1)
     End Sub
@@ -56,12 +56,12 @@ Public Class CPaiement
         dbAccess.executeRequeteAction("UPDATE PAIEMENT SET " & _
                                       "IDMODEPAIEMENT = " & IDModePaiement & ", " & _
                                       "DATEPAIEMENT = """ & DatePaiement & """, " & _
-                                      "MONTANT = " & Montant & ", " & _
+                                      "MONTANT = " & Montant.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                       "REMARQUE = """ & EscapeText(Remarque) & """, " & _
                                       "REFERENCE = """ & EscapeText(Reference) & """, " & _
                                       "BANQUE = """ & EscapeText(Banque) & """, " & _
                                       "COMPTE = """ & EscapeText(Compte) & """, " & _
-                                      "TAUX = " & Taux & ", " & _
+                                      "TAUX = " & Taux.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                       "[USER] = " & IDUser & ", " & _
                                       "DATE = """ & Date.Now.ToString & """ " & _
                                       "WHERE IDPAIEMENT = " & IDPaiement, -1)
