@@ -54,7 +54,7 @@ Public Class CPotentiel
         StringBuilder.Append(IDTypeActionMaintenance).Append(", ")
         StringBuilder.Append(IDRef).Append(", """)
         StringBuilder.Append(Type).Append(""", ")
-        StringBuilder.Append(Valeur).Append(", ")
+        StringBuilder.Append(Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append(IDUser).Append(", """)
         StringBuilder.Append(Date.Now).Append(""")")
         dbAccess.executeRequeteAction(StringBuilder.ToString, -1)
@@ -74,7 +74,7 @@ Public Class CPotentiel
         StringBuilder = New System.Text.StringBuilder
         StringBuilder.Append("UPDATE POTAUTO SET IDTYPEACTIONMAINT = ").Append(IDTypeActionMaintenance).Append(", ")
         StringBuilder.Append("TYPE = """).Append(Type).Append(""", ")
-        StringBuilder.Append("VALEUR = ").Append(Valeur).Append(", ")
+        StringBuilder.Append("VALEUR = ").Append(Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append("[USER] = ").Append(IDUser).Append(", ")
         StringBuilder.Append("DATE = """).Append(Date.Now).Append(""" ")
         StringBuilder.Append("WHERE POTAUTO.IDPOTAUTO = ").Append(IDPot)
