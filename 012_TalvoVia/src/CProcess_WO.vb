@@ -18,8 +18,9 @@
         'la gestion de l'annulation de la suppresion des dns crées pour ce dvis (mais pas encore transférés)
         dtsExp = m_dba.executeRequeteSelect("select idexp from exp where idkit_workorder = " & MyBase.m_idBaseDoc, -1)
 
-        ' Receptions are only read when delivery notes exist; otherwise the work order step stays
-        ' alone.
+        ' Receptions are read whether or not delivery notes exist; they follow the delivery notes
+        ' on the same counter.
+        i = 2
         If dtsExp.Tables(0).Rows.Count = 0 Then
         Else
             ' Position 1 belongs to the work order; delivery notes start at 2 and receptions
@@ -30,14 +31,14 @@
                 i = i + 1
             Next
             dtsExp = Nothing
-
-            'la gestion de l'annulation de la suppresion des recep crées pour ce dvis (mais pas encore transférés)
-            dtsRecep = m_dba.executeRequeteSelect("select idrece from rece where idkit_workorder = " & MyBase.m_idBaseDoc, -1)
-            For Each r As DataRow In dtsRecep.Tables(0).Rows
-                AddDocument(New CDeleteDoc_RF(CInt(r("idrece")), Me.m_dba, i)).Load()
-                i = i + 1
-            Next
         End If
+
+        'la gestion de l'annulation de la suppresion des recep crées pour ce dvis (mais pas encore transférés)
+        dtsRecep = m_dba.executeRequeteSelect("select idrece from rece where idkit_workorder = " & MyBase.m_idBaseDoc, -1)
+        For Each r As DataRow In dtsRecep.Tables(0).Rows
+            AddDocument(New CDeleteDoc_RF(CInt(r("idrece")), Me.m_dba, i)).Load()
+            i = i + 1
+        Next
 
     End Sub
 
