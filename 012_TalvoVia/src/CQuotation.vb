@@ -374,6 +374,11 @@ Public Class CQuotation
         docTypeReq.setDBAccess(dbAccess)
         req.Numero = docTypeReq.getNextDocNumber(req.IDFormat, False)
         copyLineToReq(req)
+        If Not CopyLineComment AndAlso Not req.Lignes Is Nothing Then
+            For Each ligneSansCom As CLigneRequisition In req.Lignes
+                ligneSansCom.Commentaires = Nothing
+            Next
+        End If
 
         req.setAccesBD(dbAccess)
         System.Diagnostics.Debug.WriteLine("avant req.savenew : " & (Environment.TickCount - t))
@@ -540,9 +545,9 @@ Public Class CQuotation
             Next
         End If
 
-        Dim lstRequi As List(Of CLigneRequisition) = Requisition.Lignes.ToList
+        Dim lstRequi As List(Of CLigneRequisition) = If(Requisition.Lignes Is Nothing, New List(Of CLigneRequisition), Requisition.Lignes.ToList)
         Dim lstLigneToRemove As New List(Of CLigneRequisition)
-        For i As Integer = 0 To Requisition.Lignes.ToArray.Count - 1
+        For i As Integer = 0 To lstRequi.Count - 1
             Dim ligneReq As CLigneRequisition = Requisition.Lignes(i)
             ' An alternate line is dropped when no selected line names its rank as parent. Every
             ' later line moves up one rank, and its RangParent is also lowered by one when above
@@ -584,7 +589,7 @@ Public Class CQuotation
         End If
         ' The dropped alternates leave Requisition.Lignes only here, after the kit ranks above
         ' were remapped.
-        Requisition.Lignes = lstRequi.ToArray
+        If Not Requisition.Lignes Is Nothing Then Requisition.Lignes = lstRequi.ToArray
 
 
         ' statQuoSet turns False as soon as one top-level line (RangParent = 0) was not ready;
@@ -608,6 +613,8 @@ Public Class CQuotation
         Dim Quotations(IDQuotation.GetUpperBound(0)) As CQuotation
         For i = 0 To Quotations.GetUpperBound(0)
             Quotations(i) = New CQuotation
+            Quotations(i).IDDevis = IDQuotation(i)
+            Quotations(i).setAccesBD(dbAccess)
             Quotations(i).getGeneralInfos("QUOTATION_PN", IDUser)
             If CopyContact = True Then Quotations(i).getInfosContact("QUOTATION_CONTACT", IDUser)
         Next
@@ -637,7 +644,11 @@ Public Class CQuotation
                 If req.Commentaire <> "" Then req.Commentaire &= vbNewLine
                 req.Commentaire &= Quotations(j).Commentaire
             End If
-            Quotations(j).Contact.CopyTo(req.Contact, req.Contact.GetUpperBound(0) + 1)
+            If Not Quotations(j).Contact Is Nothing Then
+                Dim debutContact As Integer = If(req.Contact Is Nothing, 0, req.Contact.Length)
+                ReDim Preserve req.Contact(debutContact + Quotations(j).Contact.Length - 1)
+                Quotations(j).Contact.CopyTo(req.Contact, debutContact)
+            End If
         Next
         If Not req.Contact Is Nothing Then
             For j = 0 To req.Contact.GetUpperBound(0)
@@ -765,12 +776,14 @@ Public Class CQuotation
 
             'Gestion rang kit parent, suite à l'enlèvement des lignes
             Dim indiceListe As Integer
-            For indiceListe = 0 To req.Lignes.GetUpperBound(0)
+            If Not req.Lignes Is Nothing Then
+                For indiceListe = (req.Lignes.Length - aRangsDevisQuelignesOK.Count) To req.Lignes.GetUpperBound(0)
 
-                If req.Lignes(indiceListe).RangKitParent <> 0 Then
-                    req.Lignes(indiceListe).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(req.Lignes(indiceListe).RangKitParent)))
-                End If
-            Next
+                    If req.Lignes(indiceListe).RangKitParent <> 0 Then
+                        req.Lignes(indiceListe).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(req.Lignes(indiceListe).RangKitParent)))
+                    End If
+                Next
+            End If
             ' The same status rule as in copyLineToReq, applied to each quotation separately.
             If statQuoSet = True Then
                 dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & 6 & " WHERE IDDEVISCLIENT = " & Quotations(i).IDDevis, -1)
