@@ -48,7 +48,7 @@ Imports System.Data
     ''' </summary>
     Private StatutMAJ As Boolean
     ''' <summary>
-    ''' The principal's site, set by toPO and also read by getPrintInfos.
+    ''' The principal's site, set by toPO.
     ''' </summary>
     Private IDSite As Integer
 
@@ -160,8 +160,8 @@ Imports System.Data
             Me.Commentaire = CStr(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("COMMENTAIRE"), ""))
             Me.RefFournisseur = CStr(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("REFFOUR"), ""))
 
-            Me.DateDevis = CDate(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("DATEDEVIS"), 0))
-            Me.DeadLine = CDate(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("DEADLINE"), 0))
+            Me.DateDevis = CDate(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("DATEDEVIS"), Date.MinValue))
+            Me.DeadLine = CDate(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("DEADLINE"), Date.MinValue))
 
             Me.Banette = CStr(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("LIBELLE"), ""))
             Me.DescriptionBanette = CStr(Converter.ConvertDBNull(dst.Tables(0).Rows(0).Item("DESCRIPTION"), ""))
@@ -357,7 +357,7 @@ Imports System.Data
         ' Runs after the DEVISFOUR insert, since each inserted contact row carries Me.IDRFQ.
         Me.EnregistreContacts(IDUser)
 
-        EnregistreInfosEnvoi(Me.InfosEnvoi, IDDevis)
+        EnregistreInfosEnvoi(Me.InfosEnvoi, Me.IDRFQ)
 
         Return Me.IDRFQ
     End Function
@@ -412,7 +412,7 @@ Imports System.Data
 
         Me.EnregistreContacts(IDUser)
 
-        EnregistreInfosEnvoi(Me.InfosEnvoi, IDDevis)
+        EnregistreInfosEnvoi(Me.InfosEnvoi, Me.IDRFQ)
 
     End Sub
 
@@ -447,14 +447,14 @@ Imports System.Data
             "LGNDEVISFOUR ON DEVISFOURPRINCIPAL.IDDEVISFOURPRINCIPAL = LGNDEVISFOUR.IDDEVISFOUR " & _
             "WHERE DEVISFOUR.IDDEVISFOUR = " & Me.IDRFQ)
 
-            ' Builds a parenthesised list of the RANG of every row. Example: ranks 1, 2 and 4 give
-            ' "(1, 2, 4)".
+            ' Builds a parenthesised list of the IDLGNDEVISFOUR of every row. Example: IDs 1, 2
+            ' and 4 give "(1, 2, 4)".
             CodeLigne = New StringBuilder
             If dst.Tables(0).Rows.Count > 0 Then
-                CodeLigne.Append("(").Append(dst.Tables(0).Rows(0).Item("RANG"))
+                CodeLigne.Append("(").Append(dst.Tables(0).Rows(0).Item("IDLGNDEVISFOUR"))
                 Dim i As Integer
                 For i = 1 To dst.Tables(0).Rows.Count - 1
-                    CodeLigne.Append(", ").Append(dst.Tables(0).Rows(i).Item("RANG"))
+                    CodeLigne.Append(", ").Append(dst.Tables(0).Rows(i).Item("IDLGNDEVISFOUR"))
                 Next i
                 CodeLigne.Append(")")
             End If
@@ -500,6 +500,12 @@ Imports System.Data
                         dbAccess.executeRequeteAction("UPDATE LGNDEVISFOUR SET IDREFPARENT = IDREFPARENT - 1 " & _
                         "WHERE IDREFPARENT > " & dst.Tables(0).Rows(j).Item("RANG") & _
                         " AND IDLGNDEVISFOUR IN " & CodeLigne.ToString)
+                        Dim RangSuppr As Integer = CInt(dst.Tables(0).Rows(j).Item("RANG"))
+                        For k = 0 To dst.Tables(0).Rows.Count - 1
+                            If Not IsDBNull(dst.Tables(0).Rows(k).Item("RANG")) AndAlso CInt(dst.Tables(0).Rows(k).Item("RANG")) > RangSuppr Then
+                                dst.Tables(0).Rows(k).Item("RANG") = CInt(dst.Tables(0).Rows(k).Item("RANG")) - 1
+                            End If
+                        Next
                     Else
                         dbAccess.executeRequeteAction("UPDATE LGNDEVISFOUR SET " & _
                         "IDCOND = NULL, IDDEVISE = NULL, QTE = NULL, PRIXUNIT = NULL, IDUOM = NULL, " & _
@@ -1364,7 +1370,7 @@ Imports System.Data
                     'rang
                     po.Lignes(po.Lignes.GetUpperBound(0)).Rang = NewRang
                     'rang du parent
-                    po.Lignes(po.Lignes.GetUpperBound(0)).RangParent = RangLigneModifie
+                    po.Lignes(po.Lignes.GetUpperBound(0)).RangParent = If(Me.Lignes(ClientLign).RangParent = 0, 0, RangLigneModifie)
 
                     ' Lines for the RFQ's own site keep the link to the RFQ line. For another
                     ' site, the RFQ site is recorded as the destination instead.
@@ -1434,6 +1440,7 @@ Imports System.Data
                 End If
                 ' RangMaxPN must start at 0 for the next line's search.
                 RangMaxPN = 0
+                NoPNTrouve = False
             Next ClientLign
 
             ' Drops the untouched existing lines from the returned PO, highest index first, so
@@ -2083,7 +2090,7 @@ Imports System.Data
                                         KitTablo.Append(cpt.Item("VALEURLIBELLE") & ", ")
                                     Next
                                 End If
-                                If KitTablo.ToString <> "" Then
+                                If KitTablo.ToString.EndsWith(", ") Then
                                     KitTablo.Remove(Len(KitTablo.ToString) - 2, 2)
                                     KitTablo.Append(")")
                                 End If
@@ -2155,9 +2162,9 @@ Imports System.Data
             ds.Tables.Add(dtCarac)
             ds.Tables.Add(dtInfosfourn)
             'ajout des infos site
-            Dim dtsite As DTS_Infossite_Print = CSite.getInfosPrint(dbAccess, IDSite)
-            ' Uses the field Me.IDSite, which only toPO assigns, so it is 0 on an object that
-            ' never ran toPO. Copied under the same one-DataSet-per-table rule.
+            Dim dtsite As DTS_Infossite_Print = CSite.getInfosPrint(dbAccess, IDsitetemp)
+            ' Uses the site of the principal read from the rows above. Copied under the same
+            ' one-DataSet-per-table rule.
             ds.Tables.Add(dtsite.TBL_INFOSSITE_PRINT.Copy)
         End If
 
