@@ -808,7 +808,6 @@ Imports TalvoVia.KIT
                     .QteCommandee = nbKitToReceive
                 End If
                 .QteRestante = nbKitToReceive
-                .QteCommandee = nbKitToReceive
                 .PrixUnitaire = workorder.CMD.UNITPRICE
                 ' SN and BN come from the kit at the same position as the quantity, so kits must
                 ' keep the order used in the split above.
@@ -1054,7 +1053,7 @@ Imports TalvoVia.KIT
                     Lignes(iLigne).IDLigne = IDLigneLgne
                     Lignes(iLigne).idManufacturer = Converter.ConvertDBNull(dsInfosLigne.Tables(0).Rows(i).Item("IDfabricant"), 0)
 
-                    Lignes(iLigne).flagRece = Lignes(iLigne).IDPN = Converter.ConvertDBNull(dsInfosLigne.Tables(0).Rows(i).Item("RECE"), False)
+                    Lignes(iLigne).flagRece = Converter.ConvertDBNull(dsInfosLigne.Tables(0).Rows(i).Item("RECE"), False)
                     Lignes(iLigne).IDPN = Converter.ConvertDBNull(dsInfosLigne.Tables(0).Rows(i).Item("IDREFRECE"), 0)
                     Lignes(iLigne).Rang = Converter.ConvertDBNull(dsInfosLigne.Tables(0).Rows(i).Item("RANGRECE"), 0)
                     Lignes(iLigne).RangParent = Converter.ConvertDBNull(dsInfosLigne.Tables(0).Rows(i).Item("RANGPARENTRECE"), 0)
@@ -1881,6 +1880,7 @@ Imports TalvoVia.KIT
         idlgneToDelete = idlgneToDelete.Remove(idlgneToDelete.LastIndexOf(", "), 2)
 
         req = "delete from resestock where idlgne in (" & idlgneToDelete & ")"
+        dbAccess.executeRequeteAction(req)
 
         ' The remaining requisition quantity is spread over the lines in order, and each line
         ' reserves at most its QteRecue. Example: 5 left and two lines of 3 reserve 3, then 2. The
@@ -2736,13 +2736,13 @@ Imports TalvoVia.KIT
     ''' query row.
     ''' </summary>
     Private Sub CreateLineFromDNline(ByRef ligneDN As CLigneDelivery, ByRef ligneTemp As clgnDNToRF)
+        If ligneDN.IDPN = 0 Then Exit Sub
         If Lignes Is Nothing Then
             ReDim Lignes(0)
         Else
             ReDim Preserve Lignes(Lignes.GetUpperBound(0) + 1)
         End If
         Dim index As Integer = Lignes.GetUpperBound(0)
-        If ligneDN.IDPN = 0 Then Exit Sub
 
         Lignes(index) = New CLigneReceipt
         Dim IDLigneLgne As Integer
