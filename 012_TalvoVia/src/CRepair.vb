@@ -353,8 +353,8 @@ Imports TalvoVia.delegates
         If Me.IDDocument <> 0 Then
             For Each Line As DTS_CoordLivraison.TBL_InfoLivraisonRow In m_dtsAddressRepair.TBL_InfoLivraison.Rows
                 If Not Line.IsIDPAYSNull Then
-                    ' Only an IDPAYS of exactly 0 becomes null here; -1 is kept as it is.
-                    If Line.IDPAYS = 0 Then
+                    ' An IDPAYS of zero or below is stored as null, so -1 and 0 both become null.
+                    If Line.IDPAYS <= 0 Then
                         Line.SetIDPAYSNull()
                     End If
                 End If
@@ -609,6 +609,9 @@ Imports TalvoVia.delegates
         If Not isModified And Not m_dtsTransitaire Is Nothing Then
             isModified = m_dtsTransitaire.GetChanges Is Nothing = False
         End If
+        If Not isModified And Not m_dtsAddressRepair Is Nothing Then
+            isModified = m_dtsAddressRepair.GetChanges Is Nothing = False
+        End If
 
         If Not isModified Then
             ' m_fraisManager is not null-checked here, unlike the datasets.
@@ -637,6 +640,8 @@ Imports TalvoVia.delegates
         If Not AddressDelivery Is Nothing Then AddressDelivery.AcceptChanges()
         If Not AddressInvoice Is Nothing Then AddressInvoice.AcceptChanges()
         If Not Transitaire Is Nothing Then Transitaire.AcceptChanges()
+        If Not AddressRepair Is Nothing Then AddressRepair.AcceptChanges()
+        If Not InfosEnvoi Is Nothing Then InfosEnvoi.AcceptChanges()
         ' Throws when isModified still finds changes after the accepts above, for example from a
         ' part not accepted here.
         If isModified() Then Throw New Exception("CRepair.acceptChanges : isModified = true")
@@ -663,6 +668,7 @@ Imports TalvoVia.delegates
         If Not AddressDelivery Is Nothing Then AddressDelivery.AcceptChanges()
         If Not AddressInvoice Is Nothing Then AddressInvoice.AcceptChanges()
         If Not Transitaire Is Nothing Then Transitaire.AcceptChanges()
+        If Not AddressRepair Is Nothing Then AddressRepair.AcceptChanges()
         If Not InfosEnvoi Is Nothing Then InfosEnvoi.AcceptChanges()
     End Sub
 #End Region
