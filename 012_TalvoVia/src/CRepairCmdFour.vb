@@ -61,13 +61,16 @@ Public Class CRepairCmdFour
         Dim dsFormats As DataSet
 
         m_dbAccess.openBase()
-        DocTypeManager.setDBAccess(m_dbAccess)
-        dsFormats = DocTypeManager.getFormatSubTypeDoc("ORD", "BD_RepairRO", idsite)
-        ' The first format row for the site is used. A site with no format raises an error before
-        ' any number is assigned.
-        CMD.IDFORMAT = dsFormats.Tables(0).Rows(0)("IDFORMAT")
-        CMD.NUMDOC = DocTypeManager.getNextDocNumber(CMD.IDFORMAT, False)
-        m_dbAccess.closeBase()
+        Try
+            DocTypeManager.setDBAccess(m_dbAccess)
+            dsFormats = DocTypeManager.getFormatSubTypeDoc("ORD", "BD_RepairRO", idsite)
+            ' The first format row for the site is used. A site with no format raises an error before
+            ' any number is assigned.
+            CMD.IDFORMAT = dsFormats.Tables(0).Rows(0)("IDFORMAT")
+            CMD.NUMDOC = DocTypeManager.getNextDocNumber(CMD.IDFORMAT, False)
+        Finally
+            m_dbAccess.closeBase()
+        End Try
     End Sub
 
     Protected Overrides Property IDCMD() As Integer
@@ -114,6 +117,7 @@ Public Class CRepairCmdFour
             ' least one row is found, so it can stay Nothing.
             Dim dslgne As DataSet = m_dbAccess.executeRequeteSelect("select idlgne from VREP_REPAIRORDERINFOS_STOCK_PLUSENVOIS where idrep_lgncmdfour = " & DirectCast(Ligne.TBL_REP_LGNCMDFOUR.Rows(0), DTS_rep_lgncmdfour.TBL_REP_LGNCMDFOURRow).ID, -1)
 
+            m_idsLgne = Nothing
             For Each rowlgne In dslgne.Tables(0).Rows()
                 If m_idsLgne Is Nothing Then
                     m_idsLgne = New ArrayList
@@ -285,7 +289,7 @@ Public Class CRepairCmdFour
     End Function
 
     Friend Function getinfosDivers() As DataSet
-        Dim request As String = "select rep_cmdfour.idsite, rep_cmdfour.idcriticite, tiers.code + ' - ' + tiers.nom as TIERS, 10 as idtransitaire, TearDownReport from rep_cmdfour left join tiers on tiers.idtiers = rep_cmdfour.id where rep_cmdfour.id = " & Me.IDDocument
+        Dim request As String = "select rep_cmdfour.idsite, rep_cmdfour.idcriticite, tiers.code + ' - ' + tiers.nom as TIERS, 10 as idtransitaire, TearDownReport from rep_cmdfour left join tiers on tiers.idtiers = rep_cmdfour.idtiers_repairshop where rep_cmdfour.id = " & Me.IDDocument
         Return m_dbAccess.executeRequeteSelect(request)
     End Function
 
@@ -483,6 +487,7 @@ Public Class CRepairCmdFour
                 End If
                 Return idsRetour
             Else
+                Return idsRetour
             End If
         End If
     End Function
@@ -497,7 +502,7 @@ Public Class CRepairCmdFour
             ' Prices are pushed to the customer request line only when PRIXUNIT and IDDEVISE are
             ' both set. The same currency is written to iddevisea and iddevisev.
             If Not Line.IsPRIXUNITNull And Not Line.IsIDDEVISENull Then
-                Dim requete As String = "update rep_lgncmdclient set prixlabor = " & Line.PRIXLABOR & ", prixspares = " & Line.PRIXSPARES & ", iddevisea = " & Line.IDDEVISE & ", iddevisev = " & Line.IDDEVISE & " where id = " & Line.IDREP_LGNCMDCLIENT
+                Dim requete As String = "update rep_lgncmdclient set prixlabor = " & Line.PRIXLABOR.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", prixspares = " & Line.PRIXSPARES.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", iddevisea = " & Line.IDDEVISE & ", iddevisev = " & Line.IDDEVISE & " where id = " & Line.IDREP_LGNCMDCLIENT
                 m_dbAccess.executeRequeteAction(requete)
             End If
         End If
