@@ -109,7 +109,15 @@ Public Class CRepairQuot
         PnKit = oPN.GetInfosKit(IDPN)
         ' Kit components are always loaded with their interchanges. Nothing is added when
         ' GetInfosKit returns Nothing.
-        If Not PnKit Is Nothing Then getInterchangePN(PnKit, True)
+        If Not PnKit Is Nothing Then
+            Dim PrevSite As Integer = Me.IDSite
+            Me.IDSite = IDSite
+            Try
+                getInterchangePN(PnKit, True)
+            Finally
+                Me.IDSite = PrevSite
+            End Try
+        End If
     End Sub
 
     ''' <summary>
@@ -347,7 +355,7 @@ Public Class CRepairQuot
         oReq.Operateur = CType(ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR WHERE IDUTILISATEUR = " & IDUser, -1), 0), String)
         ' The site's default repair requisition format is chosen. If none matches, the generic
         ' order format is used, which has no subtype (-1).
-        oReq.IDFormat = CType(ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT FORMAT.IDFORMAT FROM FORMAT LEFT JOIN SOUSTYPEDOC ON FORMAT.IDSOUSTYPEDOC = SOUSTYPEDOC.IDSOUSTYPEDOC LEFT JOIN TYPEDOC ON FORMAT.IDTYPEDOC = TYPEDOC.IDTYPEDOC WHERE IDSITE = " & oReq.IDSite & " AND DEFAUT = 1 AND (SOUSTYPEDOC.LIBELLE = 'BD_RepairRequisition' OR (FORMAT.IDSOUSTYPEDOC = -1 AND TYPEDOC.LIBELLE = 'BD_Order'))", -1), 0), Integer)
+        oReq.IDFormat = CType(ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT FORMAT.IDFORMAT FROM FORMAT LEFT JOIN SOUSTYPEDOC ON FORMAT.IDSOUSTYPEDOC = SOUSTYPEDOC.IDSOUSTYPEDOC LEFT JOIN TYPEDOC ON FORMAT.IDTYPEDOC = TYPEDOC.IDTYPEDOC WHERE IDSITE = " & oReq.IDSite & " AND DEFAUT = 1 AND (SOUSTYPEDOC.LIBELLE = 'BD_RepairRequisition' OR (FORMAT.IDSOUSTYPEDOC = -1 AND TYPEDOC.LIBELLE = 'BD_Order')) ORDER BY CASE WHEN SOUSTYPEDOC.LIBELLE = 'BD_RepairRequisition' THEN 0 ELSE 1 END", -1), 0), Integer)
         ' The number segments come from the default format, in RANG order. If no format
         ' matched, IDFormat is 0, no rows come back and the number is empty.
         Data = dbAccess.executeRequeteSelect("SELECT TYPECOMPTEUR.LIBELLE, FORMATTYPECOMPTEUR.VALEUR, FORMATTYPECOMPTEUR.NBDIGIT FROM FORMATTYPECOMPTEUR INNER JOIN TYPECOMPTEUR ON TYPECOMPTEUR.IDTYPECOMPTEUR = FORMATTYPECOMPTEUR.IDTYPECOMPTEUR WHERE FORMATTYPECOMPTEUR.IDFORMAT = " & oReq.IDFormat & " ORDER BY FORMATTYPECOMPTEUR.RANG ASC", -1)
@@ -446,22 +454,28 @@ Public Class CRepairQuot
         ' This loop runs even when no line was selected. oReq.Lignes is then Nothing, so at
         ' least one selected line is required.
         For j As Integer = 0 To oReq.Lignes.GetUpperBound(0)
-            ' The kit parent of every selected component must also be selected. If it isn't,
-            ' IndexOf returns -1 and NewLigCMD(-1) throws. For example, selected quote ranks
+            ' The kit parent of each selected component is remapped to its new rank. If the
+            ' parent isn't selected, the component is copied with no kit parent. For example, selected quote ranks
             ' 2, 5 and 7 become 1, 2 and 3, so a RangKitParent of 5 becomes 2.
-            If oReq.Lignes(j).RangKitParent <> 0 Then oReq.Lignes(j).RangKitParent = CInt(NewLigCMD(PrevLigCMD.IndexOf(oReq.Lignes(j).RangKitParent)))
+            If oReq.Lignes(j).RangKitParent <> 0 Then
+                If PrevLigCMD.Contains(oReq.Lignes(j).RangKitParent) Then
+                    oReq.Lignes(j).RangKitParent = CInt(NewLigCMD(PrevLigCMD.IndexOf(oReq.Lignes(j).RangKitParent)))
+                Else
+                    oReq.Lignes(j).RangKitParent = 0
+                End If
+            End If
         Next
 
         ' The status is 45 when every top-level line went to the requisition and 44 when some
-        ' were left out. It is written before oReq.save runs.
+        ' were left out. It is written after oReq.save returns.
+        oReq.setAccesBD(dbAccess)
+        ToRepairRequisition = oReq.save(IDUser)
+
         If Complete Then
             dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & 45 & " WHERE IDDEVISCLIENT = " & IDDevis, -1)
         Else
             dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & 44 & " WHERE IDDEVISCLIENT = " & IDDevis, -1)
         End If
-
-        oReq.setAccesBD(dbAccess)
-        ToRepairRequisition = oReq.save(IDUser)
 
         If Not oReq.Lignes Is Nothing Then
             For i As Integer = 0 To oReq.Lignes.GetUpperBound(0)
