@@ -63,7 +63,7 @@ Imports PeldeRex
             Return Line.ID
         End Get
         Set(ByVal Value As Integer)
-            CMD.ID = Value
+            Line.ID = Value
         End Set
     End Property
 
@@ -108,6 +108,7 @@ Imports PeldeRex
         Dim dsFormat As DataSet
 
         m_dbAccess.openBase()
+        Try
         myCDoctype.setDBAccess(m_dbAccess)
         dsFormat = myCDoctype.getFormatSubTypeDoc("ORD", "BD_RepairRequisition", idsite)
         ' Only the first format row is used. An empty result throws before any number is drawn.
@@ -117,7 +118,9 @@ Imports PeldeRex
         ' stay in this order.
         CMD.NUMDOC = myCDoctype.getNextDocNumber(CMD.IDFORMAT, False)
 
-        m_dbAccess.closeBase()
+        Finally
+            m_dbAccess.closeBase()
+        End Try
     End Sub
 
 
@@ -220,7 +223,7 @@ Imports PeldeRex
     Friend Function getinfosDivers() As DataSet
         Dim req As String = "select rep_cmdclient.idsite, rep_cmdclient.idcriticite, tiers.code + ' - ' + tiers.nom as TIERS, 10 as idtransitaire" & _
                     " from rep_cmdclient" & _
-                    " left join tiers on tiers.idtiers = rep_cmdclient.id" & _
+                    " left join tiers on tiers.idtiers = rep_cmdclient.idclient" & _
                     " where rep_cmdclient.id = " & IDDocument
         Dim ds As DataSet = m_dbAccess.executeRequeteSelect(req, -1)
         Return ds
