@@ -27,8 +27,8 @@ Partial Public Class CRequisition
             ' Database updates run only when the row has a DEST value and the PO is on a
             ' different site from this requisition.
             If Not (IsDBNull(getValeur(row, "DEST")) OrElse PO.IDSite = IDSite) Then
-                dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & CStr(diffQte) & " WHERE IDLGNCMDCLIENT = " & CStr(PO.Lignes(indexLgn).IDLigneReq), -1)
-                dbAccess.executeRequeteAction("UPDATE LGNCMDFOUR SET QTE = QTE + " & CStr(diffQte) & " WHERE IDLGNCMDFOUR = " & CStr(PO.Lignes(indexLgn).IDLigneConsol), -1)
+                dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & diffQte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & CStr(PO.Lignes(indexLgn).IDLigneReq), -1)
+                dbAccess.executeRequeteAction("UPDATE LGNCMDFOUR SET QTE = QTE + " & diffQte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDFOUR = " & CStr(PO.Lignes(indexLgn).IDLigneConsol), -1)
             End If
         End If
 
@@ -336,7 +336,7 @@ Partial Public Class CRequisition
                 Else
                     ' Only this row's quantity is added here. A twin row is not merged in this
                     ' branch and adds its own quantity on its own pass.
-                    dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & rowLgn("QTE") & " WHERE IDLGNCMDCLIENT = " & idLgnExistante, -1)
+                    dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & CDec(rowLgn("QTE")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & idLgnExistante, -1)
                 End If
 
                 lstRowsTraitees.Add(rowLgn)
