@@ -31,16 +31,20 @@ Partial Public Class CRequisition
         csr.getInfosGeneral()
         csr.getInfosLigneReq()
 
-        For i1 As Integer = 0 To csr.Lignes.GetUpperBound(0)
-            tabIndexDel.Add(i1)
-        Next
+        If Not csr.Lignes Is Nothing Then
+            For i1 As Integer = 0 To csr.Lignes.GetUpperBound(0)
+                tabIndexDel.Add(i1)
+            Next
+        End If
 
         ' A NULL discount for the target's client becomes 0 and is passed to every new line.
         Dim remiseClientCmd As Integer = Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT REMISE FROM INFOSCLIENT WHERE IDTIERS = " & csr.IDClient, -1), 0)
 
         ' New lines continue numbering after the last existing line's rank and item.
-        iRang = csr.Lignes(csr.Lignes.GetUpperBound(0)).Rang
-        iPrio = csr.Lignes(csr.Lignes.GetUpperBound(0)).m_Item
+        If Not csr.Lignes Is Nothing Then
+            iRang = csr.Lignes(csr.Lignes.GetUpperBound(0)).Rang
+            iPrio = csr.Lignes(csr.Lignes.GetUpperBound(0)).m_Item
+        End If
 
         For Each rowLPO As DataRow In rowLgnPO
 
@@ -48,12 +52,14 @@ Partial Public Class CRequisition
                 ' Only rows whose IDLGNCMDCLIENT matches one of this requisition's lines are used.
                 If rowLPO("IDLGNCMDCLIENT") = Me.Lignes(i).m_ID Then
                     IDLigneReqPO = 0
-                    For v As Integer = 0 To csr.Lignes.GetUpperBound(0)
-                        If csr.Lignes(v).IDLigneReqOrigine = Me.Lignes(i).m_ID Then
-                            IDLigneReqPO = csr.Lignes(v).m_ID
-                            Exit For
-                        End If
-                    Next
+                    If Not csr.Lignes Is Nothing Then
+                        For v As Integer = 0 To csr.Lignes.GetUpperBound(0)
+                            If csr.Lignes(v).IDLigneReqOrigine = Me.Lignes(i).m_ID Then
+                                IDLigneReqPO = csr.Lignes(v).m_ID
+                                Exit For
+                            End If
+                        Next
+                    End If
 
                     If IDLigneReqPO = 0 Then
 
@@ -73,7 +79,7 @@ Partial Public Class CRequisition
 
                         End If
 
-                        If (csr.Lignes Is Nothing) Then
+                        If (csr.Lignes Is Nothing) OrElse csr.Lignes(0) Is Nothing Then
                             ReDim csr.Lignes(0)
                         Else
                             ReDim Preserve csr.Lignes(csr.Lignes.GetUpperBound(0) + 1)
@@ -129,9 +135,11 @@ Partial Public Class CRequisition
         po.setAccesBD(dbAccess)
         po.getPO()
 
-        For i1 As Integer = 0 To po.Lignes.GetUpperBound(0)
-            tabIndexDel.Add(i1)
-        Next
+        If Not po.Lignes Is Nothing Then
+            For i1 As Integer = 0 To po.Lignes.GetUpperBound(0)
+                tabIndexDel.Add(i1)
+            Next
+        End If
 
         For Each rowLPO As DataRow In rowLgnPO
 
