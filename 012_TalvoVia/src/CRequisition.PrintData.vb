@@ -19,13 +19,14 @@ Partial Public Class CRequisition
 
         Dim ds As New DataSet("DataSetRequisition")
         tool.setAccesBD((dbAccess))
+        If IDRequisition.Length = 0 Then Return ds
 
         'recup liste IDs
         Dim watev As New System.Text.StringBuilder
         watev.Append("(")
         ' Builds the IN list for the queries. For IDs 12, 40 and 7 it gives "(12,40,7)": every ID
         ' but the last is followed by a comma, and the last one closes the bracket. An empty array
-        ' makes the last index -1 and throws, so at least one ID is required.
+        ' returns the empty data set above, before this point.
         For i = 0 To IDRequisition.GetUpperBound(0) - 1
             watev.Append(IDRequisition(i)).Append(",")
         Next
@@ -349,11 +350,11 @@ Partial Public Class CRequisition
                             End If
                         Else
                             'recup IDREF article demandé pour eviter les alternates
-                            IDREF = dtdetails.Rows(i).Item("IDREF")
+                            IDREF = Converter.ConvertDBNull(dtdetails.Rows(i).Item("IDREF"), -1)
                         End If
                     Else
                         'recup IDREF article demandé pour eviter les alternates
-                        IDREF = dtdetails.Rows(i).Item("IDREF")
+                        IDREF = Converter.ConvertDBNull(dtdetails.Rows(i).Item("IDREF"), -1)
                     End If
 
                     If LignesPN IsNot Nothing Then
@@ -383,7 +384,7 @@ Partial Public Class CRequisition
                             req.Append("LEFT OUTER JOIN OTANSPEC ON REF.IDOTANSPEC = OTANSPEC.IDOTANSPEC ")
                             req.Append("LEFT OUTER JOIN LICENCEIMPORT ON REF.IDLICENCEIMPORT = LICENCEIMPORT.IDLICENCEIMPORT ")
                             req.Append("left join autrespec on autrespec.idautrespec=ref.idautrespec ")
-                            req.Append("WHERE REF.IDREF = " & dtdetails.Rows(i).Item("IDREF"))
+                            req.Append("WHERE REF.IDREF = " & Converter.ConvertDBNull(dtdetails.Rows(i).Item("IDREF"), -1))
                             Dim dtODINFO As DataTable = dbAccess.executeRequeteSelect(req.ToString, -1).Tables(0).Copy
 
                             Dim nLIG As DataRow
@@ -408,7 +409,7 @@ Partial Public Class CRequisition
                             req.Append("Select EFFECTIVITE.LIBELLE ")
                             req.Append("FROM REFEFFECTIVITE ")
                             req.Append("LEFT OUTER JOIN EFFECTIVITE ON REFEFFECTIVITE.IDEFFECTIVITE = EFFECTIVITE.IDEFFECTIVITE ")
-                            req.Append("WHERE REFEFFECTIVITE.IDREF = " & dtdetails.Rows(i).Item("IDREF"))
+                            req.Append("WHERE REFEFFECTIVITE.IDREF = " & Converter.ConvertDBNull(dtdetails.Rows(i).Item("IDREF"), -1))
                             Dim dteffect As DataTable = dbAccess.executeRequeteSelect(req.ToString, -1).Tables(0).Copy
                             If dteffect.Rows.Count > 0 Then
                                 Dim Effectivity As New System.Text.StringBuilder
