@@ -69,7 +69,7 @@ Partial Public Class CRequisition
                                                                                  "LEFT JOIN TYPEDOC ON FORMAT.IDTYPEDOC = TYPEDOC.IDTYPEDOC " & _
                                                                                  "WHERE DEFAUT = 1 AND IDSITE = " & NewReq.IDSite & " AND (SOUSTYPEDOC.LIBELLE = 'BD_Requisition' OR (FORMAT.IDSOUSTYPEDOC = -1 AND TYPEDOC.LIBELLE = 'BD_Order'))"), 0))
 
-        Dim discount As Integer = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT REMISE FROM INFOSCLIENT WHERE IDTIERS = " & NewReq.IDClient), 0))
+        Dim discount As Decimal = CDec(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT REMISE FROM INFOSCLIENT WHERE IDTIERS = " & NewReq.IDClient), 0))
 
         Dim docTyp As New CDocType
         docTyp.setDBAccess(dbAccess)
@@ -110,7 +110,7 @@ Partial Public Class CRequisition
                     NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).Qte = Lignes(indexligne).Qte
                     NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).PrixUnitaireAchat = Lignes(indexligne).PrixUnitaireAchat
                     NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).PrixUnitaireVente = Lignes(indexligne).PrixUnitaireVente
-                    NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).PrixUnitaireRemise = Lignes(indexligne).PrixUnitaireVente * (1 - discount)
+                    NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).PrixUnitaireRemise = Lignes(indexligne).PrixUnitaireVente * (1 - discount / 100)
                     NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).MaxQte = Lignes(indexligne).MaxQte
                     NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).MinQte = Lignes(indexligne).MinQte
                     NewReq.Lignes(NewReq.Lignes.GetUpperBound(0)).MOQAchat = Lignes(indexligne).MOQAchat
