@@ -70,8 +70,8 @@ Partial Public Class CRequisition
         'Le tri prend aussi en compte le COND
         dtLgnCmdClient = dbAccess.executeRequeteSelect("SELECT LGNCMDCLIENT.IDLGNCMDCLIENT, TIERS.IDTIERS, LGNCMDCLIENT.IDCMDCLIENT, LGNCMDCLIENT.IDREF, LGNCMDCLIENT.IDCOND, LGNCMDCLIENT.IDUOMA, LGNCMDCLIENT.IDUOMV, LGNCMDCLIENT.IDTIERSORIGINE, " &
             " LGNCMDCLIENT.DROPSHIPMENT, REF.PN, COND.LIBELLE AS COND, LGNCMDCLIENT.QTE AS QTECMD, LGNCMDCLIENT.QTE, CAST(0 AS DECIMAL) AS QTEREST, UOM.LIBELLE AS UOMV, UOM2.LIBELLE AS UOMA, TIERS.CODE + ' - ' + TIERS.NOM AS FOUR, " &
-            "(SELECT ISNULL(SUM(LGNCMDFOUR.QTE), 0)/isnull(Uompn.valeur,1) FROM LGNCMDFOUR left join uompn on uompn.iduom = lgncmdfour.iduom " &
-            "and uompn.idref = lgncmdfour.idref  WHERE LGNCMDFOUR.IDLGNCMDCLIENT = LGNCMDCLIENT.IDLGNCMDCLIENT group by uompn.valeur) * isnull(uompn.valeur,1) AS QTECONSOL, " &
+            "(SELECT SUM(ISNULL(LGNCMDFOUR.QTE, 0)/isnull(Uompn.valeur,1)) FROM LGNCMDFOUR left join uompn on uompn.iduom = lgncmdfour.iduom " &
+            "and uompn.idref = lgncmdfour.idref  WHERE LGNCMDFOUR.IDLGNCMDCLIENT = LGNCMDCLIENT.IDLGNCMDCLIENT) * isnull(uompn.valeur,1) AS QTECONSOL, " &
             " CMDCLIENT.IDSITE" &
             " FROM LGNCMDCLIENT INNER JOIN REF ON REF.IDREF = LGNCMDCLIENT.IDREF INNER JOIN COND ON COND.IDCOND = LGNCMDCLIENT.IDCOND INNER JOIN UOM ON UOM.IDUOM = LGNCMDCLIENT.IDUOMV INNER JOIN UOM AS UOM2 ON UOM2.IDUOM = LGNCMDCLIENT.IDUOMA LEFT JOIN UOMPN ON UOMPN.IDUOM = LGNCMDCLIENT.IDUOMV and uompn.idref = LGNCMDCLIENT.IDREF INNER JOIN TIERS ON TIERS.IDTIERS = LGNCMDCLIENT.IDTIERSORIGINE" &
             " INNER JOIN TIERSTYPETIERS ON TIERSTYPETIERS.IDTIERS = TIERS.IDTIERS INNER JOIN TYPETIERS ON  TYPETIERS.IDTYPETIERS = TIERSTYPETIERS.IDTYPETIERS INNER JOIN CMDCLIENT ON CMDCLIENT.IDCMDCLIENT=LGNCMDCLIENT.IDCMDCLIENT WHERE LGNCMDCLIENT.SELECTION = 1 " &
@@ -255,7 +255,7 @@ Partial Public Class CRequisition
                 For Each lgncompo As DataRow In dtLGNPO.Rows
                     ' One filter term per part and site: depots are the tiers linked to the PO
                     ' site by a type 'D' relation.
-                    Dim filtreDepot As String = "(STOCK.IDREF =  " & lgncompo("IDREF") & " AND STOCK.IDDEPOT IN(SELECT TIERS.IDTIERS  FROM TIERS INNER JOIN RELATIONTIERS ON RELATIONTIERS.IDTIERS2 = TIERS.IDTIERS AND RELATIONTIERS.TYPE = 'D' WHERE RELATIONTIERS.IDTIERS1 = " & lgncompo("IDSITE") & "))"
+                    Dim filtreDepot As String = "(STOCK.IDREF =  " & lgncompo("IDREF") & " AND RELATIONTIERS.IDTIERS1 = " & lgncompo("IDSITE") & " AND STOCK.IDDEPOT IN(SELECT TIERS.IDTIERS  FROM TIERS INNER JOIN RELATIONTIERS ON RELATIONTIERS.IDTIERS2 = TIERS.IDTIERS AND RELATIONTIERS.TYPE = 'D' WHERE RELATIONTIERS.IDTIERS1 = " & lgncompo("IDSITE") & "))"
                     For i As Integer = 0 To (listOptmDepot.Count - 1)
                         ' The text comparison ignores case, so a term already collected is not
                         ' added twice.
@@ -280,7 +280,7 @@ Partial Public Class CRequisition
                 Next
                 'Recuperer le stock pour les depots reconstitues
                 dtDepotSite = dbAccess.executeRequeteSelect("SELECT STOCK.IDREF, STOCK.IDDEPOT, TIERS.CODE + ' - ' + TIERS.NOM AS DEPOT, RELATIONTIERS.IDTIERS1 AS IDSITE " & _
-                                                        "FROM STOCK INNER JOIN RELATIONTIERS ON RELATIONTIERS.IDTIERS2 = STOCK.IDDEPOT " & _
+                                                        "FROM STOCK INNER JOIN RELATIONTIERS ON RELATIONTIERS.IDTIERS2 = STOCK.IDDEPOT AND RELATIONTIERS.TYPE = 'D' " & _
                                                         "INNER JOIN TIERS ON TIERS.IDTIERS = STOCK.IDDEPOT " & _
                                                         "WHERE " & reqLgnReseappro.ToString & " " & _
                                                         "ORDER BY STOCK.IDREF, TIERS.CODE ASC", -1).Tables(0).Copy
@@ -290,6 +290,7 @@ Partial Public Class CRequisition
                 ' parent filter and for the PO certificates.
                 For Each lgnFourAppro As DataRow In dtPNCmdFour.Rows
                     If reqDepotreconstitue.Length = 0 Then
+                        If reqIDCMDFOUR.Length > 0 Then reqIDCMDFOUR.Append(", ")
                         reqIDCMDFOUR.Append(lgnFourAppro("IDCMDFOUR"))
                         reqDepotreconstitue.Append(lgnFourAppro("IDLGNCMDFOUR"))
                     Else
