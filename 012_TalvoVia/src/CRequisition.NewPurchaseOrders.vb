@@ -28,6 +28,9 @@ Partial Public Class CRequisition
         While k <= LgnReqNonUtil.GetUpperBound(0)
             tabNonUtil.Clear()
             tabNonUtil2.Clear()
+            lPO = 0
+            rPO = 0
+            sIDPO = ""
             Dim IDFourn As Integer = LgnReqNonUtil(k)("IDTIERSORIGINE")
             While i <= LgnReqNonUtil.GetUpperBound(0) AndAlso LgnReqNonUtil(i)("IDTIERSORIGINE") = IDFourn
                 j = LgnReqNonUtil(i)("IDLGNCMDCLIENT")
@@ -274,6 +277,7 @@ Partial Public Class CRequisition
                     Dim qte As Decimal
                     Dim valStockUOM As Decimal = 1
                     Dim valUOMAchat As Decimal = 1
+                    bIsPromo = False
                     If Not Lignes(i).UOM Is Nothing Then
                         For j = 0 To Lignes(i).UOM.GetUpperBound(0)
                             If Lignes(i).UOM(j).IDUOM = Lignes(i).IDUOMAchat Then
@@ -314,11 +318,11 @@ Partial Public Class CRequisition
                     Else
                         'ligne normal
                         'ligne reappro
-                        Dim qtePoReappro As Decimal = Int(((qte * valUOMAchat) / valStockUOM)) + 1
+                        Dim qtePoReappro As Decimal = Int(((qte * valStockUOM) / valUOMAchat)) + 1
                         Dim qtePo = QteEnStock
                         Dim uomPO = Lignes(i).IDUOMVente
-                        ' With the same values, qtePoReappro = Int(3 * 4 / 2) + 1 = 7, so the
-                        ' reappro line carries 7 - 1.5 = 5.5 in UOM s.
+                        ' With the same values, qtePoReappro = Int(3 * 2 / 4) + 1 = 2, so the
+                        ' reappro line carries 2 - 1.5 = 0.5 in UOM s.
                         Dim qteReappro As Decimal = qtePoReappro - qtePo
                         Dim uomReappro = s
                         ' The reappro line is built first so that the main line, saved next at
@@ -355,7 +359,7 @@ Partial Public Class CRequisition
         ' Looks up the catalogue price for this supplier, part, currency and condition whose
         ' quantity band contains Qte. A bornemax of 0 means no upper limit, and the first matching
         ' row is used.
-        Dim dt = dbAccess.executeRequeteSelect("select idprixcat,isnull(prix,0) as prix,isnull(delais,0) as delais,isnull(bornemin,0) as bornemin,isnull(bornemax,0) as bornemax,isnull(moq,0) as moq from catalogue c left join prixcat p on p.idcat=c.idcat where c.idtiers=" & PO.IDFournisseur & " and idref=" & lgnPO.IDPN & " and " & Qte & ">=bornemin and (isnull(bornemax,0)=0 or " & Qte & "<=bornemax) and iddevise=" & lgnPO.IDDevise & " and idcond=" & lgnPO.IDCond, -1)
+        Dim dt = dbAccess.executeRequeteSelect("select idprixcat,isnull(prix,0) as prix,isnull(delais,0) as delais,isnull(bornemin,0) as bornemin,isnull(bornemax,0) as bornemax,isnull(moq,0) as moq from catalogue c left join prixcat p on p.idcat=c.idcat where c.idtiers=" & PO.IDFournisseur & " and idref=" & lgnPO.IDPN & " and " & Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & ">=bornemin and (isnull(bornemax,0)=0 or " & Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & "<=bornemax) and iddevise=" & lgnPO.IDDevise & " and idcond=" & lgnPO.IDCond, -1)
         If dt.Tables(0).Rows.Count > 0 Then
             Dim row = dt.Tables(0).Rows(0)
             lgnPO.PrixUnitaire = row!prix
