@@ -90,7 +90,7 @@ Partial Public Class CRequisition
                             IDLigneConsol = eLgnPO.Item("IDLGNCMDFOUREAPPRO")
                             ' The + 1 places the new line right after the line it is linked to.
                             IndexLigne = getIndexLgnPO(IDLigneConsol, PObis) + 1
-                            If IndexLigne <> -1 Then
+                            If IndexLigne <> 0 Then
                                 Me.ajouteLgnRese(IndexLigne, eLgnPO, PObis, lstLgnPO, listReminderToCopy)
                             End If
                         Case DataRowState.Modified
@@ -106,26 +106,27 @@ Partial Public Class CRequisition
                                 ' PO line. For example, Qte 10 edited to 12 gives EcartQte 2, and
                                 ' both rows get + 2.
                                 If PObis.IDSite <> IDSite AndAlso EcartQte <> 0 Then            'Si changement de qte, on répercute sur la ligne de req
-                                    Me.dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & EcartQte & " WHERE IDLGNCMDCLIENT = " & PObis.Lignes(IndexModif).IDLigneReq, -1)
-                                    Me.dbAccess.executeRequeteAction("UPDATE LGNCMDFOUR SET QTE = QTE + " & EcartQte & " WHERE IDLGNCMDFOUR = " & PObis.Lignes(IndexModif).IDLigneConsol, -1)
+                                    Me.dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & EcartQte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & PObis.Lignes(IndexModif).IDLigneReq, -1)
+                                    Me.dbAccess.executeRequeteAction("UPDATE LGNCMDFOUR SET QTE = QTE + " & EcartQte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDFOUR = " & PObis.Lignes(IndexModif).IDLigneConsol, -1)
                                 End If
                             End If
                         Case DataRowState.Deleted
                             IndexModif = getIndexLgnPO(CInt(eLgnPO.Item("IDLGNCMDFOUR", DataRowVersion.Original)), PObis)
+                            PriceChanged = False
                             'Si la ligne supprimée a une ligne enfant requise, on la sauvegarde
                             If (IndexModif > 0 AndAlso PObis.Lignes(IndexModif - 1).IDPN = PObis.Lignes(IndexModif).IDPN _
                                 AndAlso PObis.Lignes(IndexModif - 1).IDCond = PObis.Lignes(IndexModif).IDCond AndAlso PObis.Lignes(IndexModif - 1).IDUOM = PObis.Lignes(IndexModif).IDUOM) _
-                                Or (IndexModif < PObis.Lignes.GetUpperBound(0) AndAlso PObis.Lignes(IndexModif + 1).IDPN = PObis.Lignes(IndexModif).IDPN _
+                                Or (IndexModif >= 0 AndAlso IndexModif < PObis.Lignes.GetUpperBound(0) AndAlso PObis.Lignes(IndexModif + 1).IDPN = PObis.Lignes(IndexModif).IDPN _
                                 AndAlso PObis.Lignes(IndexModif + 1).IDCond = PObis.Lignes(IndexModif).IDCond AndAlso PObis.Lignes(IndexModif + 1).IDUOM = PObis.Lignes(IndexModif).IDUOM _
                                     AndAlso CCert.TypeEquals(PObis.Lignes(IndexModif + 1).Certif, PObis.Lignes(IndexModif).Certif)) Then PriceChanged = True
                             If IndexModif <> -1 Then              'La ligne est supprimée
                                 ' IDPN = 0 marks the line as removed but leaves it in the array,
                                 ' so the indexes held in lstLgnPO stay valid.
                                 PObis.Lignes(IndexModif).IDPN = 0
-                                ' Delta is not reset between rows. It counts every line marked
-                                ' removed so far in this call, and later lines move up by that
+                                ' Delta restarts for each deleted row. It counts the lines marked
+                                ' removed for this row, and later lines move up by that
                                 ' total.
-                                Delta += 1
+                                Delta = 1
                                 If lstLgnPO.Contains(IndexModif) Then                                       'On supprime également la ligne de la liste des lignes récupérées
                                     lstLgnPO.RemoveAt(lstLgnPO.IndexOf(IndexModif))
                                 End If
@@ -175,7 +176,7 @@ Partial Public Class CRequisition
                                             reqTmp = Nothing
                                         End If
                                     Else
-                                        Me.dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE - " & PObis.Lignes(IndexModif).Qte & " WHERE IDLGNCMDCLIENT = " & PObis.Lignes(IndexModif).IDLigneReq, -1)
+                                        Me.dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE - " & PObis.Lignes(IndexModif).Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & PObis.Lignes(IndexModif).IDLigneReq, -1)
                                     End If
                                     'Suppression de la ligne du PO d'origine
                                     IDPOOrig = Me.dbAccess.executeRequeteSelectUnique("SELECT IDCMDFOUR FROM LGNCMDFOUR WHERE IDLGNCMDFOUR = " & PObis.Lignes(IndexModif).IDLigneConsol, -1)
@@ -203,6 +204,7 @@ Partial Public Class CRequisition
 
                             ' The new line goes right after the first line with the same IDPN,
                             ' IDCond and IDUOM.
+                            NewIndex = 0
                             For j = 0 To PObis.Lignes.GetUpperBound(0)
                                 If PObis.Lignes(j).IDPN = IDDem AndAlso PObis.Lignes(j).IDCond = IDCond AndAlso PObis.Lignes(j).IDUOM = IDUOM Then
                                     NewIndex = j + 1
@@ -222,6 +224,8 @@ Partial Public Class CRequisition
                             ' throws when its current values are read.
                             IDLigneReappro = eLgnPO.Item("IDLGNCMDFOUR", DataRowVersion.Original)
                             IndexModif = getIndexLgnPO(IDLigneReappro, PObis)
+                            If IndexModif = -1 Then Exit Select
+                            PriceChanged2 = False
 
                             'Si la ligne supprimée a une ligne enfant requise, on la sauvegarde
                             If (IndexModif > 0 AndAlso PObis.Lignes(IndexModif - 1).IDPN = PObis.Lignes(IndexModif).IDPN _
@@ -230,11 +234,11 @@ Partial Public Class CRequisition
                                 AndAlso PObis.Lignes(IndexModif + 1).IDCond = PObis.Lignes(IndexModif).IDCond AndAlso PObis.Lignes(IndexModif + 1).IDUOM = PObis.Lignes(IndexModif).IDUOM) Then PriceChanged2 = True
 
                             PObis.Lignes(IndexModif).IDPN = 0
-                            Delta2 += 1
+                            Delta2 = 1
                             If lstLgnPO.Contains(IndexModif) Then lstLgnPO.RemoveAt(lstLgnPO.IndexOf(IndexModif))
 
-                            ' The renumbering works as in the first route, but uses its own Delta2
-                            ' and PriceChanged2, which also accumulate over the whole call.
+                            ' The renumbering works as in the first route, with its own Delta2 and
+                            ' PriceChanged2.
                             For ChildIndex = IndexModif + 1 To PObis.Lignes.GetUpperBound(0)
                                 PObis.Lignes(ChildIndex).Rang -= Delta2
                                 childParentRang = PObis.Lignes(ChildIndex).RangParent
@@ -279,6 +283,7 @@ Partial Public Class CRequisition
                             ' type with each PO line's certification.
                             CertifReq = mrefTmp.load(IDLigneReq2)
                             CertifReq.isFromOtherTable = True
+                            NewIndex2 = 0
 
                             For j = 0 To PObis.Lignes.GetUpperBound(0)
                                 ' Compared with the null-DEST route, a matching line must also
@@ -302,6 +307,7 @@ Partial Public Class CRequisition
                             For j = 0 To PObis.Lignes.GetUpperBound(0)
                                 If PObis.Lignes(j).IDLigne = IDLigneReq3 Then
                                     IndexDel = j
+                                    PriceChanged3 = False
 
                                     'Si la ligne supprimée a une ligne enfant requise, on la sauvegarde
                                     If (IndexDel > 0 AndAlso PObis.Lignes(IndexDel - 1).IDPN = PObis.Lignes(IndexDel).IDPN _
@@ -310,7 +316,7 @@ Partial Public Class CRequisition
                                         AndAlso PObis.Lignes(IndexDel + 1).IDCond = PObis.Lignes(IndexDel).IDCond AndAlso PObis.Lignes(IndexDel + 1).IDUOM = PObis.Lignes(IndexDel).IDUOM) Then PriceChanged3 = True
 
                                     PObis.Lignes(j).IDPN = 0
-                                    Delta3 += 1
+                                    Delta3 = 1
                                     If lstLgnPO.Contains(j) Then lstLgnPO.RemoveAt(lstLgnPO.IndexOf(j))
                                     ' For another site, the same rules apply as in the first
                                     ' route: the requisition line is reduced or deleted, the
@@ -331,7 +337,7 @@ Partial Public Class CRequisition
                                                 reqTmp2 = Nothing
                                             End If
                                         Else
-                                            Me.dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE - " & PObis.Lignes(j).Qte & " WHERE IDLGNCMDCLIENT = " & PObis.Lignes(j).IDLigneReq, -1)
+                                            Me.dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE - " & PObis.Lignes(j).Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & PObis.Lignes(j).IDLigneReq, -1)
                                         End If
                                         IDPOOrig2 = Me.dbAccess.executeRequeteSelectUnique("SELECT IDCMDFOUR FROM LGNCMDFOUR WHERE IDLGNCMDFOUR = " & PObis.Lignes(j).IDLigneConsol, -1)
                                         Me.dbAccess.executeRequeteAction("DELETE FROM LGNCMDFOUR WHERE IDLGNCMDFOUR = " & PObis.Lignes(j).IDLigneConsol, -1)
@@ -347,6 +353,7 @@ Partial Public Class CRequisition
                                     Exit For
                                 End If
                             Next
+                            If j > PObis.Lignes.GetUpperBound(0) Then Exit Select
                             ' Ranks and parent links of the following lines are renumbered after
                             ' the search, using IndexDel and Delta3.
                             For ChildIndex = IndexDel + 1 To PObis.Lignes.GetUpperBound(0)
