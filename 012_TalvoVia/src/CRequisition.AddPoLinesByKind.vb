@@ -28,9 +28,9 @@ Partial Public Class CRequisition
         'On boucle et on incrémente toutes les lignes qui sont sous celle à ajouter
         For i As Integer = indexSaveNewLgnPO To PO.Lignes.GetUpperBound(0)
             PO.Lignes(i).Rang += 1
-            ' Only parent ranks strictly greater than the new rank are raised. A RangParent equal
-            ' to RangLgnToAdd is left as it is.
-            If PO.Lignes(i).RangParent > RangLgnToAdd Then PO.Lignes(i).RangParent += 1
+            ' Parent ranks greater than or equal to the new rank are raised, so children follow
+            ' their shifted parent.
+            If PO.Lignes(i).RangParent >= RangLgnToAdd Then PO.Lignes(i).RangParent += 1
             ' A negative IDLigneReappro holds minus the rank of its parent (see the Else branch
             ' below). Shifted lines therefore go one lower, for example from -5 to -6, so they
             ' keep matching the rank of their shifted parent.
@@ -147,7 +147,7 @@ Partial Public Class CRequisition
         'On boucle et on incrémente toutes les lignes qui sont sous celle à ajouter
         For i As Integer = indexSaveNewLgnPO To PO.Lignes.GetUpperBound(0)
             PO.Lignes(i).Rang += 1
-            If PO.Lignes(i).RangParent > RangLgnToAdd Then PO.Lignes(i).RangParent += 1
+            If PO.Lignes(i).RangParent >= RangLgnToAdd Then PO.Lignes(i).RangParent += 1
             If PO.Lignes(i).IDLigneReappro < 0 Then PO.Lignes(i).IDLigneReappro -= 1
             If IndexLgnPOARetirer.Contains(i) Then IndexLgnPOARetirer.RemoveAt(IndexLgnPOARetirer.IndexOf(i))
         Next
@@ -222,7 +222,7 @@ Partial Public Class CRequisition
         'On boucle et on incrémente toutes les lignes qui sont sous celle à ajouter
         For i As Integer = indexSaveNewLgnPO To PO.Lignes.GetUpperBound(0)
             PO.Lignes(i).Rang += 1
-            If PO.Lignes(i).RangParent > RangLgnToAdd Then PO.Lignes(i).RangParent += 1
+            If PO.Lignes(i).RangParent >= RangLgnToAdd Then PO.Lignes(i).RangParent += 1
             If PO.Lignes(i).IDLigneReappro < 0 Then PO.Lignes(i).IDLigneReappro -= 1
             If IndexLgnPOARetirer.Contains(i) Then IndexLgnPOARetirer.RemoveAt(IndexLgnPOARetirer.IndexOf(i))
         Next
@@ -266,9 +266,8 @@ Partial Public Class CRequisition
         PO.Lignes(indexSaveNewLgnPO).Qte = CDec(row.Item("QTE"))
         PO.Lignes(indexSaveNewLgnPO).PrixUnitaire = PrixUnitaire
         PO.Lignes(indexSaveNewLgnPO).IDUOM = CInt(row.Item("IDUOM"))
-        ' Unlike the other two methods, IDUOMSTOCK is converted here without a DBNull check, so a
-        ' null value throws.
-        PO.Lignes(indexSaveNewLgnPO).IDStockUOM = CInt(row.Item("IDUOMSTOCK"))
+        ' A null stock unit leaves the default from New CLignePO in place.
+        If Not IsDBNull(row.Item("IDUOMSTOCK")) Then PO.Lignes(indexSaveNewLgnPO).IDStockUOM = CInt(row.Item("IDUOMSTOCK"))
 
         If Not IsDBNull(row.Item("IDDEPOTRECE")) Then PO.Lignes(indexSaveNewLgnPO).IDDepotReception = CInt(row.Item("IDDEPOTRECE"))
         PO.Lignes(indexSaveNewLgnPO).MaxQte = Me.Lignes(UsedRequisitonLineToCreateReappro).MaxQte
