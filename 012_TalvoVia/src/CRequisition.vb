@@ -408,8 +408,11 @@ Partial Public Class CRequisition
         Dim db As New AMS_DBTools.CDBAccess
         Dim ds As DataSet
         db.openBase()
-        ds = db.executeRequeteSelect(req)
-        db.closeBase()
+        Try
+            ds = db.executeRequeteSelect(req)
+        Finally
+            db.closeBase()
+        End Try
         Return ds
     End Function
 End Class
