@@ -8,6 +8,7 @@ Public Class CSExchangeRateAutoUpdate
     Private WithEvents m_Timer As Timers.Timer
     Private m_updating As Boolean
     Private m_modeDev As Boolean
+    Private ReadOnly m_updateLock As New Object
     Public Const C_ServiceName As String = "SPM Server - Exchange Rates Service"
     Public Sub New()
         m_updating = False
@@ -53,21 +54,27 @@ Public Class CSExchangeRateAutoUpdate
     Public Sub TEST()
         mycdbaccess = New AMS_DBTools.CDBAccess
         mycdbaccess.openBase()
-        mycdbaccess.executeRequeteAction("select * from utilisateur", -1)
+        Try
+            mycdbaccess.executeRequeteAction("select * from utilisateur", -1)
+        Finally
+            mycdbaccess.closeBase()
+        End Try
 
     End Sub
 
     Function update(ByVal mode As eRecuperationMode, ByVal manual As Boolean) As eRecuperationStatus
 
         ' A second caller gets AlreadyUpdating instead of waiting.
-        If m_updating = True Then
-            WriteEvent("Updating rates... Already updating !", EventLogEntryType.Warning, False)
-            Return eRecuperationStatus.AlreadyUpdating
-        End If
+        SyncLock m_updateLock
+            If m_updating = True Then
+                WriteEvent("Updating rates... Already updating !", EventLogEntryType.Warning, False)
+                Return eRecuperationStatus.AlreadyUpdating
+            End If
+            m_updating = True
+        End SyncLock
 
         WriteEvent("Updating rates(" & mode.ToString & ")...", EventLogEntryType.Information, False)
         Dim result As Boolean = False
-        m_updating = True
         Dim db As New AMS_DBTools.CDBAccess
         Dim rate As CRate
         Try
