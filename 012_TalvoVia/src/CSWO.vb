@@ -98,7 +98,8 @@ Public Class CSWO
 
         dtsLignes = dbAccess.executeRequeteSelect(stringBuilder.ToString, -1)
 
-        ' With no rows, lignes keeps whatever it held before.
+        ' With no rows, lignes is left empty.
+        Me.lignes = Nothing
         If dtsLignes.Tables(0).Rows.Count > 0 Then
             ReDim Me.lignes(dtsLignes.Tables(0).Rows.Count - 1)
             For i As Integer = 0 To dtsLignes.Tables(0).Rows.Count - 1
@@ -165,10 +166,11 @@ Public Class CSWO
         idWO = tool.getFirstID("WO", "IDWO")
 
         req = "insert into wo (idWO, idSite, idKit, idNumDoc, [user], [date]) Values ( " & _
-        CStr(Me.idWO) & " , " & CStr(Me.idSite) & " , " & CStr(Me.idRefKit) & ", " & CStr(Me.NumDoc.idNumDoc) & ", " & CStr(idUser) & ", '" & Date.Now & "' )"
+        CStr(Me.idWO) & " , " & CStr(Me.idSite) & " , " & CStr(Me.idRefKit) & ", " & CStr(Me.NumDoc.idNumDoc) & ", " & CStr(idUser) & ", '" & Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "' )"
         dbAccess.executeRequeteAction(req, -1)
         ' Runs after the WO row is inserted, using the same dbAccess.
         Me.saveLigneKit(idUser)
+        Return True
     End Function
 
     Public Sub getInfosGenerales()
@@ -236,6 +238,7 @@ Public Class CSWO
     Public Function getExistingWO(ByVal idWO As Integer) As CSWO
         Me.idWO = idWO
         Me.load()
+        Return Me
 
     End Function
 
