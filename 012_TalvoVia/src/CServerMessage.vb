@@ -60,7 +60,7 @@ Public Class CServerMessage
         Dim msg As CServerMessageData.sMessage
         For Each rowMsg As DataRow In dsMsg.Tables(0).Rows
             msg.message = CType(rowMsg("texte"), String)
-            msg.sender = CType(rowMsg("sender"), String)
+            msg.sender = If(IsDBNull(rowMsg("sender")), String.Empty, CType(rowMsg("sender"), String))
             msg.date = CType(rowMsg("date"), Date)
             ret.Messages.Add(msg)
         Next
