@@ -321,7 +321,7 @@ Public Class CTools
 
         If Not GROUPBY = "" Then
 
-            If InStr(SELECT1, " AS ", CompareMethod.Text) = 0 Then
+            If Not SELECT1 = "" AndAlso InStr(SELECT1, " AS ", CompareMethod.Text) = 0 Then
                 Chaine2.Append(" ").Append(GROUPBY).Append(ChaineGROUPBY).Append(", ").Append(SELECT1)
             Else
                 Chaine2.Append(" ").Append(GROUPBY).Append(ChaineGROUPBY)
@@ -552,15 +552,15 @@ Public Class CTools
         End If
 
         jour1 = (date1.DayOfWeek - 1) Mod 7
-        jour2 = (date2.DayOfWeek - 1) Mod 7
+        jour2 = (date2.DayOfWeek + 6) Mod 7
 
         nbJourHorsOuvre = Math.Floor((nbjour + jour1) / 7)
 
         nbjour = nbjour - nbJourHorsOuvre * 2
 
-        'On ajoute +1 si le jour d'arrivée est le samedi
+        'On retire 1 si le jour d'arrivée est le dimanche
 
-        If jour2 = 6 Then nbjour = nbjour - -1
+        If jour2 = 6 Then nbjour = nbjour - 1
 
         Return nbjour
 
