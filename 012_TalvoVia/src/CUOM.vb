@@ -63,9 +63,9 @@ Public Class CUOM
         StringBuilder.Append("INSERT INTO UOMPN(IDREF, IDUOM, VALEUR,COEFBASE,COEFUOM, DIVISIBLE, [USER], DATE) VALUES(")
         StringBuilder.Append(IDRef).Append(", ")
         StringBuilder.Append(IDUOM).Append(", ")
-        StringBuilder.Append(Valeur).Append(", ")
-        StringBuilder.Append(COEFBASE).Append(", ")
-        StringBuilder.Append(COEFUOM).Append(", ")
+        StringBuilder.Append(Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append(COEFBASE.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append(COEFUOM.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append(Convert.ToSingle(Divisible)).Append(", ")
         StringBuilder.Append(IDUser).Append(", """)
         StringBuilder.Append(Date.Now).Append(""")")
@@ -90,11 +90,11 @@ Public Class CUOM
         End If
 
         StringBuilder = New System.Text.StringBuilder
-        StringBuilder.Append("UPDATE UOMPN SET VALEUR = ").Append(Valeur).Append(", ")
+        StringBuilder.Append("UPDATE UOMPN SET VALEUR = ").Append(Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append("DIVISIBLE = ").Append(Convert.ToSingle(Divisible)).Append(", ")
         StringBuilder.Append("[USER] = ").Append(IDUser).Append(", ")
-        StringBuilder.Append("COEFBASE = ").Append(COEFBASE).Append(", ")
-        StringBuilder.Append("COEFUOM = ").Append(COEFUOM).Append(", ")
+        StringBuilder.Append("COEFBASE = ").Append(COEFBASE.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        StringBuilder.Append("COEFUOM = ").Append(COEFUOM.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         StringBuilder.Append("DATE = """).Append(Date.Now).Append(""" ")
         StringBuilder.Append("WHERE IDUOM = ").Append(IDUOM)
         StringBuilder.Append(" AND IDREF = ").Append(IDRef)
@@ -116,7 +116,7 @@ Public Class CUOM
     Public Function getListeUOM(ByVal IDRef As Integer) As DataSet
 
         Tool.setAccesBD(dbAccess)
-        Return dbAccess.executeRequeteSelect("SELECT * FROM UOM WHERE IDUOM = ", -1)
+        Return dbAccess.executeRequeteSelect("SELECT * FROM UOM WHERE IDUOM IN (SELECT UOMPN.IDUOM FROM UOMPN WHERE UOMPN.IDREF = " & IDRef & ")", -1)
 
     End Function
 
