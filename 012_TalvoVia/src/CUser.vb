@@ -227,9 +227,9 @@ Public Class CUser
         requete.Append(Convert.ToSingle(Active)).Append(", ")
         requete.Append(Convert.ToSingle(True)).Append(", ")
         requete.Append(Convert.ToSingle(Commercial)).Append(", ")
-        requete.Append(Commission).Append(", ")
+        requete.Append(Commission.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         requete.Append(IDUtilisateur).Append(", """)
-        requete.Append(Date.Now).Append(""")")
+        requete.Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append(""")")
 
         dbAccess.executeRequeteAction(requete.ToString)
 
@@ -269,9 +269,9 @@ Public Class CUser
         requete.Append("TAUX = ").Append(Convert.ToSingle(ExchangeRate)).Append(", ")
         requete.Append("ACTIVE = ").Append(Convert.ToSingle(Active)).Append(", ")
         requete.Append("COMMERCIAL = ").Append(Convert.ToSingle(Commercial)).Append(", ")
-        requete.Append("COMMISSION = ").Append(Commission).Append(", ")
+        requete.Append("COMMISSION = ").Append(Commission.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         requete.Append("[USER] = ").Append(IDUtilisateur).Append(", ")
-        requete.Append("DATE = """).Append(Date.Now).Append(""" WHERE IDUTILISATEUR = ").Append(IDUser)
+        requete.Append("DATE = """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append(""" WHERE IDUTILISATEUR = ").Append(IDUser)
 
         dbAccess.executeRequeteAction(requete.ToString)
 
@@ -317,7 +317,7 @@ Public Class CUser
     Public Sub ChangeGroupe(ByVal IDUtilisateur As Integer)
         Dim requete As New StringBuilder
 
-        requete.Append("UPDATE UTILISATEUR SET IDGROUPE = ").Append(IDGroupe).Append(", [USER] = ").Append(IDUtilisateur).Append(", DATE = """).Append(Date.Now).Append(""" WHERE IDUTILISATEUR = ").Append(IDUser)
+        requete.Append("UPDATE UTILISATEUR SET IDGROUPE = ").Append(IDGroupe).Append(", [USER] = ").Append(IDUtilisateur).Append(", DATE = """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append(""" WHERE IDUTILISATEUR = ").Append(IDUser)
 
         dbAccess.executeRequeteAction(requete.ToString)
     End Sub
@@ -325,7 +325,7 @@ Public Class CUser
     Public Sub ModifyPassword()
         Dim requete As New StringBuilder
 
-        requete.Append("UPDATE UTILISATEUR SET PASSWORD = """).Append(ProtegerTexte(Password)).Append(""", [USER] = ").Append(IDUser).Append(", DATE = """).Append(Date.Now).Append(""" WHERE IDUTILISATEUR = ").Append(IDUser)
+        requete.Append("UPDATE UTILISATEUR SET PASSWORD = """).Append(ProtegerTexte(Password)).Append(""", [USER] = ").Append(IDUser).Append(", DATE = """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append(""" WHERE IDUTILISATEUR = ").Append(IDUser)
 
         dbAccess.executeRequeteAction(requete.ToString)
     End Sub
