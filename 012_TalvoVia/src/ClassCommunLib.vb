@@ -101,8 +101,8 @@ Public Class CTray
         Dim requete As New StringBuilder
         requete.Append("SELECT 1 FROM BANETTE WHERE BANETTE.LIBELLE = """).Append(CTable.EchapperTexte(Banette))
         requete.Append(""" AND BANETTE.IDBANETTE <> ").Append(IDBanette)
-        requete.Append(" AND BANETTE.IDSITE <> ").Append(IDSite)
-        requete.Append(" AND BANETTE.IDDEPARTEMENT <> ").Append(IDDepartement)
+        requete.Append(" AND BANETTE.IDSITE = ").Append(IDSite)
+        requete.Append(" AND BANETTE.IDDEPARTEMENT = ").Append(IDDepartement)
 
         Dim nb As Integer = dbAccess.executeRequeteSelectUnique(requete.ToString)
         Return (nb <> 0)
@@ -203,7 +203,7 @@ Public Class CTable
         Dim requeteChampsValeurs As New StringBuilder
         Dim i As Integer
         For i = 0 To Champs.Count - 1
-            If IsNumeric(Valeurs.Item(i)) Then
+            If IsNumeric(Valeurs.Item(i)) AndAlso Not TypeOf Valeurs.Item(i) Is String Then
                 requeteChampsValeurs.Append(Champs.Item(i)).Append(" = ").Append(Valeurs.Item(i)).Append(", ")
             ElseIf Valeurs.Item(i) = "" Or Valeurs.Item(i) Is Nothing Then
                 requeteChampsValeurs.Append(Champs.Item(i)).Append(" = null ").Append(", ")
