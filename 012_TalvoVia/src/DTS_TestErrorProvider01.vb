@@ -974,7 +974,7 @@ Imports System.Text
         End Sub
 
         ''' <summary>
-        ''' Runs the three checks on every row in Rows; an empty table does nothing. Nothing is
+        ''' Runs the three checks on every row in Rows that is not deleted; an empty table does nothing. Nothing is
         ''' thrown, so callers must read HasErrors or GetErrors on the rows afterwards. Each check
         ''' writes only its own column's error, so the order of the calls does not change the
         ''' result, and running again replaces earlier messages.
@@ -982,9 +982,11 @@ Imports System.Text
         Public Overloads Sub DoValidation()
             Dim row As TBL_REP_CMDCLIENTRow
             For Each row In Me.Rows
-                checkRefCustomer(row)
-                checkCommentaire(row)
-                check(row)
+                If row.RowState <> DataRowState.Deleted Then
+                    checkRefCustomer(row)
+                    checkCommentaire(row)
+                    check(row)
+                End If
             Next
         End Sub
     End Class
