@@ -113,7 +113,7 @@ Public Class CKITMaking_KIT
         If Me.Equals(k) = False Then Throw New Exception
         Me.Qte = Me.Qte + k.Qte
         For Each s As CKITMaking_SE In Me.SE
-            Dim se As CKITMaking_SE = Me.SE.Item(k.SE.IndexOf(s))
+            Dim se As CKITMaking_SE = s
             se.QTE = se.QTE + k.SE.Item(k.SE.IndexOf(s)).QtePerKit
         Next
     End Sub
