@@ -37,12 +37,15 @@ Namespace KIT
             Dim _ds As DataSet
             Dim _doctype As New CDocType
             m_dbAccess.openBase()
+            Try
             _doctype.setDBAccess(m_dbAccess)
             ' Takes the first format returned for the site. An empty result makes Rows(0) throw.
             _ds = _doctype.getFormatSubTypeDoc("ORD", "BD_RepairWO", idsite)
             CMD.IDFORMAT = _ds.Tables(0).Rows(0).Item("IDFORMAT")
             CMD.NUMDOC = _doctype.getNextDocNumber(CMD.IDFORMAT, False)
-            m_dbAccess.closeBase()
+            Finally
+                m_dbAccess.closeBase()
+            End Try
         End Sub
 
         Protected Overrides Property IDCMD() As Integer
@@ -274,6 +277,8 @@ Namespace KIT
                             If Not _idrefIntendency = _kitdetail.IDREF Then Exit For
                         Next
                     End If
+
+                    If Not _listLgnsQte.ContainsKey(_idrefIntendency) Then Continue For
 
                     'Loop on lgnns to retreive material
                     For Each _lgns As LgnsQte In _listLgnsQte.Item(_idrefIntendency)
