@@ -13,11 +13,11 @@ Public Module Module1
     End Function
 
     ''' <summary>
-    ''' Floating division followed by CInt, which rounds to nearest and to even on .5. 312 gives 3,
-    ''' 399 gives 4, and 250 gives 2.
+    ''' Integer division by 100, which drops the remainder. 312 gives 3,
+    ''' 399 gives 3, and 250 gives 2.
     ''' </summary>
     Public Function GetFamillyFromTypeDocument(ByVal t As TypeDocument) As eFamilly
-        Return CInt(t / 100)
+        Return CInt(t) \ 100
     End Function
 
     Function qt(ByVal str As String) As String
