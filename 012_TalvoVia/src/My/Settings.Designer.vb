@@ -115,8 +115,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2005;Initial Catalog=DBAER_PROD;Persist Security Info=Tr"& _ 
-            "ue;User ID=user;Password=<password>"),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2005;Initial Catalog=DBAER_PROD;Integrated Security=True"),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)>  _
         Public ReadOnly Property DBAER_PRODConnectionString() As String
             Get
@@ -126,8 +125,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2008;Initial Catalog=DBAER_PROD;Persist Security Info=Tr"& _ 
-            "ue;User ID=sa;Password=<password>"),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2008;Initial Catalog=DBAER_PROD;Integrated Security=True"),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)>  _
         Public ReadOnly Property DBAER_PRODConnectionString1() As String
             Get
