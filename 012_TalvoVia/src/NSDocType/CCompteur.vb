@@ -27,7 +27,8 @@ Namespace NSDocType
         ''' </summary>
         Public Texte As String    'Suite de caractères (composant statique) repris telle quelle dans le nom du fichier
         ''' <summary>
-        ''' For NumericCounter and NumericField, Min is written to both VALEURINIT and VALEUR.
+        ''' For NumericCounter and NumericField, Min is written to VALEURINIT, and to VALEUR except
+        ''' when an existing NumericCounter is updated.
         ''' </summary>
         Public Min As Integer          ' Valeur initiale du compteur/Valeur du champs. Utilisé aussi comme valeur min pour les compteur de classe NumericCounter
         Public Increment As Integer    'Incrément du compteur
@@ -126,13 +127,11 @@ Namespace NSDocType
                                 Dim requete As New StringBuilder
 
                                 ' VALEURINIT also receives the free text of FreeText counters, so
-                                ' Min is written here as a quoted literal. VALEUR takes the same
-                                ' number unquoted.
+                                ' Min is written here as a quoted literal.
                                 requete.Append("UPDATE FORMATTYPECOMPTEUR SET VALEURINIT = " & Chr(34) & .Min)
-                                ' Every save resets the current value VALEUR to Min, so the
-                                ' counter restarts from its initial value each time its format is
-                                ' saved.
-                                requete.Append(Chr(34) & ", VALEUR = " & .Min)
+                                ' The current value VALEUR is left as it is, so numbers already
+                                ' issued are not handed out again when the format is saved.
+                                requete.Append(Chr(34))
                                 requete.Append(", INCREMENT = " & .Increment)
                                 requete.Append(", NBDIGIT = " & .NbDigit)
                                 requete.Append(", RANG = " & .Rang)
