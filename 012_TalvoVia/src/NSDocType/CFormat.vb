@@ -147,9 +147,9 @@ Namespace NSDocType
 #Region "Sauver"
 
         Public Sub save(ByVal IDUser As Integer)
-            ' The duplicate check runs while IDFormat still holds its value from before the call.
+            ' The duplicate check covers every existing format, including one previously saved from this object.
             ' Names must be unique across all formats, whatever their type or site.
-            If DejaPresent() Then
+            If NomExiste() Then
                 Throw New DuplicateNameException
             Else
 
@@ -240,8 +240,8 @@ Namespace NSDocType
                         dbAccess.executeRequeteAction("UPDATE FORMAT SET DEFAUT = 0 WHERE IDTYPEDOC = " & IDTypeDoc & " AND IDFORMAT <> " & IDFormat)
                     Else
                         ' Unlike save, this also clears DEFAUT on formats with sub-type -1 for the
-                        ' same site.
-                        dbAccess.executeRequeteAction("UPDATE FORMAT SET DEFAUT = 0 WHERE (IDSOUSTYPEDOC = " & IDSousTypeDoc & " OR IDSOUSTYPEDOC = -1) AND IDSITE = " & IDSite & " AND IDFORMAT <> " & IDFormat)
+                        ' same document type and site.
+                        dbAccess.executeRequeteAction("UPDATE FORMAT SET DEFAUT = 0 WHERE (IDSOUSTYPEDOC = " & IDSousTypeDoc & " OR (IDSOUSTYPEDOC = -1 AND IDTYPEDOC = " & IDTypeDoc & ")) AND IDSITE = " & IDSite & " AND IDFORMAT <> " & IDFormat)
                     End If
                 End If
             End If
@@ -300,6 +300,15 @@ Namespace NSDocType
             requete.Append("SELECT 1 FROM FORMAT WHERE FORMAT.LIBELLE = " & Chr(34) & Replace(Me.Nom, Chr(34), Chr(34) & Chr(34)))
             requete.Append(Chr(34) & " AND FORMAT.IDFORMAT <> " & Me.IDFormat)
             Res = dbAccess.executeRequeteSelectUnique(requete.ToString)
+            Return Res <> 0
+        End Function
+
+        ''' <summary>
+        ''' Any non-zero result counts as a match on an existing format's name.
+        ''' </summary>
+        Private Function NomExiste() As Boolean
+            Dim Res As Integer
+            Res = dbAccess.executeRequeteSelectUnique("SELECT 1 FROM FORMAT WHERE FORMAT.LIBELLE = " & Chr(34) & Replace(Me.Nom, Chr(34), Chr(34) & Chr(34)) & Chr(34))
             Return Res <> 0
         End Function
 
