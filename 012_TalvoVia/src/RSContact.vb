@@ -23,9 +23,12 @@ Public Class RSContact
         Dim contact As New CContact
         Dim tmpDS As New DataSet
         dbAccess.openBase()
-        contact.setAccesBD(dbAccess)
-        tmpDS = contact.getListe(Spread, Filtre, IDUser, DisplayAll)
-        dbAccess.closeBase()
+        Try
+            contact.setAccesBD(dbAccess)
+            tmpDS = contact.getListe(Spread, Filtre, IDUser, DisplayAll)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return tmpDS
     End Function
 
@@ -33,9 +36,12 @@ Public Class RSContact
         Dim Contact As New CContact
         Dim tmpDS As New DataSet
         dbAccess.openBase()
-        Contact.setAccesBD(dbAccess)
-        tmpDS = Contact.getListeContactTiers(IDTiers, Spread, Filtre, IDUser, DisplayAll)
-        dbAccess.closeBase()
+        Try
+            Contact.setAccesBD(dbAccess)
+            tmpDS = Contact.getListeContactTiers(IDTiers, Spread, Filtre, IDUser, DisplayAll)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return tmpDS
     End Function
 
@@ -44,9 +50,12 @@ Public Class RSContact
         Dim contact As New CContact
         contact.IDContact = IDContact
         dbAccess.openBase()
-        contact.setAccesBD(dbAccess)
-        contact.getInfos()
-        dbAccess.closeBase()
+        Try
+            contact.setAccesBD(dbAccess)
+            contact.getInfos()
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return contact
     End Function
 
@@ -57,9 +66,12 @@ Public Class RSContact
     Public Function getDefautInfos(ByVal IDTiers As Integer) As CContact
         Dim contact As New CContact
         dbAccess.openBase()
-        contact.setAccesBD(dbAccess)
-        contact.getDefautInfos(IDTiers)
-        dbAccess.closeBase()
+        Try
+            contact.setAccesBD(dbAccess)
+            contact.getDefautInfos(IDTiers)
+        Finally
+            dbAccess.closeBase()
+        End Try
         If contact.Nom <> "" Then
             Return contact
         Else
@@ -71,9 +83,12 @@ Public Class RSContact
         Dim resultat As Boolean
         Dim Contact As New CContact
         dbAccess.openBase()
-        Contact.setAccesBD(dbAccess)
-        resultat = Contact.DejaPresent(IDContact, Nom, Prenom, IDTiers)
-        dbAccess.closeBase()
+        Try
+            Contact.setAccesBD(dbAccess)
+            resultat = Contact.DejaPresent(IDContact, Nom, Prenom, IDTiers)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Contact = Nothing
         Return resultat
     End Function
