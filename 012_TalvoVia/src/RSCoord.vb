@@ -19,9 +19,12 @@ Public Class RSCoord
         Dim Coords As New CCoordonnees
         Dim tmpDS As New DataSet
         dbAccess.openBase()
-        Coords.setAccesBD(dbAccess)
-        tmpDS = Coords.getListeSites(IDTiers)
-        dbAccess.closeBase()
+        Try
+            Coords.setAccesBD(dbAccess)
+            tmpDS = Coords.getListeSites(IDTiers)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Coords = Nothing
         Return tmpDS
     End Function
@@ -30,9 +33,12 @@ Public Class RSCoord
         Dim Coords As New CCoordonnees
         Dim tmpDS As New DataSet
         dbAccess.openBase()
-        Coords.setAccesBD(dbAccess)
-        tmpDS = Coords.getListe(IDTiers, TypeCoord, Spread, Filtre, IDUser, DisplayAll, True)
-        dbAccess.closeBase()
+        Try
+            Coords.setAccesBD(dbAccess)
+            tmpDS = Coords.getListe(IDTiers, TypeCoord, Spread, Filtre, IDUser, DisplayAll, True)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Coords = Nothing
         Return tmpDS
     End Function
@@ -41,9 +47,12 @@ Public Class RSCoord
         Dim resultat As Boolean
         Dim Coord As New CCoordonnees
         dbAccess.openBase()
-        Coord.setAccesBD(dbAccess)
-        resultat = Coord.DejaPresent(IDCoord, NomSite, Type, IDTiers)
-        dbAccess.closeBase()
+        Try
+            Coord.setAccesBD(dbAccess)
+            resultat = Coord.DejaPresent(IDCoord, NomSite, Type, IDTiers)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Coord = Nothing
         Return resultat
     End Function
@@ -92,9 +101,12 @@ Public Class RSCoord
         Dim Coords As New CCoordonnees
         Coords.IDCoord = IDCoord
         dbAccess.openBase()
-        Coords.setAccesBD(dbAccess)
-        Coords.getInfo()
-        dbAccess.closeBase()
+        Try
+            Coords.setAccesBD(dbAccess)
+            Coords.getInfo()
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return Coords
     End Function
 
@@ -105,9 +117,12 @@ Public Class RSCoord
     Public Function getDefautInfos(ByVal IDTiers As Integer, ByVal TypeCoord As Char) As CCoordonnees
         Dim Coords As New CCoordonnees
         dbAccess.openBase()
-        Coords.setAccesBD(dbAccess)
-        Coords.getDefautInfo(IDTiers, TypeCoord)
-        dbAccess.closeBase()
+        Try
+            Coords.setAccesBD(dbAccess)
+            Coords.getDefautInfo(IDTiers, TypeCoord)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return Coords
     End Function
 #End Region
