@@ -172,6 +172,7 @@ Public Class RSCounter
         Dim RESULT As Integer = 0
         Dim requete, condition As String
 
+        Try
         Select Case Spread
 
             Case Spread.LIST_CUSTOMER
@@ -802,7 +803,9 @@ Public Class RSCounter
 
         End Select
 
-        dbAccess.closeBase()
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return RESULT
 
