@@ -99,17 +99,17 @@ Public MustInherit Class CCustomerInvoice_PrintInfos
         If dtaInfosLignes.Rows.Count > 0 Then
             ' Characteristics load only when at least one printable line exists. Otherwise
             ' CARACTERISTIQUEVALEUR is returned empty but with its columns.
-            Dim typeFact As Integer = CInt(dbAccess.executeRequeteSelectUnique("Select idtypeFacture from Facture where idfacture = " & sbdIdFactures.ToString, -1))
+            Dim typeFact As Integer = CInt(dbAccess.executeRequeteSelectUnique("Select idtypeFacture from Facture where idfacture = " & Me.m_idFacture, -1))
             strStringLigne = ""
 
             ' Type 1 reads the characteristics of its own lines.
             If typeFact = 1 Then
-                strStringLigne = "select lgnfacture_caract.idlgnfacture, caract, contenu from lgnfacture_caract where idlgnfacture in ( select IDLGNFACTURE from lgnfacture where idfacture = " & sbdIdFactures.ToString & ")"
+                strStringLigne = "select lgnfacture_caract.idlgnfacture, caract, contenu from lgnfacture_caract where idlgnfacture in ( select IDLGNFACTURE from lgnfacture where idfacture in (" & sbdIdFactures.ToString & "))"
             ElseIf typeFact = 3 Then
                 ' Type 3 reads the characteristics stored on the origin line
                 ' (IDLGNFACTUREorigine), but tags each with the current line's IDLGNFACTURE so
                 ' it matches rows in LGNFACTURE.
-                strStringLigne = "select lgnfacture.IDLGNFACTURE, caract, contenu from lgnfacture_caract left join lgnfacture on lgnfacture.IDLGNFACTUREorigine = lgnfacture_caract.idlgnfacture where lgnfacture.idfacture =" & sbdIdFactures.ToString
+                strStringLigne = "select lgnfacture.IDLGNFACTURE, caract, contenu from lgnfacture_caract left join lgnfacture on lgnfacture.IDLGNFACTUREorigine = lgnfacture_caract.idlgnfacture where lgnfacture.idfacture in (" & sbdIdFactures.ToString & ")"
             End If
 
 
@@ -366,7 +366,7 @@ Public Class CCustomerInvoice_PrintInfos_EXC
                         & "exc_infosdeliverycmdclient.TEL as LTEL, " _
                         & "exc_infosdeliverycmdclient.fax as LFAX, " _
                         & "exc_infosdeliverycmdclient.mail as LMAIL, " _
-                        & "case when exc_infosinvoicecmdclient.nomsite = 'Main Outlet' OR exc_infosinvoicecmdclient.NOMSITE = 'Site principal' or exc_infosdeliverycmdclient.nomsite = '' then tiers.nom  " _
+                        & "case when exc_infosinvoicecmdclient.nomsite = 'Main Outlet' OR exc_infosinvoicecmdclient.NOMSITE = 'Site principal' or exc_infosinvoicecmdclient.nomsite = '' then tiers.nom  " _
                         & "       Else exc_infosinvoicecmdclient.nomsite end as FNOMSITE, " _
                         & "exc_infosinvoicecmdclient.adresse1 as fADRESSE1, " _
                         & "exc_infosinvoicecmdclient.adresse2 as fADRESSE2, " _
