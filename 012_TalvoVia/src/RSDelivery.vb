@@ -668,7 +668,9 @@ Public Class RSDelivery
         ' is flagged DROPSHIPMENT = 1.
         m_requete += "LGNCMDCLIENT.IDLGNORIGINE <> 0 AND LGNCMDCLIENTORIGINE.DROPSHIPMENT = 1"
 
-        Return dbAccess.executeRequeteSelectUnique(m_requete, -1)
+        Dim result As Boolean = dbAccess.executeRequeteSelectUnique(m_requete, -1)
+        dbAccess.closeBase()
+        Return result
     End Function
 
     Public Function GetQteARecevoirIntersite(IDExpedition As Integer)
@@ -678,6 +680,7 @@ Public Class RSDelivery
         ' VLGNS_QTERECUE_INTERSITE.
         Dim requete As String = "select QTEUOMBASE_ARECEVOIR from VLGNS_QTERECUE_INTERSITE where IDEXP= " & IDExpedition & ""
         qteARecevoir = dbAccess.executeRequeteSelectUnique(requete, -1)
+        dbAccess.closeBase()
         Return qteARecevoir
     End Function
 
@@ -695,7 +698,7 @@ Public Class RSDelivery
         Public m_docAutoList() As RSReceipt.DescriptionDocAuto
 
         Public Sub AddFromList(ByRef docListe() As RSReceipt.DescriptionDocAuto)
-            Dim max As Integer
+            Dim max As Integer = -1
 
             If m_docAutoList IsNot Nothing Then
                 max = m_docAutoList.GetUpperBound(0)
