@@ -27,8 +27,11 @@ Public MustInherit Class RSDocServer(Of TypeDocument As {New, IDocServer}, typeD
         db = New CDBAccess
         doc.setDBAccess(db)
         db.openBase()
-        doc.load()
-        db.closeBase()
+        Try
+            doc.load()
+        Finally
+            db.closeBase()
+        End Try
 
         Return doc
 
@@ -82,8 +85,11 @@ Public MustInherit Class RSDocServer(Of TypeDocument As {New, IDocServer}, typeD
         db.openBase()
         doc.setDBAccess(db)
 
-        l = doc.getListe(modeloading, chaineFiltre, filtreManuel)
-        db.closeBase()
+        Try
+            l = doc.getListe(modeloading, chaineFiltre, filtreManuel)
+        Finally
+            db.closeBase()
+        End Try
 
         Return l
 
@@ -111,8 +117,11 @@ Public MustInherit Class RSDocServer(Of TypeDocument As {New, IDocServer}, typeD
         db.openBase()
         doc.setDBAccess(db)
 
-        l = doc.getListe(chaineFiltre, filtreManuel)
-        db.closeBase()
+        Try
+            l = doc.getListe(chaineFiltre, filtreManuel)
+        Finally
+            db.closeBase()
+        End Try
 
         Return l
 
@@ -150,8 +159,11 @@ Public MustInherit Class RSDocServer(Of TypeDocument As {New, IDocServer}, typeD
         doc.setDBAccess(db)
         ' Assigning to the function name sets the return value. closeBase then runs before the
         ' function returns.
-        getNumdocFromId = doc.getNumdocFromId()
-        db.closeBase()
+        Try
+            getNumdocFromId = doc.getNumdocFromId()
+        Finally
+            db.closeBase()
+        End Try
     End Function
 
     ''' <summary>
@@ -166,8 +178,11 @@ Public MustInherit Class RSDocServer(Of TypeDocument As {New, IDocServer}, typeD
         db.openBase()
 
         doc.setDBAccess(db)
-        getIdFromNumdoc = doc.getIdFromNumdoc(numdoc)
-        db.closeBase()
+        Try
+            getIdFromNumdoc = doc.getIdFromNumdoc(numdoc)
+        Finally
+            db.closeBase()
+        End Try
     End Function
 
     Public Function opendoc(ByVal num As String) As DataSet
@@ -180,8 +195,11 @@ Public MustInherit Class RSDocServer(Of TypeDocument As {New, IDocServer}, typeD
         db.openBase()
 
         doc.setDBAccess(db)
-        opendoc = doc.opendoc(num)
-        db.closeBase()
+        Try
+            opendoc = doc.opendoc(num)
+        Finally
+            db.closeBase()
+        End Try
 
     End Function
 
