@@ -20,6 +20,7 @@ Public Class RSErrorInfo
         Dim ds As New DataSet
 
         dbAccess.openBase()
+        Try
         ' Every branch except ChapitreATA and NONE uses an inner join, so an error row whose
         ' CHAMPS1 has no match in the lookup table is left out of the result.
         Select Case Mode
@@ -251,7 +252,9 @@ Public Class RSErrorInfo
 
         End Select
 
-        dbAccess.closeBase()
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return ds
 
     End Function
