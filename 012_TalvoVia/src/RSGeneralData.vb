@@ -162,6 +162,8 @@ Public Class RSGeneralData
         Dim idNumdoc As Integer
         Dim sousDoc As Integer
         Dim cmd As String
+        dbAccess.openBase()
+        Tool.setAccesBD(dbAccess)
         ' The sub-type of the document is copied from the format into the new NUMDOC row.
         sousDoc = dbAccess.executeRequeteSelectUnique("select top 1 idsoustypedoc from format where idformat = " & idFormat)
         idNumdoc = Tool.getFirstID("NUMDOC", "IDNUMDOC")
@@ -170,7 +172,6 @@ Public Class RSGeneralData
         ' Single quotes in numdoc are doubled for the SQL literal.
         cmd = "insert into numdoc values (" & idNumdoc & ", " & idFormat & ", '" & Replace(numdoc, "'", "''") & "', " & idUser & ", getdate(), " & sousDoc & ")"
 
-        dbAccess.openBase()
         dbAccess.executeRequeteAction(cmd)
         dbAccess.closeBase()
         Return idNumdoc
@@ -184,6 +185,7 @@ Public Class RSGeneralData
     Public Function getListe(ByVal TypeParametre As TypeParametre) As DataSet
         Dim res As New DataSet
         dbAccess.openBase()
+        Try
 
         Select Case TypeParametre
             Case TypeParametre.ATAChapter
@@ -302,7 +304,9 @@ Public Class RSGeneralData
             Table.setAccesBD(dbAccess)
             res = Table.getListe
         End If
-        dbAccess.closeBase()
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return res
     End Function
 
@@ -1234,6 +1238,7 @@ Public Class RSGeneralData
                 dbAccess.transaction.Commit()
             Catch Ex As Exception
                 dbAccess.transaction.Rollback()
+                dbAccess.closeBase()
                 Throw Ex
             End Try
         Next
