@@ -11,9 +11,12 @@ Public Class RSGroup
         Dim Groupes As New DataSet
 
         dbAccess.openBase()
-        Table.setAccesBD(dbAccess)
-        Groupes = Table.getListe()
-        dbAccess.closeBase()
+        Try
+            Table.setAccesBD(dbAccess)
+            Groupes = Table.getListe()
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return Groupes
 
@@ -118,7 +121,7 @@ Public Class RSGroup
                         ErrCode = Tool.getFirstID("ERREUR", "IDSESSION")
                     End If
                     For i As Integer = 0 To ErrMessage.Count - 1 Step 1
-                        dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & ErrCode & ", '" & Replace(NomGroupe, "'", "''") & "', """ & ErrMessage(i) & """)", -1)
+                        dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & ErrCode & ", '" & Replace(NomGroupe, "'", "''") & "', """ & Replace(CStr(ErrMessage(i)), """", """""") & """)", -1)
                     Next
                 End If
 
@@ -148,6 +151,7 @@ Public Class RSGroup
     Public Function getRights(ByVal IDGroupe As Integer) As DataSet
 
         dbAccess.openBase()
+        Try
         Table.setAccesBD(dbAccess)
 
         Dim Cat As DataTable = dbAccess.executeRequeteSelect("SELECT DROITACCES.IDDROITACCES, DROITACCES.LIBELLE, DROITGROUPE.CONSULTER, DROITGROUPE.CREER, DROITGROUPE.MODIFIER, DROITGROUPE.SUPPRIMER, IDCATEGORIE FROM DROITGROUPE RIGHT JOIN DROITACCES ON DROITACCES.IDDROITACCES = DROITGROUPE.IDDROITACCES WHERE DROITGROUPE.IDGROUPE = " & IDGroupe & " AND DROITACCES.IDCATEGORIE IS NULL", -1).Tables(0).Copy
@@ -160,9 +164,11 @@ Public Class RSGroup
         DroitsData.Tables.Add(Droits.Copy)
         DroitsData.Relations.Add("Categories", DroitsData.Tables("CATEGORIES").Columns("IDDROITACCES"), DroitsData.Tables("DROITS").Columns("IDCATEGORIE"))
 
-        dbAccess.closeBase()
+            Return DroitsData
 
-        Return DroitsData
+        Finally
+            dbAccess.closeBase()
+        End Try
 
     End Function
 
