@@ -9,10 +9,13 @@ Public Class RSPays
     Public Function getLibelleById(ByVal idPays) As String
 
         dbAccess.openBase()
-        ' CInt converts the untyped argument, so only a number reaches the query text.
-        Dim tmp = dbAccess.executeRequeteSelectUnique("select libelle from pays where idpays = " & CInt(idPays), -1)
-        dbAccess.closeBase()
-        Return tmp
+        Try
+            ' CInt converts the untyped argument, so only a number reaches the query text.
+            Dim tmp = dbAccess.executeRequeteSelectUnique("select libelle from pays where idpays = " & CInt(idPays), -1)
+            Return tmp
+        Finally
+            dbAccess.closeBase()
+        End Try
 
     End Function
     Public Function getListeVisibleDTS_Simple() As Dataset_Simple.DataTable1DataTable
