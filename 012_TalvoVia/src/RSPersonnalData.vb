@@ -19,7 +19,7 @@ Public Class RSPersonnalData
             Dim requete As String
             Dim idfg As Integer = 0
             For Each gd As CGridDescriptor In list
-                requete = "delete from filtregrid where idspread = " & gd.idSpread
+                requete = "delete from filtregrid where idspread = " & gd.idSpread & " and iduser = " & iduser
                 dbAccess.executeRequeteAction(requete)
                 Dim correspondance As New Dictionary(Of Integer, Integer)
                 For Each fgrowdata As DTS_SpreadColonnes.FILTREGRIDRow In gd.DTS.FILTREGRID.Rows
@@ -31,11 +31,7 @@ Public Class RSPersonnalData
                     If fgrowdata.IsTRINull = True Then tri = "null" Else tri = "'" & Replace(fgrowdata.TRI, "'", "''") & "'"
                     requete = "insert into filtregrid values (" & fgrowdata.IDSPREAD & ", " & iduser & ", " & Convert.ToSingle(fgrowdata.DEFAUT) & ", '" & Replace(fgrowdata.NOM, "'", "''") & "', " & tri & ")"
                     dbAccess.executeRequeteAction(requete)
-                    If idfg = 0 Then
-                        idfg = dbAccess.executeRequeteSelectUnique("select @@identity from filtregrid")
-                    Else
-                        idfg = idfg + 1
-                    End If
+                    idfg = dbAccess.executeRequeteSelectUnique("select @@identity from filtregrid")
                     correspondance.Add(fgrowdata.ID, idfg)
                 Next
                 For Each fgrowcolumn As DTS_SpreadColonnes.FILTREGRIDCOLUMNRow In gd.DTS.FILTREGRIDCOLUMN.Rows
@@ -74,9 +70,12 @@ Public Class RSPersonnalData
 
     Public Function updateUnstraducedHeaders(ByVal c As CUntraductedHeader) As Object
         dbAccess.openBase()
-        c.setDBAccess(dbAccess)
-        c.save()
-        dbAccess.closeBase()
+        Try
+            c.setDBAccess(dbAccess)
+            c.save()
+        Finally
+            dbAccess.closeBase()
+        End Try
     End Function
 
     Public Function getNomTable(ByVal idSpread As Integer) As String
@@ -108,6 +107,8 @@ Public Class RSPersonnalData
         Dim requete As String
         Dim temp As String
         dbAccess.openBase()
+        dbAccess.transaction = dbAccess.connection.BeginTransaction
+        Try
         For x As Int32 = 0 To dts.TBL_SpreadColonne.Rows.Count - 1 Step 1
             Dim ligne As DTS_SpreadColonnes.TBL_SpreadColonneRow = dts.TBL_SpreadColonne.Rows(x)
             requete = "delete from prefspread where idcolonne = " & ligne.IDCOLONNE & " and idutilisateur = " & idUser
@@ -119,7 +120,13 @@ Public Class RSPersonnalData
             requete = "insert into prefspread values (" & idUser & ", " & ligne.IDCOLONNE & ", " & ligne.rang & ", " & Convert.ToSingle(ligne.visible) & ", null, null, " & ligne.width & ", " & ligne.IDSPREAD & ", " & temp & ")"
             dbAccess.executeRequeteAction(requete)
         Next
-        dbAccess.closeBase()
+            dbAccess.transaction.Commit()
+        Catch ex As Exception
+            dbAccess.transaction.Rollback()
+            Throw ex
+        Finally
+            dbAccess.closeBase()
+        End Try
     End Sub
 
     Public Function getSpreadColonneSerialized(ByVal idUser As Integer) As CDatasetBinarySerializer Implements ICAllGridDescriptorLoaderSaver.getSpreadColonneSerialized
