@@ -386,7 +386,7 @@ Public Class RSReceipt
         ' with two linked outgoing rows gives sumLgne = 20, not 10.
         req &= " sum(isnull(lgne.qteuombase,0)) as sumLgne, sum(isnull(lgns.qteuombase, 0)) as sumLgns "
         req &= "from lgne "
-        req &= "left join es on es.idlgne = lgne.idlgne left join lgns on lgns.idlgns = es.idlgns and lgne.selection = 1 "
+        req &= "left join es on es.idlgne = lgne.idlgne left join lgns on lgns.idlgns = es.idlgns and lgns.selection = 1 "
         req &= "left join lgnedispo on lgnedispo.idlgne = lgne.idlgne  "
         req &= "left join ref on ref.idref = lgne.idref  "
         req &= "left join uom on uom.iduom = ref.iduombase  "
@@ -515,8 +515,8 @@ Public Class RSReceipt
                     "'" & DateTime.Now & "') "
                     dbAccess.executeRequeteAction(req, -1)
                 Next
-                dbAccess.transaction.Commit()
             End If
+            dbAccess.transaction.Commit()
         Catch ex As Exception
             dbAccess.transaction.Rollback()
             Throw ex
@@ -750,6 +750,7 @@ Public Class RSReceipt
         reception.setAccesBD(dbAccess)
 
         If Not reception.IsSavingPossible(err, SaveOnlyRF) Then
+            dbAccess.closeBase()
             Return err
         End If
 
@@ -804,6 +805,7 @@ Public Class RSReceipt
         ' SaveNew with SaveOnlyRF set.
         If Not reception.IsSavingPossible(err, True) Then
             'save possible => self update : save modified possible too
+            dbAccess.closeBase()
             Return err
         Else
             dbAccess.closeBase()
