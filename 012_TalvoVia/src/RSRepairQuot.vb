@@ -19,8 +19,11 @@ Public Class RSRepairQuot
 
         dbAccess.openBase()
         RepairQuot.setAccesBD(dbAccess)
-        getListe = RepairQuot.getListe(Spread, Filtre, IDUser, DisplayAll)
-        dbAccess.closeBase()
+        Try
+            getListe = RepairQuot.getListe(Spread, Filtre, IDUser, DisplayAll)
+        Finally
+            dbAccess.closeBase()
+        End Try
     End Function
 
     Public Function getGeneralInfos(ByVal IDRepairQuot As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CRepairQuot
@@ -71,8 +74,11 @@ Public Class RSRepairQuot
 
         dbAccess.openBase()
         RepairQuot.setAccesBD(dbAccess)
-        RepairQuot.getInfosLigne(Spread, IDUser)
-        dbAccess.closeBase()
+        Try
+            RepairQuot.getInfosLigne(Spread, IDUser)
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return RepairQuot.Lignes
     End Function
@@ -208,8 +214,11 @@ Public Class RSRepairQuot
 
         dbAccess.openBase()
         RepairQuot.setAccesBD(dbAccess)
-        getListeSites = RepairQuot.getListeSites(IDUser)
-        dbAccess.closeBase()
+        Try
+            getListeSites = RepairQuot.getListeSites(IDUser)
+        Finally
+            dbAccess.closeBase()
+        End Try
     End Function
 
     Public Function getPrintInfos(ByVal IDRepairQuot As Integer()) As DataSet
