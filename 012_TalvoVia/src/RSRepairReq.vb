@@ -10,9 +10,13 @@ Public Class RSRepairReq
         Dim reqRepairReq As New CRepairReq
         Dim dbAccess As New DRADEREX_DBTools.CDBAccess
         reqRepairReq.setDBAccess(dbAccess)
+        Dim dtsResult As DTS_rep_ListeRepairReq
         dbAccess.openBase()
-        Dim dtsResult As DTS_rep_ListeRepairReq = reqRepairReq.getListeFromIDCustomer(IDCustomer)
-        dbAccess.closeBase()
+        Try
+            dtsResult = reqRepairReq.getListeFromIDCustomer(IDCustomer)
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return New DRADEREX_DBTools.CDatasetBinarySerializer(dtsResult)
     End Function
@@ -22,6 +26,7 @@ Public Class RSRepairReq
         Dim dba As New DRADEREX_DBTools.CDBAccess
 
         dba.openBase()
+        Try
         req = "update rece set idrep_cmdclient = " & idRRQ & ", " & _
               "idtypee = (select valeur from const where nom = 'Receipt_Type_idRepair') " & _
               "where idrece = " & idRece
@@ -36,7 +41,9 @@ Public Class RSRepairReq
         req1.setDBAccess(dba)
         req1.updateRepReqStatusAfterRF(idRRQ)
 
-        dba.closeBase()
+        Finally
+            dba.closeBase()
+        End Try
     End Sub
 
     Public Sub updateRepReqStatusAfterRF(ByVal idReq As Integer)
@@ -84,8 +91,11 @@ Public Class RSRepairReq
 
         requete = "select id from rep_cmdfour where idrep_cmdclient = " & idDocument
         da.openBase()
-        result = CInt(da.executeRequeteSelectUnique(requete, -1))
-        da.closeBase()
+        Try
+            result = CInt(da.executeRequeteSelectUnique(requete, -1))
+        Finally
+            da.closeBase()
+        End Try
 
         Return result
     End Function
@@ -102,6 +112,7 @@ Public Class RSRepairReq
         Dim result As New RSRequisition.SRequisition()
 
         dao.openBase()
+        Try
         RepReqReq.setDBAccess(dao)
         dsRes = RepReqReq.getinfosDivers()
 
@@ -111,7 +122,9 @@ Public Class RSRepairReq
             result.Client = CStr(convert.ConvertDBNull(dsRes.Tables(0).Rows(0).Item("Tiers"), ""))
             result.idTransitaire = CInt(convert.ConvertDBNull(dsRes.Tables(0).Rows(0).Item("IDTransitaire"), 0))
         End If
-        dao.closeBase()
+        Finally
+            dao.closeBase()
+        End Try
 
         Return result
     End Function
