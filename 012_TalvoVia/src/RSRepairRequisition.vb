@@ -12,9 +12,12 @@ Public Class RSRepairRequisition
         Dim dsRepairRequisition As New DataSet
 
         dbAccess.openBase()
-        RepairRequisition.setAccesBD(dbAccess)
-        dsRepairRequisition = RepairRequisition.getListe(Spread, Filtre, IDUser, DisplayAll)
-        dbAccess.closeBase()
+        Try
+            RepairRequisition.setAccesBD(dbAccess)
+            dsRepairRequisition = RepairRequisition.getListe(Spread, Filtre, IDUser, DisplayAll)
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return dsRepairRequisition
     End Function
@@ -28,9 +31,12 @@ Public Class RSRepairRequisition
         RepairRequisition.IDCmdClient = IDRepairRequisition
 
         dbAccess.openBase()
-        RepairRequisition.setAccesBD(dbAccess)
-        RepairRequisition.getGeneralInfos(Spread, IDUser)
-        dbAccess.closeBase()
+        Try
+            RepairRequisition.setAccesBD(dbAccess)
+            RepairRequisition.getGeneralInfos(Spread, IDUser)
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return RepairRequisition
     End Function
