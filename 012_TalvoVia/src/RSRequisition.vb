@@ -415,8 +415,11 @@ Public Class RSRequisition : Inherits RSSPM
                                " INNER JOIN TIERS ON CMDCLIENT.IDCLIENT = TIERS.IDTIERS" + _
                                " WHERE CMDCLIENT.IDCMDCLIENT = " & idClient
 
+        Me.dbAccess.openBase()
         dtb_Header = dbAccess.executeRequeteSelect(sql.ToString).Tables(0).Copy
-        Return dt
+        Me.dbAccess.closeBase()
+        dts_HeaderFooter.Tables.Add(dtb_Header)
+        Return dts_HeaderFooter
     End Function
 
     ''' <summary>
@@ -496,7 +499,11 @@ Public Class RSRequisition : Inherits RSSPM
 
         ' In VB a string equal to "" compares equal to Nothing, so an empty pn skips stripping and
         ' is sent as null below.
-        If options.pn <> Nothing Then options.pn = options.pn.Replace(charToStrip.ToCharArray, "")
+        If options.pn <> Nothing Then
+            For i As Integer = 1 To Len(charToStrip)
+                options.pn = options.pn.Replace(Mid(charToStrip, i, 1), "")
+            Next
+        End If
 
         If options.pn <> Nothing Then
             ' The trailing % makes pn a prefix match. sn below works the same way, and an empty
@@ -552,6 +559,7 @@ Public Class RSRequisition : Inherits RSSPM
         ' The value returned by GetLinkedPO is used as the purchase-order line id (IDLGNCMDFOUR)
         ' to find its order.
         idStatut = CInt(dbAccess.executeRequeteSelectUnique("SELECT IDSTATUT FROM CMDFOUR WHERE IDCMDFOUR=(SELECT IDCMDFOUR FROM LGNCMDFOUR WHERE IDLGNCMDFOUR=" + iDlgnCmdClient_Linked.ToString + ")"))
+        Me.dbAccess.closeBase()
 
         If idStatut >= 33 And idStatut <= 34 Then
             Return True
@@ -720,7 +728,9 @@ Public Class RSRequisition : Inherits RSSPM
 
         Me.dbAccess.openBase()
 
-        Return dbAccess.executeRequeteSelect(sql)
+        Dim dts As DataSet = dbAccess.executeRequeteSelect(sql)
+        Me.dbAccess.closeBase()
+        Return dts
     End Function
 
     Public Function getInfosPO(ByVal IDRequisition As Integer, ByVal Spread As String, ByVal IDUser As Integer) As DataSet
@@ -1218,7 +1228,7 @@ Public Class RSRequisition : Inherits RSSPM
                 With UOM(i)
                     .IDUOM = Convert.ConvertDBNull(dtb.Tables(0).Rows(i).Item("IDUOM"), 0)
                     .Divisible = Convert.ConvertDBNull(dtb.Tables(0).Rows(i).Item("DIVISIBLE"), False)
-                    .UOM = Convert.ConvertDBNull(dtb.Tables(0).Rows(i).Item("LIBELLE"), False)
+                    .UOM = Convert.ConvertDBNull(dtb.Tables(0).Rows(i).Item("LIBELLE"), "")
                     .Valeur = Convert.ConvertDBNull(dtb.Tables(0).Rows(i).Item("VALEUR"), False)
                 End With
 
