@@ -94,6 +94,8 @@ Public MustInherit Class RSSPM
             PerfCountCreatedServices = New PerformanceCounter("SPMServer", "CreatedServices", False)
             PerfCountServices.RawValue = 0
             PerfCountCreatedServices.RawValue = 0
+            PerfCountServices.Dispose()
+            PerfCountCreatedServices.Dispose()
         Catch ex As Exception
 
         End Try
