@@ -14,9 +14,13 @@ Public Class RSSite
         Dim site As New TalvoVia.Third.CSite
         site.setAccesBD(dbAccess)
         dbAccess.openBase()
-        ' The cast throws if the site returns a dataset of any other type.
-        Dim dtsResult As dts_getOutletInventory = CType(site.getStockInventoryBySite(idsite, flagOnlyAccount, dateInventaire), dts_getOutletInventory)
-        dbAccess.closeBase()
+        Dim dtsResult As dts_getOutletInventory = Nothing
+        Try
+            ' The cast throws if the site returns a dataset of any other type.
+            dtsResult = CType(site.getStockInventoryBySite(idsite, flagOnlyAccount, dateInventaire), dts_getOutletInventory)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return New CDatasetBinarySerializer(dtsResult)
     End Function
 
@@ -24,8 +28,12 @@ Public Class RSSite
         Dim site As New TalvoVia.Third.CSite
         site.setAccesBD(dbAccess)
         dbAccess.openBase()
-        Dim dtsResult As dts_getOutletInventory = CType(site.getStockInventoryByStore(idstore, dateInventaire), dts_getOutletInventory)
-        dbAccess.closeBase()
+        Dim dtsResult As dts_getOutletInventory = Nothing
+        Try
+            dtsResult = CType(site.getStockInventoryByStore(idstore, dateInventaire), dts_getOutletInventory)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return New CDatasetBinarySerializer(dtsResult)
     End Function
 
@@ -34,6 +42,8 @@ Public Class RSSite
         ' table are inserted, so an empty table leaves compensationrate empty.
         Dim req As String = "delete from compensationrate"
         dbAccess.openBase()
+        dbAccess.transaction = dbAccess.connection.BeginTransaction()
+        Try
         dbAccess.executeRequeteAction(req, -1)
         Dim strMC As String
         For Each dtr As DataRow In dts.Tables(0).Rows
@@ -46,7 +56,13 @@ Public Class RSSite
             req = "insert into compensationrate values (" & CLng(dtr("IDTIERS_DISTRIBUTOR")) & ", " & CLng(dtr("IDTIERS_DEPOT")) & ", " & CDec(dtr("TAUX")).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & strMC & ")"
             dbAccess.executeRequeteAction(req, -1)
         Next
-        dbAccess.closeBase()
+            dbAccess.transaction.Commit()
+        Catch ex As Exception
+            dbAccess.transaction.Rollback()
+            Throw ex
+        Finally
+            dbAccess.closeBase()
+        End Try
     End Sub
 
     Public Function getCompensationRate() As DataSet
@@ -74,12 +90,20 @@ Public Class RSSite
         ' column order: customer, then outlet.
         Dim req As String = "delete from exclusivite_client"
         dbAccess.openBase()
+        dbAccess.transaction = dbAccess.connection.BeginTransaction()
+        Try
         dbAccess.executeRequeteAction(req, -1)
         For Each dtr As DataRow In dts.Tables(0).Rows
             req = "insert into exclusivite_client values (" & CLng(dtr("IDTIERS_CUSTOMER")) & ", " & CLng(dtr("IDTIERS_OUTLET")) & ")"
             dbAccess.executeRequeteAction(req, -1)
         Next
-        dbAccess.closeBase()
+            dbAccess.transaction.Commit()
+        Catch ex As Exception
+            dbAccess.transaction.Rollback()
+            Throw ex
+        Finally
+            dbAccess.closeBase()
+        End Try
     End Sub
     Public Function getInfosPrint(ByVal idtiers As Integer) As DTS_Infossite_Print
         dbAccess.openBase()
