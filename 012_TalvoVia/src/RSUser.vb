@@ -28,6 +28,7 @@ Public Class RSUser
         Dim rtn As New DTS_LastDocuments
         Dim sqlQuery As String = "select top 100 * from lastdocuments where iduser = " & idUser & " order by dateupdate desc"
         Me.dbAccess.openBase()
+        Try
         Dim ds As DataSet = Me.dbAccess.executeRequeteSelect(sqlQuery, -1)
         Dim converter As New CConvert
         For Each dr As DataRow In ds.Tables(0).Rows
@@ -39,7 +40,9 @@ Public Class RSUser
             dbr.NUMDOC = converter.ConvertDBNull(dr("numdoc"), "")
             rtn.TBL_LASTDOCUMENTS.AddTBL_LASTDOCUMENTSRow(dbr)
         Next
+        Finally
         Me.dbAccess.closeBase()
+        End Try
         Return rtn
     End Function
 
@@ -51,10 +54,19 @@ Public Class RSUser
             End If
         Next
         Me.dbAccess.openBase()
-        Me.dbAccess.executeRequeteAction("delete from lastdocuments where iduser = " & iduser)
-        Dim dbSet As New PeldeRex.CDataSetAdapter(2104, Me.dbAccess)
-        dbSet.save(iduser, dts.TBL_LASTDOCUMENTS)
-        Me.dbAccess.closeBase()
+        Me.dbAccess.transaction = Me.dbAccess.connection.BeginTransaction
+        Try
+            Me.dbAccess.executeRequeteAction("delete from lastdocuments where iduser = " & iduser)
+            Dim dbSet As New PeldeRex.CDataSetAdapter(2104, Me.dbAccess)
+            dbSet.save(iduser, dts.TBL_LASTDOCUMENTS)
+            Me.dbAccess.transaction.Commit()
+        Catch Ex As Exception
+            Me.dbAccess.transaction.Rollback()
+            Throw Ex
+        Finally
+            Me.dbAccess.closeBase()
+        End Try
+        Return dts
     End Function
 
     Public Sub saveJournalSuppression(ByVal entry As CJournalSuppression)
