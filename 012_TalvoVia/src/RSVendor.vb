@@ -30,8 +30,11 @@ Public Class RSVendor
         Dim _svr As New TalvoVia.Third.CVendor
         _svr.setAccesBD(Me.dbAccess)
         dbAccess.openBase()
-        _dts = _svr.getVendorCertifications
-        dbAccess.closeBase()
+        Try
+            _dts = _svr.getVendorCertifications
+        Finally
+            dbAccess.closeBase()
+        End Try
         _bin = New CDatasetBinarySerializer(_dts)
         Return _bin
     End Function
@@ -160,8 +163,11 @@ Public Class RSVendor
         Dim res As String
 
         dba.openBase()
-        res = dba.executeRequeteSelectUnique(request, -1)
-        dba.closeBase()
+        Try
+            res = dba.executeRequeteSelectUnique(request, -1)
+        Finally
+            dba.closeBase()
+        End Try
 
         Return res
 
@@ -205,8 +211,11 @@ Public Class RSVendor
         requestData = requestData.Replace("$TABLE$", Table)
 
         dbAccess.openBase()
-        dateServeur = dbAccess.executeRequeteSelectUnique(requestDate, -1)
-        dbAccess.closeBase()
+        Try
+            dateServeur = dbAccess.executeRequeteSelectUnique(requestDate, -1)
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         ' A String compared with Nothing behaves as an empty string, so an empty dateCache also
         ' forces a reload. The match is textual and uses Date.ToString on the server's culture, so
@@ -471,25 +480,28 @@ Public Class RSVendor
 
         Server.IDTiers = IDFournisseur
 
-        dbAccess.openBase()
-        Server.setAccesBD(dbAccess)
-        Dts = Server.getInfosDivers()
-
         Dim Convert As New CConvert
         Dim Struct As New SVendor
 
-        ' With no rows, Prevention and Devises stay Nothing rather than empty.
-        If Dts.Tables(0).Rows.Count > 0 Then
-            ' LIBELLE is read from the first row only, and a null becomes an empty string.
-            Struct.Prevention = Convert.ConvertDBNull(Dts.Tables(0).Rows(0)("LIBELLE"), "")
-            ' There is one currency slot per row, so 3 rows give indices 0 to 2. A null IDDEVISE
-            ' is stored as 0.
-            ReDim Struct.Devises(Dts.Tables(0).Rows.Count - 1)
-            For i As Integer = 0 To Dts.Tables(0).Rows.Count - 1
-                Struct.Devises(i) = Convert.ConvertDBNull(Dts.Tables(0).Rows(i)("IDDEVISE"), 0)
-            Next
-        End If
-        dbAccess.closeBase()
+        dbAccess.openBase()
+        Try
+            Server.setAccesBD(dbAccess)
+            Dts = Server.getInfosDivers()
+
+            ' With no rows, Prevention and Devises stay Nothing rather than empty.
+            If Dts.Tables(0).Rows.Count > 0 Then
+                ' LIBELLE is read from the first row only, and a null becomes an empty string.
+                Struct.Prevention = Convert.ConvertDBNull(Dts.Tables(0).Rows(0)("LIBELLE"), "")
+                ' There is one currency slot per row, so 3 rows give indices 0 to 2. A null IDDEVISE
+                ' is stored as 0.
+                ReDim Struct.Devises(Dts.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To Dts.Tables(0).Rows.Count - 1
+                    Struct.Devises(i) = Convert.ConvertDBNull(Dts.Tables(0).Rows(i)("IDDEVISE"), 0)
+                Next
+            End If
+        Finally
+            dbAccess.closeBase()
+        End Try
 
         Return Struct
 
