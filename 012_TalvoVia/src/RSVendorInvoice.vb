@@ -75,6 +75,7 @@ Public Class RSVendorInvoice
             ' An idFactureParent of 0 means there is no parent invoice.
             racine.computeField(idFactureParent)
         Catch ex As Exception
+            dbAccess.closeBase()
             Throw ex
         End Try
 
