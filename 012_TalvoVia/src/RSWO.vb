@@ -122,11 +122,19 @@ Public Class RSWO
         dbAccess.openBase()
         dbAccess.transaction = dbAccess.connection.BeginTransaction
 
-        Dim requete As String = "select idexp from exp where idnumdoc = '" & idNumdoc & "'"
-        Dim result As Integer = dbAccess.executeRequeteSelectUnique(requete)
-        dbAccess.closeBase()
+        Try
+            Dim requete As String = "select idexp from exp where idnumdoc = '" & idNumdoc & "'"
+            Dim result As Integer = dbAccess.executeRequeteSelectUnique(requete)
+            dbAccess.transaction.Commit()
 
-        Return result
+            Return result
+        Catch ex As Exception
+            dbAccess.transaction.Rollback()
+            Throw
+        Finally
+            dbAccess.transaction.Dispose()
+            dbAccess.closeBase()
+        End Try
     End Function
 
     ' saves les WolndPN* dans l'array "lignes"
