@@ -17,8 +17,11 @@ Public MustInherit Class RS_Repair(Of TypeDocument As {IRepairDoc, New}, TypeDts
         Dim ar As ArrayList
         doc.setDBAccess(dbAccess)
         dbAccess.openBase()
-        ar = doc.verifRefclient(refClient, idCmd)
-        dbAccess.closeBase()
+        Try
+            ar = doc.verifRefclient(refClient, idCmd)
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return ar
     End Function
 
@@ -247,6 +250,7 @@ Public Class RSRepairCmdFour
         Dim dts As New DTS_rep_roInfos
         Dim dba As New CDBAccess
         dba.openBase()
+        Try
         Dim list As New List(Of DataRow)
         Dim ado As New CDataSetAdapter(2025, dba, CAllGridDescriptor.getInstance)
         Dim rowNew As DTS_rep_roInfos.TBL_LGNERow = dts.TBL_LGNE.NewRow
@@ -289,7 +293,9 @@ Public Class RSRepairCmdFour
             list.Add(rowNew)
             ado.load(dts.TBL_LGNE, list)
         End If
-        dba.closeBase()
+        Finally
+            dba.closeBase()
+        End Try
         Return dts
     End Function
 
@@ -302,6 +308,7 @@ Public Class RSRepairCmdFour
         Dim dba As New CDBAccess()
         Dim rodoc As New CRepairCmdFour(IDRepairOrder)
         dba.openBase()
+        Try
         rodoc.setDBAccess(dba)
         Dim ds As DataSet = rodoc.getinfosDivers()
         Dim conv As New CConvert
@@ -313,8 +320,10 @@ Public Class RSRepairCmdFour
             result.idTransitaire = conv.ConvertDBNull(ds.Tables(0).Rows(0).Item("IDTransitaire"), 0)
             result.tearDownReport = conv.ConvertDBNull(ds.Tables(0).Rows(0).Item("teardownreport"), "")
         End If
-        dba.closeBase()
         Return result
+        Finally
+            dba.closeBase()
+        End Try
     End Function
 
 
@@ -326,6 +335,7 @@ Public Class RSRepairCmdFour
         Dim dba As New CDBAccess()
         Dim rodoc As New CRepairCmdFour(IDRepairOrder)
         dba.openBase()
+        Try
         rodoc.setDBAccess(dba)
         Dim ds As DataSet = rodoc.getinfosDivers()
         Dim conv As New CConvert
@@ -336,13 +346,15 @@ Public Class RSRepairCmdFour
             result.Client = conv.ConvertDBNull(ds.Tables(0).Rows(0).Item("Tiers"), "")
             result.idTransitaire = conv.ConvertDBNull(ds.Tables(0).Rows(0).Item("IDTransitaire"), 0)
         End If
-        dba.closeBase()
         Return result
+        Finally
+            dba.closeBase()
+        End Try
     End Function
 
     Public Function getLinkedRRQID(ByVal idRO As Integer) As Integer
         Dim dba As New CDBAccess()
-        Dim req As String = "select id from rep_cmdfour where idrep_cmdclient = " & idRO
+        Dim req As String = "select isnull(idrep_cmdclient,0) from rep_cmdfour where id = " & idRO
         dba.openBase()
         Dim idRRQ As Integer = CType(dba.executeRequeteSelectUnique(req), Integer)
         dba.closeBase()
