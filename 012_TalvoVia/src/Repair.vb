@@ -49,11 +49,14 @@ Imports PeldeRex
         Dim docTypes As New CDocType
 
         m_dbAccess.openBase()
-        docTypes.setDBAccess(m_dbAccess)
-        ds = docTypes.getFormatSubTypeDoc("ORD", "BD_ExchangeFLAT", idsite)
-        Me.CMD.IDFORMAT = CInt(ds.Tables(0).Rows(0).Item("IDFORMAT"))
-        Me.CMD.NUMDOC = docTypes.getNextDocNumber(Me.CMD.IDFORMAT, False)
-        m_dbAccess.closeBase()
+        Try
+            docTypes.setDBAccess(m_dbAccess)
+            ds = docTypes.getFormatSubTypeDoc("ORD", "BD_ExchangeFLAT", idsite)
+            Me.CMD.IDFORMAT = CInt(ds.Tables(0).Rows(0).Item("IDFORMAT"))
+            Me.CMD.NUMDOC = docTypes.getNextDocNumber(Me.CMD.IDFORMAT, False)
+        Finally
+            m_dbAccess.closeBase()
+        End Try
 
     End Sub
     Protected Overrides Property IDCMD() As Integer
@@ -91,7 +94,7 @@ Imports PeldeRex
         req = "select exc_cmdclient.idoutlet as idsite, exc_cmdclient.idcriticite, " & _
             "tiers.code + ' - ' + tiers.nom as TIERS, " & _
            "10 as idtransitaire from exc_cmdclient " & _
-           "left join tiers on tiers.idtiers = exc_cmdclient.id " & _
+           "left join tiers on tiers.idtiers = exc_cmdclient.idtiers_customer " & _
            "where exc_cmdclient.id = " & Me.IDDocument
 
         Return Me.m_dbAccess.executeRequeteSelect(req, -1)
@@ -262,11 +265,14 @@ End Class
         Dim docTypes As New CDocType
 
         m_dbAccess.openBase()
-        docTypes.setDBAccess(m_dbAccess)
-        ds = docTypes.getFormatSubTypeDoc("ORD", "BD_ExchangeOrder", idsite)
-        Me.CMD.IDFORMAT = CInt(ds.Tables(0).Rows(0).Item("IDFORMAT"))
-        Me.CMD.NUMDOC = docTypes.getNextDocNumber(Me.CMD.IDFORMAT, False)
-        m_dbAccess.closeBase()
+        Try
+            docTypes.setDBAccess(m_dbAccess)
+            ds = docTypes.getFormatSubTypeDoc("ORD", "BD_ExchangeOrder", idsite)
+            Me.CMD.IDFORMAT = CInt(ds.Tables(0).Rows(0).Item("IDFORMAT"))
+            Me.CMD.NUMDOC = docTypes.getNextDocNumber(Me.CMD.IDFORMAT, False)
+        Finally
+            m_dbAccess.closeBase()
+        End Try
 
     End Sub
     Protected Overrides Property IDCMD() As Integer
@@ -385,7 +391,7 @@ End Class
         req = "select exc_cmdfour.idsite, exc_cmdfour.idcriticite, " & _
             "tiers.code + ' - ' + tiers.nom as TIERS, " & _
            "10 as idtransitaire from exc_cmdfour " & _
-           "left join tiers on tiers.idtiers = exc_cmdfour.id " & _
+           "left join tiers on tiers.idtiers = exc_cmdfour.idtiers_four " & _
            "where exc_cmdfour.id = " & Me.IDDocument
 
         Return Me.m_dbAccess.executeRequeteSelect(req, -1)
