@@ -3,7 +3,7 @@ Public Class StringVersion
 
 #Region "	Membres"
 
-    <NonSerialized()> Private m_Version As String
+    Private m_Version As String
 
 #End Region
 
@@ -23,9 +23,11 @@ Public Class StringVersion
         Dim SplitReference() As String = version.Split(".")
 
         For i As Integer = 0 To 2
-            If Integer.Parse(SplitActuelle(i)) < Integer.Parse(SplitReference(i)) Then
+            Dim Actuelle As Integer = If(i < SplitActuelle.Length, Integer.Parse(SplitActuelle(i)), 0)
+            Dim Reference As Integer = If(i < SplitReference.Length, Integer.Parse(SplitReference(i)), 0)
+            If Actuelle < Reference Then
                 Return False
-            ElseIf Integer.Parse(SplitActuelle(i)) > Integer.Parse(SplitReference(i)) Then
+            ElseIf Actuelle > Reference Then
                 Return True
             End If
         Next
