@@ -167,11 +167,12 @@ Public Class CForwardAgent
             Compte.Coord.Type = CChar(ConvertDBNull(ListeComptes.Tables(0).Rows(0)("LIBELLE"), ""))
 
             If ConvertDBNull(ListeComptes.Tables(0).Rows(0)("IDCOMPTE"), 0) <> 0 Then
-                ReDim Compte.Comptes(ListeComptes.Tables(0).Rows.Count - 1)
+                Dim TableComptes As DataTable = ListeComptes.Tables(0).DefaultView.ToTable(True, "IDCOMPTE", "COMPTE")
+                ReDim Compte.Comptes(TableComptes.Rows.Count - 1)
 
                 For i = 0 To Compte.Comptes.GetUpperBound(0)
-                    Compte.Comptes(i).IDCompte = CInt(ConvertDBNull(ListeComptes.Tables(0).Rows(i)("IDCOMPTE"), 0))
-                    Compte.Comptes(i).Libelle = CStr(ConvertDBNull(ListeComptes.Tables(0).Rows(i)("COMPTE"), ""))
+                    Compte.Comptes(i).IDCompte = CInt(ConvertDBNull(TableComptes.Rows(i)("IDCOMPTE"), 0))
+                    Compte.Comptes(i).Libelle = CStr(ConvertDBNull(TableComptes.Rows(i)("COMPTE"), ""))
                 Next
             Else
                 Compte.Comptes = Nothing
