@@ -81,10 +81,10 @@ Public Class CSite
         Public Sub SelectDefaultValues(ByVal idDevise As Integer)
             If m_dtsBank Is Nothing OrElse m_dtsAccount Is Nothing Then Return
             If m_dtsBank.TBL_BANK.Rows.Count = 0 OrElse m_dtsAccount.TBL_BANK_ACCOUNT.Rows.Count = 0 Then Return
-            SelectedBank = CType(m_dtsBank.TBL_BANK.Select("DEFAUT = 1")(0), DTS_Bank.TBL_BANKRow).ID
+            If m_dtsBank.TBL_BANK.Select("DEFAUT = 1").Length > 0 Then SelectedBank = CType(m_dtsBank.TBL_BANK.Select("DEFAUT = 1")(0), DTS_Bank.TBL_BANKRow).ID
             If m_dtsAccount.TBL_BANK_ACCOUNT.Select("IDDEVISE = " & idDevise).Length = 1 Then
                 SelectedAccount = CType(m_dtsAccount.TBL_BANK_ACCOUNT.Select("IDDEVISE = " & idDevise)(0), DTS_Bank_Account.TBL_BANK_ACCOUNTRow).ID
-            Else
+            ElseIf m_dtsAccount.TBL_BANK_ACCOUNT.Select("DEFAUT = 1").Length > 0 Then
                 SelectedAccount = CType(m_dtsAccount.TBL_BANK_ACCOUNT.Select("DEFAUT = 1")(0), DTS_Bank_Account.TBL_BANK_ACCOUNTRow).ID
             End If
         End Sub
