@@ -127,7 +127,7 @@ Namespace Third
 
         Public Function getDetailsStock(ByVal IDRef As Integer, ByVal Spread As String, ByVal Filtre() As String, ByVal IDUser As Integer, ByVal DisplayAll As Boolean) As DataSet
             Dim tmpFiltre() As String = Nothing
-            Dim testCarac As Integer = CType(dbAccess.executeRequeteSelectUnique("SELECT PREFSPREAD.RANG FROM PREFSPREAD INNER JOIN SPREADCOLONNE ON SPREADCOLONNE.IDCOLONNE = PREFSPREAD.IDCOLONNE INNER JOIN SPREAD ON SPREADCOLONNE.IDSPREAD = SPREAD.IDSPREAD WHERE PREFSPREAD.IDUTILISATEUR = 1 AND SPREAD.NOM = 'STOCK_DETAILS' AND SPREADCOLONNE.HEADER = 'Header_Store' ORDER BY PREFSPREAD.RANG ASC"), Integer)
+            Dim testCarac As Integer = CType(dbAccess.executeRequeteSelectUnique("SELECT PREFSPREAD.RANG FROM PREFSPREAD INNER JOIN SPREADCOLONNE ON SPREADCOLONNE.IDCOLONNE = PREFSPREAD.IDCOLONNE INNER JOIN SPREAD ON SPREADCOLONNE.IDSPREAD = SPREAD.IDSPREAD WHERE PREFSPREAD.IDUTILISATEUR = " & IDUser & " AND SPREAD.NOM = 'STOCK_DETAILS' AND SPREADCOLONNE.HEADER = 'Header_Store' ORDER BY PREFSPREAD.RANG ASC"), Integer)
 
             If Not Filtre Is Nothing Then
                 ReDim tmpFiltre(Filtre.GetUpperBound(0) + 1)
