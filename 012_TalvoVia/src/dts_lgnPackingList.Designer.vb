@@ -761,8 +761,11 @@ Partial Public Class dts_lgnPackingList
                 Return
             End If
             Me.m_updatingPrice = True
-            row.POIDSNETTOTAL = row.POIDSNET * row.QTE
-            Me.m_updatingPrice = False
+            Try
+                row.POIDSNETTOTAL = row.POIDSNET * row.QTE
+            Finally
+                Me.m_updatingPrice = False
+            End Try
         End Sub
         
         Private Sub updateFromPoidsTotal(ByVal row As TBL_VLGNEXPCLIENT_PKGRow)
@@ -772,10 +775,13 @@ Partial Public Class dts_lgnPackingList
                 Return
             End If
             Me.m_updatingPrice = True
-            If (row.QTE <> 0) Then
-                row.POIDSNET = row.POIDSNETTOTAL / row.QTE
-            End If
-            Me.m_updatingPrice = False
+            Try
+                If (row.QTE <> 0) Then
+                    row.POIDSNET = row.POIDSNETTOTAL / row.QTE
+                End If
+            Finally
+                Me.m_updatingPrice = False
+            End Try
         End Sub
         
     End Class
