@@ -109,7 +109,7 @@ Public Class RSFreeRequest
         Me.dbAccess.openBase()
         dataAdp = New CDataSetAdapter(2068, Me.dbAccess, CAllGridDescriptor.getInstance(), CDataSetAdapter.ETypeFiltrage.TOUS)
 
-        param = "'" & dateDebut.ToString().Replace("'", "''") & "', " & iddepot & ", " & ratio & ", " & idcust & ", " & idFamille & ", " & idFourLocalization & ", " & idFourPO & "," & idmanufacturer
+        param = "'" & dateDebut.ToString().Replace("'", "''") & "', " & iddepot & ", " & ratio.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & idcust & ", " & idFamille & ", " & idFourLocalization & ", " & idFourPO & "," & idmanufacturer
 
         dataAdp.load(dts.TBL_STAT_REAPPRO, "", param)
 
@@ -189,8 +189,11 @@ Public Class RSFreeRequest
     Public Function ExecuteRequest(ByVal Requete As String) As DataSet
         Dim ds As DataSet
         Me.dbAccess.openBase()
-        ds = Me.dbAccess.executeRequeteSelect(Requete, 120)
-        Me.dbAccess.closeBase()
+        Try
+            ds = Me.dbAccess.executeRequeteSelect(Requete, 120)
+        Finally
+            Me.dbAccess.closeBase()
+        End Try
         Return ds
     End Function
 
