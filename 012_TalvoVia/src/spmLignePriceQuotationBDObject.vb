@@ -135,7 +135,7 @@ Imports System.Text
             UOM(i) = New CUOM
             UOM(i).IDUOM = CInt(Converter.ConvertDBNull(DS.Tables(0).Rows(i)("IDUOM"), 0))
             UOM(i).Divisible = CBool(Converter.ConvertDBNull(DS.Tables(0).Rows(i)("DIVISIBLE"), False))
-            UOM(i).UOM = CStr(Converter.ConvertDBNull(DS.Tables(0).Rows(i)("LIBELLE"), False))
+            UOM(i).UOM = CStr(Converter.ConvertDBNull(DS.Tables(0).Rows(i)("LIBELLE"), ""))
             UOM(i).Valeur = CDec(Converter.ConvertDBNull(DS.Tables(0).Rows(i)("VALEUR"), False))
         Next
     End Sub
@@ -179,7 +179,7 @@ Imports System.Text
                     ' REF 22 // 15/12/2009 : pour les caracteristiques qui sont des listes, 
                     'si la valeur est à vide et qu'un défaut est paramétré, on "choppe" le défaut
                     If (Caracteristiques(i).Caracteristique.Liste AndAlso Caracteristiques(i).Valeur = "") Then
-                        Caracteristiques(i).Valeur = Nothing
+                        Caracteristiques(i).Valeur = CStr(Converter.ConvertDBNull(DS.Tables(0).Rows(i)("VALEURDEF"), Nothing))
                     End If
                     ' FIN REF 22
                 End If
