@@ -162,7 +162,7 @@ Public NotInheritable Class BitmapRegionDrawer
                 Dim aColor As Color = bmp.GetPixel(x, y)
 
                 'Check if this part of the bitmap is transparent
-                If Not aColor.Equals(maskColor) Then
+                If aColor.ToArgb() <> maskColor.ToArgb() Then
                     'The first transparent pixel in the row.
                     x0 = x
                     'Seek foward in the row until a non-transparent
@@ -173,7 +173,7 @@ Public NotInheritable Class BitmapRegionDrawer
                         'Get the color of the current screen portion
                         aColor = bmp.GetPixel(x, y)
                         ' x is left on the first mask pixel, so x - x0 is the run length.
-                        If aColor.Equals(maskColor) Then
+                        If aColor.ToArgb() = maskColor.ToArgb() Then
                             Exit Do
                         End If
                         ' At the end of a row x reaches Width, so a run touching the right
