@@ -290,10 +290,13 @@ Public Class ControlAnimator
     ''' <param name="sender">Sender of the event</param>
     ''' <param name="ctrl">Animated control</param>
     Private Sub OnNotifyAnimationStoppedHandler(ByVal sender As Object, ByVal ctrl As Control)
-        ' Remove drops the first matching entry and does nothing if the item is absent. sender
-        ' is the exact animator that stopped.
-        m_ControlList.Remove(ctrl)
-        m_AnimatorList.Remove(sender)
+        ' The entry is found by the exact animator that stopped, and its control is removed at
+        ' the same index. Nothing is removed if the animator is absent.
+        Dim index As Integer = m_AnimatorList.IndexOf(sender)
+        If index >= 0 Then
+            m_ControlList.RemoveAt(index)
+            m_AnimatorList.RemoveAt(index)
+        End If
         OnAnimationStopped(New AnimationEventArgs(ctrl))
     End Sub
 
@@ -526,8 +529,8 @@ Friend Class RegionAnimator
         mNotifyStopTimer = New Timer
         mNotifyStopTimer.Interval = 100
 
-        ' With a loopCount of zero or less this timer is never started, so
-        ' mNotifyStopTimer_Tick does not run for this instance.
+        ' With a loopCount of zero or less this timer is started only once the animation is
+        ' stopped.
         Select Case mLoopCount
             Case Is > 0
                 'Notify Stop Timer is only necessary if we are working with a set number of loops
@@ -543,11 +546,10 @@ Friend Class RegionAnimator
         If ImageAnimator.CanAnimate(mBitmap) Then
             ImageAnimator.Animate(mBitmap, AddressOf OnFrameChangedHandler)
         Else
-            ' A bitmap that ImageAnimator cannot animate is marked stopped at once. If the
-            ' stop timer was started, it raises NotifyAnimationStopped again on its first
-            ' tick.
+            ' A bitmap that ImageAnimator cannot animate is marked stopped at once. The stop
+            ' timer raises NotifyAnimationStopped on its first tick.
             mStopped = True
-            RaiseEvent NotifyAnimationStopped(Me, mControl)
+            mNotifyStopTimer.Start()
         End If
 
     End Sub
@@ -630,6 +632,7 @@ Friend Class RegionAnimator
             'Stop the Animation
             ImageAnimator.StopAnimate(mBitmap, AddressOf OnFrameChangedHandler)
             'Flag the RegionAnimator to Stop updating frames
+            If Not mStopped Then mNotifyStopTimer.Start()
             mStopped = True
         Catch ex As InvalidOperationException
             'Do Nothing
