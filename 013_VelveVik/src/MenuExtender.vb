@@ -322,8 +322,11 @@ Public Class MenuExtender
                 brush.Color = MenuBarTextColor
                 Dim font As New Font(New FontFamily("Comic Sans MS"), 7, FontStyle.Regular)
                 Dim size As SizeF = g.MeasureString(mMenuBarText, font)
-                g.DrawString(mMenuBarText, font, New SolidBrush(Color.DimGray), CType(frm.Width - size.Width - 5, Single), CType(r.Y + 4, Single), sf)
+                Dim shadowBrush As New SolidBrush(Color.DimGray)
+                g.DrawString(mMenuBarText, font, shadowBrush, CType(frm.Width - size.Width - 5, Single), CType(r.Y + 4, Single), sf)
                 g.DrawString(mMenuBarText, font, brush, CType(frm.Width - size.Width - 6, Single), CType(r.Y + 3, Single), sf)
+                shadowBrush.Dispose()
+                font.Dispose()
             End If
 
         End If
@@ -368,10 +371,10 @@ Public Class MenuExtender
                 g.FillRectangle(brush, r.X + 3, r.Y + 2, r.Width - 7, r.Height - 2)
 
                 'Shadow
-                g.DrawString(menu.Text, SystemInformation.MenuFont, New SolidBrush(Color.LightGray), CType(r.X + 5, Single), CType(r.Y + 3, Single), sf)
+                g.DrawString(menu.Text, SystemInformation.MenuFont, Brushes.LightGray, CType(r.X + 5, Single), CType(r.Y + 3, Single), sf)
 
                 'Text
-                g.DrawString(menu.Text, SystemInformation.MenuFont, New SolidBrush(SystemColors.MenuText), CType(r.X + 4, Single), CType(r.Y + 2, Single), sf)
+                g.DrawString(menu.Text, SystemInformation.MenuFont, SystemBrushes.MenuText, CType(r.X + 4, Single), CType(r.Y + 2, Single), sf)
 
             End If
 
@@ -427,16 +430,19 @@ Public Class MenuExtender
                 ' segments then stop 2 px before the label and resume at its end.
                 Dim left As Single = (menubound.Width - sideBarWidth - size.Width) / 2 + sideBarWidth
 
-                graph.DrawLine(New Pen(SystemColors.GrayText), sideBarWidth + 2, top, left - 2, top)
+                graph.DrawLine(SystemPens.GrayText, sideBarWidth + 2, top, left - 2, top)
                 ' The label is drawn from 2 px above the item top, so it sits about level with the
                 ' line at Top + 4.
-                graph.DrawString(text, font, New SolidBrush(Me.mSeparatorTextColor), left, menubound.Top - 2)
-                graph.DrawLine(New Pen(SystemColors.GrayText), left + size.Width, top, menubound.Width - 2, top)
+                Dim textBrush As New SolidBrush(Me.mSeparatorTextColor)
+                graph.DrawString(text, font, textBrush, left, menubound.Top - 2)
+                textBrush.Dispose()
+                font.Dispose()
+                graph.DrawLine(SystemPens.GrayText, left + size.Width, top, menubound.Width - 2, top)
             Else
-                graph.DrawLine(New Pen(SystemColors.GrayText), sideBarWidth + 2, top, menubound.Width - 2, top)
+                graph.DrawLine(SystemPens.GrayText, sideBarWidth + 2, top, menubound.Width - 2, top)
             End If
         Else
-            graph.DrawLine(New Pen(SystemColors.GrayText), sideBarWidth + 2, top, menubound.Width - 2, top)
+            graph.DrawLine(SystemPens.GrayText, sideBarWidth + 2, top, menubound.Width - 2, top)
         End If
 
     End Sub
@@ -528,14 +534,16 @@ Public Class MenuExtender
                 End Select
 
                 'Draw Outline
+                Dim borderPen As New Pen(mFocusBorderColor)
                 If Me.mDrawSideBar And Not Me.mFullMenuFocus Then
                     g.FillRectangle(focusBrush, (r.X + sizeSideBar + 1), r.Y, (r.Width - sizeSideBar - 1), (r.Height - 1))
-                    g.DrawRectangle(New Pen(mFocusBorderColor), r.X + sizeSideBar + 1, r.Y, (r.Width - sizeSideBar - 2), r.Height - 1)
+                    g.DrawRectangle(borderPen, r.X + sizeSideBar + 1, r.Y, (r.Width - sizeSideBar - 2), r.Height - 1)
                 Else
                     g.FillRectangle(focusBrush, r.X, r.Y, r.Width, r.Height)
-                    g.DrawRectangle(New Pen(mFocusBorderColor), r.X, r.Y, r.Width - 1, r.Height - 1)
+                    g.DrawRectangle(borderPen, r.X, r.Y, r.Width - 1, r.Height - 1)
                 End If
 
+                borderPen.Dispose()
                 focusBrush.Dispose()
                 ' A check mark replaces the item's own image. RadioCheck selects the round mark.
                 If menu.Checked Then
@@ -559,7 +567,7 @@ Public Class MenuExtender
 
                 'Draw Shadow
                 If Me.mTextShadowOnSelected Then
-                    g.DrawString(menu.Text, font, New SolidBrush(Color.LightGray), sizeSideBar + 5, top + 1, sf)
+                    g.DrawString(menu.Text, font, Brushes.LightGray, sizeSideBar + 5, top + 1, sf)
                 End If
                 ' This brush is reused for the shortcut text below, so the shortcut takes the same
                 ' colour as the item state. It must stay undisposed until after the shortcut is
@@ -616,7 +624,7 @@ Public Class MenuExtender
                 If focused Then
                     If Me.mTextShadowOnSelected Then
                         'draw shadow
-                        g.DrawString(shortCutText, font, New SolidBrush(Color.LightGray), r.Width - shortcutWidth + SHORTCUT_LEFT_PADDING - 1, top + 1)
+                        g.DrawString(shortCutText, font, Brushes.LightGray, r.Width - shortcutWidth + SHORTCUT_LEFT_PADDING - 1, top + 1)
                     End If
                     ' The shortcut is right-aligned against r.Width, not r.Right. Its shadow is
                     ' one pixel right and down.
@@ -637,6 +645,9 @@ Public Class MenuExtender
 
         End If
 
+        If Not img Is Nothing Then
+            img.Dispose()
+        End If
         img = Nothing
 
     End Sub
@@ -675,6 +686,7 @@ Public Class MenuExtender
                 If text.Length > 0 Then
                     Dim font1 As New Font(New FontFamily(GenericFontFamilies.SansSerif), 7, FontStyle.Regular)
                     size = pMeasureEventArg.Graphics.MeasureString(text, font1)
+                    font1.Dispose()
                     ' A labelled separator is 8 + 4 = 12 px high, to fit the 7 pt label.
                     pMeasureEventArg.ItemHeight += 4
                 End If
