@@ -897,6 +897,7 @@ Public Class ToolTipExt
       lRandomGraph = Nothing
 
       ' A new canvas is allocated on every draw, sized to the final path bounds.
+      If Not mQuoteCanvas Is Nothing Then mQuoteCanvas.Dispose()
       mQuoteCanvas = New Bitmap(CInt(lQuoteBounds.Width + 1), CInt(lQuoteBounds.Height + 1))
       lPainterGraph = Graphics.FromImage(mQuoteCanvas)
 
@@ -935,7 +936,9 @@ Public Class ToolTipExt
       lBackColorBrush = Nothing
 
       'Draw quote border
-      lPainterGraph.DrawPath(New Pen(Color.FromArgb(pOpacity, Color.Black)), lQuoteFigure)
+      Using lBorderPen As New Pen(Color.FromArgb(pOpacity, Color.Black))
+        lPainterGraph.DrawPath(lBorderPen, lQuoteFigure)
+      End Using
       Dim g As Drawing2D.GraphicsPath
       g = CType(lQuoteFigure.Clone(), Drawing2D.GraphicsPath)
 
@@ -982,13 +985,13 @@ Public Class ToolTipExt
           ' was loaded last.
           Select Case mToolTipParent.MessageType
             Case MessageTypeIcon.Critical
-              mToolTipParent.IconImage = mToolTipParent.GetImageFromResource(IMG_CRITICAL)
+              Me.LoadIconImage(IMG_CRITICAL)
             Case MessageTypeIcon.Information
-              mToolTipParent.IconImage = mToolTipParent.GetImageFromResource(IMG_INFORMATION)
+              Me.LoadIconImage(IMG_INFORMATION)
             Case MessageTypeIcon.Question
-              mToolTipParent.IconImage = mToolTipParent.GetImageFromResource(IMG_QUESTION)
+              Me.LoadIconImage(IMG_QUESTION)
             Case MessageTypeIcon.Warning
-              mToolTipParent.IconImage = mToolTipParent.GetImageFromResource(IMG_WARNING)
+              Me.LoadIconImage(IMG_WARNING)
           End Select
           ' The icon, help, close and logo rectangles are kept in window coordinates for the click
           ' and hover hit tests. Hidden elements get an empty rectangle, which never contains a
@@ -1007,9 +1010,12 @@ Public Class ToolTipExt
 
         'Title -> for empty string -> no title
         If mTitle <> "" Then
-          lPainterGraph.DrawString(mTitle, New Font(MyBase.Font, FontStyle.Bold), _
-          New SolidBrush(Color.FromArgb(pOpacity, MyBase.ForeColor)), lContentLeft, _
-          lContentTop + 1)
+          Using lTitleFont As New Font(MyBase.Font, FontStyle.Bold), _
+                lTitleBrush As New SolidBrush(Color.FromArgb(pOpacity, MyBase.ForeColor))
+            lPainterGraph.DrawString(mTitle, lTitleFont, _
+            lTitleBrush, lContentLeft, _
+            lContentTop + 1)
+          End Using
         End If
 
         'Painting orders from right:  close -> help -> logo -> title
@@ -1130,12 +1136,23 @@ Public Class ToolTipExt
 
       lImageAtt.Dispose()
       lImageAtt = Nothing
+      lPainterGraph.Dispose()
+      lPainterGraph = Nothing
 
     End Sub
 
     Private Sub OnFrameChanged(ByVal sender As Object, _
      ByVal e As System.EventArgs)
-      UpdateFrame(False)
+      If Me.InvokeRequired Then
+        Me.BeginInvoke(New Action(Of Boolean)(AddressOf UpdateFrame), False)
+      Else
+        UpdateFrame(False)
+      End If
+    End Sub
+
+    Private Sub LoadIconImage(ByVal pImageKey As String)
+      If Not mToolTipParent.IconImage Is Nothing Then mToolTipParent.IconImage.Dispose()
+      mToolTipParent.IconImage = mToolTipParent.GetImageFromResource(pImageKey)
     End Sub
 
     ''' <summary>
@@ -1157,7 +1174,7 @@ Public Class ToolTipExt
 
       ' Invalidating exactly the logo rectangle lets OnPaintBackground recognise a frame update
       ' and skip redrawing the whole canvas.
-      Invalidate(New Region(mLogoBounds))
+      Invalidate(mLogoBounds)
 
     End Sub
 
@@ -1187,7 +1204,7 @@ Public Class ToolTipExt
         '==================================
         'Start painting the logo image
         '==================================
-        If Not mToolTipParent.mLogoImage Is Nothing Then
+        If mToolTipParent.ShowLogoImage AndAlso Not mToolTipParent.mLogoImage Is Nothing Then
           Me.DrawLogoImage(pevent.Graphics)
         End If
       End If
@@ -1324,16 +1341,23 @@ Public Class ToolTipExt
           If lCloseBounds.Contains(lScreenLocation) Then
             'Higlight by painting new close icon
             If Not mHoveringOnClose Then
-              Me.CreateGraphics().DrawImage(mToolTipParent.GetImageFromResource(IMG_CLOSE_HOVER), _
+              Using lCloseGraph As Graphics = Me.CreateGraphics(), _
+                    lCloseImage As Image = mToolTipParent.GetImageFromResource(IMG_CLOSE_HOVER)
+                lCloseGraph.DrawImage(lCloseImage, _
                                            mCloseBounds, 0, 0, mCloseBounds.Width, mCloseBounds.Height, _
                                            GraphicsUnit.Pixel, lCloseImageAtt)
+              End Using
               mHoveringOnClose = True
+              lCloseImageAtt.Dispose()
               Exit Sub
             End If
           ElseIf mHoveringOnClose Then
             'Back to original
-            Me.CreateGraphics.DrawImage(mToolTipParent.GetImageFromResource(IMG_CLOSE), mCloseBounds, 0, _
+            Using lCloseGraph As Graphics = Me.CreateGraphics(), _
+                  lCloseImage As Image = mToolTipParent.GetImageFromResource(IMG_CLOSE)
+              lCloseGraph.DrawImage(lCloseImage, mCloseBounds, 0, _
                                   0, mCloseBounds.Width, mCloseBounds.Height, GraphicsUnit.Pixel, lCloseImageAtt)
+            End Using
             mHoveringOnClose = False
 
           End If
@@ -1464,8 +1488,8 @@ Public Class ToolTipExt
     If disposing Then
       If Not (components Is Nothing) Then
         components.Dispose()
-        DisposeClass()
       End If
+      If Not mQuote Is Nothing Then DisposeClass()
     End If
     MyBase.Dispose(disposing)
   End Sub
@@ -2074,6 +2098,7 @@ Public Class ToolTipExt
     mVisibleTimer.Stop()
     mVisibleTimer = Nothing
 
+    mQuote.StopAnimation()
     If mLogoImage IsNot Nothing Then
       mLogoImage.Dispose()
       mLogoImage = Nothing
@@ -2393,6 +2418,7 @@ Public Class ToolTipExt
       mCtrls = CType(mPanelChildColl(mCount), Control)
       RemoveHandler mCtrls.LostFocus, AddressOf OnControlLostFocus
     Next
+    mPanelChildColl.Clear()
 
     For mCount As Integer = 0 To mParentControlColl.Count - 1
       mCtrls = CType(mParentControlColl(mCount), Control)
@@ -2409,15 +2435,16 @@ Public Class ToolTipExt
     End If
     mAnchorToControl = False
     mTimerTick = 0
+    Dim lClosedControl As Control = mActiveControl
     If mQuote.Visible Then
-      If mLogoAnimateMode = AnimateMode.AnimateAlways Then
+      If mLogoAnimateMode = AnimateMode.AnimateAlways OrElse mLogoAnimateMode = AnimateMode.AnimateOnHover Then
         mQuote.StopAnimation()
       End If
       mQuote.Hide()
       mActiveControl = Nothing
       mVisibleTimer.Enabled = False
     End If
-    Me.OnClosed(New ToolTipEventArgs(mActiveControl))
+    Me.OnClosed(New ToolTipEventArgs(lClosedControl))
   End Sub
 
   Public Function IsShown() As Boolean
