@@ -423,11 +423,11 @@ Public MustInherit Class CInvoice
                     dbAccess.executeRequeteAction("DELETE FROM FRAISFACTURE WHERE IDFRAISFACTURE = " & Frais(i).IDFraisLigne)
                 Else
                     If Not Frais(i).IDFraisLigne = 0 Then
-                        dbAccess.executeRequeteAction("UPDATE FRAISFACTURE SET VALEUR = " & Frais(i).Valeur & ", IDDEVISE = " & Frais(i).IDDevise & ", [USER] = " & IDUser & ", DATE = """ & Date.Now.ToString & """ WHERE FRAISFACTURE.IDFRAISFACTURE = " & Frais(i).IDFraisLigne)
+                        dbAccess.executeRequeteAction("UPDATE FRAISFACTURE SET VALEUR = " & Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", IDDEVISE = " & Frais(i).IDDevise & ", [USER] = " & IDUser & ", DATE = """ & Date.Now.ToString & """ WHERE FRAISFACTURE.IDFRAISFACTURE = " & Frais(i).IDFraisLigne)
                     Else
                         Tool.setAccesBD(dbAccess)
                         Frais(i).IDFraisLigne = Tool.getFirstID("FRAISFACTURE", "IDFRAISFACTURE")
-                        dbAccess.executeRequeteAction("INSERT INTO FRAISFACTURE(IDFRAISFACTURE, IDFRAIS, IDFACTURE, VALEUR, IDDEVISE, [USER], DATE) VALUES(" & Frais(i).IDFraisLigne & ", " & Frais(i).IDFrais & ", " & Me.IDFacture & ", " & Frais(i).Valeur & ", " & Frais(i).IDDevise & ", " & IDUser & ", """ & Date.Now.ToString & """)")
+                        dbAccess.executeRequeteAction("INSERT INTO FRAISFACTURE(IDFRAISFACTURE, IDFRAIS, IDFACTURE, VALEUR, IDDEVISE, [USER], DATE) VALUES(" & Frais(i).IDFraisLigne & ", " & Frais(i).IDFrais & ", " & Me.IDFacture & ", " & Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Frais(i).IDDevise & ", " & IDUser & ", """ & Date.Now.ToString & """)")
                     End If
                 End If
             Next

@@ -788,7 +788,7 @@ Public Class CLigneInvoice
 
                 dbAccess.executeRequeteAction("INSERT INTO FRAISLGNFACTURE(IDFRAISLGNFACTURE, IDFRAIS, IDLGNFACTURE, VALEUR, IDDEVISE, [USER], DATE) " _
                                                 & "VALUES(" & Me.Frais(i).IDFraisLigne & ", " & Me.Frais(i).IDFrais & ", " _
-                                                & Me.IDLigne & ", " & Me.Frais(i).Valeur & ", " & Me.Frais(i).IDDevise & ", " _
+                                                & Me.IDLigne & ", " & Me.Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Me.Frais(i).IDDevise & ", " _
                                                 & IDUser & ", """ & Date.Now.ToString & """)")
             Next
         End If
@@ -1052,7 +1052,7 @@ Public Class CLigneInvoice
                 ' row, as the insert branch creates.
                 dbAccess.executeRequeteAction("INSERT INTO FRAISPRIXPN(IDFRAISPRIXPN, IDFRAIS, IDPRIXPN, VALEUR, IDDEVISE, [USER], DATE) SELECT " _
                                                 & IDFraisPrixPN & ", " & Me.Frais(i).IDFrais & ", IDPRIXPN, " _
-                                                & Me.Frais(i).Valeur & ", " & Me.Frais(i).IDDevise & ", " _
+                                                & Me.Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Me.Frais(i).IDDevise & ", " _
                                                 & IDUser & ", """ & Date.Now.ToString & """ FROM PRIXPN WHERE IDLGNFACTURE = " _
                                                 & Me.IDLigne)
             Next

@@ -298,7 +298,7 @@ Public MustInherit Class CLigneCmdClient
                                               Frais(i).IDFraisLigne & ", " & _
                                               Frais(i).IDFrais & ", " & _
                                               m_ID & ", " & _
-                                              Frais(i).Valeur & ", " & _
+                                              Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                               Frais(i).IDDevise & ", " & _
                                               IDUser & ", """ & _
                                               Date.Now.ToString & """)")

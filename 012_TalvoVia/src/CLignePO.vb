@@ -631,7 +631,7 @@ Public Class CLignePO
                     & Me.Frais(i).IDFraisLigne _
                     & ", " & Me.Frais(i).IDFrais _
                     & ", " & Me.IDLigne _
-                    & ", " & Me.Frais(i).Valeur _
+                    & ", " & Me.Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) _
                     & ", " & Me.Frais(i).IDDevise _
                     & ", " & IDUser _
                     & ", """ & Date.Now.ToString & """)")

@@ -357,7 +357,7 @@ Public Structure SCommentaire
         For i = 0 To Frais.GetUpperBound(0)
             Tool.setAccesBD(dbAccess)
             Frais(i).IDFraisLigne = Tool.getFirstID("FRAISLGNDEVISFOUR", "IDFRAISLGNDEVISFOUR")
-            dbAccess.executeRequeteAction("INSERT INTO FRAISLGNDEVISFOUR(IDFRAISLGNDEVISFOUR, IDFRAIS, IDLGNDEVISFOUR, VALEUR, IDDEVISE, [USER], DATE) VALUES(" & Frais(i).IDFraisLigne & ", " & Frais(i).IDFrais & ", " & IDLigne & ", " & Frais(i).Valeur & ", " & Frais(i).IDDevise & ", " & IDUser & ", """ & DateTime.Now.ToString & """)")
+            dbAccess.executeRequeteAction("INSERT INTO FRAISLGNDEVISFOUR(IDFRAISLGNDEVISFOUR, IDFRAIS, IDLGNDEVISFOUR, VALEUR, IDDEVISE, [USER], DATE) VALUES(" & Frais(i).IDFraisLigne & ", " & Frais(i).IDFrais & ", " & IDLigne & ", " & Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Frais(i).IDDevise & ", " & IDUser & ", """ & DateTime.Now.ToString & """)")
         Next
 
 

@@ -914,7 +914,7 @@ Public Class CLigneReceipt
                 oFrais = Frais(i)
                 dbAccess.executeRequeteAction("INSERT INTO FRAISLGNE(IDFRAISLGNE, IDFRAIS, IDLGNE, VALEUR, IDDEVISE, [USER], DATE) VALUES(" & oFrais.IDFraisLigne & ", " & _
                                           oFrais.IDFrais & ", " & IDLigne & ", " & _
-                                          oFrais.Valeur & ", " & _
+                                          oFrais.Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                           oFrais.IDDevise & ", " & _
                                           IDUser & ", """ & _
                                           DateTime.Now.ToString & """)")
@@ -1129,7 +1129,7 @@ Public Class CLigneReceipt
                 IDFraisPrix = Tool.getFirstID("FRAISPRIXPN", "IDFRAISPRIXPN")
                 dbAccess.executeRequeteAction("INSERT INTO FRAISPRIXPN(IDFRAISPRIXPN, IDFRAIS, IDPRIXPN, VALEUR, IDDEVISE, [USER], DATE) VALUES(" & IDFraisPrix & ", " & _
                                           oFrais.IDFrais & ", " & IDPrixPN & ", " & _
-                                          oFrais.Valeur & ", " & _
+                                          oFrais.Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                                           oFrais.IDDevise & ", " & IDUser & ", """ & _
                                           DateTime.Now.ToString & """)")
             Next

@@ -291,7 +291,7 @@ Imports System.Text
                       Frais(i).IDFraisLigne & ", " & _
                       Frais(i).IDFrais & ", " & _
                       IDLigne & ", " & _
-                      Frais(i).Valeur & ", " & _
+                      Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & _
                       Frais(i).IDDevise & ", " & _
                       IDUser & ", """ & _
                       Date.Now.ToString & """)")
