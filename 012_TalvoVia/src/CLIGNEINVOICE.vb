@@ -963,10 +963,10 @@ Public Class CLigneInvoice
         strBld.Append("UPDATE LGNFACTURE SET ")
         strBld.Append("IDUOM = ").Append(IDUOM).Append(", ")
         strBld.Append("IDDEVISE = ").Append(Me.IDDevise).Append(", ")
-        strBld.Append("QTE = ").Append(Me.Qte).Append(", ")
-        strBld.Append("QTEUOMBASE = ").Append(QteUOMBase).Append(", ")
-        strBld.Append("PRIXUNIT = ").Append(Me.PrixUnitaire).Append(", ")
-        strBld.Append("PRIXREMISE = ").Append(Me.PrixUnitaireRemise).Append(", ")
+        strBld.Append("QTE = ").Append(Me.Qte.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append("QTEUOMBASE = ").Append(QteUOMBase.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append("PRIXUNIT = ").Append(Me.PrixUnitaire.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append("PRIXREMISE = ").Append(Me.PrixUnitaireRemise.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         strBld.Append("RANG = ").Append(Me.Rang).Append(", ")
         strBld.Append("ITEM = ").Append(Me.m_Item).Append(", ")
         strBld.Append("EXCHANGERATEDATE = """).Append(Me.m_ExchangeRateDate).Append(""", ")
@@ -1017,7 +1017,7 @@ Public Class CLigneInvoice
     ''' </summary>
     Private Sub UpdatePrixPiece(ByVal Modification As Boolean, ByVal IDUser As Integer)
         If Modification Then
-            dbAccess.executeRequeteAction("UPDATE PRIXPN SET PRIX = " & Me.PrixUnitaireRemise _
+            dbAccess.executeRequeteAction("UPDATE PRIXPN SET PRIX = " & Me.PrixUnitaireRemise.ToString(System.Globalization.CultureInfo.InvariantCulture) _
                                             & ", DATEPRIX = (SELECT DATECAPTURED FROM LGNFACTURE INNER JOIN FACTURE ON LGNFACTURE.IDFACTURE " _
                                             & "= FACTURE.IDFACTURE WHERE LGNFACTURE.IDLGNFACTURE = " & Me.IDLigne & ") " _
                                             & "WHERE IDLGNFACTURE = " & Me.IDLigne)
