@@ -388,7 +388,7 @@ Public Class CGeneralRFQ
                         IDCatalogue = Tool.getFirstID("CATALOGUE", "IDCAT")
                         IDPriceCatRow = Tool.getFirstID("PRIXCAT", "IDPRIXCAT")
 
-                        dbAccess.executeRequeteAction("INSERT INTO CATALOGUE(IDCAT, IDTIERS, IDREF, MOQ, [USER], DATE) VALUES(" & IDCatalogue & ", " & Lignes(i).IDFournisseur & ", " & Lignes(i).IDPN & ", " & Lignes(i).MOQ & ", " & IDUser & ", """ & Date.Now & """)", -1)
+                        dbAccess.executeRequeteAction("INSERT INTO CATALOGUE(IDCAT, IDTIERS, IDREF, MOQ, [USER], DATE) VALUES(" & IDCatalogue & ", " & Lignes(i).IDFournisseur & ", " & Lignes(i).IDPN & ", " & Convert.ToString(Lignes(i).MOQ, System.Globalization.CultureInfo.InvariantCulture) & ", " & IDUser & ", """ & Date.Now & """)", -1)
                         dbAccess.executeRequeteAction("INSERT INTO PRIXCAT(IDPRIXCAT, IDCAT, IDCOND, IDUOM, IDDEVISE, BORNEMIN, BORNEMAX, PRIX, DELAIS, DATEPRIX, [USER], DATE) VALUES(" & IDPriceCatRow & ", " & IDCatalogue & ", " & Lignes(i).IDCond & ", " & Lignes(i).IDUOM & ", " & Lignes(i).IDDevise & ", " & Convert.ToString(Lignes(i).MinQte, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Lignes(i).MaxQte, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Lignes(i).PrixUnitaire, System.Globalization.CultureInfo.InvariantCulture) & ", " & Lignes(i).Delais & ", """ & Date.Now & """, " & IDUser & ", """ & Date.Now & """)", -1)
                     Else
                         ' Updating an existing price leaves the catalogue's MOQ unchanged.
