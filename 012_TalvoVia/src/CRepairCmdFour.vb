@@ -525,7 +525,7 @@ Public Class CRepairCmdFour
         If Not linkedRC Then
 
             ' Closing releases the line's stock reservations before setting status 101.
-            request = "delete from resestock where idrep_lgncmdfour = (select id from rep_lgncmdfour where iddocparent = " & IDDocument & ")"
+            request = "delete from resestock where idrep_lgncmdfour in (select id from rep_lgncmdfour where iddocparent = " & IDDocument & ")"
             m_dbAccess.executeRequeteAction(request)
 
             request = "update rep_cmdfour set idstatut = " & 101 & " where id = " & IDDocument

@@ -237,9 +237,8 @@ Imports PeldeRex
     Friend Overrides Function closeDocument() As String
         Dim Req As String
         Dim idrepairCmdFour As Integer
-        ' Reservations are removed before the status change. The "=" subquery expects a single
-        ' requisition line.
-        Req = "delete from resestock where idrep_lgncmdclient = (select id from rep_lgncmdclient where iddocparent = " & IDDocument & ")"
+        ' Reservations are removed before the status change.
+        Req = "delete from resestock where idrep_lgncmdclient in (select id from rep_lgncmdclient where iddocparent = " & IDDocument & ")"
         m_dbAccess.executeRequeteAction(Req, -1)
         Req = "update rep_cmdclient set idstatut = 82 where id = " & IDDocument
         m_dbAccess.executeRequeteAction(Req, -1)
