@@ -93,4 +93,32 @@ Public Class DocumentTests
         Assert.Equal("CREF-9", read.ReferenceTiers)
     End Sub
 
+    ' frm_customerInvoice saves a stored invoice whose number has no NUMDOC row (IDNUMDOC null): the number is
+    ' registered under the customer invoice sub-type and the change is kept.
+    <Fact>
+    Public Sub ACustomerInvoiceWithoutNumberRowIsModified()
+        Dim numdoc As New CNumDoc
+        numdoc.getNewNumDoc(TypeNumDoc.CustomerInvoice, 1, 1)
+        Dim invoice As New CCustomerInvoice
+        invoice.IDNumDoc = numdoc.idNumDoc
+        invoice.Numero = numdoc.Libelle
+        invoice.IDTiers = 50
+        invoice.IDSite = 1
+        invoice.IDDevise = 1
+        invoice.IDTVA = 1
+        invoice.IDModePaiement = 1
+        invoice.IDDelaisPaiement = 1
+        invoice.DateCaptured = New Date(2024, 3, 5)
+        Dim idNumDoc As Integer
+        Dim idFacture As Integer = New RSCustomerInvoice().save(invoice, idNumDoc, 1)
+        Execute(m_db, "UPDATE FACTURE SET IDNUMDOC = NULL WHERE IDFACTURE = @p0", idFacture)
+        Execute(m_db, "DELETE FROM NUMDOC WHERE IDNUMDOC = @p0", numdoc.idNumDoc)
+
+        Dim read As CCustomerInvoice = New RSCustomerInvoice().getGeneralInfos(idFacture, "CUSTOMERINVOICE_PN", 1, False)
+        read.ReferenceTiers = "CREF-10"
+        Call New RSCustomerInvoice().modify(read, idNumDoc, 1)
+
+        Assert.Equal("CREF-10", New RSCustomerInvoice().getGeneralInfos(idFacture, "CUSTOMERINVOICE_PN", 1, False).ReferenceTiers)
+        Assert.Equal(CInt(TypeDocument.CInvoice), CInt(Scalar(m_db, "SELECT IDSOUSTYPEDOC FROM NUMDOC WHERE LIBELLE = @p0", numdoc.Libelle)))
+    End Sub
 End Class
