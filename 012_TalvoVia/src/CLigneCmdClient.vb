@@ -667,7 +667,7 @@ Public MustInherit Class CLigneCmdClient
         End While
 
         If QteARetirer > 0 AndAlso i < DS.Tables(0).Rows.Count AndAlso QteARetirer < DS.Tables(0).Rows(i)("QTEUOMBASE") Then
-            dbAccess.executeRequeteAction("UPDATE RESESTOCK SET RESESTOCK.QTEUOMBASE = ISNULL(RESESTOCK.QTEUOMBASE, 0) - " & QteARetirer & " WHERE IDLGNCMDCLIENT = " & m_ID & " AND IDLGNE = " & DS.Tables(0).Rows(i)("IDLGNE"))
+            dbAccess.executeRequeteAction("UPDATE RESESTOCK SET RESESTOCK.QTEUOMBASE = ISNULL(RESESTOCK.QTEUOMBASE, 0) - " & QteARetirer.ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & m_ID & " AND IDLGNE = " & DS.Tables(0).Rows(i)("IDLGNE"))
         End If
 
     End Sub

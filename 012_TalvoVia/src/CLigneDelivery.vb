@@ -568,7 +568,7 @@ Public Class CLigneDelivery
         If flagResa = True Then
             Dim DejaSortie As Boolean
             Dim ds As DataSet = dbAccess.executeRequeteSelect("SELECT LGNS.DISCREPANCY, LGNS.QTEUOMBASE FROM LGNS WHERE IDLGNS = " & Me.IDLigne)
-            Dim QteBase As Decimal = Converter.ConvertDBNull(ds.Tables(0).Rows(0).Item("QTEUOMBASE"), 0)
+            Dim QteBase As String = CDec(Converter.ConvertDBNull(ds.Tables(0).Rows(0).Item("QTEUOMBASE"), 0)).ToString(System.Globalization.CultureInfo.InvariantCulture)
             ' Whether the line was shipped is taken from the Selection value in memory, not from
             ' the stored row.
             DejaSortie = Me.Selection = True AndAlso Not Converter.ConvertDBNull(ds.Tables(0).Rows(0).Item("DISCREPANCY"), False)
