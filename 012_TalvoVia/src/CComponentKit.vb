@@ -36,7 +36,7 @@ Imports DRADEREX_DBTools
                 UOM(i) = New CUOM
                 UOM(i).IDUOM = Converter.ConvertDBNull(DS.Tables(0).Rows(i)("IDUOM"), 0)
                 UOM(i).Divisible = Converter.ConvertDBNull(DS.Tables(0).Rows(i)("DIVISIBLE"), False)
-                UOM(i).UOM = Converter.ConvertDBNull(DS.Tables(0).Rows(i)("LIBELLE"), False)
+                UOM(i).UOM = Converter.ConvertDBNull(DS.Tables(0).Rows(i)("LIBELLE"), "")
                 UOM(i).Valeur = Converter.ConvertDBNull(DS.Tables(0).Rows(i)("VALEUR"), False)
             Next
         End If

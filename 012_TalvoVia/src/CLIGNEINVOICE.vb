@@ -739,7 +739,7 @@ Public Class CLigneInvoice
                 Me.UOM(i) = New CUOM
                 Me.UOM(i).IDUOM = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("IDUOM"), 0)
                 Me.UOM(i).Divisible = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("DIVISIBLE"), False)
-                Me.UOM(i).UOM = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("LIBELLE"), False)
+                Me.UOM(i).UOM = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("LIBELLE"), "")
                 Me.UOM(i).Valeur = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("VALEUR"), False)
             Next
         End If

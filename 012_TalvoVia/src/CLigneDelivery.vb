@@ -177,7 +177,7 @@ Public Class CLigneDelivery
                 UOM(i) = New CUOM
                 UOM(i).IDUOM = Converter.ConvertDBNull(Liste.Tables(0).Rows(i).Item("IDUOM"), 0)
                 UOM(i).Divisible = Converter.ConvertDBNull(Liste.Tables(0).Rows(i).Item("DIVISIBLE"), False)
-                UOM(i).UOM = Converter.ConvertDBNull(Liste.Tables(0).Rows(i).Item("LIBELLE"), False)
+                UOM(i).UOM = Converter.ConvertDBNull(Liste.Tables(0).Rows(i).Item("LIBELLE"), "")
                 UOM(i).Valeur = Converter.ConvertDBNull(Liste.Tables(0).Rows(i).Item("Valeur"), False)
             Next
         End If

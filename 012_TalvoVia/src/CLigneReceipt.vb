@@ -237,7 +237,7 @@ Public Class CLigneReceipt
                 UOM(i) = New CUOM
                 UOM(i).IDUOM = Converter.ConvertDBNull(resultats.Tables(0).Rows(i).Item("IDUOM"), 0)
                 UOM(i).Divisible = Converter.ConvertDBNull(resultats.Tables(0).Rows(i).Item("DIVISIBLE"), False)
-                UOM(i).UOM = Converter.ConvertDBNull(resultats.Tables(0).Rows(i).Item("LIBELLE"), False)
+                UOM(i).UOM = Converter.ConvertDBNull(resultats.Tables(0).Rows(i).Item("LIBELLE"), "")
                 UOM(i).Valeur = Converter.ConvertDBNull(resultats.Tables(0).Rows(i).Item("VALEUR"), False)
             Next
         End If

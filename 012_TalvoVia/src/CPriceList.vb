@@ -59,7 +59,7 @@ Imports DRADEREX_DBTools
                 Me.UOM(i) = New CUOM
                 Me.UOM(i).IDUOM = Converter.ConvertDBNull(UOMDS.Tables(0).Rows(i).Item("IDUOM"), 0)
                 Me.UOM(i).Divisible = Converter.ConvertDBNull(UOMDS.Tables(0).Rows(i).Item("DIVISIBLE"), False)
-                Me.UOM(i).UOM = Converter.ConvertDBNull(UOMDS.Tables(0).Rows(i).Item("LIBELLE"), False)
+                Me.UOM(i).UOM = Converter.ConvertDBNull(UOMDS.Tables(0).Rows(i).Item("LIBELLE"), "")
                 Me.UOM(i).Valeur = Converter.ConvertDBNull(UOMDS.Tables(0).Rows(i).Item("VALEUR"), False)
             Next
         End If
