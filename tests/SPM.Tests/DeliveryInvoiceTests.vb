@@ -109,6 +109,20 @@ Public Class DeliveryInvoiceTests
         Assert.Equal(8D, CDec(Execute("SELECT QTESTOCKUOMBASE FROM LGNEDISPO WHERE IDLGNE = 9402")))
     End Sub
 
+    ' FRM_REQUISITION saving PN-A set to 0 after 2 of its 3 were delivered: the line keeps the 2 delivered.
+    <Fact>
+    Public Sub ARequisitionLineSetToZeroAfterAPartWasDeliveredIsSavedAtTheDeliveredQuantity()
+        Livre()
+        Execute("UPDATE CMDCLIENT SET DATERECEPTIONCMD = getdate() WHERE IDCMDCLIENT = 9401")
+        Execute("UPDATE EXP SET DATEREADYTOSHIP = getdate() WHERE IDEXP = 9401")
+        Execute("UPDATE LGNCMDCLIENT SET IDTIERSORIGINE = 2 WHERE IDLGNCMDCLIENT = 9401")
+        Dim req As TalvoVia.CRequisition = SPM.Module1.webRequisition.getGeneralInfos(9401, "REQUISITION_PN", SPM.Module1.User.IDUser)
+        req.Lignes.Single(Function(l) l.m_ID = 9401).Qte = 0
+        req.ConsigneExp = Nothing
+        SPM.Module1.webRequisition.SaveModified(req, req.IDNumDoc, req.InfosStatut.IDStatut, SPM.Module1.User.IDUser)
+        Assert.Equal(2D, CDec(Execute("SELECT QTE FROM LGNCMDCLIENT WHERE IDLGNCMDCLIENT = 9401")))
+    End Sub
+
     <Fact>
     Public Sub APackingListOfADeliveryIsCreatedAndOpensWithTheDeliveryAddress()
         Livre()
