@@ -25,4 +25,14 @@ Public Class NumDocTests
         Assert.Equal(Counter(first.Libelle) + 1, Counter(second.Libelle))
     End Sub
 
+    <Fact>
+    Public Sub SavingAFormatAgainKeepsItsCounter()
+        Dim rs As New RSDocType
+        Dim first As String = rs.getNextDocNumber(3)
+
+        Assert.Equal(0, rs.modifyFormat(rs.getInfosFormat(3), 1))
+
+        Assert.Equal(Counter(first) + 1, Counter(rs.getNextDocNumber(3)))
+    End Sub
+
 End Class
