@@ -46,8 +46,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2005;Initial Catalog=DBAER_PROD;Persist Security Info=True;U"& _ 
-            "ser ID=sa;Password=<password>"),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=dbserver.example\SQL2005;Initial Catalog=DBAER_PROD;Integrated Security=True"),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString)>  _
         Public ReadOnly Property DBAER_PRODConnectionString() As String
             Get
