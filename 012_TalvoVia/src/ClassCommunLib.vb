@@ -74,7 +74,7 @@ Public Class CTray
         requete.Append(", """).Append(CTable.EchapperTexte(Banette))
         requete.Append(""", """).Append(CTable.EchapperTexte(Description))
         requete.Append(""", ").Append(IDUser)
-        requete.Append(", """).Append(Date.Now)
+        requete.Append(", """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
         requete.Append(""")")
         'Exécution de la requete:
         dbAccess.executeRequeteAction(requete.ToString)
@@ -90,7 +90,7 @@ Public Class CTray
         requete.Append(", LIBELLE = """).Append(CTable.EchapperTexte(Banette))
         requete.Append(""", DESCRIPTION = """).Append(CTable.EchapperTexte(Description))
         requete.Append(""", [USER] = ").Append(IDUser)
-        requete.Append(", DATE = """).Append(Date.Now)
+        requete.Append(", DATE = """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
         requete.Append(""" WHERE IDBANETTE = ").Append(IDBanette)
         'Exécution de la requete:
         dbAccess.executeRequeteAction(requete.ToString)
@@ -179,7 +179,7 @@ Public Class CTable
             End If
         Next
         requeteChamps.Append(", [USER], DATE)")
-        requeteValeurs.Append(", ").Append(IDUser).Append(", """).Append(DateTime.Now).Append(""")")
+        requeteValeurs.Append(", ").Append(IDUser).Append(", """).Append(DateTime.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append(""")")
         Dim requete As New StringBuilder
         requete.Append("INSERT INTO ").Append(Me.Table).Append(requeteChamps).Append(" VALUES").Append(requeteValeurs)
         'Exécution de la requete:
@@ -213,7 +213,7 @@ Public Class CTable
         Next
 
         requeteChampsValeurs.Append("[USER] = ").Append(IDUser).Append(", ")
-        requeteChampsValeurs.Append("DATE = """).Append(DateTime.Now).Append("""")
+        requeteChampsValeurs.Append("DATE = """).Append(DateTime.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append("""")
         Dim requete As New StringBuilder
         requete.Append("UPDATE ").Append(Me.Table).Append(" SET ").Append(requeteChampsValeurs)
         requete.Append(" WHERE ").Append(Me.ChampsID).Append(" = ").Append(ID)

@@ -88,9 +88,9 @@ Namespace NSDocType
                                 requete.Append(Chr(34) & ", VALEUR = " & Chr(34) & Replace(.Texte, Chr(34), Chr(34) & Chr(34)))
                                 requete.Append(Chr(34) & ", RANG = " & .Rang)
                                 requete.Append(", [USER] = " & IDUser)
-                                ' Now is appended as text in the current culture's format, between
-                                ' double quotes.
-                                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                                ' Now is appended as text in a fixed format that does not depend on
+                                ' the culture, between double quotes.
+                                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & " WHERE FORMATTYPECOMPTEUR.IDFORMATTYPECOMPTEUR = ")
                                 requete.Append(.IDCompteur)
 
@@ -112,7 +112,7 @@ Namespace NSDocType
                                 requete.Append(Chr(34) & ", " & Chr(34) & Replace(.Texte, Chr(34), Chr(34) & Chr(34)))
                                 requete.Append(Chr(34) & ", " & .Rang)
                                 requete.Append(", " & IDUser)
-                                requete.Append(", " & Chr(34)).Append(Now)
+                                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & ")")
 
                                 dbAccess.executeRequeteAction(requete.ToString)
@@ -136,7 +136,7 @@ Namespace NSDocType
                                 requete.Append(", NBDIGIT = " & .NbDigit)
                                 requete.Append(", RANG = " & .Rang)
                                 requete.Append(", [USER] = " & IDUser)
-                                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & " WHERE FORMATTYPECOMPTEUR.IDFORMATTYPECOMPTEUR = ")
                                 requete.Append(.IDCompteur)
 
@@ -159,7 +159,7 @@ Namespace NSDocType
                                 requete.Append(", " & .NbDigit)
                                 requete.Append(", " & .Rang)
                                 requete.Append(", " & IDUser)
-                                requete.Append(", " & Chr(34)).Append(Now)
+                                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & ")")
 
                                 dbAccess.executeRequeteAction(requete.ToString)
@@ -182,7 +182,7 @@ Namespace NSDocType
                                 requete.Append(", NBDIGIT = " & .NbDigit)
                                 requete.Append(", RANG = " & .Rang)
                                 requete.Append(", [USER] = " & IDUser)
-                                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & " WHERE FORMATTYPECOMPTEUR.IDFORMATTYPECOMPTEUR = ")
                                 requete.Append(.IDCompteur)
 
@@ -206,7 +206,7 @@ Namespace NSDocType
                                 requete.Append(", " & .NbDigit)
                                 requete.Append(", " & .Rang)
                                 requete.Append(", " & IDUser)
-                                requete.Append(", " & Chr(34)).Append(Now)
+                                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & ")")
 
                                 dbAccess.executeRequeteAction(requete.ToString)

@@ -169,7 +169,7 @@ Namespace NSDocType
                 ' Convert.ToSingle(Boolean) gives 1 or 0, which is what DEFAUT receives.
                 requete.Append(", ").Append(Convert.ToSingle(Me.Defaut))
                 requete.Append(", " & IDUser)
-                requete.Append(", " & Chr(34)).Append(Now)
+                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                 requete.Append(Chr(34) & ")")
 
                 dbAccess.executeRequeteAction(requete.ToString)
@@ -222,7 +222,7 @@ Namespace NSDocType
                 requete.Append(", IDSOUSTYPEDOC = " & Me.IDSousTypeDoc)
                 requete.Append(", DEFAUT = ").Append(Convert.ToSingle(Me.Defaut))
                 requete.Append(", [USER] = " & IDUser)
-                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                 requete.Append(Chr(34) & " WHERE IDFORMAT = " & Me.IDFormat)
                 dbAccess.executeRequeteAction(requete.ToString)
 
