@@ -175,7 +175,7 @@ Public Class CUser
                     End If
 
                     For i = 0 To ArrayList.Count - 1
-                        dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & RB & ", '" & ProtegerTexte(NomUser, "'") & "', """ & ArrayList(i) & """)")
+                        dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & RB & ", '" & ProtegerTexte(NomUser, "'") & "', """ & ProtegerTexte(CStr(ArrayList(i))) & """)")
                     Next
                 End If
             Else

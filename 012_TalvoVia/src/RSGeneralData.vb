@@ -631,7 +631,7 @@ Public Class RSGeneralData
                         For j As Integer = 0 To err.Count - 1
                             ' Each reported error becomes one ERREUR row: CHAMPS1 holds the
                             ' element id, CHAMPS2 the error text in double quotes.
-                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delete & ", " & IDElement(i) & ", """ & err(j) & """)")
+                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delete & ", " & IDElement(i) & ", """ & Replace(CStr(err(j)), """", """""") & """)")
                         Next
                     End If
                 End If
@@ -895,7 +895,7 @@ Public Class RSGeneralData
                                 j = Tool.getFirstID("ERREUR", "IDSESSION")
                             End If
                             For i = 0 To err.Count - 1
-                                dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & j & ", " & IDRelationReciproque & ", """ & err(i) & """)")
+                                dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & j & ", " & IDRelationReciproque & ", """ & Replace(CStr(err(i)), """", """""") & """)")
                             Next
                         End If
                         ' When Table.delete returns a list, the surviving row is not rewritten.
@@ -1382,7 +1382,7 @@ Public Class RSGeneralData
                             delCharacteristic = Tool.getFirstID("ERREUR", "IDSESSION")
                         End If
                         For j As Integer = 0 To err.Count - 1
-                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delCharacteristic & ", " & IDCharacteristic(i) & ", """ & err(j) & """)")
+                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delCharacteristic & ", " & IDCharacteristic(i) & ", """ & Replace(CStr(err(j)), """", """""") & """)")
                         Next
                     End If
                 End If

@@ -473,7 +473,7 @@ Public Class RSStore
                         For j As Integer = 0 To l.Count - 1
                             ' The error rows are part of the same transaction, so they are
                             ' committed or rolled back together with the deletions.
-                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & idError & ", " & IDTiers(i) & ", """ & l.Item(j) & """)", -1)
+                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & idError & ", " & IDTiers(i) & ", """ & Replace(CStr(l.Item(j)), """", """""") & """)", -1)
                         Next
                     End If
                 End If
