@@ -121,6 +121,20 @@ Public Class SqlRewriteTests
         Next
     End Sub
 
+    ' One user saving the filters of a grid leaves the other users' filters of that grid.
+    <Fact>
+    Public Sub SavingGridFiltersKeepsThoseOfOtherUsers()
+        Execute(m_db, "INSERT INTO FILTREGRID (IDSPREAD, IDUSER, DEFAUT, NOM) VALUES (502, 2, 0, 'theirs')")
+        Dim dts As New PeldeRex.DTS_SpreadColonnes
+        Dim mine As PeldeRex.DTS_SpreadColonnes.FILTREGRIDRow = dts.FILTREGRID.AddFILTREGRIDRow(Nothing, 1, True, "mine", Nothing)
+        mine.IDSPREAD = 502
+        Dim gd As New PeldeRex.CGridDescriptor(502, dts, "CMDCLIENT", "VCMDCLIENT", False, False, False, False, False)
+
+        Call New RSPersonnalData().saveFiltres(1, New List(Of PeldeRex.CGridDescriptor) From {gd})
+
+        Assert.Equal("theirs", New RSPersonnalData().getFiltres(2, 502).FILTREGRID(0).NOM)
+    End Sub
+
     ' UPDATE ... FROM (derived table) ... WHERE joining the two.
     <Fact>
     Public Sub QuantitiesAreConvertedToTheBaseUnit()
