@@ -50,6 +50,27 @@ Public Class RatesStatsTests
     End Sub
 
     <Fact>
+    Public Sub ACompensationSaveThatFailsKeepsTheStoredRates()
+        Execute(m_db, "INSERT INTO COMPENSATIONRATE VALUES (1, 2, 0.1, 1)")
+        Try
+            ' The window sends a distributor that has no store with no depot.
+            Dim rates As New DataSet
+            rates.Tables.Add()
+            For Each name As String In {"IDTIERS_DISTRIBUTOR", "IDTIERS_DEPOT", "TAUX", "IDMODECOMPENSATION"}
+                rates.Tables(0).Columns.Add(name)
+            Next
+            rates.Tables(0).Rows.Add(1, 2, 0.125D, 1)
+            rates.Tables(0).Rows.Add(1, DBNull.Value, 0D, DBNull.Value)
+            Dim rs As New RSSite
+            Assert.ThrowsAny(Of Exception)(Sub() rs.saveCompensations(rates))
+
+            Assert.Equal(0.1D, CDec(Scalar(m_db, "SELECT TAUX FROM COMPENSATIONRATE WHERE IDTIERS_DISTRIBUTOR = 1 AND IDTIERS_DEPOT = 2")))
+        Finally
+            Execute(m_db, "DELETE FROM COMPENSATIONRATE")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheRatesFeedIsStoredPerEuroForEachDayItGives()
         Dim db As New AMS_DBTools.CDBAccess
         db.openBase()
