@@ -57,4 +57,20 @@ Public Class POSentTests
         Assert.Equal("PO7771", Lignes.Rows(0)("PO Numdoc"))
     End Sub
 
+    <Fact>
+    Public Sub ThePOStatusSearchedByAPartNumberAsTypedShowsItsLine()
+        Execute("DELETE FROM LGNCMDCLIENT WHERE IDLGNCMDCLIENT = 7772; DELETE FROM CMDCLIENT WHERE IDCMDCLIENT = 7772; DELETE FROM REF WHERE IDREF = 7772")
+        ' REF.TRIM is the part number without the characters of BD_InterfChar, as CPN saves it.
+        Execute("INSERT INTO REF (IDREF, PN, TRIM) VALUES (7772, 'AB-77/72', 'AB7772')")
+        Execute("INSERT INTO CMDCLIENT (IDCMDCLIENT, NUMDOC, IDCLIENT, IDSITE, IDSTATUT, DATECMD) VALUES (7772, 'REQ7772', 3, 1, 10, GETDATE())")
+        Execute("INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, RANG, QTE, IDREF) VALUES (7772, 7772, 1, 2, 7772)")
+        Dim Options As New TalvoVia.RSRequisition.SPOStatusOptions
+        Options.idClient = 3
+        Options.pn = "AB-77/7"
+
+        Dim Lignes As DataTable = SPM_Core.Module1.rs_Requisition.getPOStatus(Options).Tables(0)
+
+        Assert.Equal("REQ7772", Lignes.Rows(0)("Requisition Numdoc"))
+    End Sub
+
 End Class
