@@ -159,6 +159,9 @@ Public Class RepairTests
         Assert.Equal(80D, readEo.Line.PRIXEXCHANGE)
         Assert.Equal(1, ListOf(rsExc.getListe()).Select("NUMDOC = 'EXC-T1'").Length)
         Assert.Equal(1, ListOf(rsEo.getListe()).Select("NUMDOC = 'EO-T1'").Length)
+        ' FRM_RECEIPT and FRM_DELIVERY show the exchange's customer and vendor read by getInfosDivers.
+        Assert.Equal("CUST1 - Customer one", rsExc.getInfosDiversExcClient(idExc).Tiers)
+        Assert.Equal("VEND1 - Vendor one", rsEo.getInfosDiversExchangeOrderAsSRequisition(idEo).Client)
     End Sub
 
     Private Shared Function NewRequisition(ByVal numdoc As String) As CRepairReq
