@@ -579,11 +579,15 @@ Public Class CQuotation
             ' Only the lines appended by this call are remapped. They are the last
             ' aRangsDevisQuelignesOK.Count entries of Requisition.Lignes, which still holds the
             ' dropped alternates at this point. Each RangKitParent is a quote Rang and is replaced
-            ' by the rank stored at the same position in aRangCask. The kit parent must be among
-            ' the copied lines, since IndexOf gives -1 otherwise and Item(-1) throws.
+            ' by the rank stored at the same position in aRangCask. A component whose kit parent
+            ' was not copied is copied with no kit parent.
             For J As Integer = (Requisition.Lignes.Length - aRangsDevisQuelignesOK.Count) To Requisition.Lignes.GetUpperBound(0)
                 If Requisition.Lignes(J).RangKitParent <> 0 Then
-                    Requisition.Lignes(J).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(Requisition.Lignes(J).RangKitParent)))
+                    If aRangsDevisQuelignesOK.Contains(Requisition.Lignes(J).RangKitParent) Then
+                        Requisition.Lignes(J).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(Requisition.Lignes(J).RangKitParent)))
+                    Else
+                        Requisition.Lignes(J).RangKitParent = 0
+                    End If
                 End If
             Next
         End If
@@ -780,7 +784,11 @@ Public Class CQuotation
                 For indiceListe = (req.Lignes.Length - aRangsDevisQuelignesOK.Count) To req.Lignes.GetUpperBound(0)
 
                     If req.Lignes(indiceListe).RangKitParent <> 0 Then
-                        req.Lignes(indiceListe).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(req.Lignes(indiceListe).RangKitParent)))
+                        If aRangsDevisQuelignesOK.Contains(req.Lignes(indiceListe).RangKitParent) Then
+                            req.Lignes(indiceListe).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(req.Lignes(indiceListe).RangKitParent)))
+                        Else
+                            req.Lignes(indiceListe).RangKitParent = 0
+                        End If
                     End If
                 Next
             End If
