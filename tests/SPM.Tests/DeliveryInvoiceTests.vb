@@ -136,6 +136,16 @@ Public Class DeliveryInvoiceTests
         Assert.False(New TalvoVia.CPackingList().PackingList.IsDATEPACKINGNull)
     End Sub
 
+    ' A customer order whose third delivery address line is empty (NULL).
+    <Fact>
+    Public Sub APackingListOfADeliveryWhoseAddressHasAnEmptyLineIsCreatedWithThatAddress()
+        Execute("UPDATE INFOSCMDCLIENT SET LADRESSE3 = NULL WHERE IDCMDCLIENT = 9401")
+        Livre()
+        Dim IDPackingList As Integer = SPM_Core.Module1.rs_Delivery.creerPackingList(9401, SPM.Module1.User.IDUser)
+        Dim Coord As TalvoVia.DTS_CoordLivraison = SPM_Core.Module1.rs_Delivery.getPKGCoordLivraison(IDPackingList)
+        Assert.Equal({"Toulouse", ""}, {Coord.TBL_InfoLivraison(0).VILLE, Convert.ToString(Coord.TBL_InfoLivraison(0)("ADRESSE3"))})
+    End Sub
+
     ' The receipt line of PN-A is on a vendor invoice, whose line shares its id with the shipped line of PN-A.
     <Fact>
     Public Sub APackingListListsAShippedLineWhoseStockLineIsOnAVendorInvoice()
