@@ -220,6 +220,7 @@ Partial Public Class CRequisition
         ' A kit with no components leaves Lignes unchanged. Passing 0 means the component lines
         ' get no default incoterm.
         If Not TabIDPN Is Nothing Then
+            Me.IDSite = IDSite
             getInterchangePN(TabIDPN, 0)
         End If
 
