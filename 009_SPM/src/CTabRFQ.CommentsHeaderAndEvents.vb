@@ -240,10 +240,10 @@ Partial Public Class CTabRFQ
         RTB_COMMENT.Text = RFQ.Commentaire
 
         'Affichage de la date
-        DTP_DATE.Value = RFQ.DateDevis
+        If Not RFQ.DateDevis = Nothing Then DTP_DATE.Value = RFQ.DateDevis
 
         'Affichage de la deadline
-        DTP_DEADLINE.Value = RFQ.DeadLine
+        If Not RFQ.DeadLine = Nothing Then DTP_DEADLINE.Value = RFQ.DeadLine
 
         TBX_VENDOR_REF.Text = RFQ.RefFournisseur
         'Affichage de la criticité
