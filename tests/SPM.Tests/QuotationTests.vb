@@ -102,6 +102,18 @@ Public Class QuotationTests
         Assert.Contains("RFQ-T00001", Liste.Tables(0).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("NUMDOC"))))
     End Sub
 
+    ' An RFQ without a deadline (DEADLINE NULL), opened as FRM_RFQ opens it.
+    <Fact>
+    Public Sub AnRFQWithoutADeadlineIsReopened()
+        Execute("DELETE FROM DEVISFOUR WHERE IDDEVISFOUR = 963")
+        Execute("DELETE FROM DEVISFOURPRINCIPAL WHERE IDDEVISFOURPRINCIPAL = 963")
+        Execute("INSERT INTO DEVISFOURPRINCIPAL (IDDEVISFOURPRINCIPAL, IDSITE, NUMDOC) VALUES (963, 1, 'RFQ-T00003')")
+        Execute("INSERT INTO DEVISFOUR (IDDEVISFOUR, IDFOUR, IDSTATUT, IDDEVISFOURPRINCIPAL, IDCRITICITE, IDTYPE, NUMDOC, DATEDEVIS, DEADLINE) SELECT 963, 4, 0, 963, 1, IDTYPECMD, 'RFQ-T00003', @p0, NULL FROM TYPECMD WHERE LIBELLE = 'ACH'", Date.Today)
+        Dim Devis As TalvoVia.CRFQ = SPM.Module1.webRFQ.getGeneralInfos(963, "RFQ_PN", 1)
+        Assert.Equal({"RFQ-T00003", "VEND1 - Vendor one"}, {Devis.Numero, Devis.Fournisseur})
+        Assert.Equal(Nothing, Devis.DeadLine)
+    End Sub
+
     <Fact>
     Public Sub AListFiltersOnTheColumnItIsTypedUnder()
         NouveauDevis("QTN-T00002")
