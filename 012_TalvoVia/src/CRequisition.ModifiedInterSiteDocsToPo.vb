@@ -92,7 +92,7 @@ Partial Public Class CRequisition
                         Exit For
                     Else
                         ' Adds to the stored quantity, e.g. 5 on the line plus 3 passed gives 8.
-                        dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & rowLPO("QTE") & " WHERE IDLGNCMDCLIENT = " & IDLigneReqPO, -1)
+                        dbAccess.executeRequeteAction("UPDATE LGNCMDCLIENT SET QTE = QTE + " & CDec(rowLPO("QTE")).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE IDLGNCMDCLIENT = " & IDLigneReqPO, -1)
                     End If
 
                 End If
