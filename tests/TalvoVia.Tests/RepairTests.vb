@@ -55,6 +55,17 @@ Public Class RepairTests
         Assert.Equal(1, liste.Tables(0).Select("NUMDOC = 'RRQ-T1' AND PN = 'REP-PN'").Length)
     End Sub
 
+    ' FRM_DELIVERY made from a repair requisition (GetRepairRequisitionInfos): the note's customer is the requisition's.
+    <Fact>
+    Public Sub ADeliveryFromARepairRequisitionNamesItsCustomer()
+        Dim rs As New RSRepairReq
+        Dim idReq As Integer = CInt(rs.save(NewRequisition("RRQ-T40"), 1).idCmd(0))
+        ' A requisition whose id is its customer's id would name the right customer by chance.
+        If idReq = 3 Then idReq = CInt(rs.save(NewRequisition("RRQ-T41"), 1).idCmd(0))
+
+        Assert.Equal("CUST1 - Customer one", rs.getInfosDiversRepReqAsSRequisition(idReq).Client)
+    End Sub
+
     ' FRM_RepairOrder: made from a saved requisition (btn_createRO), given its repair shop and prices, saved, listed and reopened.
     <Fact>
     Public Sub ARepairOrderMadeFromARequisitionIsSavedListedAndReopened()
