@@ -739,7 +739,7 @@ Public Class CLigneInvoice
                 Me.UOM(i) = New CUOM
                 Me.UOM(i).IDUOM = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("IDUOM"), 0)
                 Me.UOM(i).Divisible = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("DIVISIBLE"), False)
-                Me.UOM(i).UOM = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("LIBELLE"), False)
+                Me.UOM(i).UOM = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("LIBELLE"), "")
                 Me.UOM(i).Valeur = Converter.ConvertDBNull(Ds.Tables(0).Rows(i).Item("VALEUR"), False)
             Next
         End If
@@ -788,7 +788,7 @@ Public Class CLigneInvoice
 
                 dbAccess.executeRequeteAction("INSERT INTO FRAISLGNFACTURE(IDFRAISLGNFACTURE, IDFRAIS, IDLGNFACTURE, VALEUR, IDDEVISE, [USER], DATE) " _
                                                 & "VALUES(" & Me.Frais(i).IDFraisLigne & ", " & Me.Frais(i).IDFrais & ", " _
-                                                & Me.IDLigne & ", " & Me.Frais(i).Valeur & ", " & Me.Frais(i).IDDevise & ", " _
+                                                & Me.IDLigne & ", " & Me.Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Me.Frais(i).IDDevise & ", " _
                                                 & IDUser & ", """ & Date.Now.ToString & """)")
             Next
         End If
@@ -915,11 +915,11 @@ Public Class CLigneInvoice
         strBld.Append(IDUOM).Append(", ")
         strBld.Append(Me.IDDevise).Append(", ")
         strBld.Append(Me.IDLigneMouvement).Append(", ")
-        strBld.Append(Me.Qte).Append(", ")
-        strBld.Append(QteUOMBase).Append(", ")
+        strBld.Append(Me.Qte.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append(QteUOMBase.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         strBld.Append(Me.m_Item).Append(", ")
-        strBld.Append(PrixTotal).Append(", ")
-        strBld.Append(PrixRemiseTotal).Append(", ")
+        strBld.Append(PrixTotal.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append(PrixRemiseTotal.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         strBld.Append(Rang).Append(", """)
         strBld.Append(Me.m_ExchangeRateDate).Append(""", ")
         strBld.Append(Convert.ToSingle(Me.m_SelectionCreditNote)).Append(", ")
@@ -963,10 +963,10 @@ Public Class CLigneInvoice
         strBld.Append("UPDATE LGNFACTURE SET ")
         strBld.Append("IDUOM = ").Append(IDUOM).Append(", ")
         strBld.Append("IDDEVISE = ").Append(Me.IDDevise).Append(", ")
-        strBld.Append("QTE = ").Append(Me.Qte).Append(", ")
-        strBld.Append("QTEUOMBASE = ").Append(QteUOMBase).Append(", ")
-        strBld.Append("PRIXUNIT = ").Append(Me.PrixUnitaire).Append(", ")
-        strBld.Append("PRIXREMISE = ").Append(Me.PrixUnitaireRemise).Append(", ")
+        strBld.Append("QTE = ").Append(Me.Qte.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append("QTEUOMBASE = ").Append(QteUOMBase.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append("PRIXUNIT = ").Append(Me.PrixUnitaire.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
+        strBld.Append("PRIXREMISE = ").Append(Me.PrixUnitaireRemise.ToString(System.Globalization.CultureInfo.InvariantCulture)).Append(", ")
         strBld.Append("RANG = ").Append(Me.Rang).Append(", ")
         strBld.Append("ITEM = ").Append(Me.m_Item).Append(", ")
         strBld.Append("EXCHANGERATEDATE = """).Append(Me.m_ExchangeRateDate).Append(""", ")
@@ -994,7 +994,10 @@ Public Class CLigneInvoice
     Public Sub del()
         dbAccess.executeRequeteAction("DELETE FROM LGNFACTURE WHERE IDLGNFACTURE = " & IDLigne)
         dbAccess.executeRequeteAction("DELETE FROM FRAISLGNFACTURE WHERE IDLGNFACTURE = " & IDLigne)
+        dbAccess.executeRequeteAction("DELETE FROM LGNFACTURE_CARACT WHERE IDLGNFACTURE = " & IDLigne)
 
+        dbAccess.executeRequeteAction("DELETE FROM FRAISPRIXPN WHERE IDPRIXPN IN " _
+                                        & "(SELECT IDPRIXPN FROM PRIXPN WHERE IDLGNFACTURE = " & IDLigne & ")")
         dbAccess.executeRequeteAction("DELETE FROM PRIXPN WHERE IDLGNFACTURE = " & IDLigne)
     End Sub
 
@@ -1014,7 +1017,7 @@ Public Class CLigneInvoice
     ''' </summary>
     Private Sub UpdatePrixPiece(ByVal Modification As Boolean, ByVal IDUser As Integer)
         If Modification Then
-            dbAccess.executeRequeteAction("UPDATE PRIXPN SET PRIX = " & Me.PrixUnitaireRemise _
+            dbAccess.executeRequeteAction("UPDATE PRIXPN SET PRIX = " & Me.PrixUnitaireRemise.ToString(System.Globalization.CultureInfo.InvariantCulture) _
                                             & ", DATEPRIX = (SELECT DATECAPTURED FROM LGNFACTURE INNER JOIN FACTURE ON LGNFACTURE.IDFACTURE " _
                                             & "= FACTURE.IDFACTURE WHERE LGNFACTURE.IDLGNFACTURE = " & Me.IDLigne & ") " _
                                             & "WHERE IDLGNFACTURE = " & Me.IDLigne)
@@ -1028,9 +1031,9 @@ Public Class CLigneInvoice
                                         & Me.IDLigneMouvement & ", " _
                                         & Me.IDLigne & ", " _
                                         & Me.IDDevise & ", " _
-                                        & Me.PrixUnitaireRemise & ", " _
+                                        & Me.PrixUnitaireRemise.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
                                         & "DATECAPTURED, " _
-                                        & Me.Qte & ", " _
+                                        & Me.Qte.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " _
                                         & IDUser & ", """ _
                                         & Date.Now.ToString & """ " _
                                         & "FROM LGNFACTURE INNER JOIN FACTURE ON LGNFACTURE.IDFACTURE = FACTURE.IDFACTURE " _
@@ -1049,7 +1052,7 @@ Public Class CLigneInvoice
                 ' row, as the insert branch creates.
                 dbAccess.executeRequeteAction("INSERT INTO FRAISPRIXPN(IDFRAISPRIXPN, IDFRAIS, IDPRIXPN, VALEUR, IDDEVISE, [USER], DATE) SELECT " _
                                                 & IDFraisPrixPN & ", " & Me.Frais(i).IDFrais & ", IDPRIXPN, " _
-                                                & Me.Frais(i).Valeur & ", " & Me.Frais(i).IDDevise & ", " _
+                                                & Me.Frais(i).Valeur.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & Me.Frais(i).IDDevise & ", " _
                                                 & IDUser & ", """ & Date.Now.ToString & """ FROM PRIXPN WHERE IDLGNFACTURE = " _
                                                 & Me.IDLigne)
             Next
@@ -1082,7 +1085,7 @@ Public Class CLigneInvoice
  & " LEFT JOIN EXP ON LGNEXPCLIENT.IDEXP = EXP.IDEXP " _
  & " LEFT JOIN REF ON LGNS.IDREF = REF.IDREF " _
  & " LEFT JOIN DESCRIPTION ON REF.IDDESCRIPTION = DESCRIPTION.IDDESCRIPTION " _
- & "WHERE rep_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
+ & "WHERE rep_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 " & CStr(IIf(idExp <> 0, "AND EXP.IDEXP = " & idExp & " ", "")) & "GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
  & "REF.PN, DESCRIPTION.LIBELLE, " _
  & " REF.IDUOMBASE, LGNS.IDUOM, LGNS.QTEUOMBASE, COND.IDCOND, COND.LIBELLE, rep_LGNCMDCLIENT.PRIXUNITV, " _
  & " rep_LGNCMDCLIENT.IDDEVISEV, " _
@@ -1121,7 +1124,7 @@ Public Class CLigneInvoice
  & " LEFT JOIN EXP ON LGNEXPCLIENT.IDEXP = EXP.IDEXP " _
  & " LEFT JOIN REF ON LGNS.IDREF = REF.IDREF " _
  & " LEFT JOIN DESCRIPTION ON REF.IDDESCRIPTION = DESCRIPTION.IDDESCRIPTION " _
- & "WHERE exc_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
+ & "WHERE exc_CMDCLIENT.ID = " & IDCmdClient & " AND LGNS.SELECTION = 1 " & CStr(IIf(idExp <> 0, "AND EXP.IDEXP = " & idExp & " ", "")) & "GROUP BY LGNS.IDLGNS, LGNS.QTE, LGNS.QTEUOMBASE, REF.IDREF, " _
  & "REF.PN, DESCRIPTION.LIBELLE, " _
  & " REF.IDUOMBASE, LGNS.IDUOM, LGNS.QTEUOMBASE, COND.IDCOND, COND.LIBELLE, exc_LGNCMDCLIENT.PRIXUNITV, " _
  & " exc_LGNCMDCLIENT.IDDEVISEV, " _

@@ -74,7 +74,7 @@ Public Class CTray
         requete.Append(", """).Append(CTable.EchapperTexte(Banette))
         requete.Append(""", """).Append(CTable.EchapperTexte(Description))
         requete.Append(""", ").Append(IDUser)
-        requete.Append(", """).Append(Date.Now)
+        requete.Append(", """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
         requete.Append(""")")
         'Exécution de la requete:
         dbAccess.executeRequeteAction(requete.ToString)
@@ -90,7 +90,7 @@ Public Class CTray
         requete.Append(", LIBELLE = """).Append(CTable.EchapperTexte(Banette))
         requete.Append(""", DESCRIPTION = """).Append(CTable.EchapperTexte(Description))
         requete.Append(""", [USER] = ").Append(IDUser)
-        requete.Append(", DATE = """).Append(Date.Now)
+        requete.Append(", DATE = """).Append(Date.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
         requete.Append(""" WHERE IDBANETTE = ").Append(IDBanette)
         'Exécution de la requete:
         dbAccess.executeRequeteAction(requete.ToString)
@@ -101,8 +101,8 @@ Public Class CTray
         Dim requete As New StringBuilder
         requete.Append("SELECT 1 FROM BANETTE WHERE BANETTE.LIBELLE = """).Append(CTable.EchapperTexte(Banette))
         requete.Append(""" AND BANETTE.IDBANETTE <> ").Append(IDBanette)
-        requete.Append(" AND BANETTE.IDSITE <> ").Append(IDSite)
-        requete.Append(" AND BANETTE.IDDEPARTEMENT <> ").Append(IDDepartement)
+        requete.Append(" AND BANETTE.IDSITE = ").Append(IDSite)
+        requete.Append(" AND BANETTE.IDDEPARTEMENT = ").Append(IDDepartement)
 
         Dim nb As Integer = dbAccess.executeRequeteSelectUnique(requete.ToString)
         Return (nb <> 0)
@@ -179,7 +179,7 @@ Public Class CTable
             End If
         Next
         requeteChamps.Append(", [USER], DATE)")
-        requeteValeurs.Append(", ").Append(IDUser).Append(", """).Append(DateTime.Now).Append(""")")
+        requeteValeurs.Append(", ").Append(IDUser).Append(", """).Append(DateTime.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append(""")")
         Dim requete As New StringBuilder
         requete.Append("INSERT INTO ").Append(Me.Table).Append(requeteChamps).Append(" VALUES").Append(requeteValeurs)
         'Exécution de la requete:
@@ -203,7 +203,7 @@ Public Class CTable
         Dim requeteChampsValeurs As New StringBuilder
         Dim i As Integer
         For i = 0 To Champs.Count - 1
-            If IsNumeric(Valeurs.Item(i)) Then
+            If IsNumeric(Valeurs.Item(i)) AndAlso Not TypeOf Valeurs.Item(i) Is String Then
                 requeteChampsValeurs.Append(Champs.Item(i)).Append(" = ").Append(Valeurs.Item(i)).Append(", ")
             ElseIf Valeurs.Item(i) = "" Or Valeurs.Item(i) Is Nothing Then
                 requeteChampsValeurs.Append(Champs.Item(i)).Append(" = null ").Append(", ")
@@ -213,7 +213,7 @@ Public Class CTable
         Next
 
         requeteChampsValeurs.Append("[USER] = ").Append(IDUser).Append(", ")
-        requeteChampsValeurs.Append("DATE = """).Append(DateTime.Now).Append("""")
+        requeteChampsValeurs.Append("DATE = """).Append(DateTime.Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture)).Append("""")
         Dim requete As New StringBuilder
         requete.Append("UPDATE ").Append(Me.Table).Append(" SET ").Append(requeteChampsValeurs)
         requete.Append(" WHERE ").Append(Me.ChampsID).Append(" = ").Append(ID)

@@ -162,6 +162,8 @@ Public Class RSGeneralData
         Dim idNumdoc As Integer
         Dim sousDoc As Integer
         Dim cmd As String
+        dbAccess.openBase()
+        Tool.setAccesBD(dbAccess)
         ' The sub-type of the document is copied from the format into the new NUMDOC row.
         sousDoc = dbAccess.executeRequeteSelectUnique("select top 1 idsoustypedoc from format where idformat = " & idFormat)
         idNumdoc = Tool.getFirstID("NUMDOC", "IDNUMDOC")
@@ -170,7 +172,6 @@ Public Class RSGeneralData
         ' Single quotes in numdoc are doubled for the SQL literal.
         cmd = "insert into numdoc values (" & idNumdoc & ", " & idFormat & ", '" & Replace(numdoc, "'", "''") & "', " & idUser & ", getdate(), " & sousDoc & ")"
 
-        dbAccess.openBase()
         dbAccess.executeRequeteAction(cmd)
         dbAccess.closeBase()
         Return idNumdoc
@@ -184,6 +185,7 @@ Public Class RSGeneralData
     Public Function getListe(ByVal TypeParametre As TypeParametre) As DataSet
         Dim res As New DataSet
         dbAccess.openBase()
+        Try
 
         Select Case TypeParametre
             Case TypeParametre.ATAChapter
@@ -302,7 +304,9 @@ Public Class RSGeneralData
             Table.setAccesBD(dbAccess)
             res = Table.getListe
         End If
-        dbAccess.closeBase()
+        Finally
+            dbAccess.closeBase()
+        End Try
         Return res
     End Function
 
@@ -627,7 +631,7 @@ Public Class RSGeneralData
                         For j As Integer = 0 To err.Count - 1
                             ' Each reported error becomes one ERREUR row: CHAMPS1 holds the
                             ' element id, CHAMPS2 the error text in double quotes.
-                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delete & ", " & IDElement(i) & ", """ & err(j) & """)")
+                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delete & ", " & IDElement(i) & ", """ & Replace(CStr(err(j)), """", """""") & """)")
                         Next
                     End If
                 End If
@@ -891,7 +895,7 @@ Public Class RSGeneralData
                                 j = Tool.getFirstID("ERREUR", "IDSESSION")
                             End If
                             For i = 0 To err.Count - 1
-                                dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & j & ", " & IDRelationReciproque & ", """ & err(i) & """)")
+                                dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & j & ", " & IDRelationReciproque & ", """ & Replace(CStr(err(i)), """", """""") & """)")
                             Next
                         End If
                         ' When Table.delete returns a list, the surviving row is not rewritten.
@@ -1234,6 +1238,7 @@ Public Class RSGeneralData
                 dbAccess.transaction.Commit()
             Catch Ex As Exception
                 dbAccess.transaction.Rollback()
+                dbAccess.closeBase()
                 Throw Ex
             End Try
         Next
@@ -1377,7 +1382,7 @@ Public Class RSGeneralData
                             delCharacteristic = Tool.getFirstID("ERREUR", "IDSESSION")
                         End If
                         For j As Integer = 0 To err.Count - 1
-                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delCharacteristic & ", " & IDCharacteristic(i) & ", """ & err(j) & """)")
+                            dbAccess.executeRequeteAction("INSERT INTO ERREUR(IDSESSION, CHAMPS1, CHAMPS2) VALUES(" & delCharacteristic & ", " & IDCharacteristic(i) & ", """ & Replace(CStr(err(j)), """", """""") & """)")
                         Next
                     End If
                 End If

@@ -55,6 +55,17 @@ Public Class RepairTests
         Assert.Equal(1, liste.Tables(0).Select("NUMDOC = 'RRQ-T1' AND PN = 'REP-PN'").Length)
     End Sub
 
+    ' FRM_DELIVERY made from a repair requisition (GetRepairRequisitionInfos): the note's customer is the requisition's.
+    <Fact>
+    Public Sub ADeliveryFromARepairRequisitionNamesItsCustomer()
+        Dim rs As New RSRepairReq
+        Dim idReq As Integer = CInt(rs.save(NewRequisition("RRQ-T40"), 1).idCmd(0))
+        ' A requisition whose id is its customer's id would name the right customer by chance.
+        If idReq = 3 Then idReq = CInt(rs.save(NewRequisition("RRQ-T41"), 1).idCmd(0))
+
+        Assert.Equal("CUST1 - Customer one", rs.getInfosDiversRepReqAsSRequisition(idReq).Client)
+    End Sub
+
     ' FRM_RepairOrder: made from a saved requisition (btn_createRO), given its repair shop and prices, saved, listed and reopened.
     <Fact>
     Public Sub ARepairOrderMadeFromARequisitionIsSavedListedAndReopened()
@@ -159,6 +170,9 @@ Public Class RepairTests
         Assert.Equal(80D, readEo.Line.PRIXEXCHANGE)
         Assert.Equal(1, ListOf(rsExc.getListe()).Select("NUMDOC = 'EXC-T1'").Length)
         Assert.Equal(1, ListOf(rsEo.getListe()).Select("NUMDOC = 'EO-T1'").Length)
+        ' FRM_RECEIPT and FRM_DELIVERY show the exchange's customer and vendor read by getInfosDivers.
+        Assert.Equal("CUST1 - Customer one", rsExc.getInfosDiversExcClient(idExc).Tiers)
+        Assert.Equal("VEND1 - Vendor one", rsEo.getInfosDiversExchangeOrderAsSRequisition(idEo).Client)
     End Sub
 
     Private Shared Function NewRequisition(ByVal numdoc As String) As CRepairReq

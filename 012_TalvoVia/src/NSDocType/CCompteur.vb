@@ -27,7 +27,8 @@ Namespace NSDocType
         ''' </summary>
         Public Texte As String    'Suite de caractères (composant statique) repris telle quelle dans le nom du fichier
         ''' <summary>
-        ''' For NumericCounter and NumericField, Min is written to both VALEURINIT and VALEUR.
+        ''' For NumericCounter and NumericField, Min is written to VALEURINIT, and to VALEUR except
+        ''' when an existing NumericCounter is updated.
         ''' </summary>
         Public Min As Integer          ' Valeur initiale du compteur/Valeur du champs. Utilisé aussi comme valeur min pour les compteur de classe NumericCounter
         Public Increment As Integer    'Incrément du compteur
@@ -87,9 +88,9 @@ Namespace NSDocType
                                 requete.Append(Chr(34) & ", VALEUR = " & Chr(34) & Replace(.Texte, Chr(34), Chr(34) & Chr(34)))
                                 requete.Append(Chr(34) & ", RANG = " & .Rang)
                                 requete.Append(", [USER] = " & IDUser)
-                                ' Now is appended as text in the current culture's format, between
-                                ' double quotes.
-                                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                                ' Now is appended as text in a fixed format that does not depend on
+                                ' the culture, between double quotes.
+                                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & " WHERE FORMATTYPECOMPTEUR.IDFORMATTYPECOMPTEUR = ")
                                 requete.Append(.IDCompteur)
 
@@ -111,7 +112,7 @@ Namespace NSDocType
                                 requete.Append(Chr(34) & ", " & Chr(34) & Replace(.Texte, Chr(34), Chr(34) & Chr(34)))
                                 requete.Append(Chr(34) & ", " & .Rang)
                                 requete.Append(", " & IDUser)
-                                requete.Append(", " & Chr(34)).Append(Now)
+                                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & ")")
 
                                 dbAccess.executeRequeteAction(requete.ToString)
@@ -126,18 +127,16 @@ Namespace NSDocType
                                 Dim requete As New StringBuilder
 
                                 ' VALEURINIT also receives the free text of FreeText counters, so
-                                ' Min is written here as a quoted literal. VALEUR takes the same
-                                ' number unquoted.
+                                ' Min is written here as a quoted literal.
                                 requete.Append("UPDATE FORMATTYPECOMPTEUR SET VALEURINIT = " & Chr(34) & .Min)
-                                ' Every save resets the current value VALEUR to Min, so the
-                                ' counter restarts from its initial value each time its format is
-                                ' saved.
-                                requete.Append(Chr(34) & ", VALEUR = " & .Min)
+                                ' The current value VALEUR is left as it is, so numbers already
+                                ' issued are not handed out again when the format is saved.
+                                requete.Append(Chr(34))
                                 requete.Append(", INCREMENT = " & .Increment)
                                 requete.Append(", NBDIGIT = " & .NbDigit)
                                 requete.Append(", RANG = " & .Rang)
                                 requete.Append(", [USER] = " & IDUser)
-                                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & " WHERE FORMATTYPECOMPTEUR.IDFORMATTYPECOMPTEUR = ")
                                 requete.Append(.IDCompteur)
 
@@ -160,7 +159,7 @@ Namespace NSDocType
                                 requete.Append(", " & .NbDigit)
                                 requete.Append(", " & .Rang)
                                 requete.Append(", " & IDUser)
-                                requete.Append(", " & Chr(34)).Append(Now)
+                                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & ")")
 
                                 dbAccess.executeRequeteAction(requete.ToString)
@@ -183,7 +182,7 @@ Namespace NSDocType
                                 requete.Append(", NBDIGIT = " & .NbDigit)
                                 requete.Append(", RANG = " & .Rang)
                                 requete.Append(", [USER] = " & IDUser)
-                                requete.Append(", DATE = " & Chr(34)).Append(Now)
+                                requete.Append(", DATE = " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & " WHERE FORMATTYPECOMPTEUR.IDFORMATTYPECOMPTEUR = ")
                                 requete.Append(.IDCompteur)
 
@@ -207,7 +206,7 @@ Namespace NSDocType
                                 requete.Append(", " & .NbDigit)
                                 requete.Append(", " & .Rang)
                                 requete.Append(", " & IDUser)
-                                requete.Append(", " & Chr(34)).Append(Now)
+                                requete.Append(", " & Chr(34)).Append(Now.ToString("yyyyMMdd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                                 requete.Append(Chr(34) & ")")
 
                                 dbAccess.executeRequeteAction(requete.ToString)
