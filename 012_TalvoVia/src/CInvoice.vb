@@ -162,19 +162,10 @@ Public MustInherit Class CInvoice
             StringBuilder.Append(IDFormat).Append(", """)
             StringBuilder.Append(Replace(Numero, """", """""")).Append(""", ")
             StringBuilder.Append(IDUser).Append(", """)
-            Select Case IdTypeFacture
-                Case eTypeFacture.CreditNote
-                    iIDSousType = TypeDocument.CNC
-                Case eTypeFacture.Facture
-                    iIDSousType = TypeDocument.CInvoice
-                Case eTypeFacture.BonLivraison
-                    iIDSousType = TypeDocument.VInvoive
-                Case eTypeFacture.BonRetour
-                    iIDSousType = TypeDocument.CNF
-                Case Else
-                    Throw New Exception("cinvoice.save : type de facture '" & IdTypeFacture & "' non géré.")
-
-            End Select
+            iIDSousType = SousTypeNumDoc(IdTypeFacture)
+            If iIDSousType = TypeDocument.none Then
+                Throw New Exception("cinvoice.save : type de facture '" & IdTypeFacture & "' non géré.")
+            End If
             StringBuilder.Append(Date.Now).Append(""", " & iIDSousType & ")")
             dbAccess.executeRequeteAction(StringBuilder.ToString)
             StringBuilder = New StringBuilder
@@ -267,6 +258,21 @@ Public MustInherit Class CInvoice
 
     End Sub
 
+    ' The NUMDOC sub-type under which an invoice of this type is numbered (none for an unknown type).
+    Private Shared Function SousTypeNumDoc(ByVal IdTypeFacture As Integer) As Integer
+        Select Case IdTypeFacture
+            Case eTypeFacture.CreditNote
+                Return TypeDocument.CNC
+            Case eTypeFacture.Facture
+                Return TypeDocument.CInvoice
+            Case eTypeFacture.BonLivraison
+                Return TypeDocument.VInvoive
+            Case eTypeFacture.BonRetour
+                Return TypeDocument.CNF
+        End Select
+        Return TypeDocument.none
+    End Function
+
     Protected Sub modifyGeneralInfos(ByVal IDUser As Integer)
 
         Dim _req As String = "select isnull(count(idfacture),0) as count from facture where numdoc = '" & Replace(Numero, "'", "''") & "' and not idfacture = " & IDFacture & ""
@@ -286,19 +292,8 @@ Public MustInherit Class CInvoice
             StringBuilder.Append(IDUser).Append(", """)
 
             Dim iTypeFacture As Integer = CType(dbAccess.executeRequeteSelectUnique("select idtypefacture from facture where idfacture = " & Me.IDFacture), Integer)
-            Dim iIDSousType As Integer
-            Select Case iTypeFacture
-                Case eTypeFacture.CreditNote
-                    iIDSousType = TypeDocument.CNC
-                Case eTypeFacture.Facture
-                    iIDSousType = TypeDocument.CInvoice
-                Case eTypeFacture.BonLivraison
-                    iIDSousType = TypeDocument.VInvoive
-                Case eTypeFacture.BonRetour
-                    iIDSousType = TypeDocument.CNF
-            End Select
 
-            StringBuilder.Append(Date.Now).Append(""", " & CStr(iIDSousType) & ")")
+            StringBuilder.Append(Date.Now).Append(""", " & CStr(SousTypeNumDoc(iTypeFacture)) & ")")
             dbAccess.executeRequeteAction(StringBuilder.ToString)
             StringBuilder = New StringBuilder
             StringBuilder.Append("UPDATE FORMATTYPECOMPTEUR SET VALEUR = VALEUR + INCREMENT WHERE INCREMENT <> '' AND IDFORMAT = ").Append(IDFormat)
