@@ -860,10 +860,10 @@ Public Class CGridBinder
                 ' récupération de la ligne filtre
                 rowFiltreIndexInGrid = getRowFiltreIndex()
                 filtre = New CDatagridViewRowFiltre
-                filtre.ha = New Hashtable()
+                filtre.cellValues = New Hashtable()
 
                 For i As Integer = 0 To m_grid.Rows(rowFiltreIndexInGrid).Cells.Count - 1
-                    filtre.ha.Add(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex, m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value)
+                    filtre.cellValues.Add(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex, m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value)
 
                     If m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Selected Then
                         filtre.selectedCellColumnIndex = m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex
@@ -872,9 +872,9 @@ Public Class CGridBinder
                 Next i
 
 
-                For Each cela As DataGridViewCell In Me.m_grid.Rows(rowFiltreIndexInGrid).Cells
-                    If cela.Selected Then
-                        filtre.selectedCellColumnIndex = cela.ColumnIndex
+                For Each cel As DataGridViewCell In Me.m_grid.Rows(rowFiltreIndexInGrid).Cells
+                    If cel.Selected Then
+                        filtre.selectedCellColumnIndex = cel.ColumnIndex
                     End If
                 Next
             End If
@@ -1195,10 +1195,10 @@ Public Class CGridBinder
             ' A column with no saved value is cleared to DBNull. A value its column refuses ("" in a date column) is
             ' left out: .NET's grid raises DataError, which onDataError cancels; Mono's lets the exception through.
             Try
-                If rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex) Is Nothing Then
+                If rowFiltre.cellValues(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex) Is Nothing Then
                     m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = DBNull.Value
                 Else
-                    m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = rowFiltre.ha(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex)
+                    m_grid.Rows(rowFiltreIndexInGrid).Cells(i).Value = rowFiltre.cellValues(m_grid.Rows(rowFiltreIndexInGrid).Cells(i).ColumnIndex)
                 End If
             Catch ex As ArgumentException
             End Try
@@ -1359,7 +1359,7 @@ Public Class CGridBinder
             If Not m_textTranslator.TraductBack(val) = "" Then
                 val = m_textTranslator.TraductBack(val)
             End If
-            ret.ha.Add(cel.ColumnIndex, val)
+            ret.cellValues.Add(cel.ColumnIndex, val)
         Next
         For Each cel As DataGridViewCell In m_grid.Rows(getRowFiltreIndex()).Cells
             If cel.Selected Then
@@ -1381,15 +1381,15 @@ Public Class CGridBinder
         Dim defaultFilter As String = "filtre >= 19 or 1 = 1 "
         Dim hasDefault As Boolean = False
 
-        For Each colIndex As Object In rw.ha.Keys
+        For Each colIndex As Object In rw.cellValues.Keys
 
             Dim sel As String
-            If Not rw.ha(colIndex) Is Nothing Then
-                sel = rw.ha(colIndex).ToString()
+            If Not rw.cellValues(colIndex) Is Nothing Then
+                sel = rw.cellValues(colIndex).ToString()
             End If
-            Dim lod As String
-            If Not m_loadedRowFiltre.ha(colIndex) Is Nothing Then
-                lod = m_loadedRowFiltre.ha(colIndex).ToString()
+            Dim loaded As String
+            If Not m_loadedRowFiltre.cellValues(colIndex) Is Nothing Then
+                loaded = m_loadedRowFiltre.cellValues(colIndex).ToString()
             End If
 
             Dim ind As Integer = CInt(colIndex)
@@ -1416,16 +1416,16 @@ Public Class CGridBinder
             ' only extends the old one, the loaded rows are a superset and a local filter is
             ' enough. For example, "Du" then "Dup" is not obsolete, while "Du" then "D" or "Da"
             ' is.
-            If sel.Length < lod.Length Then
+            If sel.Length < loaded.Length Then
                 obs = True
-            ElseIf sel.Length > lod.Length Then
-                If lod = "" Then
+            ElseIf sel.Length > loaded.Length Then
+                If loaded = "" Then
                     obs = True
-                ElseIf Not sel.StartsWith(lod) Then
+                ElseIf Not sel.StartsWith(loaded) Then
                     obs = True
                 End If
-            ElseIf sel.Length = lod.Length Then
-                If Not sel = lod Then
+            ElseIf sel.Length = loaded.Length Then
+                If Not sel = loaded Then
                     obs = True
                 End If
             End If
@@ -1459,7 +1459,7 @@ Public Class CGridBinder
     ''' when none is selected.
     ''' </summary>
     Public Class CDatagridViewRowFiltre
-        Public ha As New Hashtable()
+        Public cellValues As New Hashtable()
         Public selectedCellColumnIndex As Integer = -1
     End Class
 #End Region
