@@ -27,16 +27,16 @@ Public Class CRow
     Public Sub addRows(value As DataSet)
         If Not value.Tables(0).Columns.Contains(CConst.colFiltre) Then Throw New Exception("CRow.addRows: pas encore de colonne filtre")
 
-        Dim _d As DataRow = value.Tables(0).NewRow()
-        _d(CConst.colFiltre) = CConst.rowPrincipaleValue
-        value.Tables(0).Rows.Add(_d)
+        Dim entryRow As DataRow = value.Tables(0).NewRow()
+        entryRow(CConst.colFiltre) = CConst.rowPrincipaleValue
+        value.Tables(0).Rows.Add(entryRow)
 
-        m_rowPrincipale = _d
+        m_rowPrincipale = entryRow
 
-        Dim _d1 As DataRow = value.Tables(0).NewRow()
-        _d1(CConst.colFiltre) = CConst.rowSecondaireValue
-        value.Tables(0).Rows.Add(_d1)
-        m_rowSecondaire = _d1
+        Dim separatorRow As DataRow = value.Tables(0).NewRow()
+        separatorRow(CConst.colFiltre) = CConst.rowSecondaireValue
+        value.Tables(0).Rows.Add(separatorRow)
+        m_rowSecondaire = separatorRow
     End Sub
 
     Public Sub initGrid()
