@@ -30,7 +30,7 @@ Public MustInherit Class CGridStyle
 
     End Sub
 
-    Private Sub test(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_grid.MouseDown
+    Private Sub m_grid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles m_grid.MouseDown
 
     End Sub
 End Class
