@@ -367,9 +367,9 @@ Public Class CGridBinder
             End If
             ' The header context menu (the colour menu from addColorCtx) is read before the column
             ' is added and set again after.
-            Dim temp As ContextMenuStrip = m_cols(i).HeaderCell.ContextMenuStrip
+            Dim headerMenu As ContextMenuStrip = m_cols(i).HeaderCell.ContextMenuStrip
             m_grid.Columns.Add(m_cols(i))
-            m_grid.Columns(i).HeaderCell.ContextMenuStrip = temp
+            m_grid.Columns(i).HeaderCell.ContextMenuStrip = headerMenu
         Next
         applyStyle()
 
