@@ -825,7 +825,7 @@ Public Class CGridBinderWPF
     End Sub
 
 
-    Private Function test(ByVal t As DataTable) As IList
+    Private Function getRowList(ByVal t As DataTable) As IList
         Return (From r As DataRow In t.Rows Select r).ToList
     End Function
 
