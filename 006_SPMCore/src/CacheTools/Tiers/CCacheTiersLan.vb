@@ -181,7 +181,7 @@ Namespace CacheTools.Tiers
 
         Private Function readLanDataset() As DataSet
             Try
-                Dim ddg As New DataSet
+                Dim ds As New DataSet
                 Dim cds As CDatasetBinarySerializer
 
                 'Ouverture sur la bonne position
@@ -199,10 +199,10 @@ Namespace CacheTools.Tiers
                 cds = DirectCast(toto, CDatasetBinarySerializer)
 
                 'Remplissage du dataset vide
-                cds.ReadSchemaIntoDataSet(ddg)
-                cds.ReadDataIntoDataSet(ddg)
+                cds.ReadSchemaIntoDataSet(ds)
+                cds.ReadDataIntoDataSet(ds)
 
-                Return ddg
+                Return ds
             Catch ex As Exception
                 'Fichier corrompu
                 m_dateCache = Nothing
