@@ -30,9 +30,9 @@ Public Class CStack(Of T)
         ' With capacity 10, the eleventh Push leaves 10 items, the first one pushed being
         ' removed.
         If m_list.Count > m_capacity Then
-            Dim obj2 = m_list(0)
+            Dim oldest = m_list(0)
             m_list.RemoveAt(0)
-            RaiseEvent DeleteFirst(obj2)
+            RaiseEvent DeleteFirst(oldest)
         End If
     End Sub
 
