@@ -195,8 +195,7 @@ Namespace CacheTools.Tiers
                 '1er desrialize date: 
                 ser.Deserialize(Me.m_stream)
                 'Second deserialize lecture du dataset
-                Dim toto As Object = ser.Deserialize(Me.m_stream)
-                cds = DirectCast(toto, CDatasetBinarySerializer)
+                cds = DirectCast(ser.Deserialize(Me.m_stream), CDatasetBinarySerializer)
 
                 'Remplissage du dataset vide
                 cds.ReadSchemaIntoDataSet(ds)
