@@ -47,8 +47,7 @@ Public Class CStack(Of T)
     Public Function Peek() As T
         ' The top is the last list entry; Peek and Pop need Count above zero or the index is
         ' out of range.
-        Dim obj = m_list(m_list.Count - 1)
-        Return obj
+        Return m_list(m_list.Count - 1)
     End Function
 
     ''' <summary>Efface toute la pile</summary>
