@@ -200,7 +200,7 @@ Public Class CGridBinder
         If index <= -1 Then
             Exit Sub
         End If
-        Dim idFiltre As Integer = CInt(DirectCast(DTS.FILTREGRID.Rows(index), DataRow)("ID"))
+        Dim idFiltre As Integer = CInt(DTS.FILTREGRID.Rows(index)("ID"))
         Dim rowFiltre As DTS_SpreadColonnes.FILTREGRIDRow = DirectCast(DTS.FILTREGRID.Rows(index), DTS_SpreadColonnes.FILTREGRIDRow)
 
         FillFiltreGridColumnRow(rowFiltre)
@@ -1172,7 +1172,7 @@ Public Class CGridBinder
 
 
         If Not m_gd.getRow(nomChampsCol) Is Nothing AndAlso m_gd.getRow(nomChampsCol).COLUMNTYPE = "I" Then
-            Dim i As Image = m_imageTranslator.getImage(m_idSpread, nomChampsCol, e.Value, CType(m_grid.Rows(e.RowIndex).Cells(e.ColumnIndex), System.Windows.Forms.DataGridViewCell))
+            Dim i As Image = m_imageTranslator.getImage(m_idSpread, nomChampsCol, e.Value, m_grid.Rows(e.RowIndex).Cells(e.ColumnIndex))
             If Not i Is Nothing Then
                 e.Value = i
             Else
