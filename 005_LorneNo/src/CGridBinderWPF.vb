@@ -365,7 +365,7 @@ Public Class CGridBinderWPF
 
                         ' The converter gets the spread id and field name to turn the cell value
                         ' into an image.
-                        dataBind.Converter = New CImageConverter(CInt(m_idSpread), m_imageTranslator, dgRow.NOMCHAMPS)
+                        dataBind.Converter = New CImageConverter(m_idSpread, m_imageTranslator, dgRow.NOMCHAMPS)
                         Dim FVisual As FrameworkElementFactory = New FrameworkElementFactory(GetType(Image))
                         FVisual.SetBinding(Image.SourceProperty, dataBind)
                         FVisual.SetValue(Image.WidthProperty, 16.0)
