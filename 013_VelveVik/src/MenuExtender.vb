@@ -619,7 +619,7 @@ Public Class MenuExtender
                 Dim shortKey As Keys = menu.Shortcut
                 ' The Keys converter gives display text such as "Ctrl+S". Shortcut values convert
                 ' directly to Keys.
-                Dim shortCutText As String = CType(TypeDescriptor.GetConverter(GetType(Keys)).ConvertToString(shortKey), String)
+                Dim shortCutText As String = TypeDescriptor.GetConverter(GetType(Keys)).ConvertToString(shortKey)
                 Dim shortcutWidth As Integer = g.MeasureString(shortCutText, font).Width
                 If focused Then
                     If Me.mTextShadowOnSelected Then
@@ -662,7 +662,7 @@ Public Class MenuExtender
 
             If menu.ShowShortcut And menu.Shortcut <> Shortcut.None Then
                 Dim shortKey As Keys = menu.Shortcut
-                Dim shortCutText As String = CType(TypeDescriptor.GetConverter(GetType(Keys)).ConvertToString(shortKey), String)
+                Dim shortCutText As String = TypeDescriptor.GetConverter(GetType(Keys)).ConvertToString(shortKey)
                 ' The shortcut's width is reserved by measuring caption, two spaces and shortcut
                 ' as one string.
                 size = pMeasureEventArg.Graphics.MeasureString(menu.Text & New String(" "c, SHORTCUT_LEFT_PADDING) & shortCutText, font)

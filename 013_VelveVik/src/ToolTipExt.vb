@@ -618,8 +618,8 @@ Public Class ToolTipExt
 
         Case VelveVik.StemPosition.CenterControl
           If Not pControl Is Nothing Then
-            With CType(pControl, Control)
-              lLocation = CType(pControl, Control).PointToScreen(New Point(0, 0))
+            With pControl
+              lLocation = pControl.PointToScreen(New Point(0, 0))
             End With
             'The middle of control
             lLocation = New Point( _
@@ -2167,7 +2167,7 @@ Public Class ToolTipExt
       If Not mQuote.Bounds.Contains(Control.MousePosition) Then
         'If not mouse over the parent form 
         If Not mParentForm Is Nothing Then
-          lForm = CType(mParentForm, Form)
+          lForm = mParentForm
           If Not lForm.Bounds.Contains(Control.MousePosition) Then
             Me.Close()
           End If
