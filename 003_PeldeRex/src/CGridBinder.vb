@@ -355,14 +355,14 @@ Public Class CGridBinder
         m_cols.Clear()
         createCols()
         m_grid.Columns.Clear()
-        Dim visibilityChanged As Boolean = True
+        Dim isVisible As Boolean = True
         ' Once a hidden column is met, it and every later column are unfrozen, because frozen
         ' columns must form a run from the left.
         For i As Integer = 0 To m_cols.Count - 1
             If Not m_cols(i).Visible Then
-                visibilityChanged = False
+                isVisible = False
             End If
-            If Not visibilityChanged And m_cols(i).Frozen Then
+            If Not isVisible And m_cols(i).Frozen Then
                 m_cols(i).Frozen = False
             End If
             ' The header context menu (the colour menu from addColorCtx) is read before the column
