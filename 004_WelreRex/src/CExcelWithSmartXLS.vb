@@ -41,20 +41,20 @@ Public Class CExcelWithSmartXLS
                    Where Not (row._PRIVATE OrElse row.COMPULSORY)
                    Select row
 
-        Dim cols2 As IList(Of PeldeRex.DTS_SpreadColonnes.TBL_SpreadColonneRow)
+        Dim orderedCols As IList(Of PeldeRex.DTS_SpreadColonnes.TBL_SpreadColonneRow)
         ' Saved preferences decide the column order when present; otherwise the default rank is
         ' used.
         If gb.isPrefAvailaible Then
-            cols2 = (From row In cols
+            orderedCols = (From row In cols
                      Order By row.rang
                      Select row).ToList
         Else
-            cols2 = (From row In cols
+            orderedCols = (From row In cols
                      Order By row.RANGDEFAUT
                      Select row).ToList
         End If
 
-        For Each col As PeldeRex.DTS_SpreadColonnes.TBL_SpreadColonneRow In cols2.ToList
+        For Each col As PeldeRex.DTS_SpreadColonnes.TBL_SpreadColonneRow In orderedCols.ToList
 
             ' Visibility
             Dim visibility As Boolean
