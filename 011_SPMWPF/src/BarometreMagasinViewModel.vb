@@ -150,9 +150,9 @@ Public Class BarometreMagasinViewModel
     Private Sub refresh()
         ' Reads the current row of the default collection view of Sites, not SelectedSite. A row
         ' must be current, or indexing ("ID") fails.
-        Dim bop As System.Windows.Data.BindingListCollectionView = CType(System.Windows.Data.CollectionViewSource.GetDefaultView(Sites), System.Windows.Data.BindingListCollectionView)
+        Dim sitesView As System.Windows.Data.BindingListCollectionView = CType(System.Windows.Data.CollectionViewSource.GetDefaultView(Sites), System.Windows.Data.BindingListCollectionView)
 
-        Dim id As Integer = CInt(DirectCast(bop.CurrentItem, DataRowView)("ID"))
+        Dim id As Integer = CInt(DirectCast(sitesView.CurrentItem, DataRowView)("ID"))
         RaiseEvent RefreshNeeded(id)
     End Sub
 End Class
