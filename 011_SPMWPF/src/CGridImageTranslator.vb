@@ -40,7 +40,7 @@ Public Class CGridImageTranslator
                 End If
             End If
 
-        ElseIf idSpread = 2162 Then
+        ElseIf idSpread = GridEnum.gridDiscrepanyManager Then
             If ColumnName.ToLower = "ouverte" Then
                 ' Exactly 1 gives the first image, and any other value, including 0, gives the
                 ' second. The value must not be null here.

@@ -64,7 +64,7 @@ Public Class EtatFacturationViewModel
 
     Public Overrides Sub initGrid(ByVal grid As Microsoft.Windows.Controls.DataGrid)
         ' initGrid must run before Data is set, because the Data setter uses m_gb unchecked.
-        m_gb = New CGridBinderWPF(2160, grid, m_tt, CGridImageTranslator.getInstance, m_idUser, m_loader, Nothing, False)
+        m_gb = New CGridBinderWPF(CGridDescriptor_MISC.GRID_GET_ETAT_FACTURATION, grid, m_tt, CGridImageTranslator.getInstance, m_idUser, m_loader, Nothing, False)
         m_excel = New CExcelCommand(m_gb)
     End Sub
 
