@@ -279,7 +279,7 @@ namespace SqlServerStandIn
         public object TypedValue()
         {
             int at = Pos;
-            var v = TypedValue0();
+            var v = ReadTypeInfoAndValue();
             LastScale = 0;
             switch (buf[at])
             {
@@ -298,7 +298,7 @@ namespace SqlServerStandIn
             return v;
         }
 
-        private object TypedValue0()
+        private object ReadTypeInfoAndValue()
         {
             byte type = Byte();
             switch (type)

@@ -126,13 +126,13 @@ namespace SqlServerStandIn
             {
                 var v = raw[i];
                 if (v == null || v is DBNull) { r[i] = DBNull.Value; continue; }
-                try { r[i] = Convert1(cols[i].Kind, v); }
+                try { r[i] = ConvertValue(cols[i].Kind, v); }
                 catch (Exception) { r[i] = DBNull.Value; }
             }
             return r;
         }
 
-        private static object Convert1(ColKind k, object v)
+        private static object ConvertValue(ColKind k, object v)
         {
             switch (k)
             {
