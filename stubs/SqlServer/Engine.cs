@@ -911,7 +911,7 @@ namespace SqlServerStandIn
                 if (temp) { create.Add(Node.W("TEMP")); f.State.TempTables.Add(table); }
                 create.Add(Node.W("TABLE")); create.Add(new Node(new Tok(TokKind.Ident, table))); create.Add(Node.W("AS"));
                 create.AddRange(rw.Rewrite(q));
-                var rs0 = RunSqlite(create, f, false);
+                RunSqlite(create, f, false);
                 InvalidateSchema();
                 var cnt = Query(new List<Node> { Node.W("SELECT"), Node.W("COUNT"), Node.Paren(new List<Node> { Node.O("*") }), Node.W("FROM"), new Node(new Tok(TokKind.Ident, table)) }, f);
                 long c = Convert.ToInt64(cnt.Rows[0][0]);
