@@ -85,7 +85,7 @@ Public Class CustomerInvoiceViewModel
         ' baseline and Save does not prompt for an untouched document.
         DOC.acceptChanges()
         m_undo = New CUndoManager(DOC.Dataset)
-        rc()
+        notifyRowChanged()
 
     End Sub
 
@@ -114,7 +114,7 @@ Public Class CustomerInvoiceViewModel
         ' reports no changes.
         DOC.acceptChanges()
         m_undo = New CUndoManager(DOC.Dataset)
-        rc()
+        notifyRowChanged()
     End Sub
     Private Sub initTVA()
 
@@ -151,17 +151,17 @@ Public Class CustomerInvoiceViewModel
         DOC.CMD.IDDELAISPAIEMENT = customerInfo.IDDelaisPaiement
         DOC.CMD.IDMODEPAIEMENT = customerInfo.IDModePaiment
 
-        Dim x As Dataset_Simple.DataTable1DataTable = TVA.Copy
+        Dim vatTable As Dataset_Simple.DataTable1DataTable = TVA.Copy
 
         ' Picks the first row whose id matches the customer's VAT id.
-        DOC.CMD.TVA = (From xx As Dataset_Simple.DataTable1Row In x Where xx.id = customerInfo.IDTVA Select xx.libelle)(0)
+        DOC.CMD.TVA = (From vatRow As Dataset_Simple.DataTable1Row In vatTable Where vatRow.id = customerInfo.IDTVA Select vatRow.libelle)(0)
 
         DOC.CMD.NRTVA = customerInfo.NrTVA
         DOC.CMD.EXCHANGERATEDATEOPTION = customerInfo.m_ExchRateDateOption
 
         ' Takes the customer's first currency, so the customer needs at least one.
         DOC.CMD.IDDEVISE = customerInfo.Devises(0)
-        rc()
+        notifyRowChanged()
     End Sub
     Private Sub initDocNumber()
         Dim drDocType = rs_DocType.getFormatSubTypeDoc("ORD", "BD_CustomerInvoice", DOC.CMD.IDSITE)
@@ -169,7 +169,7 @@ Public Class CustomerInvoiceViewModel
         If drDocType.Tables(0).Rows.Count = 0 Then Exit Sub
         m_idFormat = drDocType.Tables(0).Rows(0)("IDFORMAT")
         DOC.CMD.NUMDOC = rs_DocType.getNextDocNumber(m_idFormat, False)
-        rc()
+        notifyRowChanged()
     End Sub
 
     Private Sub SiteChange()
@@ -179,14 +179,14 @@ Public Class CustomerInvoiceViewModel
         rs_DocType.tryToAnnuleResa(m_idFormat, DOC.CMD.NUMDOC, 0)
         initDocNumber()
     End Sub
-    Private Sub rc()
+    Private Sub notifyRowChanged()
         OnPropertyChanged("Row")
     End Sub
     Private Sub initBanette()
 
         Dim tmp = rs_GeneralData.getListeTrayOutletForDoc(DOC.CMD.IDSITE, "BD_CustomerInvoice", True)
         Banettes = tmp.Tables(0).Copy
-        rc()
+        notifyRowChanged()
     End Sub
     Public Property Banettes() As DataTable
         Get
@@ -257,9 +257,9 @@ Public Class CustomerInvoiceViewModel
     Public Function getChanges() As Boolean
         OnPropertyChanged("Row")
         ' DataSet.GetChanges returns Nothing when nothing is pending.
-        Dim x = m_doc.Dataset.GetChanges
+        Dim changes = m_doc.Dataset.GetChanges
         Dim ret = False
-        If Not x Is Nothing Then
+        If Not changes Is Nothing Then
             ret = True
         End If
         Return ret
@@ -282,11 +282,11 @@ Public Class CustomerInvoiceViewModel
         Dim hasChange = getChanges()
 
         If hasChange Then
-            Dim tmp = MessageBox.Show(Translator.getLocalStr("Question_Save"), DisplayName, MessageBoxButton.YesNoCancel, MessageBoxImage.Question, MessageBoxResult.OK)
-            If tmp = MessageBoxResult.Yes Then
+            Dim answer = MessageBox.Show(Translator.getLocalStr("Question_Save"), DisplayName, MessageBoxButton.YesNoCancel, MessageBoxImage.Question, MessageBoxResult.OK)
+            If answer = MessageBoxResult.Yes Then
                 saveData()
                 Return True
-            ElseIf tmp = MessageBoxResult.No Then
+            ElseIf answer = MessageBoxResult.No Then
                 Return True
             Else : Return False
             End If
@@ -336,7 +336,7 @@ Public Class CustomerInvoiceViewModel
         If Not ds Is Nothing Then
             DOC.Dataset = ds
         End If
-        rc()
+        notifyRowChanged()
     End Sub
 
     Private m_redoDocCommand As ICommand
@@ -357,7 +357,7 @@ Public Class CustomerInvoiceViewModel
         If Not ds Is Nothing Then
             DOC.Dataset = ds
         End If
-        rc()
+        notifyRowChanged()
     End Sub
 
     Private m_TVAChangedCommand As ICommand
@@ -407,7 +407,7 @@ Public Class CustomerInvoiceViewModel
 
         OnPropertyChanged("Row.REFCUSTOMER")
         m_bindingSourceLGNOther.View.Refresh()
-        rc()
+        notifyRowChanged()
 
     End Sub
 
