@@ -184,8 +184,7 @@ Public Class CustomerInvoiceViewModel
     End Sub
     Private Sub initBanette()
 
-        Dim tmp = rs_GeneralData.getListeTrayOutletForDoc(DOC.CMD.IDSITE, "BD_CustomerInvoice", True)
-        Banettes = tmp.Tables(0).Copy
+        Banettes = rs_GeneralData.getListeTrayOutletForDoc(DOC.CMD.IDSITE, "BD_CustomerInvoice", True).Tables(0).Copy
         notifyRowChanged()
     End Sub
     Public Property Banettes() As DataTable
