@@ -20,7 +20,7 @@ Public Class PackageReceiptView
     End Sub
 
     Private Sub PackageReceiptView_DataContextChanged(sender As Object, e As System.Windows.DependencyPropertyChangedEventArgs) Handles MyBase.DataContextChanged
-        Dim ar = DirectCast(DataContext, ViewModelBase)
-        If ar IsNot Nothing Then ar.initGrid(grid)
+        Dim vm = DirectCast(DataContext, ViewModelBase)
+        If vm IsNot Nothing Then vm.initGrid(grid)
     End Sub
 End Class

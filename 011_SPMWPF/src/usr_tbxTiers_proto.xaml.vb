@@ -12,9 +12,9 @@ Public Class usr_tbxTiers_proto
         If e.Key = Windows.Input.Key.Down Then
             Dim win As New win_tbxTiers_proto
             Dim pt As Point = tbx.PointToScreen(New Point(0, 0))
-            Dim xx As Point = PresentationSource.FromVisual(tbx).CompositionTarget.TransformFromDevice.Transform(pt)
+            Dim logicalPoint As Point = PresentationSource.FromVisual(tbx).CompositionTarget.TransformFromDevice.Transform(pt)
 
-            win.Left = xx.X
+            win.Left = logicalPoint.X
             e.Handled = True
             win.ShowDialog()
 
