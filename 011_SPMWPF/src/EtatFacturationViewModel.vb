@@ -288,7 +288,7 @@ Public Class EtatFacturationViewModel
     Public ReadOnly Property ViewInvoiceCommand() As System.Windows.Input.ICommand
         Get
             If m_viewInvoiceCommand Is Nothing Then
-                m_viewInvoiceCommand = New RelayCommand(AddressOf viewPN)
+                m_viewInvoiceCommand = New RelayCommand(AddressOf viewInvoice)
             End If
             Return m_viewInvoiceCommand
 
@@ -296,7 +296,7 @@ Public Class EtatFacturationViewModel
     End Property
 
     Public Event ViewInvoiceEvent(ByVal id As Integer)
-    Private Sub viewPN()
+    Private Sub viewInvoice()
         ' Does nothing when no row is selected.
         If Selected Is Nothing Then Return
         ' Assumes the grid is bound to TBL_GET_ETAT_FACTURATION rows.
