@@ -4,7 +4,7 @@
 Public Class CComboManager
     Implements System.ComponentModel.INotifyPropertyChanged
 
-    Protected Sub pc(prop As String)
+    Protected Sub OnPropertyChanged(prop As String)
         RaiseEvent PropertyChanged(Me, New ComponentModel.PropertyChangedEventArgs(prop))
     End Sub
 
@@ -34,7 +34,7 @@ Public Class CComboManager
         End Get
         Set(value As DataRow)
             m_selected = value
-            pc("Selected")
+            OnPropertyChanged("Selected")
         End Set
     End Property
 

@@ -19,7 +19,7 @@ Public Class CSiteManager
         m_rssite = site
         Sites = m_rssite.getListeComboWPF(True).DataTable1
     End Sub
-    Protected Sub pc(ByVal prop As String)
+    Protected Sub OnPropertyChanged(ByVal prop As String)
         RaiseEvent PropertyChanged(Me, New ComponentModel.PropertyChangedEventArgs(prop))
     End Sub
     Private m_sites As TalvoVia.dts_sites_wpf.DataTable1DataTable
@@ -56,7 +56,7 @@ Public Class CSiteManager
         End Get
         Set(ByVal value As dts_sites_wpf.DataTable1Row)
             m_selectedSite = value
-            pc("SelectedSite")
+            OnPropertyChanged("SelectedSite")
         End Set
     End Property
 
@@ -139,7 +139,7 @@ Public Class CSiteStoreManager
         End Get
         Set(ByVal value As dts_stores_wpf.DataTable1Row)
             m_selectedStore = value
-            pc("SelectedStore")
+            OnPropertyChanged("SelectedStore")
         End Set
     End Property
 
