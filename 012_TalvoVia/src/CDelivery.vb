@@ -609,12 +609,12 @@ Public Class CDelivery
                 Me.Lignes(indexligne) = New CLigneDelivery
 
                 Dim pn As New CPN
-                pn.IDRef = CInt(lignerep.IDREF)
+                pn.IDRef = lignerep.IDREF
                 pn.setAccesBD(Me.dbAccess)
                 pn.GetGeneralInfos()
 
                 currentline = Me.Lignes(indexligne)
-                currentline.IDPN = CInt(lignerep.IDREF)
+                currentline.IDPN = lignerep.IDREF
 
 
                 currentline.Rang = 1 + i
@@ -623,10 +623,10 @@ Public Class CDelivery
                 currentline.Selection = False
                 currentline.Serialise = pn.Serialise
                 currentline.PN = pn.PN
-                currentline.m_IDCondExpediee = CInt(lignerep.IDCOND)
+                currentline.m_IDCondExpediee = lignerep.IDCOND
                 currentline.Description = pn.Description
                 currentline.QteExpediee = CInt(1)
-                currentline.QteCommandee = CInt(dtsReseStock.Tables(0).Rows.Count)
+                currentline.QteCommandee = dtsReseStock.Tables(0).Rows.Count
                 currentline.QteRestante = currentline.QteCommandee
                 currentline.QteMax = currentline.QteCommandee
 
@@ -2057,7 +2057,7 @@ Public Class CDelivery
         ' The due date is 30 days from today.
         Facture.DateEcheance = Now.AddDays(30)
         Facture.DateCaptured = Now
-        Facture.IDSite = CInt(Me.IDSite)
+        Facture.IDSite = Me.IDSite
         IDSiteFacture = Facture.IDSite
 
         'cas spe SOLLAZA dans les tables pour facturer au prix de revient

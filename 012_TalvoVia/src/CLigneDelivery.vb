@@ -356,7 +356,7 @@ Public Class CLigneDelivery
 
         ' Exit type 2 gets no LGNEXPCLIENT row, so it never appears in getListe, which finds lines
         ' through that table.
-        If CInt(IDTypeSortie) <> 2 Then
+        If IDTypeSortie <> 2 Then
             Dim IDLigneexpclient As Integer = Tool.getFirstID("LGNEXPCLIENT", "IDLGNEXPCLIENT")
             sql = New Text.StringBuilder
             sql.Append("INSERT INTO LGNEXPCLIENT(IDLGNEXPCLIENT, IDLGNS, IDLGNCMDCLIENT, IDREP_LGNCMDFOUR, IDREP_LGNCMDCLIENT, IDEXC_LGNCMDCLIENT, IDEXC_LGNCMDFOUR, IDEXP) VALUES(")

@@ -84,7 +84,7 @@ Public Class CPackingList
         dt.setDBAccess(m_dba)
         ' Rows(0) throws if no packing list document subtype exists for the site. idSite is -1
         ' when the exp row is missing.
-        Dim idtypedocPkg As Integer = CInt(dt.getFormatSubTypeDoc("ORD", "BD_PackingList", CInt(idsite)).Tables(0).Rows(0).Item(0))
+        Dim idtypedocPkg As Integer = CInt(dt.getFormatSubTypeDoc("ORD", "BD_PackingList", idsite).Tables(0).Rows(0).Item(0))
         Dim newNumDoc As String = dt.getNextDocNumber(idtypedocPkg, False)
 
 

@@ -310,10 +310,10 @@ Imports System.Data
         StringBuilder.Append("""").Append(EchappeSQL(Me.RefFournisseur)).Append(""", ")
         ' Dates are appended in the current culture's text form inside quotes, so the database has
         ' to parse that form.
-        StringBuilder.Append("""").Append(CDate(Me.DateDevis)).Append(""", ")
-        StringBuilder.Append("""").Append(CDate(Me.DeadLine)).Append(""", ")
+        StringBuilder.Append("""").Append(Me.DateDevis).Append(""", ")
+        StringBuilder.Append("""").Append(Me.DeadLine).Append(""", ")
         StringBuilder.Append(IDUser).Append(", ")
-        StringBuilder.Append("""").Append(CDate(System.DateTime.Now)).Append(""" ")
+        StringBuilder.Append("""").Append(System.DateTime.Now).Append(""" ")
         ' If IDUser matches no user, the SELECT yields no row and no DEVISFOUR row is inserted.
         StringBuilder.Append("FROM UTILISATEUR WHERE IDUTILISATEUR = ").Append(IDUser)
 
@@ -327,7 +327,7 @@ Imports System.Data
         StringBuilder.Append("VALUES(").Append(Res).Append(", ")
         StringBuilder.Append(Me.IDRFQ).Append(", ")
         StringBuilder.Append(IDUser).Append(", ")
-        StringBuilder.Append("""").Append(CDate(System.DateTime.Now)).Append(""")")
+        StringBuilder.Append("""").Append(System.DateTime.Now).Append(""")")
 
         dbAccess.executeRequeteAction(StringBuilder.ToString)
 

@@ -541,7 +541,7 @@ Imports TalvoVia.delegates
 
         Next
 
-        Dim adater As New CDataSetAdapter(CInt(m_spiderIds.IdContact), Me.m_dbAccess, _
+        Dim adater As New CDataSetAdapter(m_spiderIds.IdContact, Me.m_dbAccess, _
                                           PeldeRex.CAllGridDescriptor.getInstance(), _
                                           CDataSetAdapter.ETypeFiltrage.AUCUN)
         Return adater.save(idUser, m_dtsContacts.TBL_CONTACT, Me.m_idDocument)
