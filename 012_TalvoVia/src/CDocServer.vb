@@ -151,9 +151,7 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
         Dim gridDesc As CGridDescriptor = CAllGridDescriptor.getInstance.getGridDescriptor(m_spiderIds.IdCommande)
         ' Apostrophes are doubled so a numdoc containing one still matches.
         Dim requete As String = "select id from " & gridDesc.NomTable & " where numdoc = '" & Replace(numdoc, "'", "''") & "'"
-        Dim id As Integer
-        id = CType(m_dbAccess.executeRequeteSelectUnique(requete), Integer)
-        Return id
+        Return CType(m_dbAccess.executeRequeteSelectUnique(requete), Integer)
     End Function
 
     Function getIdFromNumdoc1(ByVal numdoc As String) As Integer Implements IDocServer.getIdFromNumdoc
@@ -170,8 +168,7 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
         gdesc_adapter.setBlockingMode(modeloading)
         Dim dtv_liste As typeDtsListe = New typeDtsListe()
         gdesc_adapter.load(dtv_liste.Tables(0), ligneFiltre, filtreManuel)
-        Dim listResult As CListResult = CListResult.GetListResult(gdesc_adapter, dtv_liste)
-        Return listResult
+        Return CListResult.GetListResult(gdesc_adapter, dtv_liste)
     End Function
 
     Function getListe1(ByVal modeloading As eModeLoading, Optional ByVal ligneFiltre As IList(Of DataRow) = Nothing, Optional ByVal filtreManuel As String = "") As CListResult Implements IDocServer.getListe
@@ -182,8 +179,7 @@ Public MustInherit Class CDocServer(Of typeDtsCmd As {New, Global.System.Data.Da
         Dim gdesc_adapter As New CDataSetAdapter(Me.m_spiderIds.IdListe, m_dbAccess, CAllGridDescriptor.getInstance, CDataSetAdapter.ETypeFiltrage.PAR_FILTRE)
         Dim dtv_liste As typeDtsListe = New typeDtsListe()
         gdesc_adapter.load(dtv_liste.Tables(0), ligneFiltre, filtreManuel)
-        Dim result As New DRADEREX_DBTools.CDatasetBinarySerializer(dtv_liste)
-        Return result
+        Return New DRADEREX_DBTools.CDatasetBinarySerializer(dtv_liste)
     End Function
 
     Function getListe2(Optional ByVal ligneFiltre As IList(Of DataRow) = Nothing, Optional ByVal filtreManuel As String = "") As CDatasetBinarySerializer Implements IDocServer.getListe

@@ -1096,8 +1096,7 @@ Public Class CLigneInvoice
  & " WHERE LGNFACTURE.IDLGN = LGNS.IDLGNS AND FACTURE.idTYPEfacture = 1) <> 0 " _
  & " ORDER BY rep_lgncmdclient.id ASC "
 
-        Dim Ds As DataSet = dbAccess.executeRequeteSelect(myquery)
-        Return Ds
+        Return dbAccess.executeRequeteSelect(myquery)
 
     End Function
     ''' <summary>
@@ -1135,8 +1134,7 @@ Public Class CLigneInvoice
  & " WHERE LGNFACTURE.IDLGN = LGNS.IDLGNS AND FACTURE.idTYPEfacture = 1) <> 0 " _
  & " ORDER BY exc_lgncmdclient.id ASC "
 
-        Dim Ds As DataSet = dbAccess.executeRequeteSelect(myquery)
-        Return Ds
+        Return dbAccess.executeRequeteSelect(myquery)
 
     End Function
 End Class

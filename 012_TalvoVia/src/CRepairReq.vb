@@ -225,8 +225,7 @@ Imports PeldeRex
                     " from rep_cmdclient" & _
                     " left join tiers on tiers.idtiers = rep_cmdclient.idclient" & _
                     " where rep_cmdclient.id = " & IDDocument
-        Dim ds As DataSet = m_dbAccess.executeRequeteSelect(req, -1)
-        Return ds
+        Return m_dbAccess.executeRequeteSelect(req, -1)
     End Function
 
 

@@ -485,9 +485,7 @@ Public Class CTools
 
     Private Shared Function DatePure(ByVal d As Date)
 
-        Dim resultat As Date
-        resultat = New Date(d.Year, d.Month, d.Day)
-        Return resultat
+        Return New Date(d.Year, d.Month, d.Day)
     End Function
 
     ''' <summary>
