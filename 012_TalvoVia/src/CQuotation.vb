@@ -421,11 +421,11 @@ Public Class CQuotation
     ''' 0 means the requisition already has lines, and the items copied here then get a "+" prefix.
     ''' </summary>
     Public Sub copyLineToReq(ByVal Requisition As CRequisition, Optional ByVal rangDepart As Integer = 0)
-        Dim ij, indice As Integer
+        Dim nbDepots, indice As Integer
         Dim rangineffet As New Dictionary(Of Integer, Integer)
         Dim certif As CCert
         Dim aRangsDevisQuelignesOK As New ArrayList
-        Dim aRangCask As New ArrayList
+        Dim aRangsRequisition As New ArrayList
         Dim statQuoSet As Boolean = True
         If Not Me.Lignes Is Nothing Then
             indice = rangDepart
@@ -436,7 +436,7 @@ Public Class CQuotation
 
                     indice += 1
                     aRangsDevisQuelignesOK.Add(Me.Lignes(i).Rang)
-                    aRangCask.Add(indice)
+                    aRangsRequisition.Add(indice)
                     If Requisition.Lignes Is Nothing Then
                         ReDim Requisition.Lignes(0)
                     Else
@@ -500,8 +500,8 @@ Public Class CQuotation
                     ' The quote line's vendor certificate (key -1) goes across only when the
                     ' origin party has no DEPOT row. Otherwise the requisition line keeps the
                     ' empty group created above.
-                    ij = CInt(dbAccess.executeRequeteSelectUnique("select count(*) from depot where idtiers = " & Me.Lignes(i).IDTiersOrigine, -1))
-                    If ij = 0 Then
+                    nbDepots = CInt(dbAccess.executeRequeteSelectUnique("select count(*) from depot where idtiers = " & Me.Lignes(i).IDTiersOrigine, -1))
+                    If nbDepots = 0 Then
                         If Not Me.Lignes(i).Certif Is Nothing Then
                             If Me.Lignes(i).Certif.Dic.ContainsKey(-1) Then
                                 certif = Me.Lignes(i).Certif.certif(-1)
@@ -579,12 +579,12 @@ Public Class CQuotation
             ' Only the lines appended by this call are remapped. They are the last
             ' aRangsDevisQuelignesOK.Count entries of Requisition.Lignes, which still holds the
             ' dropped alternates at this point. Each RangKitParent is a quote Rang and is replaced
-            ' by the rank stored at the same position in aRangCask. A component whose kit parent
+            ' by the rank stored at the same position in aRangsRequisition. A component whose kit parent
             ' was not copied is copied with no kit parent.
             For J As Integer = (Requisition.Lignes.Length - aRangsDevisQuelignesOK.Count) To Requisition.Lignes.GetUpperBound(0)
                 If Requisition.Lignes(J).RangKitParent <> 0 Then
                     If aRangsDevisQuelignesOK.Contains(Requisition.Lignes(J).RangKitParent) Then
-                        Requisition.Lignes(J).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(Requisition.Lignes(J).RangKitParent)))
+                        Requisition.Lignes(J).RangKitParent = CInt(aRangsRequisition.Item(aRangsDevisQuelignesOK.IndexOf(Requisition.Lignes(J).RangKitParent)))
                     Else
                         Requisition.Lignes(J).RangKitParent = 0
                     End If
@@ -679,7 +679,7 @@ Public Class CQuotation
         For i = 0 To Quotations.GetUpperBound(0)
             'init the index, we will store it in collection and we will use it to set parent
             Dim aRangsDevisQuelignesOK As New ArrayList
-            Dim aRangCask As New ArrayList
+            Dim aRangsRequisition As New ArrayList
             Dim statQuoSet As Boolean = True
             If Not Quotations(i).Lignes Is Nothing Then
                 ' indice restarts for each quotation, so requisition ranks start again at 1 with
@@ -692,7 +692,7 @@ Public Class CQuotation
 
                         indice += 1
                         aRangsDevisQuelignesOK.Add(Quotations(i).Lignes(j).Rang)
-                        aRangCask.Add(indice)
+                        aRangsRequisition.Add(indice)
                         If req.Lignes Is Nothing Then
                             ReDim req.Lignes(0)
                         Else
@@ -734,8 +734,8 @@ Public Class CQuotation
                         req.Lignes(req.Lignes.GetUpperBound(0)).Selection = Quotations(i).Lignes(j).Selection
                         req.Lignes(req.Lignes.GetUpperBound(0)).UOM = Quotations(i).Lignes(j).UOM
                         req.Lignes(req.Lignes.GetUpperBound(0)).Frais = Quotations(i).Lignes(j).Frais
-                        Dim ku As Integer = CInt(dbAccess.executeRequeteSelectUnique("select count(*) from depot where idtiers = " & Quotations(i).Lignes(j).IDTiersOrigine, -1))
-                        If ku = 0 Then
+                        Dim nbDepots As Integer = CInt(dbAccess.executeRequeteSelectUnique("select count(*) from depot where idtiers = " & Quotations(i).Lignes(j).IDTiersOrigine, -1))
+                        If nbDepots = 0 Then
                             If Not Quotations(i).Lignes(j).Certif Is Nothing Then
                                 If Quotations(i).Lignes(j).Certif.Dic.ContainsKey(-1) Then
                                     ' Unlike copyLineToReq, Certif stays Nothing here unless a
@@ -785,7 +785,7 @@ Public Class CQuotation
 
                     If req.Lignes(indiceListe).RangKitParent <> 0 Then
                         If aRangsDevisQuelignesOK.Contains(req.Lignes(indiceListe).RangKitParent) Then
-                            req.Lignes(indiceListe).RangKitParent = CInt(aRangCask.Item(aRangsDevisQuelignesOK.IndexOf(req.Lignes(indiceListe).RangKitParent)))
+                            req.Lignes(indiceListe).RangKitParent = CInt(aRangsRequisition.Item(aRangsDevisQuelignesOK.IndexOf(req.Lignes(indiceListe).RangKitParent)))
                         Else
                             req.Lignes(indiceListe).RangKitParent = 0
                         End If

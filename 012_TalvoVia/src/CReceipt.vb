@@ -262,12 +262,12 @@ Imports TalvoVia.KIT
               insp.Discrepancy.Numero <> Nothing Then
 
                 ' isnull makes a line without a discrepancy read as 0.
-                Dim disalr As Integer = CType(dbAccess.executeRequeteSelectUnique("select isnull(iddiscrepancy, 0) from lgne where idlgne = " & c.idlgne), Integer)
-                If disalr > 0 Then
-                    If disalr <> 0 AndAlso disalr <> disc.IDDiscrepancy Then
+                Dim oldIDDiscrepancy As Integer = CType(dbAccess.executeRequeteSelectUnique("select isnull(iddiscrepancy, 0) from lgne where idlgne = " & c.idlgne), Integer)
+                If oldIDDiscrepancy > 0 Then
+                    If oldIDDiscrepancy <> 0 AndAlso oldIDDiscrepancy <> disc.IDDiscrepancy Then
                         ' Le numéro de discrepancy a été modifié et les discrepancies ne peuvent pas
                         ' être "sauvées", donc on supprime l'ancienne discrepancy
-                        dbAccess.executeRequeteAction("delete from discrepancy where iddiscrepancy = " & disalr)
+                        dbAccess.executeRequeteAction("delete from discrepancy where iddiscrepancy = " & oldIDDiscrepancy)
                     End If
                 End If
                 idDis = disc.IDDiscrepancy

@@ -541,10 +541,10 @@ Imports TalvoVia.delegates
 
         Next
 
-        Dim adater As New CDataSetAdapter(m_spiderIds.IdContact, Me.m_dbAccess, _
+        Dim contactsAdapter As New CDataSetAdapter(m_spiderIds.IdContact, Me.m_dbAccess, _
                                           PeldeRex.CAllGridDescriptor.getInstance(), _
                                           CDataSetAdapter.ETypeFiltrage.AUCUN)
-        Return adater.save(idUser, m_dtsContacts.TBL_CONTACT, Me.m_idDocument)
+        Return contactsAdapter.save(idUser, m_dtsContacts.TBL_CONTACT, Me.m_idDocument)
     End Function
 
 

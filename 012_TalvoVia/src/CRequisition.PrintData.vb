@@ -22,15 +22,15 @@ Partial Public Class CRequisition
         If IDRequisition.Length = 0 Then Return ds
 
         'recup liste IDs
-        Dim watev As New System.Text.StringBuilder
-        watev.Append("(")
+        Dim listeIDs As New System.Text.StringBuilder
+        listeIDs.Append("(")
         ' Builds the IN list for the queries. For IDs 12, 40 and 7 it gives "(12,40,7)": every ID
         ' but the last is followed by a comma, and the last one closes the bracket. An empty array
         ' returns the empty data set above, before this point.
         For i = 0 To IDRequisition.GetUpperBound(0) - 1
-            watev.Append(IDRequisition(i)).Append(",")
+            listeIDs.Append(IDRequisition(i)).Append(",")
         Next
-        watev.Append(IDRequisition(IDRequisition.GetUpperBound(0))).Append(")")
+        listeIDs.Append(IDRequisition(IDRequisition.GetUpperBound(0))).Append(")")
 
         Dim req As New System.Text.StringBuilder
         Dim dtcmdcaract As DataTable
@@ -46,7 +46,7 @@ Partial Public Class CRequisition
         req.Append("LEFT OUTER JOIN CARACT ON CARACTLGNCMDCLIENT.IDCARACT = CARACT.IDCARACT ")
         ' Only free-text characteristics (LISTE = 0) with a non-empty value are read here. List
         ' characteristics (LISTE = 1) are added at the end.
-        req.Append("WHERE CARACT.LISTE = 0 AND LGNCMDCLIENT.IDCMDCLIENT IN " & watev.ToString & " AND CARACTLGNCMDCLIENT.VALEUR <> '' ")
+        req.Append("WHERE CARACT.LISTE = 0 AND LGNCMDCLIENT.IDCMDCLIENT IN " & listeIDs.ToString & " AND CARACTLGNCMDCLIENT.VALEUR <> '' ")
         req.Append("ORDER BY CARACT.LIBELLE")
         ' Copy detaches the table from the DataSet returned by the query. A DataTable can belong
         ' to only one DataSet, so ds.Tables.Add would fail without it.
@@ -135,7 +135,7 @@ Partial Public Class CRequisition
         req.Append("LEFT JOIN DEVISE ON DEVISE.IDDEVISE = LGNCMDCLIENT.IDDEVISEV ")
         req.Append("LEFT JOIN DEVISE DEVISEREQUISITION ON DEVISEREQUISITION.IDDEVISE = CMDCLIENT.IDDEVISE ")
         req.Append("LEFT JOIN DEPARTEMENT ON CONTACTCMDCLIENT.IDDEPARTEMENT = DEPARTEMENT.IDDEPARTEMENT ")
-        req.Append("WHERE LGNCMDCLIENT.SELECTION = 1 AND CMDCLIENT.IDCMDCLIENT IN " & watev.ToString & " ")
+        req.Append("WHERE LGNCMDCLIENT.SELECTION = 1 AND CMDCLIENT.IDCMDCLIENT IN " & listeIDs.ToString & " ")
         ' The loop treats any change of IDCMDCLIENT as a new order. Lines of one order must
         ' therefore stay adjacent, which this ordering gives as long as each order has its own
         ' NUMDOC.
@@ -150,11 +150,11 @@ Partial Public Class CRequisition
             Dim dtcpy As DataTable
             Dim dtcontact As DataTable
             Dim oldDate As Date
-            Dim watev3 As New System.Text.StringBuilder
+            Dim contactsCopie As New System.Text.StringBuilder
             Dim watev4 As New System.Text.StringBuilder
             Dim rwcarac As DataRow
             Dim detailsImpPN As DTS_Infossite_Print
-            Dim watsite As New System.Text.StringBuilder
+            Dim texteAdresseSite As New System.Text.StringBuilder
             Dim dtTMP_cpy As DataTable
             Dim adressesite() As String
             Dim dtsite As DataTable
@@ -165,12 +165,12 @@ Partial Public Class CRequisition
                 If IDCMDCLIENT <> dtdetails.Rows(i).Item("IDCMDCLIENT") Then
                     IDCMDCLIENT = dtdetails.Rows(i).Item("IDCMDCLIENT")
                     dtTMP_cpy = dbAccess.executeRequeteSelect("SELECT CONTACTCMDCLIENT.PRENOM + "" "" + CONTACTCMDCLIENT.NOM AS COPY FROM CONTACTCMDCLIENT WHERE CONTACTCMDCLIENT.DEFAUT = 0 AND CONTACTCMDCLIENT.IDCMDCLIENT = " & IDCMDCLIENT, -1).Tables(0)
-                    watev3.Remove(0, Len(watev3.ToString))
+                    contactsCopie.Remove(0, Len(contactsCopie.ToString))
                     If dtTMP_cpy.Rows.Count > 0 Then
                         For c = 0 To dtTMP_cpy.Rows.Count - 1
                             ' Chr(13) puts each copied contact on its own printed line.
-                            If c <> 0 Then watev3.Append(Chr(13))
-                            watev3.Append(dtTMP_cpy.Rows(c).Item("COPY"))
+                            If c <> 0 Then contactsCopie.Append(Chr(13))
+                            contactsCopie.Append(dtTMP_cpy.Rows(c).Item("COPY"))
                         Next
                     End If
 
@@ -188,7 +188,7 @@ Partial Public Class CRequisition
                 Else
                     dtdetails.Rows(i).Item("PREMIER") = 0
                 End If
-                dtdetails.Rows(i).Item("COPY") = watev3.ToString
+                dtdetails.Rows(i).Item("COPY") = contactsCopie.ToString
                 If REVISION = -1 Then
                     dtdetails.Rows(i).Item("REVISION") = tmprevision
                 Else
@@ -213,12 +213,12 @@ Partial Public Class CRequisition
                         End If
 
                         'Cert line level, Garde plusieurs certifs
-                        Dim watevC As New System.Text.StringBuilder
-                        watevC.Append("SELECT CERTIFICATION.LIBELLE, " & elementContenantLaCertification & ".iddocparent as IDLGNCMDCLIENT ")
-                        watevC.Append("FROM " & elementContenantLaCertification & " ")
-                        watevC.Append("LEFT OUTER JOIN CERTIFICATION ON " & elementContenantLaCertification & ".IDCERTIF = CERTIFICATION.IDCERTIFICATION ")
-                        watevC.Append("WHERE " & elementContenantLaCertification & ".IDdocparent = " & idDocReference)
-                        Dim dtCertificationReference As DataTable = dbAccess.executeRequeteSelect(watevC.ToString, -1).Tables(0).Copy
+                        Dim requeteCertif As New System.Text.StringBuilder
+                        requeteCertif.Append("SELECT CERTIFICATION.LIBELLE, " & elementContenantLaCertification & ".iddocparent as IDLGNCMDCLIENT ")
+                        requeteCertif.Append("FROM " & elementContenantLaCertification & " ")
+                        requeteCertif.Append("LEFT OUTER JOIN CERTIFICATION ON " & elementContenantLaCertification & ".IDCERTIF = CERTIFICATION.IDCERTIFICATION ")
+                        requeteCertif.Append("WHERE " & elementContenantLaCertification & ".IDdocparent = " & idDocReference)
+                        Dim dtCertificationReference As DataTable = dbAccess.executeRequeteSelect(requeteCertif.ToString, -1).Tables(0).Copy
 
                         If dtCertificationReference.Rows.Count > 0 Then
                             Dim libCertif As New System.Text.StringBuilder
@@ -239,7 +239,7 @@ Partial Public Class CRequisition
                 End If
 
                 ' The site block is only re-read when IDSITE changes. Consecutive lines of the
-                ' same site reuse dtsite, watsite and adressesite.
+                ' same site reuse dtsite, texteAdresseSite and adressesite.
                 If IDSITE <> dtdetails.Rows(i).Item("IDSITE") Then
                     ' ReDim resets all 8 slots to Nothing, so a part missing at the new site
                     ' doesn't keep the previous site's value.
@@ -260,46 +260,46 @@ Partial Public Class CRequisition
 
                     'traitement des infos site si le detachement est trouvé
                     If dtsite.Rows.Count = 1 Then
-                        watsite.Remove(0, Len(watsite.ToString))
+                        texteAdresseSite.Remove(0, Len(texteAdresseSite.ToString))
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("ADRESSE1"), "") <> "" Then
-                            watsite.Append(dtsite.Rows(0).Item("ADRESSE1"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append(dtsite.Rows(0).Item("ADRESSE1"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(0) = dtsite.Rows(0).Item("ADRESSE1")
                         End If
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("ADRESSE2"), "") <> "" Then
-                            watsite.Append(dtsite.Rows(0).Item("ADRESSE2"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append(dtsite.Rows(0).Item("ADRESSE2"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(1) = dtsite.Rows(0).Item("ADRESSE2")
                         End If
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("ADRESSE3"), "") <> "" Then
-                            watsite.Append(dtsite.Rows(0).Item("ADRESSE3"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append(dtsite.Rows(0).Item("ADRESSE3"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(2) = dtsite.Rows(0).Item("ADRESSE3")
                         End If
                         ' Trim removes only the outer spaces. With ZC "12345", VILLE "City", no
                         ' ETAT and country "Country", the line is "12345 City  Country", with a
                         ' double space left inside.
-                        watsite.Append(Trim(Converter.ConvertDBNull(dtsite.Rows(0).Item("ZC"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("VILLE"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("ETAT"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("LIBELLE"), "")))
-                        watsite.Append(Chr(13))
+                        texteAdresseSite.Append(Trim(Converter.ConvertDBNull(dtsite.Rows(0).Item("ZC"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("VILLE"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("ETAT"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("LIBELLE"), "")))
+                        texteAdresseSite.Append(Chr(13))
                         adressesite(3) = Trim(Converter.ConvertDBNull(dtsite.Rows(0).Item("ZC"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("VILLE"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("ETAT"), "") & " " & Converter.ConvertDBNull(dtsite.Rows(0).Item("LIBELLE"), ""))
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("TEL"), "") <> "" Then
-                            watsite.Append("Tel : " & dtsite.Rows(0).Item("TEL"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append("Tel : " & dtsite.Rows(0).Item("TEL"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(4) = "Tel : " & dtsite.Rows(0).Item("TEL")
                         End If
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("FAX"), "") <> "" Then
-                            watsite.Append("Fax : " & dtsite.Rows(0).Item("FAX"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append("Fax : " & dtsite.Rows(0).Item("FAX"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(5) = "Fax : " & dtsite.Rows(0).Item("FAX")
                         End If
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("MAIL"), "") <> "" Then
-                            watsite.Append("E-mail : " & dtsite.Rows(0).Item("MAIL"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append("E-mail : " & dtsite.Rows(0).Item("MAIL"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(6) = "E-mail : " & dtsite.Rows(0).Item("MAIL")
                         End If
                         If Converter.ConvertDBNull(dtsite.Rows(0).Item("SITEWEB"), "") <> "" Then
-                            watsite.Append("Web site : " & dtsite.Rows(0).Item("SITEWEB"))
-                            watsite.Append(Chr(13))
+                            texteAdresseSite.Append("Web site : " & dtsite.Rows(0).Item("SITEWEB"))
+                            texteAdresseSite.Append(Chr(13))
                             adressesite(7) = "Web site : " & dtsite.Rows(0).Item("SITEWEB")
                         End If
                     End If
@@ -308,7 +308,7 @@ Partial Public Class CRequisition
                 'ajoute les infos site au tableau
                 If dtsite.Rows.Count = 1 Then
                     dtdetails.Rows(i).Item("NOMSITE") = dtsite.Rows(0).Item("NOM")
-                    dtdetails.Rows(i).Item("ADRESSESITE") = watsite.ToString
+                    dtdetails.Rows(i).Item("ADRESSESITE") = texteAdresseSite.ToString
                     dtdetails.Rows(i).Item("ADRESSE1") = adressesite(0)
                     dtdetails.Rows(i).Item("ADRESSE2") = adressesite(1)
                     dtdetails.Rows(i).Item("ADRESSE3") = adressesite(2)
@@ -464,7 +464,7 @@ Partial Public Class CRequisition
             req.Append("LEFT OUTER JOIN COMLGNCMDCLIENT ON COMLGNCMDCLIENT.IDLGNCMDCLIENT = LGNCMDCLIENT.IDLGNCMDCLIENT ")
             ' Comments are read for every line of the orders, not only the selected ones. The left
             ' join gives a row with a null VALEUR for lines without comments.
-            req.Append("WHERE LGNCMDCLIENT.IDCMDCLIENT IN " & watev.ToString & " ")
+            req.Append("WHERE LGNCMDCLIENT.IDCMDCLIENT IN " & listeIDs.ToString & " ")
             req.Append("ORDER BY COMLGNCMDCLIENT.RANG")
             Dim dtCommentaires As DataTable = dbAccess.executeRequeteSelect(req.ToString, -1).Tables(0).Copy
 
@@ -479,7 +479,7 @@ Partial Public Class CRequisition
                 req.Append("RIGHT OUTER JOIN CARACT ON CARACTLGNCMDCLIENT.IDCARACT = CARACT.IDCARACT ")
                 req.Append("LEFT OUTER JOIN LGNCMDCLIENT ON CARACTLGNCMDCLIENT.IDLGNCMDCLIENT = LGNCMDCLIENT.IDLGNCMDCLIENT ")
                 ' Values whose ID has no label in VALEURCARACT are excluded.
-                req.Append("WHERE (CARACT.LISTE = 1) AND (LGNCMDCLIENT.IDCMDCLIENT IN " & watev.ToString & ") AND (NOT((SELECT LIBELLE FROM VALEURCARACT WHERE IDVALEURCARACT = CAST(CARACTLGNCMDCLIENT.VALEUR AS int)) IS NULL)) ")
+                req.Append("WHERE (CARACT.LISTE = 1) AND (LGNCMDCLIENT.IDCMDCLIENT IN " & listeIDs.ToString & ") AND (NOT((SELECT LIBELLE FROM VALEURCARACT WHERE IDVALEURCARACT = CAST(CARACTLGNCMDCLIENT.VALEUR AS int)) IS NULL)) ")
                 req.Append("ORDER BY CARACT.LIBELLE")
                 Dim dtdetailscaract As DataTable = dbAccess.executeRequeteSelect(req.ToString, -1).Tables(0).Copy
                 For Each drow As DataRow In dtdetailscaract.Rows

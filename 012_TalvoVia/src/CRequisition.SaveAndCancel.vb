@@ -119,15 +119,15 @@ Partial Public Class CRequisition
     End Function
 
     ''' <summary>
-    ''' The TickCount values feed debug output only. tepsval minus the current tick gives a
+    ''' The TickCount values feed debug output only. timeBegin minus the current tick gives a
     ''' negative elapsed time: a start at 1000 read at 1250 prints -250.
     ''' </summary>
     Public Function SaveNewInterSite(ByVal IDUser As Integer) As SErreur()
-        Dim tepsval As Integer
+        Dim timeBegin As Integer
 
-        tepsval = System.Environment.TickCount()
+        timeBegin = System.Environment.TickCount()
 
-        Debug.WriteLine("debut savenewintersite : " & (tepsval - System.Environment.TickCount).ToString)
+        Debug.WriteLine("debut savenewintersite : " & (timeBegin - System.Environment.TickCount).ToString)
 
         Dim sqlRQT As String
         Dim dsLgnReqInterSite As DataSet
@@ -140,7 +140,7 @@ Partial Public Class CRequisition
 
         dsLgnReqInterSite = dbAccess.executeRequeteSelect(sqlRQT)
 
-        Debug.WriteLine("avant creercmdintersite : " & (tepsval - System.Environment.TickCount).ToString)
+        Debug.WriteLine("avant creercmdintersite : " & (timeBegin - System.Environment.TickCount).ToString)
 
         SaveNewInterSite = creeCmdInterSite(dsLgnReqInterSite, IDUser)
     End Function
@@ -411,7 +411,7 @@ Partial Public Class CRequisition
 
                 sav_i = i
 
-                Dim tepsval As Integer = System.Environment.TickCount()
+                Dim timeBegin As Integer = System.Environment.TickCount()
 
 
                 ' ======================================== Traitement des lignes normales ===========================================================
@@ -430,7 +430,7 @@ Partial Public Class CRequisition
                     errLine(errLine.GetUpperBound(0)) = CreateNewReqInterSite(Me.IDSite, IDSite, LigneNorm, IDUser, cmdPOExpe)
 
 
-                    Debug.WriteLine("apres 3 : " & (tepsval - System.Environment.TickCount).ToString)
+                    Debug.WriteLine("apres 3 : " & (timeBegin - System.Environment.TickCount).ToString)
 
 
                 End If
