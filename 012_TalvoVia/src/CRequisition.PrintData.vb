@@ -151,7 +151,6 @@ Partial Public Class CRequisition
             Dim dtcontact As DataTable
             Dim oldDate As Date
             Dim contactsCopie As New System.Text.StringBuilder
-            Dim watev4 As New System.Text.StringBuilder
             Dim rwcarac As DataRow
             Dim detailsImpPN As DTS_Infossite_Print
             Dim texteAdresseSite As New System.Text.StringBuilder
