@@ -2068,7 +2068,7 @@ Public Class CDelivery
 
 
         Facture.Operateur = CStr(Me.Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR WHERE IDUTILISATEUR = " & IDUser), 0))
-        Facture.InfosStatut.IDStatut = 60
+        Facture.InfosStatut.IDStatut = Constantes.Statut.Facture.EnCours
 
 
 

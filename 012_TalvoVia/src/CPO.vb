@@ -968,8 +968,8 @@ Imports TalvoVia.Third
 
 		enregistreLignes(IDUser)
 
-		If RecalculerStock AndAlso InfosStatut.IDStatut >= 32 Then
-			majStock(InfosStatut.IDStatut >= 32, Nothing, False)
+		If RecalculerStock AndAlso InfosStatut.IDStatut >= Constantes.Statut.PO.Validée Then
+			majStock(InfosStatut.IDStatut >= Constantes.Statut.PO.Validée, Nothing, False)
 		End If
 
 		enregistreContacts(IDUser)
@@ -989,13 +989,13 @@ Imports TalvoVia.Third
 		Dim ancEtatPOValide, nouvEtatPOValide, nouvEtatPORestValide As Boolean
 		If RecalculerStock Then
 			' PO validé ?
-			If ancEtatPO < 32 And Me.InfosStatut.IDStatut >= 32 Then 'si ancien état < Valide (32) et nouvel état => Valide
+			If ancEtatPO < Constantes.Statut.PO.Validée And Me.InfosStatut.IDStatut >= Constantes.Statut.PO.Validée Then 'si ancien état < Valide (32) et nouvel état => Valide
 				nouvEtatPOValide = True
 				nouvEtatPORestValide = True
-			ElseIf ancEtatPO >= 32 And Me.InfosStatut.IDStatut < 32 Then 'si ancien état=>Valide et nouvel état <Valide
+			ElseIf ancEtatPO >= Constantes.Statut.PO.Validée And Me.InfosStatut.IDStatut < Constantes.Statut.PO.Validée Then 'si ancien état=>Valide et nouvel état <Valide
 				nouvEtatPOValide = False
 				nouvEtatPORestValide = True
-			ElseIf ancEtatPO >= 32 And Me.InfosStatut.IDStatut >= 32 Then 'ancien etat => Valide et nouvel etat => Valide
+			ElseIf ancEtatPO >= Constantes.Statut.PO.Validée And Me.InfosStatut.IDStatut >= Constantes.Statut.PO.Validée Then 'ancien etat => Valide et nouvel etat => Valide
 				nouvEtatPOValide = True
 				ancEtatPOValide = True
 				nouvEtatPORestValide = True

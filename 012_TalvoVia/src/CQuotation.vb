@@ -364,7 +364,7 @@ Public Class CQuotation
         req.IDDevise = Me.IDDevise
         req.IDModePaiement = Me.IDModePaiement
         req.IDSite = Me.IDSite
-        req.InfosStatut.IDStatut = 10
+        req.InfosStatut.IDStatut = Constantes.Statut.Requisition.EnCours
         req.IDTVA = Me.IDTVA
         req.Operateur = CStr(ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR WHERE IDUTILISATEUR = " & IDUser, -1), 0))
         ' Picks the site's default format: either a requisition subtype, or an order type with no
@@ -634,7 +634,7 @@ Public Class CQuotation
         req.IDDevise = Quotations(0).IDDevise
         req.IDModePaiement = Quotations(0).IDModePaiement
         req.IDSite = Quotations(0).IDSite
-        req.InfosStatut.IDStatut = 10
+        req.InfosStatut.IDStatut = Constantes.Statut.Requisition.EnCours
         req.IDTVA = Quotations(0).IDTVA
         req.Operateur = CStr(ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR WHERE IDUTILISATEUR = " & IDUser, -1), 0))
         req.CoordFact = Quotations(0).CoordFact

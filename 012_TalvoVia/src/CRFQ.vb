@@ -983,7 +983,7 @@ Imports System.Data
         po.IDDevise = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDDEVISE FROM TIERS WHERE IDTIERS = " & IDFour), 0))
         po.IDSite = IDSitePO
         po.IDCriticite = Me.IDCriticite
-        po.InfosStatut.IDStatut = 30
+        po.InfosStatut.IDStatut = Constantes.Statut.PO.EnCours
         po.Operateur = CStr(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR WHERE IDUTILISATEUR = " & IDUser), 0))
 
         ' Takes the site's default format: either the 'BD_PO' sub-type or a generic 'BD_Order'
@@ -1523,7 +1523,7 @@ Imports System.Data
         CmdClient.IDDelaisPaiement = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDDELAISPAIEMENT FROM TIERS WHERE IDTIERS = " & IDClient), 0))
         CmdClient.IDTVA = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDTVA FROM TIERS WHERE IDTIERS = " & IDClient), 0))
         CmdClient.IDCriticite = Me.IDCriticite
-        CmdClient.InfosStatut.IDStatut = 10
+        CmdClient.InfosStatut.IDStatut = Constantes.Statut.Requisition.EnCours
         'operateur
         CmdClient.Operateur = CStr(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR " & _
         "WHERE IDUTILISATEUR = " & IDUser), 0))

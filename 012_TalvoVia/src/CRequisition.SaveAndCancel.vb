@@ -102,7 +102,7 @@ Partial Public Class CRequisition
         iRes = enregistreLignes(IDUser)
 
         '--> Mise à jour du statut
-        If Not (InfosStatut.IDStatut < 12 OrElse InfosStatut.IDStatut = 16 OrElse InfosStatut.IDStatut = 17) Then
+        If Not (InfosStatut.IDStatut < Constantes.Statut.Requisition.Validée OrElse InfosStatut.IDStatut = Constantes.Statut.Requisition.ClôturéeSoldée OrElse InfosStatut.IDStatut = Constantes.Statut.Requisition.ClôturéeNonSoldée) Then
             ' Status is recomputed only from 12 upward, and never for 16 or 17.
             UpdateStatut()
         End If
@@ -318,10 +318,10 @@ Partial Public Class CRequisition
         SaveModified.Consigne = saveConsigneExp(IDUser)
 
         ' Status 17 is handled first, so the branch below only has to exclude 16.
-        If InfosStatut.IDStatut = 17 Then
+        If InfosStatut.IDStatut = Constantes.Statut.Requisition.ClôturéeNonSoldée Then
 
             SQL_EffaceToutesLesRéservationsEnCours(dbAccess, IDCmdClient)
-        ElseIf Not (InfosStatut.IDStatut < 12 OrElse InfosStatut.IDStatut = 16) Then
+        ElseIf Not (InfosStatut.IDStatut < Constantes.Statut.Requisition.Validée OrElse InfosStatut.IDStatut = Constantes.Statut.Requisition.ClôturéeSoldée) Then
             UpdateStatut()
         End If
 

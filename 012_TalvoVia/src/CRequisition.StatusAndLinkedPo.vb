@@ -117,7 +117,7 @@ Partial Class CRequisition
         ' No selected lines and over-delivered lines both give a remainder of zero or less here,
         ' so either case sets status 16.
         If QteRestantetotal <= 0 Then
-            InfosStatut.IDStatut = 16
+            InfosStatut.IDStatut = Constantes.Statut.Requisition.ClôturéeSoldée
             dbAccess.executeRequeteAction("UPDATE CMDCLIENT SET IDSTATUT = " & InfosStatut.IDStatut & " WHERE CMDCLIENT.IDCMDCLIENT = " & IDCmdClient, -1)
 
         Else
@@ -130,10 +130,10 @@ Partial Class CRequisition
             ' it with 14. When no selected line has type 1 or 3, IDStatut keeps whatever
             ' InfosStatut already held, and that value is written back.
             If countReapPlusPO > 0 Then
-                InfosStatut.IDStatut = 13
+                InfosStatut.IDStatut = Constantes.Statut.Requisition.EnAttenteReappro
             End If
             If count > 0 Then
-                InfosStatut.IDStatut = 14
+                InfosStatut.IDStatut = Constantes.Statut.Requisition.EnAttenteExpedition
                 Dim CountSeveralTypeOrigin As Integer
                 ' Type 1 lines are only reconsidered when they sit alongside lines of type 2, 3 or
                 ' 4.
@@ -159,7 +159,7 @@ Partial Class CRequisition
                     ' lines of QTE 10 with 10 delivered, plus a type 2 line, give 13, while a
                     ' negative remainder leaves 14.
                     If QteRestantesub = 0 Then
-                        InfosStatut.IDStatut = 13
+                        InfosStatut.IDStatut = Constantes.Statut.Requisition.EnAttenteReappro
                     End If
                 End If
             End If
@@ -298,7 +298,7 @@ Partial Class CRequisition
         IdLgnPO = GetLinkedPO(IdLgnCmdClient, IdLgncmdClientintersite, IdLgncmdFourintersite)
         StatutPO = CInt(dbAccess.executeRequeteSelectUnique("SELECT IDSTATUT FROM CMDFOUR WHERE IDCMDFOUR=(SELECT IDCMDFOUR FROM LGNCMDFOUR WHERE IDLGNCMDFOUR=" + IdLgnPO.ToString + ")", -1))
         ' Status 34 is included: any PO up to and including 34 accepts a quantity change.
-        If StatutPO <= 34 Then
+        If StatutPO <= Constantes.Statut.PO.EnCoursReception Then
             Return True
         Else
             Return False
@@ -315,9 +315,9 @@ Partial Class CRequisition
         StatutPO = CInt(dbAccess.executeRequeteSelectUnique("SELECT IDSTATUT FROM CMDFOUR WHERE IDCMDFOUR=(SELECT IDCMDFOUR FROM LGNCMDFOUR WHERE IDLGNCMDFOUR=" + IdLgnPO.ToString + ")", -1))
         ' Below status 33 the link can always be removed and above it never; at exactly 33 it can
         ' only be removed while nothing has been received on the PO line.
-        If StatutPO > 33 Then
+        If StatutPO > Constantes.Statut.PO.EnAttenteReception Then
             Return False
-        ElseIf StatutPO < 33 Then
+        ElseIf StatutPO < Constantes.Statut.PO.EnAttenteReception Then
             Return True
         End If
         QtyReceived = CType(dbAccess.executeRequeteSelectUnique("SELECT QTERECEIVED FROM VLGNCMDFOUR WHERE IDLGNCMDFOUR=" + IdLgnPO.ToString, -1), Decimal)
