@@ -42,7 +42,7 @@ Public Class RSStore
     ''' Holds one document number as text. m_toSave marks numbers added to fill a gap, as opposed to
     ''' numbers read from the table.
     ''' </summary>
-    Private Class tmp
+    Private Class CDocNumber
         Public m_str As String
         Public m_toSave As Boolean
 
@@ -53,10 +53,10 @@ Public Class RSStore
         End Sub
     End Class
 
-    Private Class CTmpComparer
-        Implements IComparer(Of tmp)
+    Private Class CDocNumberComparer
+        Implements IComparer(Of CDocNumber)
 
-        Public Function Compare(ByVal x As tmp, ByVal y As tmp) As Integer Implements IComparer(Of tmp).Compare
+        Public Function Compare(ByVal x As CDocNumber, ByVal y As CDocNumber) As Integer Implements IComparer(Of CDocNumber).Compare
             ' Compares as integers, not as strings, so "9" sorts before "10". Every element must
             ' parse as an Integer, or sorting throws.
             If Integer.Parse(x.m_str) < Integer.Parse(y.m_str) Then
@@ -72,7 +72,7 @@ Public Class RSStore
 
     Public Sub fillRF()
 
-        Dim l As New List(Of tmp)
+        Dim l As New List(Of CDocNumber)
         Dim ds As DataSet
         ' Text order from the query is not relied on; the list is re-sorted numerically below.
         Dim sql As String = "select * from numdoc where idnumdoc >= 102378 and libelle like 'RF-TLS%' order by libelle asc"
@@ -90,7 +90,7 @@ Public Class RSStore
                 ' gives "12345". A label shorter than 7 characters, or a remainder that is not an
                 ' integer, throws. The whole fill is then rolled back.
                 id = dr("libelle").ToString.Substring(7)
-                l.Add(New tmp(id, False))
+                l.Add(New CDocNumber(id, False))
             Next
 
             Dim sorted As Boolean = False
@@ -100,13 +100,13 @@ Public Class RSStore
             ' the second adds 8, and the third finds no gap.
             While sorted = False
 
-                l.Sort(New CTmpComparer)
+                l.Sort(New CDocNumberComparer)
                 Dim existFlag As Boolean = False
                 ' With fewer than two labels this loop does not run, so nothing is inserted and
                 ' the empty transaction is committed.
                 For i As Integer = 0 To l.Count - 2
                     If Integer.Parse(l(i).m_str) <> Integer.Parse(l(i + 1).m_str) - 1 Then
-                        l.Add(New tmp((Integer.Parse(l(i).m_str) + 1).ToString, True))
+                        l.Add(New CDocNumber((Integer.Parse(l(i).m_str) + 1).ToString, True))
                         existFlag = True
                         Exit For
                     End If
@@ -157,7 +157,7 @@ Public Class RSStore
 
     Public Sub fillDN()
 
-        Dim l As New List(Of tmp)
+        Dim l As New List(Of CDocNumber)
         Dim ds As DataSet
         Dim sql As String = "select * from numdoc where idnumdoc >= 102367 and libelle like 'DN-TLS%' order by libelle asc"
         Dim id As String
@@ -171,18 +171,18 @@ Public Class RSStore
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 dr = ds.Tables(0).Rows(i)
                 id = dr("libelle").ToString.Substring(7)
-                l.Add(New tmp(id, False))
+                l.Add(New CDocNumber(id, False))
             Next
 
             Dim sorted As Boolean = False
 
             While sorted = False
 
-                l.Sort(New CTmpComparer)
+                l.Sort(New CDocNumberComparer)
                 Dim existFlag As Boolean = False
                 For i As Integer = 0 To l.Count - 2
                     If Integer.Parse(l(i).m_str) <> Integer.Parse(l(i + 1).m_str) - 1 Then
-                        l.Add(New tmp((Integer.Parse(l(i).m_str) + 1).ToString, True))
+                        l.Add(New CDocNumber((Integer.Parse(l(i).m_str) + 1).ToString, True))
                         existFlag = True
                         Exit For
                     End If
