@@ -3,8 +3,8 @@ Public MustInherit Class RSSPM
 
 
 #Region " Proprietes "
-    Private m_PC1 As PerformanceCounter
-    Private m_PC2 As PerformanceCounter
+    Private m_PerfCountServices As PerformanceCounter
+    Private m_PerfCountCreatedServices As PerformanceCounter
     Public MustOverride Function GetServiceName() As String
 
     Protected Sub openBase()
@@ -54,10 +54,10 @@ Public MustInherit Class RSSPM
                             New System.Globalization.CultureInfo("en-US")
 
         Try
-            m_PC1 = New PerformanceCounter("SPMServer", "NumberOfServices", False)
-            m_PC2 = New PerformanceCounter("SPMServer", "CreatedServices", False)
-            m_PC1.Increment()
-            m_PC2.Increment()
+            m_PerfCountServices = New PerformanceCounter("SPMServer", "NumberOfServices", False)
+            m_PerfCountCreatedServices = New PerformanceCounter("SPMServer", "CreatedServices", False)
+            m_PerfCountServices.Increment()
+            m_PerfCountCreatedServices.Increment()
         Catch
 
         End Try
