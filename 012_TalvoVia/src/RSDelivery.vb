@@ -141,35 +141,35 @@ Public Class RSDelivery
     End Function
 
     Public Function getBarometreFromIDStore(idStore As Integer) As CBarometre
-        Dim etp As New CDelivery
-        etp.setAccesBD(dbAccess)
+        Dim delivery As New CDelivery
+        delivery.setAccesBD(dbAccess)
         dbAccess.openBase()
-        Dim result As CBarometre = etp.getBarometreFromIDStore(idStore)
+        Dim result As CBarometre = delivery.getBarometreFromIDStore(idStore)
         dbAccess.closeBase()
         Return result
     End Function
     Public Function getPickingListView(idsCmdClient As IEnumerable(Of Integer)) As CDatasetBinarySerializer
-        Dim etp As New CDelivery
-        etp.setAccesBD(dbAccess)
+        Dim delivery As New CDelivery
+        delivery.setAccesBD(dbAccess)
         dbAccess.openBase()
-        Dim result As dts_pickingListView = etp.getPickingListView(idsCmdClient)
+        Dim result As dts_pickingListView = delivery.getPickingListView(idsCmdClient)
         dbAccess.closeBase()
         ' The typed dataset is returned wrapped in CDatasetBinarySerializer rather than directly.
         Return New CDatasetBinarySerializer(result)
     End Function
 
     Public Function getOrderPreparation(idsite As Integer) As CDatasetBinarySerializer
-        Dim etp As New CDelivery
-        etp.setAccesBD(dbAccess)
+        Dim delivery As New CDelivery
+        delivery.setAccesBD(dbAccess)
         dbAccess.openBase()
-        Dim result As dts_orderPreparation = etp.getOrderPreparation(idsite)
+        Dim result As dts_orderPreparation = delivery.getOrderPreparation(idsite)
         dbAccess.closeBase()
         Return New CDatasetBinarySerializer(result)
     End Function
 
     Public Function getListe(ByVal modeloading As eModeLoading, Optional ByVal ligneFiltre As DataSet = Nothing, Optional filtreManuel As String = "") As CListResult
         Dim ligneFiltreList As List(Of DataRow) = Nothing
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         dbAccess.openBase()
 
         ' A Nothing filter is passed on as Nothing. Otherwise only the rows of the first table are
@@ -182,19 +182,19 @@ Public Class RSDelivery
         End If
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
-        Dim result As CListResult = etp.getListe(modeloading, ligneFiltreList, filtreManuel)
+        delivery.setAccesBD(dbAccess)
+        Dim result As CListResult = delivery.getListe(modeloading, ligneFiltreList, filtreManuel)
         dbAccess.closeBase()
         Return result
     End Function
 
     Public Function getBordereau_Print(ByVal idExpedition As Integer) As CDatasetBinarySerializer
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         ' The expedition id must be set before getBordereau_Print, which takes no argument.
-        etp.IDExpedition = idExpedition
-        etp.setAccesBD(dbAccess)
+        delivery.IDExpedition = idExpedition
+        delivery.setAccesBD(dbAccess)
         dbAccess.openBase()
-        Dim result As DTS_Bordereau_print = etp.getBordereau_Print()
+        Dim result As DTS_Bordereau_print = delivery.getBordereau_Print()
         dbAccess.closeBase()
         Return New CDatasetBinarySerializer(result)
     End Function
@@ -269,30 +269,30 @@ Public Class RSDelivery
     End Function
 
     Public Function getListe(ByVal Spread As String, ByVal Filtre() As String, ByVal IDUser As Integer, ByVal DisplayAll As Boolean) As DataSet
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         Dim d As New DataSet
 
         dbAccess.openBase()
         'Liste general des expedition
-        etp.setAccesBD(dbAccess)
-        d = etp.getListe(Spread, Filtre, IDUser, DisplayAll)
+        delivery.setAccesBD(dbAccess)
+        d = delivery.getListe(Spread, Filtre, IDUser, DisplayAll)
         dbAccess.closeBase()
 
         Return d
     End Function
 
     Public Function getGeneralInfos(ByVal IDExpedition As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CDelivery
-        Dim etp As New CDelivery
-        etp.IDExpedition = IDExpedition
+        Dim delivery As New CDelivery
+        delivery.IDExpedition = IDExpedition
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getGeneralInfos(Spread, IDUser)
+        delivery.getGeneralInfos(Spread, IDUser)
 
         dbAccess.closeBase()
 
-        Return etp
+        Return delivery
     End Function
 
     Public Function getInspectionListInfos(ByVal IDInspectionList As Integer) As CInspectionList
@@ -311,61 +311,61 @@ Public Class RSDelivery
     End Function
 
     Public Function getInfosLignesFromRepairRequisition(ByVal IDCmdClient As Integer, ByVal spread As String, iduser As Integer) As CLigneDelivery()
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         ' The repair requisition id must be set on the delivery before its lines are loaded. The
         ' result is read back from Lignes.
-        etp.m_idRep_CmdClient = IDCmdClient
+        delivery.m_idRep_CmdClient = IDCmdClient
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosLigneFromRepairRequisition(spread, iduser)
+        delivery.getInfosLigneFromRepairRequisition(spread, iduser)
 
         dbAccess.closeBase()
 
-        Return etp.Lignes
+        Return delivery.Lignes
     End Function
 
     Public Function getInfosLignesFromExcClient(ByVal IDExcClient As Integer, ByVal spread As String, iduser As Integer) As CLigneDelivery()
-        Dim etp As New CDelivery
-        etp.m_idExc_CmdClient = IDExcClient
+        Dim delivery As New CDelivery
+        delivery.m_idExc_CmdClient = IDExcClient
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosLigneFromExcClient(spread, iduser)
+        delivery.getInfosLigneFromExcClient(spread, iduser)
 
         dbAccess.closeBase()
 
-        Return etp.Lignes
+        Return delivery.Lignes
     End Function
 
     Public Function getInfosLignesFromRepairOrder(ByVal IDCmdFour As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CLigneDelivery()
-        Dim etp As New CDelivery
-        etp.m_idRep_CmdFour = IDCmdFour
+        Dim delivery As New CDelivery
+        delivery.m_idRep_CmdFour = IDCmdFour
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosLigneFromRepairOrder(Spread, IDUser)
+        delivery.getInfosLigneFromRepairOrder(Spread, IDUser)
 
         dbAccess.closeBase()
 
-        Return etp.Lignes
+        Return delivery.Lignes
     End Function
 
     Public Function getInfosLignesFromExchangeOrder(ByVal IDExcFour As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CLigneDelivery()
-        Dim etp As New CDelivery
-        etp.m_idExc_CmdFour = IDExcFour
+        Dim delivery As New CDelivery
+        delivery.m_idExc_CmdFour = IDExcFour
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosLigneFromExchangeOrder(Spread, IDUser)
+        delivery.getInfosLigneFromExchangeOrder(Spread, IDUser)
 
         dbAccess.closeBase()
 
-        Return etp.Lignes
+        Return delivery.Lignes
     End Function
 
     ''' <summary>
@@ -375,46 +375,46 @@ Public Class RSDelivery
     '''<param name="IDWo">ID de l'ot</param>
     ''' <param name="Spread">disposition des colonnes de la grille</param>
     Public Function getInfosLignesFromWorkOrder(ByVal nbKitToCreate As Integer, ByVal IDWo As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CLigneDelivery()
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         ' The work order id is set first; nbKitToCreate is passed on to the loader.
-        etp.m_idKit_WorkOrder = IDWo
+        delivery.m_idKit_WorkOrder = IDWo
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosLigneFromWorkOrder(nbKitToCreate, Spread, IDUser)
+        delivery.getInfosLigneFromWorkOrder(nbKitToCreate, Spread, IDUser)
 
         dbAccess.closeBase()
 
-        Return etp.Lignes
+        Return delivery.Lignes
     End Function
 
     Public Function getInfosLignesRese(ByVal IDCmdClient As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CLigneDelivery()
-        Dim etp As New CDelivery
-        etp.IDCmdClient = IDCmdClient
+        Dim delivery As New CDelivery
+        delivery.IDCmdClient = IDCmdClient
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosLigneRese(Spread, IDUser)
+        delivery.getInfosLigneRese(Spread, IDUser)
 
         dbAccess.closeBase()
 
-        Return etp.Lignes
+        Return delivery.Lignes
     End Function
 
     Public Function getInfosColis(ByVal IDExpedition As Integer, ByVal Spread As String, ByVal IDUser As Integer) As CPackage()
-        Dim etp As New CDelivery
-        etp.IDExpedition = IDExpedition
+        Dim delivery As New CDelivery
+        delivery.IDExpedition = IDExpedition
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
-        etp.getInfosColis(Spread, IDUser)
+        delivery.getInfosColis(Spread, IDUser)
 
         dbAccess.closeBase()
 
-        Return etp.Colis
+        Return delivery.Colis
     End Function
 
     Public Function getPNInfos(ByVal IDPN As Integer()) As CLigneDelivery()
@@ -506,7 +506,7 @@ Public Class RSDelivery
     ''' Supprime les expeditions
     ''' </summary>
     Public Function del(ByVal IDExpedition() As Integer) As Integer
-        Dim etp As CDelivery
+        Dim delivery As CDelivery
         Dim erreur As Integer
         Dim m_itm As Integer
         Dim listeErreur As New System.Collections.ArrayList
@@ -519,12 +519,12 @@ Public Class RSDelivery
             ' All deletions and error rows share one transaction, so an exception from any
             ' expedition rolls back every one of them.
             For i As Integer = 0 To IDExpedition.GetUpperBound(0)
-                etp = New CDelivery
-                etp.IDExpedition = IDExpedition(i)
-                etp.setAccesBD(dbAccess)
+                delivery = New CDelivery
+                delivery.IDExpedition = IDExpedition(i)
+                delivery.setAccesBD(dbAccess)
                 ' del may return Nothing or an empty list, and both count as no error for this
                 ' expedition.
-                listeErreur = etp.del(True)
+                listeErreur = delivery.del(True)
 
                 If Not listeErreur Is Nothing Then
                     If listeErreur.Count > 0 Then
@@ -558,38 +558,38 @@ Public Class RSDelivery
 
 
     Public Function getPrintInfosCheckList(ByVal IDExpedition As Integer) As DataSet
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         Dim d As New DataSet
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
-        d = etp.getPrintInfosCheckList(IDExpedition)
+        delivery.setAccesBD(dbAccess)
+        d = delivery.getPrintInfosCheckList(IDExpedition)
         dbAccess.closeBase()
 
         Return d
     End Function
 
     Public Function getListeSites(ByVal IDUser As Integer, ByVal IDExpedition As Integer) As DataSet
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         Dim d As DataSet
 
-        etp.IDExpedition = IDExpedition
+        delivery.IDExpedition = IDExpedition
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
-        d = etp.getListeSites(IDUser)
+        delivery.setAccesBD(dbAccess)
+        d = delivery.getListeSites(IDUser)
         dbAccess.closeBase()
 
         Return d
     End Function
 
     Public Function getStock(ByVal IDSite As Integer, ByVal IDPN As Integer, ByVal Spread As String, ByVal IDUser As Integer) As DataSet
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         Dim d As DataSet
 
         dbAccess.openBase()
-        etp.setAccesBD(dbAccess)
-        d = etp.getStock(IDSite, IDPN, Spread, IDUser)
+        delivery.setAccesBD(dbAccess)
+        d = delivery.getStock(IDSite, IDPN, Spread, IDUser)
         dbAccess.closeBase()
 
         Return d
@@ -616,15 +616,15 @@ Public Class RSDelivery
 
         dbAccess.transaction = dbAccess.connection.BeginTransaction
 
-        Dim etp As New CDelivery
-        etp.IDExpedition = IDExpedition
-        etp.setAccesBD(dbAccess)
+        Dim delivery As New CDelivery
+        delivery.IDExpedition = IDExpedition
+        delivery.setAccesBD(dbAccess)
 
 
         Try
             ' Assigning to the function name sets the return value, which is returned only after a
             ' successful commit.
-            generateInvoice = etp.GenerateInvoice(IDUser)
+            generateInvoice = delivery.GenerateInvoice(IDUser)
             dbAccess.transaction.Commit()
         Catch ex As Exception
             dbAccess.transaction.Rollback()
@@ -636,16 +636,16 @@ Public Class RSDelivery
     End Function
 
     Public Sub ChangeShippingDetails(ByVal idDelivery() As Integer, ByVal Awb As String, ByVal OptionDate As DateTime, ByVal DocExport As String, ByVal DateExport As Date, ByVal idUser As Integer, ByVal DeliveryOpt As Integer, ByVal ReadyToShipDate As Date)
-        Dim etp As New CDelivery
+        Dim delivery As New CDelivery
         dbAccess.openBase()
 
         dbAccess.transaction = dbAccess.connection.BeginTransaction
-        etp.setAccesBD(dbAccess)
+        delivery.setAccesBD(dbAccess)
 
         Try
             ' Every delivery id in the array is changed in one transaction, so a failure on any of
             ' them leaves none changed.
-            etp.ChangeShippingDetails(idDelivery, Awb, OptionDate, DocExport, DateExport, idUser, DeliveryOpt, ReadyToShipDate)
+            delivery.ChangeShippingDetails(idDelivery, Awb, OptionDate, DocExport, DateExport, idUser, DeliveryOpt, ReadyToShipDate)
             dbAccess.transaction.Commit()
         Catch ex As Exception
             dbAccess.transaction.Rollback()
