@@ -1535,7 +1535,7 @@ Public Class RSPN
 
         adp.Fill(dts.GET_SEARCH_VENDOR_FROM_PN, pn)
 
-        Return New CDatasetBinarySerializer(CType(dts, DataSet))
+        Return New CDatasetBinarySerializer(dts)
 
     End Function
 #End Region

@@ -145,7 +145,7 @@ Public Class RSQuotation
         Try
             quotation.save(IDUser)
             IDNumdoc = quotation.IDNumDoc
-            retour.idRetour = CType(quotation.IDDevis, Integer)
+            retour.idRetour = quotation.IDDevis
             If DoTestOtherQuote Then
                 ' The check runs before the commit, on the same connection and transaction, so it
                 ' sees the quotation just written.
