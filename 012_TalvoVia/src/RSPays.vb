@@ -11,8 +11,7 @@ Public Class RSPays
         dbAccess.openBase()
         Try
             ' CInt converts the untyped argument, so only a number reaches the query text.
-            Dim tmp = dbAccess.executeRequeteSelectUnique("select libelle from pays where idpays = " & CInt(idPays), -1)
-            Return tmp
+            Return dbAccess.executeRequeteSelectUnique("select libelle from pays where idpays = " & CInt(idPays), -1)
         Finally
             dbAccess.closeBase()
         End Try

@@ -363,13 +363,10 @@ Public Class CForwardAgent
 
     Private Function DejaPresent() As Boolean
 
-        Dim Temp As Integer
-
         StringBuilder = New Text.StringBuilder
         StringBuilder.Append("SELECT 1 FROM INFOSTRANS INNER JOIN TIERS ON INFOSTRANS.IDTIERS = TIERS.IDTIERS WHERE TIERS.CODE = """).Append(Replace(Code, """", """""")).Append(""" AND TIERS.IDTIERS <> ").Append(IDTiers)
 
-        Temp = CInt(dbAccess.executeRequeteSelectUnique(StringBuilder.ToString(), -1))
-        Return Temp <> 0
+        Return CInt(dbAccess.executeRequeteSelectUnique(StringBuilder.ToString(), -1)) <> 0
 
     End Function
 
