@@ -121,9 +121,9 @@ Public Class RSExcClient : Inherits RS_Repair(Of CExcClient, DTS_Exc_RFDN, CDele
         Dim eCr As Boolean = dbAccess.executeRequeteSelectUnique("select case idexctype when 1 then 0 when 3 then 0 else 1 end as ECR from exc_cmdclient where id = " & idExc)
         Dim idstatut As Integer
         If (eCr) Then
-            idstatut = 134
+            idstatut = Statut.EXC_Vendor.EnAttenteDeCustomerAck
         Else
-            idstatut = 114
+            idstatut = Statut.EXC_Stock.EnAttenteDeCustomerAck
         End If
         Dim strQuery As String = "update exc_cmdclient set idstatut = " & idstatut & " where id = " & idExc
         dbAccess.executeRequeteAction(strQuery)

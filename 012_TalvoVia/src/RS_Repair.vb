@@ -272,7 +272,7 @@ Public Class RSRepairCmdFour
             ' locked, only the existing line is loaded, so just its quantity can change.
             ' Otherwise the empty row is added first and the existing line second, and they
             ' are loaded in that order.
-            If hasLinkedCmdClient Or hasLinkedExc Or vendorReqStatut > 94 Then
+            If hasLinkedCmdClient Or hasLinkedExc Or vendorReqStatut > Statut.RO.EnCoursExpedition Then
                 'we impeach to change the part number but we must load the part number info (only modification of qty)
                 list.Add(rowNewWithLinkedID)
                 'In the actual case we don't expect to modify the part number 

@@ -155,9 +155,9 @@ Imports PeldeRex
         ' This check runs after the base class has saved the lines. A type other than 1 to 4
         ' therefore throws with the lines already written and no reservation made.
         If Me.CMD.IDEXCTYPE = 1 Or Me.CMD.IDEXCTYPE = 3 Then
-            oldStatut = 115
+            oldStatut = Statut.EXC_Stock.EnAttenteDeExpedition
         ElseIf Me.CMD.IDEXCTYPE = 2 Or Me.CMD.IDEXCTYPE = 4 Then
-            oldStatut = 137
+            oldStatut = Statut.EXC_Vendor.EnAttenteDeExpedition
         Else
             Throw New Exception("CExc_Client.saveLignes : type '" & Me.CMD.IDEXCTYPE.ToString & "' non géré.")
         End If
@@ -198,9 +198,9 @@ Imports PeldeRex
         ' A null exchange type is treated like types 1 and 3 here. saveLignes has no such null
         ' check.
         If (Me.CMD.IsIDEXCTYPENull) OrElse Me.CMD.IDEXCTYPE = 1 OrElse Me.CMD.IDEXCTYPE = 3 Then
-            Return Me.CMD.IDSTATUT > 114
+            Return Me.CMD.IDSTATUT > Statut.EXC_Stock.EnAttenteDeCustomerAck
         ElseIf Me.CMD.IDEXCTYPE = 2 OrElse Me.CMD.IDEXCTYPE = 4 Then
-            Return Me.CMD.IDSTATUT > 134
+            Return Me.CMD.IDSTATUT > Statut.EXC_Vendor.EnAttenteDeCustomerAck
         Else
             Throw New Exception("CExcClient.isReq : idExcType " & Me.CMD.IDEXCTYPE & " non géré.")
         End If
@@ -375,8 +375,8 @@ End Class
 
         ' Every save of a supplier order moves its client order from status 135 to 136. Any other
         ' client status is left unchanged.
-        If statutExcClient = 135 Then
-            reqExcC = "update exc_cmdclient set idstatut = " & 136 & " where id = " & Me.CMD.IDEXC_CMDCLIENT
+        If statutExcClient = Statut.EXC_Vendor.EnAttenteDeCreationEO Then
+            reqExcC = "update exc_cmdclient set idstatut = " & Statut.EXC_Vendor.EnAttenteDeEchangeFournisseur & " where id = " & Me.CMD.IDEXC_CMDCLIENT
             m_dbAccess.executeRequeteAction(reqExcC, -1)
         End If
 
