@@ -154,9 +154,9 @@ Imports PeldeRex
 
         ' This check runs after the base class has saved the lines. A type other than 1 to 4
         ' therefore throws with the lines already written and no reservation made.
-        If Me.CMD.IDEXCTYPE = 1 Or Me.CMD.IDEXCTYPE = 3 Then
+        If Me.CMD.IDEXCTYPE = eExcType.CustomerExchange Or Me.CMD.IDEXCTYPE = eExcType.Loan Then
             oldStatut = Statut.EXC_Stock.EnAttenteDeExpedition
-        ElseIf Me.CMD.IDEXCTYPE = 2 Or Me.CMD.IDEXCTYPE = 4 Then
+        ElseIf Me.CMD.IDEXCTYPE = eExcType.Advanced_Exchange Or Me.CMD.IDEXCTYPE = eExcType.Partial_Loan Then
             oldStatut = Statut.EXC_Vendor.EnAttenteDeExpedition
         Else
             Throw New Exception("CExc_Client.saveLignes : type '" & Me.CMD.IDEXCTYPE.ToString & "' non géré.")
@@ -197,9 +197,9 @@ Imports PeldeRex
     Public Function isReq() As Boolean
         ' A null exchange type is treated like types 1 and 3 here. saveLignes has no such null
         ' check.
-        If (Me.CMD.IsIDEXCTYPENull) OrElse Me.CMD.IDEXCTYPE = 1 OrElse Me.CMD.IDEXCTYPE = 3 Then
+        If (Me.CMD.IsIDEXCTYPENull) OrElse Me.CMD.IDEXCTYPE = eExcType.CustomerExchange OrElse Me.CMD.IDEXCTYPE = eExcType.Loan Then
             Return Me.CMD.IDSTATUT > Statut.EXC_Stock.EnAttenteDeCustomerAck
-        ElseIf Me.CMD.IDEXCTYPE = 2 OrElse Me.CMD.IDEXCTYPE = 4 Then
+        ElseIf Me.CMD.IDEXCTYPE = eExcType.Advanced_Exchange OrElse Me.CMD.IDEXCTYPE = eExcType.Partial_Loan Then
             Return Me.CMD.IDSTATUT > Statut.EXC_Vendor.EnAttenteDeCustomerAck
         Else
             Throw New Exception("CExcClient.isReq : idExcType " & Me.CMD.IDEXCTYPE & " non géré.")
@@ -323,7 +323,7 @@ End Class
             .IDEXC_CMDCLIENT = excClt.CMD.ID
             .DSTOCUSTOMER = excClt.CMD.DSTOCUSTOMER
             ' Exchange types 3 and 4 mark the supplier order as linked.
-            .ISLINKEDWITHECR = (excClt.CMD.IDEXCTYPE = 3 OrElse excClt.CMD.IDEXCTYPE = 4)
+            .ISLINKEDWITHECR = (excClt.CMD.IDEXCTYPE = eExcType.Loan OrElse excClt.CMD.IDEXCTYPE = eExcType.Partial_Loan)
         End With
         Me.Ligne = New DTS_Exc_LgnCmdFour
         Me.Ligne.TBL_EXC_LGNCMDFOUR.AddTBL_EXC_LGNCMDFOURRow(Me.Ligne.TBL_EXC_LGNCMDFOUR.NewRow)
