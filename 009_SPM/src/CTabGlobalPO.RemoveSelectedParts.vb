@@ -193,15 +193,15 @@ Partial Public Class CTabGlobalPO
 
                     ' Rows already in RowList were handled with their group or split block and are
                     ' skipped.
-                    If Not RowList.Contains(CInt(i)) Then
+                    If Not RowList.Contains(i) Then
                         If SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDVENDOR).Value <> Nothing Then
                             c = SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDVENDOR).Value
                         End If
 
                         If LignePrincipale(i, SheetView) Then
                             If LigneGroupe(i, SheetView) Then
-                                If Not RowList.Contains(CInt(i)) Then
-                                    RowList.Add(CInt(i))
+                                If Not RowList.Contains(i) Then
+                                    RowList.Add(i)
                                 End If
 
                                 ' A group row is removed together with every following interchange
@@ -212,17 +212,17 @@ Partial Public Class CTabGlobalPO
                                 While LigneInterchange(j, SheetView) Or LigneSplit(j, SheetView)
                                     If Not LigneGroupe(j, SheetView) Then
                                         If SheetView.Cells(j, SAVE_FPS_COL_PO_PN_IDVENDOR).Value <> Nothing Then
-                                            If Not SupprimerLigneList.Contains(CInt(j)) Then
-                                                InsererLigneASupprimer(SupprimerLigneList, CInt(j), SheetView)
+                                            If Not SupprimerLigneList.Contains(j) Then
+                                                InsererLigneASupprimer(SupprimerLigneList, j, SheetView)
                                             End If
 
                                         End If
-                                        If Not ModificationProcessus2.Contains(CInt(j)) Then
-                                            ModificationProcessus2.Add(CInt(j))
+                                        If Not ModificationProcessus2.Contains(j) Then
+                                            ModificationProcessus2.Add(j)
                                         End If
                                     End If
-                                    If Not RowList.Contains(CInt(j)) Then
-                                        RowList.Add(CInt(j))
+                                    If Not RowList.Contains(j) Then
+                                        RowList.Add(j)
                                     End If
                                     ' Stops at the last grid row so j never passes RowCount - 1.
                                     If j <> SheetView.RowCount - 1 Then
@@ -346,39 +346,39 @@ Partial Public Class CTabGlobalPO
                                     ' A main row with a vendor stays in the grid: only its order
                                     ' line is deleted and the row is initialized again.
                                     If SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDVENDOR).Value <> Nothing Then
-                                        If Not SupprimerLigneList.Contains(CInt(i)) Then
-                                            InsererLigneASupprimer(SupprimerLigneList, CInt(i), SheetView)
+                                        If Not SupprimerLigneList.Contains(i) Then
+                                            InsererLigneASupprimer(SupprimerLigneList, i, SheetView)
                                         End If
-                                        If Not ModificationPN.Contains(CInt(i)) Then
-                                            ModificationPN.Add(CInt(i))
+                                        If Not ModificationPN.Contains(i) Then
+                                            ModificationPN.Add(i)
                                         End If
                                     Else
 
                                         ' A main row without a vendor is removed from the grid and
                                         ' from GeneralPO, together with the interchange and split
                                         ' rows under it.
-                                        If Not RowList.Contains(CInt(i)) Then
-                                            RowList.Add(CInt(i))
+                                        If Not RowList.Contains(i) Then
+                                            RowList.Add(i)
                                         End If
-                                        If Not ModificationProcessus2.Contains(CInt(i)) Then
-                                            ModificationProcessus2.Add(CInt(i))
+                                        If Not ModificationProcessus2.Contains(i) Then
+                                            ModificationProcessus2.Add(i)
                                         End If
 
                                         ' The last grid row has nothing below it to scan.
                                         If i <> SheetView.RowCount - 1 Then
                                             k = i + 1
                                             While LigneInterchange(k, SheetView) Or LigneSplit(k, SheetView)
-                                                If Not RowList.Contains(CInt(k)) Then
-                                                    RowList.Add(CInt(k))
+                                                If Not RowList.Contains(k) Then
+                                                    RowList.Add(k)
                                                 End If
                                                 If Not LigneGroupe(k, SheetView) Then
                                                     If SheetView.Cells(k, SAVE_FPS_COL_PO_PN_IDVENDOR).Value <> Nothing Then
-                                                        If Not SupprimerLigneList.Contains(CInt(k)) Then
-                                                            InsererLigneASupprimer(SupprimerLigneList, CInt(k), SheetView)
+                                                        If Not SupprimerLigneList.Contains(k) Then
+                                                            InsererLigneASupprimer(SupprimerLigneList, k, SheetView)
                                                         End If
                                                     End If
-                                                    If Not ModificationProcessus2.Contains(CInt(k)) Then
-                                                        ModificationProcessus2.Add(CInt(k))
+                                                    If Not ModificationProcessus2.Contains(k) Then
+                                                        ModificationProcessus2.Add(k)
                                                     End If
                                                 End If
 
@@ -391,11 +391,11 @@ Partial Public Class CTabGlobalPO
                                             End While
 
                                         Else
-                                            If Not RowList.Contains(CInt(i)) Then
-                                                RowList.Add(CInt(i))
+                                            If Not RowList.Contains(i) Then
+                                                RowList.Add(i)
                                             End If
-                                            If Not ModificationProcessus2.Contains(CInt(i)) Then
-                                                ModificationProcessus2.Add(CInt(i))
+                                            If Not ModificationProcessus2.Contains(i) Then
+                                                ModificationProcessus2.Add(i)
                                             End If
 
                                         End If
@@ -412,15 +412,15 @@ Partial Public Class CTabGlobalPO
                                     ' The first split row (i + 1) keeps its GeneralPO line,
                                     ' because its INDEX is moved onto row i below.
                                     If j <> i + 1 Then
-                                        If Not ModificationProcessus2.Contains(CInt(j)) Then
-                                            ModificationProcessus2.Add(CInt(j))
+                                        If Not ModificationProcessus2.Contains(j) Then
+                                            ModificationProcessus2.Add(j)
                                         End If
                                     End If
-                                    If Not SupprimerLigneList.Contains(CInt(j)) Then
-                                        InsererLigneASupprimer(SupprimerLigneList, CInt(j), SheetView)
+                                    If Not SupprimerLigneList.Contains(j) Then
+                                        InsererLigneASupprimer(SupprimerLigneList, j, SheetView)
                                     End If
-                                    If Not RowList.Contains(CInt(j)) Then
-                                        RowList.Add(CInt(j))
+                                    If Not RowList.Contains(j) Then
+                                        RowList.Add(j)
                                     End If
 
                                     If j <> SheetView.RowCount - 1 Then
@@ -536,44 +536,44 @@ Partial Public Class CTabGlobalPO
                                         ' without such a neighbor stays and only loses its order
                                         ' line.
                                         If LigneInterchange(i - 1, SheetView) AndAlso SheetView.Cells(i - 1, SAVE_FPS_COL_PO_PN_IDPN).Value = SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDPN).Value Then
-                                            If Not RowList.Contains(CInt(i)) Then
-                                                RowList.Add(CInt(i))
+                                            If Not RowList.Contains(i) Then
+                                                RowList.Add(i)
                                             End If
-                                            If Not ModificationProcessus2.Contains(CInt(i)) Then
-                                                ModificationProcessus2.Add(CInt(i))
+                                            If Not ModificationProcessus2.Contains(i) Then
+                                                ModificationProcessus2.Add(i)
                                             End If
-                                            If Not SupprimerLigneList.Contains(CInt(i)) Then
-                                                InsererLigneASupprimer(SupprimerLigneList, CInt(i), SheetView)
+                                            If Not SupprimerLigneList.Contains(i) Then
+                                                InsererLigneASupprimer(SupprimerLigneList, i, SheetView)
                                             End If
                                         Else
                                             ' The row below is read only when the current row is
                                             ' not the last one.
                                             If i <> SheetView.RowCount - 1 Then
                                                 If LigneInterchange(i + 1, SheetView) AndAlso SheetView.Cells(i + 1, SAVE_FPS_COL_PO_PN_IDPN).Value = SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDPN).Value Then
-                                                    If Not RowList.Contains(CInt(i)) Then
-                                                        RowList.Add(CInt(i))
+                                                    If Not RowList.Contains(i) Then
+                                                        RowList.Add(i)
                                                     End If
-                                                    If Not ModificationProcessus2.Contains(CInt(i)) Then
-                                                        ModificationProcessus2.Add(CInt(i))
+                                                    If Not ModificationProcessus2.Contains(i) Then
+                                                        ModificationProcessus2.Add(i)
                                                     End If
-                                                    If Not SupprimerLigneList.Contains(CInt(i)) Then
-                                                        InsererLigneASupprimer(SupprimerLigneList, CInt(i), SheetView)
+                                                    If Not SupprimerLigneList.Contains(i) Then
+                                                        InsererLigneASupprimer(SupprimerLigneList, i, SheetView)
                                                     End If
                                                 Else
-                                                    If Not SupprimerLigneList.Contains(CInt(i)) Then
-                                                        InsererLigneASupprimer(SupprimerLigneList, CInt(i), SheetView)
+                                                    If Not SupprimerLigneList.Contains(i) Then
+                                                        InsererLigneASupprimer(SupprimerLigneList, i, SheetView)
                                                     End If
-                                                    If Not ModificationPN.Contains(CInt(i)) Then
-                                                        ModificationPN.Add(CInt(i))
+                                                    If Not ModificationPN.Contains(i) Then
+                                                        ModificationPN.Add(i)
                                                     End If
                                                 End If
 
                                             Else
-                                                If Not SupprimerLigneList.Contains(CInt(i)) Then
-                                                    InsererLigneASupprimer(SupprimerLigneList, CInt(i), SheetView)
+                                                If Not SupprimerLigneList.Contains(i) Then
+                                                    InsererLigneASupprimer(SupprimerLigneList, i, SheetView)
                                                 End If
-                                                If Not ModificationPN.Contains(CInt(i)) Then
-                                                    ModificationPN.Add(CInt(i))
+                                                If Not ModificationPN.Contains(i) Then
+                                                    ModificationPN.Add(i)
                                                 End If
 
                                             End If
@@ -585,20 +585,20 @@ Partial Public Class CTabGlobalPO
                                         ' interchange row with the same IDPN is next to it;
                                         ' otherwise nothing happens to it.
                                         If LigneInterchange(i - 1, SheetView) AndAlso SheetView.Cells(i - 1, SAVE_FPS_COL_PO_PN_IDPN).Value = SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDPN).Value Then
-                                            If Not RowList.Contains(CInt(i)) Then
-                                                RowList.Add(CInt(i))
+                                            If Not RowList.Contains(i) Then
+                                                RowList.Add(i)
                                             End If
-                                            If Not ModificationProcessus2.Contains(CInt(i)) Then
-                                                ModificationProcessus2.Add(CInt(i))
+                                            If Not ModificationProcessus2.Contains(i) Then
+                                                ModificationProcessus2.Add(i)
                                             End If
                                         Else
                                             If i <> SheetView.RowCount - 1 Then
                                                 If LigneInterchange(i + 1, SheetView) AndAlso SheetView.Cells(i + 1, SAVE_FPS_COL_PO_PN_IDPN).Value = SheetView.Cells(i, SAVE_FPS_COL_PO_PN_IDPN).Value Then
-                                                    If Not RowList.Contains(CInt(i)) Then
-                                                        RowList.Add(CInt(i))
+                                                    If Not RowList.Contains(i) Then
+                                                        RowList.Add(i)
                                                     End If
-                                                    If Not ModificationProcessus2.Contains(CInt(i)) Then
-                                                        ModificationProcessus2.Add(CInt(i))
+                                                    If Not ModificationProcessus2.Contains(i) Then
+                                                        ModificationProcessus2.Add(i)
                                                     End If
                                                 End If
 

@@ -484,7 +484,7 @@ Partial Public Class CTabGlobalPO
             End If
             For i As Integer = indexDepart To GeneralPO.Lignes.GetUpperBound(0)
 
-                AjouteColonnesCaracteristiques(CInt(i))
+                AjouteColonnesCaracteristiques(i)
 
                 If ModeAjout = False Then
                     'Incrémentation du rang de nouvelle ligne
