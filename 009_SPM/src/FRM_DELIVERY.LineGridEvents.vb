@@ -608,7 +608,7 @@ Partial Public Class FRM_DELIVERY
 
                         RecalculSommeDesQteLgnGroupe(PosRangPrincipale)
 
-                        Expedition.Lignes(Indice).QteExpediee = CDec(Qte)
+                        Expedition.Lignes(Indice).QteExpediee = Qte
                         ' The new unit is stored last so the comparison at the top of this case
                         ' sees it on the next change.
                         Expedition.Lignes(Indice).IDUOMExpedition = CInt(FPS_DELIVERY_Sheet1.Cells(e.Row, e.Column).Value)
