@@ -408,7 +408,7 @@ IgnoreInsertion:
             End If
 
             POTemp.InfosStatut = Nothing
-            POTemp.InfosStatut.IDStatut = 30
+            POTemp.InfosStatut.IDStatut = TalvoVia.Statut.PO.EnCours
             TabPOTemp.GetSetChangementPO = True
             TabPOTemp.GetSetPO = POTemp
 

@@ -28,8 +28,8 @@ Partial Public Class CTabPO
 
         ' The status is only ever raised to 35, never lowered. An order already at 35 or above
         ' keeps its status, and its mode is not re-initialised.
-        If _qtyOk = True And PO.InfosStatut.IDStatut < 35 Then
-            PO.InfosStatut.IDStatut = 35
+        If _qtyOk = True And PO.InfosStatut.IDStatut < TalvoVia.Statut.PO.ClôturéeSoldée Then
+            PO.InfosStatut.IDStatut = TalvoVia.Statut.PO.ClôturéeSoldée
             ' ModeOuverture must be set before InitModeOuverture so that the read-only mode is the
             ' one applied.
             ModeOuverture = SPM_Core.Module1.ModeOuverture._READONLY

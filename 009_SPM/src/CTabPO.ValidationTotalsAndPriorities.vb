@@ -47,7 +47,7 @@ Partial Public Class CTabPO
 
         'Si la PO n'est peut sauvegardée dans les états 'soumis à approbation' ou '...balance positive','End' ou 'classé',
         '   alors elle est persistante et on passe pas par la procédure qui suit.
-        If PO.InfosStatut.IDStatut > 30 Then
+        If PO.InfosStatut.IDStatut > TalvoVia.Statut.PO.EnCours Then
 
             'Initialisation des variables locales
             Dim BooleanPNSelectionnee As Boolean = False
