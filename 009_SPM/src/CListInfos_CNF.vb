@@ -87,7 +87,7 @@ Public Class CListInfos_CNF
     Private Sub ctxOpening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         If Not isSelectedRowOK() Then Exit Sub
 
-        If getSelectedRow.IDSTATUT = 61 Then
+        If getSelectedRow.IDSTATUT = TalvoVia.Statut.Facture.EnAttenteDeValidation Then
             m_ctxApprove.Enabled = True
         Else
             m_ctxApprove.Enabled = False

@@ -78,7 +78,7 @@ Public Class CListInfos_Quotation
         Else
             ' Conversion is allowed from status 4 upward except status 7. A null status disables
             ' it.
-            ctxRequisition.Enabled = row.idstatut >= 4 And row.idstatut <> 7
+            ctxRequisition.Enabled = row.idstatut >= TalvoVia.Statut.Quotation.Envoyée And row.idstatut <> TalvoVia.Statut.Quotation.ClôturéeRefusée
         End If
 
     End Sub

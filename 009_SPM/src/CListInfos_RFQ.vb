@@ -80,7 +80,7 @@ Public Class CListInfos_RFQ
         If Me.isSelectedRowOK() = False Then Exit Sub
         Dim Rw As dts_listeDevisFour.TBL_VLIST_DEVISFOURRow = DirectCast(Me.m_liste.SelectedRow, dts_listeDevisFour.TBL_VLIST_DEVISFOURRow)
         ' Conversion to a purchase order is offered only for status 24 or 25.
-        If Rw.IDSTATUT = 25 OrElse Rw.IDSTATUT = 24 Then
+        If Rw.IDSTATUT = TalvoVia.Statut.RFQ.RéponduPartiellement OrElse Rw.IDSTATUT = TalvoVia.Statut.RFQ.RéponduTotalement Then
             m_ctxToPO.Enabled = True
         Else
             m_ctxToPO.Enabled = False
