@@ -359,11 +359,11 @@ Public MustInherit Class CExcClient_Strategy_Stock
     ''' thresholds must match the values used by Usr_Exc_Status1.
     ''' </summary>
     Protected Overrides Function getStatutMiniToCheckCmd() As Integer
-        Return 110
+        Return TalvoVia.Statut.EXC_Stock.EnCreation
     End Function
 
     Protected Overrides Function getStatutMiniToCheckLine() As Integer
-        Return 111
+        Return TalvoVia.Statut.EXC_Stock.EnAttenteDeValidation
     End Function
 
     Protected Overrides Function verifLine() As Boolean
@@ -386,7 +386,7 @@ Public MustInherit Class CExcClient_Strategy_Stock
         End If
 
         ' From status 117, a stock line also needs a supplier and a repair type.
-        If m_frm.EXC.CMD.IDSTATUT >= 117 Then
+        If m_frm.EXC.CMD.IDSTATUT >= TalvoVia.Statut.EXC_Stock.EnAttenteDeCreationRO Then
 
             If tblLine.IsIDTIERS_FOURNull Then
                 setErrorProvider(m_frm.tbx_repairStation)
@@ -408,14 +408,14 @@ Public MustInherit Class CExcClient_Strategy_Stock
     Overrides Function allowRFDNLoad() As Boolean
 
         ' This is true from status 116.
-        Return (m_frm.EXC.CMD.IDSTATUT >= 116)
+        Return (m_frm.EXC.CMD.IDSTATUT >= TalvoVia.Statut.EXC_Stock.EnAttenteDeReception)
 
     End Function
 
     Overrides Function isOpenPNMode() As Boolean
         ' And evaluates both sides. This does not matter here, because neither side reads the
         ' line.
-        Return (m_frm.EXC.CMD.IDSTATUT >= 111 And m_frm.EXC.Ligne Is Nothing = False)
+        Return (m_frm.EXC.CMD.IDSTATUT >= TalvoVia.Statut.EXC_Stock.EnAttenteDeValidation And m_frm.EXC.Ligne Is Nothing = False)
     End Function
 
     Overrides Sub setOngletRepairOrVendorMode()
@@ -423,12 +423,12 @@ Public MustInherit Class CExcClient_Strategy_Stock
     End Sub
 
     Protected Overrides Function getStatutMiniToCheckLinePrice() As Integer
-        Return 111
+        Return TalvoVia.Statut.EXC_Stock.EnAttenteDeValidation
     End Function
 
     Overrides Function allowInvoiceLoad() As Boolean
         ' This is true from status 116, the same as allowRFDNLoad.
-        Return m_frm.exc.CMD.IDSTATUT > 115
+        Return m_frm.exc.CMD.IDSTATUT > TalvoVia.Statut.EXC_Stock.EnAttenteDeExpedition
     End Function
 
     Public Overrides Sub setDefaultRepairType()
@@ -533,22 +533,22 @@ Public MustInherit Class CExcClient_Strategy_Vendor
 
     Protected Overrides Function getStatutMiniToCheckCmd() As Integer
 
-        Return 130
+        Return TalvoVia.Statut.EXC_Vendor.EnCreation
     End Function
 
     Protected Overrides Function getStatutMiniToCheckLine() As Integer
-        Return 131
+        Return TalvoVia.Statut.EXC_Vendor.EnAttenteDeValidation
     End Function
 
     Overrides Function allowRFDNLoad() As Boolean
         ' The threshold is exclusive, so this is true from status 136 and not at 135.
-        Return (m_frm.EXC.CMD.IDSTATUT > 135)
+        Return (m_frm.EXC.CMD.IDSTATUT > TalvoVia.Statut.EXC_Vendor.EnAttenteDeCreationEO)
     End Function
 
 
 
     Overrides Function isOpenPNMode() As Boolean
-        Return (m_frm.EXC.CMD.IDSTATUT >= 131 And m_frm.EXC.Ligne Is Nothing = False)
+        Return (m_frm.EXC.CMD.IDSTATUT >= TalvoVia.Statut.EXC_Vendor.EnAttenteDeValidation And m_frm.EXC.Ligne Is Nothing = False)
     End Function
 
     Overrides Sub setOngletRepairOrVendorMode()
@@ -556,12 +556,12 @@ Public MustInherit Class CExcClient_Strategy_Vendor
     End Sub
 
     Protected Overrides Function getStatutMiniToCheckLinePrice() As Integer
-        Return 131
+        Return TalvoVia.Statut.EXC_Vendor.EnAttenteDeValidation
     End Function
 
     Overrides Function allowInvoiceLoad() As Boolean
         ' This is true from status 138.
-        Return m_frm.exc.CMD.IDSTATUT > 137
+        Return m_frm.exc.CMD.IDSTATUT > TalvoVia.Statut.EXC_Vendor.EnAttenteDeExpedition
     End Function
 
     Public Overrides Sub setDefaultRepairType()
