@@ -13,14 +13,14 @@ Partial Public Class FRM_ExcFour
         Return TypeDocument.EXCFour
     End Function
     Public Overrides Function getNumdoc() As String
-        Return DirectCast(m_eo, CExcFour).CMD.NUMDOC
+        Return m_eo.CMD.NUMDOC
     End Function
     Public Overrides Function getIdFormat() As Integer
-        Return DirectCast(m_eo, CExcFour).CMD.IDFORMAT
+        Return m_eo.CMD.IDFORMAT
     End Function
     Public Overrides Function getTitleHeader() As String
         ' Orders linked with an ECR print the cost title; the others print the flat title.
-        If DirectCast(m_eo, CExcFour).CMD.ISLINKEDWITHECR Then
+        If m_eo.CMD.ISLINKEDWITHECR Then
             Return GetLocalStr("Title_ExcFourCost_Print")
         Else
             Return GetLocalStr("Title_ExcFourFlat_Print")
@@ -37,9 +37,9 @@ Partial Public Class FRM_ExcFour
             ' Reading Modified first copies the forwarder and the selected delivery and repair
             ' addresses into the order, so the order is brought up to date as a side effect of the
             ' check.
-            If UsR_Transitaire1 IsNot Nothing Then DirectCast(m_eo, CExcFour).Transitaire = UsR_Transitaire1.getTransitaire()
-            If UsR_DeliveryAddress1 IsNot Nothing Then DirectCast(m_eo, CExcFour).AddressDelivery = UsR_DeliveryAddress1.getSelectedAddressDTS()
-            If UsR_RepairAddress1 IsNot Nothing Then DirectCast(m_eo, CExcFour).AddressRepair = UsR_RepairAddress1.getSelectedAddressDTS()
+            If UsR_Transitaire1 IsNot Nothing Then m_eo.Transitaire = UsR_Transitaire1.getTransitaire()
+            If UsR_DeliveryAddress1 IsNot Nothing Then m_eo.AddressDelivery = UsR_DeliveryAddress1.getSelectedAddressDTS()
+            If UsR_RepairAddress1 IsNot Nothing Then m_eo.AddressRepair = UsR_RepairAddress1.getSelectedAddressDTS()
 
             Return m_eo.isModified Or UsR_Transitaire1.isModified OrElse UsR_DeliveryAddress1.isModified OrElse UsR_RepairAddress1.isModified
         End Get
@@ -60,7 +60,7 @@ Partial Public Class FRM_ExcFour
 
         ' The other reference lists share DonneesStandard; test sites use its Depots list.
         Bind_testSit.DataSource = DonneesStandard.Depots
-        Bind_cmd.DataSource = DirectCast(m_eo, CExcFour).CMD.Table
+        Bind_cmd.DataSource = m_eo.CMD.Table
         Bind_cmd.ResetBindings(False)
 
         Bind_RepairType.DataSource = DonneesStandard.RepairTypes
@@ -82,7 +82,7 @@ Partial Public Class FRM_ExcFour
 
 #Region "Fonctions Privées"
     Private Sub vendorChanged(ByVal idTiers As Integer)
-        DirectCast(m_eo, CExcFour).CMD.IDTIERS_FOUR = idTiers
+        m_eo.CMD.IDTIERS_FOUR = idTiers
 
         m_calcul.IdClient = idTiers
 
@@ -91,8 +91,8 @@ Partial Public Class FRM_ExcFour
         If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
             ' The invoice address follows the order's site, while the repair address follows the
             ' supplier.
-            UsR_InvoiceAddress1.setByTiers(DirectCast(m_eo, CExcFour).CMD.IDSITE)
-            UsR_RepairAddress1.setByTiers(DirectCast(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+            UsR_InvoiceAddress1.setByTiers(m_eo.CMD.IDSITE)
+            UsR_RepairAddress1.setByTiers(m_eo.CMD.IDTIERS_FOUR)
             updateDeliveryAddress()
         End If
 
@@ -102,7 +102,7 @@ Partial Public Class FRM_ExcFour
     End Sub
     Private Sub updateDeviseFour()
 
-        Dim idDevise As Integer = webCustomer.getDeviseTiers(DirectCast(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+        Dim idDevise As Integer = webCustomer.getDeviseTiers(m_eo.CMD.IDTIERS_FOUR)
         ' A supplier with its own currency locks the combo to it; otherwise the default currency
         ' is used and the combo's Enabled state is left unchanged.
         If idDevise > 0 Then
@@ -110,11 +110,11 @@ Partial Public Class FRM_ExcFour
             CBX_CURRENCY.SelectedValue = idDevise
             ' The order takes the combo's SelectedValue, not idDevise, so it holds whatever the
             ' combo accepted.
-            DirectCast(m_eo, CExcFour).CMD.IDDEVISE = CBX_CURRENCY.SelectedValue
+            m_eo.CMD.IDDEVISE = CBX_CURRENCY.SelectedValue
         Else
             idDevise = GetIDDeviseDefaut()
             CBX_CURRENCY.SelectedValue = idDevise
-            DirectCast(m_eo, CExcFour).CMD.IDDEVISE = CBX_CURRENCY.SelectedValue
+            m_eo.CMD.IDDEVISE = CBX_CURRENCY.SelectedValue
         End If
 
         ' The labels copy the combo text, so this must follow the SelectedValue change.
@@ -132,14 +132,14 @@ Partial Public Class FRM_ExcFour
 
         Dim title As String
 
-        If DirectCast(m_eo, CExcFour).CMD.ISLINKEDWITHECR Then
+        If m_eo.CMD.ISLINKEDWITHECR Then
             title = GetLocalStr("Title_ExcFourCost")
         Else
             title = GetLocalStr("Title_ExcFourFlat")
         End If
         ' For example, number 1234 and supplier text "Acme" give "<title> -- 1234 - Acme"; each
         ' part is dropped when empty.
-        If Not DirectCast(m_eo, CExcFour).CMD.IsNUMDOCNull Then title &= " -- " & DirectCast(m_eo, CExcFour).CMD.NUMDOC
+        If Not m_eo.CMD.IsNUMDOCNull Then title &= " -- " & m_eo.CMD.NUMDOC
         If TBT_Vendor.Text <> "" Then title &= " - " & TBT_Vendor.Text
 
         Me.Text = title
@@ -147,10 +147,10 @@ Partial Public Class FRM_ExcFour
     End Sub
     Private Sub initDocument()
 
-        If DirectCast(m_eo, CExcFour).Ligne IsNot Nothing Then
-            Bind_Line.DataSource = DirectCast(m_eo, CExcFour).Line.Table
+        If m_eo.Ligne IsNot Nothing Then
+            Bind_Line.DataSource = m_eo.Line.Table
         End If
-        Bind_cmd.DataSource = DirectCast(m_eo, CExcFour).CMD.Table
+        Bind_cmd.DataSource = m_eo.CMD.Table
 
         Bind_Line.ResetBindings(False)
         Bind_cmd.ResetBindings(False)
@@ -159,7 +159,7 @@ Partial Public Class FRM_ExcFour
 
         ' The change handler is registered before the supplier id is set.
         TBT_Vendor.initControl(AddressOf vendorChanged, True, Nothing)
-        TBT_Vendor.initIdTiers(DirectCast(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+        TBT_Vendor.initIdTiers(m_eo.CMD.IDTIERS_FOUR)
 
         CBX_SITE.Enabled = False
 
@@ -187,26 +187,26 @@ Partial Public Class FRM_ExcFour
         ' Mono fills the currency combo only once it is given the binding context: updateDeviseFour reads it below.
         CBX_CURRENCY.BindingContext = BindingContext
 
-        TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
+        TBX_NUMBER.Text = m_eo.CMD.NUMDOC
 
         ' The current user is stamped as the document's user on creation.
-        DirectCast(m_eo, CExcFour).CMD.IDUSER_DOC = Module1.User.IDUser
-        DirectCast(m_eo, CExcFour).CMD.user_doc = Module1.User.Prenom & " " & Module1.User.Nom
+        m_eo.CMD.IDUSER_DOC = Module1.User.IDUser
+        m_eo.CMD.user_doc = Module1.User.Prenom & " " & Module1.User.Nom
 
-        TBX_USER.Text = DirectCast(m_eo, CExcFour).CMD.user_doc
+        TBX_USER.Text = m_eo.CMD.user_doc
         ' The date pickers and the acknowledgement box are bound to these columns: a new order starts on
         ' today, not acknowledged, as Mono's binding throws on an empty date or box.
-        With DirectCast(m_eo, CExcFour).CMD
+        With m_eo.CMD
             .DATECMD = Date.Today : .DATELIMITE = Date.Today : .DATEECHEANCE = Date.Today : .ACKRECEIVED = False
         End With
 
         initDocument()
 
-        initStatut(DirectCast(m_eo, CExcFour).CMD.IDSTATUT)
+        initStatut(m_eo.CMD.IDSTATUT)
         enableCartoucheCentral(True)
         ' This runs after initDocument so the vendor control is already set up and setTitle can
         ' read its text.
-        vendorChanged(DirectCast(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+        vendorChanged(m_eo.CMD.IDTIERS_FOUR)
 
         Bind_Site.ResetBindings(False)
         updateOutlet(False)

@@ -30,7 +30,7 @@ Partial Public Class FRM_ExcFour
         endEdit()
         ' Changes made while filling the form on load are accepted, so the order does not start
         ' out as modified.
-        CType(m_eo, CExcFour).Dataset.AcceptChanges()
+        m_eo.Dataset.AcceptChanges()
         UsR_InvoiceAddress1.Type = CType(SPM.FRM_DocListe.ETypeNewList.EO, SPM.FRM_DocListe.ETypeNewList)
         UsR_DeliveryAddress1.Type = CType(SPM.FRM_DocListe.ETypeNewList.EO, SPM.FRM_DocListe.ETypeNewList)
         UsR_RepairAddress1.Type = CType(SPM.FRM_DocListe.ETypeNewList.EO, SPM.FRM_DocListe.ETypeNewList)
@@ -66,9 +66,9 @@ Partial Public Class FRM_ExcFour
         If Tab_GeneralInfos.SelectedTab Is tab_InvoiceAddress Then
             If m_eo Is Nothing Then Exit Sub
             If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
-                UsR_InvoiceAddress1.setByTiers(CType(m_eo, CExcFour).CMD.IDSITE)
+                UsR_InvoiceAddress1.setByTiers(m_eo.CMD.IDSITE)
             Else
-                UsR_InvoiceAddress1.setByCommande(CType(m_eo, CExcFour).IDDocument, CType(m_eo, CExcFour).CMD.IDSITE)
+                UsR_InvoiceAddress1.setByCommande(m_eo.IDDocument, m_eo.CMD.IDSITE)
             End If
 
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_DeliveryAddress Then
@@ -83,15 +83,15 @@ Partial Public Class FRM_ExcFour
             If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
                 ' In creation mode the vendor may not be chosen yet, so the repair address is
                 ' filled only once IDTIERS_FOUR has a value.
-                If Not CType(m_eo, CExcFour).CMD.IsIDTIERS_FOURNull Then UsR_RepairAddress1.setByTiers(CType(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+                If Not m_eo.CMD.IsIDTIERS_FOURNull Then UsR_RepairAddress1.setByTiers(m_eo.CMD.IDTIERS_FOUR)
             Else
-                UsR_RepairAddress1.setByTiers(CType(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+                UsR_RepairAddress1.setByTiers(m_eo.CMD.IDTIERS_FOUR)
             End If
 
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_Contact Then
             If m_eo Is Nothing Then Exit Sub
             If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
-                If Not CType(m_eo, CExcFour).CMD.IsIDTIERS_FOURNull Then UsR_Contact1.setByTiers(CType(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+                If Not m_eo.CMD.IsIDTIERS_FOURNull Then UsR_Contact1.setByTiers(m_eo.CMD.IDTIERS_FOUR)
             Else
                 UsR_Contact1.setByDocument(m_eo)
             End If
@@ -99,9 +99,9 @@ Partial Public Class FRM_ExcFour
         ElseIf Tab_GeneralInfos.SelectedTab Is Tab_Transitaire Then
             If m_eo Is Nothing Then Exit Sub
             If Doc.ModeOuverture = SPM_Core.Module1.ModeOuverture.CREATION Then
-                UsR_Transitaire1.SetByTiers(CType(m_eo, CExcFour).CMD.IDSITE)
+                UsR_Transitaire1.SetByTiers(m_eo.CMD.IDSITE)
             Else
-                UsR_Transitaire1.SetByCommande(CType(m_eo, CExcFour).IDDocument, CType(m_eo, CExcFour).CMD.IDSITE)
+                UsR_Transitaire1.SetByCommande(m_eo.IDDocument, m_eo.CMD.IDSITE)
             End If
 
         End If
@@ -115,19 +115,19 @@ Partial Public Class FRM_ExcFour
         initValidator()
 
         m_eo = rs_ExchangeFour.loadDocument(id, Module1.User.IDUser)
-        If Not CType(m_eo, CExcFour).CMD.IsNUMDOCNull Then TBX_NUMBER.Text = CType(m_eo, CExcFour).CMD.NUMDOC
+        If Not m_eo.CMD.IsNUMDOCNull Then TBX_NUMBER.Text = m_eo.CMD.NUMDOC
 
         initDocument()
 
-        initStatut(CType(CType(m_eo, CExcFour).CMD.IDSTATUT, Statut.EO))
+        initStatut(CType(m_eo.CMD.IDSTATUT, Statut.EO))
 
 
-        TBT_Vendor.initIdTiers(CType(m_eo, CExcFour).CMD.IDTIERS_FOUR)
+        TBT_Vendor.initIdTiers(m_eo.CMD.IDTIERS_FOUR)
         ' The vendor cannot be changed on an order that is already loaded.
         TBT_Vendor.ReadOnly = True
 
         ' The currency is locked once the order has a stored ID.
-        If Not CType(m_eo, CExcFour).CMD.IsIDNull Then CBX_CURRENCY.Enabled = False
+        If Not m_eo.CMD.IsIDNull Then CBX_CURRENCY.Enabled = False
 
         '--------------------------------------------------------------------'
         '   on desactive le cartouche central si aucune pn en ligne    '
@@ -157,7 +157,7 @@ Partial Public Class FRM_ExcFour
 
     Private Sub setCertifs()
 
-        tbx_certif.Certif = CType(m_eo, CExcFour).Certif
+        tbx_certif.Certif = m_eo.Certif
 
     End Sub
 
@@ -167,7 +167,7 @@ Partial Public Class FRM_ExcFour
 
     Private Sub loadRFDNTab(Optional ByVal force As Boolean = False)
         ' Below this status id there are no receipt or delivery notes to list.
-        If CType(m_eo, CExcFour).CMD.IDSTATUT <= 154 Then
+        If m_eo.CMD.IDSTATUT <= 154 Then
             Exit Sub
         End If
 
@@ -176,7 +176,7 @@ Partial Public Class FRM_ExcFour
         ' when force is True.
         If m_gbRfDn Is Nothing Then
             Module1.DebutAttente()
-            m_gbRfDn = New CGridBinderSPM(CType(m_eo, CExcFour).SpiderGridIds.IdRFDNTab, grid_rfdn)
+            m_gbRfDn = New CGridBinderSPM(m_eo.SpiderGridIds.IdRFDNTab, grid_rfdn)
             m_sel = New CDatagridviewSelectionManager(grid_rfdn)
             Module1.FinAttente(False)
             force = True
@@ -184,7 +184,7 @@ Partial Public Class FRM_ExcFour
 
         If m_gbRfDn Is Nothing Or force Then
 
-            m_gbRfDn.setDataSource(rs_ExchangeFour.getRFDNListe(CType(m_eo, CExcFour).CMD.ID))
+            m_gbRfDn.setDataSource(rs_ExchangeFour.getRFDNListe(m_eo.CMD.ID))
 
             grid_rfdn.Sort(grid_rfdn.Columns("DATE"), System.ComponentModel.ListSortDirection.Ascending)
         Else
@@ -194,18 +194,18 @@ Partial Public Class FRM_ExcFour
 
     Private Sub loadInvoiceTab(Optional ByVal force As Boolean = False)
         ' Invoices are listed only from status id 155 upward.
-        If CType(m_eo, CExcFour).CMD.IDSTATUT < 155 Then
+        If m_eo.CMD.IDSTATUT < 155 Then
             Exit Sub
         End If
         ' A forced load builds a new binder and selection manager each time, not only the data
         ' source.
         If m_gbInvoice Is Nothing Or force Then
             Module1.DebutAttente()
-            m_gbInvoice = New CGridBinderSPM(CType(m_eo, CExcFour).SpiderGridIds.idInvoice, grid_invoices)
+            m_gbInvoice = New CGridBinderSPM(m_eo.SpiderGridIds.idInvoice, grid_invoices)
             m_selInvoice = New CDatagridviewSelectionManager(grid_invoices)
             Module1.FinAttente(False)
 
-            Dim ds As DTS_Rep_Invoice = rs_ExchangeFour.getInvoices(CType(m_eo, CExcFour).CMD.ID)
+            Dim ds As DTS_Rep_Invoice = rs_ExchangeFour.getInvoices(m_eo.CMD.ID)
 
             Dim cdt As CDatasetTranslator = CDatasetTranslator.getInstance
             ' The STATUT column is translated before binding, so the grid shows localized status
@@ -222,7 +222,7 @@ Partial Public Class FRM_ExcFour
 
     Private Sub initChkDS()
         ' Once DSTOCUSTOMER is set, the form cannot clear it.
-        chk_DSToCustomer.Enabled = Not CType(m_eo, CExcFour).CMD.DSTOCUSTOMER
+        chk_DSToCustomer.Enabled = Not m_eo.CMD.DSTOCUSTOMER
     End Sub
 
 #End Region
@@ -239,11 +239,11 @@ Partial Public Class FRM_ExcFour
         ' The row state is read before setStatut writes IDSTATUT and STATUT. If the row was
         ' Unchanged, those writes are accepted afterwards so that showing the status does not mark
         ' the order as modified.
-        Dim rs As DataRowState = CType(m_eo, CExcFour).CMD.RowState
+        Dim rs As DataRowState = m_eo.CMD.RowState
         ' This is captured before any status write. While it is True, the create receipt and
         ' create delivery buttons stay disabled, so those documents are not created from an order
         ' with unsaved edits.
-        m_modifiedBeforeUpdate = CType(m_eo, CExcFour).isModified
+        m_modifiedBeforeUpdate = m_eo.isModified
 
         ' setStatut compares against this loaded value, so the checkboxes can only move the order
         ' back down to creation or waiting if it was loaded at or below waiting validation.
@@ -300,7 +300,7 @@ Partial Public Class FRM_ExcFour
 
         setBtnChoosePnInViewMode()
 
-        If rs = DataRowState.Unchanged Then CType(m_eo, CExcFour).CMD.AcceptChanges()
+        If rs = DataRowState.Unchanged Then m_eo.CMD.AcceptChanges()
 
         AddHandler CHB_WAITINGVALIDATION.CheckedChanged, AddressOf updateStatus
         AddHandler CHB_VALIDATED.CheckedChanged, AddressOf updateStatus
@@ -317,7 +317,7 @@ Partial Public Class FRM_ExcFour
     End Sub
 
     Private Sub setStatut(ByVal s As Statut.EO, Optional ByVal init As Boolean = False)
-        Dim orderTypeExists As Boolean = Not (CType(m_eo, CExcFour).CMD.IsIDEXC_CMDCLIENTNull)
+        Dim orderTypeExists As Boolean = Not (m_eo.CMD.IsIDEXC_CMDCLIENTNull)
         Select Case s
             ' Past validation, neither checkbox can be changed by the user.
             Case Is > Statut.EO.VALIDE
@@ -329,8 +329,8 @@ Partial Public Class FRM_ExcFour
         Select Case s
             Case Statut.EO.EN_CREATION
                 If m_idStatutLoaded <= Statut.EO.ATTENTE_VALIDATION Then
-                    CType(m_eo, CExcFour).CMD.IDSTATUT = Statut.EO.EN_CREATION
-                    CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_InCreation")
+                    m_eo.CMD.IDSTATUT = Statut.EO.EN_CREATION
+                    m_eo.CMD.STATUT = GetLocalStr("Status_InCreation")
                     CHB_WAITINGVALIDATION.Enabled = True
                     CHB_VALIDATED.Enabled = False
                 End If
@@ -338,11 +338,11 @@ Partial Public Class FRM_ExcFour
             Case Statut.EO.ATTENTE_VALIDATION
 
                 If m_idStatutLoaded <= Statut.EO.ATTENTE_VALIDATION Then
-                    CType(m_eo, CExcFour).CMD.IDSTATUT = Statut.EO.ATTENTE_VALIDATION
-                    CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_WaitingValidation")
+                    m_eo.CMD.IDSTATUT = Statut.EO.ATTENTE_VALIDATION
+                    m_eo.CMD.STATUT = GetLocalStr("Status_WaitingValidation")
                     ' The validating user is cleared here, so the next move to validated records
                     ' whoever checks the box.
-                    CType(m_eo, CExcFour).CMD.SetIDUSER_STATUTNull()
+                    m_eo.CMD.SetIDUSER_STATUTNull()
                     CHB_VALIDATED.Enabled = True
                     ' If the order was loaded already waiting for validation, this box is locked.
                     ' The user can only go forward to validated.
@@ -351,22 +351,22 @@ Partial Public Class FRM_ExcFour
 
             Case Statut.EO.VALIDE
 
-                CType(m_eo, CExcFour).CMD.IDSTATUT = CInt(Statut.EO.VALIDE)
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_Validated")
+                m_eo.CMD.IDSTATUT = CInt(Statut.EO.VALIDE)
+                m_eo.CMD.STATUT = GetLocalStr("Status_Validated")
                 CHB_WAITINGVALIDATION.Enabled = False
                 CHB_VALIDATED.Enabled = m_idStatutLoaded < Statut.EO.VALIDE
 
                 'niveau user
-                If CType(m_eo, CExcFour).CMD.IsIDUSER_STATUTNull Then
-                    With CType(m_eo, CExcFour).CMD
+                If m_eo.CMD.IsIDUSER_STATUTNull Then
+                    With m_eo.CMD
                         .IDUSER_STATUT = User.IDUser
                         .user_statut = User.Prenom & " " & User.Nom
                     End With
                 End If
 
             Case Statut.EO.EN_ENVOI
-                CType(m_eo, CExcFour).CMD.IDSTATUT = CInt(Statut.EO.EN_ENVOI)
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_WaitingForSendToVendor")
+                m_eo.CMD.IDSTATUT = CInt(Statut.EO.EN_ENVOI)
+                m_eo.CMD.STATUT = GetLocalStr("Status_WaitingForSendToVendor")
                 btn_send.Enabled = True
             Case Statut.EO.EN_COURS
 
@@ -374,34 +374,34 @@ Partial Public Class FRM_ExcFour
                 ' status was initialised.
                 btn_createRF.Enabled = Not m_modifiedBeforeUpdate
 
-                CType(m_eo, CExcFour).CMD.IDSTATUT = Statut.EO.EN_COURS
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_InProgressWaitingReceipt")
+                m_eo.CMD.IDSTATUT = Statut.EO.EN_COURS
+                m_eo.CMD.STATUT = GetLocalStr("Status_InProgressWaitingReceipt")
                 'modification statut controle ack recu
                 btn_send.Enabled = m_idStatutLoaded < Statut.EO.EN_COURS
 
                 ' The box stays enabled while ACKRECEIVED is null or False. It is locked only once
                 ' the acknowledgement is recorded as True.
-                chb_ackReceived.Enabled = Not (Not CType(m_eo, CExcFour).CMD.IsACKRECEIVEDNull AndAlso CType(m_eo, CExcFour).CMD.ACKRECEIVED)
+                chb_ackReceived.Enabled = Not (Not m_eo.CMD.IsACKRECEIVEDNull AndAlso m_eo.CMD.ACKRECEIVED)
 
 
             Case Statut.EO.CLOTURE_SOLDE
                 btn_createRF.Enabled = False
-                CType(m_eo, CExcFour).CMD.IDSTATUT = Statut.EO.CLOTURE_SOLDE
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_WaitingForCustomerReceipt")
-                chb_ackReceived.Enabled = CType(m_eo, CExcFour).CMD.IsACKRECEIVEDNull
+                m_eo.CMD.IDSTATUT = Statut.EO.CLOTURE_SOLDE
+                m_eo.CMD.STATUT = GetLocalStr("Status_WaitingForCustomerReceipt")
+                chb_ackReceived.Enabled = m_eo.CMD.IsACKRECEIVEDNull
             Case Statut.EO.CLOTURE_NON_SOLDE
                 btn_createDN.Enabled = Not m_modifiedBeforeUpdate
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_InProgressWaitingDelivery")
-                chb_ackReceived.Enabled = CType(m_eo, CExcFour).CMD.IsACKRECEIVEDNull
+                m_eo.CMD.STATUT = GetLocalStr("Status_InProgressWaitingDelivery")
+                chb_ackReceived.Enabled = m_eo.CMD.IsACKRECEIVEDNull
             Case Statut.EO.FACTURE
                 chb_ackReceived.Enabled = m_idStatutLoaded < Statut.EO.FACTURE
                 btn_createDN.Enabled = False
-                CType(m_eo, CExcFour).CMD.IDSTATUT = Statut.EO.FACTURE
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_ClosedSettled")
-                chb_ackReceived.Enabled = CType(m_eo, CExcFour).CMD.IsACKRECEIVEDNull
+                m_eo.CMD.IDSTATUT = Statut.EO.FACTURE
+                m_eo.CMD.STATUT = GetLocalStr("Status_ClosedSettled")
+                chb_ackReceived.Enabled = m_eo.CMD.IsACKRECEIVEDNull
             Case Statut.EO.CLOTURE_SOLDE_AVOIR
                 btn_createRF.Enabled = False
-                CType(m_eo, CExcFour).CMD.STATUT = GetLocalStr("Status_ClosedNoSettled")
+                m_eo.CMD.STATUT = GetLocalStr("Status_ClosedNoSettled")
             Case Else
                 Throw New Exception("FRM_RepairOrder.setStatut : type '" & s.ToString & "' non géré")
         End Select
@@ -414,7 +414,7 @@ Partial Public Class FRM_ExcFour
     Private Sub updateStatus(ByVal sender As Object, ByVal e As EventArgs) Handles CHB_VALIDATED.CheckedChanged, CHB_WAITINGVALIDATION.CheckedChanged
         ' The case is chosen from the stored status, and setStatut changes that value. In
         ' creation, the status is first reset and then raised to waiting if that box is checked.
-        Select Case CType(CType(m_eo, CExcFour).CMD.IDSTATUT, Statut.EO)
+        Select Case CType(m_eo.CMD.IDSTATUT, Statut.EO)
 
             Case Statut.EO.EN_CREATION
                 setStatut(Statut.EO.EN_CREATION)
@@ -436,7 +436,7 @@ Partial Public Class FRM_ExcFour
                 End If
 
             Case Statut.EO.EN_ENVOI
-                If CType(m_eo, CExcFour).CMD.IDSTATUT >= Statut.EO.EN_COURS Then
+                If m_eo.CMD.IDSTATUT >= Statut.EO.EN_COURS Then
 
                     setStatut(Statut.EO.EN_COURS)
 
@@ -448,7 +448,7 @@ Partial Public Class FRM_ExcFour
                 setStatut(Statut.EO.FACTURE)
 
             Case Else
-                Throw New Exception("FRM_ExcFour.updateStatut : type '" & CType(CType(m_eo, CExcFour).CMD.IDSTATUT, Statut.EO).ToString & "' non géré")
+                Throw New Exception("FRM_ExcFour.updateStatut : type '" & CType(m_eo.CMD.IDSTATUT, Statut.EO).ToString & "' non géré")
         End Select
 
     End Sub

@@ -89,7 +89,7 @@ Partial Public Class FRM_ExcFour
 
             If m_eo.Contacts IsNot Nothing Then
                 RefDocument = m_eo.Contacts.TBL_CONTACT
-                ReAffect(RefDocument, ret.idContactAdded, CType(m_eo, CExcFour).SpiderGridIds.IdContact)
+                ReAffect(RefDocument, ret.idContactAdded, m_eo.SpiderGridIds.IdContact)
             End If
 
             ' The server returns the real ids, which replace the local ones on the order, its
@@ -100,7 +100,7 @@ Partial Public Class FRM_ExcFour
             Me.Id = m_eo.IDDocument
             If m_eo.Ligne IsNot Nothing Then
                 RefDocument = m_eo.Ligne.TBL_EXC_LGNCMDFOUR
-                ReAffect(RefDocument, ret.idLgns, CType(m_eo, CExcFour).SpiderGridIds.IdLignes)
+                ReAffect(RefDocument, ret.idLgns, m_eo.SpiderGridIds.IdLignes)
             End If
 
             ' Only an order linked to a customer order triggers a refresh of that customer order. The focus given back
