@@ -42,9 +42,9 @@ Partial Public Class FRM_Liste
         ' passes False.
         If TypeOf TypeDeListe Is Liste Then                         '-> Si c'est une liste normale
 
-            ' The CType to Object makes TypeListe a late-bound member access. The TypeOf test
-            ' above guarantees that the object is a Liste.
-            If (CType(TypeDeListe, Object).TypeListe = TypeListe.ListeDescription) Then       '-> Liste des intitulés
+            ' TypeDeListe is an Object, so TypeListe is a late-bound member access. The TypeOf
+            ' test above guarantees that the object is a Liste.
+            If (TypeDeListe.TypeListe = TypeListe.ListeDescription) Then       '-> Liste des intitulés
                 LeTableau = getTableauFiltre(FPS_FILTRE_Sheet1, True)
             Else
                 LeTableau = getTableauFiltre(FPS_FILTRE_Sheet1, False)
@@ -62,7 +62,7 @@ Partial Public Class FRM_Liste
 
         If TypeOf TypeDeListe Is Liste Then                         '-> Si c'est une liste
 
-            Select Case CType(TypeDeListe, Object).TypeListe
+            Select Case TypeDeListe.TypeListe
 
                 Case TypeListe.ListeClient                          '-> Liste des clients
                     ' A count failure of any exception type is reported and then passed over. Cpt
@@ -903,7 +903,7 @@ Partial Public Class FRM_Liste
             Try
                 ' Tiers-scoped lists pass the owner id as the only element of the id array. The
                 ' general lists above pass {0}.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_OUTLETCONTACT, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_OUTLETCONTACT, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingContactCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -912,7 +912,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webContact.getListeContactTiers(CType(TypeDeListe, Object).IDTiers, "LIST_CONTACT", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webContact.getListeContactTiers(TypeDeListe.IDTiers, "LIST_CONTACT", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingContactsList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_ContactsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -924,7 +924,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeTransitairesTiers Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_FORWARDAGENTTIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_FORWARDAGENTTIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingForwardAgentCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -933,7 +933,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webForwardAgent.getListeNonAffectes(CType(TypeDeListe, Object).IDTiers, "LIST_FORWARDAGENT", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webForwardAgent.getListeNonAffectes(TypeDeListe.IDTiers, "LIST_FORWARDAGENT", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingForwardAgentsList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_ForwardAgentsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -945,7 +945,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeCertifications Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_CERTIFCODETIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_CERTIFCODETIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingCertifCodeCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_CertifCodesList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -972,10 +972,10 @@ Partial Public Class FRM_Liste
                 ' TypeCoord F selects the delivery address counter and L the legal address
                 ' counter. Any other value leaves Cpt at 0, while the list is still fetched with
                 ' that TypeCoord.
-                If CType(TypeDeListe, Object).TypeCoord = "F"c Then
-                    Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_ADDRESSDELIVERYTIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
-                ElseIf CType(TypeDeListe, Object).TypeCoord = "L"c Then
-                    Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_ADDRESSLEGALTIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                If TypeDeListe.TypeCoord = "F"c Then
+                    Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_ADDRESSDELIVERYTIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
+                ElseIf TypeDeListe.TypeCoord = "L"c Then
+                    Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_ADDRESSLEGALTIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
                 End If
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingAddressCount"), Ex.Message & vbCr & _
@@ -985,7 +985,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webCoord.getListeCoordTiers(CType(TypeDeListe, Object).IDTiers, CType(TypeDeListe, Object).TypeCoord, "LIST_ADDRESS", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webCoord.getListeCoordTiers(TypeDeListe.IDTiers, TypeDeListe.TypeCoord, "LIST_ADDRESS", LeTableau, User.IDUser, DisplayAll)
                 If dtListe.Tables(0).Rows.Count > 0 Then
                     'Libellé pour "Site principal"
                     For i = 0 To dtListe.Tables(0).Rows.Count - 1
@@ -1007,7 +1007,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeSitesTiers Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_ADDRESSSITESTIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_ADDRESSSITESTIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingAddressCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_AddressesList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1017,7 +1017,7 @@ Partial Public Class FRM_Liste
 
             Try
                 ' Sites are fetched by IDTiers only. No filter array, user or DisplayAll is sent.
-                dtListe = webCoord.getListeSites(CType(TypeDeListe, Object).IDTiers)
+                dtListe = webCoord.getListeSites(TypeDeListe.IDTiers)
                 If dtListe.Tables(0).Rows.Count > 0 Then
                     'Libellé pour "Site principal"
                     For i = 0 To dtListe.Tables(0).Rows.Count - 1
@@ -1078,7 +1078,7 @@ Partial Public Class FRM_Liste
 
             Try
                 ' Interchange candidates are counted for the part number given by IDPN.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNINTERCHANGE, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNINTERCHANGE, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1087,7 +1087,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webPN.getListeInterchangePossible(CType(TypeDeListe, Object).IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webPN.getListeInterchangePossible(TypeDeListe.IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1116,7 +1116,7 @@ Partial Public Class FRM_Liste
 
             Try
                 ' Possible kits are counted for the part number given by IDPN.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNKITPOSSIBLE, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNKITPOSSIBLE, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1125,7 +1125,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webPN.getListeKitPossible(CType(TypeDeListe, Object).IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webPN.getListeKitPossible(TypeDeListe.IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1139,7 +1139,7 @@ Partial Public Class FRM_Liste
             Try
                 ' UOMs are scoped by IDPN. This class also builds its filter array with True, at
                 ' the top of the method.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_UOMPN, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_UOMPN, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingUOMCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1148,7 +1148,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webPN.getListeUOMNonAffectes(CType(TypeDeListe, Object).IDPN, "LIST_UOM_PN", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webPN.getListeUOMNonAffectes(TypeDeListe.IDPN, "LIST_UOM_PN", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingUOMList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_UOMList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1160,7 +1160,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeDepotPN Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_DEPOTPN, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_DEPOTPN, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingStoreCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1169,7 +1169,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webPN.getListeDepotsNonAffectes(CType(TypeDeListe, Object).IDPN, "LIST_STORE", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webPN.getListeDepotsNonAffectes(TypeDeListe.IDPN, "LIST_STORE", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingStoresList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1182,7 +1182,7 @@ Partial Public Class FRM_Liste
 
             Try
                 ' Empty locations are scoped by IDDepot in both the count and the list.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_LOCATIONEMPTY, New Integer() {CType(TypeDeListe, Object).IDDepot}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_LOCATIONEMPTY, New Integer() {TypeDeListe.IDDepot}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingLocationCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_LocationsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1191,7 +1191,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webStore.getListeLocaVides(CType(TypeDeListe, Object).IDDepot, "LIST_EMPTYLOCATION", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webStore.getListeLocaVides(TypeDeListe.IDDepot, "LIST_EMPTYLOCATION", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingLocationsList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_LocationsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1203,7 +1203,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeDistributeurDe Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_DISTRIBUTORFOR, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_DISTRIBUTORFOR, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingVendorCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1214,7 +1214,7 @@ Partial Public Class FRM_Liste
             Try
                 ' Distributor-for and represented-by lists share the LIST_VENDOR list name but use
                 ' different counters, LIST_DISTRIBUTORFOR and LIST_REPRESENTEDBY.
-                dtListe = webVendor.getListeDistributorFor(CType(TypeDeListe, Object).IDTiers, "LIST_VENDOR", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webVendor.getListeDistributorFor(TypeDeListe.IDTiers, "LIST_VENDOR", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingVendorsList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1226,7 +1226,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeDistribuePar Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_REPRESENTEDBY, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_REPRESENTEDBY, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingVendorCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1235,7 +1235,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webVendor.getListeRepresentedBy(CType(TypeDeListe, Object).IDTiers, "LIST_VENDOR", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webVendor.getListeRepresentedBy(TypeDeListe.IDTiers, "LIST_VENDOR", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingVendorsList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_VendorsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1247,7 +1247,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeDepotReception Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_STORERECEPTIONPN, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_STORERECEPTIONPN, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingStoreCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1258,7 +1258,7 @@ Partial Public Class FRM_Liste
             Try
                 ' Reception stores depend on both the part number and IDSite. The counter above
                 ' uses IDPN only.
-                dtListe = webStore.getListeReception(CType(TypeDeListe, Object).IDPN, CType(TypeDeListe, Object).IDSite, "LIST_STORERECE", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webStore.getListeReception(TypeDeListe.IDPN, TypeDeListe.IDSite, "LIST_STORERECE", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingStoresList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_StoresList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1270,7 +1270,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeInterchangePN Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNINTERCHANGEINVERSE, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNINTERCHANGEINVERSE, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1281,7 +1281,7 @@ Partial Public Class FRM_Liste
             Try
                 ' The inverse interchange list has a sibling with obsoletes below. Both pass
                 ' LIST_PN and the same IDPN.
-                dtListe = webPN.getListeInterchange(CType(TypeDeListe, Object).IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webPN.getListeInterchange(TypeDeListe.IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1294,7 +1294,7 @@ Partial Public Class FRM_Liste
 
             Try
                 ' This counter includes obsoletes, matching getListeInterchangeAndObsoletes below.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNINTERCHANGEINVERSE_WITH_OBSOLETES, New Integer() {CType(TypeDeListe, Object).IDPN}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PNINTERCHANGEINVERSE_WITH_OBSOLETES, New Integer() {TypeDeListe.IDPN}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1303,7 +1303,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webPN.getListeInterchangeAndObsoletes(CType(TypeDeListe, Object).IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webPN.getListeInterchangeAndObsoletes(TypeDeListe.IDPN, "LIST_PN", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_PNList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1316,7 +1316,7 @@ Partial Public Class FRM_Liste
 
             Try
                 ' Pending purchase orders are both counted and listed by IDRFQ.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PORFQ, New Integer() {CType(TypeDeListe, Object).IDRFQ}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PORFQ, New Integer() {TypeDeListe.IDRFQ}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPOCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1325,7 +1325,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webRFQ.getListePOEnAttente(CType(TypeDeListe, Object).IDRFQ, "LIST_PO", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webRFQ.getListePOEnAttente(TypeDeListe.IDRFQ, "LIST_PO", LeTableau, User.IDUser, DisplayAll)
 
                 ' Purchase order status labels are translated from their LIBELLE resource key, as
                 ' in the main purchase order list.
@@ -1347,7 +1347,7 @@ Partial Public Class FRM_Liste
             Try
                 ' Characteristics are fetched by IDPN alone, with no count and no filter, so the
                 ' header total is 0.
-                dtListe = webPN.getListeCaracteristiquePossible(CType(TypeDeListe, Object).IDPN)
+                dtListe = webPN.getListeCaracteristiquePossible(TypeDeListe.IDPN)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingCharacteristicsList"), E1.Message & vbCr & E1.StackTrace,
                                     ressource.GetString("Title_CharacteristicsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1359,7 +1359,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListeLicenceImport Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_IMPORTLICENCETIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_IMPORTLICENCETIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingImportLicenceCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1370,7 +1370,7 @@ Partial Public Class FRM_Liste
             Try
                 ' Import licences are fetched through webSite and keyed by IDTiers, which is the
                 ' same key the counter uses.
-                dtListe = webSite.getListeLicenceImportPossible(CType(TypeDeListe, Object).IDTiers, "LIST_IMPORTLICENCE", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webSite.getListeLicenceImportPossible(TypeDeListe.IDTiers, "LIST_IMPORTLICENCE", LeTableau, User.IDUser, DisplayAll)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingImportLicencesList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_ImportLicencesList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1382,7 +1382,7 @@ Partial Public Class FRM_Liste
         ElseIf TypeOf TypeDeListe Is ListePOFacture Then
 
             Try
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PORFSUPPINVOICETIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_PORFSUPPINVOICETIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPOCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_POList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1391,7 +1391,7 @@ Partial Public Class FRM_Liste
             End Try
 
             Try
-                dtListe = webVendorInvoice.getListePOFacture(CType(TypeDeListe, Object).IDTiers, "LIST_PO", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webVendorInvoice.getListePOFacture(TypeDeListe.IDTiers, "LIST_PO", LeTableau, User.IDUser, DisplayAll)
                 ' Purchase orders to invoice translate LIBELLE the same way when the status column
                 ' is shown.
                 If Constantes.FPS_COL_LISTEPO_STATUS_VISIBLE Then
@@ -1412,7 +1412,7 @@ Partial Public Class FRM_Liste
             Try
                 ' The counter is scoped by IDTiers, while the list call below adds site and flag
                 ' arguments.
-                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_REQSINVOICEDTIERS, New Integer() {CType(TypeDeListe, Object).IDTiers}, False, False)
+                Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_REQSINVOICEDTIERS, New Integer() {TypeDeListe.IDTiers}, False, False)
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingRequisitionCount"), Ex.Message & vbCr & _
                                     Ex.StackTrace, ressource.GetString("Title_RequisitionsList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1423,8 +1423,8 @@ Partial Public Class FRM_Liste
             Try
                 ' IDSite, FlgIntersite and FlgDS narrow the list. The counter above uses IDTiers
                 ' only.
-                dtListe = webCustomerInvoice.getListeRequisitionFacture(CType(TypeDeListe, Object).IDTiers, CType(TypeDeListe, Object).IDSite, CType(TypeDeListe, Object).FlgIntersite,
-                                                                        CType(TypeDeListe, Object).FlgDS, "LIST_REQUISITION", LeTableau, User.IDUser, DisplayAll)
+                dtListe = webCustomerInvoice.getListeRequisitionFacture(TypeDeListe.IDTiers, TypeDeListe.IDSite, TypeDeListe.FlgIntersite,
+                                                                        TypeDeListe.FlgDS, "LIST_REQUISITION", LeTableau, User.IDUser, DisplayAll)
                 If Constantes.FPS_COL_LISTEREQUISITION_STATUS_VISIBLE Then
                     For i = 0 To dtListe.Tables(0).Rows.Count - 1
                         dtListe.Tables(0).Rows(i)("LIBELLE") = ressource.GetString(CStr(dtListe.Tables(0).Rows(i)("LIBELLE")))
@@ -1435,13 +1435,13 @@ Partial Public Class FRM_Liste
                 ' refClient and %2 for refClientOrigine, or a template with a single %. For
                 ' example, a template of the form "Requisitions %" with refClient ABC gives
                 ' "Requisitions ABC".
-                If CType(TypeDeListe, Object).firstReq Then
-                    Text = ressource.GetString("Title_RequisitionsListCustomer").Replace("%", CType(TypeDeListe, Object).refClient)
+                If TypeDeListe.firstReq Then
+                    Text = ressource.GetString("Title_RequisitionsListCustomer").Replace("%", TypeDeListe.refClient)
                 Else
-                    If CType(TypeDeListe, Object).FlgDS Then
-                        Text = ressource.GetString("Title_RequisitionsListCustomerDS_IS").Replace("%1", CType(TypeDeListe, Object).refClient).Replace("%2", CType(TypeDeListe, Object).refClientOrigine)
+                    If TypeDeListe.FlgDS Then
+                        Text = ressource.GetString("Title_RequisitionsListCustomerDS_IS").Replace("%1", TypeDeListe.refClient).Replace("%2", TypeDeListe.refClientOrigine)
                     Else
-                        Text = ressource.GetString("Title_RequisitionsListCustomerNotDS").Replace("%", CType(TypeDeListe, Object).refClient)
+                        Text = ressource.GetString("Title_RequisitionsListCustomerNotDS").Replace("%", TypeDeListe.refClient)
                     End If
                 End If
             Catch E1 As SoapException
@@ -1457,21 +1457,21 @@ Partial Public Class FRM_Liste
             Try
                 ' SubDocType selects the tray counter to query, scoped by IDSite. A SubDocType not
                 ' listed here leaves Cpt at 0.
-                Select Case CType(TypeDeListe, Object).SubDocType
+                Select Case TypeDeListe.SubDocType
                     Case "BD_Quotation"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYSQUOTATIONSSITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYSQUOTATIONSSITE, New Integer() {TypeDeListe.IDSite}, False, False)
                     Case "BD_Requisition"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYSREQUISITIONSSITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYSREQUISITIONSSITE, New Integer() {TypeDeListe.IDSite}, False, False)
                     Case "BD_RFQ"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYRFQSITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYRFQSITE, New Integer() {TypeDeListe.IDSite}, False, False)
                     Case "BD_CustomerInvoice"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYCUSTOMERINVOICESITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYCUSTOMERINVOICESITE, New Integer() {TypeDeListe.IDSite}, False, False)
                     Case "BD_VendorInvoice"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYVENDORINVOICESITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYVENDORINVOICESITE, New Integer() {TypeDeListe.IDSite}, False, False)
                     Case "BD_ExchangeFLAT"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYFLATSITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYFLATSITE, New Integer() {TypeDeListe.IDSite}, False, False)
                     Case "BD_RepairRequisition"
-                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYREPAIRREQUISITIONSITE, New Integer() {CType(TypeDeListe, Object).IDSite}, False, False)
+                        Cpt = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.LIST_TRAYREPAIRREQUISITIONSITE, New Integer() {TypeDeListe.IDSite}, False, False)
                 End Select
             Catch Ex As Exception
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingTrayCount"), Ex.Message & vbCr & _
@@ -1483,7 +1483,7 @@ Partial Public Class FRM_Liste
             Try
                 ' The tray list takes the same IDSite and SubDocType with a False flag. No filter
                 ' array is sent.
-                dtListe = webGeneralData.getListeTrayOutletForDoc(CType(TypeDeListe, Object).IDSite, CType(TypeDeListe, Object).SubDocType, False)
+                dtListe = webGeneralData.getListeTrayOutletForDoc(TypeDeListe.IDSite, TypeDeListe.SubDocType, False)
             Catch E1 As SoapException
                 Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingTrayList"), E1.Message & vbCr & E1.StackTrace, _
                                     ressource.GetString("Title_TraysList"), FRM_Erreur.MessageErreurIcone.Error)
@@ -1503,7 +1503,7 @@ Partial Public Class FRM_Liste
         ' The contacts, filled by hand below, take the columns of the FPS_COL_LISTECONTACT_*
         ' constants, which follow the fields read: each column is named after its field, as a bound
         ' list's column is (so MiseEnPageFiltre hides the ID* ones).
-        If TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListeContact Then
+        If TypeOf TypeDeListe Is Liste AndAlso TypeDeListe.TypeListe = TypeListe.ListeContact Then
             FPS_LISTE_Sheet1.ColumnCount = FPS_COL_LISTECONTACT_DEPARTMENT + 1
             For i = 0 To FPS_COL_LISTECONTACT_DEPARTMENT
                 FPS_LISTE_Sheet1.Columns(i).DataField = dtListe.Tables(0).Columns(i).ColumnName
@@ -1521,7 +1521,7 @@ Partial Public Class FRM_Liste
 
             ' Contacts are the only list filled by hand, so that MAIL can become a hyperlink cell.
             ' The TypeOf test comes first with AndAlso, so TypeListe is only read from a Liste.
-            If TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListeContact Then
+            If TypeOf TypeDeListe Is Liste AndAlso TypeDeListe.TypeListe = TypeListe.ListeContact Then
                 Dim NewHyper As FarPoint.Win.Spread.CellType.HyperLinkCellType
 
                 ' Because the grid is filled cell by cell, RowCount must be set to the row count
@@ -1559,7 +1559,7 @@ Partial Public Class FRM_Liste
                     FPS_LISTE_Sheet1.Cells(i, FPS_COL_LISTECONTACT_FUNCTION).Value = dtListe.Tables(0).Rows(i)("FONCTION")
                     FPS_LISTE_Sheet1.Cells(i, FPS_COL_LISTECONTACT_DEPARTMENT).Value = dtListe.Tables(0).Rows(i)("DEPARTEMENT")
                 Next
-            ElseIf TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListePN OrElse
+            ElseIf TypeOf TypeDeListe Is Liste AndAlso TypeDeListe.TypeListe = TypeListe.ListePN OrElse
                 TypeOf TypeDeListe Is ListePNInterchange OrElse TypeOf TypeDeListe Is ListePNKit OrElse TypeOf TypeDeListe Is ListeInterchangePN Then
                 ' AndAlso binds tighter than OrElse. This branch therefore takes the ListePN type
                 ' of Liste and the ListePNInterchange, ListePNKit and ListeInterchangePN classes.
@@ -1602,7 +1602,7 @@ Partial Public Class FRM_Liste
                         FPS_LISTE_Sheet1.Cells(i, FPS_COL_LISTELOCATION_USED).Value = strLocation
                     End If
                 Next
-            ElseIf TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListeFournisseur Then
+            ElseIf TypeOf TypeDeListe Is Liste AndAlso TypeDeListe.TypeListe = TypeListe.ListeFournisseur Then
                 ' Vendors are bound to the table rather than the DataSet, so sheet row i lines up
                 ' with table row i for the colouring loop.
                 FPS_LISTE_Sheet1.DataSource = dtListe.Tables(0)
@@ -1623,7 +1623,7 @@ Partial Public Class FRM_Liste
             ' With no rows returned, the grid is emptied, so results from an earlier filter are
             ' not left on screen. A bound list takes the columns of the empty result; the two lists
             ' filled by hand keep theirs.
-            If TypeOf TypeDeListe Is ListeLocaVides OrElse (TypeOf TypeDeListe Is Liste AndAlso CType(TypeDeListe, Object).TypeListe = TypeListe.ListeContact) Then
+            If TypeOf TypeDeListe Is ListeLocaVides OrElse (TypeOf TypeDeListe Is Liste AndAlso TypeDeListe.TypeListe = TypeListe.ListeContact) Then
                 FPS_LISTE_Sheet1.RowCount = 0
             Else
                 FPS_LISTE_Sheet1.DataSource = dtListe.Tables(0)
@@ -1635,7 +1635,7 @@ Partial Public Class FRM_Liste
                     ' For the plain part number list, the message also depends on
                     ' m_flgMsgUnknownPN. The interchange and kit classes below show it without
                     ' that flag. A Liste of type ListePNKit never shows it.
-                    If (CType(TypeDeListe, Object).TypeListe = TypeListe.ListePN) And (m_flgMsgUnknownPN) Then
+                    If (TypeDeListe.TypeListe = TypeListe.ListePN) And (m_flgMsgUnknownPN) Then
                         ' The message is shown after FinAttente, so the wait state has already
                         ' ended.
                         System.Windows.Forms.MessageBox.Show(ressource.GetString("Message_UnknownPartNumber"), ressource.GetString("Title_PN"), System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Information)
