@@ -195,13 +195,13 @@ Partial Public Class FRM_ExcFour
 
         ' The status moves from 153 to 154 only when it was 153 and printing succeeded; any other
         ' status is left alone.
-        results = m_eo.CMD.IDSTATUT = 153
+        results = m_eo.CMD.IDSTATUT = Statut.EO.EN_ENVOI
         If results Then
             rs_ExchangeFour.setBtnSendClicked(m_eo.CMD.ID)
             ' isModified is read before setStatut, so the status change is accepted with endEdit
             ' only when no other change was already pending.
             btnSendClciked = m_eo.isModified
-            setStatut(154)
+            setStatut(Statut.EO.EN_COURS)
             results = Not btnSendClciked
             If results Then m_eo.endEdit()
         End If

@@ -230,10 +230,10 @@ Partial Public Class FRM_ExcFour
                 CBX_SITE.Enabled = False
                 ' In consultation, only these two statuses unlock a follow-up document: a delivery
                 ' note here, a receipt below.
-                If m_eo.CMD.IDSTATUT = 156 Then
+                If m_eo.CMD.IDSTATUT = Statut.EO.EnAttenteExpedition Then
                     btn_createDN.Enabled = True
                 End If
-                If m_eo.CMD.IDSTATUT = 154 Then
+                If m_eo.CMD.IDSTATUT = Statut.EO.EN_COURS Then
                     'donner la possibilite de faire un RF
                     btn_createRF.Enabled = True
                 End If

@@ -167,7 +167,7 @@ Partial Public Class FRM_ExcFour
 
     Private Sub loadRFDNTab(Optional ByVal force As Boolean = False)
         ' Below this status id there are no receipt or delivery notes to list.
-        If m_eo.CMD.IDSTATUT <= 154 Then
+        If m_eo.CMD.IDSTATUT <= Statut.EO.EN_COURS Then
             Exit Sub
         End If
 
@@ -194,7 +194,7 @@ Partial Public Class FRM_ExcFour
 
     Private Sub loadInvoiceTab(Optional ByVal force As Boolean = False)
         ' Invoices are listed only from status id 155 upward.
-        If m_eo.CMD.IDSTATUT < 155 Then
+        If m_eo.CMD.IDSTATUT < Statut.EO.EnAttenteDeReceptionClient Then
             Exit Sub
         End If
         ' A forced load builds a new binder and selection manager each time, not only the data
