@@ -180,7 +180,7 @@ Partial Public Class FRM_ExcFour
 
     Private Sub btn_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_send.Click
         Dim results As Boolean
-        Dim btnSendClciked As Boolean
+        Dim wasModified As Boolean
 
         results = Not Me.showSaveMessage
         If results Then Exit Sub
@@ -200,9 +200,9 @@ Partial Public Class FRM_ExcFour
             rs_ExchangeFour.setBtnSendClicked(m_eo.CMD.ID)
             ' isModified is read before setStatut, so the status change is accepted with endEdit
             ' only when no other change was already pending.
-            btnSendClciked = m_eo.isModified
+            wasModified = m_eo.isModified
             setStatut(Statut.EO.EN_COURS)
-            results = Not btnSendClciked
+            results = Not wasModified
             If results Then m_eo.endEdit()
         End If
 

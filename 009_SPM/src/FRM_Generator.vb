@@ -142,18 +142,18 @@ Public Class FRM_Generator
     'Ajout d'un compteur numérique
     Private Sub CTXMNU_ADD_NUMCOUNTER_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_ADD_NUMERICCOUNTER.Click
 
-        Dim VauleMinNumcell1 As FarPoint.Win.Spread.CellType.NumberCellType
-        Dim ValueMaxnumcell2 As FarPoint.Win.Spread.CellType.NumberCellType
+        Dim MaxCellType As FarPoint.Win.Spread.CellType.NumberCellType
+        Dim MinCellType As FarPoint.Win.Spread.CellType.NumberCellType
 
         FPS_GENERATOR_Sheet1.RowCount += 1
 
-        ValueMaxnumcell2 = New FarPoint.Win.Spread.CellType.NumberCellType
-        ValueMaxnumcell2.DecimalPlaces = 0
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = ValueMaxnumcell2
+        MinCellType = New FarPoint.Win.Spread.CellType.NumberCellType
+        MinCellType.DecimalPlaces = 0
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = MinCellType
 
-        VauleMinNumcell1 = New FarPoint.Win.Spread.CellType.NumberCellType
-        VauleMinNumcell1.DecimalPlaces = 0
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = VauleMinNumcell1
+        MaxCellType = New FarPoint.Win.Spread.CellType.NumberCellType
+        MaxCellType.DecimalPlaces = 0
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = MaxCellType
 
         FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 0).Value = ressource.GetString("Generator_NumericCounter")
 
@@ -169,21 +169,21 @@ Public Class FRM_Generator
     'Ajout d'un compteur alphabetique
     Private Sub CTXMNU_ADD_ALPHACOUNTER_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_ADD_ALPHACOUNTER.Click
 
-        Dim VauleMinNumcell1 As FarPoint.Win.Spread.CellType.TextCellType
-        Dim ValueMaxnumcell2 As FarPoint.Win.Spread.CellType.TextCellType
+        Dim MaxCellType As FarPoint.Win.Spread.CellType.TextCellType
+        Dim MinCellType As FarPoint.Win.Spread.CellType.TextCellType
 
         FPS_GENERATOR_Sheet1.RowCount += 1
 
-        ValueMaxnumcell2 = New FarPoint.Win.Spread.CellType.TextCellType
+        MinCellType = New FarPoint.Win.Spread.CellType.TextCellType
         ' A single letter. The counter steps by character code between the min and max.
-        ValueMaxnumcell2.CharacterSet = CharacterSet.Alpha
-        ValueMaxnumcell2.MaxLength = 1
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = ValueMaxnumcell2
+        MinCellType.CharacterSet = CharacterSet.Alpha
+        MinCellType.MaxLength = 1
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = MinCellType
 
-        VauleMinNumcell1 = New FarPoint.Win.Spread.CellType.TextCellType
-        VauleMinNumcell1.CharacterSet = CharacterSet.Alpha
-        VauleMinNumcell1.MaxLength = 1
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = VauleMinNumcell1
+        MaxCellType = New FarPoint.Win.Spread.CellType.TextCellType
+        MaxCellType.CharacterSet = CharacterSet.Alpha
+        MaxCellType.MaxLength = 1
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = MaxCellType
 
         FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 0).Value = ressource.GetString("Generator_AlphaCounter")
 

@@ -60,24 +60,24 @@ Partial Public Class FRM_QUOTATION
         'on redecale avec la sheet view des kits
         For k As Integer = 0 To FPS_PN.Sheets.Count - 1
             If Not (k = 1) Then
-                For col As Integer = 0 To FPS_PN.Sheets(k).RowCount - 1
-                    If FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value <> -1 Then
+                For row As Integer = 0 To FPS_PN.Sheets(k).RowCount - 1
+                    If FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value <> -1 Then
                         ' Every line ranked at or after the new rank moves up one to free that
                         ' rank, and children keep pointing at their moved parent. For example,
                         ' with a new rank of 3, rank 3 becomes 4 and a RangParent of 3 also
                         ' becomes 4.
-                        If CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).RangParent >= CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Rang Then
+                        If CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).RangParent >= CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Rang Then
                             'on incrémente le rangparent
-                            CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).RangParent += 1
+                            CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).RangParent += 1
                             ' The grid copy of the parent rank is kept in step with the line
                             ' object.
-                            FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_IDLIGNEPARENT).Value += 1
-                            EtatsLignes(CInt(FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)) = Etat.Change
+                            FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_IDLIGNEPARENT).Value += 1
+                            EtatsLignes(CInt(FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)) = Etat.Change
                         End If
-                        If CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).Rang >= CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Rang Then
+                        If CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).Rang >= CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Rang Then
                             'on incrémente le rang
-                            CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).Rang += 1
-                            EtatsLignes(CInt(FPS_PN.Sheets(k).Cells(col, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)) = Etat.Change
+                            CType(Quotation.Lignes(CInt(FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)), CLigneDevisClient).Rang += 1
+                            EtatsLignes(CInt(FPS_PN.Sheets(k).Cells(row, SAVE_FPS_COL_QUOTATION_PN_INDEX).Value)) = Etat.Change
                         End If
                     End If
                 Next
