@@ -75,25 +75,25 @@ Public Class FRM_Generator
 
             BTN_ADD.Enabled = False
             LSB_RESULTAT.Items.Clear()
-            For nscn As Integer = 0 To FPS_GENERATOR_Sheet1.RowCount - 1
-                Select Case FPS_GENERATOR_Sheet1.Cells(nscn, 0).Value
+            For cpt As Integer = 0 To FPS_GENERATOR_Sheet1.RowCount - 1
+                Select Case FPS_GENERATOR_Sheet1.Cells(cpt, 0).Value
                     Case ressource.GetString("Generator_AlphaCounter")
                         ' Range by character code, e.g. "A".."Z" gives 26.
-                        NB_ValeursPossibles = CLng(Asc(FPS_GENERATOR_Sheet1.Cells(nscn, 2).Value) - Asc(FPS_GENERATOR_Sheet1.Cells(nscn, 1).Value) + 1)
+                        NB_ValeursPossibles = CLng(Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 2).Value) - Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 1).Value) + 1)
                         If NB_TotalElment = 0 Then
                             NB_TotalElment = NB_ValeursPossibles
                         Else
                             NB_TotalElment *= NB_ValeursPossibles
                         End If
                     Case ressource.GetString("Generator_NumericCounter")
-                        NB_ElementsGeneres = CInt(FPS_GENERATOR_Sheet1.Cells(nscn, 2).Value) - CInt(FPS_GENERATOR_Sheet1.Cells(nscn, 1).Value) + 1
+                        NB_ElementsGeneres = CInt(FPS_GENERATOR_Sheet1.Cells(cpt, 2).Value) - CInt(FPS_GENERATOR_Sheet1.Cells(cpt, 1).Value) + 1
                         If NB_TotalElment = 0 Then
                             NB_TotalElment = NB_ElementsGeneres
                         Else
                             NB_TotalElment *= NB_ElementsGeneres
                         End If
                 End Select
-            Next nscn
+            Next cpt
 
             ' Above 100000 items the user must confirm; "%" in the message is replaced by the
             ' count.

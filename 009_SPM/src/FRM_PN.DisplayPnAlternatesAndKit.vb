@@ -425,7 +425,7 @@ Partial Public Class FRM_PN
                 Dim j, l, k As Integer
                 Dim LocalUOM() As ComboItem
 
-                Dim k2 As CSpreadCombo
+                Dim ComboUOM As CSpreadCombo
                 For i = 0 To PN.ComponentsKit.GetUpperBound(0)
                     AjouteColonnesCaracteristiques(i)
                     EtatsComponentsKit(i) = Etat.Inchange
@@ -445,8 +445,8 @@ Partial Public Class FRM_PN
                         Next
                         ' Each row gets its own combo cell type, built from that component's UOM
                         ' list, so components can offer different units.
-                        k2 = New CSpreadCombo(LocalUOM, -1L)
-                        FPS_KIT_Sheet1.Cells(i, SAVE_FPS_COL_PN_KIT_UOM).CellType = k2
+                        ComboUOM = New CSpreadCombo(LocalUOM, -1L)
+                        FPS_KIT_Sheet1.Cells(i, SAVE_FPS_COL_PN_KIT_UOM).CellType = ComboUOM
                     End If
                     ' IDUOM is tested as a Boolean: any nonzero ID sets the cell value, and 0
                     ' leaves the cell empty.

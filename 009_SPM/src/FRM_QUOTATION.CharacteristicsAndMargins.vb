@@ -188,13 +188,13 @@ Partial Public Class FRM_QUOTATION
                     Dim IndexElementDeQuotationAAjouter As Integer = CType(ListeCaracteristiquesAAjouter(i), Integer)
                     Dim Combo As CSpreadCombo = Nothing
                     If CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Liste Then
-                        Dim spi(CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs.GetUpperBound(0)) As ComboItem
+                        Dim LstComboCaract(CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs.GetUpperBound(0)) As ComboItem
                         For j As Integer = 0 To CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs.GetUpperBound(0)
-                            spi(j) = Nothing
-                            spi(j).m_ID = CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs(j).IDValeur
-                            spi(j).m_Libelle = CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs(j).Libelle
+                            LstComboCaract(j) = Nothing
+                            LstComboCaract(j).m_ID = CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs(j).IDValeur
+                            LstComboCaract(j).m_Libelle = CType(Quotation.Lignes(indexLigne), CLigneDevisClient).Caracteristiques(IndexElementDeQuotationAAjouter).Caracteristique.Valeurs(j).Libelle
                         Next
-                        Combo = New CSpreadCombo(spi, -1)
+                        Combo = New CSpreadCombo(LstComboCaract, -1)
                     End If
                     ' Each new characteristic takes the column right after those already shown,
                     ' because TabCaracteristiques grows by one on each pass. This relies on
@@ -401,12 +401,12 @@ Partial Public Class FRM_QUOTATION
             ' the block at 20 and three currencies, columns 20, 21 and 22 hold the unit sale price
             ' in Client.Devises(0) to (2). Client.Devises needs at least as many entries as there
             ' are columns.
-            For Sld As Integer = SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY To SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY + FPS_COL_QUOTATION_PN_NBCUSTOMERCURRENCY - 1
-                FPS_PN.Sheets(indexSheetView).Cells(indexLigne, Sld).Value = _
+            For col As Integer = SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY To SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY + FPS_COL_QUOTATION_PN_NBCUSTOMERCURRENCY - 1
+                FPS_PN.Sheets(indexSheetView).Cells(indexLigne, col).Value = _
                                         m_InfosTauxConversion.ConversionDevise(CDec( _
                                             FPS_PN.Sheets(indexSheetView).Cells(indexLigne, SAVE_FPS_COL_QUOTATION_PN_SALEUNITPRICE).Value), _
                                             CInt(FPS_PN.Sheets(indexSheetView).Cells(indexLigne, SAVE_FPS_COL_QUOTATION_PN_SALEUNITPRICE_CURRENCY).Value), _
-                                            Client.Devises(Sld - SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY), CType(Quotation.Lignes(indexQ), CLigneDevisClient).m_ExchangeRateDate, True)
+                                            Client.Devises(col - SAVE_FPS_COL_QUOTATION_PN_CUSTOMERCURRENCY), CType(Quotation.Lignes(indexQ), CLigneDevisClient).m_ExchangeRateDate, True)
             Next
         End If
     End Sub

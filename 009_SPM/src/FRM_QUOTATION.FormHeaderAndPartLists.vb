@@ -42,13 +42,13 @@ Partial Public Class FRM_QUOTATION
         Dim frm As Form
         For Each frm In Me.MdiParent.MdiChildren
             If TypeOf (frm) Is FRM_QUOTATION And frm IsNot Me Then
-                Dim win1 As FRM_QUOTATION = CType(frm, FRM_QUOTATION)
-                If win1.Quotation.IDDevis = Me.Quotation.IDDevis Then
+                Dim fen As FRM_QUOTATION = CType(frm, FRM_QUOTATION)
+                If fen.Quotation.IDDevis = Me.Quotation.IDDevis Then
                     frm = Nothing
                     Me.Dispose()
-                    win1.Activate()
-                    If win1.WindowState = FormWindowState.Minimized Then
-                        win1.WindowState = FormWindowState.Normal
+                    fen.Activate()
+                    If fen.WindowState = FormWindowState.Minimized Then
+                        fen.WindowState = FormWindowState.Normal
                     End If
                     Exit Function
                 End If
@@ -254,11 +254,11 @@ Partial Public Class FRM_QUOTATION
             coord.IDTiers = Quotation.IDClient
             coord.TypeCoord = "F"c
 
-            Dim Newindex_win17 As New FRM_Liste(coord, True, OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
-            Newindex_win17.MdiParent = Me.MdiParent
-            Newindex_win17.FenetreParent = Me
-            AddHandler Newindex_win17.Closing, AddressOf FRM_LISTE_INVOICING_Closing
-            If Newindex_win17.Open() Then FenetresEnfants.Add(Newindex_win17)
+            Dim FrmListe As New FRM_Liste(coord, True, OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+            FrmListe.MdiParent = Me.MdiParent
+            FrmListe.FenetreParent = Me
+            AddHandler FrmListe.Closing, AddressOf FRM_LISTE_INVOICING_Closing
+            If FrmListe.Open() Then FenetresEnfants.Add(FrmListe)
         Else
             MessageBox.Show(ressource.GetString("Error_SelectCustomer"), ressource.GetString("Title_Quotation"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -270,11 +270,11 @@ Partial Public Class FRM_QUOTATION
             coord.IDTiers = Quotation.IDClient
             coord.TypeCoord = "L"c
 
-            Dim Newindex_win17 As New FRM_Liste(coord, True, OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
-            Newindex_win17.MdiParent = Me.MdiParent
-            Newindex_win17.FenetreParent = Me
-            AddHandler Newindex_win17.Closing, AddressOf FRM_LISTE_DELIVERY_Closing
-            If Newindex_win17.Open() Then FenetresEnfants.Add(Newindex_win17)
+            Dim FrmListe As New FRM_Liste(coord, True, OperationMode.SingleSelect, True, Nothing, True, -1, True, False, False)
+            FrmListe.MdiParent = Me.MdiParent
+            FrmListe.FenetreParent = Me
+            AddHandler FrmListe.Closing, AddressOf FRM_LISTE_DELIVERY_Closing
+            If FrmListe.Open() Then FenetresEnfants.Add(FrmListe)
         Else
             MessageBox.Show(ressource.GetString("Error_SelectCustomer"), ressource.GetString("Title_Quotation"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -303,9 +303,9 @@ Partial Public Class FRM_QUOTATION
             If Not Infos Is Nothing Then AjouterContact(Infos, True)
             TABCONTACTDejaActive = True 'On initalise l'affichage car on affiche le contact par défaut tout seul
         Catch ex As Exception
-            Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingContactInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
-            win_erreur0101.ShowDialog()
-            win_erreur0101.Dispose()
+            Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingContactInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+            FrmErreur.ShowDialog()
+            FrmErreur.Dispose()
         End Try
 
         Try
@@ -315,9 +315,9 @@ Partial Public Class FRM_QUOTATION
             If Not Infos Is Nothing Then AfficheInfosCoord("F"c, Infos)
             TABINVOICINGDejaActive = True  'On initalise l'affichage car on affiche les coord par défaut tout seul
         Catch ex As Exception
-            Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
-            win_erreur0101.ShowDialog()
-            win_erreur0101.Dispose()
+            Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+            FrmErreur.ShowDialog()
+            FrmErreur.Dispose()
         End Try
 
         Try
@@ -326,9 +326,9 @@ Partial Public Class FRM_QUOTATION
             If Not Infos Is Nothing Then AfficheInfosCoord("L"c, Infos)
             TABDELIVERYDejaActive = True
         Catch ex As Exception
-            Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
-            win_erreur0101.ShowDialog()
-            win_erreur0101.Dispose()
+            Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+            FrmErreur.ShowDialog()
+            FrmErreur.Dispose()
         End Try
         SetChangement()
         FinAttente(False)
@@ -345,9 +345,9 @@ Partial Public Class FRM_QUOTATION
                     Dim InfosCont As CContact = webContact.getInfos(CInt(TableauIDCont.Item(i)(0)))
                     AjouterContact(InfosCont, False)
                 Catch ex As Exception
-                    Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingContactInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
-                    win_erreur0101.ShowDialog()
-                    win_erreur0101.Dispose()
+                    Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingContactInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+                    FrmErreur.ShowDialog()
+                    FrmErreur.Dispose()
                 End Try
             Next
             FinAttente(False)
@@ -372,9 +372,9 @@ Partial Public Class FRM_QUOTATION
                 If Infos.NomSite = "" Then Infos.NomSite = ressource.GetString("Various_MainSite")
                 AfficheInfosCoord("F"c, Infos)
             Catch ex As Exception
-                Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
-                win_erreur0101.ShowDialog()
-                win_erreur0101.Dispose()
+                Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+                FrmErreur.ShowDialog()
+                FrmErreur.Dispose()
             End Try
             FinAttente(False)
         End If
@@ -391,9 +391,9 @@ Partial Public Class FRM_QUOTATION
                 If Infos.NomSite = "" Then Infos.NomSite = ressource.GetString("Various_MainSite")
                 AfficheInfosCoord("L"c, Infos)
             Catch ex As Exception
-                Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
-                win_erreur0101.ShowDialog()
-                win_erreur0101.Dispose()
+                Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingAddressInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Quotation"), FRM_Erreur.MessageErreurIcone.Error)
+                FrmErreur.ShowDialog()
+                FrmErreur.Dispose()
             End Try
             FinAttente(False)
         End If
@@ -423,9 +423,9 @@ Partial Public Class FRM_QUOTATION
                 infosStock = webPN.getInfosQteStock(TblIdPN, CInt(CBX_SITE.SelectedValue))
                 Infos = infosStock.Tables(0)
             Catch ex As Exception
-                Dim win_erreur0101 As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
-                win_erreur0101.ShowDialog()
-                win_erreur0101.Dispose()
+                Dim FrmErreur As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message & ControlChars.Cr & ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
+                FrmErreur.ShowDialog()
+                FrmErreur.Dispose()
                 FinAttente(False)
                 Exit Sub
             End Try
