@@ -495,7 +495,7 @@ Public Class FRM_Generator
                 Case ressource.GetString("Generator_AlphaCounter")
                     ' Compares character codes, so uppercase letters sort before lowercase and "a"
                     ' > "Z".
-                    If FPS_GENERATOR_Sheet1.Cells(cpt, 1).Text <> "" AndAlso FPS_GENERATOR_Sheet1.Cells(cpt, 2).Text <> "" AndAlso Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 1), FarPoint.Win.Spread.Cell).Value) > Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 2), FarPoint.Win.Spread.Cell).Value) Then
+                    If FPS_GENERATOR_Sheet1.Cells(cpt, 1).Text <> "" AndAlso FPS_GENERATOR_Sheet1.Cells(cpt, 2).Text <> "" AndAlso Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 1).Value) > Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 2).Value) Then
                         Erreur = -2
                     End If
                 Case ressource.GetString("Generator_NumericCounter")
