@@ -344,8 +344,7 @@ Partial Public Class FRM_PN
         ' Converts a quantity given against an existing UOM into the new UOM. Example: valeur 2,
         ' coefUOMExistant 10, coefUOMNew 5, BaseValue 1 gives 2 * 10 / (5 * 1) = 4. Because the
         ' arithmetic is in Decimal, a zero coefUOMNew or BaseValue raises a DivideByZeroException.
-        Dim resultat As Decimal = (valeur * coefUOMExistant) / (coefUOMNew * BaseValue)
-        Return resultat
+        Return (valeur * coefUOMExistant) / (coefUOMNew * BaseValue)
     End Function
 
     'Ajouter une UOM

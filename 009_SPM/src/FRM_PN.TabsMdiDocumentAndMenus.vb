@@ -253,9 +253,7 @@ Partial Public Class FRM_PN
     Private Function GetIdLgne(ByVal indexLigne As Integer, ByVal SheetView As FarPoint.Win.Spread.SheetView) As Integer
         Dim DS As DataSet
         DS = SheetView.DataSource
-        Dim col As Integer = CInt(DS.Tables("Details").Rows(indexLigne)("IDLGNE"))
-
-        Return col
+        Return CInt(DS.Tables("Details").Rows(indexLigne)("IDLGNE"))
     End Function
 
     Private Sub CTXMNU_STORE_DETAILS_MODIFYPRICE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_STORE_DETAILS_MODIFYPRICE.Click
