@@ -435,7 +435,7 @@ Partial Public Class FRM_Store
     ''' The contacts tab is filled once per window, and only for a saved store.
     ''' </summary>
     Private Sub TAB_SITE_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TAB_SITE.SelectedIndexChanged
-        If TAB_SITE.SelectedTab Is TAB_CONTACT AndAlso Not TABCONTACTDejaActive AndAlso CType(Store, TalvoVia.Third.CThird).IDTiers <> 0 Then
+        If TAB_SITE.SelectedTab Is TAB_CONTACT AndAlso Not TABCONTACTDejaActive AndAlso Store.IDTiers <> 0 Then
             AfficheInfosContact(False)
             TABCONTACTDejaActive = True
         End If

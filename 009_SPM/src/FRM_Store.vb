@@ -154,7 +154,7 @@ Partial Public Class FRM_Store
             ' Store must already hold a CThird whose IDTiers is set. The call then replaces Store
             ' with the object returned by the service. Only SoapException is caught, and on that
             ' error the method leaves every field unfilled.
-            Store = webStore.getGeneralInfos(CType(Store, TalvoVia.Third.CThird).IDTiers)
+            Store = webStore.getGeneralInfos(Store.IDTiers)
         Catch SoapError
             errfrm = New FRM_Erreur(ressource.GetString("Error_GettingStoreInfo"), _
                                     SoapError.Message + vbCr + SoapError.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
@@ -165,13 +165,13 @@ Partial Public Class FRM_Store
 
         ' Appends to the current caption, so calling this method twice repeats the code and name
         ' in the title.
-        Me.Text = Me.Text & " -- " & CType(Store, TalvoVia.Third.CThird).Code & " - " & CType(Store, TalvoVia.Third.CThird).Nom
+        Me.Text = Me.Text & " -- " & Store.Code & " - " & Store.Nom
 
         'Informations générales
-        TBX_CODE.Text = CType(Store, TalvoVia.Third.CThird).Code
-        TBX_NAME.Text = CType(Store, TalvoVia.Third.CThird).Nom
+        TBX_CODE.Text = Store.Code
+        TBX_NAME.Text = Store.Nom
         TBX_MAIN_WEBSITE.Text = Store.SiteWeb
-        TBX_NOTE.Text = CType(Store, TalvoVia.Third.CThird).Commentaire
+        TBX_NOTE.Text = Store.Commentaire
         CHB_VIRTUALSTORE.Checked = Store.m_VirtualStore
         CHB_EXTRACTION.Checked = Store.m_IncludeILSPartsbaseExtract
         CHB_INVENTORY.Checked = Store.m_IncludeAccountInventory
@@ -179,34 +179,34 @@ Partial Public Class FRM_Store
 
 
         'Devise
-        If CType(Store, TalvoVia.Third.CThird).IDDevise <> 0 Then
+        If Store.IDDevise <> 0 Then
             ' Each item is selected in turn until its value matches IDDevise, so
             ' SelectedIndexChanged fires once per item tried. If no item matches, the last item
             ' stays selected rather than the first. The comparison relies on Option Strict Off to
             ' compare the Object returned by SelectedValue with the ID.
             For Each Element In CBX_CURRENCY.Items
                 CBX_CURRENCY.SelectedItem = Element
-                If CBX_CURRENCY.SelectedValue = CType(Store, TalvoVia.Third.CThird).IDDevise Then
+                If CBX_CURRENCY.SelectedValue = Store.IDDevise Then
                     Exit For
                 End If
             Next
         End If
 
         'Délai de paiement
-        If CType(Store, TalvoVia.Third.CThird).IDDelaisPaiement <> 0 Then
+        If Store.IDDelaisPaiement <> 0 Then
             For Each Element In CBX_DELAY_PAYMENT.Items
                 CBX_DELAY_PAYMENT.SelectedItem = Element
-                If CBX_DELAY_PAYMENT.SelectedValue = CType(Store, TalvoVia.Third.CThird).IDDelaisPaiement Then
+                If CBX_DELAY_PAYMENT.SelectedValue = Store.IDDelaisPaiement Then
                     Exit For
                 End If
             Next
         End If
 
         'TVA
-        If CType(Store, TalvoVia.Third.CThird).IDTVA <> 0 Then
+        If Store.IDTVA <> 0 Then
             For Each Element In CBX_VAT.Items
                 CBX_VAT.SelectedItem = Element
-                If CBX_VAT.SelectedValue = CType(Store, TalvoVia.Third.CThird).IDTVA Then
+                If CBX_VAT.SelectedValue = Store.IDTVA Then
                     Exit For
                 End If
             Next
@@ -257,7 +257,7 @@ Partial Public Class FRM_Store
         Try
             ' If the count fails, TotalResults stays 0 and the counter still shows, with 0 as the
             ' total.
-            TotalResults = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.FPS_CONTACT_STORE, New Integer() {CType(Store, TalvoVia.Third.CThird).IDTiers}, False, False)
+            TotalResults = webCounter.getTotalCounter(TalvoVia.RSCounter.Spread.FPS_CONTACT_STORE, New Integer() {Store.IDTiers}, False, False)
         Catch Ex As Exception
             ErrForm = New FRM_Erreur(ressource.GetString("Error_GettingContactCount"), _
                                      Ex.Message + vbCr + Ex.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
@@ -267,7 +267,7 @@ Partial Public Class FRM_Store
         Try
             ' On failure Contact keeps whatever it held before, so the grid below is rebuilt from
             ' the previous list and not cleared.
-            CType(Store, TalvoVia.Third.CThird).Contact = webStore.getInfosContact(CType(Store, TalvoVia.Third.CThird).IDTiers, "STORE_CONTACT", ListeCFiltres, User.IDUser, DisplayAll)
+            Store.Contact = webStore.getInfosContact(Store.IDTiers, "STORE_CONTACT", ListeCFiltres, User.IDUser, DisplayAll)
         Catch ExError
             ErrForm = New FRM_Erreur(ressource.GetString("Error_GettingContactsList"), _
                                      ExError.Message + vbCr + ExError.StackTrace, ressource.GetString("Title_Store"), FRM_Erreur.MessageErreurIcone.Error)
@@ -276,35 +276,35 @@ Partial Public Class FRM_Store
         End Try
 
         'Affichage
-        If CType(Store, TalvoVia.Third.CThird).Contact IsNot Nothing Then
+        If Store.Contact IsNot Nothing Then
             ' GetUpperBound(0) + 1 is the array length. For example, 5 contacts give an upper
             ' bound of 4 and 5 rows. An empty array gives -1 + 1 = 0 rows, and the loop below does
             ' not run.
-            FPS_CONTACT_Sheet1.RowCount = CType(Store, TalvoVia.Third.CThird).Contact.GetUpperBound(0) + 1
+            FPS_CONTACT_Sheet1.RowCount = Store.Contact.GetUpperBound(0) + 1
             ' The state array is resized to match the contact array and every entry is reset to
             ' Inchange, so any state held for the previous list is dropped on each reload.
-            ReDim EtatsContacts(CType(Store, TalvoVia.Third.CThird).Contact.GetUpperBound(0))
-            For i = 0 To CType(Store, TalvoVia.Third.CThird).Contact.GetUpperBound(0)
+            ReDim EtatsContacts(Store.Contact.GetUpperBound(0))
+            For i = 0 To Store.Contact.GetUpperBound(0)
                 EtatsContacts(i) = Etat.Inchange
                 ' Stores the row's position in the Contact array in the hidden column, so a grid
                 ' row can be traced back to its Contact element even if the grid order changes.
                 FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_INDEX).Value = i
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_LASTNAME).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Nom
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_FIRSTNAME).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Prenom
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_PHONE).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Tel
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_MOBILE).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Portable
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_FAX).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Fax
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_MAIL).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Mail
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_DEFAULT).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Defaut
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_FUNCTION).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Fonction
-                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_DEPARTMENT).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).Departement
-                If CType(Store, TalvoVia.Third.CThird).Contact(i).IDSite <> 0 Then
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_LASTNAME).Value = Store.Contact(i).Nom
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_FIRSTNAME).Value = Store.Contact(i).Prenom
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_PHONE).Value = Store.Contact(i).Tel
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_MOBILE).Value = Store.Contact(i).Portable
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_FAX).Value = Store.Contact(i).Fax
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_MAIL).Value = Store.Contact(i).Mail
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_DEFAULT).Value = Store.Contact(i).Defaut
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_FUNCTION).Value = Store.Contact(i).Fonction
+                FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_DEPARTMENT).Value = Store.Contact(i).Departement
+                If Store.Contact(i).IDSite <> 0 Then
                     ' A contact linked to a site with an empty site name is shown as the main
                     ' site. When IDSite is 0, the site cell is cleared.
-                    If CType(Store, TalvoVia.Third.CThird).Contact(i).NomSite = "" Then
+                    If Store.Contact(i).NomSite = "" Then
                         FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = ressource.GetString("Various_MainSite")
                     Else
-                        FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = CType(Store, TalvoVia.Third.CThird).Contact(i).NomSite
+                        FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = Store.Contact(i).NomSite
                     End If
                 Else
                     FPS_CONTACT_Sheet1.Cells(i, FPS_COL_STORE_CONTACT_SITE).Value = Nothing
