@@ -48,7 +48,7 @@ Partial Public Class FRM_REQUISITION
                         ' alternate's IDPN is read back through the INDEXLIGNE value stored on its
                         ' row in this sheet. For example, IDPN 12, 12, 15 gives ALT 1, ALT 1, ALT
                         ' 2.
-                        If CType(Requisition.Lignes(FPS_REQUISITION_Sheet2.Cells(AddLig_Alt, FPS_COL_REQUISITION_COMMENT_PN_INDEXLIGNE).Value), CLigneCmdClient).IDPN <> FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value Then AddLig_pn += 1
+                        If Requisition.Lignes(FPS_REQUISITION_Sheet2.Cells(AddLig_Alt, FPS_COL_REQUISITION_COMMENT_PN_INDEXLIGNE).Value).IDPN <> FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value Then AddLig_pn += 1
                     End If
                     num_pn = "ALT " & AddLig_pn
                     ' This records the row this line is about to occupy, so the next alternate can
@@ -60,7 +60,7 @@ Partial Public Class FRM_REQUISITION
                     If Not AddLig_Prod = -1 Then
                         ' A base product with the same IDPN as the previous base product keeps its
                         ' number. For example, IDPN 7, 7, 9 gives 1, 1, 2.
-                        If CType(Requisition.Lignes(FPS_REQUISITION_Sheet2.Cells(AddLig_Prod, FPS_COL_REQUISITION_COMMENT_PN_INDEXLIGNE).Value), CLigneCmdClient).IDPN <> FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value Then NumProduit += 1
+                        If Requisition.Lignes(FPS_REQUISITION_Sheet2.Cells(AddLig_Prod, FPS_COL_REQUISITION_COMMENT_PN_INDEXLIGNE).Value).IDPN <> FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value Then NumProduit += 1
                     Else
                         ' The first base product seen starts numbering at 1.
                         NumProduit += 1
@@ -124,11 +124,11 @@ Partial Public Class FRM_REQUISITION
                     If Niveau_Saute Then FPS_REQUISITION_Sheet2.Rows(NewRow).Visible = False
 
                     'ajout des commentaires en dessous
-                    If Not CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires Is Nothing Then
+                    If Not Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires Is Nothing Then
                         ' j runs over the whole Commentaires array. Entries with Rang 0 are
                         ' skipped, so j can jump and may not match the visible comment order.
-                        For j As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires.GetUpperBound(0)
-                            If Not CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires(j).Rang = 0 Then
+                        For j As Integer = 0 To Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires.GetUpperBound(0)
+                            If Not Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires(j).Rang = 0 Then
                                 FPS_REQUISITION_Sheet2.RowCount += 1
                                 ' NewRow is advanced before writing so that each comment lands
                                 ' directly under its part row, or under the previous comment.
@@ -152,8 +152,8 @@ Partial Public Class FRM_REQUISITION
                                 ' INDEXCOM keeps the array position j and RANG keeps the rank.
                                 ' Together they point an edited row back to its comment entry.
                                 FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_INDEXCOM).Value = j
-                                FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_RANG).Value = CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires(j).Rang
-                                FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_PN).Value = AjouteRetourLigne(CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires(j).Valeur)
+                                FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_RANG).Value = Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires(j).Rang
+                                FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_PN).Value = AjouteRetourLigne(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(r, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires(j).Valeur)
                                 If Niveau_Saute Then
                                     FPS_REQUISITION_Sheet2.Rows(NewRow).Visible = False
                                 End If
@@ -218,17 +218,17 @@ Partial Public Class FRM_REQUISITION
 
                         ' ajoute du commentaire produit------------------------------------------------------------------------------------
 
-                        If Not CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires Is Nothing Then
+                        If Not Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires Is Nothing Then
                             ' Each split line's own comments follow directly beneath it, filtered
                             ' on Rang the same way as for single lines.
-                            For j As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires.GetUpperBound(0)
-                                If Not CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires(j).Rang = 0 Then
+                            For j As Integer = 0 To Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires.GetUpperBound(0)
+                                If Not Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires(j).Rang = 0 Then
                                     FPS_REQUISITION_Sheet2.RowCount += 1
                                     NewRow += 1
                                     FPS_REQUISITION_Sheet2.Rows(NewRow).Height = 36
                                     FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_INDEXCOM).Value = j
-                                    FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_RANG).Value = CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires(j).Rang
-                                    FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_PN).Value = AjouteRetourLigne(CType(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Commentaires(j).Valeur)
+                                    FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_RANG).Value = Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires(j).Rang
+                                    FPS_REQUISITION_Sheet2.Cells(NewRow, FPS_COL_REQUISITION_COMMENT_PN_PN).Value = AjouteRetourLigne(Requisition.Lignes(FPS_REQUISITION_Sheet1.Cells(rr, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Commentaires(j).Valeur)
                                     Dim celltext As New FarPoint.Win.Spread.CellType.TextCellType
                                     celltext.MaxLength = 500
                                     celltext.Multiline = True

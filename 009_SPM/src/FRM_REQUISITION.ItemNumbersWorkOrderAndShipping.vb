@@ -75,7 +75,7 @@ Partial Public Class FRM_REQUISITION
             ' si celle ci existe
             If index >= 0 Then
                 Me.EtatsLignes(index) = SPM.Module1.Etat.Change
-                CType(Me.Requisition.Lignes(index), TalvoVia.CLigneCmdClient).m_Item = NrItem.ToString
+                Me.Requisition.Lignes(index).m_Item = NrItem.ToString
             End If
 
             idxspread += 1
@@ -547,12 +547,12 @@ Partial Public Class FRM_REQUISITION
 
                         index = .Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value
 
-                        CType(Requisition.Lignes(index), CLigneCmdClient).m_CasParticulier = type
+                        Requisition.Lignes(index).m_CasParticulier = type
                         ' The origin party is reset and the origin text is rebuilt from the
                         ' special-case type. Both values are mirrored into the sheet cells.
-                        CType(Requisition.Lignes(index), CLigneCmdClient).IDTiersOrigine = 0
+                        Requisition.Lignes(index).IDTiersOrigine = 0
                         UpdateOriginSiCasParticulier(index)
-                        .Cells(j, SAVE_FPS_COL_REQUISITION_PN_ORIGIN).Value = CType(Requisition.Lignes(index), CLigneCmdClient).Origine
+                        .Cells(j, SAVE_FPS_COL_REQUISITION_PN_ORIGIN).Value = Requisition.Lignes(index).Origine
                         .Cells(j, SAVE_FPS_COL_REQUISITION_PN_IDTIERSORIGIN).Value = 0
 
                         EtatsLignes(index) = SPM.Module1.Etat.Change
@@ -571,11 +571,11 @@ Partial Public Class FRM_REQUISITION
 
 
         ' Normal lines keep the origin they already have.
-        If CType(Requisition.Lignes(IndexLigne), CLigneCmdClient).m_CasParticulier = CLigneCmdClient.TypeCasParticulier.Normal Then
+        If Requisition.Lignes(IndexLigne).m_CasParticulier = CLigneCmdClient.TypeCasParticulier.Normal Then
             Exit Sub
         Else
 
-            CType(Requisition.Lignes(IndexLigne), CLigneCmdClient).Origine = GetRessourceCasParticulierFromType(CType(Requisition.Lignes(IndexLigne), CLigneCmdClient).m_CasParticulier)
+            Requisition.Lignes(IndexLigne).Origine = GetRessourceCasParticulierFromType(Requisition.Lignes(IndexLigne).m_CasParticulier)
 
         End If
 

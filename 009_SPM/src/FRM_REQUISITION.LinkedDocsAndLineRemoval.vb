@@ -116,14 +116,14 @@ Partial Public Class FRM_REQUISITION
                         ' RetireLignesTableau shifts the array. For example, deleting Rang 3
                         ' turns Rang 5 into 4 and RangParent 4 into 3. A RangParent equal to 3
                         ' is left unchanged.
-                        If CType(Requisition.Lignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)), CLigneCmdClient).RangParent > _
-                            CType(Requisition.Lignes(IndexLigneRequisition), CLigneCmdClient).Rang Then
+                        If Requisition.Lignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).RangParent > _
+                            Requisition.Lignes(IndexLigneRequisition).Rang Then
                             Requisition.Lignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).RangParent -= 1
                             FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_IDLIGNEPARENT).Value -= 1
                             EtatsLignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)) = Etat.Change
                         End If
-                        If CType(Requisition.Lignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)), CLigneCmdClient).Rang > _
-                            CType(Requisition.Lignes(IndexLigneRequisition), CLigneCmdClient).Rang Then
+                        If Requisition.Lignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).Rang > _
+                            Requisition.Lignes(IndexLigneRequisition).Rang Then
                             Requisition.Lignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).Rang -= 1
                             EtatsLignes(CInt(FPS_REQUISITION.Sheets(i).Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)) = Etat.Change
                         End If
@@ -137,7 +137,7 @@ Partial Public Class FRM_REQUISITION
         ' too.
         RangNouvelleLigne -= 1
 
-        If CType(Requisition.Lignes(IndexLigneRequisition), CLigneCmdClient).m_ID = 0 Then
+        If Requisition.Lignes(IndexLigneRequisition).m_ID = 0 Then
             'On recherche quelle ligne de tableau est associée à cette ligne de commande
             RetireLignesTableau(SheetView, IndexLigneRequisition)
             ' RetireLignesTableau only lowers cells above index, so this row still holds
@@ -145,10 +145,10 @@ Partial Public Class FRM_REQUISITION
             SheetView.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value = -1
 
         Else
-            CType(Requisition.Lignes(IndexLigneRequisition), CLigneCmdClient).IDPN = 0
+            Requisition.Lignes(IndexLigneRequisition).IDPN = 0
             EtatsLignes(IndexLigneRequisition) = Etat.Change
-            If CType(Requisition.Lignes(IndexLigneRequisition), CLigneCmdClient).Commentaires IsNot Nothing Then
-                For i As Integer = 0 To CType(Requisition.Lignes(IndexLigneRequisition), CLigneCmdClient).Commentaires.GetUpperBound(0)
+            If Requisition.Lignes(IndexLigneRequisition).Commentaires IsNot Nothing Then
+                For i As Integer = 0 To Requisition.Lignes(IndexLigneRequisition).Commentaires.GetUpperBound(0)
                     RetireCommentaireTableau(IndexLigneRequisition, i, False)
                 Next
             End If

@@ -316,11 +316,11 @@ Partial Public Class FRM_REQUISITION
             For i As Integer = 0 To lignes.GetUpperBound(0)
                 ' Each line must be a CLigneCmdClient, or this cast throws InvalidCastException.
                 ' The exchange rate date is set to now.
-                CType(lignes(i), TalvoVia.CLigneCmdClient).m_ExchangeRateDate = Date.Now
+                lignes(i).m_ExchangeRateDate = Date.Now
             Next
             For i As Integer = 0 To lignes.GetUpperBound(0)
                 ' New lines follow the requisition's automatic drop-shipment flag.
-                CType(lignes(i), TalvoVia.CLigneCmdClient).DropShipment = CType(Requisition, TalvoVia.CCmdClient).m_flgAUTODS
+                lignes(i).DropShipment = Requisition.m_flgAUTODS
             Next
             If lignes IsNot Nothing Then
                 ' ReDim Preserve keeps existing lines, and it also creates the array when

@@ -179,7 +179,7 @@ Partial Public Class FRM_REQUISITION
 
             frmDelivery.Mode = 2
             frmDelivery.IDExpedition = 0
-            frmDelivery.MdiParent = CType(m_MDI, Form)
+            frmDelivery.MdiParent = m_MDI
             frmDelivery.FenetreParent = m_MDI
             If frmDelivery.open Then
                 Dim numWO As String
@@ -533,7 +533,7 @@ Partial Public Class FRM_REQUISITION
         ' A missing shipping-instruction DataSet counts as unchanged. GetChanges returns Nothing
         ' when the DataSet holds no changes.
         If Requisition.ConsigneExp Is Nothing Then Return False
-        Return Not CType(Requisition.ConsigneExp, DataSet).GetChanges Is Nothing
+        Return Not Requisition.ConsigneExp.GetChanges Is Nothing
     End Function
 
 

@@ -543,7 +543,7 @@ Partial Public Class FRM_REQUISITION
 
                 For i As Integer = 0 To SupprLigneReq.Count - 1
                     'supprime notre ligne
-                    Dim id = CType(Requisition.Lignes(SheetView.Cells(SupprLigneReq(i), SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDPN
+                    Dim id = Requisition.Lignes(SheetView.Cells(SupprLigneReq(i), SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDPN
 
                     Dim LignePrinc As Boolean = LignePrincipale(SupprLigneReq(i), SheetView)
 
@@ -554,7 +554,7 @@ Partial Public Class FRM_REQUISITION
                     ' line is found, so the event is always raised.
                     If Requisition.Lignes IsNot Nothing Then
                         For n As Integer = 0 To Requisition.Lignes.GetUpperBound(0)
-                            If CType(Requisition.Lignes(n), CLigneCmdClient).IDPN = id _
+                            If Requisition.Lignes(n).IDPN = id _
                                 AndAlso LignePrincipale(n) = LignePrinc Then
                                 trouver = True
                                 Exit For

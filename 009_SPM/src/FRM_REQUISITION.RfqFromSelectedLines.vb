@@ -47,50 +47,50 @@ Partial Public Class FRM_REQUISITION
 
 					' The cell in column SAVE_FPS_COL_REQUISITION_PN_INDEX holds the key into
 					' Requisition.Lignes, and every field below is read through that same key.
-					lignesRFQ(lignesRFQ.GetUpperBound(0)).IDPN = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDPN
-					lignesRFQ(lignesRFQ.GetUpperBound(0)).PN = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).PN
-					lignesRFQ(lignesRFQ.GetUpperBound(0)).Description = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Description
-					lignesRFQ(lignesRFQ.GetUpperBound(0)).IDCond = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDCond
+					lignesRFQ(lignesRFQ.GetUpperBound(0)).IDPN = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDPN
+					lignesRFQ(lignesRFQ.GetUpperBound(0)).PN = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).PN
+					lignesRFQ(lignesRFQ.GetUpperBound(0)).Description = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Description
+					lignesRFQ(lignesRFQ.GetUpperBound(0)).IDCond = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDCond
 					' The quotation line's IDUOM comes from IDUOMVente, not from an IDUOM of the
 					' requisition line.
-					lignesRFQ(lignesRFQ.GetUpperBound(0)).IDUOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDUOMVente
+					lignesRFQ(lignesRFQ.GetUpperBound(0)).IDUOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDUOMVente
 
 					' When the source has no UOM array, the target UOM is left as New CLigneRFQ
 					' made it. Otherwise the target array gets the same upper bound, and each
 					' element is a new CUOM filled field by field.
-					If Not CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM Is Nothing Then
-						ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM.GetUpperBound(0))
-						For n As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM.GetUpperBound(0)
+					If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM Is Nothing Then
+						ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM.GetUpperBound(0))
+						For n As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM.GetUpperBound(0)
 							lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n) = New CUOM
-                            lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Divisible = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).Divisible
-							lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).IDUOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).IDUOM
-                            lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).UOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).UOM
-                            lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Valeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).Valeur
+                            lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Divisible = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).Divisible
+							lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).IDUOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).IDUOM
+                            lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).UOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).UOM
+                            lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Valeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).Valeur
                         Next
 					End If
 
 					' Characteristics are rebuilt element by element. Each one gets a new
 					' CCharacteristic, so the quotation line does not hold the requisition line's
 					' characteristic objects.
-					If Not CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques Is Nothing Then
-						ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques.GetUpperBound(0))
-						For m As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques.GetUpperBound(0)
+					If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques Is Nothing Then
+						ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques.GetUpperBound(0))
+						For m As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques.GetUpperBound(0)
 							' The element is reset to its default before its fields are set one by
 							' one.
 							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m) = Nothing
 							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique = New CCharacteristic
-                            lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.IDCaracteristique = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.IDCaracteristique
-							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Caracteristique = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Caracteristique
-							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Liste
-							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Valeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Valeur
+                            lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.IDCaracteristique = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.IDCaracteristique
+							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Caracteristique = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Caracteristique
+							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Liste
+							lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Valeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Valeur
 							' The list of allowed values is copied only when Liste is True. For a
 							' free value characteristic, only Valeur is carried over.
 							If lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste Then
-								ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0))
-								For o As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0)
+								ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0))
+								For o As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0)
 									lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o) = Nothing
-                                    lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur
-									lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle
+                                    lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur
+									lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j + 1, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle
 								Next
 							End If
 						Next
@@ -125,41 +125,41 @@ Partial Public Class FRM_REQUISITION
 
 						lignesRFQ(lignesRFQ.GetUpperBound(0)) = New CLigneRFQ
 
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDPN = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDPN
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).PN = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).PN
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).Description = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Description
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDCond = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDCond
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDUOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDUOMVente
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDPN = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDPN
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).PN = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).PN
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).Description = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Description
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDCond = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDCond
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDUOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDUOMVente
 						' Qte is the quantity of this single split row. The quantities of the
 						' split rows skipped below are not added to it.
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).Qte = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Qte
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).Qte = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Qte
 
-						If Not CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM Is Nothing Then
-							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM.GetUpperBound(0))
-							For n As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM.GetUpperBound(0)
+						If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM Is Nothing Then
+							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM.GetUpperBound(0))
+							For n As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM.GetUpperBound(0)
 								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n) = New CUOM
-                                lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Divisible = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).Divisible
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).IDUOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).IDUOM
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).UOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).UOM
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Valeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).Valeur
+                                lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Divisible = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).Divisible
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).IDUOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).IDUOM
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).UOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).UOM
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Valeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).Valeur
 							Next
 						End If
 
-						If Not CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques Is Nothing Then
-							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques.GetUpperBound(0))
-							For m As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques.GetUpperBound(0)
+						If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques Is Nothing Then
+							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques.GetUpperBound(0))
+							For m As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques.GetUpperBound(0)
 								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m) = Nothing
 								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique = New CCharacteristic
-                                lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.IDCaracteristique = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.IDCaracteristique
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Caracteristique = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Caracteristique
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Liste
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Valeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Valeur
+                                lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.IDCaracteristique = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.IDCaracteristique
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Caracteristique = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Caracteristique
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Liste
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Valeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Valeur
 								If lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste Then
-									ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0))
-									For o As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0)
+									ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0))
+									For o As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0)
 										lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o) = Nothing
-                                        lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur
-										lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle
+                                        lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur
+										lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle
 									Next
 								End If
 							Next
@@ -187,39 +187,39 @@ Partial Public Class FRM_REQUISITION
 
 						lignesRFQ(lignesRFQ.GetUpperBound(0)) = New CLigneRFQ
 
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDPN = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDPN
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).PN = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).PN
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).Description = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Description
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDCond = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDCond
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDUOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).IDUOMVente
-						lignesRFQ(lignesRFQ.GetUpperBound(0)).Qte = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Qte
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDPN = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDPN
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).PN = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).PN
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).Description = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Description
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDCond = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDCond
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).IDUOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDUOMVente
+						lignesRFQ(lignesRFQ.GetUpperBound(0)).Qte = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Qte
 
-						If Not CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM Is Nothing Then
-							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM.GetUpperBound(0))
-							For n As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM.GetUpperBound(0)
+						If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM Is Nothing Then
+							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM.GetUpperBound(0))
+							For n As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM.GetUpperBound(0)
 								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n) = New CUOM
-                                lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Divisible = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).Divisible
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).IDUOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).IDUOM
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).UOM = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).UOM
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Valeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).UOM(n).Valeur
+                                lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Divisible = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).Divisible
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).IDUOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).IDUOM
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).UOM = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).UOM
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).UOM(n).Valeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).UOM(n).Valeur
 							Next
 						End If
 
-						If Not CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques Is Nothing Then
-							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques.GetUpperBound(0))
-							For m As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques.GetUpperBound(0)
+						If Not Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques Is Nothing Then
+							ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques.GetUpperBound(0))
+							For m As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques.GetUpperBound(0)
 								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m) = Nothing
 								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique = New CCharacteristic
-                                lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.IDCaracteristique = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.IDCaracteristique
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Caracteristique = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Caracteristique
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Liste
-								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Valeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Valeur
+                                lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.IDCaracteristique = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.IDCaracteristique
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Caracteristique = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Caracteristique
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Liste
+								lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Valeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Valeur
 								If lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Liste Then
-									ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0))
-									For o As Integer = 0 To CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0)
+									ReDim lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0))
+									For o As Integer = 0 To Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs.GetUpperBound(0)
 										lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o) = Nothing
-                                        lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur
-										lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle = CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle
+                                        lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs(o).IDValeur
+										lignesRFQ(lignesRFQ.GetUpperBound(0)).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(j, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Caracteristiques(m).Caracteristique.Valeurs(o).Libelle
 									Next
 								End If
 							Next

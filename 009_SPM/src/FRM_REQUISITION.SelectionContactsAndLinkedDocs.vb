@@ -66,7 +66,7 @@ Partial Public Class FRM_REQUISITION
         If FPS_REQUISITION.ActiveSheetIndex = 0 And NbLigneCom = 1 Then
             l = CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_IDTIERSORIGIN).Value)
             If l > 0 Then
-                m_OutilsGestionMenuContextOrigin.UpdateMenuContext(CTXMNU_REQUISITION_VIEW_ORIGIN, l, CType(Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)), CLigneCmdClient).PNDuStock)
+                m_OutilsGestionMenuContextOrigin.UpdateMenuContext(CTXMNU_REQUISITION_VIEW_ORIGIN, l, Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).PNDuStock)
             Else
                 CTXMNU_REQUISITION_VIEW_ORIGIN.Enabled = False
                 CTXMNU_REQUISITION_VIEW_ORIGIN.Visible = True
@@ -75,7 +75,7 @@ Partial Public Class FRM_REQUISITION
             ' the line comes from a kit work order, even with no origin tiers ID.
             l = CInt(Me.GetDataIndex(FPS_REQUISITION_Sheet1.ActiveRowIndex))
             If l >= 0 Then
-                If CType(Requisition.Lignes(l), CLigneCmdClient).IDKIT_WorkOrder > 0 Then
+                If Requisition.Lignes(l).IDKIT_WorkOrder > 0 Then
                     CTXMNU_REQUISITION_VIEW_ORIGIN.Enabled = True
                 End If
             End If
@@ -100,7 +100,7 @@ Partial Public Class FRM_REQUISITION
                 Ind = Me.GetIndex(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, FPS_REQUISITION.ActiveSheet)
 
                 'Cas d'une ligne Liées PO ==> Défauts/Manques/Synchro/Comments
-                If Changement = False AndAlso CType(Requisition.Lignes(Ind), CLigneCmdClient).LienLgnPO AndAlso IsLigneFournisseur(Ind) Then
+                If Changement = False AndAlso Requisition.Lignes(Ind).LienLgnPO AndAlso IsLigneFournisseur(Ind) Then
                     IsLigneDeadlinePO = True
                     If IsLigneFournisseurEtDesynchro(Ind) Then
                         IsLigneSynchroPO = True
@@ -137,7 +137,7 @@ Partial Public Class FRM_REQUISITION
                         If CTXMNU_REQUISITION_VIEW_QUOT.Visible = True Then
                             ' A quotation can be viewed only for a row that is not grouped and
                             ' whose line has a non-zero quotation ID.
-                            CTXMNU_REQUISITION_VIEW_QUOT.Enabled = (Not Me.LigneGroupe(FPS_REQUISITION_Sheet1.ActiveRowIndex, FPS_REQUISITION_Sheet1) AndAlso CType(Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION_Sheet1.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)), CLigneCmdClient).IDQuotation <> 0)
+                            CTXMNU_REQUISITION_VIEW_QUOT.Enabled = (Not Me.LigneGroupe(FPS_REQUISITION_Sheet1.ActiveRowIndex, FPS_REQUISITION_Sheet1) AndAlso Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION_Sheet1.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).IDQuotation <> 0)
                         End If
                         ' Unlike its neighbours, this item is forced to disabled even when hidden,
                         ' if the row is grouped.
@@ -247,7 +247,7 @@ Partial Public Class FRM_REQUISITION
                             CTXMNU_REQUISITION_VIEW_PN.Enabled = True
                         End If
                         If CTXMNU_REQUISITION_VIEW_QUOT.Visible = True Then
-                            CTXMNU_REQUISITION_VIEW_QUOT.Enabled = (Not Me.LigneGroupe(FPS_REQUISITION_Sheet1.ActiveRowIndex, FPS_REQUISITION.ActiveSheet) AndAlso CType(Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION_Sheet1.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)), CLigneCmdClient).IDQuotation <> 0)
+                            CTXMNU_REQUISITION_VIEW_QUOT.Enabled = (Not Me.LigneGroupe(FPS_REQUISITION_Sheet1.ActiveRowIndex, FPS_REQUISITION.ActiveSheet) AndAlso Requisition.Lignes(CInt(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION_Sheet1.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value)).IDQuotation <> 0)
                         End If
                         ' In cross-site mode the kit-data item is not touched here. Otherwise it
                         ' follows the kit checkbox of the active row.
@@ -387,7 +387,7 @@ Partial Public Class FRM_REQUISITION
 
         ' This runs last so that it overrides both modes. For a requisition built from a kit work
         ' order, Add is always disabled, whether or not the item is visible.
-        If CType(Me.Requisition, CCmdClient).IDKIT_WorkOrder > 0 Then
+        If Me.Requisition.IDKIT_WorkOrder > 0 Then
             CTXMNU_REQUISITION_ADD.Enabled = False
 
         End If

@@ -34,7 +34,7 @@ Partial Public Class FRM_REQUISITION
 	Private Sub InitDefautLigneReq(ByVal Ligne As Integer)
 		
 		FPS_REQUISITION.ActiveSheet.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_QTY).Value = 1
-		CType(Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value), CLigneCmdClient).Qte = FPS_REQUISITION.ActiveSheet.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_QTY).Value
+		Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).Qte = FPS_REQUISITION.ActiveSheet.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_QTY).Value
 		FPS_REQUISITION.ActiveSheet.Cells(Ligne, SAVE_FPS_COL_REQUISITION_PN_DISCOUNT).Value = 0
 	End Sub
 	''' <summary>

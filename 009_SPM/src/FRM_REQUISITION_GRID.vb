@@ -252,7 +252,7 @@ Partial Public Class FRM_REQUISITION
         SheetView.Cells(indexLigne, SAVE_FPS_COL_REQUISITION_PN_PN).ResetValue()
         SheetView.Cells(indexLigne, SAVE_FPS_COL_REQUISITION_PN_DESCRIPTION).ResetValue()
         ' Drop shipment is only written when the flag is set, otherwise the cell keeps its value.
-        If CType(Me.Requisition, TalvoVia.CCmdClient).m_flgAUTODS = True Then SheetView.Cells(indexLigne, SAVE_FPS_COL_REQUISITION_PN_DROPSHIPMENT).Value = CType(Me.Requisition, TalvoVia.CCmdClient).m_flgAUTODS
+        If Me.Requisition.m_flgAUTODS = True Then SheetView.Cells(indexLigne, SAVE_FPS_COL_REQUISITION_PN_DROPSHIPMENT).Value = Me.Requisition.m_flgAUTODS
 
         SheetView.Cells(indexLigne, SAVE_FPS_COL_REQUISITION_PN_SELECTION).CellType = New FarPoint.Win.Spread.CellType.TextCellType
         SheetView.Cells(indexLigne, SAVE_FPS_COL_REQUISITION_PN_SELECTION).Locked = True
