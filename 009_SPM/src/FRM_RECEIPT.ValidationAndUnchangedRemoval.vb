@@ -74,7 +74,7 @@ Partial Public Class FRM_RECEIPT
                                         If Not ErrorMessage = "" Then ErrorMessage += ", "
                                         ErrorMessage += GetLocalStr("Header_AMDT_Error")
                                         IsFullyValidated = False
-                                    ElseIf CStr(Reception.Lignes(index).AMDT).Length > 3 Then
+                                    ElseIf Reception.Lignes(index).AMDT.Length > 3 Then
                                         If Not ErrorMessage = "" Then ErrorMessage += ", "
                                         ErrorMessage += GetLocalStr("Header_AMDT_Error")
                                         IsFullyValidated = False

@@ -272,7 +272,7 @@ Partial Public Class FRM_SelectPOToComplete
         Dim qteTotaleReappro As Decimal
 
         '1°) Signifie qu'on a aps encore sauvegardé,alors il suffirait de la somme de celles ds la GridView
-        If CType(SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Tag, Object) = Nothing Then
+        If SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Tag = Nothing Then
             For i As Integer = 0 To SheetView.RowCount - 1
                 Try
                     ' = La somme des qte en cours de reappro de la ligne de BC
@@ -282,7 +282,7 @@ Partial Public Class FRM_SelectPOToComplete
             Next
 
             'On change le Tag de la ligne spread Reapprovisionnee Ex=100
-            SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Tag = CType(SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Value, Object) + qteTotaleReappro
+            SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Tag = SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Value + qteTotaleReappro
 
         End If
 
@@ -300,7 +300,7 @@ Partial Public Class FRM_SelectPOToComplete
         ' The remaining quantity is the base in the Tag minus every quantity now in the grid.
         ' Example: Tag 100 and grid lines of 30 and 40 give 30. A result below zero leaves the
         ' cell unchanged and only shows the message.
-        qteTotaleReappro = CType(SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Tag, Object) - qtePOReappro
+        qteTotaleReappro = SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Tag - qtePOReappro
         If qteTotaleReappro >= 0 Then
             SheetView.Parent.Cells(SheetView.ParentRowIndex, 5).Value = qteTotaleReappro
         Else

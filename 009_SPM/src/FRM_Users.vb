@@ -369,7 +369,7 @@ Public Class FRM_Users
         Dim sourcenode As TreeNode
 
         ' Récupère les nodes
-        destinationpoint = CType(Me.TREE_USERS, TreeView).PointToClient(New Point(e.X, e.Y))
+        destinationpoint = Me.TREE_USERS.PointToClient(New Point(e.X, e.Y))
         destinationnode = Me.TREE_USERS.GetNodeAt(destinationpoint)
         sourcenode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
 

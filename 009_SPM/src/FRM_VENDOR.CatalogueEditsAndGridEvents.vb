@@ -90,7 +90,7 @@ Partial Public Class FRM_VENDOR
         Vendor.Catalogue(q).IDDescription = IDDesc
         Vendor.Catalogue(q).Description = Desc
         Vendor.Catalogue(q).PN = LibellePN
-        Vendor.Catalogue(q).IDTiers = DirectCast(Vendor, CThird).IDTiers
+        Vendor.Catalogue(q).IDTiers = Vendor.IDTiers
         Vendor.Catalogue(q).Code = TBX_CODE.Text
         Vendor.Catalogue(q).Nom = TBX_NAME.Text
         Vendor.Catalogue(q).DatePrix = System.DateTime.Now
