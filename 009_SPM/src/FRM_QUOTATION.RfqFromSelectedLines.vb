@@ -224,7 +224,7 @@ Partial Public Class FRM_QUOTATION
         ' The lines are handed over through Lignes before Show, so they are in place when the
         ' new window opens.
         frm = New FRM_RFQ
-        frm.Mode = 2
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDRFQ = 0
         frm.Lignes = lignes
         ' The request window opens as a child of the same MDI parent as this quotation window,

@@ -277,7 +277,7 @@ Partial Public Class FRM_RECEIPT
         Dim newWindow As FRM_PN
         newWindow = New FRM_PN()
         newWindow.IDPN = Me.FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDPN).Value
-        newWindow.Mode = 0
+        newWindow.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         newWindow.MdiParent = MdiParent
         newWindow.FenetreParent = Me
         If newWindow.open Then FenetresEnfants.Add(newWindow)

@@ -138,7 +138,7 @@ Partial Public Class FRM_REQUISITION
 #Region "Menu contextuel des pn"
     Private Sub CTXMNU_REQUISITION_VIEW_PN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_REQUISITION_VIEW_PN.Click, CTXMNU_KIT_VIEW_PN.Click
         Dim fenetre As New FRM_PN()
-        fenetre.Mode = 0
+        fenetre.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         ' The ID is read from the active sheet, so the same handler serves both the PN sheet and
         ' kit sheets.
         fenetre.IDPN = FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_IDPN).Value
@@ -337,7 +337,7 @@ Partial Public Class FRM_REQUISITION
 #Region "Menu contextuel des certifs"
     Private Sub CTXMNU_REQUISITION_VIEW_QUOT_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_REQUISITION_VIEW_QUOT.Click
         Dim newForm As New FRM_QUOTATION
-        newForm.Mode = 0
+        newForm.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         newForm.IDQuotation = Requisition.Lignes(FPS_REQUISITION.ActiveSheet.Cells(FPS_REQUISITION.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_REQUISITION_PN_INDEX).Value).IDQuotation
         newForm.MdiParent = MdiParent
         newForm.open()

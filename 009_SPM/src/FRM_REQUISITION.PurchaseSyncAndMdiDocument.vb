@@ -59,7 +59,7 @@ Partial Public Class FRM_REQUISITION
                     ' A zero id means there is no document of that kind to open.
                     If retour(i).IDRequisition <> 0 Then
                         VarReq = New FRM_REQUISITION
-                        VarReq.Mode = 1
+                        VarReq.Mode = SPM_Core.Module1.ModeOuverture.Modification
                         VarReq.IDRequisition = retour(i).IDRequisition
                         VarReq.SetInterSite = retour(i).InterSite
                         VarReq.MdiParent = Me.MdiParent
@@ -177,7 +177,7 @@ Partial Public Class FRM_REQUISITION
         If Requisition.m_flagWO Then
             frmDelivery = New FRM_DELIVERY
 
-            frmDelivery.Mode = 2
+            frmDelivery.Mode = SPM_Core.Module1.ModeOuverture.Creation
             frmDelivery.IDExpedition = 0
             frmDelivery.MdiParent = m_MDI
             frmDelivery.FenetreParent = m_MDI
@@ -189,7 +189,7 @@ Partial Public Class FRM_REQUISITION
         Else
             frmDelivery = New FRM_DELIVERY
 
-            frmDelivery.Mode = 2
+            frmDelivery.Mode = SPM_Core.Module1.ModeOuverture.Creation
             frmDelivery.IDExpedition = 0
             frmDelivery.MdiParent = Me.MdiParent
             frmDelivery.FenetreParent = Me
@@ -262,7 +262,7 @@ Partial Public Class FRM_REQUISITION
             End If
             ' A requisition window opens only for a positive requisition id.
             If (Retour.IDCmdClient > 0) Then
-                fille.Mode = 1
+                fille.Mode = SPM_Core.Module1.ModeOuverture.Modification
                 fille.IDRequisition = Retour.IDCmdClient
                 fille.MdiParent = frmParent
                 fille.open()

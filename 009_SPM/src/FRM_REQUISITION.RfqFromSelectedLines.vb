@@ -236,7 +236,7 @@ Partial Public Class FRM_REQUISITION
 		' Lines are passed even when the array is Nothing, which happens when nothing was
 		' selected.
 		frmRFQ = New FRM_RFQ
-		frmRFQ.Mode = 2
+		frmRFQ.Mode = SPM_Core.Module1.ModeOuverture.Creation
 		frmRFQ.IDRFQ = 0
 		' Mode, IDRFQ and Lignes are set before Show so they are already in place when the form's
 		' Load event runs.

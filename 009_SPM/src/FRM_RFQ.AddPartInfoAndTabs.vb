@@ -275,7 +275,7 @@ Partial Public Class FRM_RFQ
                 End Try
 
                 MonRFQ.InfosStatut = New CRFQ.SStatut
-                MonRFQ.InfosStatut.IDStatut = 20
+                MonRFQ.InfosStatut.IDStatut = Global.TalvoVia.Statut.RFQ.EnCours
 
                 TabRFQ.GetSetChangementRFQ = True
                 TabRFQ.GetSetInfosRFQ = MonRFQ

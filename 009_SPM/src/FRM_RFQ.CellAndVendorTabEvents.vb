@@ -323,7 +323,7 @@ Partial Public Class FRM_RFQ
     ''' </summary>
     Private Sub PCT_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Frm As New FRM_RFQ
-        Frm.Mode = 2
+        Frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         Frm.IDRFQ = 0
         Frm.MdiParent = MdiParent
         Frm.Show()

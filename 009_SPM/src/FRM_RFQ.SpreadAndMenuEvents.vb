@@ -330,7 +330,7 @@ Partial Public Class FRM_RFQ
         newFRM_PN = New FRM_PN()
         newFRM_PN.IDPN = FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_IDPN).Value
         ' The active row's part id picks the part to show.
-        newFRM_PN.Mode = 0
+        newFRM_PN.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         newFRM_PN.MdiParent = Me.MdiParent
         newFRM_PN.FenetreParent = Me
         If newFRM_PN.open Then

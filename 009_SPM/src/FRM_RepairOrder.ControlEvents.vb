@@ -415,7 +415,7 @@ Partial Public Class FRM_RepairOrder
     Private Sub btn_createDN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_createDN.Click
         If Not showSaveMessage() Then Exit Sub
         Dim newDN As New FRM_DELIVERY
-        newDN.Mode = 2
+        newDN.Mode = SPM_Core.Module1.ModeOuverture.Creation
         newDN.IDExpedition = 0
         newDN.MdiParent = m_MDI
         newDN.FenetreParent = m_MDI
@@ -425,7 +425,7 @@ Partial Public Class FRM_RepairOrder
     Private Sub btn_createRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_createRF.Click
         If Not showSaveMessage() Then Exit Sub
         Dim newRF As New FRM_RECEIPT
-        newRF.Mode = 2
+        newRF.Mode = SPM_Core.Module1.ModeOuverture.Creation
         newRF.IDReception = 0
         newRF.MdiParent = m_MDI
         newRF.FenetreParent = m_MDI

@@ -37,7 +37,7 @@ Partial Public Class FRM_RepairOrder
     ''' or below it stays read-only.
     ''' </summary>
     Private Sub initRefShopField()
-        TBX_CUSTOMER_REF.Enabled = m_ro.CMD.IDSTATUT > 95
+        TBX_CUSTOMER_REF.Enabled = m_ro.CMD.IDSTATUT > Statut.RO.EnAttenteQuotation
 
 
     End Sub
@@ -47,7 +47,7 @@ Partial Public Class FRM_RepairOrder
     ''' when the status id is above 95.
     ''' </summary>
     Private Sub initWarrantyPeriod()
-        Dim bStat As Boolean = m_ro.CMD.IDSTATUT > 95
+        Dim bStat As Boolean = m_ro.CMD.IDSTATUT > Statut.RO.EnAttenteQuotation
         tbx_warranty_month.Enabled = bStat
         tbx_warranty_hours.Enabled = bStat
         tbx_warranty_cycles.Enabled = bStat

@@ -53,7 +53,7 @@ Partial Public Class FRM_RepairReq
 
         ' Demande de mise à jour du type de réparation dans les devis liés si et seulement si 
         ' le document n'est plus au statut "en création".
-        If m_req.CMD.IDSTATUT > 72 Then
+        If m_req.CMD.IDSTATUT > Statut.RRQ.EnAttenteDeCreationRO Then
             ' Linked documents are only updated when the user answers Yes.
             If MessageBox.Show(GetLocalStr("UpdateRepairTypeInRO"), getTitleHeader, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 m_req.updateWorkRequiredInLinkedDoc()
@@ -221,7 +221,7 @@ Partial Public Class FRM_RepairReq
     Private Sub btn_createDN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_createDN.Click
         If Not showSaveMessage() Then Exit Sub
         Dim frm As New FRM_DELIVERY
-        frm.Mode = 2
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDExpedition = 0
         frm.MdiParent = m_MDI
         frm.FenetreParent = m_MDI
@@ -233,7 +233,7 @@ Partial Public Class FRM_RepairReq
     Private Sub btn_createRF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_createRF.Click
         If Not showSaveMessage() Then Exit Sub
         Dim frm As New FRM_RECEIPT
-        frm.Mode = 2
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDReception = 0
         frm.MdiParent = m_MDI
         frm.FenetreParent = m_MDI

@@ -51,7 +51,7 @@ Partial Public Class FRM_RequisitionInfos
     _Frm = New FRM_REQUISITION
     _Frm.IDRequisition = CType(Me.FPS_REQUISITION_Sheet1.Cells(Me.FPS_REQUISITION_Sheet1.ActiveRowIndex, FPS_COL_REQUISITION_REQ_IDREQ).Value, Integer)
     _Frm.MdiParent = Me.MdiParent
-    _Frm.Mode = 0
+    _Frm.Mode = SPM_Core.Module1.ModeOuverture.Consultation
     If _Frm.open() Then Me.FenetresEnfants.Add(_Frm)
   End Sub
 
@@ -125,7 +125,7 @@ Partial Public Class FRM_RequisitionInfos
   Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
     Dim newFRM_PN As New FRM_PN()
     newFRM_PN.IDPN = IDPN
-    newFRM_PN.Mode = 0
+    newFRM_PN.Mode = SPM_Core.Module1.ModeOuverture.Consultation
     newFRM_PN.MdiParent = Me.MdiParent
     If newFRM_PN.open Then
       Me.FenetresEnfants.Add(newFRM_PN)

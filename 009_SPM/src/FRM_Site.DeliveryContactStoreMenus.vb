@@ -367,7 +367,7 @@ Partial Public Class FRM_Site
 
     Private Sub CTXMNU_STORE_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CTXMNU_STORE_VIEW.Click
         Dim f As New FRM_Store
-        f.Mode = 0
+        f.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         f.IDTiers = FPS_STORES_Sheet1.Cells(FPS_STORES_Sheet1.ActiveRowIndex, Constantes.FPS_COL_SITE_STORE_IDSTORE).Value
         f.MdiParent = Me.MdiParent
         f.FenetreParent = Me
@@ -378,7 +378,7 @@ Partial Public Class FRM_Site
         InitErrorProvider()
         If VerifChampsObligatoires() Then
             Dim f As New FRM_Store
-            f.Mode = 1
+            f.Mode = SPM_Core.Module1.ModeOuverture.Modification
             f.IDTiers = FPS_STORES_Sheet1.Cells(FPS_STORES_Sheet1.ActiveRowIndex, Constantes.FPS_COL_SITE_STORE_IDSTORE).Value
 
             f.IndexDepot = FPS_STORES_Sheet1.Cells(FPS_STORES_Sheet1.ActiveRowIndex, Constantes.FPS_COL_SITE_STORE_INDEX).Value
@@ -394,7 +394,7 @@ Partial Public Class FRM_Site
         InitErrorProvider()
         If VerifChampsObligatoires() Then
             Dim f As New FRM_Store
-            f.Mode = 2
+            f.Mode = SPM_Core.Module1.ModeOuverture.Creation
             f.IDTiers = 0
             f.IndexDepot = -1
             f.MdiParent = Me.MdiParent

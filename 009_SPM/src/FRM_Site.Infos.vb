@@ -331,7 +331,7 @@ Partial Public Class FRM_Site
         If frm.DialogResult <> Windows.Forms.DialogResult.Yes Then Exit Sub
         Dim depot As CStore = CType(frm.GetDepot, CStore)
         If depot Is Nothing Then Exit Sub
-        If frm.Mode = 2 OrElse CSite.Depots Is Nothing OrElse frm.IndexDepot < 0 OrElse frm.IndexDepot > CSite.Depots.GetUpperBound(0) Then
+        If frm.Mode = SPM_Core.Module1.ModeOuverture.Creation OrElse CSite.Depots Is Nothing OrElse frm.IndexDepot < 0 OrElse frm.IndexDepot > CSite.Depots.GetUpperBound(0) Then
             AjouterDepot(depot)
         Else
             ModifierDepot(frm.IndexDepot, depot)
