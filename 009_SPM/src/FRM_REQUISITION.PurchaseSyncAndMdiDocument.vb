@@ -641,16 +641,16 @@ Partial Public Class FRM_REQUISITION
 
 
     Private Sub btn_POStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_POStatus.Click
-        Dim dssddc As System.Data.DataSet
+        Dim dsClient As System.Data.DataSet
         Dim frmPOStatus As FRM_POStatus
-        dssddc = webRequisition.getClientFromSelectedReq(Requisition.Numero)
+        dsClient = webRequisition.getClientFromSelectedReq(Requisition.Numero)
         frmPOStatus = New FRM_POStatus()
         frmPOStatus.MdiParent = MdiParent
         frmPOStatus.Show()
 
         ' Only the first row of the first table is read, so the lookup must return at least one
         ' client row. The form is already shown when the client is set.
-        frmPOStatus.setClient(dssddc.Tables(0).Rows(0)("idtiers"), dssddc.Tables(0).Rows(0)("code"), dssddc.Tables(0).Rows(0)("nom"))
+        frmPOStatus.setClient(dsClient.Tables(0).Rows(0)("idtiers"), dsClient.Tables(0).Rows(0)("code"), dsClient.Tables(0).Rows(0)("nom"))
         frmPOStatus.setReq(Requisition.Numero)
 
     End Sub
