@@ -66,8 +66,7 @@ Partial Public Class FRM_RECEIPT
                         Dim ligne As Integer = CInt(FPS_RECEIPT_Sheet1.Cells(j, SAVE_FPS_COL_RECEIPT_INDEX).Value)
                         ' Rows with a negative INDEX have no model line and are skipped.
                         If ligne >= 0 Then
-                            Dim b As Boolean = LignePrincipale(j, FPS_RECEIPT_Sheet1)
-                            If b Then
+                            If LignePrincipale(j, FPS_RECEIPT_Sheet1) Then
                                 If Reception.Lignes(ligne).Rang = ReferenceParent Then
                                     If FPS_RECEIPT_Sheet1.RowHeader.Cells(j, 0).CellType Is Nothing Then
                                         FPS_RECEIPT_Sheet1.RowHeader.Cells(j, 0).CellType = New ButtonCellType

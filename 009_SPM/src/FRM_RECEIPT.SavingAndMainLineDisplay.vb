@@ -226,8 +226,7 @@ Partial Public Class FRM_RECEIPT
             Dim msg As String
             ' Unlike the other error cases, this call has no SOAP handler and leaves DialogResult
             ' unchanged.
-            Dim ds As DataSet = webErrorInfo.GetInfoError(TalvoVia.Mode.magasins, Retour.m_id)
-            t = ds.Tables(0)
+            t = webErrorInfo.GetInfoError(TalvoVia.Mode.magasins, Retour.m_id).Tables(0)
             Debug.Assert(t.Rows.Count = 1)
             sn = t.Rows(0).Item(0)
             msg = ressource.GetString("Error_ReturnToVendorForbidden")

@@ -275,8 +275,7 @@ Partial Public Class FRM_REQUISITION
                 tp.InitialDelay = 1
                 ' 900000 ms keeps the balloon up for 15 minutes.
                 tp.AutoPopDelay = 900000
-                Dim str As String = m_numWO
-                tp.SetToolTip(Me.PCB_INTERSITE, str)
+                tp.SetToolTip(Me.PCB_INTERSITE, m_numWO)
                 AddHandler Me.PCB_INTERSITE.Click, AddressOf showWO
 
             End If

@@ -166,8 +166,7 @@ Public Class FRM_Stat_Reappro
     ''' </summary>
     Private Function getRatio() As Double
         Dim moy As Double = Math.Max(DateDiff(DateInterval.Day, dtp.Value, Date.Now), 1) / 30
-        Dim r As Double = CInt(cbx.SelectedItem) / moy
-        Return r
+        Return CInt(cbx.SelectedItem) / moy
     End Function
 
     Private Sub btn_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_excel.Click

@@ -160,8 +160,7 @@ Partial Public Class FRM_VENDOR
                         l_ListeUOM(l_CountUOM).m_ID = item.UOM(l_CountUOM).IDUOM
                         l_ListeUOM(l_CountUOM).m_Libelle = item.UOM(l_CountUOM).UOM
                     Next
-                    Dim CBC As CSpreadCombo = New CSpreadCombo(l_ListeUOM, -1L)
-                    FPS_PRICELIST_Sheet1.Cells(l_CountCatalogue, FPS_COL_VENDOR_PRICELIST_UOM).CellType = CBC
+                    FPS_PRICELIST_Sheet1.Cells(l_CountCatalogue, FPS_COL_VENDOR_PRICELIST_UOM).CellType = New CSpreadCombo(l_ListeUOM, -1L)
                 End If
                 If Me.Vendor.Catalogue(l_CountCatalogue).IDUOM <> 0 Then
                     FPS_PRICELIST_Sheet1.Cells(l_CountCatalogue, FPS_COL_VENDOR_PRICELIST_UOM).Value = Me.Vendor.Catalogue(l_CountCatalogue).IDUOM
