@@ -138,7 +138,7 @@ Partial Public Class FRM_RECEIPT
                     ' state in the branch below.
                     etatLigneEstAppliquable = EtatsLignes(indexLigneBase) = Module1.Etat.Change
 
-                    Dim idLigne As Integer = CType(FPS_RECEIPT_Sheet1.Cells(CInt(FPS_RECEIPT.ActiveSheet.ActiveRowIndex), SAVE_FPS_COL_RECEIPT_IDLIGNE).Value, Integer)
+                    Dim idLigne As Integer = CType(FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDLIGNE).Value, Integer)
                     Dim numPN As String = Reception.Lignes(indexLigneBase).PN
                     ' A line whose id is already in flagSelAndSave reopens only an existing
                     ' inspection list. Without one, nothing opens.
