@@ -190,7 +190,7 @@ Partial Public Class FRM_VENDOR
 
         'ouverture
 
-        Liste = New FRM_Liste(New FRM_Liste.ListeDistribuePar With {.IDTiers = CType(Vendor, TalvoVia.Third.CThird).IDTiers}, True, _
+        Liste = New FRM_Liste(New FRM_Liste.ListeDistribuePar With {.IDTiers = Vendor.IDTiers}, True, _
                               FarPoint.Win.Spread.OperationMode.ExtendedSelect, True, Nothing, True, -1, True, False, False)
 
         Liste.MdiParent = Me.MdiParent

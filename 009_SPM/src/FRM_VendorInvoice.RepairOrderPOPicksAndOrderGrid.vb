@@ -81,7 +81,7 @@ Partial Public Class FRM_VendorInvoice
                                             ' moves k past it, so k - 1 is that row and the new
                                             ' line gets 5. For a split group, k - 1 is the group's
                                             ' last split row.
-                                            newLignes(j).Rang = CInt(CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(k - 1, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).Rang) + 1 'car rang commence à 1 et aussi nouvelle ligne 
+                                            newLignes(j).Rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(k - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1 'car rang commence à 1 et aussi nouvelle ligne 
                                             ' New lines are always appended to Facture.Lignes, so
                                             ' indices already stored in the sheet's index column
                                             ' stay valid.
@@ -116,7 +116,7 @@ Partial Public Class FRM_VendorInvoice
                             If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
                                 rang = 1
                             Else
-                                rang = CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).Rang + 1
+                                rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
                             End If
 
                             ' Example: if the last sheet row has Rang 7, two unmatched lines get
@@ -190,7 +190,7 @@ Partial Public Class FRM_VendorInvoice
                 'delete
                 If LigneGroupe(w, FPS_INVOICE_Sheet1) = False Then
                     For x As Integer = 0 To selectedRows.Count - 1
-                        If CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(w, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).IDCommande = FPS_ORDERS_Sheet1.Cells(selectedRows(x), FPS_COL_VENDORINVOICE_ORDER_IDORDER).Value Then
+                        If Facture.Lignes(FPS_INVOICE_Sheet1.Cells(w, SAVE_FPS_COL_INVOICE_INDEX).Value).IDCommande = FPS_ORDERS_Sheet1.Cells(selectedRows(x), FPS_COL_VENDORINVOICE_ORDER_IDORDER).Value Then
                             ' Column -1 and column count -1 select the whole row.
                             FPS_INVOICE_Sheet1.AddSelection(w, -1, 1, -1)
                         End If
@@ -278,7 +278,7 @@ Partial Public Class FRM_VendorInvoice
                                                     k += 1
                                                 End If
 
-                                                newLignes(j).Rang = CInt(CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(k - 1, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).Rang) + 1 'car rang commence à 1 et aussi nouvelle ligne 
+                                                newLignes(j).Rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(k - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1 'car rang commence à 1 et aussi nouvelle ligne 
                                                 ReDim Preserve Facture.Lignes(Facture.Lignes.GetUpperBound(0) + 1)
                                                 Facture.Lignes(Facture.Lignes.GetUpperBound(0)) = newLignes(j)
                                                 Dim indiceaAfficher As Integer = Facture.Lignes.GetUpperBound(0)
@@ -302,7 +302,7 @@ Partial Public Class FRM_VendorInvoice
                                 If FPS_INVOICE_Sheet1.RowCount - 1 = -1 Then
                                     rang = 1
                                 Else
-                                    rang = CType(Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value), TalvoVia.CLigneInvoice).Rang + 1
+                                    rang = Facture.Lignes(FPS_INVOICE_Sheet1.Cells(FPS_INVOICE_Sheet1.RowCount - 1, SAVE_FPS_COL_INVOICE_INDEX).Value).Rang + 1
                                 End If
 
 

@@ -289,7 +289,7 @@ Public Class Frm_WorkOrder
     Private Sub loadDN()
         Dim reader As AMS_DBTools.CDatasetBinarySerializer = rs_WorkOrder.getPartsInWorkshop(m_wo.IDDocument)
         Dim dts As New DTS_KIT_DN
-        reader.ReadDataIntoDataSet(CType(dts, DataSet))
+        reader.ReadDataIntoDataSet(dts)
 
         If m_gbPartsInWorkShop Is Nothing Then
             ' The binder is created on first use and reused for every later load.
@@ -301,7 +301,7 @@ Public Class Frm_WorkOrder
     Private Sub loadRF()
         Dim reader As AMS_DBTools.CDatasetBinarySerializer = rs_WorkOrder.getPartsReceivedFromWorkshop(m_wo.IDDocument)
         Dim dts As New DTS_KIT_RF
-        reader.ReadDataIntoDataSet(CType(dts, DataSet))
+        reader.ReadDataIntoDataSet(dts)
 
         If m_gbKitReceived Is Nothing Then
             m_gbKitReceived = New CGridBinderSPM(2081, Grid_KitReceivedFromWorkShop)
@@ -597,7 +597,7 @@ Public Class Frm_WorkOrder
         If ModeOuverture = SPM_Core.Module1.ModeOuverture.CREA Then
             Dim l_liste As FRM_Liste.Liste
             l_liste.TypeListe = FRM_Liste.TypeListe.ListePNKit
-            Dim frmListe As New FRM_Liste(CType(l_liste, Object), True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, CBX_SITE.SelectedValue, True, False, False)
+            Dim frmListe As New FRM_Liste(l_liste, True, FarPoint.Win.Spread.OperationMode.SingleSelect, True, Nothing, True, CBX_SITE.SelectedValue, True, False, False)
             frmListe.MdiParent = MdiParent
             frmListe.FenetreParent = Me
             AddHandler frmListe.BoutonSelectClick, AddressOf FRM_LISTE_PN_Select
@@ -682,7 +682,7 @@ Public Class Frm_WorkOrder
 
         Else
             Dim dts_synthesis As New DTS_KIT_DETAILS
-            rs_WorkOrder.getKitDetailsByIDRef(m_wo.CMD.IDREF).ReadDataIntoDataSet(CType(dts_synthesis, DataSet))
+            rs_WorkOrder.getKitDetailsByIDRef(m_wo.CMD.IDREF).ReadDataIntoDataSet(dts_synthesis)
             If m_gbSynthesis Is Nothing Then
                 m_gbSynthesis = New CGridBinderSPM(2076, Grid_Synthesis)
             End If
@@ -693,7 +693,7 @@ Public Class Frm_WorkOrder
     Private Sub loadDetailsByIdWo()
 
         Dim dts_synthesis As New DTS_KIT_DETAILS
-        rs_WorkOrder.getKitDetailsByWorkOrder(Me.m_wo.IDDocument).ReadDataIntoDataSet(CType(dts_synthesis, DataSet))
+        rs_WorkOrder.getKitDetailsByWorkOrder(Me.m_wo.IDDocument).ReadDataIntoDataSet(dts_synthesis)
         If m_gbSynthesis Is Nothing Then
             m_gbSynthesis = New CGridBinderSPM(2076, Grid_Synthesis)
         End If
@@ -965,7 +965,7 @@ Public Class Frm_WorkOrder
             Module1.DebutAttente()
 
             ' Any failure, including no synthesis grid bound yet, is swallowed, and nothing opens.
-            Dim idref As Integer = CType(CType(m_gbSynthesis.Bind.Current.row, DTS_KIT_DETAILS.TBL_VKIT_DETAILRow), DTS_KIT_DETAILS.TBL_VKIT_DETAILRow).IDREF
+            Dim idref As Integer = CType(m_gbSynthesis.Bind.Current.row, DTS_KIT_DETAILS.TBL_VKIT_DETAILRow).IDREF
 
             Dim doc As FRM_PN = New FRM_PN
             doc.IDPN = idref

@@ -70,7 +70,7 @@ Partial Public Class MDI
                 Params(0) = " LIKE """ + frm_OpenDoc.TextBox_Name.Text + """"
             End If
 
-            numdoc = CStr(frm_OpenDoc.TextBox_Name.Text)
+            numdoc = frm_OpenDoc.TextBox_Name.Text
         Else
             typeDoc = GetDocType(numdoc)
 

@@ -66,7 +66,7 @@ Partial Public Class frm_customerInvoice
             i = Sheet.Cells(idxspread, SAVE_FPS_COL_INVOICE_INDEX).Value
             If Sheet.Cells(idxspread, SAVE_FPS_COL_INVOICE_IDPN).Value = idele And _
                 Sheet.Cells(idxspread, SAVE_FPS_COL_INVOICE_COND).Value <> cond And _
-                LigneGroupe(idxspread, CType(FPS_INVOICE.Sheets, FarPoint.Win.Spread.SheetViewCollection)(0)) Then
+                LigneGroupe(idxspread, FPS_INVOICE.Sheets(0)) Then
                 Return idxspread
             End If
             'Si le produit est différent de celui recherché -> sortie car terminé

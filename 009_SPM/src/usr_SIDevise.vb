@@ -109,7 +109,7 @@ Public Class usr_SIDevise
                 fc = False
             Else
                 m_obj.ConstIDCurrency = CInt(CBX_UOMConstant.SelectedValue)
-                m_obj.ConstCurrency = CStr(CBX_UOMConstant.Text)
+                m_obj.ConstCurrency = CBX_UOMConstant.Text
                 m_obj.ColCurrency = 0
             End If
         End If

@@ -89,7 +89,7 @@ Public Class usr_leadtime
                     If Not Integer.TryParse(arr.Item(i).ToString, int_a_verifier) Then
                         ' Column 0 of the grid holds the PN; apostrophes are doubled so a PN like
                         ' O'B becomes 'O''B' in the filter.
-                        Dim inP() = CType(CType(m_obj.BreakManager.DtsPreview.TBL_Price, DataTable).Select("PN = '" & Convert.ToString(grid.Rows(int_start + i).Cells(0).Value).Replace("'", "''") & "'"), TalvoVia.dts_priceList.TBL_PriceRow())
+                        Dim inP() = CType(m_obj.BreakManager.DtsPreview.TBL_Price.Select("PN = '" & Convert.ToString(grid.Rows(int_start + i).Cells(0).Value).Replace("'", "''") & "'"), TalvoVia.dts_priceList.TBL_PriceRow())
                         ' A non-numeric cell is tolerated only when a preview price row exists for
                         ' that PN and its ISFOUND is false.
                         If inP.Length > 0 Then
