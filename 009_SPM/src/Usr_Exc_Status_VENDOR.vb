@@ -567,7 +567,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
     Public Sub refreshLinkedDoc() Implements IUsr_Status.refreshLinkedDoc
         ' Nothing is refreshed until initBtnViewEO has found the vendor order id.
         If m_idEO > 0 Then
-            m_MDI.ExectuteRequest(m_exc, New CRequestObject(m_idEO, CType(5, CDeleteDoc_Infos.eTypeDocument), eRequestType.refresh, CType(6, CDeleteDoc_Infos.eTypeDocument), m_exc.EXC.CMD.NUMDOC))
+            m_MDI.ExectuteRequest(m_exc, New CRequestObject(m_idEO, CDeleteDoc_Infos.eTypeDocument.EO, eRequestType.refresh, CDeleteDoc_Infos.eTypeDocument.EXCClient, m_exc.EXC.CMD.NUMDOC))
         End If
     End Sub
 
