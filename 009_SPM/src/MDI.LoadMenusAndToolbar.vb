@@ -62,7 +62,7 @@ Partial Public Class MDI
 #Region "Menu Fichier"
 
     Private Sub MDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim sXX As String = m_urlServer
+        Dim urlServer As String = m_urlServer
         ' Fonctions appelées
         initTestCacheLan()
         Me.Text &= " -- " & User.Prenom & " " & User.Nom
@@ -115,7 +115,7 @@ Partial Public Class MDI
         Dim dtDefault As DateTime = rs_ExchangeRateAutoUpdate.getDateOperationnelle()
         Dim datenow As DateTime = Date.Now
         'Le cours BCE n'est pas à jour de la journée
-        If sXX <> "DEV" AndAlso dtDefault.Date < datenow.Date Then
+        If urlServer <> "DEV" AndAlso dtDefault.Date < datenow.Date Then
             MessageBox.Show(GetLocalStr("ECB_NotUpToDate"), "SPM", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
         End If
     End Sub
