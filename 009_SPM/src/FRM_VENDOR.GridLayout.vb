@@ -666,12 +666,12 @@ Partial Public Class FRM_VENDOR
         COLS(FPS_COL_VENDOR_PRICELIST_PRICE_DATE).Locked = False
         ' The minimum order quantity gets another separate zero-decimal instance. It shares
         ' the quantity width but not the cell type.
-        Dim cellTypeMOQVenodr As New NumberCellType
-        cellTypeMOQVenodr.DecimalPlaces = 0
+        Dim cellTypeMOQVendor As New NumberCellType
+        cellTypeMOQVendor.DecimalPlaces = 0
         COLS(FPS_COL_VENDOR_PRICELIST_MOQ).HeaderText = ressource.GetString("Header_MOQ")
         COLS(FPS_COL_VENDOR_PRICELIST_MOQ).Width = FPS_COLWIDTH_QTY
         COLS(FPS_COL_VENDOR_PRICELIST_MOQ).Visible = FPS_COL_VENDOR_PRICELIST_MOQ_VISIBLE
-        COLS(FPS_COL_VENDOR_PRICELIST_MOQ).CellType = cellTypeMOQVenodr
+        COLS(FPS_COL_VENDOR_PRICELIST_MOQ).CellType = cellTypeMOQVendor
 
         COLS(FPS_COL_VENDOR_PRICELIST_MOQ).HAlign = CellHorizontalAlignment.Left
         COLS(FPS_COL_VENDOR_PRICELIST_MOQ).Locked = False
