@@ -52,7 +52,7 @@ Public Class frm_sendMessage
 
     End Sub
 
-    Private Sub frm_admin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frm_sendMessage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         init()
 

@@ -72,7 +72,7 @@ Public Class frm_stat_LeadtimePerformance
 
     End Sub
 
-    Private Sub frm_stat_supplier_delay_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frm_stat_LeadtimePerformance_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         init()
     End Sub
     Public ReadOnly Property isModified() As Boolean

@@ -13,7 +13,7 @@ Public Class usr_PLIUOM
     Private m_chargement As Boolean = False
     Dim m_bind As CBindingSourceNotSortable = New CBindingSourceNotSortable
 
-    Private Sub usr_PNImport_UOM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_PLIUOM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         init_comboUOM()
 
         grid.Visible = False

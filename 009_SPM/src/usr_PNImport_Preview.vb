@@ -24,7 +24,7 @@ Public Class usr_PNImport_Preview
         End Get
     End Property
 
-    Private Sub usr_preview_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub usr_PNImport_Preview_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Column names must match the grid's DataPropertyName values and the filter string, or
         ' cells stay empty and rows are dropped.
         Dim table As New Data.DataTable

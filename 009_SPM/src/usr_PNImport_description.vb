@@ -14,7 +14,7 @@ Public Class usr_PNImport_description
     ''' </summary>
     Private m_chargement As Boolean = False
 
-    Private Sub usr_pn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_PNImport_description_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_obj = CType(m_process.DataObject, CWiz_importObject_PNImport)
     End Sub
 

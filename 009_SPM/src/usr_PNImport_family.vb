@@ -15,7 +15,7 @@ Public Class usr_PNImport_family
     ''' The constant option is checked before m_obj is assigned; only the column option's handler
     ''' reads m_obj.
     ''' </summary>
-    Private Sub usr_leadtime_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub usr_PNImport_family_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         init_comboFamille()
         grid.Visible = False
         LBL.Enabled = False

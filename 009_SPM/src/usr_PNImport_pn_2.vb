@@ -7,7 +7,7 @@ Public Class usr_PNImport_pn_2
     ''' Captures the data object shared by the wizard steps; every other member reads and writes the
     ''' selection through it.
     ''' </summary>
-    Private Sub usr_pn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_PNImport_pn_2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_obj = m_process.DataObject
     End Sub
 

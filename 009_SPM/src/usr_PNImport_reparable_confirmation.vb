@@ -82,7 +82,7 @@ Public Class usr_PNImport_reparable_confirmation
         m_process.MovePrevious(1)
     End Sub
 
-    Private Sub usr_PNImport_rotable_confirmation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub usr_PNImport_reparable_confirmation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
     End Sub
 
     Public Overrides Function AllowNext() As Boolean

@@ -12,7 +12,7 @@ Public Class usr_PNImport_rotable
     Private m_change As Boolean
 
 
-    Private Sub usr_PNImport_reparable_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_PNImport_rotable_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         grid.Visible = False
         LBL.Enabled = False
         LBL.Visible = False

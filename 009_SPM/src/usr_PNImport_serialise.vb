@@ -8,7 +8,7 @@ Public Class usr_PNImport_serialise
     ''' Starts in "no serialized PN" mode; setting the radio button runs its handler, which hides
     ''' the grid and the column label.
     ''' </summary>
-    Private Sub usr_leadtime_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_PNImport_serialise_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         grid.Visible = False
         LBL.Enabled = False
         LBL.Visible = False

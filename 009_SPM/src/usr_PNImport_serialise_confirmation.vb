@@ -73,7 +73,7 @@ Public Class usr_PNImport_serialise_confirmation
         MyBase.EnterFromBack()
         m_process.MovePrevious(1)
     End Sub
-    Private Sub usr_PNImport_rotable_confirmation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_PNImport_serialise_confirmation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -13,7 +13,7 @@ Public Class usr_SIBN
 
 
 #Region " constructor "
-    Private Sub usr_qty_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SIBN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.grid.Visible = False
         LBL.Enabled = False
         LBL.Visible = False

@@ -9,7 +9,7 @@ Public Class usr_SIBin
     ''' the same table. Checking the standby option here runs its CheckedChanged handler, which
     ''' hides the grid.
     ''' </summary>
-    Private Sub usr_PNImport_UOM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SIBin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         grid.Visible = False
         LBL.Enabled = False
         RB_uomConstant.Checked = True

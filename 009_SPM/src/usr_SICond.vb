@@ -13,7 +13,7 @@ Public Class usr_SICond
     Dim m_bind As New CBindingSourceNotSortable
 
 #Region " constructor "
-    Private Sub usr_PNImport_UOM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SICond_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         init_comboUOM()
         Me.grid.Visible = False
         LBL.Enabled = False

@@ -14,7 +14,7 @@ Public Class usr_SIDevise
     Dim m_bind As New CBindingSourceNotSortable
     Dim m_visible As Boolean = True
 
-    Private Sub usr_PNImport_UOM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SIDevise_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         init_comboUOM()
         grid.Visible = False
         Me.LBL.Enabled = False

@@ -7,7 +7,7 @@ Public Class usr_SIIN
     Private m_obj As CWiz_StockImportObject
     Private m_chargement As Boolean = False
     Private m_bind As New CBindingSourceNotSortable
-    Private Sub usr_qty_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub usr_SIIN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.grid.Visible = False
         Me.LBL.Enabled = False
         Me.LBL.Visible = False

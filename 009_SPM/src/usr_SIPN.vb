@@ -7,7 +7,7 @@ Public Class usr_SIPN
     Private m_obj As CWiz_StockImportObject
     Private m_chargement As Boolean = False
 
-    Private Sub usr_pn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SIPN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         m_obj = DirectCast(m_process.DataObject, CWiz_StockImportObject)
         Dim dts As DataSet = m_obj.DtsRaw
         bind.DataSource = dts

@@ -18,7 +18,7 @@ Public Class usr_SIPreview
     ''' <summary>
     ''' The table is built once on Load, and EnterFromNext relies on it being Tables(0).
     ''' </summary>
-    Private Sub usr_preview_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub usr_SIPreview_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim t As New DataTable
         t.Columns.Add("PN")
         t.Columns.Add("PNISFOUND", GetType(Boolean))

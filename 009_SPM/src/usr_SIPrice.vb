@@ -19,7 +19,7 @@ Public Class usr_SIPrice
 
     End Sub
 
-    Private Sub usr_qty_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub usr_SIPrice_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         grid.Visible = False
         LBL.Enabled = False
         LBL.Visible = False

@@ -10,7 +10,7 @@ Public Class usr_SISN
     Private m_chargement As Boolean = False
     Private m_bind As New CBindingSourceNotSortable
 
-    Private Sub usr_qty_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SISN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         grid.Visible = False
         LBL.Enabled = False
         LBL.Visible = False

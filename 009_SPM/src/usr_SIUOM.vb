@@ -19,7 +19,7 @@ Public Class usr_SIUOM
     Dim m_chargement As Boolean = False
     Dim m_bind As New CBindingSourceNotSortable
 
-    Private Sub usr_PNImport_UOM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SIUOM_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         init_comboUOM()
 
