@@ -409,7 +409,7 @@ Public Class CCWO
         frm.SetIDPN = idPn
         frm.SetNumberReq = "3"
         frm.SetInterSite = False
-        frm.Mode = 1
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Modification
         frm.MdiParent = m_frm.MdiParent
         frm.FenetreParent = m_frm
         If frm.open() Then

@@ -131,7 +131,7 @@ Public MustInherit Class CLTPrefGrid
         Dim idPO As Integer
 
         idPO = getIDDoc(btherTh)
-        Dim frm As New FRM_PO(1, idPO)
+        Dim frm As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, idPO)
         frm.MdiParent = m_MDI
         If frm.open() Then
             frm.Show()

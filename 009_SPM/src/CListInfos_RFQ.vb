@@ -155,7 +155,7 @@ Public Class CListInfos_RFQ
             ' entries are skipped.
             For i As Integer = 0 To aIDDocs.GetUpperBound(0) - 1
                 If aIDDocs(i) <> 0 Then
-                    Dim POfrm As FRM_PO = New FRM_PO(1, aIDDocs(i))
+                    Dim POfrm As FRM_PO = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, aIDDocs(i))
                     POfrm.MdiParent = Module1.m_MDI
                     POfrm.open()
                 End If
@@ -163,7 +163,7 @@ Public Class CListInfos_RFQ
             ' Index 2 is handled separately as a requisition ID.
             If aIDDocs(2) <> 0 Then
                 Dim Reqfrm As New FRM_REQUISITION()
-                Reqfrm.Mode = 1
+                Reqfrm.Mode = SPM_Core.Module1.ModeOuverture.Modification
                 Reqfrm.IDRequisition = aIDDocs(2)
                 Reqfrm.MdiParent = Module1.m_MDI
                 Reqfrm.open()

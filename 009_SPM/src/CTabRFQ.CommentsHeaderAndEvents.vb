@@ -761,7 +761,7 @@ Partial Public Class CTabRFQ
     Private Sub CTXMNU_RFQ_VIEW_PN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_RFQ_VIEW_PN.Click, CTXMNU_KIT_VIEW_PN.Click
         Dim newFRM_PN As New FRM_PN()
         newFRM_PN.IDPN = FPS_RFQ.ActiveSheet.Cells(FPS_RFQ.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RFQ_IDPN).Value
-        newFRM_PN.Mode = 0
+        newFRM_PN.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         newFRM_PN.MdiParent = m_MDI
         newFRM_PN.open()
     End Sub

@@ -59,7 +59,7 @@ Partial Public Class FRM_CUSTOMER
             CoordDuplicate.Etat = coord.Etat
             CoordDuplicate.ZC = coord.ZC
             CoordDuplicate.Type = "F"
-            Dim frm_Address As New FRM_Address(2, CoordDuplicate, -1, Customer.Code + " - " + Customer.Nom, True)
+            Dim frm_Address As New FRM_Address(SPM_Core.Module1.ModeOuverture.Creation, CoordDuplicate, -1, Customer.Code + " - " + Customer.Nom, True)
             frm_Address.MdiParent = Me.MdiParent
             frm_Address.FenetreParent = Me 'j'ajoute une référence à la fenetre dans ce dossier pour ajouter l'adresse au client si modifiée ou créée 
             AddHandler frm_Address.Closing, AddressOf FRM_ADDRESS_Closing
@@ -101,7 +101,7 @@ Partial Public Class FRM_CUSTOMER
             CoordDuplicate.Etat = coord.Etat
             CoordDuplicate.ZC = coord.ZC
             CoordDuplicate.Type = "L"
-            Dim frm_Address As New FRM_Address(2, CoordDuplicate, -1, Customer.Code + " - " + Customer.Nom, True)
+            Dim frm_Address As New FRM_Address(SPM_Core.Module1.ModeOuverture.Creation, CoordDuplicate, -1, Customer.Code + " - " + Customer.Nom, True)
             frm_Address.MdiParent = Me.MdiParent
             frm_Address.FenetreParent = Me 'j'ajoute une référence à la fenetre dans ce dossier pour ajouter l'adresse au client si modifiée ou créée 
             AddHandler frm_Address.Closing, AddressOf FRM_ADDRESS_Closing

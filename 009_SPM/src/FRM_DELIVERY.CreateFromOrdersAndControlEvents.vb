@@ -548,7 +548,7 @@ Partial Public Class FRM_DELIVERY
     Private Sub CTXMNU_DELIVERY_VIEW_PN_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CTXMNU_DELIVERY_VIEW_PN.Click
         Dim newWindow As New FRM_PN()
         newWindow.IDPN = Me.FPS_DELIVERY_Sheet1.Cells(FPS_DELIVERY_Sheet1.ActiveRowIndex, SAVE_FPS_COL_DELIVERY_IDPN).Value
-        newWindow.Mode = 0
+        newWindow.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         newWindow.MdiParent = MdiParent
         newWindow.FenetreParent = Me
         If newWindow.open Then FenetresEnfants.Add(newWindow)

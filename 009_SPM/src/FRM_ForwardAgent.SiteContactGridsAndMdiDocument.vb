@@ -425,7 +425,7 @@ Partial Public Class FRM_ForwardAgent
 
 	Private Sub PCT_NEW_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 		Dim FRM_ForwardAgent As FRM_ForwardAgent = New FRM_ForwardAgent
-		FRM_ForwardAgent.Mode = 2
+		FRM_ForwardAgent.Mode = SPM_Core.Module1.ModeOuverture.Creation
 		' An IDTiers of 0 opens an agent that has not been saved yet, as elsewhere in this form.
 		FRM_ForwardAgent.IDTiers = 0
 		FRM_ForwardAgent.MdiParent = Me.MdiParent

@@ -750,7 +750,7 @@ Partial Public Class FRM_ForwardAgent
         ' The index column picks the address in ForwardAgent.Coordonnees and is also passed on as
         ' its index. No Closing handler is attached, so nothing from this window is written back.
         ' The window is tracked only when open returns True.
-        Dim FRM As New FRM_Address(0, Me.ForwardAgent.Coordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(FPS_SITE_ADDRESS_Sheet1.ActiveRowIndex, FPS_COL_FORWARDAGENT_SITE_INDEX).Value), FPS_SITE_ADDRESS_Sheet1.Cells(FPS_SITE_ADDRESS_Sheet1.ActiveRowIndex, FPS_COL_FORWARDAGENT_SITE_INDEX).Value, TBX_CODE.Text & " - " & TBX_NAME.Text)
+        Dim FRM As New FRM_Address(SPM_Core.Module1.ModeOuverture.Consultation, Me.ForwardAgent.Coordonnees(FPS_SITE_ADDRESS_Sheet1.Cells(FPS_SITE_ADDRESS_Sheet1.ActiveRowIndex, FPS_COL_FORWARDAGENT_SITE_INDEX).Value), FPS_SITE_ADDRESS_Sheet1.Cells(FPS_SITE_ADDRESS_Sheet1.ActiveRowIndex, FPS_COL_FORWARDAGENT_SITE_INDEX).Value, TBX_CODE.Text & " - " & TBX_NAME.Text)
         FRM.MdiParent = Me.MdiParent
         FRM.FenetreParent = Me
         If FRM.open Then

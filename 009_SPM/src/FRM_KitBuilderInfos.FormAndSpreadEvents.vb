@@ -13,7 +13,7 @@ Partial Public Class FRM_KitBuilderInfos
 
         ' The requisition shares this window's MDI parent, so it opens as a sibling window.
         Form_KitInfo.MdiParent = Me.MdiParent
-        Form_KitInfo.Mode = 0
+        Form_KitInfo.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         If (Form_KitInfo.open() = True) Then
             ' The window is added to the child list only when open() returns True, so a failed
             ' open leaves nothing tracked.

@@ -93,7 +93,7 @@ Partial Public Class FRM_Liste
             ' requisition. A slot holding 0 means nothing was created there.
             For i = 0 To Retour.GetUpperBound(0) - 1
                 If Retour(i) <> 0 Then
-                    frmEdit = New FRM_PO(1, Retour(i))
+                    frmEdit = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, Retour(i))
                     frmEdit.MdiParent = MdiParent
                     AddHandler frmEdit.Closing, AddressOf FRM_Closing
                     frmEdit.open()
@@ -102,7 +102,7 @@ Partial Public Class FRM_Liste
 
             If Retour(2) <> 0 Then
                 Requisition = New FRM_REQUISITION
-                Requisition.Mode = 1
+                Requisition.Mode = SPM_Core.Module1.ModeOuverture.Modification
                 Requisition.IDRequisition = Retour(2)
                 Requisition.MdiParent = MdiParent
                 AddHandler Requisition.Closing, AddressOf FRM_Closing

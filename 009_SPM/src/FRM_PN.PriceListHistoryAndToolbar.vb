@@ -258,7 +258,7 @@ Partial Public Class FRM_PN
         ' IDIO is read as the delivery id here. The same column is read as a receipt id or an item
         ' id by the other handlers.
         FRM.IDExpedition = Row.IDIO
-        FRM.Mode = 1
+        FRM.Mode = SPM_Core.Module1.ModeOuverture.Modification
         FRM.MdiParent = MdiParent
         FRM.open()
 
@@ -288,7 +288,7 @@ Partial Public Class FRM_PN
 
         Dim FRM As New FRM_RECEIPT
         FRM.IDReception = Row.IDIO
-        FRM.Mode = 1
+        FRM.Mode = SPM_Core.Module1.ModeOuverture.Modification
         FRM.MdiParent = MdiParent
         FRM.open()
 
@@ -379,7 +379,7 @@ Partial Public Class FRM_PN
         ' Opens a separate FRM_PN with Mode 2 and IDPN 0. This form and its pending changes stay
         ' open.
         Dim FRM As New FRM_PN
-        FRM.Mode = 2
+        FRM.Mode = SPM_Core.Module1.ModeOuverture.Creation
         FRM.IDPN = 0
         FRM.MdiParent = MdiParent
         FRM.Show()

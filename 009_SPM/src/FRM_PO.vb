@@ -219,7 +219,7 @@ Public Class FRM_PO
         If Not TAB_PO Is Nothing AndAlso Not TAB_PO.FenetreParent.IDNewPO Is Nothing Then
             For j As Integer = 0 To TAB_PO.FenetreParent.IDNewPO.GetUpperBound(0)
                 '11/08/2008 - Ouverture des form enfant de la nouvelle PO qui vient dtre créée automatiquement par le programme
-                Dim fen As FRM_PO = New FRM_PO(1, TAB_PO.FenetreParent.IDNewPO(j))
+                Dim fen As FRM_PO = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, TAB_PO.FenetreParent.IDNewPO(j))
                 fen.IDPO = TAB_PO.FenetreParent.IDNewPO(j)
                 fen.MdiParent = MdiParent
                 fen.FenetreParent = Me

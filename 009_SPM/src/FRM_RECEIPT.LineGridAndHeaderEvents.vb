@@ -150,9 +150,9 @@ Partial Public Class FRM_RECEIPT
                             ' An empty discrepancy cell opens the list in mode 0, a filled one in
                             ' mode 1.
                             If FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_DISCREPANCY).Value = "" Then
-                                FormInspectionList.Mode = 0
+                                FormInspectionList.Mode = SPM_Core.Module1.ModeOuverture.Consultation
                             Else
-                                FormInspectionList.Mode = 1
+                                FormInspectionList.Mode = SPM_Core.Module1.ModeOuverture.Modification
                             End If
                             FormInspectionList.MdiParent = MdiParent
                             FormInspectionList.FenetreParent = Me

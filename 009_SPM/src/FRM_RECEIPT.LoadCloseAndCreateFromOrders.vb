@@ -246,7 +246,7 @@ Partial Public Class FRM_RECEIPT
         ' With no linked purchase order, the list of orders awaiting receipt is opened in
         ' selection mode, and FRM_LISTE_PO_Closing handles the pick.
         If Reception.IDCmdFournisseur > 0 Then
-            Dim frmCmd As New FRM_PO(1, Reception.IDCmdFournisseur)
+            Dim frmCmd As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, Reception.IDCmdFournisseur)
 
             frmCmd.MdiParent = Module1.m_MDI
 

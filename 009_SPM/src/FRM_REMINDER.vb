@@ -480,7 +480,7 @@ Public Class FRM_REMINDER
         Try
             id = CType(CType(m_gb.Bind.Current, Data.DataRowView).Row, TBL_REMINDERRow).idcmdfour
 
-            frmPO = New FRM_PO(1, id)
+            frmPO = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, id)
             frmPO.MdiParent = m_MDI
 
             If frmPO.open() Then

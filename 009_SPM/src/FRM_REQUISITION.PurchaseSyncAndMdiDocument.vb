@@ -66,7 +66,7 @@ Partial Public Class FRM_REQUISITION
                         VarReq.open()
                     End If
                     If retour(i).IDPO <> 0 Then
-                        VarPO = New FRM_PO(1, retour(i).IDPO)
+                        VarPO = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, retour(i).IDPO)
                         VarPO.MdiParent = Me.MdiParent
                         VarPO.open()
                     End If

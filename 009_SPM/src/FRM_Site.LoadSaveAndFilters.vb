@@ -171,7 +171,7 @@ Partial Public Class FRM_Site
             NewCoordInv.ZC = Temp.ZC
             NewCoordInv.Type = "F"
             Dim FENADR As FRM_Address
-            FENADR = New FRM_Address(2, NewCoordInv, -1, CSite.Code & " - " & CSite.Nom, True)
+            FENADR = New FRM_Address(SPM_Core.Module1.ModeOuverture.Creation, NewCoordInv, -1, CSite.Code & " - " & CSite.Nom, True)
 
             FENADR.MdiParent = Me.MdiParent
             FENADR.FenetreParent = Me
@@ -221,7 +221,7 @@ Partial Public Class FRM_Site
             NewCoordInv.ZC = Temp.ZC
             NewCoordInv.Type = "L"
             Dim FENADR As FRM_Address
-            FENADR = New FRM_Address(2, NewCoordInv, -1, CSite.Code & " - " & CSite.Nom, True)
+            FENADR = New FRM_Address(SPM_Core.Module1.ModeOuverture.Creation, NewCoordInv, -1, CSite.Code & " - " & CSite.Nom, True)
 
             FENADR.MdiParent = Me.MdiParent
             FENADR.FenetreParent = Me

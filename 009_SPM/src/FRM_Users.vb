@@ -614,7 +614,7 @@ Public Class FRM_Users
         Dim usermodifutilisateur As FRM_User
         DebutAttente()
         Try
-            usermodifutilisateur = New FRM_User(0, -1)
+            usermodifutilisateur = New FRM_User(SPM_Core.Module1.ModeOuverture.Consultation, -1)
             usermodifutilisateur.MdiParent = Me.MdiParent
 
             'Appelle du webservice pour obtenir les infos de l'utilisateur
@@ -667,7 +667,7 @@ Public Class FRM_Users
             End If
 
             'On passe en paramètre l'ID du groupe choisi
-            FenetreUser = New FRM_User(2, IDGroupe)
+            FenetreUser = New FRM_User(SPM_Core.Module1.ModeOuverture.Creation, IDGroupe)
             FenetreUser.MdiParent = Me.MdiParent
             AddHandler FenetreUser.Closing, AddressOf FRM_USER_Closing
             FenetreUser.Show()
@@ -768,7 +768,7 @@ Public Class FRM_Users
         Else 'Si c'est un utilisateur qui est sélectionner
 
             Try
-                FenetreUser = New FRM_User(1, -1)
+                FenetreUser = New FRM_User(SPM_Core.Module1.ModeOuverture.Modification, -1)
                 FenetreUser.MdiParent = Me.MdiParent
 
                 'Appelle du webservice pour obtenir les infos de l'utilisateur

@@ -769,7 +769,7 @@ Partial Public Class FRM_VENDOR
         If FPS_PRICELIST_Sheet1.ActiveRowIndex < 0 Then Exit Sub
         Dim frm As New FRM_PN
         frm.IDPN = Vendor.Catalogue(CInt(FPS_PRICELIST_Sheet1.Cells(FPS_PRICELIST_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_PRICELIST_INDEX).Value)).IDRef
-        frm.Mode = 0
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         frm.MdiParent = MdiParent
         frm.FenetreParent = Me
         If frm.open Then FenetresEnfants.Add(frm)

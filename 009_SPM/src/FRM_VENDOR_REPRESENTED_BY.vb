@@ -256,7 +256,7 @@ Partial Public Class FRM_VENDOR
         Dim Detail As New FRM_RFQ
         Detail.IDRFQ = Me.FPS_RFQ_Sheet1.Cells(Me.FPS_RFQ_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_RFQ_IDRFQ).Value
         Detail.MdiParent = Me.MdiParent
-        Detail.Mode = 0
+        Detail.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         Detail.open()
     End Sub
 
@@ -268,7 +268,7 @@ Partial Public Class FRM_VENDOR
         Dim Detail As New FRM_RFQ
         Detail.IDRFQ = Me.FPS_RFQ_Sheet1.Cells(Me.FPS_RFQ_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_RFQ_IDRFQ).Value
         Detail.MdiParent = Me.MdiParent
-        Detail.Mode = 1
+        Detail.Mode = SPM_Core.Module1.ModeOuverture.Modification
         Detail.open()
     End Sub
 
@@ -310,7 +310,7 @@ Partial Public Class FRM_VENDOR
     ''' </summary>
     Private Sub CTXMNU_PO_MODIFYPO_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Detail As FRM_PO
-        Detail = New FRM_PO(1, Me.FPS_PO_Sheet1.Cells(Me.FPS_PO_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_PO_IDPO).Value)
+        Detail = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, Me.FPS_PO_Sheet1.Cells(Me.FPS_PO_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_PO_IDPO).Value)
         Detail.MdiParent = Me.MdiParent
         Detail.open()
 
@@ -347,7 +347,7 @@ Partial Public Class FRM_VENDOR
         Dim Detail As New FRM_VendorInvoice
         Detail.IDFacture = Me.FPS_INVOICE_Sheet1.Cells(Me.FPS_INVOICE_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_INVOICE_IDINVOICE).Value()
         Detail.MdiParent = Me.MdiParent
-        Detail.Mode = 0
+        Detail.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         Detail.open()
     End Sub
 
@@ -358,7 +358,7 @@ Partial Public Class FRM_VENDOR
         Dim Detail As New FRM_VendorInvoice
         Detail.IDFacture = Me.FPS_INVOICE_Sheet1.Cells(Me.FPS_INVOICE_Sheet1.ActiveRowIndex, FPS_COL_VENDOR_INVOICE_IDINVOICE).Value()
         Detail.MdiParent = Me.MdiParent
-        Detail.Mode = 1
+        Detail.Mode = SPM_Core.Module1.ModeOuverture.Modification
         Detail.open()
     End Sub
 
@@ -395,7 +395,7 @@ Partial Public Class FRM_VENDOR
 
         Dim Fenetre As New FRM_VENDOR
 
-        Fenetre.Mode = 2
+        Fenetre.Mode = SPM_Core.Module1.ModeOuverture.Creation
         Fenetre.IDTiers = 0
         Fenetre.MdiParent = Me.MdiParent
         Fenetre.Show()

@@ -232,7 +232,7 @@ Partial Public Class FRM_VendorInvoice
 
     Private Sub PCT_NEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim NEW_FRM_VendorInvoice As New FRM_VendorInvoice
-        NEW_FRM_VendorInvoice.Mode = 2
+        NEW_FRM_VendorInvoice.Mode = SPM_Core.Module1.ModeOuverture.Creation
         NEW_FRM_VendorInvoice.IDFacture = 0
         NEW_FRM_VendorInvoice.MdiParent = Me.MdiParent
         NEW_FRM_VendorInvoice.Show()

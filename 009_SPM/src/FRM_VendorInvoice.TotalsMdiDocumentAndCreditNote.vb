@@ -368,14 +368,14 @@ Partial Public Class FRM_VendorInvoice
 
         ElseIf m_flagCN = False And Facture.m_idCNParent > 0 Then
             Dim form As New FRM_VendorInvoice(True)
-            form.Mode = 0
+            form.Mode = SPM_Core.Module1.ModeOuverture.Consultation
             form.IDFacture = Facture.m_idCNParent
             form.MdiParent = Me.MdiParent
             form.open()
 
         ElseIf m_flagCN = True And Facture.m_idFactureParent > 0 Then
             Dim form As New FRM_VendorInvoice()
-            form.Mode = 0
+            form.Mode = SPM_Core.Module1.ModeOuverture.Consultation
             form.IDFacture = Facture.m_idFactureParent
             form.MdiParent = Me.MdiParent
             form.open()

@@ -99,7 +99,7 @@ Public Class Frm_discrepancyManager
         If w.open() Then w.Show()
     End Sub
     Private Sub viewPO(ByVal id As Integer)
-        Dim w As New FRM_PO(1, id)
+        Dim w As New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, id)
         w.MdiParent = m_MDI
         If w.open() Then w.Show()
     End Sub

@@ -379,7 +379,7 @@ Public Class Usr_Exc_Status_STOCK
         If Not m_exc.showSaveMessage() Then Exit Sub
 
         Dim frm As FRM_DELIVERY = New FRM_DELIVERY
-        frm.Mode = 2
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDExpedition = 0
         frm.MdiParent = m_MDI
         frm.FenetreParent = m_MDI
@@ -393,7 +393,7 @@ Public Class Usr_Exc_Status_STOCK
         If Not m_exc.showSaveMessage() Then Exit Sub
 
         Dim frm As FRM_RECEIPT = New FRM_RECEIPT
-        frm.Mode = 2
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDReception = 0
         frm.MdiParent = m_MDI
         frm.FenetreParent = m_MDI

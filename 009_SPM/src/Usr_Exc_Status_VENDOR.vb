@@ -496,7 +496,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
             Exit Sub
         End If
         frm = New FRM_RECEIPT
-        frm.Mode = 2
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Creation
         frm.IDReception = 0
         frm.MdiParent = m_MDI
         frm.FenetreParent = m_MDI

@@ -130,7 +130,7 @@ Partial Public Class frm_customerInvoice
     Private Sub CTXMNU_INVOICE_VIEW_PN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_INVOICE_VIEW_PN.Click
         Dim ofrmPN As New FRM_PN()
         ofrmPN.IDPN = CInt(FPS_INVOICE.ActiveSheet.Cells(FPS_INVOICE.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_INVOICE_IDPN).Value)
-        ofrmPN.Mode = 0
+        ofrmPN.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         ofrmPN.MdiParent = Me.MdiParent
         ofrmPN.FenetreParent = Me
         If ofrmPN.open() Then FenetresEnfants.Add(ofrmPN)

@@ -19,7 +19,7 @@ Public Class usr_SIEnd
         rs_PN.createBinNumber_StockImport(m_obj.Result, m_obj.IDStore, m_obj.BinUpdateMode, User.IDUser)
 
         Dim f As New FRM_RECEIPT
-        f.Mode = 2
+        f.Mode = SPM_Core.Module1.ModeOuverture.Creation
         f.IDReception = 0
 
         f.MdiParent = m_MDI
