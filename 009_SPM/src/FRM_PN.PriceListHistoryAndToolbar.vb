@@ -364,13 +364,13 @@ Partial Public Class FRM_PN
     Private Sub PCT_VIEW_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The view handler sets 0 and the modify handler sets 1, each before the menus and mode
         ' are rebuilt.
-        ModeOuverture = 0
+        ModeOuverture = SPM_Core.Module1.ModeOuverture.Consultation
         InitMenus()
         InitModeOuverture()
     End Sub
     '-------------------------------------------------------------------------------------------
     Private Sub PCT_MODIFY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ModeOuverture = 1
+        ModeOuverture = SPM_Core.Module1.ModeOuverture.Modification
         InitMenus()
         InitModeOuverture()
     End Sub

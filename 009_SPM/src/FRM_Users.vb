@@ -143,7 +143,7 @@ Public Class FRM_Users
             Dim UtilisateurModifie As CUser = MODIF_USER.GetSetUtilisateur
 
             Select Case MODIF_USER.GetModeOuverture
-                Case 2 'Mode d'ouverture ajout
+                Case SPM_Core.Module1.ModeOuverture.Creation 'Mode d'ouverture ajout
 
                     Try
                         ' The server returns the new ID, or -1 or -2 as above.
@@ -195,7 +195,7 @@ Public Class FRM_Users
                         e.Cancel = True
                     End Try
 
-                Case 1 'Mode d'ouverture modification
+                Case SPM_Core.Module1.ModeOuverture.Modification 'Mode d'ouverture modification
 
                     Try
                         Dim retour As Integer = webUser.modify(UtilisateurModifie, User.IDUser)

@@ -19,7 +19,7 @@ Public Class USR_General
         m_frmReq = frmReq
         bind()
 
-        If Not (frmReq.ModeOuverture = 2) Then
+        If Not (frmReq.ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation) Then
 
             'systemOUT:Initialisation des diffèrents champs texts tiers num et noms.
             TextBoxTiers1.initIdTiers(m_req.CMD.IDCLIENT)
@@ -40,7 +40,7 @@ Public Class USR_General
 
         setBanetteStr()
         InitDocNumber()
-        If m_frmReq.ModeOuverture = 2 Then
+        If m_frmReq.ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
             TBX_USER.Text = User.Prenom & " " & User.Nom
         Else
             TBX_USER.Text = m_req.CMD.USER_DOC
@@ -145,7 +145,7 @@ Public Class USR_General
     ''' </summary>
     Private Sub CBX_SITE_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBX_SITE.SelectedValueChanged
         If Not m_req Is Nothing Then
-            If Not m_frmReq.ModeOuverture = 2 Then
+            If Not m_frmReq.ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
                 Exit Sub
             End If
             ' Skipped while the document is loading, and when no format has been assigned yet.
@@ -169,7 +169,7 @@ Public Class USR_General
         If m_frmReq.Disposing Then
             Exit Sub
         End If
-        If m_frmReq.ModeOuverture = 2 Then
+        If m_frmReq.ModeOuverture = SPM_Core.Module1.ModeOuverture.Creation Then
             If Not m_req.CMD.IsIDFORMATNull Then
                 webDocType.tryToAnnuleResa(m_req.CMD.IDFORMAT, TBX_NUMBER.Text, 0)
             End If
