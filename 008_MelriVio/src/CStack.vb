@@ -30,9 +30,9 @@ Public Class CStack(Of T)
         ' With capacity 10, the eleventh Push leaves 10 items, the first one pushed being
         ' removed.
         If m_list.Count > m_capacity Then
-            Dim obj2 = m_list(0)
+            Dim oldest = m_list(0)
             m_list.RemoveAt(0)
-            RaiseEvent DeleteFirst(obj2)
+            RaiseEvent DeleteFirst(oldest)
         End If
     End Sub
 
@@ -47,8 +47,7 @@ Public Class CStack(Of T)
     Public Function Peek() As T
         ' The top is the last list entry; Peek and Pop need Count above zero or the index is
         ' out of range.
-        Dim obj = m_list(m_list.Count - 1)
-        Return obj
+        Return m_list(m_list.Count - 1)
     End Function
 
     ''' <summary>Efface toute la pile</summary>

@@ -75,25 +75,25 @@ Public Class FRM_Generator
 
             BTN_ADD.Enabled = False
             LSB_RESULTAT.Items.Clear()
-            For nscn As Integer = 0 To FPS_GENERATOR_Sheet1.RowCount - 1
-                Select Case FPS_GENERATOR_Sheet1.Cells(nscn, 0).Value
+            For cpt As Integer = 0 To FPS_GENERATOR_Sheet1.RowCount - 1
+                Select Case FPS_GENERATOR_Sheet1.Cells(cpt, 0).Value
                     Case ressource.GetString("Generator_AlphaCounter")
                         ' Range by character code, e.g. "A".."Z" gives 26.
-                        NB_ValeursPossibles = CLng(Asc(FPS_GENERATOR_Sheet1.Cells(nscn, 2).Value) - Asc(FPS_GENERATOR_Sheet1.Cells(nscn, 1).Value) + 1)
+                        NB_ValeursPossibles = CLng(Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 2).Value) - Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 1).Value) + 1)
                         If NB_TotalElment = 0 Then
                             NB_TotalElment = NB_ValeursPossibles
                         Else
                             NB_TotalElment *= NB_ValeursPossibles
                         End If
                     Case ressource.GetString("Generator_NumericCounter")
-                        NB_ElementsGeneres = CInt(FPS_GENERATOR_Sheet1.Cells(nscn, 2).Value) - CInt(FPS_GENERATOR_Sheet1.Cells(nscn, 1).Value) + 1
+                        NB_ElementsGeneres = CInt(FPS_GENERATOR_Sheet1.Cells(cpt, 2).Value) - CInt(FPS_GENERATOR_Sheet1.Cells(cpt, 1).Value) + 1
                         If NB_TotalElment = 0 Then
                             NB_TotalElment = NB_ElementsGeneres
                         Else
                             NB_TotalElment *= NB_ElementsGeneres
                         End If
                 End Select
-            Next nscn
+            Next cpt
 
             ' Above 100000 items the user must confirm; "%" in the message is replaced by the
             ' count.
@@ -142,18 +142,18 @@ Public Class FRM_Generator
     'Ajout d'un compteur numérique
     Private Sub CTXMNU_ADD_NUMCOUNTER_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_ADD_NUMERICCOUNTER.Click
 
-        Dim VauleMinNumcell1 As FarPoint.Win.Spread.CellType.NumberCellType
-        Dim ValueMaxnumcell2 As FarPoint.Win.Spread.CellType.NumberCellType
+        Dim MaxCellType As FarPoint.Win.Spread.CellType.NumberCellType
+        Dim MinCellType As FarPoint.Win.Spread.CellType.NumberCellType
 
         FPS_GENERATOR_Sheet1.RowCount += 1
 
-        ValueMaxnumcell2 = New FarPoint.Win.Spread.CellType.NumberCellType
-        ValueMaxnumcell2.DecimalPlaces = 0
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = ValueMaxnumcell2
+        MinCellType = New FarPoint.Win.Spread.CellType.NumberCellType
+        MinCellType.DecimalPlaces = 0
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = MinCellType
 
-        VauleMinNumcell1 = New FarPoint.Win.Spread.CellType.NumberCellType
-        VauleMinNumcell1.DecimalPlaces = 0
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = VauleMinNumcell1
+        MaxCellType = New FarPoint.Win.Spread.CellType.NumberCellType
+        MaxCellType.DecimalPlaces = 0
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = MaxCellType
 
         FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 0).Value = ressource.GetString("Generator_NumericCounter")
 
@@ -169,21 +169,21 @@ Public Class FRM_Generator
     'Ajout d'un compteur alphabetique
     Private Sub CTXMNU_ADD_ALPHACOUNTER_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CTXMNU_ADD_ALPHACOUNTER.Click
 
-        Dim VauleMinNumcell1 As FarPoint.Win.Spread.CellType.TextCellType
-        Dim ValueMaxnumcell2 As FarPoint.Win.Spread.CellType.TextCellType
+        Dim MaxCellType As FarPoint.Win.Spread.CellType.TextCellType
+        Dim MinCellType As FarPoint.Win.Spread.CellType.TextCellType
 
         FPS_GENERATOR_Sheet1.RowCount += 1
 
-        ValueMaxnumcell2 = New FarPoint.Win.Spread.CellType.TextCellType
+        MinCellType = New FarPoint.Win.Spread.CellType.TextCellType
         ' A single letter. The counter steps by character code between the min and max.
-        ValueMaxnumcell2.CharacterSet = CharacterSet.Alpha
-        ValueMaxnumcell2.MaxLength = 1
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = ValueMaxnumcell2
+        MinCellType.CharacterSet = CharacterSet.Alpha
+        MinCellType.MaxLength = 1
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 1).CellType = MinCellType
 
-        VauleMinNumcell1 = New FarPoint.Win.Spread.CellType.TextCellType
-        VauleMinNumcell1.CharacterSet = CharacterSet.Alpha
-        VauleMinNumcell1.MaxLength = 1
-        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = VauleMinNumcell1
+        MaxCellType = New FarPoint.Win.Spread.CellType.TextCellType
+        MaxCellType.CharacterSet = CharacterSet.Alpha
+        MaxCellType.MaxLength = 1
+        FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 2).CellType = MaxCellType
 
         FPS_GENERATOR_Sheet1.Cells(FPS_GENERATOR_Sheet1.RowCount - 1, 0).Value = ressource.GetString("Generator_AlphaCounter")
 
@@ -495,7 +495,7 @@ Public Class FRM_Generator
                 Case ressource.GetString("Generator_AlphaCounter")
                     ' Compares character codes, so uppercase letters sort before lowercase and "a"
                     ' > "Z".
-                    If FPS_GENERATOR_Sheet1.Cells(cpt, 1).Text <> "" AndAlso FPS_GENERATOR_Sheet1.Cells(cpt, 2).Text <> "" AndAlso Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 1), FarPoint.Win.Spread.Cell).Value) > Asc(CType(FPS_GENERATOR_Sheet1.Cells(cpt, 2), FarPoint.Win.Spread.Cell).Value) Then
+                    If FPS_GENERATOR_Sheet1.Cells(cpt, 1).Text <> "" AndAlso FPS_GENERATOR_Sheet1.Cells(cpt, 2).Text <> "" AndAlso Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 1).Value) > Asc(FPS_GENERATOR_Sheet1.Cells(cpt, 2).Value) Then
                         Erreur = -2
                     End If
                 Case ressource.GetString("Generator_NumericCounter")

@@ -138,7 +138,7 @@ Partial Public Class FRM_RECEIPT
                     ' state in the branch below.
                     etatLigneEstAppliquable = EtatsLignes(indexLigneBase) = Module1.Etat.Change
 
-                    Dim idLigne As Integer = CType(FPS_RECEIPT_Sheet1.Cells(CInt(FPS_RECEIPT.ActiveSheet.ActiveRowIndex), SAVE_FPS_COL_RECEIPT_IDLIGNE).Value, Integer)
+                    Dim idLigne As Integer = CType(FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT.ActiveSheet.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDLIGNE).Value, Integer)
                     Dim numPN As String = Reception.Lignes(indexLigneBase).PN
                     ' A line whose id is already in flagSelAndSave reopens only an existing
                     ' inspection list. Without one, nothing opens.
@@ -150,9 +150,9 @@ Partial Public Class FRM_RECEIPT
                             ' An empty discrepancy cell opens the list in mode 0, a filled one in
                             ' mode 1.
                             If FPS_RECEIPT_Sheet1.Cells(e.Row, SAVE_FPS_COL_RECEIPT_DISCREPANCY).Value = "" Then
-                                FormInspectionList.Mode = 0
+                                FormInspectionList.Mode = SPM_Core.Module1.ModeOuverture.Consultation
                             Else
-                                FormInspectionList.Mode = 1
+                                FormInspectionList.Mode = SPM_Core.Module1.ModeOuverture.Modification
                             End If
                             FormInspectionList.MdiParent = MdiParent
                             FormInspectionList.FenetreParent = Me
@@ -277,7 +277,7 @@ Partial Public Class FRM_RECEIPT
         Dim newWindow As FRM_PN
         newWindow = New FRM_PN()
         newWindow.IDPN = Me.FPS_RECEIPT_Sheet1.Cells(FPS_RECEIPT_Sheet1.ActiveRowIndex, SAVE_FPS_COL_RECEIPT_IDPN).Value
-        newWindow.Mode = 0
+        newWindow.Mode = SPM_Core.Module1.ModeOuverture.Consultation
         newWindow.MdiParent = MdiParent
         newWindow.FenetreParent = Me
         If newWindow.open Then FenetresEnfants.Add(newWindow)

@@ -59,14 +59,14 @@ Partial Public Class FRM_REQUISITION
                     ' A zero id means there is no document of that kind to open.
                     If retour(i).IDRequisition <> 0 Then
                         VarReq = New FRM_REQUISITION
-                        VarReq.Mode = 1
+                        VarReq.Mode = SPM_Core.Module1.ModeOuverture.Modification
                         VarReq.IDRequisition = retour(i).IDRequisition
                         VarReq.SetInterSite = retour(i).InterSite
                         VarReq.MdiParent = Me.MdiParent
                         VarReq.open()
                     End If
                     If retour(i).IDPO <> 0 Then
-                        VarPO = New FRM_PO(1, retour(i).IDPO)
+                        VarPO = New FRM_PO(SPM_Core.Module1.ModeOuverture.Modification, retour(i).IDPO)
                         VarPO.MdiParent = Me.MdiParent
                         VarPO.open()
                     End If
@@ -177,9 +177,9 @@ Partial Public Class FRM_REQUISITION
         If Requisition.m_flagWO Then
             frmDelivery = New FRM_DELIVERY
 
-            frmDelivery.Mode = 2
+            frmDelivery.Mode = SPM_Core.Module1.ModeOuverture.Creation
             frmDelivery.IDExpedition = 0
-            frmDelivery.MdiParent = CType(m_MDI, Form)
+            frmDelivery.MdiParent = m_MDI
             frmDelivery.FenetreParent = m_MDI
             If frmDelivery.open Then
                 Dim numWO As String
@@ -189,7 +189,7 @@ Partial Public Class FRM_REQUISITION
         Else
             frmDelivery = New FRM_DELIVERY
 
-            frmDelivery.Mode = 2
+            frmDelivery.Mode = SPM_Core.Module1.ModeOuverture.Creation
             frmDelivery.IDExpedition = 0
             frmDelivery.MdiParent = Me.MdiParent
             frmDelivery.FenetreParent = Me
@@ -262,7 +262,7 @@ Partial Public Class FRM_REQUISITION
             End If
             ' A requisition window opens only for a positive requisition id.
             If (Retour.IDCmdClient > 0) Then
-                fille.Mode = 1
+                fille.Mode = SPM_Core.Module1.ModeOuverture.Modification
                 fille.IDRequisition = Retour.IDCmdClient
                 fille.MdiParent = frmParent
                 fille.open()
@@ -533,7 +533,7 @@ Partial Public Class FRM_REQUISITION
         ' A missing shipping-instruction DataSet counts as unchanged. GetChanges returns Nothing
         ' when the DataSet holds no changes.
         If Requisition.ConsigneExp Is Nothing Then Return False
-        Return Not CType(Requisition.ConsigneExp, DataSet).GetChanges Is Nothing
+        Return Not Requisition.ConsigneExp.GetChanges Is Nothing
     End Function
 
 
@@ -641,16 +641,16 @@ Partial Public Class FRM_REQUISITION
 
 
     Private Sub btn_POStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_POStatus.Click
-        Dim dssddc As System.Data.DataSet
+        Dim dsClient As System.Data.DataSet
         Dim frmPOStatus As FRM_POStatus
-        dssddc = webRequisition.getClientFromSelectedReq(Requisition.Numero)
+        dsClient = webRequisition.getClientFromSelectedReq(Requisition.Numero)
         frmPOStatus = New FRM_POStatus()
         frmPOStatus.MdiParent = MdiParent
         frmPOStatus.Show()
 
         ' Only the first row of the first table is read, so the lookup must return at least one
         ' client row. The form is already shown when the client is set.
-        frmPOStatus.setClient(dssddc.Tables(0).Rows(0)("idtiers"), dssddc.Tables(0).Rows(0)("code"), dssddc.Tables(0).Rows(0)("nom"))
+        frmPOStatus.setClient(dsClient.Tables(0).Rows(0)("idtiers"), dsClient.Tables(0).Rows(0)("code"), dsClient.Tables(0).Rows(0)("nom"))
         frmPOStatus.setReq(Requisition.Numero)
 
     End Sub

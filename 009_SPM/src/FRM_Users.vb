@@ -143,7 +143,7 @@ Public Class FRM_Users
             Dim UtilisateurModifie As CUser = MODIF_USER.GetSetUtilisateur
 
             Select Case MODIF_USER.GetModeOuverture
-                Case 2 'Mode d'ouverture ajout
+                Case SPM_Core.Module1.ModeOuverture.Creation 'Mode d'ouverture ajout
 
                     Try
                         ' The server returns the new ID, or -1 or -2 as above.
@@ -195,7 +195,7 @@ Public Class FRM_Users
                         e.Cancel = True
                     End Try
 
-                Case 1 'Mode d'ouverture modification
+                Case SPM_Core.Module1.ModeOuverture.Modification 'Mode d'ouverture modification
 
                     Try
                         Dim retour As Integer = webUser.modify(UtilisateurModifie, User.IDUser)
@@ -369,7 +369,7 @@ Public Class FRM_Users
         Dim sourcenode As TreeNode
 
         ' Récupère les nodes
-        destinationpoint = CType(Me.TREE_USERS, TreeView).PointToClient(New Point(e.X, e.Y))
+        destinationpoint = Me.TREE_USERS.PointToClient(New Point(e.X, e.Y))
         destinationnode = Me.TREE_USERS.GetNodeAt(destinationpoint)
         sourcenode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
 
@@ -614,7 +614,7 @@ Public Class FRM_Users
         Dim usermodifutilisateur As FRM_User
         DebutAttente()
         Try
-            usermodifutilisateur = New FRM_User(0, -1)
+            usermodifutilisateur = New FRM_User(SPM_Core.Module1.ModeOuverture.Consultation, -1)
             usermodifutilisateur.MdiParent = Me.MdiParent
 
             'Appelle du webservice pour obtenir les infos de l'utilisateur
@@ -667,7 +667,7 @@ Public Class FRM_Users
             End If
 
             'On passe en paramètre l'ID du groupe choisi
-            FenetreUser = New FRM_User(2, IDGroupe)
+            FenetreUser = New FRM_User(SPM_Core.Module1.ModeOuverture.Creation, IDGroupe)
             FenetreUser.MdiParent = Me.MdiParent
             AddHandler FenetreUser.Closing, AddressOf FRM_USER_Closing
             FenetreUser.Show()
@@ -768,7 +768,7 @@ Public Class FRM_Users
         Else 'Si c'est un utilisateur qui est sélectionner
 
             Try
-                FenetreUser = New FRM_User(1, -1)
+                FenetreUser = New FRM_User(SPM_Core.Module1.ModeOuverture.Modification, -1)
                 FenetreUser.MdiParent = Me.MdiParent
 
                 'Appelle du webservice pour obtenir les infos de l'utilisateur

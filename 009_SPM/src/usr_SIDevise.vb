@@ -14,7 +14,7 @@ Public Class usr_SIDevise
     Dim m_bind As New CBindingSourceNotSortable
     Dim m_visible As Boolean = True
 
-    Private Sub usr_PNImport_UOM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub usr_SIDevise_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         init_comboUOM()
         grid.Visible = False
         Me.LBL.Enabled = False
@@ -109,7 +109,7 @@ Public Class usr_SIDevise
                 fc = False
             Else
                 m_obj.ConstIDCurrency = CInt(CBX_UOMConstant.SelectedValue)
-                m_obj.ConstCurrency = CStr(CBX_UOMConstant.Text)
+                m_obj.ConstCurrency = CBX_UOMConstant.Text
                 m_obj.ColCurrency = 0
             End If
         End If

@@ -310,10 +310,10 @@ Imports System.Data
         StringBuilder.Append("""").Append(EchappeSQL(Me.RefFournisseur)).Append(""", ")
         ' Dates are appended in the current culture's text form inside quotes, so the database has
         ' to parse that form.
-        StringBuilder.Append("""").Append(CDate(Me.DateDevis)).Append(""", ")
-        StringBuilder.Append("""").Append(CDate(Me.DeadLine)).Append(""", ")
+        StringBuilder.Append("""").Append(Me.DateDevis).Append(""", ")
+        StringBuilder.Append("""").Append(Me.DeadLine).Append(""", ")
         StringBuilder.Append(IDUser).Append(", ")
-        StringBuilder.Append("""").Append(CDate(System.DateTime.Now)).Append(""" ")
+        StringBuilder.Append("""").Append(System.DateTime.Now).Append(""" ")
         ' If IDUser matches no user, the SELECT yields no row and no DEVISFOUR row is inserted.
         StringBuilder.Append("FROM UTILISATEUR WHERE IDUTILISATEUR = ").Append(IDUser)
 
@@ -327,7 +327,7 @@ Imports System.Data
         StringBuilder.Append("VALUES(").Append(Res).Append(", ")
         StringBuilder.Append(Me.IDRFQ).Append(", ")
         StringBuilder.Append(IDUser).Append(", ")
-        StringBuilder.Append("""").Append(CDate(System.DateTime.Now)).Append(""")")
+        StringBuilder.Append("""").Append(System.DateTime.Now).Append(""")")
 
         dbAccess.executeRequeteAction(StringBuilder.ToString)
 
@@ -983,7 +983,7 @@ Imports System.Data
         po.IDDevise = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDDEVISE FROM TIERS WHERE IDTIERS = " & IDFour), 0))
         po.IDSite = IDSitePO
         po.IDCriticite = Me.IDCriticite
-        po.InfosStatut.IDStatut = 30
+        po.InfosStatut.IDStatut = Constantes.Statut.PO.EnCours
         po.Operateur = CStr(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR WHERE IDUTILISATEUR = " & IDUser), 0))
 
         ' Takes the site's default format: either the 'BD_PO' sub-type or a generic 'BD_Order'
@@ -1523,7 +1523,7 @@ Imports System.Data
         CmdClient.IDDelaisPaiement = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDDELAISPAIEMENT FROM TIERS WHERE IDTIERS = " & IDClient), 0))
         CmdClient.IDTVA = CInt(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDTVA FROM TIERS WHERE IDTIERS = " & IDClient), 0))
         CmdClient.IDCriticite = Me.IDCriticite
-        CmdClient.InfosStatut.IDStatut = 10
+        CmdClient.InfosStatut.IDStatut = Constantes.Statut.Requisition.EnCours
         'operateur
         CmdClient.Operateur = CStr(Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT UTILISATEUR.PRENOM + "" "" + UTILISATEUR.NOM FROM UTILISATEUR " & _
         "WHERE IDUTILISATEUR = " & IDUser), 0))

@@ -181,7 +181,7 @@ Namespace CacheTools.Tiers
 
         Private Function readLanDataset() As DataSet
             Try
-                Dim ddg As New DataSet
+                Dim ds As New DataSet
                 Dim cds As CDatasetBinarySerializer
 
                 'Ouverture sur la bonne position
@@ -195,14 +195,13 @@ Namespace CacheTools.Tiers
                 '1er desrialize date: 
                 ser.Deserialize(Me.m_stream)
                 'Second deserialize lecture du dataset
-                Dim toto As Object = ser.Deserialize(Me.m_stream)
-                cds = DirectCast(toto, CDatasetBinarySerializer)
+                cds = DirectCast(ser.Deserialize(Me.m_stream), CDatasetBinarySerializer)
 
                 'Remplissage du dataset vide
-                cds.ReadSchemaIntoDataSet(ddg)
-                cds.ReadDataIntoDataSet(ddg)
+                cds.ReadSchemaIntoDataSet(ds)
+                cds.ReadDataIntoDataSet(ds)
 
-                Return ddg
+                Return ds
             Catch ex As Exception
                 'Fichier corrompu
                 m_dateCache = Nothing
