@@ -139,10 +139,10 @@ Imports DRADEREX_DBTools
             'ne rien faire est correct
         ElseIf idTypeEXC = 1 Or idTypeEXC = 3 Then
             'Exchange classique ou dedié
-            idStatutTarget = 115
+            idStatutTarget = Statut.EXC_Stock.EnAttenteDeExpedition
         ElseIf idTypeEXC = 2 Or idTypeEXC = 4 Then
             'Rabais-Recyclage classique ou dedié
-            idStatutTarget = 137
+            idStatutTarget = Statut.EXC_Vendor.EnAttenteDeExpedition
         Else
             ' An unknown type aborts here, before any status is written for the customer exchange
             ' order.

@@ -107,9 +107,9 @@ Imports DRADEREX_DBTools
                 " from exc_cmdclient where id = " & m_id
         isVendor = m_dba.executeRequeteSelectUnique(query, -1) > 0
         If isVendor Then
-            idStatutVendor = 141
+            idStatutVendor = Statut.EXC_Vendor.ClôturéeNonSoldée
         Else
-            idStatutVendor = 120
+            idStatutVendor = Statut.EXC_Stock.ClôturéeNonSoldée
         End If
 
         query = "update exc_cmdclient set idstatut = " & idStatutVendor & " where id = " & m_id

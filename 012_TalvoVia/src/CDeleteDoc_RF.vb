@@ -96,13 +96,13 @@ Public Class CDeleteDoc_RF
         Dim idtype As Integer
         Dim idStatut As Integer
         Dim requete As String
-        requete = "update rep_cmdclient set idstatut = " & 70 & " where id = (select idrep_cmdclient from rece where idrece = " & m_id & ")"
+        requete = "update rep_cmdclient set idstatut = " & Statut.RRQ.EnAttenteDeReception & " where id = (select idrep_cmdclient from rece where idrece = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
 
-        requete = "update rep_cmdfour set idstatut = " & 98 & " where id = (select idrep_cmdfour from rece where idrece = " & m_id & ")"
+        requete = "update rep_cmdfour set idstatut = " & Statut.RO.EnAttenteDeRetour & " where id = (select idrep_cmdfour from rece where idrece = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
 
-        requete = "update exc_cmdfour set idstatut = " & 154 & " where id = (select idexc_cmdfour from rece where idrece = " & m_id & ")"
+        requete = "update exc_cmdfour set idstatut = " & Statut.EO.EnAttenteDeReception & " where id = (select idexc_cmdfour from rece where idrece = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
 
         ' The left join still returns a row when the receipt has no exchange link. isnull then
@@ -114,11 +114,11 @@ Public Class CDeleteDoc_RF
             'sup allemand
         ElseIf idtype = 1 Or idtype = 3 Then
             'cb
-            idStatut = 116
+            idStatut = Statut.EXC_Stock.EnAttenteDeReception
         ElseIf idtype = 2 Or idtype = 4 Then
             'wac
 
-            idStatut = 138
+            idStatut = Statut.EXC_Vendor.EnAttenteDeReception
 
         Else
             Throw New Exception("CTreeElementBase_DN.updateLinkedDocs : idType '" & idtype & "' non géré.")

@@ -105,10 +105,10 @@ Public Class CDeleteDoc_RO
     ''' </summary>
     Friend Overrides Sub updateLinkedDocOnDelete()
         Dim requete As String
-        requete = "update rep_cmdclient set idstatut = " & 72 & " where id = (select idrep_cmdclient from rep_cmdfour where id = " & m_id & ")"
+        requete = "update rep_cmdclient set idstatut = " & Statut.RRQ.EnAttenteDeCreationRO & " where id = (select idrep_cmdclient from rep_cmdfour where id = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
 
-        requete = "update exc_cmdclient set idstatut = " & 117 & " where id = (select idexc_cmdclient from rep_cmdfour where id = " & m_id & ")"
+        requete = "update exc_cmdclient set idstatut = " & Statut.EXC_Stock.EnAttenteDeCreationRO & " where id = (select idexc_cmdclient from rep_cmdfour where id = " & m_id & ")"
         m_dba.executeRequeteAction(requete, -1)
 
     End Sub
@@ -134,7 +134,7 @@ Public Class CDeleteDoc_RO
     ''' deleteResaOnCloture.
     ''' </summary>
     Friend Overrides Sub updateStatutAsClosedNotSettled()
-        Dim requete As String = "update rep_cmdfour set idstatut = " & 101 & " where id = " & m_id
+        Dim requete As String = "update rep_cmdfour set idstatut = " & Statut.RO.ClôturéeNonSoldée & " where id = " & m_id
         m_dba.executeRequeteAction(requete, -1)
     End Sub
 #End Region

@@ -103,7 +103,7 @@ Public Class CDeleteDoc_RRQ
     ''' Only the header status changes. Lines and reservations are left untouched here.
     ''' </summary>
     Friend Overrides Sub updateStatutAsClosedNotSettled()
-        Dim requete As String = "update rep_cmdclient set idstatut = " & 82 & " where id = " & m_id
+        Dim requete As String = "update rep_cmdclient set idstatut = " & Statut.RRQ.ClôturéeNonSoldée & " where id = " & m_id
         m_dba.executeRequeteAction(requete, -1)
     End Sub
 

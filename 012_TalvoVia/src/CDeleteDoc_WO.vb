@@ -68,7 +68,7 @@ Public Class CDeleteDoc_WO
     ''' Only the status of the work order changes. The linked requisition is not touched.
     ''' </summary>
     Friend Overrides Sub updateStatutAsClosedNotSettled()
-        Dim requete As String = "update kit_workorder set idstatut = " & 163 & " where id = " & m_id
+        Dim requete As String = "update kit_workorder set idstatut = " & Statut.WO.ClôturéeNonSoldée & " where id = " & m_id
         m_dba.executeRequeteAction(requete, -1)
     End Sub
 #End Region

@@ -472,9 +472,9 @@ Public Class CRepairQuot
         ToRepairRequisition = oReq.save(IDUser)
 
         If Complete Then
-            dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & 45 & " WHERE IDDEVISCLIENT = " & IDDevis, -1)
+            dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & Constantes.Statut.RepairQuotation.ClôturéeAcceptéeTotalement & " WHERE IDDEVISCLIENT = " & IDDevis, -1)
         Else
-            dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & 44 & " WHERE IDDEVISCLIENT = " & IDDevis, -1)
+            dbAccess.executeRequeteAction("UPDATE DEVISCLIENT SET IDSTATUT = " & Constantes.Statut.RepairQuotation.ClôturéeAcceptéePartiellement & " WHERE IDDEVISCLIENT = " & IDDevis, -1)
         End If
 
         If Not oReq.Lignes Is Nothing Then
