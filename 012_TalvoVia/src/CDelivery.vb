@@ -1327,9 +1327,9 @@ Public Class CDelivery
         ' Fewer shipped than to repair gives 80, otherwise 81. With 3 to repair and 2 shipped, the
         ' status is 80. The update never lowers a higher status.
         If nbItemInDN < nbItemToRepair Then
-            nouveauStatut = 80
+            nouveauStatut = Statut.RRQ.EnCoursExpedition
         Else
-            nouveauStatut = 81
+            nouveauStatut = Statut.RRQ.ClôturéeSoldée
         End If
 
         requete = "update rep_cmdclient set idstatut = " & nouveauStatut & " where id = " & Me.m_idRep_CmdClient & " and idstatut < " & nouveauStatut
@@ -1361,11 +1361,11 @@ Public Class CDelivery
         End With
 
         If nbItemsEnvoyes = 0 Then
-            newIDStatut = 93
+            newIDStatut = Statut.RO.EnAttenteExpedition
         ElseIf nbItemsEnvoyes < nbItemsToRepair Then
-            newIDStatut = 94
+            newIDStatut = Statut.RO.EnCoursExpedition
         Else
-            newIDStatut = 95
+            newIDStatut = Statut.RO.EnAttenteQuotation
         End If
 
         requete = "update rep_cmdfour set idstatut = " & newIDStatut & " where id = " & Me.m_idRep_CmdFour & " and idstatut < " & newIDStatut

@@ -377,7 +377,7 @@ Public Class CGeneralRFQ
 
                 ' A line is copied only if the supplier status passes this test, the line is
                 ' selected, and condition, UOM and currency are set.
-                If FourStatut >= 23 AndAlso FourStatut <> 29 AndAlso Lignes(i).Selection AndAlso Lignes(i).IDCond <> 0 AndAlso Lignes(i).IDUOM <> 0 AndAlso Lignes(i).IDDevise <> 0 Then
+                If FourStatut >= Constantes.Statut.RFQ.Envoyée AndAlso FourStatut <> Constantes.Statut.RFQ.ClôturéeAnnulée AndAlso Lignes(i).Selection AndAlso Lignes(i).IDCond <> 0 AndAlso Lignes(i).IDUOM <> 0 AndAlso Lignes(i).IDDevise <> 0 Then
                     ' A catalogue price is identified by supplier, part, condition and UOM.
                     ' Currency and quantity bounds are overwritten, not matched.
                     Dim IDPriceCatRow As Integer = Converter.ConvertDBNull(dbAccess.executeRequeteSelectUnique("SELECT IDPRIXCAT FROM PRIXCAT INNER JOIN CATALOGUE ON PRIXCAT.IDCAT = CATALOGUE.IDCAT WHERE IDTIERS = " & Lignes(i).IDFournisseur & " AND IDREF = " & Lignes(i).IDPN & " AND IDCOND = " & Lignes(i).IDCond & " AND IDUOM = " & Lignes(i).IDUOM, -1), 0)
