@@ -39,7 +39,7 @@ Public Class FRM_ExcPNINFOS
         If idStatut < 130 And idStatut > 112 Then
             btn_ok.Enabled = False
         End If
-        If idStatut > 132 Then
+        If idStatut > Statut.EXC_Vendor.Validée Then
             btn_ok.Enabled = False
         End If
         ' The loaded grid is reused unless the ids changed, nothing is bound yet, or forceReload

@@ -58,7 +58,7 @@ Public Class Usr_Exc_Status_STOCK
         setStatut(status) 'Afin de ne pas avoir de messages d'incompatibilité de statut
 
         ' Every status from 112 up implies the order was both submitted and approved.
-        If status >= 112 Then
+        If status >= Statut.EXC_Stock.Validée Then
             CHB_VALIDATED.Checked = True
             CHB_WAITINGVALIDATION.Checked = True
         End If
@@ -66,65 +66,65 @@ Public Class Usr_Exc_Status_STOCK
         Call initBtnViewRO()
 
         Select Case status
-            Case 130
+            Case Statut.EXC_Vendor.EnCreation
                 CHB_VALIDATED.Checked = False
                 CHB_WAITINGVALIDATION.Checked = False
                 CHB_VALIDATED.Enabled = False
-                setStatut(110)
-            Case 131
+                setStatut(Statut.EXC_Stock.EnCreation)
+            Case Statut.EXC_Vendor.EnAttenteDeValidation
                 CHB_VALIDATED.Checked = False
-                setStatut(111)
+                setStatut(Statut.EXC_Stock.EnAttenteDeValidation)
                 CHB_WAITINGVALIDATION.Checked = True
-            Case 132
-                setStatut(112)
+            Case Statut.EXC_Vendor.Validée
+                setStatut(Statut.EXC_Stock.Validée)
                 CHB_VALIDATED.Checked = True
                 CHB_WAITINGVALIDATION.Checked = True
-            Case 110
+            Case Statut.EXC_Stock.EnCreation
                 CHB_VALIDATED.Enabled = False
-            Case 111
+            Case Statut.EXC_Stock.EnAttenteDeValidation
                 CHB_WAITINGVALIDATION.Checked = True
-            Case 112
+            Case Statut.EXC_Stock.Validée
                 ' A 112 that was already saved as 112 moves on to 113 (waiting for quotation). A
                 ' 112 reached during this session stays validated.
-                If m_idStatutLoaded = 112 Then
-                    setStatut(113)
+                If m_idStatutLoaded = Statut.EXC_Stock.Validée Then
+                    setStatut(Statut.EXC_Stock.EnAttenteDeQuotationClient)
                 Else
-                    setStatut(112)
+                    setStatut(Statut.EXC_Stock.Validée)
                 End If
-            Case 113
-                setStatut(113)
-            Case 114
+            Case Statut.EXC_Stock.EnAttenteDeQuotationClient
+                setStatut(Statut.EXC_Stock.EnAttenteDeQuotationClient)
+            Case Statut.EXC_Stock.EnAttenteDeCustomerAck
                 btn_send.Enabled = False
                 chb_quotationSended.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(114)
-            Case 115
+                setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
+            Case Statut.EXC_Stock.EnAttenteDeExpedition
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 ' The choice stays editable at 115 only if the order was loaded below 115.
-                cbx_CustomerChoice.Enabled = m_idStatutLoaded < 115
+                cbx_CustomerChoice.Enabled = m_idStatutLoaded < Statut.EXC_Stock.EnAttenteDeExpedition
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(115)
-            Case 116
+                setStatut(Statut.EXC_Stock.EnAttenteDeExpedition)
+            Case Statut.EXC_Stock.EnAttenteDeReception
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(116)
-            Case 117
+                setStatut(Statut.EXC_Stock.EnAttenteDeReception)
+            Case Statut.EXC_Stock.EnAttenteDeCreationRO
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(117)
-            Case 118
+                setStatut(Statut.EXC_Stock.EnAttenteDeCreationRO)
+            Case Statut.EXC_Stock.EnAttenteDeReparation
                 btn_createRO.Enabled = False
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
@@ -132,25 +132,25 @@ Public Class Usr_Exc_Status_STOCK
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(118)
-            Case 119
+                setStatut(Statut.EXC_Stock.EnAttenteDeReparation)
+            Case Statut.EXC_Stock.ClôturéeSoldée
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(119)
-            Case 120
-                setStatut(120)
-            Case 121
+                setStatut(Statut.EXC_Stock.ClôturéeSoldée)
+            Case Statut.EXC_Stock.ClôturéeNonSoldée
+                setStatut(Statut.EXC_Stock.ClôturéeNonSoldée)
+            Case Statut.EXC_Stock.ClôturéeNonAcceptée
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("Cancel")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(121)
+                setStatut(Statut.EXC_Stock.ClôturéeNonAcceptée)
             Case Else
                 Throw New Exception("Usr_Exc_Status_Stock.initStatut : type de statut '" & status.ToString & "' non géré.")
         End Select
@@ -162,7 +162,7 @@ Public Class Usr_Exc_Status_STOCK
 
         bind_cmd.ResetBindings(False)
         ' From 111 upward, the part-number chooser switches to view mode.
-        If m_exc.EXC.CMD.IDSTATUT >= 111 Then
+        If m_exc.EXC.CMD.IDSTATUT >= Statut.EXC_Stock.EnAttenteDeValidation Then
             m_exc.setBtnChoosePNInViewMode()
         End If
 
@@ -179,63 +179,63 @@ Public Class Usr_Exc_Status_STOCK
     Public Sub setStatut(ByVal status As Integer) Implements IUsr_Status.setStatut
 
         ' From 113 onward the approval steps are locked.
-        If status >= 113 Then
+        If status >= Statut.EXC_Stock.EnAttenteDeQuotationClient Then
             CHB_VALIDATED.Enabled = False
             CHB_WAITINGVALIDATION.Enabled = False
         End If
         Select Case status
-            Case 130
-                m_exc.EXC.CMD.IDSTATUT = 110
+            Case Statut.EXC_Vendor.EnCreation
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnCreation
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InCreation")
-            Case 131
-                m_exc.EXC.CMD.IDSTATUT = 111
+            Case Statut.EXC_Vendor.EnAttenteDeValidation
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnAttenteDeValidation
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingValidation")
-            Case 132
-                m_exc.EXC.CMD.IDSTATUT = 112
+            Case Statut.EXC_Vendor.Validée
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.Validée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_Validated")
-            Case 110
+            Case Statut.EXC_Stock.EnCreation
                 ' Moving back to 110 or 111 is allowed only when the order was loaded at 111 or
                 ' below. Otherwise the stored status is left as it is.
-                If m_idStatutLoaded <= 111 Then
-                    m_exc.EXC.CMD.IDSTATUT = 110
+                If m_idStatutLoaded <= Statut.EXC_Stock.EnAttenteDeValidation Then
+                    m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnCreation
                     m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InCreation")
                     CHB_WAITINGVALIDATION.Enabled = True
                     CHB_VALIDATED.Enabled = False
                 End If
-            Case 111
-                If m_idStatutLoaded <= 111 Then
-                    m_exc.EXC.CMD.IDSTATUT = 111
+            Case Statut.EXC_Stock.EnAttenteDeValidation
+                If m_idStatutLoaded <= Statut.EXC_Stock.EnAttenteDeValidation Then
+                    m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnAttenteDeValidation
                     m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingValidation")
                     ' Leaving validation clears the approver, so the next validation records
                     ' whoever approves it.
                     m_exc.EXC.CMD.SetIDUSER_STATUTNull()
                     m_exc.EXC.CMD.USER_STATUT = ""
                     CHB_VALIDATED.Enabled = True
-                    CHB_WAITINGVALIDATION.Enabled = m_idStatutLoaded < 111
+                    CHB_WAITINGVALIDATION.Enabled = m_idStatutLoaded < Statut.EXC_Stock.EnAttenteDeValidation
                 End If
-            Case 112
-                m_exc.EXC.CMD.IDSTATUT = 112
+            Case Statut.EXC_Stock.Validée
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.Validée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_Validated")
                 CHB_WAITINGVALIDATION.Enabled = False
-                CHB_VALIDATED.Enabled = m_idStatutLoaded < 112
+                CHB_VALIDATED.Enabled = m_idStatutLoaded < Statut.EXC_Stock.Validée
                 ' The approver is set only when none is stored, so re-checking Approved keeps the
                 ' original approver.
                 If m_exc.EXC.CMD.IsIDUSER_STATUTNull Then
                     m_exc.EXC.CMD.IDUSER_STATUT = User.IDUser
                     m_exc.EXC.CMD.USER_STATUT = User.Prenom & " " & User.Nom
                 End If
-            Case 113
-                If m_idStatutLoaded <= 113 Then
+            Case Statut.EXC_Stock.EnAttenteDeQuotationClient
+                If m_idStatutLoaded <= Statut.EXC_Stock.EnAttenteDeQuotationClient Then
                     btn_send.Enabled = Not m_modifiedBeforeUpdate
                     chb_quotationSended.Enabled = Not m_modifiedBeforeUpdate
-                    m_exc.EXC.CMD.IDSTATUT = 113
+                    m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnAttenteDeQuotationClient
                     m_exc.EXC.CMD.STATUT = GetLocalStr("Statut_WaitingForCustomerQuoting")
                     chb_CustomerChoice.Enabled = chb_quotationSended.Checked
                     cbx_CustomerChoice.Enabled = False
                     cbx_CustomerChoice.SelectedItem = Nothing
                 End If
-            Case 114
-                m_exc.EXC.CMD.IDSTATUT = 114
+            Case Statut.EXC_Stock.EnAttenteDeCustomerAck
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnAttenteDeCustomerAck
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForCustomerChoice")
                 chb_CustomerChoice.Enabled = True
                 cbx_CustomerChoice.Enabled = chb_CustomerChoice.Checked
@@ -245,46 +245,46 @@ Public Class Usr_Exc_Status_STOCK
                     chb_quotationSended.Enabled = False
                     btn_send.Enabled = False
                 Else
-                    chb_quotationSended.Enabled = m_idStatutLoaded < 114
+                    chb_quotationSended.Enabled = m_idStatutLoaded < Statut.EXC_Stock.EnAttenteDeCustomerAck
                 End If
-            Case 115
+            Case Statut.EXC_Stock.EnAttenteDeExpedition
                 btn_createDN.Enabled = Not m_modifiedBeforeUpdate
-                m_exc.EXC.CMD.IDSTATUT = 115
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnAttenteDeExpedition
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InProgressWaitingDelivery")
                 cbx_CustomerChoice.Enabled = False
-                chb_CustomerChoice.Enabled = m_idStatutLoaded < 115
-            Case 116
+                chb_CustomerChoice.Enabled = m_idStatutLoaded < Statut.EXC_Stock.EnAttenteDeExpedition
+            Case Statut.EXC_Stock.EnAttenteDeReception
                 ' Statuses 116 to 120 change only the displayed text, and IDSTATUT keeps its
                 ' stored value. Status 121 also writes IDSTATUT.
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InProgressWaitingReceipt")
                 ' Receipt creation is offered only when the order was loaded at 116, not when it
                 ' has just moved there.
-                btn_createRF.Enabled = (m_idStatutLoaded = 116)
+                btn_createRF.Enabled = (m_idStatutLoaded = Statut.EXC_Stock.EnAttenteDeReception)
                 cbx_CustomerChoice.Enabled = False
                 chb_CustomerChoice.Enabled = False
                 btn_createRO.Enabled = False
-            Case 117
-                btn_createRO.Enabled = (m_idStatutLoaded = 117)
+            Case Statut.EXC_Stock.EnAttenteDeCreationRO
+                btn_createRO.Enabled = (m_idStatutLoaded = Statut.EXC_Stock.EnAttenteDeCreationRO)
                 cbx_CustomerChoice.Enabled = False
                 chb_CustomerChoice.Enabled = False
                 btn_createRF.Enabled = False
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForROCreation")
-            Case 118
+            Case Statut.EXC_Stock.EnAttenteDeReparation
                 cbx_CustomerChoice.Enabled = False
                 chb_CustomerChoice.Enabled = False
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForRepairing")
-            Case 119
+            Case Statut.EXC_Stock.ClôturéeSoldée
                 cbx_CustomerChoice.Enabled = False
                 chb_CustomerChoice.Enabled = False
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_ClosedSettled")
-            Case 120
+            Case Statut.EXC_Stock.ClôturéeNonSoldée
                 cbx_CustomerChoice.Enabled = False
                 chb_CustomerChoice.Enabled = False
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_ClosedNotSettled")
-            Case 121
+            Case Statut.EXC_Stock.ClôturéeNonAcceptée
                 cbx_CustomerChoice.Enabled = False
                 chb_CustomerChoice.Enabled = False
-                m_exc.EXC.CMD.IDSTATUT = 121
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.ClôturéeNonAcceptée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_ClosedNotAccepted")
             Case Else
                 Throw New Exception("Usr_Exc_Status_FER.setStatut : type de statut '" & status.ToString & "' non géré.")
@@ -296,34 +296,34 @@ Public Class Usr_Exc_Status_STOCK
         ' Only statuses 110 to 115 are handled here, and anything else throws. So any control
         ' wired to updateStatut must be disabled or left untouched from 116 on.
         Select Case CType(m_exc.EXC.CMD.IDSTATUT, Statut.EXC_Stock)
-            Case 110
-                setStatut(110)
-                If CHB_WAITINGVALIDATION.Checked Then setStatut(111)
-            Case 111
+            Case Statut.EXC_Stock.EnCreation
+                setStatut(Statut.EXC_Stock.EnCreation)
+                If CHB_WAITINGVALIDATION.Checked Then setStatut(Statut.EXC_Stock.EnAttenteDeValidation)
+            Case Statut.EXC_Stock.EnAttenteDeValidation
                 If CHB_VALIDATED.Checked Then
                     'le document a été validé par son destinataire
-                    setStatut(112)
+                    setStatut(Statut.EXC_Stock.Validée)
                 ElseIf Not CHB_WAITINGVALIDATION.Checked Then
                     'le document a été mis en attente de modification
-                    setStatut(110)
+                    setStatut(Statut.EXC_Stock.EnCreation)
                 End If
-            Case 112
+            Case Statut.EXC_Stock.Validée
                 If Not CHB_VALIDATED.Checked Then
                     'le document a été dévalider
-                    setStatut(111)
+                    setStatut(Statut.EXC_Stock.EnAttenteDeValidation)
                 End If
-            Case 113
+            Case Statut.EXC_Stock.EnAttenteDeQuotationClient
                 If chb_quotationSended.Checked Then
-                    setStatut(114)
+                    setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
                 Else
-                    setStatut(113)
+                    setStatut(Statut.EXC_Stock.EnAttenteDeQuotationClient)
                 End If
-            Case 114
+            Case Statut.EXC_Stock.EnAttenteDeCustomerAck
                 updateStatutChoixClient()
-            Case 115
+            Case Statut.EXC_Stock.EnAttenteDeExpedition
                 ' Any control change while at 115 drops back to 114, and the customer choice is
                 ' then re-evaluated from scratch.
-                setStatut(114)
+                setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
             Case Else
                 Throw New Exception("Usr_Exc_Status_FER.updateStatut : type de statut '" & CType(m_exc.EXC.CMD.IDSTATUT, Statut.EXC_Stock).ToString & "' non géré.")
         End Select
@@ -332,18 +332,18 @@ Public Class Usr_Exc_Status_STOCK
     Private Sub updateStatutChoixClient()
         If chb_CustomerChoice.Checked Then
             If cbx_CustomerChoice.SelectedItem Is Nothing Then
-                setStatut(114)
+                setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
             Else
                 Dim s As String = cbx_CustomerChoice.SelectedItem.ToString.ToUpper
 
                 ' The comparison ignores case and uses the localized labels. Any other text keeps
                 ' the order at 114.
-                If s = GetLocalStr("OkToExchange").ToUpper Then setStatut(115) _
-                    Else If s = GetLocalStr("Cancel").ToUpper Then setStatut(121) _
-                    Else setStatut(114)
+                If s = GetLocalStr("OkToExchange").ToUpper Then setStatut(Statut.EXC_Stock.EnAttenteDeExpedition) _
+                    Else If s = GetLocalStr("Cancel").ToUpper Then setStatut(Statut.EXC_Stock.ClôturéeNonAcceptée) _
+                    Else setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
             End If
         Else
-            setStatut(114)
+            setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
         End If
     End Sub
 
@@ -421,8 +421,8 @@ Public Class Usr_Exc_Status_STOCK
 
     Private Sub initBtnViewRO()
         ' The button is shown only for status 118 or 119.
-        If Not (m_exc.EXC.CMD.IDSTATUT > 117 AndAlso _
-                m_exc.EXC.CMD.IDSTATUT < 120) Then
+        If Not (m_exc.EXC.CMD.IDSTATUT > Statut.EXC_Stock.EnAttenteDeCreationRO AndAlso _
+                m_exc.EXC.CMD.IDSTATUT < Statut.EXC_Stock.ClôturéeNonSoldée) Then
             Exit Sub
         End If
 
@@ -477,10 +477,10 @@ Public Class Usr_Exc_Status_STOCK
         Dim modified As Boolean
         ' Only an order waiting for the quotation (113) advances to 114. The modified flag is read
         ' before setStatut, so endEdit runs only when the status change is the sole edit.
-        If m_exc.EXC.CMD.IDSTATUT = 113 Then
+        If m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Stock.EnAttenteDeQuotationClient Then
             SPM_Core.Module1.rs_ExchangeClient.setBtnSendClicked(m_exc.EXC.CMD.ID)
             modified = m_exc.EXC.isModified()
-            setStatut(114)
+            setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
             If Not modified Then m_exc.EXC.endEdit()
         End If
     End Sub
@@ -528,7 +528,7 @@ Public Class Usr_Exc_Status_STOCK
             chb_CustomerChoice.Checked = False
             ' When the dialog is cancelled, the order is forced back to waiting for the customer
             ' choice.
-            setStatut(114)
+            setStatut(Statut.EXC_Stock.EnAttenteDeCustomerAck)
         End If
     End Sub
 

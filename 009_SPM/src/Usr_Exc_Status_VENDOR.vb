@@ -77,7 +77,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
         m_modifiedBeforeUpdate = m_exc.EXC.isModified
         setStatut(status)
         ' Any status from 132 on implies the order was both submitted and approved.
-        If status >= 132 Then
+        If status >= Statut.EXC_Vendor.Validée Then
             CHB_VALIDATED.Checked = True
             CHB_WAITINGVALIDATION.Checked = True
         End If
@@ -90,62 +90,62 @@ Partial Public Class Usr_Exc_Status_VENDOR
         ' is.
         Select Case status
 #Region " Waiting Creation "
-            Case 110
+            Case Statut.EXC_Stock.EnCreation
                 CHB_VALIDATED.Enabled = False
-                setStatut(130)
-            Case 111
+                setStatut(Statut.EXC_Vendor.EnCreation)
+            Case Statut.EXC_Stock.EnAttenteDeValidation
                 CHB_WAITINGVALIDATION.Checked = True
-                setStatut(131)
+                setStatut(Statut.EXC_Vendor.EnAttenteDeValidation)
                 CHB_WAITINGVALIDATION.Checked = True
 #End Region
 #Region " WaitingForValidation "
-            Case 112
-                setStatut(132)
+            Case Statut.EXC_Stock.Validée
+                setStatut(Statut.EXC_Vendor.Validée)
                 CHB_VALIDATED.Checked = True
                 CHB_WAITINGVALIDATION.Checked = True
 #End Region
 #Region " Validated "
-            Case 130
+            Case Statut.EXC_Vendor.EnCreation
                 CHB_VALIDATED.Enabled = False
-            Case 131
+            Case Statut.EXC_Vendor.EnAttenteDeValidation
                 CHB_WAITINGVALIDATION.Checked = True
             ' A validated order moves straight on to waiting for customer quoting.
-            Case 132
-                setStatut(133)
+            Case Statut.EXC_Vendor.Validée
+                setStatut(Statut.EXC_Vendor.EnAttenteDeQuotationClient)
 
 #End Region
 #Region " waitingForCustQuoting "
-            Case 133
-                setStatut(133)
+            Case Statut.EXC_Vendor.EnAttenteDeQuotationClient
+                setStatut(Statut.EXC_Vendor.EnAttenteDeQuotationClient)
 #End Region
 #Region " Waiting for customer Choice "
-            Case 134
+            Case Statut.EXC_Vendor.EnAttenteDeCustomerAck
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = False
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(134)
-            Case 135
+                setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
+            Case Statut.EXC_Vendor.EnAttenteDeCreationEO
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 ' The choice stays editable only while the loaded status is below 135.
-                cbx_CustomerChoice.Enabled = m_exc.m_idStatutLoaded < 135
+                cbx_CustomerChoice.Enabled = m_exc.m_idStatutLoaded < Statut.EXC_Vendor.EnAttenteDeCreationEO
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(135)
+                setStatut(Statut.EXC_Vendor.EnAttenteDeCreationEO)
 #End Region
 #Region " Waiting For EO Creation "
-            Case 136
+            Case Statut.EXC_Vendor.EnAttenteDeEchangeFournisseur
                 chb_quotationSended.Checked = True
                 chb_CustomerChoice.Checked = True
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(136)
+                setStatut(Statut.EXC_Vendor.EnAttenteDeEchangeFournisseur)
 #End Region
 #Region " Waitingforvendorexchange "
-            Case 137
+            Case Statut.EXC_Vendor.EnAttenteDeExpedition
                 ' A delivery note can be created only when the order had no unsaved edits at load.
                 btn_createDN.Enabled = Not m_modifiedBeforeUpdate
                 chb_quotationSended.Checked = True
@@ -153,8 +153,8 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(137)
-            Case 138
+                setStatut(Statut.EXC_Vendor.EnAttenteDeExpedition)
+            Case Statut.EXC_Vendor.EnAttenteDeReception
                 btn_createRF.Enabled = Not m_modifiedBeforeUpdate
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
@@ -162,8 +162,8 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(138)
-            Case 139
+                setStatut(Statut.EXC_Vendor.EnAttenteDeReception)
+            Case Statut.EXC_Vendor.EnAttenteDeFinEO
                 btn_createRF.Enabled = False
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
@@ -171,8 +171,8 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(139)
-            Case 140
+                setStatut(Statut.EXC_Vendor.EnAttenteDeFinEO)
+            Case Statut.EXC_Vendor.ClôturéeSoldée
                 btn_createRF.Enabled = False
                 btn_createDN.Enabled = False
                 chb_quotationSended.Checked = True
@@ -180,10 +180,10 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("OkToExchange")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(140)
+                setStatut(Statut.EXC_Vendor.ClôturéeSoldée)
 #End Region
 #Region " Closed Not Accepted "
-            Case 142
+            Case Statut.EXC_Vendor.ClôturéeNonAcceptée
                 btn_createDN.Enabled = False
                 btn_createRF.Enabled = False
                 chb_quotationSended.Checked = True
@@ -191,8 +191,8 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 cbx_CustomerChoice.SelectedItem = GetLocalStr("Cancel")
                 cbx_CustomerChoice.Enabled = True
                 btn_cust_acknoledgment.Enabled = True
-                setStatut(142)
-            Case 141
+                setStatut(Statut.EXC_Vendor.ClôturéeNonAcceptée)
+            Case Statut.EXC_Vendor.ClôturéeNonSoldée
                 btn_createDN.Enabled = False
                 btn_createRF.Enabled = False
 #End Region
@@ -222,13 +222,13 @@ Partial Public Class Usr_Exc_Status_VENDOR
     Public Sub setStatut(ByVal status As Integer) Implements IUsr_Status.setStatut
 
         ' From 133 on, the validation checkboxes are locked.
-        If status >= 133 Then 'RQ 2191
+        If status >= Statut.EXC_Vendor.EnAttenteDeQuotationClient Then 'RQ 2191
             CHB_VALIDATED.Enabled = False
             CHB_WAITINGVALIDATION.Enabled = False
         End If
 
         ' Above 135, EO creation and the customer choice are locked.
-        If status > 135 Then
+        If status > Statut.EXC_Vendor.EnAttenteDeCreationEO Then
             btn_createEO.Enabled = False
             cbx_CustomerChoice.Enabled = False
             chb_CustomerChoice.Enabled = False
@@ -236,25 +236,25 @@ Partial Public Class Usr_Exc_Status_VENDOR
 
         Select Case status
 #Region " WaitingCreation "
-            Case 110
-                m_exc.EXC.CMD.IDSTATUT = 130
+            Case Statut.EXC_Stock.EnCreation
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnCreation
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InCreation")
 #End Region
 #Region " WaitingForValidation "
-            Case 111
-                m_exc.EXC.CMD.IDSTATUT = 131
+            Case Statut.EXC_Stock.EnAttenteDeValidation
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeValidation
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingValidation")
 #End Region
 #Region " Validated "
-            Case 112
-                m_exc.EXC.CMD.IDSTATUT = 132
+            Case Statut.EXC_Stock.Validée
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.Validée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_Validated")
 #End Region
 #Region " Exc_waitforValidation "
-            Case 130
+            Case Statut.EXC_Vendor.EnCreation
                 ' Moving back to creation is allowed only if the saved status has not passed 131.
-                If m_idStatutLoaded <= 131 Then
-                    m_exc.EXC.CMD.IDSTATUT = 130
+                If m_idStatutLoaded <= Statut.EXC_Vendor.EnAttenteDeValidation Then
+                    m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnCreation
                     m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InCreation")
                     CHB_WAITINGVALIDATION.Enabled = True
                     CHB_VALIDATED.Enabled = False
@@ -262,9 +262,9 @@ Partial Public Class Usr_Exc_Status_VENDOR
 
 #End Region
 #Region " Exc_Validate "
-            Case 131
-                If m_idStatutLoaded <= 131 Then
-                    m_exc.EXC.CMD.IDSTATUT = 131
+            Case Statut.EXC_Vendor.EnAttenteDeValidation
+                If m_idStatutLoaded <= Statut.EXC_Vendor.EnAttenteDeValidation Then
+                    m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeValidation
                     m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingValidation")
 
                     ' Clearing the approver means the next move to 132 stamps the current user.
@@ -272,15 +272,15 @@ Partial Public Class Usr_Exc_Status_VENDOR
                     m_exc.EXC.CMD.USER_STATUT = ""
 
                     CHB_VALIDATED.Enabled = True
-                    CHB_WAITINGVALIDATION.Enabled = m_exc.m_idStatutLoaded < 131
+                    CHB_WAITINGVALIDATION.Enabled = m_exc.m_idStatutLoaded < Statut.EXC_Vendor.EnAttenteDeValidation
                 End If
 
 
-            Case 132
-                m_exc.EXC.CMD.IDSTATUT = 132
+            Case Statut.EXC_Vendor.Validée
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.Validée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_Validated")
                 CHB_WAITINGVALIDATION.Enabled = False
-                CHB_VALIDATED.Enabled = m_idStatutLoaded < 132
+                CHB_VALIDATED.Enabled = m_idStatutLoaded < Statut.EXC_Vendor.Validée
                 ' The approver is stamped only when empty, so re-validating keeps the first
                 ' approver unless 131 cleared it.
                 If m_exc.EXC.CMD.IsIDUSER_STATUTNull Then
@@ -290,12 +290,12 @@ Partial Public Class Usr_Exc_Status_VENDOR
 
 #End Region
 #Region " waiting for client "
-            Case 133
+            Case Statut.EXC_Vendor.EnAttenteDeQuotationClient
                 ' Quoting controls are reset only if the saved status has not passed 133.
-                If m_idStatutLoaded <= 133 Then
+                If m_idStatutLoaded <= Statut.EXC_Vendor.EnAttenteDeQuotationClient Then
                     btn_send.Enabled = Not m_modifiedBeforeUpdate
                     chb_quotationSended.Enabled = Not m_modifiedBeforeUpdate
-                    m_exc.EXC.CMD.IDSTATUT = 133
+                    m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeQuotationClient
                     m_exc.EXC.CMD.STATUT = GetLocalStr("Statut_WaitingForCustomerQuoting")
                     chb_CustomerChoice.Enabled = chb_quotationSended.Checked
                     cbx_CustomerChoice.Enabled = False
@@ -303,8 +303,8 @@ Partial Public Class Usr_Exc_Status_VENDOR
                 End If
 #End Region
 #Region " chb_Customer Choice "
-            Case 134
-                m_exc.EXC.CMD.IDSTATUT = 134
+            Case Statut.EXC_Vendor.EnAttenteDeCustomerAck
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeCustomerAck
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForCustomerChoice")
                 chb_CustomerChoice.Enabled = True
                 cbx_CustomerChoice.Enabled = chb_CustomerChoice.Checked
@@ -314,63 +314,63 @@ Partial Public Class Usr_Exc_Status_VENDOR
                     chb_quotationSended.Enabled = False
                     btn_send.Enabled = False
                 Else
-                    chb_quotationSended.Enabled = m_exc.m_idStatutLoaded < 134
+                    chb_quotationSended.Enabled = m_exc.m_idStatutLoaded < Statut.EXC_Vendor.EnAttenteDeCustomerAck
                 End If
 #End Region
 #Region " Waiting for EO Creation "
-            Case 135
-                btn_createEO.Enabled = m_idStatutLoaded = 135
+            Case Statut.EXC_Vendor.EnAttenteDeCreationEO
+                btn_createEO.Enabled = m_idStatutLoaded = Statut.EXC_Vendor.EnAttenteDeCreationEO
                 cbx_CustomerChoice.Enabled = False
-                chb_CustomerChoice.Enabled = m_exc.m_idStatutLoaded < 134
+                chb_CustomerChoice.Enabled = m_exc.m_idStatutLoaded < Statut.EXC_Vendor.EnAttenteDeCustomerAck
                 btn_createRF.Enabled = False
                 btn_createEO.Enabled = True
 
                 chb_quotationSended.Enabled = False
 
-                m_exc.EXC.CMD.IDSTATUT = 135
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeCreationEO
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForEOCreation")
 
 #End Region
 #Region " waitingForVendorEchange "
-            Case 136
+            Case Statut.EXC_Vendor.EnAttenteDeEchangeFournisseur
                 btn_createEO.Enabled = False
                 btn_createDN.Enabled = False
-                m_exc.EXC.CMD.IDSTATUT = 136
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeEchangeFournisseur
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForVendorExchange")
                 btn_createRF.Enabled = False
 #End Region
 #Region " waiting Delivery "
-            Case 137
+            Case Statut.EXC_Vendor.EnAttenteDeExpedition
                 btn_createDN.Enabled = Not m_modifiedBeforeUpdate
-                m_exc.EXC.CMD.IDSTATUT = 137
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeExpedition
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InProgressWaitingDelivery")
 #End Region
 #Region " WaitingReceipt "
-            Case 138
+            Case Statut.EXC_Vendor.EnAttenteDeReception
                 btn_createDN.Enabled = False
                 btn_createRF.Enabled = Not m_modifiedBeforeUpdate
-                m_exc.EXC.CMD.IDSTATUT = 138
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeReception
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_InProgressWaitingReceipt")
 #End Region
 #Region " WaitingForEOClosing "
-            Case 139
-                m_exc.EXC.CMD.IDSTATUT = 139
+            Case Statut.EXC_Vendor.EnAttenteDeFinEO
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeFinEO
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_WaitingForEOClosing")
 #End Region
 #Region " Closed Settled "
-            Case 140
-                m_exc.EXC.CMD.IDSTATUT = 140
+            Case Statut.EXC_Vendor.ClôturéeSoldée
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.ClôturéeSoldée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_ClosedSettled")
 #End Region
 #Region " ClosedNotAccepted_Sent "
-            Case 142
+            Case Statut.EXC_Vendor.ClôturéeNonAcceptée
                 btn_createDN.Enabled = False
                 btn_createRF.Enabled = False
-                m_exc.EXC.CMD.IDSTATUT = 142
+                m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.ClôturéeNonAcceptée
                 m_exc.EXC.CMD.STATUT = GetLocalStr("Status_ClosedNotAccepted")
 #End Region
 #Region " ClosedNotAccepted_Done "
-            Case 141
+            Case Statut.EXC_Vendor.ClôturéeNonSoldée
                 btn_createDN.Enabled = False
                 btn_createRF.Enabled = False
 #End Region
@@ -388,22 +388,22 @@ Partial Public Class Usr_Exc_Status_VENDOR
     Public Sub updateStatut() Implements IUsr_Status.updateStatut
         Select Case CType(m_exc.EXC.CMD.IDSTATUT, Statut.EXC_Vendor)
             Case Statut.EXC_Vendor.WaitingCreation
-                setStatut(130)
+                setStatut(Statut.EXC_Vendor.EnCreation)
                 ' The status is set to 130 first, then raised to 131 only when the box is checked.
-                If CHB_WAITINGVALIDATION.Checked Then setStatut(131)
+                If CHB_WAITINGVALIDATION.Checked Then setStatut(Statut.EXC_Vendor.EnAttenteDeValidation)
             Case Statut.EXC_Vendor.WaitingForValidation
                 If CHB_VALIDATED.Checked Then
-                    setStatut(132)
+                    setStatut(Statut.EXC_Vendor.Validée)
                 ElseIf (CHB_WAITINGVALIDATION.Checked = False) Then
-                    setStatut(130)
+                    setStatut(Statut.EXC_Vendor.EnCreation)
                 End If
             Case Statut.EXC_Vendor.Validated
-                If CHB_VALIDATED.Checked = False Then setStatut(131)
+                If CHB_VALIDATED.Checked = False Then setStatut(Statut.EXC_Vendor.EnAttenteDeValidation)
             Case Statut.EXC_Vendor.WaitingForCustQuoting
                 If chb_quotationSended.Checked Then
-                    setStatut(134)
+                    setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
                 Else
-                    setStatut(133)
+                    setStatut(Statut.EXC_Vendor.EnAttenteDeQuotationClient)
                 End If
             Case Statut.EXC_Vendor.WaitingForCustChoice, Statut.EXC_Vendor.EnAttenteDeCreationEO
                 updateStatutChoixClient()
@@ -424,19 +424,19 @@ Partial Public Class Usr_Exc_Status_VENDOR
     Private Sub updateStatutChoixClient()
         If chb_CustomerChoice.Checked Then
             If cbx_CustomerChoice.SelectedItem Is Nothing Then
-                setStatut(134)
+                setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
             Else
                 Select Case cbx_CustomerChoice.SelectedItem.ToString.ToUpper
                     Case GetLocalStr("OkToExchange").ToUpper
-                        setStatut(135)
+                        setStatut(Statut.EXC_Vendor.EnAttenteDeCreationEO)
                     Case GetLocalStr("Cancel").ToUpper
-                        setStatut(142)
+                        setStatut(Statut.EXC_Vendor.ClôturéeNonAcceptée)
                     Case Else
-                        setStatut(134)
+                        setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
                 End Select
             End If
         Else
-            setStatut(134)
+            setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
         End If
     End Sub
 
@@ -513,8 +513,8 @@ Partial Public Class Usr_Exc_Status_VENDOR
     Private Sub initBtnViewEO()
         ' The vendor order exists from status 136 (created) to 141 only: the lookup runs then, once,
         ' and is cached in m_idEO.
-        If m_exc.EXC.CMD.IDSTATUT <= 135 _
-        OrElse m_exc.EXC.CMD.IDSTATUT > 141 Then
+        If m_exc.EXC.CMD.IDSTATUT <= Statut.EXC_Vendor.EnAttenteDeCreationEO _
+        OrElse m_exc.EXC.CMD.IDSTATUT > Statut.EXC_Vendor.ClôturéeNonSoldée Then
             ' pas de v1 dans ce cas
         ElseIf m_idEO = 0 Then
             ' At least one exc_cmdfour row must reference this order; with none, Rows(0) throws.
@@ -553,12 +553,12 @@ Partial Public Class Usr_Exc_Status_VENDOR
         If Not bool Then Exit Sub
 
         ' Sending advances the status only from 133. At any other status it just prints again.
-        If m_exc.EXC.CMD.IDSTATUT = 133 Then
+        If m_exc.EXC.CMD.IDSTATUT = Statut.EXC_Vendor.EnAttenteDeQuotationClient Then
             rs_ExchangeClient.setBtnSendClicked(m_exc.EXC.CMD.ID)
             ' Captured before setStatut. If the order was not modified before, endEdit is called
             ' so that the status change alone does not leave it in edit.
             Dim modified As Boolean = m_exc.EXC.isModified
-            setStatut(134)
+            setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
             If Not modified Then m_exc.EXC.endEdit()
         End If
 
@@ -593,7 +593,7 @@ Partial Public Class Usr_Exc_Status_VENDOR
             Else
                 chb_CustomerChoice.Checked = False
                 ' On cancel the status is also forced back to 134.
-                setStatut(134)
+                setStatut(Statut.EXC_Vendor.EnAttenteDeCustomerAck)
             End If
         End If
     End Sub
