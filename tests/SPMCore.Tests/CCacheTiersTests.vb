@@ -110,4 +110,55 @@ Public Class CCacheTiersTests
         End Try
     End Sub
 
+    ' The copy on disk, as the cache writes it: its date, then its list.
+    Private Shared Sub writeCacheFile(ByVal type As RSCache.typeCacheTiers, ByVal ParamArray contents() As Object)
+        Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Using s As FileStream = File.Create(Path.Combine(Path.GetTempPath(), "spmcore_tests", "Cache_" & type.ToString & "_v3.bin"))
+            For Each content As Object In contents
+                formatter.Serialize(s, content)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_copy_on_disk_as_up_to_date_as_the_server_gives_the_list()
+        Dim dateServeur As Date, ds As New DataSet
+        Dim cds As AMS_DBTools.CDatasetBinarySerializer = New RSCache().getListeCacheTiers(dateServeur, RSCache.typeCacheTiers.Vendor)
+        cds.ReadSchemaIntoDataSet(ds)
+        cds.ReadDataIntoDataSet(ds)
+        ds.Tables(0).Rows.Add(9290, "On Disk Only", "ONDISK")
+        writeCacheFile(RSCache.typeCacheTiers.Vendor, dateServeur, New AMS_DBTools.CDatasetBinarySerializer(ds))
+
+        Dim cache As New CCacheTiersLan(CCacheTiers.typeReload.OnlyOnLoad, RSCache.typeCacheTiers.Vendor)
+        cache.Refresh()
+
+        Dim id As Integer, name As String = ""
+        Assert.Equal(1, cache.SearchFromCode("ONDISK", id, name, CCacheTiers.typeSearch.UniqueExclusive))
+        Assert.Equal(9290, id)
+    End Sub
+
+    <Fact>
+    Public Sub A_copy_on_disk_holding_another_type_is_not_built_and_the_list_comes_from_the_server()
+        NotCacheContent.Built = False
+        writeCacheFile(RSCache.typeCacheTiers.Customer, New NotCacheContent)
+
+        Dim cache As New CCacheTiersLan(CCacheTiers.typeReload.OnlyOnLoad, RSCache.typeCacheTiers.Customer)
+        cache.Refresh()
+
+        Assert.False(NotCacheContent.Built)
+        Dim id As Integer, name As String = ""
+        Assert.Equal(1, cache.SearchFromCode("BRAVO", id, name, CCacheTiers.typeSearch.UniqueExclusive))
+    End Sub
+
+    ' Not what a cache file holds; it notes when it is built from a file.
+    <Serializable>
+    Public Class NotCacheContent
+        Public Shared Built As Boolean
+
+        <Runtime.Serialization.OnDeserialized>
+        Private Sub Deserialized(ByVal context As Runtime.Serialization.StreamingContext)
+            Built = True
+        End Sub
+    End Class
+
 End Class

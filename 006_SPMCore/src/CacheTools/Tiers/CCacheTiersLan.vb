@@ -159,6 +159,7 @@ Namespace CacheTools.Tiers
         Private Function readLanDate(ByRef LANdate As Date, Optional ByVal flagUpdateLanCache As Boolean = False) As Boolean
             Try
                 Dim ser As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                ser.Binder = New CacheFileBinder
                 LANdate = CDate(ser.Deserialize(m_stream))
                 Return True
             Catch ex As Exception
@@ -192,6 +193,7 @@ Namespace CacheTools.Tiers
                 End If
 
                 Dim ser As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                ser.Binder = New CacheFileBinder
                 '1er desrialize date: 
                 ser.Deserialize(Me.m_stream)
                 'Second deserialize lecture du dataset
@@ -264,6 +266,19 @@ Namespace CacheTools.Tiers
         Private Sub closeFile()
             If m_stream IsNot Nothing Then m_stream.Close()
         End Sub
+
+        ''' <summary>
+        ''' The cache file holds only its date and a CDatasetBinarySerializer; any other type read
+        ''' from it is refused before it is built, and the file is then taken as corrupt.
+        ''' </summary>
+        Private Class CacheFileBinder
+            Inherits System.Runtime.Serialization.SerializationBinder
+            Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+                If typeName = GetType(Date).FullName Then Return GetType(Date)
+                If typeName = GetType(CDatasetBinarySerializer).FullName Then Return GetType(CDatasetBinarySerializer)
+                Throw New System.Runtime.Serialization.SerializationException(typeName)
+            End Function
+        End Class
 
     End Class
 End Namespace

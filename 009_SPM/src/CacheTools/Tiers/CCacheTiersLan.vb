@@ -154,6 +154,7 @@ Namespace CacheTools.Tiers
 
             Try
                 Dim binaryFormatter As New BinaryFormatter
+                binaryFormatter.Binder = New CacheFileBinder
                 LANdate = binaryFormatter.Deserialize(m_stream)
                 Return True
             Catch ex As Exception
@@ -179,6 +180,7 @@ Namespace CacheTools.Tiers
                 m_stream.Seek(0, System.IO.SeekOrigin.Begin)
                 Dim myConnector As CDatasetBinarySerializer
                 Dim binaryFormatter As New BinaryFormatter
+                binaryFormatter.Binder = New CacheFileBinder
                 binaryFormatter.Deserialize(m_stream)
                 myConnector = binaryFormatter.Deserialize(m_stream)
                 myConnector.ReadSchemaIntoDataSet(myDataset)
@@ -220,6 +222,17 @@ Namespace CacheTools.Tiers
                 m_stream.Close()
             End If
         End Sub
+
+        'The file holds only its date and a CDatasetBinarySerializer; any other type read from it
+        'is refused before it is built, and the file is then taken as corrupt
+        Private Class CacheFileBinder
+            Inherits System.Runtime.Serialization.SerializationBinder
+            Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+                If typeName = GetType(Date).FullName Then Return GetType(Date)
+                If typeName = GetType(CDatasetBinarySerializer).FullName Then Return GetType(CDatasetBinarySerializer)
+                Throw New System.Runtime.Serialization.SerializationException(typeName)
+            End Function
+        End Class
 
     End Class
 End Namespace
