@@ -89,30 +89,35 @@ Public Class CCWO
 
     End Function
     ''' <summary>
-    ''' The single receipt line takes both ordered and received quantity from the kit quantity.
-    ''' Depot and site come from the work order.
+    ''' Saves a receipt of a single line, ordered for the work order's kits and received for nbKit
+    ''' kits. Depot and site come from the work order. It then opens the receipt form on the saved
+    ''' receipt. No value is returned.
     ''' </summary>
     Public Function createRF(nbKit As Decimal)
 
         Dim reception As New CReceipt
         reception.DateReception = DateTime.Now()
-        reception.IDSite = CInt(m_wo.site)
+        reception.IDSite = m_wo.idSite
         reception.IDReception = 0
         Dim Ligne As New CLigneReceipt
         Ligne.DateSortie = DateTime.Now()
         Ligne.IDDevise = m_wo.InfosKit.idDevise
         Ligne.IDPN = m_wo.idRefKit
         Ligne.IDConditionCommande = m_wo.InfosKit.idCond
+        Ligne.IDUOMCommande = m_wo.InfosKit.idUom
+        Ligne.IDUOMReception = m_wo.InfosKit.idUom
         Ligne.IDDepot = m_wo.idSite
         Ligne.QteCommandee = m_wo.InfosKit.qteKit
-        Ligne.QteRecue = m_wo.InfosKit.qteKit
+        Ligne.QteRecue = nbKit
         Ligne.SN = m_wo.InfosKit.sn
-        ' An upper bound of 1 gives two slots. Only index 0 is filled, and index 1 stays Nothing.
-        Dim lignesReception(1) As CLigneReceipt
+        Dim lignesReception(0) As CLigneReceipt
         lignesReception(0) = Ligne
         reception.Lignes = lignesReception
+        'creation rf
+        Dim newIdNumDoc As Integer
         Dim formReception = New FRM_RECEIPT
-        formReception.IDReception = 0
+        formReception.MdiParent = m_frm.MdiParent
+        formReception.IDReception = webReceipt.SaveNew(reception, newIdNumDoc, User.IDUser, Nothing, True).m_id
         formReception.open()
     End Function
 

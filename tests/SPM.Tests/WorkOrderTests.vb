@@ -203,4 +203,29 @@ Public Class WorkOrderTests
         Assert.Equal("REQ-9647", CType(Membre(frm, "tbx_req"), TextBox).Text)
     End Sub
 
+    ' The RF button of the kit builder (CCWO.createRF) for 2 of the 3 kits KIT-W of a work order on site 1 saves the
+    ' receipt of that site with its kit line and opens the receipt window on it.
+    <Fact>
+    Public Sub TheKitBuildersReceiptIsSavedAndOpened()
+        Dim builder As New SPM.FRM_KitBuilderBak() With {.MdiParent = SPM.Module1.m_MDI}
+        Dim wo As New SPM.CCWO(CType(Membre(builder, "FPS_Kit_Kit"), FarPoint.Win.Spread.SheetView), builder)
+        wo.getNewWO()
+        Dim kit As TalvoVia.CSWO = CType(Membre(wo, "m_wo"), TalvoVia.CSWO)
+        kit.idRefKit = 9601 : kit.idSite = 1 : kit.InfosKit.qteKit = 3 : kit.InfosKit.idUom = 1 : kit.InfosKit.idCond = 1
+        wo.createRF(2D)
+        Application.DoEvents()
+        Dim rece As TalvoVia.CReceipt = CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RECEIPT)().Last(), "Reception"), TalvoVia.CReceipt)
+        Dim lu As String
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Dim r = New SqlCommand("SELECT RECE.IDSITE, LGNE.IDREF, LGNE.QTE FROM RECE INNER JOIN LGNE ON LGNE.IDRECE = RECE.IDRECE WHERE RECE.IDRECE = " & rece.IDReception, cn).ExecuteReader()
+            r.Read()
+            lu = r(0) & ":" & r(1) & ":" & CDec(r(2)).ToString("0")
+        End Using
+
+        Assert.NotEqual(0, rece.IDReception)
+        Assert.Equal("9601", String.Join(",", rece.Lignes.Select(Function(l) l.IDPN)))
+        Assert.Equal("1:9601:2", lu)
+    End Sub
+
 End Class
