@@ -365,4 +365,13 @@ Public Class ThirdPartyTests
         client.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub AForwarderWhoseCurrencyIsNotListedShowsNoCurrency()
+        Scalar("INSERT INTO TIERS (IDTIERS, CODE, NOM, IDDEVISE) VALUES (9671, 'FWDCUR', 'Forwarder currency', 999); INSERT INTO INFOSTRANS (IDINFOSTRANS, IDTIERS) VALUES (9671, 9671); INSERT INTO TIERSTYPETIERS (IDTIERS, IDTYPETIERS) VALUES (9671, 5)")
+        Dim transitaire = Ouvre(Of SPM.FRM_ForwardAgent)(SPM_Core.Module1.ModeOuverture.Modification, 9671)
+        ' Currency 999 is not in the list: the box shows its blank entry, not the last currency.
+        Assert.Equal("", CType(Champ(transitaire, "CBX_CURRENCY"), ComboBox).Text)
+        transitaire.Dispose()
+    End Sub
+
 End Class
