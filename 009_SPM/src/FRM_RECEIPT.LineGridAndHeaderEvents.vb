@@ -227,9 +227,9 @@ Partial Public Class FRM_RECEIPT
                     ' group uses the form's open mode as is.
                     If FPS_RECEIPT_Sheet1.Cells(indexRowGroupe, SAVE_FPS_COL_RECEIPT_SELECTION).Value = True Then
                         If ModeOuverture = SPM_Core.Module1.ModeOuverture.Modif Then
-                            Couts.Mode = 0 ' saisie
+                            Couts.Mode = SPM_Core.Module1.ModeOuverture.Modification ' saisie
                         ElseIf ModeOuverture = SPM_Core.Module1.ModeOuverture.Consult Then
-                            Couts.Mode = 2 ' consultation
+                            Couts.Mode = SPM_Core.Module1.ModeOuverture.Consultation ' consultation
                         End If
                     Else
                         Couts.Mode = ModeOuverture

@@ -101,6 +101,25 @@ Public Class RepairReceiptTests
         Assert.Equal({"PN-RF:" & idLine & ":2:1"}, read.Lignes.Select(Function(l) l.PN & ":" & l.idRep_LgnCmdClient & ":" & l.IDDepot & ":" & l.QteRecue.ToString("0")).ToArray())
     End Sub
 
+    ' A saved receipt of a purchase order whose line is still awaited, reopened for modification: the line ticked, its
+    ' costs button opens its costs for entry.
+    <Fact>
+    Public Sub ATickedLineOfAReopenedReceiptOpensItsCostsForEntry()
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand("DELETE FROM CMDFOUR WHERE IDCMDFOUR = 7723; DELETE FROM LGNCMDFOUR WHERE IDLGNCMDFOUR = 77231; DELETE FROM RECE WHERE IDRECE = 7723; " &
+                                "INSERT INTO CMDFOUR (IDCMDFOUR, NUMDOC, IDFOUR, IDSITE, IDSTATUT) VALUES (7723, 'PO7723', 4, 1, 33); " &
+                                "INSERT INTO LGNCMDFOUR (IDLGNCMDFOUR, IDCMDFOUR, SELECTION, IDREF, QTE, IDUOM, IDDEPOTRECE, IDCOND, RANG, IDDEVISE, PRIXUNIT, IDUOMSTOCK) VALUES (77231, 7723, 1, 9711, 2, 1, 2, 11, 1, 1, 10, 1); " &
+                                "INSERT INTO RECE (IDRECE, NUMDOC, IDCMDFOUR, IDSITE, IDTYPEE, IDCRITICITE, DATERECE, DATEDOCDOUANE) VALUES (7723, 'RF7723', 7723, 1, 1, 1, getdate(), getdate())", cn).ExecuteNonQuery()
+        End Using
+        SPM.FRM_RECEIPT.open(7723)
+        Application.DoEvents()
+        Dim frm As SPM.FRM_RECEIPT = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RECEIPT)().Last()
+        Clic(frm, "FPS_RECEIPT", 0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION, New FarPoint.Win.FpCheckBox)
+        Clic(frm, "FPS_RECEIPT", 0, SPM.Constantes.FPS_COL_RECEIPT_COSTS_BUTTON, New FarPoint.Win.FpButton)
+        Assert.True(CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Cost)().Last(), "BTN_OK"), Button).Enabled)
+    End Sub
+
     ' Packages tab: three packages, saved (they have their ids), the second deleted (Yes), then a new one added. The
     ' deleted package keeps its slot until the save; the new one takes a slot of its own and the next number.
     <Fact>
