@@ -101,9 +101,11 @@ Partial Public Class FRM_REQUISITION
                 Dim frm As New FRM_Erreur(ressource.GetString("Error_GettingPNInfo"), ex.Message + ControlChars.Cr + ex.StackTrace, ressource.GetString("Title_Requisition"), FRM_Erreur.MessageErreurIcone.Error)
                 frm.ShowDialog()
                 frm.Dispose()
+                FinAttente(False)
+                Exit Sub
             End Try
             'redimensionnement du tableau de ligne
-            Dim Lignes(ds.Tables(0).Rows.Count) As TalvoVia.CLigneRequisition
+            Dim Lignes(ds.Tables(0).Rows.Count - 1) As TalvoVia.CLigneRequisition
             For i As Integer = 0 To tbl.Rows.Count - 1
                 Dim Ligne As New TalvoVia.CLigneRequisition
                 'initialisation de la ligne en cours
@@ -154,6 +156,8 @@ Partial Public Class FRM_REQUISITION
             Next
 
             'sauvegarde des pn à retirer
+            If Requisition.Lignes IsNot Nothing Then OldIndex = Requisition.Lignes.GetUpperBound(0) + 1
+            ReDim Preserve Requisition.Lignes(OldIndex + Lignes.Length - 1)
             Lignes.CopyTo(Requisition.Lignes, OldIndex)
             'remetttre a jour les items
             Lignes = Nothing

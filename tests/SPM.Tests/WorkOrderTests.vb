@@ -186,6 +186,27 @@ Public Class WorkOrderTests
         Assert.Equal("KIT-W", CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last(), "tbx_Kit"), TextBox).Text)
     End Sub
 
+    ' A customer's requisition with a KIT-W line, given PN-W2 (none in stock) from its part list, keeps its KIT-W line.
+    <Fact>
+    Public Sub ARequisitionGivenAPartFromItsPartListKeepsItsLines()
+        For Each requete In {"INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, DATERECEPTIONCMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9648, 3, 'REQ-9648', getdate(), getdate(), 10, 1, 1, 1, 2, 1, 1, 1, 0)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, IDUOMA, IDCOND, IDTIERSORIGINE, SELECTION, RANG, KIT, EXCHANGERATEDATE) VALUES (9648, 9648, 1, 9601, 1, 1, 1, 2, 1, 1, 1, getdate())"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.Requisition, 9648, SPM_Core.Module1.ModeOuverture.Modification)
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        Dim liste As New SPM.FRM_Liste(New SPM.FRM_Liste.Liste With {.TypeListe = SPM.FRM_Liste.TypeListe.ListePN}, True)
+        GetType(SPM.FRM_Liste).GetField("SelectedID", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(liste, New ArrayList From {New Object() {9603}})
+
+        GetType(SPM.FRM_REQUISITION).GetMethod("Fermeture_LISTE_PN_Select", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(req, {liste})
+
+        Assert.Equal({"KIT-W"}, CType(Membre(req, "Requisition"), TalvoVia.CRequisition).Lignes.Select(Function(l) l.PN))
+    End Sub
+
     ' A work order whose requisition REQ-9647 was made, reopened, shows it in its requisition box (Process tab).
     <Fact>
     Public Sub AReopenedWorkOrderShowsItsRequisition()
