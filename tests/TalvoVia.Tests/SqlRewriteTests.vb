@@ -135,6 +135,24 @@ Public Class SqlRewriteTests
         Assert.Equal("theirs", New RSPersonnalData().getFiltres(2, 502).FILTREGRID(0).NOM)
     End Sub
 
+    ' Personal data: two columns of an RFQ's grid swapped, their ranks chained as the window does
+    ' (rank of the row above + its weight), are saved for the user.
+    <Fact>
+    Public Sub SwappedGridColumnsKeepTheirNewRanks()
+        Dim prefs As DataSet = New RSPersonnalData().getListeHeaders("RFQ_PN", 1)
+        Dim rows As DataRowCollection = prefs.Tables(0).Rows
+        Dim upper As DataRow = rows(rows.Count - 2)
+        Dim lower As DataRow = rows(rows.Count - 1)
+        lower("RANG") = upper("RANG")
+        upper("RANG") = lower("RANG") + lower("POIDS")
+        prefs.AcceptChanges()
+
+        Call New RSPersonnalData().saveColumnsPref(1, "RFQ_PN", prefs)
+
+        Assert.Equal(CInt(upper("RANG")), CInt(Scalar(m_db, "SELECT RANG FROM PREFSPREAD WHERE IDUTILISATEUR = 1 AND IDCOLONNE = @p0", upper("IDCOLONNE"))))
+        Assert.Equal(CInt(lower("RANG")), CInt(Scalar(m_db, "SELECT RANG FROM PREFSPREAD WHERE IDUTILISATEUR = 1 AND IDCOLONNE = @p0", lower("IDCOLONNE"))))
+    End Sub
+
     ' UPDATE ... FROM (derived table) ... WHERE joining the two.
     <Fact>
     Public Sub QuantitiesAreConvertedToTheBaseUnit()
