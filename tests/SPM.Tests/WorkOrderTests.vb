@@ -186,6 +186,27 @@ Public Class WorkOrderTests
         Assert.Equal("KIT-W", CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last(), "tbx_Kit"), TextBox).Text)
     End Sub
 
+    ' A customer's requisition with a KIT-W line, given PN-W2 (none in stock) from its part list, keeps its KIT-W line.
+    <Fact>
+    Public Sub ARequisitionGivenAPartFromItsPartListKeepsItsLines()
+        For Each requete In {"INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, DATERECEPTIONCMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9648, 3, 'REQ-9648', getdate(), getdate(), 10, 1, 1, 1, 2, 1, 1, 1, 0)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, IDUOMA, IDCOND, IDTIERSORIGINE, SELECTION, RANG, KIT, EXCHANGERATEDATE) VALUES (9648, 9648, 1, 9601, 1, 1, 1, 2, 1, 1, 1, getdate())"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.Requisition, 9648, SPM_Core.Module1.ModeOuverture.Modification)
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        Dim liste As New SPM.FRM_Liste(New SPM.FRM_Liste.Liste With {.TypeListe = SPM.FRM_Liste.TypeListe.ListePN}, True)
+        GetType(SPM.FRM_Liste).GetField("SelectedID", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(liste, New ArrayList From {New Object() {9603}})
+
+        GetType(SPM.FRM_REQUISITION).GetMethod("Fermeture_LISTE_PN_Select", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(req, {liste})
+
+        Assert.Equal({"KIT-W"}, CType(Membre(req, "Requisition"), TalvoVia.CRequisition).Lignes.Select(Function(l) l.PN))
+    End Sub
+
     ' A work order whose requisition REQ-9647 was made, reopened, shows it in its requisition box (Process tab).
     <Fact>
     Public Sub AReopenedWorkOrderShowsItsRequisition()
@@ -201,6 +222,31 @@ Public Class WorkOrderTests
         Dim frm As SPM.Frm_WorkOrder = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.Frm_WorkOrder)().Last()
 
         Assert.Equal("REQ-9647", CType(Membre(frm, "tbx_req"), TextBox).Text)
+    End Sub
+
+    ' The RF button of the kit builder (CCWO.createRF) for 2 of the 3 kits KIT-W of a work order on site 1 saves the
+    ' receipt of that site with its kit line and opens the receipt window on it.
+    <Fact>
+    Public Sub TheKitBuildersReceiptIsSavedAndOpened()
+        Dim builder As New SPM.FRM_KitBuilderBak() With {.MdiParent = SPM.Module1.m_MDI}
+        Dim wo As New SPM.CCWO(CType(Membre(builder, "FPS_Kit_Kit"), FarPoint.Win.Spread.SheetView), builder)
+        wo.getNewWO()
+        Dim kit As TalvoVia.CSWO = CType(Membre(wo, "m_wo"), TalvoVia.CSWO)
+        kit.idRefKit = 9601 : kit.idSite = 1 : kit.InfosKit.qteKit = 3 : kit.InfosKit.idUom = 1 : kit.InfosKit.idCond = 1
+        wo.createRF(2D)
+        Application.DoEvents()
+        Dim rece As TalvoVia.CReceipt = CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RECEIPT)().Last(), "Reception"), TalvoVia.CReceipt)
+        Dim lu As String
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Dim r = New SqlCommand("SELECT RECE.IDSITE, LGNE.IDREF, LGNE.QTE FROM RECE INNER JOIN LGNE ON LGNE.IDRECE = RECE.IDRECE WHERE RECE.IDRECE = " & rece.IDReception, cn).ExecuteReader()
+            r.Read()
+            lu = r(0) & ":" & r(1) & ":" & CDec(r(2)).ToString("0")
+        End Using
+
+        Assert.NotEqual(0, rece.IDReception)
+        Assert.Equal("9601", String.Join(",", rece.Lignes.Select(Function(l) l.IDPN)))
+        Assert.Equal("1:9601:2", lu)
     End Sub
 
 End Class
