@@ -347,11 +347,10 @@ Namespace Statut
         EN_ENVOI = EnAttenteDEnvoiAuVendeur
         EnAttentePriseEnCharge = EnAttenteDEnvoiAuVendeur
         EN_COURS = EnAttenteDeReception
-        CLOTURE_SOLDE = ClôturéeSoldée
-        CLOTURE_NON_SOLDE = ClôturéeNonSoldée
-        ' No STATUT row: an order invoiced, and one closed balanced by a credit note.
-        FACTURE = 159
-        CLOTURE_SOLDE_AVOIR = 164
+        CLOTURE_SOLDE = EnAttenteDeReceptionClient
+        CLOTURE_NON_SOLDE = EnAttenteExpedition
+        FACTURE = ClôturéeSoldée
+        CLOTURE_SOLDE_AVOIR = ClôturéeNonSoldée
     End Enum
 
     Public Enum WO

@@ -80,6 +80,57 @@ Public Class ExchangeOrderTests
         Assert.False(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last().Modified)
     End Sub
 
+    ' An EO sent to its vendor (154) is received: its Create RF button gives the receipt of its line, ticked and put in
+    ' the main store, File > Save (Yes) saves it and leaves the EO waiting for its shipment (156). The open EO refreshed
+    ' by that save, and reopened, shows its Create DN button on, where that status threw.
+    <Fact>
+    Public Sub AnExchangeOrderReceivedReopensReadyForItsDeliveryNote()
+        Dim idExc As Integer = CInt(Scalar("INSERT INTO EXC_CMDCLIENT (IDSTATUT, NUMDOC, IDTIERS_CUSTOMER, IDEXCTYPE, DSTOCUSTOMER, IDCRITICITE, IDOUTLET, DATECMD, IDCURRENCY, IDTVA, DATERECEPTIONCMD, DSTOFOUR, IDFORMAT) " &
+                                           "VALUES (135, 'EXC-T56', 3, 2, 0, 1, 1, getdate(), 2, 1, getdate(), 0, 15); SELECT ID FROM EXC_CMDCLIENT WHERE NUMDOC = 'EXC-T56'"))
+        Scalar("INSERT INTO EXC_LGNCMDCLIENT (IDDOCPARENT, EXCHANGERATEDATE, IDDEVISEV, PRIXUNITV, IDREF, IDDEVISEA, IDINCOTERM, IDTIERS_FOUR, PRIXUNITA, PN, DESCRIPTION, IDCOND, LEADTIME_RETURNFROMCUSTOMER, LEADTIME_SENDTOCUSTOMER) " &
+               "VALUES (" & idExc & ", getdate(), 2, 150, 9756, 2, 4, 4, 100, 'PN-T56', 'Pump', 11, 10, 5)")
+        Scalar("DELETE FROM REF WHERE IDREF = 9756; INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, REPARABLE) VALUES (9756, 'PN-T56', 1, 0, 1)")
+        SPM.Module1.webPN.DeclarePNStore({9756}, 1)
+
+        AddHandler Application.ThreadException, m_relance
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.DialogResult = DialogResult.Yes
+                                       Next
+                                   End Sub
+            Garde.Start()
+            SPM.CDocMDI.open(Of SPM.FRM_ExcClient)(idExc)
+            Dim exc As SPM.FRM_ExcClient = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcClient)().Last()
+            CType(Membre(Membre(Membre(exc, "Usr_Exc_Status1"), "SelectedUsrStatus"), "btn_createEO"), Button).PerformClick()
+            Application.DoEvents()
+            Dim frm As SPM.FRM_ExcFour = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last()
+            frm.EO.Line.IDDEPOTRECE = 2
+            frm.SaveDocument()
+            frm.Close()
+            Scalar("UPDATE EXC_CMDFOUR SET IDSTATUT = 154 WHERE ID = " & frm.Id) ' validated and sent
+            SPM.CDocMDI.open(Of SPM.FRM_ExcFour)(frm.Id)
+            frm = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last()
+            CType(Membre(frm, "btn_createRF"), Button).PerformClick()
+            Application.DoEvents()
+            Dim rf As SPM.FRM_RECEIPT = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RECEIPT)().Last()
+            Clic(rf, "FPS_RECEIPT", 0, SPM.Constantes.FPS_COL_RECEIPT_SELECTION, New FarPoint.Win.FpCheckBox)
+            Clic(rf, "FPS_RECEIPT", 1, SPM.Constantes.FPS_COL_RECEIPT_STORE_BUTTON, New FarPoint.Win.FpButton)
+            Application.DoEvents()
+            Dim stores As SPM.FRM_Liste = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_Liste)().Last()
+            CType(Membre(stores, "FPS_LISTE_Sheet1"), FarPoint.Win.Spread.SheetView).AddSelection(0, 0, 1, 1)
+            CType(Membre(stores, "BTN_SELECT"), Button).PerformClick()
+            Application.DoEvents()
+            rf.SaveDocument()
+            frm.Close()
+            SPM.CDocMDI.open(Of SPM.FRM_ExcFour)(frm.Id)
+            Assert.Equal("156", CStr(Scalar("SELECT IDSTATUT FROM EXC_CMDFOUR WHERE ID = " & frm.Id)))
+        End Using
+
+        Dim reopened As SPM.FRM_ExcFour = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_ExcFour)().Last()
+        Assert.Equal({True, False}, {CType(Membre(reopened, "btn_createDN"), Button).Enabled, CType(Membre(reopened, "btn_createRF"), Button).Enabled})
+    End Sub
+
     ' An EO saved and not yet validated has no validating user: File > Print builds its data with its vendor, header and
     ' line, and no initials, where it failed on IDUSER_STATUT.
     <Fact>
