@@ -219,12 +219,12 @@ Partial Public Class FRM_SelectPOToComplete
     ''' commande (idUOMPO) : qtePO = qteReq / vRea * uomPN, l'inverse de FPS_POLIST_Change.
     ''' </summary>
     Private Function QteReqEnUnitePO(ByVal lgnReq As Integer, ByVal idUOMPO As Object, ByVal qteReq As Decimal) As Decimal
-        Dim GetValue As New DataView(DirectCast(FPS_POLIST.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+        Dim GetValue As New DataView(DirectCast(FPS_POLIST.DataSource, DataSet).Tables("UOMPN"), "", "IDREF, IDUOM", DataViewRowState.CurrentRows)
         Dim vRea As Decimal
         Dim uomPN As Decimal
-        Dim cRea = GetValue.FindRows(FPS_LGNREQ_Sheet1.Cells(lgnReq, FPS_COL_LGNREQ_IDUOMV).Value)
+        Dim cRea = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(lgnReq, FPS_COL_LGNREQ_IDREF).Value, FPS_LGNREQ_Sheet1.Cells(lgnReq, FPS_COL_LGNREQ_IDUOMV).Value})
         If cRea.Length Then vRea = cRea(0).Row("VALEUR")
-        Dim daPN = GetValue.FindRows(idUOMPO)
+        Dim daPN = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(lgnReq, FPS_COL_LGNREQ_IDREF).Value, idUOMPO})
         If daPN.Length Then uomPN = daPN(0).Row("VALEUR")
         If vRea = 0 Then Return 0
         Return qteReq / vRea * uomPN

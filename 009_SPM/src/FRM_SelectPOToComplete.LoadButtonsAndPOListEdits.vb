@@ -171,9 +171,9 @@ Partial Public Class FRM_SelectPOToComplete
             Else
                 Select Case e.Column
                     Case 5 'qte
-                        ' Sorted on IDUOM so that FindRows can look up a unit's conversion factor
-                        ' by its id.
-                        Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+                        ' Sorted on IDREF and IDUOM so that FindRows can look up a unit's conversion
+                        ' factor for the requisition line's part by the unit's id.
+                        Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDREF, IDUOM", DataViewRowState.CurrentRows)
 
                         MiseAJourQteTotale(sheet)
 
@@ -181,12 +181,12 @@ Partial Public Class FRM_SelectPOToComplete
                         If lgnReq <> -1 Then 'il faut modifier la qte à reaprovisionner sur la ligen reapprovisionnable,la qte ajustee
                             Dim vRea As Decimal
                             Dim uomPN As Decimal
-                            Dim cRea = GetValue.FindRows(FPS_LGNREQ_Sheet1.Cells(lgnReq, 2).Value)
+                            Dim cRea = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(lgnReq, 0).Value, FPS_LGNREQ_Sheet1.Cells(lgnReq, 2).Value})
                             If cRea.Length Then vRea = cRea(0).Row("VALEUR")
 
                             ' The PN's unit comes from the parent row, column 4. vRea and uomPN
                             ' stay 0 when their unit has no UOMPN row.
-                            Dim daPN = GetValue.FindRows(sheet.Parent.Cells(sheet.ParentRowIndex, 4).Value)
+                            Dim daPN = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(lgnReq, 0).Value, sheet.Parent.Cells(sheet.ParentRowIndex, 4).Value})
                             If daPN.Length Then uomPN = daPN(0).Row("VALEUR")
 
                             ' Removes the old quantity's share and adds the new one, in
@@ -220,7 +220,7 @@ Partial Public Class FRM_SelectPOToComplete
 
             Select Case e.Column
                 Case 4
-                    Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+                    Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDREF, IDUOM", DataViewRowState.CurrentRows)
                     Dim lgnReq As Integer = GetIndexLgnReq(sheet, e.Row, True)
 
                     If lgnReq <> -1 Then
@@ -228,12 +228,12 @@ Partial Public Class FRM_SelectPOToComplete
 
                         Dim vRea As Decimal
                         Dim uomPN As Decimal
-                        Dim cRea = GetValue.FindRows(FPS_LGNREQ_Sheet1.Cells(lgnReq, 2).Value)
+                        Dim cRea = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(lgnReq, 0).Value, FPS_LGNREQ_Sheet1.Cells(lgnReq, 2).Value})
                         If cRea.Length Then vRea = cRea(0).Row("VALEUR")
 
                         ' Reservation rows sit two levels below the PN, so its unit is read from
                         ' the grandparent row.
-                        Dim daPN = GetValue.FindRows(sheet.Parent.Parent.Cells(sheet.Parent.ParentRowIndex, 4).Value)
+                        Dim daPN = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(lgnReq, 0).Value, sheet.Parent.Parent.Cells(sheet.Parent.ParentRowIndex, 4).Value})
                         If daPN.Length Then uomPN = daPN(0).Row("VALEUR")
 
                         If uomPN <> 0 Then

@@ -360,7 +360,7 @@ Partial Public Class FRM_SelectPOToComplete
     ''' <param name="SheetView"></param>
     ''' <remarks></remarks>
     Private Sub CompletePO(ByRef SheetView As SheetView)
-        Dim UOMPNView As DataView = New DataView(CType(SheetView.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+        Dim UOMPNView As DataView = New DataView(CType(SheetView.DataSource, DataSet).Tables("UOMPN"), "", "IDREF, IDUOM", DataViewRowState.CurrentRows)
 
         'Complète le spread avec les colonnes pas renseignees au changement du journal
         For j As Integer = 0 To SheetView.RowCount - 1
@@ -385,17 +385,17 @@ Partial Public Class FRM_SelectPOToComplete
         Dim UOMPNInfos() As DataRowView
 
         ' The unit of measure key depends on nesting depth. It comes from the row itself (column 4
-        ' or 2), its parent row, or its grandparent row. indexLigne is needed only for the first
-        ' and last cases.
+        ' or 2), its parent row, or its grandparent row, and the part from the PN row above (or the
+        ' row itself, column 0). indexLigne is needed only for the first and last cases.
         Select Case SheetView.ParentRelationName
             Case "PNPO"
-                UOMPNInfos = UOMPNView.FindRows(SheetView.Cells(indexLigne, 4).Value)
+                UOMPNInfos = UOMPNView.FindRows(New Object() {SheetView.Parent.Cells(SheetView.ParentRowIndex, 0).Value, SheetView.Cells(indexLigne, 4).Value})
             Case "POLgnPO"
-                UOMPNInfos = UOMPNView.FindRows(SheetView.Parent.Cells(SheetView.ParentRowIndex, 4).Value)
+                UOMPNInfos = UOMPNView.FindRows(New Object() {SheetView.Parent.Parent.Cells(SheetView.Parent.ParentRowIndex, 0).Value, SheetView.Parent.Cells(SheetView.ParentRowIndex, 4).Value})
             Case "ReapproRese"
-                UOMPNInfos = UOMPNView.FindRows(SheetView.Parent.Parent.Cells(SheetView.Parent.ParentRowIndex, 4).Value)
+                UOMPNInfos = UOMPNView.FindRows(New Object() {SheetView.Parent.Parent.Parent.Cells(SheetView.Parent.Parent.ParentRowIndex, 0).Value, SheetView.Parent.Parent.Cells(SheetView.Parent.ParentRowIndex, 4).Value})
             Case Else
-                UOMPNInfos = UOMPNView.FindRows(SheetView.Cells(indexLigne, 2).Value)
+                UOMPNInfos = UOMPNView.FindRows(New Object() {SheetView.Cells(indexLigne, 0).Value, SheetView.Cells(indexLigne, 2).Value})
         End Select
         ' With no matching unit, the cell keeps the default NumberCellType settings. A divisible
         ' unit allows 2 decimals, otherwise quantities are whole numbers.
@@ -521,7 +521,7 @@ Partial Public Class FRM_SelectPOToComplete
                 Exit Sub
         End Select
 
-        Dim UOMPNView As New DataView(CType(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+        Dim UOMPNView As New DataView(CType(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDREF, IDUOM", DataViewRowState.CurrentRows)
         For j As Integer = 0 To sv.RowCount - 1
             If sv.Cells(j, colQte).Tag Is Nothing Then
                 sv.Cells(j, colQte).CellType = GetQteCellType(sv, UOMPNView, j)
@@ -556,12 +556,12 @@ Partial Public Class FRM_SelectPOToComplete
             If FPS_LGNREQ_Sheet1.Cells(intLigne, 4).Value = sv.Cells(ligne, 2).Value _
                 OrElse FPS_LGNREQ_Sheet1.Cells(intLigne, 4).Value = sv.Cells(ligne, 3).Value Then
                 ' Same conversion as FPS_POLIST_Change: PO units to requisition units.
-                Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDUOM", DataViewRowState.CurrentRows)
+                Dim GetValue As New DataView(DirectCast(FPS_POLIST_Sheet1.DataSource, DataSet).Tables("UOMPN"), "", "IDREF, IDUOM", DataViewRowState.CurrentRows)
                 Dim vRea As Decimal
                 Dim uomPN As Decimal
-                Dim cRea = GetValue.FindRows(FPS_LGNREQ_Sheet1.Cells(intLigne, 2).Value)
+                Dim cRea = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(intLigne, 0).Value, FPS_LGNREQ_Sheet1.Cells(intLigne, 2).Value})
                 If cRea.Length Then vRea = cRea(0).Row("VALEUR")
-                Dim daPN = GetValue.FindRows(sv.Parent.Cells(sv.ParentRowIndex, 4).Value)
+                Dim daPN = GetValue.FindRows(New Object() {FPS_LGNREQ_Sheet1.Cells(intLigne, 0).Value, sv.Parent.Cells(sv.ParentRowIndex, 4).Value})
                 If daPN.Length Then uomPN = daPN(0).Row("VALEUR")
                 If uomPN <> 0 Then MiseAJourQteRest(intLigne, -(sv.Cells(ligne, 5).Value / uomPN * vRea))
                 Exit For
