@@ -290,7 +290,7 @@ Partial Public Class FRM_StartPage
         PCT_RFQ_NEW.Enabled = bVisible
         PCT_RFQ_NEW.Visible = bVisible
 
-        bVisible = CType(MdiParent, MDI).MNU_NewRFQ.Visible
+        bVisible = CType(MdiParent, MDI).MNU_OpenRFQ.Visible
         LNK_RFQ_CONSULT.Enabled = bVisible
         LNK_RFQ_CONSULT.Visible = bVisible
         PCT_RFQ_CONSULT.Enabled = bVisible

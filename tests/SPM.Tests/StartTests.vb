@@ -88,6 +88,26 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub TheStartPageOffersToOpenAnRFQToAUserWhoMayOpenButNotCreateThem()
+        Demarre("DEV")
+        Assert.True(SPM.Module1.Connecte("admin", "admin"))
+        ' The group may open and list RFQs, not create them.
+        SPM_Core.Module1.DroitsUtilisateur.Tables("CATEGORIES").Select("LIBELLE = 'Category_RFQ'")(0)("CREER") = False
+        SPM.Module1.CreeFenetrePrincipale()
+        Dim Fenetre As SPM.MDI = SPM.Module1.m_MDI
+        Try
+            Fenetre.Show()
+            Application.DoEvents()
+            Dim Accueil As SPM.FRM_StartPage = Fenetre.MdiChildren.OfType(Of SPM.FRM_StartPage)().Single()
+            Accueil.GetType().GetMethod("InitDroits", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Accueil, Nothing)
+            Assert.False(CType(Membre(Accueil, "LNK_RFQ_NEW"), LinkLabel).Enabled)
+            Assert.True(CType(Membre(Accueil, "LNK_RFQ_CONSULT"), LinkLabel).Enabled)
+        Finally
+            Fenetre.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InRemotingModeTheServerProcessAnswersTheClient()
         ' A copy of the server's folder, its two config files set to a free port.
         Dim listener As New TcpListener(IPAddress.Loopback, 0)
