@@ -386,7 +386,7 @@ Partial Public Class FRM_VENDOR
     End Sub
     Private Sub Timer_Certification_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         Timer_Certification.Stop()
-        If ChangementTrans Then
+        If ChangementCertification Then
             If MessageBox.Show(ressource.GetString("Question_SaveChanges"), ressource.GetString("Title_Vendor"), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If

@@ -336,6 +336,32 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub ACertificationFilterRefreshOffersToSaveTheCertificationEditsFirst()
+        Scalar("INSERT INTO CERTIFFOURCAT (IDCERTIFFOURCAT, LIBELLE) VALUES (9681, 'CERTCAT'); INSERT INTO CERTIFFOURCODE (IDCERTIFFOURCODE, IDCERTIFFOURCAT, LIBELLE) VALUES (9682, 9681, 'CERTCODE'); INSERT INTO FOURCERTIF (IDINFOSFOUR, IDCERTIFFOURCODE, COMMENTAIRE) VALUES (1, 9682, 'Saved')")
+        Dim vendeur = Ouvre(Of SPM.FRM_VENDOR)(SPM_Core.Module1.ModeOuverture.Modification, 4)
+        Appelle(vendeur, "AfficheInfosCertification", False)
+        Dim certifs As FarPoint.Win.Spread.SheetView = CType(Champ(vendeur, "FPS_CERTIFICATION_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Dim ligne As Integer = Enumerable.Range(0, certifs.RowCount).Single(Function(r) CStr(certifs.Cells(r, SPM.Constantes.FPS_COL_VENDOR_CERTIFICATION_CERTIFCODE).Value) = "CERTCODE")
+        certifs.Cells(ligne, SPM.Constantes.FPS_COL_VENDOR_CERTIFICATION_COMMENT).Value = "Typed"
+        ' The pause after a filter change ends: the save question comes first, and No keeps the grid.
+        Dim Boites As New List(Of String)
+        Using Garde As New Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           Dim Boutons = f.Controls.OfType(Of Button)().ToList()
+                                           Boites.Add(String.Join(" / ", Boutons.Select(Function(b) b.Text)))
+                                           Boutons.First(Function(b) b.Text.Replace("&", "") = "No").PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            Appelle(vendeur, "Timer_Certification_Tick", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Single(Boites)
+        Assert.Equal("Typed", CStr(certifs.Cells(ligne, SPM.Constantes.FPS_COL_VENDOR_CERTIFICATION_COMMENT).Value))
+        vendeur.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub ACustomerSavedAfterTheQuotationBoxLoadedIsPickedInIt()
         ' The cache that the customer boxes (TextBoxTiers) read, loaded before the customer exists.
         Dim cache = SPM_Core.CacheTools.Tiers.CCacheTiers.GetInstance(SPM_Core.CacheTools.Tiers.CCacheTiers.typeReload.OnlyOnLoad, TalvoVia.RSCache.typeCacheTiers.Customer)
