@@ -318,6 +318,9 @@ Partial Public Class FRM_VendorInvoice
                 TotalHTLigne += ConversionDevise(FPS_INVOICE_Sheet1.Cells(l, SAVE_FPS_COL_INVOICE_QTY).Value * FPS_INVOICE_Sheet1.Cells(l, SAVE_FPS_COL_INVOICE_UNITPRICE).Value, FPS_INVOICE_Sheet1.Cells(l, SAVE_FPS_COL_INVOICE_CURRENCY).Value, CBX_CURRENCY.SelectedValue, TauxChange, True)
             End If
         Next
+        ' With no line of any value there is nothing to share the cost over, so it is left
+        ' unallocated and unmarked.
+        If TotalHTLigne = 0 Then Exit Sub
         ' CALCUL DU MONTANT ALLOUE A DIVERSES LIGNES
         Dim TotalHT As Decimal = 0
         Dim IndexLigneFacture As Integer = 0

@@ -267,6 +267,31 @@ Public Class DeliveryInvoiceTests
         End Using
     End Sub
 
+    ' The vendor invoice of the received PO with its line (4 PN-A) at a price of 0 and a cost of 100: allocating
+    ' the cost finds no line value to share it over, so it is left unallocated and without the allocation mark.
+    <Fact>
+    Public Sub ACostAllocatedOnAVendorInvoiceWhoseLineHasNoValueIsLeftUnallocated()
+        Dim vi As TalvoVia.CVendorInvoice = InvoiceNumberTests.Facture(New TalvoVia.CVendorInvoice With {.IDTiers = 4, .Lignes = SPM.Module1.webVendorInvoice.getInfosLignesCmd(9401, "VENDORINVOICE_PN", SPM.Module1.User.IDUser),
+                                                                    .Frais = {New TalvoVia.CFrais With {.IDFrais = 1, .Valeur = 100, .IDDevise = 1}}}, "BD_VendorInvoice")
+        vi.Lignes(0).PrixUnitaire = 0
+        vi.IDFacture = SPM.Module1.webVendorInvoice.save(vi, vi.IDNumDoc, SPM.Module1.User.IDUser)
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        Try
+            Dim f As New SPM.FRM_VendorInvoice(False) With {.Mode = SPM_Core.Module1.ModeOuverture.Modification, .IDFacture = vi.IDFacture, .MdiParent = SPM.Module1.m_MDI}
+            f.open()
+            Application.DoEvents()
+            Dim frais = CType(Membre(f, "FPS_COSTS_Sheet1"), FarPoint.Win.Spread.SheetView)
+            frais.ActiveRowIndex = 0
+            frais.AddSelection(0, -1, 1, -1)
+            CType(Membre(f, "CTXMNU_COSTS_ALLOCATE"), MenuItem).PerformClick()
+            Assert.Null(CType(frais.Cells(0, SPM.Constantes.FPS_COL_VENDORINVOICE_GLOBALCOSTS_ALLOCATION).CellType, FarPoint.Win.Spread.CellType.GeneralCellType).BackgroundImage)
+        Finally
+            SPM.Module1.m_MDI.Dispose()
+            Execute("DELETE FROM FRAISFACTURE WHERE IDFACTURE = " & vi.IDFacture)
+        End Try
+    End Sub
+
     ' The unit of the customer invoice's PN-A line (100 per EA) is changed to a box of 12 EA: its unit price
     ' becomes 1200 per box.
     <Fact>
