@@ -118,8 +118,9 @@ Partial Public Class frm_customerInvoice
 #End Region
     Private Sub FRM_CustomerInvoice_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Only a document opened in NEW mode calls tryToAnnuleResa for its format and number on
-        ' closing.
-        If Mode = SPM_Core.Module1.ModeOuverture.NEW Then
+        ' closing, and only when the close goes ahead: a failed save or Cancel keeps it open with
+        ' that number.
+        If Mode = SPM_Core.Module1.ModeOuverture.NEW AndAlso Not e.Cancel Then
             webDocType.tryToAnnuleResa(Facture.IDFormat, TBX_NUMBER.Text, 0)
         End If
     End Sub

@@ -267,6 +267,40 @@ Public Class DeliveryInvoiceTests
         End Using
     End Sub
 
+    ' A new customer invoice takes the format's next number from its number button, then another invoice moves the
+    ' counter on. Closing the changed window and answering Yes fails to save (no customer), so the window stays open
+    ' with its number, and the counter is left where it is.
+    <Fact>
+    Public Sub ANewCustomerInvoiceThatFailsToSaveOnClosingKeepsTheNumberCounter()
+        Dim Compteur = Function() CInt(Execute("SELECT VALEUR FROM FORMATTYPECOMPTEUR WHERE IDTYPECOMPTEUR = 2 AND IDFORMAT = 11"))
+        Dim avant As Integer = Compteur()
+        SPM.Module1.CreeFenetrePrincipale()
+        SPM.Module1.m_MDI.Show()
+        ' Yes to the question (save before closing), OK to the refusal.
+        Using Oui As New System.Windows.Forms.Timer With {.Interval = 300}
+            AddHandler Oui.Tick, Sub()
+                                     For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                         f.Controls.OfType(Of Button)().First().PerformClick()
+                                     Next
+                                 End Sub
+            Oui.Start()
+            Try
+                Dim ci As New SPM.frm_customerInvoice(False) With {.Mode = SPM_Core.Module1.ModeOuverture.Creation, .IDFacture = 0, .MdiParent = SPM.Module1.m_MDI}
+                ci.open()
+                Application.DoEvents()
+                CType(Membre(ci, "BTN_NUMBER"), Button).PerformClick()
+                CType(Membre(SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_SelectFormat)().Last(), "BTN_SELECT"), Button).PerformClick()
+                Execute("UPDATE FORMATTYPECOMPTEUR SET VALEUR = " & (avant + 1) & " WHERE IDTYPECOMPTEUR = 2 AND IDFORMAT = 11")
+                CType(Membre(ci, "TBX_CUSTOMERREF"), TextBox).Text = "CREF2"
+                ci.Close()
+                Assert.Equal({"False", (avant + 1).ToString()}, {ci.IsDisposed.ToString(), Compteur().ToString()})
+            Finally
+                SPM.Module1.m_MDI.Dispose()
+                Execute("UPDATE FORMATTYPECOMPTEUR SET VALEUR = " & avant & " WHERE IDTYPECOMPTEUR = 2 AND IDFORMAT = 11")
+            End Try
+        End Using
+    End Sub
+
     ' The vendor invoice of the received PO with its line (4 PN-A) at a price of 0 and a cost of 100: allocating
     ' the cost finds no line value to share it over, so it is left unallocated and without the allocation mark.
     <Fact>
