@@ -172,6 +172,10 @@ Partial Public Class FRM_PN
     End Sub
 
     Private Sub BTN_PRECITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_PRECITEM.Click
+        ' The warning is asked before PN moves, so a cancel keeps the record shown and its edits;
+        ' RefreshForm then finds nothing left to warn about.
+        If Changement = True AndAlso Module1.MsgBox("Message_NoSavedDocument", "Title_Warning", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.Cancel Then Exit Sub
+        Changement = False
         ' RefreshForm reloads again from PN.IDRef, so the ID set here is what decides which record
         ' is shown.
         PN.IDRef = rs_PN.GetPreviousID(PN.IDRef)
@@ -180,6 +184,8 @@ Partial Public Class FRM_PN
     End Sub
 
     Private Sub BTN_NEXTITEM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_NEXTITEM.Click
+        If Changement = True AndAlso Module1.MsgBox("Message_NoSavedDocument", "Title_Warning", MessageBoxButtons.OKCancel, MessageBoxIcon.Warning) = DialogResult.Cancel Then Exit Sub
+        Changement = False
         PN.IDRef = rs_PN.GetNextID(PN.IDRef)
         PN = rs_PN.getInfosFormPN(PN.IDRef, User.IDUser, Nothing, True)
         RefreshForm()

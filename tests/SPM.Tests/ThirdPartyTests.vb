@@ -292,6 +292,28 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub APartsEditKeptByCancellingTheWarningOfNextIsSavedOnThatPart()
+        Dim ids As List(Of Integer) = NouveauxPN("NXC-1", "NXC-2")
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(0))
+        CType(Champ(pn, "CHB_ETOPS"), CheckBox).Checked = True
+        ' Next, with its unsaved-changes warning cancelled, then the save: every dialog is answered Cancel.
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.DialogResult = DialogResult.Cancel
+                                       Next
+                                   End Sub
+            Garde.Start()
+            CType(Champ(pn, "BTN_NEXTITEM"), Button).PerformClick()
+            Application.DoEvents()
+            Assert.Equal(ids(0), CType(Champ(pn, "PN"), TalvoVia.CPN).IDRef)
+            Appelle(pn, "EnregistrePN", False)
+        End Using
+        pn.Close()
+        Assert.True(CBool(Scalar("SELECT ETOPS FROM REF WHERE IDREF = @p0", ids(0))))
+    End Sub
+
+    <Fact>
     Public Sub TwoPartsAddedToAVendorsPriceListAreSavedWithTheirPricesAndShownOnReopen()
         ' Parts stocked nowhere: the list declares them in the default store of the user's site.
         Dim ids As List(Of Integer) = NouveauxPN("PLT-X", "PLT-Y")
