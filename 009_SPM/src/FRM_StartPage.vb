@@ -604,6 +604,10 @@ Partial Public Class FRM_StartPage
         AjouteIcones(PCT_GENERALDATA)
         AjouteIcones(PCT_PN)
     End Sub
+    Private Sub FRM_StartPage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        InitDroits()
+        AfficheIcones()
+    End Sub
     'Ajout de lancement des recherches de tiers et paramêtre sur le lancement du formulaire
     Private Sub LNK_OPEN_CUSTOMER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LNK_OPEN_CUSTOMER.LinkClicked
         ' The search window is modal and owned by m_MDI, so the home page waits until it closes.
