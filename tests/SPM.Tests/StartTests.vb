@@ -99,7 +99,6 @@ Public Class StartTests
             Fenetre.Show()
             Application.DoEvents()
             Dim Accueil As SPM.FRM_StartPage = Fenetre.MdiChildren.OfType(Of SPM.FRM_StartPage)().Single()
-            Accueil.GetType().GetMethod("InitDroits", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Accueil, Nothing)
             Assert.False(CType(Membre(Accueil, "LNK_RFQ_NEW"), LinkLabel).Enabled)
             Assert.True(CType(Membre(Accueil, "LNK_RFQ_CONSULT"), LinkLabel).Enabled)
         Finally
