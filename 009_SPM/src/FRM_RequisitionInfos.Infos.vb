@@ -176,7 +176,8 @@ Partial Public Class FRM_RequisitionInfos
 
     ''' <summary>
     ''' The stock of the part: one row per site (SITE table), with its stores as child rows
-    ''' (DEPOT table, relation SiteDepots). The add entry is enabled only when there is stock.
+    ''' (DEPOT table, relation SiteDepots). The add entry stays disabled until a store line is
+    ''' clicked (FPS_STOCK_CellClick), which is the line that it adds.
     ''' </summary>
     Private Sub AfficheInfosStock()
         Dim DataSet As DataSet
@@ -191,7 +192,7 @@ Partial Public Class FRM_RequisitionInfos
         If DataSet IsNot Nothing AndAlso DataSet.Tables.Contains("SITE") AndAlso DataSet.Tables("SITE").Rows.Count > 0 Then
             FPS_STOCK_Sheet1.DataMember = "SITE"
             FPS_STOCK_Sheet1.DataSource = DataSet
-            If CTXMNU_STOCK_ADD.Visible Then CTXMNU_STOCK_ADD.Enabled = True
+            If CTXMNU_STOCK_ADD.Visible Then CTXMNU_STOCK_ADD.Enabled = False
         Else
             FPS_STOCK_Sheet1.RowCount = 0
             CTXMNU_STOCK_ADD.Enabled = False

@@ -207,6 +207,32 @@ Public Class WorkOrderTests
         Assert.Equal({"KIT-W"}, CType(Membre(req, "Requisition"), TalvoVia.CRequisition).Lignes.Select(Function(l) l.PN))
     End Sub
 
+    ' A customer's requisition opened to read, its PN-W4 line in stock at STORE: the line's View > Infos offers no
+    ' stock add before a store line is clicked (it read no line and threw).
+    <Fact>
+    Public Sub AReadOnlyRequisitionsInfosOfferNoStockAddBeforeAStoreLineIsClicked()
+        For Each requete In {"INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, KIT) VALUES (9649, 'PN-W4', 1, 0, 0)",
+                             "INSERT INTO RECE (IDRECE, DATERECE, NUMDOC, IDSITE) VALUES (9649, getdate(), 'RF-9649', 1)",
+                             "INSERT INTO LGNE (IDLGNE, IDREF, IDRECE, IDDEPOT, QTEUOMBASE, QTE, IDUOM, IDCOND, SELECTION, DISCREPANCY, PRIX, IDDEVISE) VALUES (9649, 9649, 9649, 2, 5, 5, 1, 1, 1, 0, 10, 2)",
+                             "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, DATERECEPTIONCMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9649, 3, 'REQ-9649', getdate(), getdate(), 10, 1, 1, 1, 2, 1, 1, 1, 0)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, IDUOMA, IDCOND, IDTIERSORIGINE, SELECTION, RANG, KIT, EXCHANGERATEDATE) VALUES (9649, 9649, 1, 9649, 1, 1, 1, 2, 1, 1, 0, getdate())"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.Requisition, 9649, SPM_Core.Module1.ModeOuverture.Consultation)
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        CType(Membre(req, "FPS_REQUISITION_Sheet1"), FarPoint.Win.Spread.SheetView).SetActiveCell(0, 10)
+        CType(Membre(req, "CTXMNU_REQUISITION_VIEW_INFOS"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim infos As SPM.FRM_RequisitionInfos = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RequisitionInfos)().Last()
+
+        Assert.Equal(1, CType(Membre(infos, "FPS_STOCK_Sheet1"), FarPoint.Win.Spread.SheetView).RowCount)
+        Assert.False(CType(Membre(infos, "CTXMNU_STOCK_ADD"), MenuItem).Enabled)
+    End Sub
+
     ' A work order whose requisition REQ-9647 was made, reopened, shows it in its requisition box (Process tab).
     <Fact>
     Public Sub AReopenedWorkOrderShowsItsRequisition()
