@@ -60,8 +60,9 @@ Partial Public Class FRM_RequisitionInfos
   End Sub
 
   Private Sub FPS_VENDOR_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles FPS_VENDOR.CellDoubleClick
-    ' Double-clicking a supplier runs Add_Pn and then closes this window.
-    If Not e.ColumnHeader And CTXMNU_VENDOR_VIEW.Enabled Then
+    ' Double-clicking a supplier runs Add_Pn and then closes this window, where the add item may be
+    ' chosen (not in consultation nor inter-site).
+    If Not e.ColumnHeader And CTXMNU_VENDOR_ADD.Visible And CTXMNU_VENDOR_ADD.Enabled Then
       Call Add_Pn()
       Me.Close()
     End If

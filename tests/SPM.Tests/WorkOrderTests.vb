@@ -233,6 +233,40 @@ Public Class WorkOrderTests
         Assert.False(CType(Membre(infos, "CTXMNU_STOCK_ADD"), MenuItem).Enabled)
     End Sub
 
+    ' A customer's requisition opened to read, its PN-W5 line sold by VEND1: a double-click on VEND1's price in the
+    ' line's View > Infos (vendor tab) leaves the requisition with its one line (it added VEND1's line to it).
+    <Fact>
+    Public Sub AReadOnlyRequisitionTakesNoLineFromADoubleClickOnAVendorsPrice()
+        For Each requete In {"INSERT INTO REF (IDREF, PN, IDUOMBASE, SERIALISE, KIT) VALUES (9650, 'PN-W5', 1, 0, 0)",
+                             "INSERT INTO CATALOGUE (IDCAT, IDTIERS, IDREF) VALUES (9650, 4, 9650)",
+                             "INSERT INTO PRIXCAT (IDPRIXCAT, IDCAT, IDCOND, IDUOM, IDDEVISE, BORNEMIN, BORNEMAX, PRIX, DELAIS, DATEPRIX) VALUES (9650, 9650, 1, 1, 2, 0, 100, 42, 5, getdate())",
+                             "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, DATERECEPTIONCMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9650, 3, 'REQ-9650', getdate(), getdate(), 10, 1, 1, 1, 2, 1, 1, 1, 0)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, IDUOMA, IDCOND, IDTIERSORIGINE, SELECTION, RANG, KIT, EXCHANGERATEDATE) VALUES (9650, 9650, 1, 9650, 1, 1, 1, 2, 1, 1, 0, getdate())"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.Requisition, 9650, SPM_Core.Module1.ModeOuverture.Consultation)
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        CType(Membre(req, "FPS_REQUISITION_Sheet1"), FarPoint.Win.Spread.SheetView).SetActiveCell(0, 10)
+        CType(Membre(req, "CTXMNU_REQUISITION_VIEW_INFOS"), MenuItem).PerformClick()
+        Application.DoEvents()
+        Dim infos As SPM.FRM_RequisitionInfos = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_RequisitionInfos)().Last()
+        CType(Membre(infos, "TAB_INFOS_PN"), TabControl).SelectedTab = CType(Membre(infos, "TAB_VENDOR"), TabPage)
+        Application.DoEvents()
+        Dim grille = CType(Membre(infos, "FPS_VENDOR"), FarPoint.Win.Spread.FpSpread)
+        Dim clic As New FarPoint.Win.Spread.CellClickEventArgs(grille.GetRootWorkbook(), 0, 3, 0, 0, MouseButtons.Left, False, False)
+        For Each gestionnaire In {"FPS_VENDOR_CellClick", "FPS_VENDOR_CellDoubleClick"}
+            GetType(SPM.FRM_RequisitionInfos).GetMethod(gestionnaire, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(infos, {grille, clic})
+        Next
+        Application.DoEvents()
+
+        Assert.Equal(1, CType(Membre(infos, "FPS_VENDOR_Sheet1"), FarPoint.Win.Spread.SheetView).RowCount)
+        Assert.Single(CType(Membre(req, "Requisition"), TalvoVia.CRequisition).Lignes)
+    End Sub
+
     ' A work order whose requisition REQ-9647 was made, reopened, shows it in its requisition box (Process tab).
     <Fact>
     Public Sub AReopenedWorkOrderShowsItsRequisition()
