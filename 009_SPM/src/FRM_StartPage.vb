@@ -290,7 +290,7 @@ Partial Public Class FRM_StartPage
         PCT_RFQ_NEW.Enabled = bVisible
         PCT_RFQ_NEW.Visible = bVisible
 
-        bVisible = CType(MdiParent, MDI).MNU_NewRFQ.Visible
+        bVisible = CType(MdiParent, MDI).MNU_OpenRFQ.Visible
         LNK_RFQ_CONSULT.Enabled = bVisible
         LNK_RFQ_CONSULT.Visible = bVisible
         PCT_RFQ_CONSULT.Enabled = bVisible
@@ -603,6 +603,10 @@ Partial Public Class FRM_StartPage
         ' Only these two pictures get icons through AjouteIcones.
         AjouteIcones(PCT_GENERALDATA)
         AjouteIcones(PCT_PN)
+    End Sub
+    Private Sub FRM_StartPage_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        InitDroits()
+        AfficheIcones()
     End Sub
     'Ajout de lancement des recherches de tiers et paramêtre sur le lancement du formulaire
     Private Sub LNK_OPEN_CUSTOMER_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LNK_OPEN_CUSTOMER.LinkClicked

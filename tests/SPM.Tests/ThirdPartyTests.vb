@@ -292,6 +292,28 @@ Public Class ThirdPartyTests
     End Sub
 
     <Fact>
+    Public Sub APartsEditKeptByCancellingTheWarningOfNextIsSavedOnThatPart()
+        Dim ids As List(Of Integer) = NouveauxPN("NXC-1", "NXC-2")
+        Dim pn = Ouvre(Of SPM.FRM_PN)(SPM_Core.Module1.ModeOuverture.Modification, ids(0))
+        CType(Champ(pn, "CHB_ETOPS"), CheckBox).Checked = True
+        ' Next, with its unsaved-changes warning cancelled, then the save: every dialog is answered Cancel.
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.DialogResult = DialogResult.Cancel
+                                       Next
+                                   End Sub
+            Garde.Start()
+            CType(Champ(pn, "BTN_NEXTITEM"), Button).PerformClick()
+            Application.DoEvents()
+            Assert.Equal(ids(0), CType(Champ(pn, "PN"), TalvoVia.CPN).IDRef)
+            Appelle(pn, "EnregistrePN", False)
+        End Using
+        pn.Close()
+        Assert.True(CBool(Scalar("SELECT ETOPS FROM REF WHERE IDREF = @p0", ids(0))))
+    End Sub
+
+    <Fact>
     Public Sub TwoPartsAddedToAVendorsPriceListAreSavedWithTheirPricesAndShownOnReopen()
         ' Parts stocked nowhere: the list declares them in the default store of the user's site.
         Dim ids As List(Of Integer) = NouveauxPN("PLT-X", "PLT-Y")
@@ -333,6 +355,32 @@ Public Class ThirdPartyTests
         Assert.Equal(12.5D, lus("PLT-X"))
         Assert.Equal(7.25D, lus("PLT-Y"))
         vendeur.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ACertificationFilterRefreshOffersToSaveTheCertificationEditsFirst()
+        Scalar("INSERT INTO CERTIFFOURCAT (IDCERTIFFOURCAT, LIBELLE) VALUES (9681, 'CERTCAT'); INSERT INTO CERTIFFOURCODE (IDCERTIFFOURCODE, IDCERTIFFOURCAT, LIBELLE) VALUES (9682, 9681, 'CERTCODE'); INSERT INTO FOURCERTIF (IDINFOSFOUR, IDCERTIFFOURCODE, COMMENTAIRE) VALUES (1, 9682, 'Saved')")
+        Dim vendeur = Ouvre(Of SPM.FRM_VENDOR)(SPM_Core.Module1.ModeOuverture.Modification, 4)
+        Appelle(vendeur, "AfficheInfosCertification", False)
+        Dim certifs As FarPoint.Win.Spread.SheetView = CType(Champ(vendeur, "FPS_CERTIFICATION_Sheet1"), FarPoint.Win.Spread.SheetView)
+        Dim ligne As Integer = Enumerable.Range(0, certifs.RowCount).Single(Function(r) CStr(certifs.Cells(r, SPM.Constantes.FPS_COL_VENDOR_CERTIFICATION_CERTIFCODE).Value) = "CERTCODE")
+        certifs.Cells(ligne, SPM.Constantes.FPS_COL_VENDOR_CERTIFICATION_COMMENT).Value = "Typed"
+        ' The pause after a filter change ends: the save question comes first, and No keeps the grid.
+        Dim Boites As New List(Of String)
+        Using Garde As New Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           Dim Boutons = f.Controls.OfType(Of Button)().ToList()
+                                           Boites.Add(String.Join(" / ", Boutons.Select(Function(b) b.Text)))
+                                           Boutons.First(Function(b) b.Text.Replace("&", "") = "No").PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            Appelle(vendeur, "Timer_Certification_Tick", Nothing, EventArgs.Empty)
+        End Using
+        Assert.Single(Boites)
+        Assert.Equal("Typed", CStr(certifs.Cells(ligne, SPM.Constantes.FPS_COL_VENDOR_CERTIFICATION_COMMENT).Value))
+        vendeur.Dispose()
     End Sub
 
     <Fact>
