@@ -140,7 +140,8 @@ Partial Public Class FRM_QUOTATION
     ''' Flag indiquant si les commentaires ont été chargés. Evite de réitérer inutilement 
     ''' les initialisations de l'interface en mode normal.
     ''' </summary>
-    Private RefreshComment As Boolean
+    ' True at first: the comment sheet stays empty until it is first drawn, and saving walks its rows.
+    Private RefreshComment As Boolean = True
 
     ''' <summary>
     ''' Index de la ligne dans Quotation.LignesPN (ordre des lignes avant re-ordonnancement du spread)

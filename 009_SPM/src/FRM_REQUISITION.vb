@@ -85,7 +85,8 @@ Partial Public Class FRM_REQUISITION
     Private TABConsigneDejaActive As Boolean
 
     'Indicateurs de changement de comment
-    Private RefreshComment As Boolean
+    ' True at first: the comment sheet stays empty until it is first drawn, and saving walks its rows.
+    Private RefreshComment As Boolean = True
     'Variable du faite que la quantité est indispo si après la recherche des Fournisseurs/ Quantité Partielle
     Private QteIndispo As Boolean
     'Pour le spread de Commentaire il faut sauvegardé le numéro de ligne qui vienne de changer, car le changement de selection dans le compositeur de commentaire rafraichi le spread des Commentaires

@@ -67,6 +67,30 @@ Public Class QuotationSendTests
         Assert.Equal("Sent", CType(Membre(frm, "TBX_STATUS"), TextBox).Text)
     End Sub
 
+    ' A quotation whose PN-T3302 line has a comment, opened for modification as the quotation list opens it and given a
+    ' comment of its own, is saved with it by File > Save (Yes) and keeps its line's comment.
+    <Fact>
+    Public Sub AQuotationWhoseLineHasACommentIsSavedWithItsNewComment()
+        Valeur("INSERT INTO REF (IDREF, PN, IDUOMBASE) VALUES (3302, 'PN-T3302', 1)")
+        Valeur("INSERT INTO DEVISCLIENT (IDDEVISCLIENT, IDSTATUT, IDSITE, OPERATEUR, IDCLIENT, IDDEVISE, IDTYPE, IDCRITICITE, NUMDOC, IDTVA, DATEDEVIS, EXPIRYDATE, IDDELAISPAIEMENT, IDMODEPAIEMENT) VALUES (3302, 1, 1, 'admin', 3, 2, 1, 1, 'QTN-T3302', 1, getdate(), getdate(), 1, 1)")
+        Valeur("INSERT INTO LGNDEVISCLIENT (IDLGNDEVISCLIENT, IDDEVISCLIENT, SELECTION, IDDEVISEV, IDCOND, IDUOMV, IDREF, QTE, RANG, ITEM, KIT, IDUOMA, IDDEVISEA, EXCHANGERATEDATE, PRIXUNITV, PRIXREMISE) VALUES (3302, 3302, 1, 2, 1, 1, 3302, 1, 1, '1', 0, 1, 2, getdate(), 10, 10)")
+        Valeur("INSERT INTO COMLGNDEVISCLIENT (IDCOMLGNDEVISCLIENT, IDLGNDEVISCLIENT, RANG, VALEUR, IDDEVISCLIENT) VALUES (3302, 3302, 1, 'Fragile', 3302)")
+        Dim frm As New SPM.FRM_QUOTATION
+        frm.Mode = SPM_Core.Module1.ModeOuverture.Modification
+        frm.IDQuotation = 3302
+        frm.MdiParent = SPM.Module1.m_MDI
+        frm.open()
+        Application.DoEvents()
+        CType(Membre(frm, "RTB_COMMENT"), RichTextBox).Text = "Urgent"
+
+        Using Garde As System.Windows.Forms.Timer = GardeDialogues()
+            frm.SaveDocument()
+        End Using
+
+        Assert.Equal("Urgent", CStr(Valeur("SELECT COMMENTAIRE FROM DEVISCLIENT WHERE IDDEVISCLIENT = 3302")))
+        Assert.Equal("Fragile", CStr(Valeur("SELECT VALEUR FROM COMLGNDEVISCLIENT WHERE IDLGNDEVISCLIENT = 3302")))
+    End Sub
+
     ' A new RFQ (File > New > RFQ) numbered, with a vendor picked in its vendor list, shows the vendor
     ' by code and name and is saved at status In progress.
     <Fact>

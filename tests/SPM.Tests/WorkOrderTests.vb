@@ -207,6 +207,41 @@ Public Class WorkOrderTests
         Assert.Equal({"KIT-W"}, CType(Membre(req, "Requisition"), TalvoVia.CRequisition).Lignes.Select(Function(l) l.PN))
     End Sub
 
+    ' A customer's requisition whose PN-W2 line has a comment, given a customer reference and saved (File > Save, Yes), is
+    ' saved with it and keeps the comment.
+    <Fact>
+    Public Sub ARequisitionWhoseLineHasACommentIsSavedWithItsNewReference()
+        For Each requete In {"INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, NUMDOC, DATECMD, DATERECEPTIONCMD, IDSTATUT, IDSITE, IDCRITICITE, IDTYPE, IDDEVISE, IDTVA, IDDELAISPAIEMENT, IDMODEPAIEMENT, PARTIEL) VALUES (9651, 3, 'REQ-9651', getdate(), getdate(), 10, 1, 1, 1, 2, 1, 1, 1, 0)",
+                             "INSERT INTO CMDCLIENT_CONSIGNEEXP (IDCMDCLIENT, IDCONSIGNEEXP) VALUES (9651, 1)",
+                             "INSERT INTO LGNCMDCLIENT (IDLGNCMDCLIENT, IDCMDCLIENT, QTE, IDREF, IDUOMV, IDUOMA, IDCOND, IDTIERSORIGINE, SELECTION, RANG, ITEM, KIT, EXCHANGERATEDATE) VALUES (9651, 9651, 1, 9603, 1, 1, 1, 2, 1, 1, 1, 0, getdate())",
+                             "INSERT INTO COMLGNCMDCLIENT (IDCOMLGNCMDCLIENT, IDLGNCMDCLIENT, RANG, VALEUR) VALUES (9651, 9651, 1, 'Fragile')"}
+            Using cn As New SqlConnection(m_db.ConnectionString)
+                cn.Open()
+                Call New SqlCommand(requete, cn).ExecuteNonQuery()
+            End Using
+        Next
+        SPM.Module1.m_MDI.openDoc(TalvoVia.TypeDocument.Requisition, 9651, SPM_Core.Module1.ModeOuverture.Modification)
+        Application.DoEvents()
+        Dim req As SPM.FRM_REQUISITION = SPM.Module1.m_MDI.MdiChildren.OfType(Of SPM.FRM_REQUISITION)().Last()
+        CType(Membre(req, "TBX_CUSTOMER_REF"), TextBox).Text = "CREF-9651"
+
+        Using Garde As New System.Windows.Forms.Timer With {.Interval = 500}
+            AddHandler Garde.Tick, Sub()
+                                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           f.Controls.OfType(Of Button)().First().PerformClick()
+                                       Next
+                                   End Sub
+            Garde.Start()
+            req.SaveDocument()
+        End Using
+
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Assert.Equal("CREF-9651", CStr(New SqlCommand("SELECT REFCLIENT FROM CMDCLIENT WHERE IDCMDCLIENT = 9651", cn).ExecuteScalar()))
+            Assert.Equal("Fragile", CStr(New SqlCommand("SELECT VALEUR FROM COMLGNCMDCLIENT WHERE IDLGNCMDCLIENT = 9651", cn).ExecuteScalar()))
+        End Using
+    End Sub
+
     ' A customer's requisition opened to read, its PN-W4 line in stock at STORE: the line's View > Infos offers no
     ' stock add before a store line is clicked (it read no line and threw).
     <Fact>
