@@ -192,7 +192,7 @@ Partial Public Class FRM_RequisitionInfos
         If DataSet IsNot Nothing AndAlso DataSet.Tables.Contains("SITE") AndAlso DataSet.Tables("SITE").Rows.Count > 0 Then
             FPS_STOCK_Sheet1.DataMember = "SITE"
             FPS_STOCK_Sheet1.DataSource = DataSet
-            If CTXMNU_STOCK_ADD.Visible Then CTXMNU_STOCK_ADD.Enabled = False
+            CTXMNU_STOCK_ADD.Enabled = False
         Else
             FPS_STOCK_Sheet1.RowCount = 0
             CTXMNU_STOCK_ADD.Enabled = False
