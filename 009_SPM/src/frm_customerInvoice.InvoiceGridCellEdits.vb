@@ -254,10 +254,11 @@ Partial Public Class frm_customerInvoice
                         End If
 
                         ChargementEnCours = False
-                        ' Rescales the price from the old unit to the new one. Example: 120 per
-                        ' unit worth 12 becomes 60 per unit worth 6. ValueUOMProd was read from
-                        ' the old IDUOM, so this must run before IDUOM is replaced.
-                        FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value = (FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value * (ValueUOMActuelle)) / ValueUOMProd
+                        ' Rescales the price from the old unit to the new one. A unit worth 12 is
+                        ' a twelfth of the base unit, so 120 per unit worth 12 becomes 240 per
+                        ' unit worth 6. ValueUOMProd was read from the old IDUOM, so this must run
+                        ' before IDUOM is replaced.
+                        FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value = (FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value * (ValueUOMProd)) / ValueUOMActuelle
                         Facture.Lignes(indice).PrixUnitaire = CType(FPS_INVOICE_Sheet1.Cells(e.Row, Me.SAVE_FPS_COL_INVOICE_UNITPRICE).Value, Decimal)
                         Facture.Lignes(indice).IDUOM = CType(FPS_INVOICE.ActiveSheet.Cells(e.Row, e.Column).Value, Integer)
                         If Me.Facture.m_ExchangeRateDateOption = PricingDateOption.DateOfLine Then Facture.Lignes(indice).m_ExchangeRateDate = Date.Now

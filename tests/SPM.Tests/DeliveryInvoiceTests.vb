@@ -326,13 +326,13 @@ Public Class DeliveryInvoiceTests
         End Try
     End Sub
 
-    ' The unit of the customer invoice's PN-A line (100 per EA) is changed to a box of 12 EA: its unit price
-    ' becomes 1200 per box.
+    ' The unit of the customer invoice's PN-A line (100 per EA) is changed to a pair of 2 EA, which the part's
+    ' units hold as VALEUR 0.5 (1 EA = 0.5 pair, as the part's window writes it): its unit price becomes 200 per pair.
     <Fact>
     Public Sub AnInvoiceLineMovedToALargerUnitTakesAProportionallyLargerUnitPrice()
         Livre()
-        Execute("INSERT INTO UOM (IDUOM, LIBELLE, COEF, DEFAUT, UNITEMESURE) VALUES (9401, 'BOX12', 1, 0, '1')")
-        Execute("INSERT INTO UOMPN (VALEUR, IDUOM, IDREF, DIVISIBLE) VALUES ('12', 9401, 9401, 1)")
+        Execute("INSERT INTO UOM (IDUOM, LIBELLE, COEF, DEFAUT, UNITEMESURE) VALUES (9401, 'PAIR', 1, 0, '1')")
+        Execute("INSERT INTO UOMPN (VALEUR, IDUOM, IDREF, DIVISIBLE, COEFBASE, COEFUOM) VALUES ('0.5', 9401, 9401, 1, 2, 1)")
         Try
             Dim ci As TalvoVia.CCustomerInvoice = InvoiceNumberTests.Facture(New TalvoVia.CCustomerInvoice With {.IDTiers = 3, .Lignes = SPM.Module1.webCustomerInvoice.getInfosLignesCmd(9401, "CUSTOMERINVOICE_PN", SPM.Module1.User.IDUser)}, "BD_CustomerInvoice")
             ci.IDFacture = SPM.Module1.webCustomerInvoice.save(ci, ci.IDNumDoc, SPM.Module1.User.IDUser)
@@ -344,7 +344,7 @@ Public Class DeliveryInvoiceTests
             Dim feuille = CType(Membre(f, "FPS_INVOICE_Sheet1"), FarPoint.Win.Spread.SheetView)
             Assert.Equal(100D, CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UNITPRICE).Value))
             feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UOM).Value = 9401
-            Assert.Equal(1200D, CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UNITPRICE).Value))
+            Assert.Equal(200D, CDec(feuille.Cells(0, SPM.Constantes.FPS_COL_CUSTOMERINVOICE_UNITPRICE).Value))
         Finally
             SPM.Module1.m_MDI.Dispose()
             Execute("DELETE FROM UOMPN WHERE IDREF = 9401")
