@@ -195,6 +195,21 @@ Public Class DatabaseGapTests
         Assert.Equal("Strike at the carrier", CStr(Scalar(m_db, "SELECT COMMENT FROM LGNCMDFOUR_DELAY WHERE IDLGNCMDFOUR = 9199")))
     End Sub
 
+    ' FRM_POStatus saves a customer's column choices again over the row that it saved before.
+    <Fact>
+    Public Sub ThePOStatusColumnsOfACustomerSaveAgainWithThePaymentReceived()
+        Dim rs As New RSRequisition
+        Dim colonnes As New CPOStatusColonnes
+        colonnes.m_idTiers = 6458
+        colonnes.m_paiementRcvd = True
+        rs.savePOStatusOptions(colonnes)
+
+        colonnes.m_paiementRcvd = False
+        rs.savePOStatusOptions(colonnes)
+
+        Assert.False(rs.loadPOStatusOptions(6458).m_paiementRcvd)
+    End Sub
+
     ' Grid 3541 and its view, read by the vendor certifications window: a certificate that expires in 30 days has 30 days left.
     <Fact>
     Public Sub AVendorCertificateCountsTheDaysLeftBeforeItExpires()
