@@ -317,7 +317,7 @@ Public Class RSCache
         ' $LIBELLE$ appears twice; String.Replace substitutes every occurrence, so the sort
         ' uses the same column as the label.
         sql = "select $ID$ as id, $LIBELLE$ as libelle from $TABLE$ order by $LIBELLE$ "
-        sqlDate = sqlDate.Replace("$TABLE$", tab)
+        sqlDate = sqlDate.Replace("$CHAMPSDATE$", champsDate)
         sql = sql.Replace("$TABLE$", tab).Replace("$ID$", idCol).Replace("$LIBELLE$", champLib).Replace("$CHAMPSDATE$", champsDate)
         Return refresh(dateCache, sql, sqlDate)
     End Function

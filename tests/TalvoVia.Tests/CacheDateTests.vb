@@ -2,8 +2,8 @@ Imports Xunit
 
 ''' <summary>
 ''' The triggers of db/ that move CACHEDATE, run by the stand-in as SQLite triggers:
-''' a list that the client holds (RSCache.getListeCacheTiers with the date it kept) comes back only
-''' once a third party has changed.
+''' a list that the client holds (RSCache.getListeCacheTiers or getListeCacheSimple with the date it
+''' kept) comes back only once a third party or an entry of that list has changed.
 ''' </summary>
 <Collection("Database")>
 Public Class CacheDateTests
@@ -33,6 +33,21 @@ Public Class CacheDateTests
         serializer.ReadSchemaIntoDataSet(ds)
         serializer.ReadDataIntoDataSet(ds)
         Assert.Single(ds.Tables(0).Select("IDTIERS = 9311"))
+    End Sub
+
+    <Fact>
+    Public Sub ANewConditionMovesTheDateOfTheConditionListThatTheClientHolds()
+        Dim rs As New RSCache
+        Dim kept As Date
+        Assert.NotNull(rs.getListeCacheSimple(kept, RSCache.TypeCacheSimple.Condition))
+        Assert.Null(rs.getListeCacheSimple(kept, RSCache.TypeCacheSimple.Condition))
+
+        Threading.Thread.Sleep(1100)
+        Execute(m_db, "INSERT INTO COND (IDCOND, LIBELLE) VALUES (6464, 'C6464')")
+
+        Dim ds As DataSet = rs.getListeCacheSimple(kept, RSCache.TypeCacheSimple.Condition)
+        Assert.NotNull(ds)
+        Assert.Single(ds.Tables(0).Select("id = 6464"))
     End Sub
 
 End Class
