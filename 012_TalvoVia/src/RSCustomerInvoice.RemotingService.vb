@@ -185,7 +185,7 @@ Public Class RSCustomerInvoice
         Return invoiceNumDoc
     End Function
 
-    Public Function getListeCommande(ByVal idFacture As Boolean) As SCommande()
+    Public Function getListeCommande(ByVal idFacture As Integer) As SCommande()
         Dim invoice As CCustomerInvoice = New CCustomerInvoice
         Dim ds As DataSet = New DataSet
 

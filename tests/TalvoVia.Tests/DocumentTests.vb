@@ -121,4 +121,15 @@ Public Class DocumentTests
         Assert.Equal("CREF-10", New RSCustomerInvoice().getGeneralInfos(idFacture, "CUSTOMERINVOICE_PN", 1, False).ReferenceTiers)
         Assert.Equal(CInt(TypeDocument.CInvoice), CInt(Scalar(m_db, "SELECT IDSOUSTYPEDOC FROM NUMDOC WHERE LIBELLE = @p0", numdoc.Libelle)))
     End Sub
+
+    <Fact>
+    Public Sub TheOrdersOfACustomerInvoiceAreListed()
+        Execute(m_db, "INSERT INTO FACTURE (IDFACTURE, IDTYPEFACTURE, NUMDOC, IDTIERS, IDSITE) VALUES (6471, 1, 'CI-T6471', 50, 1)")
+        Execute(m_db, "INSERT INTO CMDCLIENT (IDCMDCLIENT, IDCLIENT, IDSITE, NUMDOC, REFCLIENT) VALUES (6471, 50, 1, 'REQ-T6471', 'CR-6471')")
+        Execute(m_db, "INSERT INTO CMDINFACTURE (IDFACTURE, IDCMD) VALUES (6471, 6471)")
+
+        Dim orders As SCommande() = New RSCustomerInvoice().getListeCommande(6471)
+
+        Assert.Equal("REQ-T6471", Assert.Single(orders).NumCommande)
+    End Sub
 End Class
