@@ -170,7 +170,7 @@ Public Class CLigneRequisition
             StringBuilder.Append(Convert.ToSingle(Kit)).Append(", ")
             StringBuilder.Append(RangKitParent).Append(", ")
             StringBuilder.Append(m_CasParticulier).Append(", ")
-            StringBuilder.Append(m_Item).Append(", ")
+            StringBuilder.Append(If(m_Item, "NULL")).Append(", ")
             StringBuilder.Append(CConvert.ValueToDbString(IDKIT_WorkOrder)).Append(", ")
             StringBuilder.Append(Convert.ToSingle(DropShipment)).Append(", """)
             StringBuilder.Append(m_ExchangeRateDate).Append(""", ")
@@ -294,7 +294,7 @@ Public Class CLigneRequisition
         Else
             StringBuilder.Append("IDREFPARENT = ").Append(RangParent).Append(", ")
         End If
-        StringBuilder.Append("ITEM = ").Append(m_Item).Append(", ")
+        StringBuilder.Append("ITEM = ").Append(If(m_Item, "NULL")).Append(", ")
         StringBuilder.Append("IDKIT_WORKORDER = ").Append(CConvert.ValueToDbString(IDKIT_WorkOrder)).Append(", ")
         StringBuilder.Append("DROPSHIPMENT = ").Append(Convert.ToSingle(DropShipment)).Append(", ")
         StringBuilder.Append("EXCHANGERATEDATE = """).Append(m_ExchangeRateDate).Append(""", ")

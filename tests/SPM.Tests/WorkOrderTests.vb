@@ -319,6 +319,20 @@ Public Class WorkOrderTests
         Assert.Equal("REQ-9647", CType(Membre(frm, "tbx_req"), TextBox).Text)
     End Sub
 
+    ' A new kit builder work order of 2 kits KIT-W on site 1, saved (RSWO.saveWO, as CCWO.save sends it), is saved with
+    ' its kit line, which carries no item number.
+    <Fact>
+    Public Sub ANewKitBuilderWorkOrderIsSavedWithItsKitLine()
+        Dim wo As New TalvoVia.CSWO With {.flagCreation = True, .idSite = 1, .idRefKit = 9601}
+        wo.InfosKit.qteKit = 2 : wo.InfosKit.idUom = 1 : wo.InfosKit.idCond = 1
+
+        Assert.True(SPM.Module1.webWO.saveWO(wo, 1, Nothing))
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Assert.Equal(1, CInt(New SqlCommand("SELECT COUNT(*) FROM WO WHERE IDWO = " & wo.idWO & " AND IDKIT = 9601", cn).ExecuteScalar()))
+        End Using
+    End Sub
+
     ' The RF button of the kit builder (CCWO.createRF) for 2 of the 3 kits KIT-W of a work order on site 1 saves the
     ' receipt of that site with its kit line and opens the receipt window on it.
     <Fact>
