@@ -159,6 +159,13 @@ Public Class RSWO
                             ' 0 and 1.
                             ReDim Preserve idLgns(noLine)
                             noLine = noLine + 1
+                            idLgns(noLine - 1) = lignes(i).save(0, idSite, idUser)
+                            ' The work order's lines are read back by their IDWO.
+                            Using cmd As New SqlClient.SqlCommand("UPDATE LGNCMDCLIENT SET IDWO = @IDWO WHERE IDLGNCMDCLIENT = @IDLGNCMDCLIENT", dbAccess.connection, dbAccess.transaction)
+                                cmd.Parameters.AddWithValue("@IDWO", idWO)
+                                cmd.Parameters.AddWithValue("@IDLGNCMDCLIENT", idLgns(noLine - 1))
+                                cmd.ExecuteNonQuery()
+                            End Using
 
                         End If
                     Catch exNull As ArgumentNullException

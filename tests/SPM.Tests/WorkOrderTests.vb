@@ -333,6 +333,32 @@ Public Class WorkOrderTests
         End Using
     End Sub
 
+    ' Kit builder work order WO 9652 of KIT-W, saved with a new line of 2 PN-W1 from VEND1, keeps that line: the id
+    ' returned for it is that of the work order's line (VLGNCMDCLIENTWO, which reopening it reads).
+    <Fact>
+    Public Sub AKitBuilderWorkOrderSavedWithANewLineKeepsIt()
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Call New SqlCommand("INSERT INTO WO (IDWO, IDSITE, IDKIT, IDNUMDOC, [USER], [DATE]) VALUES (9652, 1, 9601, 0, 1, getdate())", cn).ExecuteNonQuery()
+        End Using
+        Dim wo As New TalvoVia.CSWO With {.idWO = 9652, .idSite = 1, .idRefKit = 9601}
+        wo.lignes = {New TalvoVia.CLigneRequisition With {.IDPN = 9602, .Qte = 2, .IDCond = 1, .IDUOMVente = 1, .IDUOMAchat = 1,
+                                                        .IDTiersOrigine = 4, .Selection = True, .m_ExchangeRateDate = Date.Now}}
+        Dim ids() As Integer = Nothing
+
+        Assert.True(SPM.Module1.webWO.saveWO(wo, 1, ids))
+        Dim lu As String
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Dim r = New SqlCommand("SELECT IDLGNCMDCLIENT, IDREF, QTE FROM VLGNCMDCLIENTWO WHERE IDWO = 9652", cn).ExecuteReader()
+            r.Read()
+            lu = r(0) & ":" & r(1) & ":" & CDec(r(2)).ToString("0")
+        End Using
+
+        Assert.Equal(ids(0) & ":9602:2", lu)
+        Assert.NotEqual(0, ids(0))
+    End Sub
+
     ' The RF button of the kit builder (CCWO.createRF) for 2 of the 3 kits KIT-W of a work order on site 1 saves the
     ' receipt of that site with its kit line and opens the receipt window on it.
     <Fact>
