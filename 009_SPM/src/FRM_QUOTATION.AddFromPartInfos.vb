@@ -596,7 +596,8 @@ Partial Public Class FRM_QUOTATION
                 End If
             End If
         End If
-        ' Runs on every path, including when an identical line stopped the add.
+        ' Runs on every path but a failed fetch of the interchanges, including when an identical
+        ' line stopped the add.
         ChangementQuotation = True
         SetChangement()
         ChargementEnCours = False
