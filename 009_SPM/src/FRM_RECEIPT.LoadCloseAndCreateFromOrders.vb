@@ -525,7 +525,7 @@ Partial Public Class FRM_RECEIPT
 
                     row.InternalNumber = LigneImp.IN
 
-                    If imp.colUOM = 0 Then
+                    If imp.colUOM = -1 Then
                         row.IDUOMCommande = imp.ConstIDUOM
                         row.IDUOMReception = imp.ConstIDUOM
                     Else

@@ -98,7 +98,7 @@ Public Class usr_PNImport_Preview
                 row.Item("IDFABRIQUANT") = m_obj.Result(i).idFabriquant
                 row.Item("FABRIQUANT") = m_obj.Result(i).Fabriquant
             End If
-            If m_obj.colUOM = 0 Then
+            If m_obj.colUOM = -1 Then
                 row.Item("IDUOM") = m_obj.ConstIDUOM
                 row.Item("UOM") = m_obj.ConstUOM
             Else

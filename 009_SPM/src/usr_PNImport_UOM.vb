@@ -72,7 +72,7 @@ Public Class usr_PNImport_UOM
             Else
                 m_obj.ConstIDUOM = CDec(CBX_UOMConstant.SelectedValue)
                 m_obj.ConstUOM = CBX_UOMConstant.Text
-                m_obj.colUOM = 0
+                m_obj.colUOM = -1
             End If
         End If
 

@@ -62,9 +62,9 @@ Public Class usr_SIPreview
             row("QTY") = m_obj.Result(i).QTY
 
 
-            ' When this column setting is 0, every row takes the constant value. Condition and
-            ' currency below follow the same rule.
-            If m_obj.colUOM = 0 Then
+            ' When colUOM is -1, every row takes the constant unit. Condition and currency below
+            ' take the constant value when their column setting is 0.
+            If m_obj.colUOM = -1 Then
                 row("IDUOM") = m_obj.ConstIDUOM
                 row("UOM") = m_obj.ConstUOM
             Else

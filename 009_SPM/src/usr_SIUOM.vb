@@ -7,8 +7,8 @@ Imports SPM_Core
 
 ''' <summary>
 ''' Wizard step choosing the unit of measure: one constant unit from the combo, or a grid column
-''' read for every row. colUOM = 0 marks the constant unit, as read by the confirmation step and by
-''' EnterFromNext/EnterFromBack.
+''' read for every row. colUOM = -1 marks the constant unit, since 0 is the sheet's first column, as
+''' read by the confirmation step and by EnterFromNext/EnterFromBack.
 ''' </summary>
 Public Class usr_SIUOM
     Inherits USR_Wizard
@@ -95,7 +95,7 @@ Public Class usr_SIUOM
                 ' SelectedValue is the IDUOM column set in init_comboUOM.
                 m_obj.ConstIDUOM = CInt(Me.CBX_UOMConstant.SelectedValue)
                 m_obj.ConstUOM = Me.CBX_UOMConstant.Text
-                m_obj.colUOM = 0
+                m_obj.colUOM = -1
             End If
 
         End If
@@ -150,11 +150,11 @@ Public Class usr_SIUOM
     End Sub
 
     ''' <summary>
-    ''' A column index of 0 is read as constant mode, so no cell is reselected then; row
+    ''' A column index of -1 is read as constant mode, so no cell is reselected then; row
     ''' m_obj.rowIndex is highlighted either way.
     ''' </summary>
     Public Overrides Sub EnterFromNext()
-        If m_obj.colUOM > 0 Then
+        If m_obj.colUOM >= 0 Then
             Me.grid.ClearSelection()
             Me.grid.Rows.Item(m_obj.rowIndex).Cells(m_obj.colUOM).Selected = True
         End If
@@ -162,7 +162,7 @@ Public Class usr_SIUOM
     End Sub
 
     Public Overrides Sub EnterFromBack()
-        If m_obj.colUOM > 0 Then
+        If m_obj.colUOM >= 0 Then
             Me.grid.ClearSelection()
             Me.grid.Rows.Item(m_obj.rowIndex).Cells(m_obj.colUOM).Selected = True
         End If

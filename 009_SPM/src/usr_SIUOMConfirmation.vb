@@ -31,9 +31,9 @@ Public Class usr_SIUOMConfirmation
         For i As Integer = 0 To dts_fichier.Tables(0).Rows.Count - 1
             m_pns.Add(dts_fichier.Tables(0).Rows(i)(obj.ColIndex))
         Next
-        ' -1 in column mode; with colUOM 0 the constant unit's id is checked for every part.
+        ' -1 in column mode; with colUOM -1 the constant unit's id is checked for every part.
         Dim idUOM As Integer = -1
-        If obj.colUOM = 0 Then
+        If obj.colUOM = -1 Then
             idUOM = obj.ConstIDUOM
         End If
         Dim ISUOMFound As List(Of Boolean)
@@ -73,7 +73,7 @@ Public Class usr_SIUOMConfirmation
 
             dr.Item(0) = m_result(i).PN
 
-            If obj.colUOM = 0 Then
+            If obj.colUOM = -1 Then
                 dr.Item(1) = obj.ConstUOM
             Else
                 dr.Item(1) = m_result(i).UOM

@@ -53,4 +53,31 @@ Public Class ImportWizardTests
         End Using
     End Sub
 
+    ' Stock import, units from a column: the sheet's first column holds the units, so the
+    ' confirmation lists each part with the unit read from that column.
+    <Fact>
+    Public Sub StockImportUOMConfirmationShowsTheUnitsOfTheFirstColumn()
+        Dim sheet As New DataSet
+        sheet.Tables.Add().Columns.AddRange({New DataColumn("A"), New DataColumn("B")})
+        sheet.Tables(0).Rows.Add("EA", "SIU-4618")
+        Dim obj As New SPM.CWiz_StockImportObject With {.DtsRaw = sheet, .ColIndex = 1}
+        obj.Result = New List(Of CImportPN) From {New CImportPN With {.PN = "SIU-4618", .IDRef = 984618, .PNISFound = True}}
+        Dim process As New AMS_Wizard.CWizardProcess(obj, "Stock import", Nothing)
+        Dim uom As New SPM.usr_SIUOM With {.Process = process}
+        Dim confirmation As New SPM.usr_SIUOMConfirmation With {.Process = process}
+        Using f As New Form
+            f.Controls.Add(uom)
+            f.Controls.Add(confirmation)
+            f.Show()
+            CType(Membre(uom, "RB_UOMAuto"), RadioButton).Checked = True
+            Dim grid = CType(Membre(uom, "grid"), DataGridView)
+            grid.ClearSelection()
+            grid.Rows(0).Cells(0).Selected = True
+            Assert.True(uom.AllowNext())
+            confirmation.EnterFromNext()
+            Dim shown = CType(CType(Membre(confirmation, "bind"), BindingSource).DataSource, DataSet)
+            Assert.Equal("EA", shown.Tables(0).Rows(0)("UOM"))
+        End Using
+    End Sub
+
 End Class
