@@ -76,8 +76,8 @@ Public Class usr_PLIUOM
     Public Overrides Function AllowNext() As Boolean
         Dim ret As Boolean = True
         Me.EP.Clear()
-        ' In constant mode ColUOM is set to 0. The confirmation step reads ColUOM = 0 as constant
-        ' mode and then uses ConstIDUOM and ConstUOM.
+        ' In constant mode ColUOM is set to -1, since 0 is the sheet's first column. The confirmation
+        ' step reads ColUOM = -1 as constant mode and then uses ConstIDUOM and ConstUOM.
         If (RB_UOMConstant.Checked) Then
             If Me.CBX_UOMConstant.Text = "" Then
                 Me.EP.SetError(Me.CBX_UOMConstant, "The uom must be selected")
@@ -85,7 +85,7 @@ Public Class usr_PLIUOM
             Else
                 m_obj.ConstIDUOM = CInt(CBX_UOMConstant.SelectedValue)
                 m_obj.ConstUOM = Me.CBX_UOMConstant.Text
-                m_obj.ColUOM = 0
+                m_obj.ColUOM = -1
                 m_obj.BreakManager.setUOM(m_obj.ConstIDUOM, m_obj.ConstUOM)
             End If
         End If

@@ -25,7 +25,7 @@ Public Class usr_PLIUOMConfirmation
         ' -1 is passed in column mode; in constant mode the chosen id is passed.
         const_idUOM = -1
 
-        If obj.ColUOM = 0 Then
+        If obj.ColUOM = -1 Then
             const_idUOM = obj.ConstIDUOM
         End If
 
@@ -102,7 +102,7 @@ Public Class usr_PLIUOMConfirmation
             Dim row As DataRow = ds2.Tables(0).NewRow
             row.Item(0) = m_result(index).PN
 
-            If obj.ColUOM = 0 Then
+            If obj.ColUOM = -1 Then
                 row.Item(1) = obj.ConstUOM
             Else
                 row.Item(1) = m_result(index).UOM

@@ -53,6 +53,34 @@ Public Class ImportWizardTests
         End Using
     End Sub
 
+    ' Price list import, units from a column: the sheet's first column holds the units, so the
+    ' confirmation lists each part with the unit read from that column.
+    <Fact>
+    Public Sub PriceListUOMConfirmationShowsTheUnitsOfTheFirstColumn()
+        Dim sheet As New DataSet
+        sheet.Tables.Add().Columns.AddRange({New DataColumn("A"), New DataColumn("B")})
+        sheet.Tables(0).Rows.Add("EA", "PLU-4618")
+        Dim obj As New SPM.CWiz_importObject With {.DtsRaw = sheet, .ColIndex = 1}
+        obj.BreakManager.setPN(New List(Of CPriceList_PN) From {New CPriceList_PN("PLU-4618", 984618, True)})
+        obj.BreakManager.NewBreak("C", 1)
+        Dim process As New AMS_Wizard.CWizardProcess(obj, "Price list import", Nothing)
+        Dim uom As New SPM.usr_PLIUOM With {.Process = process}
+        Dim confirmation As New SPM.usr_PLIUOMConfirmation With {.Process = process}
+        Using f As New Form
+            f.Controls.Add(uom)
+            f.Controls.Add(confirmation)
+            f.Show()
+            CType(Membre(uom, "RB_UOMAuto"), RadioButton).Checked = True
+            Dim grid = CType(Membre(uom, "grid"), DataGridView)
+            grid.ClearSelection()
+            grid.Rows(0).Cells(0).Selected = True
+            Assert.True(uom.AllowNext())
+            confirmation.EnterFromNext()
+            Dim shown = CType(CType(Membre(confirmation, "bind"), BindingSource).DataSource, DataSet)
+            Assert.Equal("EA", shown.Tables(0).Rows(0)("UOM"))
+        End Using
+    End Sub
+
     ' Stock import, units from a column: the sheet's first column holds the units, so the
     ' confirmation lists each part with the unit read from that column.
     <Fact>
