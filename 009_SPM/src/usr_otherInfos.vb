@@ -71,8 +71,10 @@ Public Class usr_otherInfos
     Private Function validate() As Boolean
         Dim OK As Boolean = True
         Me.EP.Clear()
-        ' Only the vendor text is checked. The combos and the date picker always hold a value.
-        If tbt_vendor.Text = "" Then
+        ' Only the vendor is checked: its text must name the picked vendor. The combos and the date
+        ' picker always hold a value.
+        tbt_vendor.checkIfTextAndIdOk(m_idvendor)
+        If Not tbt_vendor.isIdAndTextValide Then
             EP.SetError(tbt_vendor, "Please choose a vendor")
             OK = False
 

@@ -108,4 +108,17 @@ Public Class ImportWizardTests
         End Using
     End Sub
 
+    ' Price list import, other information: a vendor name typed but never picked from the list
+    ' leaves no vendor, so the step does not go on.
+    <Fact>
+    Public Sub PriceListOtherInfosRefusesAVendorTypedWithoutPicking()
+        Dim page As New SPM.usr_otherInfos With {.Process = New AMS_Wizard.CWizardProcess(New SPM.CWiz_PriceListObject, "Price list import", Nothing)}
+        Using f As New Form
+            f.Controls.Add(page)
+            f.Show()
+            CType(Membre(page, "tbt_vendor"), TextBox).Text = "No such vendor 4618"
+            Assert.False(page.AllowNext())
+        End Using
+    End Sub
+
 End Class
