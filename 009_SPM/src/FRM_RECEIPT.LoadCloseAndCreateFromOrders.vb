@@ -502,9 +502,9 @@ Partial Public Class FRM_RECEIPT
                     row.BN = LigneImp.BN
                     row.Depot = imp.Store
 
-                    ' A column index of 0 means the import used one constant value for every line.
+                    ' A column index of -1 means the import used one constant value for every line.
                     ' Ordered and received condition get the same value.
-                    If imp.ColCond = 0 Then
+                    If imp.ColCond = -1 Then
                         row.IDConditionRecu = imp.ConstIDCond
                         row.IDConditionCommande = imp.ConstIDCond
                     Else
@@ -514,8 +514,7 @@ Partial Public Class FRM_RECEIPT
 
                     row.IDDepot = imp.IDStore
 
-                    ' Currency uses <= 0 here, where the other columns test = 0.
-                    If imp.ColCurrency <= 0 Then
+                    If imp.ColCurrency = -1 Then
                         row.IDDevise = imp.ConstIDCurrency
                     Else
                         row.IDDevise = LigneImp.IDCurrency
@@ -533,7 +532,7 @@ Partial Public Class FRM_RECEIPT
                         row.IDUOMReception = LigneImp.idUOM
                     End If
 
-                    If imp.ColBin = 0 Then
+                    If imp.ColBin = -1 Then
                         row.IDLocalisation = imp.ConstIDBin
                         row.Localisation = imp.ConstBin
                     Else

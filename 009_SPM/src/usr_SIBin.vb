@@ -21,9 +21,8 @@ Public Class usr_SIBin
     End Sub
 
     Public Overrides Sub EnterFromBack()
-        ' ColBin 0 is what the standby choice stores, so a selection in column 0 is never
-        ' restored.
-        If m_obj.ColBin > 0 Then
+        ' ColBin -1 is what the standby choice stores, so no selection is restored then.
+        If m_obj.ColBin >= 0 Then
             grid.ClearSelection()
             grid.Rows(m_obj.rowIndex).Cells(m_obj.ColBin).Selected = True
         End If
@@ -35,7 +34,7 @@ Public Class usr_SIBin
     End Sub
 
     Public Overrides Sub EnterFromNext()
-        If m_obj.ColBin > 0 Then
+        If m_obj.ColBin >= 0 Then
             grid.ClearSelection()
             grid.Rows(m_obj.rowIndex).Cells(m_obj.ColBin).Selected = True
         End If
@@ -78,7 +77,7 @@ Public Class usr_SIBin
         If Me.RB_uomConstant.Checked Then
             m_obj.ConstIDBin = 1
             m_obj.ConstBin = "SP"
-            m_obj.ColBin = 0
+            m_obj.ColBin = -1
         End If
 
         If Me.RB_uomAuto.Checked Then

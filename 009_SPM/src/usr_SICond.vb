@@ -40,15 +40,15 @@ Public Class usr_SICond
 
 #Region " Entrances "
     Public Overrides Sub EnterFromBack()
-        ' A ColCond of 0 stands for the constant choice, so no cell is reselected.
-        If m_obj.ColCond > 0 Then
+        ' A ColCond of -1 stands for the constant choice, so no cell is reselected.
+        If m_obj.ColCond >= 0 Then
             grid.ClearSelection()
             grid.Rows(m_obj.rowIndex).Cells(m_obj.ColCond).Selected = True
         End If
         grid.Rows(m_obj.rowIndex).DefaultCellStyle.BackColor = System.Drawing.Color.LightSteelBlue
     End Sub
     Public Overrides Sub EnterFromNext()
-        If m_obj.ColCond > 0 Then
+        If m_obj.ColCond >= 0 Then
             grid.ClearSelection()
             grid.Rows(m_obj.rowIndex).Cells(m_obj.ColCond).Selected = True
         End If
@@ -105,7 +105,7 @@ Public Class usr_SICond
                 ' in init_comboUOM.
                 m_obj.ConstIDCond = CInt(Me.CBX_UOMConstant.SelectedValue)
                 m_obj.ConstCond = Me.CBX_UOMConstant.Text
-                m_obj.ColCond = 0
+                m_obj.ColCond = -1
             End If
         End If
         If Me.RB_UOMAuto.Checked Then

@@ -32,33 +32,34 @@ Public Class usr_SIDevise
     End Sub
 
     Public Overrides Sub EnterFromBack()
-        ' ColCurrency 0 means constant mode. Reselecting the saved cell keeps SelectedCells(0) on
+        ' ColCurrency -1 means constant mode. Reselecting the saved cell keeps SelectedCells(0) on
         ' the chosen column, which AllowNext reads.
-        If m_obj.ColCurrency > 0 Then
+        If m_obj.ColCurrency >= 0 Then
             Me.grid.ClearSelection()
             Me.grid.Rows(m_obj.rowIndex).Cells(m_obj.ColCurrency).Selected = True
         End If
         Me.grid.Rows(m_obj.rowIndex).DefaultCellStyle.BackColor = Color.LightSteelBlue
 
         ' Without a price column this step is skipped in both directions.
-        If m_obj.ColPrice = 0 Then
+        If m_obj.ColPrice = -1 Then
             m_process.WizForm.goBack()
         End If
 
     End Sub
 
     Public Overrides Sub EnterFromNext()
-        If m_obj.ColCurrency > 0 Then
+        If m_obj.ColCurrency >= 0 Then
             Me.grid.ClearSelection()
             Me.grid.Rows(m_obj.rowIndex).Cells(m_obj.ColCurrency).Selected = True
         End If
         Me.grid.Rows(m_obj.rowIndex).DefaultCellStyle.BackColor = Color.LightSteelBlue
         m_visible = True
 
-        If m_obj.ColPrice = 0 Then
-            ' With no price column the currency becomes -1 and m_visible is cleared, so AllowNext
-            ' passes without checks.
+        If m_obj.ColPrice = -1 Then
+            ' With no price column the currency and its column become -1 and m_visible is
+            ' cleared, so AllowNext passes without checks.
             m_obj.ConstIDCurrency = -1
+            m_obj.ColCurrency = -1
             m_visible = False
             m_process.WizForm.goNext()
         End If
@@ -110,7 +111,7 @@ Public Class usr_SIDevise
             Else
                 m_obj.ConstIDCurrency = CInt(CBX_UOMConstant.SelectedValue)
                 m_obj.ConstCurrency = CBX_UOMConstant.Text
-                m_obj.ColCurrency = 0
+                m_obj.ColCurrency = -1
             End If
         End If
 

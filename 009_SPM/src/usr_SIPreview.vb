@@ -62,8 +62,8 @@ Public Class usr_SIPreview
             row("QTY") = m_obj.Result(i).QTY
 
 
-            ' When colUOM is -1, every row takes the constant unit. Condition and currency below
-            ' take the constant value when their column setting is 0.
+            ' When this column setting is -1, every row takes the constant value. Condition and
+            ' currency below follow the same rule.
             If m_obj.colUOM = -1 Then
                 row("IDUOM") = m_obj.ConstIDUOM
                 row("UOM") = m_obj.ConstUOM
@@ -77,7 +77,7 @@ Public Class usr_SIPreview
             row("BN") = m_obj.Result(i).BN
             row("IN") = m_obj.Result(i).IN
 
-            If m_obj.ColCond = 0 Then
+            If m_obj.ColCond = -1 Then
                 row("IDCOND") = m_obj.ConstIDCond
                 row("COND") = m_obj.ConstCond
             Else
@@ -88,7 +88,7 @@ Public Class usr_SIPreview
 
             row("PRICE") = m_obj.Result(i).Price
 
-            If m_obj.ColCurrency = 0 Then
+            If m_obj.ColCurrency = -1 Then
                 row("CURRENCY") = m_obj.ConstCurrency
             Else
                 row("CURRENCY") = m_obj.Result(i).Currency

@@ -37,8 +37,8 @@ Public Class usr_SIPrice
     End Sub
 
     Public Overrides Sub EnterFromNext()
-        ' Only a positive ColPrice is restored as the selection, since zero means no price.
-        If m_obj.ColPrice > 0 Then
+        ' Only a ColPrice of 0 or more is restored as the selection, since -1 means no price.
+        If m_obj.ColPrice >= 0 Then
             grid.ClearSelection()
             grid.Rows(m_obj.rowIndex).Cells(m_obj.ColPrice).Selected = True
         End If
@@ -47,7 +47,7 @@ Public Class usr_SIPrice
     End Sub
 
     Public Overrides Sub EnterFromBack()
-        If m_obj.ColPrice > 0 Then
+        If m_obj.ColPrice >= 0 Then
             grid.ClearSelection()
             grid.Rows(m_obj.rowIndex).Cells(m_obj.ColPrice).Selected = True
         End If
@@ -89,9 +89,9 @@ Public Class usr_SIPrice
         EP.Clear()
 
         If RB_FamilyConstant.Checked Then
-            ' Zero marks the no-price choice, and every item's price is reset, overwriting prices
+            ' -1 marks the no-price choice, and every item's price is reset, overwriting prices
             ' set on an earlier pass.
-            m_obj.ColPrice = 0
+            m_obj.ColPrice = -1
             For Each pn As CImportPN In m_obj.Result
                 pn.Price = Decimal.Zero
             Next
