@@ -82,9 +82,9 @@ Public Class usr_PNImport_Preview
             Else
                 row.Item("DESCTOUPDATE") = 0 'False
             End If
-            ' A column index of 0 means the constant family fills every row. The manufacturer test
-            ' below uses less than zero instead.
-            If m_obj.colFamille = 0 Then
+            ' A column index of -1 means the constant family fills every row, as for the
+            ' manufacturer, unit and effectivity below.
+            If m_obj.colFamille = -1 Then
                 row.Item("IDFAMILLE") = m_obj.ConstIDFamille
                 row.Item("FAMILLE") = m_obj.ConstFamille
             Else
@@ -105,7 +105,7 @@ Public Class usr_PNImport_Preview
                 row.Item("IDUOM") = m_obj.Result(i).idUOM
                 row.Item("UOM") = m_obj.Result(i).UOM
             End If
-            If m_obj.colEffectivite = 0 Then
+            If m_obj.colEffectivite = -1 Then
                 row.Item("IDEFFECTIVITE") = m_obj.ConstIDEffectivity
                 row.Item("EFFECTIVITE") = m_obj.ConstEffectivite
             Else

@@ -56,7 +56,7 @@ Public Class usr_PNImport_effectivite
                 ' DataTable column lookup ignores case, so this reads the IDEFFECTIVITE value
                 ' column.
                 Me.m_obj.ConstIDEffectivity = Me.CBX_EffectConstant.SelectedItem("ideffectivite")
-                m_obj.colEffectivite = 0
+                m_obj.colEffectivite = -1
             End If
         End If
 

@@ -79,7 +79,7 @@ Public Class usr_PNImport_family
             Else
                 m_obj.ConstFamille = CBX_FamilyConstant.Text
                 m_obj.ConstIDFamille = CBX_FamilyConstant.SelectedValue
-                m_obj.colFamille = 0
+                m_obj.colFamille = -1
             End If
 
        End If
