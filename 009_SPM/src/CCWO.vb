@@ -358,7 +358,9 @@ Public Class CCWO
 
         Dim tabIndexNewDetails As ArrayList = m_gridtools.getIndexNewDetails
 
-        If webWO.saveWO(createObjectToSave(), CInt(idUser), idsSaved) Then
+        Dim woToSave As CSWO = createObjectToSave()
+        If webWO.saveWO(woToSave, CInt(idUser), idsSaved) Then
+            m_wo.idWO = woToSave.idWO
             m_wo.flagCreation = False
             m_wo.flagModified = False
             m_wo.InfosKit.flagModified = False

@@ -384,4 +384,26 @@ Public Class WorkOrderTests
         Assert.Equal("1:9601:2", lu)
     End Sub
 
+    ' A new kit builder work order of KIT-W, saved (CCWO.save, as File > Save sends it), then given the manufacturing date
+    ' 2027-03-01 and saved again, keeps that date.
+    <Fact>
+    Public Sub AKitBuilderWorkOrderSavedAgainKeepsWhatWasChanged()
+        Dim builder As New SPM.FRM_KitBuilderBak() With {.MdiParent = SPM.Module1.m_MDI}
+        Dim wo As New SPM.CCWO(CType(Membre(builder, "FPS_Kit_Kit"), FarPoint.Win.Spread.SheetView), builder)
+        wo.getNewWO()
+        wo.initGridTool(New SPM.CGridTool(CType(Membre(builder, "FPS_Kit"), FarPoint.Win.Spread.FpSpread), 0))
+        Dim kit As TalvoVia.CSWO = CType(Membre(wo, "m_wo"), TalvoVia.CSWO)
+        kit.idRefKit = 9601 : kit.InfosStruct.idkit = 9601
+        CType(Membre(builder, "TBX_NBR"), TextBox).Text = "1"
+        CType(Membre(builder, "TBX_UnitPrice"), TextBox).Text = "0"
+        wo.save(1)
+        CType(Membre(builder, "DTP_ManufDate"), DateTimePicker).Value = New Date(2027, 3, 1)
+        wo.save(1)
+
+        Using cn As New SqlConnection(m_db.ConnectionString)
+            cn.Open()
+            Assert.Equal(New Date(2027, 3, 1), CDate(New SqlCommand("SELECT DATEMANUF FROM WO WHERE IDNUMDOC = " & kit.NumDoc.idNumDoc, cn).ExecuteScalar()))
+        End Using
+    End Sub
+
 End Class
